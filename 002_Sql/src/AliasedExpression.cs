@@ -1,0 +1,57 @@
+/// <summary>
+/// An expression with an optional alias, or a fixed SQL text when built from the first constructor.
+/// </summary>
+internal sealed class AliasedExpression : Sydadex.Sql.ScriptNode
+{
+    private CompositeNode expression;
+
+    private readonly AltNode alias;
+
+    private string text;
+
+    /// <summary>
+    /// The node passed here is not kept; only the alias and text are used.
+    /// </summary>
+    public AliasedExpression(Sydadex.Sql.ScriptNode c, AltNode s, string t)
+    {
+        alias = s;
+        text = t;
+    }
+
+    public AliasedExpression(CompositeNode c, AltNode s = null)
+    {
+        expression = c;
+        alias = s;
+    }
+
+    internal string AliasText()
+    {
+        if (alias == null)
+        {
+            return string.Empty;
+        }
+
+        return alias.Text;
+    }
+
+    internal override string ToSql(QueryContext c)
+    {
+        string format = Messages.Get(-594347797);
+        if (alias != null)
+        {
+            format = Messages.Get(-594347807);
+        }
+
+        var cs = AliasText();
+        // Falls back to the text when no expression was given.
+        string body = expression == null ? text : expression.ToSql(c);
+        // The alias is argument 0 and the body argument 1 in both formats.
+        return string.Format(format, cs, body);
+    }
+
+    internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> ChildNodes()
+    {
+        AliasedExpression _this = this;
+        return _this.TrimNodesList(new object[] { expression });
+    }
+}

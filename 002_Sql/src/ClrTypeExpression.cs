@@ -1,0 +1,55 @@
+using System;
+using System.Collections.Generic;
+using System.Reflection;
+using Sydadex.Sql;
+
+internal sealed class ClrTypeExpression : vp
+{
+    private readonly JoinClause2 typeName;
+
+    public ClrTypeExpression(JoinClause2 s)
+    {
+        typeName = s;
+    }
+
+    internal override IEnumerable<ColumnExpression> wg()
+    {
+        return new ColumnExpression[0];
+    }
+
+    internal override string vu(QueryContext context)
+    {
+        return string.Concat("clr.type(", typeName.vu(context));
+    }
+
+    internal override IEnumerable<ScriptNode> vu()
+    {
+        return TrimNodesList(new object[] { typeName });
+    }
+
+    /// <summary>
+    /// Searches every assembly already loaded into the AppDomain, in load order, and returns the
+    /// first match. The name must be namespace-qualified, and an assembly not yet loaded is never
+    /// searched. Returns null when nothing matches.
+    /// </summary>
+    public override object Value()
+    {
+        Assembly[] array = AppDomain.CurrentDomain.GetAssemblies();
+        for (int i = 0; i < array.Length; i++)
+        {
+            Assembly assembly = array[i];
+            // Passing false makes a missing type return null instead of throwing.
+            Type type = assembly.GetType(typeName.cnw, false);
+            if (type != null)
+            {
+                return type;
+            }
+        }
+        return null;
+    }
+
+    public override string ToString()
+    {
+        return SQL();
+    }
+}

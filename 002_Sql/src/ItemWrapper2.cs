@@ -1,0 +1,37 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using Sydadex.Sql;
+
+internal sealed class ItemWrapper2 : ScriptNodeList<ItemSpec> {
+    public ItemWrapper2() {
+    }
+    public ItemWrapper2(ItemSpec item) : base(item) {
+    }
+    public MessageSummary BuildOrderBy(QueryContext context) {
+        return new MessageSummary(from t in emr select t.vu(context));
+    }
+
+    /// <summary>
+    /// Outside a subquery this renders a GROUP BY list with each item's direction. Subquery mode is
+    /// not supported and throws.
+    /// </summary>
+    internal override string vu(QueryContext context) {
+        if (!context.IsSubquery()) {
+            return string.Format("GROUP BY {0}", string.Join(", ", from t in emr
+                                                                   select t.RenderWithDirection(context)));
+        }
+        throw new NotImplementedException();
+    }
+
+    /// <summary>
+    /// Flattens the table references of every item's operand, keeping item order.
+    /// </summary>
+    public IEnumerable<TableReference> GetOrderedColumns()
+    {
+        return from t in emr
+               from t1 in t.operand.__n8853654503838ae36238a0d6()
+               select t1;
+    }
+
+}

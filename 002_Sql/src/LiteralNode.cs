@@ -1,0 +1,34 @@
+using System.Collections.Generic;
+using Sydadex.Sql;
+using Microsoft.VisualBasic.CompilerServices;
+
+internal sealed class LiteralNode : ScriptNode
+{
+    private string text;
+
+    public LiteralNode(string s)
+    {
+        text = s;
+    }
+
+    public bool IsOr()
+    {
+        // An ordinal, case-sensitive comparison that tests whether the text is exactly the pipe.
+        return Operators.CompareString(text, "|", false) == 0;
+    }
+
+    public bool IsAnd()
+    {
+        return Operators.CompareString(text, "&", false) == 0;
+    }
+
+    internal override string vu(QueryContext context)
+    {
+        return text;
+    }
+
+    internal override IEnumerable<ScriptNode> vu()
+    {
+        return new ScriptNode[0];
+    }
+}

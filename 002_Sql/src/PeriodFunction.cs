@@ -1,0 +1,35 @@
+using System.Collections.Generic;
+using Sydadex.Sql;
+
+internal sealed class PeriodFunction : vp
+{
+    private ColumnExpression value;
+    internal PeriodKind Period;
+
+    public PeriodFunction(PeriodKind m, ColumnExpression value)
+    {
+        Period = m;
+        this.value = value;
+    }
+
+    internal override string vu(QueryContext context)
+    {
+        // Inside a subquery the period wrapper is dropped and only the inner column is written.
+        if (context.IsSubquery())
+        {
+            return value.vu(context);
+        }
+        // The function name is the enum member name in upper case, e.g. Year gives "YEAR(x)".
+        return string.Format("{0}({1})", Period.ToString().ToUpperInvariant(), value.vu(context));
+    }
+
+    internal override IEnumerable<ScriptNode> vu()
+    {
+        return new ScriptNode[] { value };
+    }
+
+    internal override IEnumerable<ColumnExpression> wg()
+    {
+        return new ColumnExpression[] { value };
+    }
+}

@@ -1,0 +1,32 @@
+using Sydadex.Sql;
+
+/// <summary>
+/// A print statement wrapping one expression, which is also its only child node.
+/// </summary>
+internal sealed class PrintStatement : SqlStm
+{
+    private ColumnExpression expression;
+
+    public PrintStatement(ColumnExpression c) : base(InstructionType.Print)
+    {
+        this.expression = c;
+    }
+
+    internal override string FormatOutput(QueryContext c)
+    {
+        return string.Format(Messages.cqf(-594351030), ((ExpressionNode2)this.expression).ToSql(c));
+    }
+
+    /// <summary>
+    /// The expression is not checked for null, so a null expression yields a one-item array holding
+    /// null.
+    /// </summary>
+    internal override System.Collections.Generic.IEnumerable<ScriptNode> ChildNodes()
+    {
+        ScriptNode[] array = new ScriptNode[]
+        {
+            (ScriptNode)this.expression
+        };
+        return array;
+    }
+}

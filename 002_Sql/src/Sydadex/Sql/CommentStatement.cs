@@ -1,0 +1,88 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Text;
+
+namespace Sydadex.Sql
+{
+    public class CommentStatement : SqlStm
+    {
+        /// <summary>
+        /// The commented element, used both as the comment target and as the only child node.
+        /// </summary>
+        private readonly ScriptNode _superseed;
+        public CommentStatement(ScriptNode element, string comentario) 
+            : base(InstructionType.Comment, (CommentTarget)element)
+        {
+            this._superseed = element;
+            var t = this;
+            var @as = comentario;
+            // All trailing '}' and leading '{' are stripped, not only one pair. A comment that
+            // starts with the separator text has its first line dropped and the rest rejoined.
+            char[] c = { '}' };
+            var by = @as.TrimEnd(c);
+            char[] s = { '{' };
+            t._Comment = by.TrimStart(s);
+            if (this._Comment.StartsWith(Messages.Get(-594366533)))
+            {
+                this._Comment = string.Join(Messages.Get(-594366533),
+                    Enumerable.Skip<string>(ExtensionesDeString.Lineas(this._Comment), 1));
+            }
+        }
+
+        internal override string RenderCommentSql(QueryContext c)
+        {
+            // Comments are not rendered inside subqueries. Null means nothing is written.
+            if (c.IsSubquery())
+            {
+                return null;
+            }
+
+            var s = new StringBuilder();
+            s.Append(string.Format(Messages.Get(-594369027), this.PanelWhoseType(), this._superseed.ToSql(c))
+                            + Messages.Get(-594369250));
+            // Only a multi-line comment starts on its own line after the header.
+            if (Enumerable.Count<string>(ExtensionesDeString.Lineas(this.Comment)) != 1)
+            {
+                s.AppendLine();
+            }
+
+            s.Append(this.Comment);
+            s.AppendLine(Messages.Get(-594369258));
+            return s.ToString();
+        }
+
+        private string PanelWhoseType()
+        {
+            if (this._superseed is TableIdentifier)
+            {
+                return Messages.Get(-594369266);
+            }
+
+            if (this._superseed is TextNode)
+            {
+                return Messages.Get(-594369222);
+            }
+
+            if (this._superseed is IdentifierNode)
+            {
+                return Messages.Get(-594369231);
+            }
+
+            if (this._superseed is KeywordNode)
+            {
+                return Messages.Get(-594369247);
+            }
+
+            // Only the four listed element kinds can take a comment. Any other kind fails when the
+            // comment is rendered, not when it is built.
+            throw new NotSupportedException();
+        }
+
+        internal override IEnumerable<ScriptNode> GetChildNodes()
+        {
+            ScriptNode[] c = { this._superseed };
+            return c;
+        }
+    }
+}

@@ -1,0 +1,286 @@
+using System;
+using System.Collections.Generic;
+using System.Data.SqlClient;
+using System.Linq;
+using Microsoft.VisualBasic.CompilerServices;
+
+namespace Sydadex.Sql.DataSources {
+    public abstract class DatasourceBase : Source, IDataSource {
+        private SqlDialect dialect;
+        private DataSourceType dataSourceType;
+        private string name;
+        private DataSourceDefinition configSource;
+        internal abstract IEnumerable<SqlElement> GetParts();
+        /// <summary>
+        /// New sources default to the SQL Server dialect until configuration or a caller changes
+        /// it.
+        /// </summary>
+        protected internal DatasourceBase(DataSourceType tipo) {
+            Dialect = SqlDialect.SQLServer;
+            Type = tipo;
+        }
+        public SqlDialect Dialect {
+            get {
+                return dialect;
+            }
+            set {
+                dialect = value;
+            }
+        }
+        public DataSourceType Type {
+            get {
+                return dataSourceType;
+            }
+            set {
+                dataSourceType = value;
+            }
+        }
+        /// <summary>
+        /// A named data source must not carry its own name. Only a null or empty value is accepted
+        /// on it.
+        /// </summary>
+        public string Name {
+            get {
+                return name;
+            }
+            set {
+                if (this is DatasourceNamed && !string.IsNullOrEmpty(value)) {
+                    throw new SydadexException(Messages.cqf(-594375747));
+                }
+                name = value;
+            }
+        }
+        /// <summary>
+        /// A missing type entry means Generic. An unknown type name makes Enum.Parse throw
+        /// ArgumentException. A value that parses but has no case here falls back to Generic.
+        /// </summary>
+        internal static IDataSource FromConfiguration(DataSourceDefinition definition) {
+            DatasourceBase source;
+            object typeValue = definition.bub(Messages.cqf(-594375917), null);
+            DataSourceType type;
+            if (typeValue != null) {
+                type = (DataSourceType)Enum.Parse(typeof(DataSourceType), Conversions.ToString(typeValue));
+            } else {
+                type = DataSourceType.Generic;
+            }
+            switch (type) {
+                case DataSourceType.Generic:
+                    source = new DatasourceGeneric(definition);
+                    break;
+                case DataSourceType.SydadexServer:
+                    source = new DatasourceSydadexServer(definition);
+                    break;
+                case DataSourceType.SqlServer:
+                    source = new DatasourceSqlServer(definition);
+                    break;
+                case DataSourceType.SqlServerFile:
+                    source = new DatasourceSqlServerFile(definition);
+                    break;
+                case DataSourceType.NamedDatasource:
+                    source = new DatasourceNamed(definition);
+                    break;
+                default:
+                    source = new DatasourceGeneric(definition);
+                    break;
+            }
+            // Name is assigned after construction, so on a DatasourceNamed a configured name
+            // reaches the setter and throws.
+            source.configSource = definition;
+            source.Name = Conversions.ToString(definition.bub(Messages.cqf(-594375922), null));
+            // An unrecognised dialect value becomes SqlDialect.Other instead of throwing. With no
+            // entry, the dialect set by the constructor stays.
+            if (definition.bub(Messages.cqf(-594375931), null) != null) {
+                source.Dialect = (SqlDialect)Conversions.ToInteger(ExtensionesDeString.ToEnum(definition.bub(Messages.cqf(-594375931), null).ToString(), typeof(SqlDialect), SqlDialect.Other));
+            }
+            return source;
+        }
+        /// <summary>
+        /// Picks between two formats depending on whether a name is set. The parts are rendered,
+        /// each trimmed of line breaks, joined and flattened to one line.
+        /// </summary>
+        internal override string ToSqlScript(QueryContext context) {
+            string format;
+            if (string.IsNullOrEmpty(Name)) {
+                format = Messages.cqf(-594375881);
+            } else {
+                format = Messages.cqf(-594375861);
+            }
+            return string.Format(format, Name, Type.ToString(), ExtensionesDeString.EnUnaLinea(string.Join(Messages.cqf(-594366558), GetParts().Select(part => ExtensionesDeString.TrimCrLf(part.RenderSql(context))))));
+        }
+        internal override IEnumerable<ScriptNode> GetScriptNodes() {
+            return TrimNodesList(configSource);
+        }
+        public override string ToString() {
+            return SQL();
+        }
+        /// <summary>
+        /// Returns null for every source that has no connection string of its own.
+        /// </summary>
+        public virtual string ConnectionString() {
+            return null;
+        }
+        internal override IEnumerable<ColumnExpression> GetChildNodes() {
+            return new ColumnExpression[0];
+        }
+        public override object Value() {
+            return this;
+        }
+    }
+    public partial class DatasourceSydadexServer : DatasourceBase {
+        private Uri address;
+        public DatasourceSydadexServer() : base(DataSourceType.SydadexServer) {
+        }
+        public DatasourceSydadexServer(Uri uri) : this() {
+            Address = uri;
+        }
+        /// <summary>
+        /// Reads the address from a second key when the first is missing. A value that is not a Uri
+        /// throws InvalidCastException.
+        /// </summary>
+        internal DatasourceSydadexServer(DataSourceDefinition definition) : this() {
+            Address = (Uri)definition.bub(Messages.cqf(-594376550), null);
+            if (Address == null) {
+                Address = (Uri)definition.bub(Messages.cqf(-594376556), null);
+            }
+        }
+        public Uri Address {
+            get {
+                return address;
+            }
+            set {
+                address = value;
+            }
+        }
+    }
+    public partial class DatasourceGeneric : DatasourceBase {
+        private string providerName;
+        private string connectionString;
+        public DatasourceGeneric() : base(DataSourceType.Generic) {
+        }
+        /// <summary>
+        /// Chains to base directly, not to this(), which gives the same result because the
+        /// parameterless constructor does nothing more.
+        /// </summary>
+        internal DatasourceGeneric(DataSourceDefinition definition) : base(DataSourceType.Generic) {
+            ProviderName = Conversions.ToString(definition.bub(Messages.cqf(-594376531), null));
+            connectionString = Conversions.ToString(definition.bub(Messages.cqf(-594376518), null));
+        }
+        public string ProviderName {
+            get {
+                return providerName;
+            }
+            set {
+                providerName = value;
+            }
+        }
+        public override string ConnectionString() {
+            return connectionString;
+        }
+    }
+    public partial class DatasourceNamed : DatasourceBase {
+        private string datasourceName;
+        public DatasourceNamed() : base(DataSourceType.NamedDatasource) {
+        }
+        internal DatasourceNamed(DataSourceDefinition definition) : this() {
+            DatasourceName = Conversions.ToString(definition.bub(Messages.cqf(-594376496), null));
+        }
+        public string DatasourceName {
+            get {
+                return datasourceName;
+            }
+            set {
+                datasourceName = value;
+            }
+        }
+    }
+    public partial class DatasourceSqlServer : DatasourceBase {
+        private string server;
+        private string databaseName;
+        private bool integratedSecurity;
+        private string username;
+        private string password;
+        public DatasourceSqlServer() : base(DataSourceType.SqlServer) {
+            IntegratedSecurity = true;
+        }
+        /// <summary>
+        /// IntegratedSecurity defaults to true when the configuration has no entry, because true is
+        /// also the fallback passed to the lookup.
+        /// </summary>
+        internal DatasourceSqlServer(DataSourceDefinition definition) : base(DataSourceType.SqlServer) {
+            IntegratedSecurity = true;
+            Server = Conversions.ToString(definition.bub(Messages.cqf(-594376507), null));
+            DatabaseName = Conversions.ToString(definition.bub(Messages.cqf(-594376458), null));
+            IntegratedSecurity = Conversions.ToBoolean(definition.bub(Messages.cqf(-594376475), true));
+            Username = Conversions.ToString(definition.bub(Messages.cqf(-594376702), null));
+            Password = Conversions.ToString(definition.bub(Messages.cqf(-594376643), null));
+            // Forces the SQL Server dialect here, but FromConfiguration can still replace it
+            // afterwards from a dialect entry.
+            Dialect = SqlDialect.SQLServer;
+        }
+        public string Server {
+            get {
+                return server;
+            }
+            set {
+                server = value;
+            }
+        }
+        public string DatabaseName {
+            get {
+                return databaseName;
+            }
+            set {
+                databaseName = value;
+            }
+        }
+        public bool IntegratedSecurity {
+            get {
+                return integratedSecurity;
+            }
+            set {
+                integratedSecurity = value;
+            }
+        }
+        public string Username {
+            get {
+                return username;
+            }
+            set {
+                username = value;
+            }
+        }
+        public string Password {
+            get {
+                return password;
+            }
+            set {
+                password = value;
+            }
+        }
+        /// <summary>
+        /// Only values that are not null are written, so unset keys stay out of the string.
+        /// Username and Password are used only when integrated security is off. For example, server
+        /// "srv", database "db" and integrated security give a string with Data Source=srv, Initial
+        /// Catalog=db and Integrated Security=True.
+        /// </summary>
+        public override string ConnectionString() {
+            SqlConnectionStringBuilder c = new SqlConnectionStringBuilder();
+            if (Server != null) {
+                c.DataSource = Server;
+            }
+            if (DatabaseName != null) {
+                c.InitialCatalog = DatabaseName;
+            }
+            c.IntegratedSecurity = IntegratedSecurity;
+            if (!IntegratedSecurity) {
+                if (Username != null) {
+                    c.UserID = Username;
+                }
+                if (Password != null) {
+                    c.Password = Password;
+                }
+            }
+            return c.ConnectionString;
+        }
+    }
+}

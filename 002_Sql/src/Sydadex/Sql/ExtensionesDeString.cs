@@ -1,0 +1,509 @@
+using System.Runtime.CompilerServices;
+using Sydadex.Sql;
+using System;
+using System.Data.SqlClient;
+using System.IO;
+using System.IO.Compression;
+using System.Text;
+using System.Collections.Generic;
+using System.Linq;
+using Microsoft.VisualBasic.CompilerServices;
+namespace Sydadex.Sql
+{
+    public static partial class ExtensionesDeString
+    {
+        /// <summary>
+        /// Line-break characters from Environment.NewLine and the characters listed in the literal
+        /// count as normal. Everything else is unusual, including space and tab.
+        /// </summary>
+        public static bool EsCaracterNormal(char c)
+        {
+            if (Environment.NewLine.Contains(c.ToString()))
+            {
+                return true;
+            }
+
+            if ("/@%.:-0123456789qwertyuioplkjhgfdsazxcvbnnmĂĄĂŠĂ­Ă˛ĂşĂ ĂŤĂŻĂ˛ĂščÄĆĂşQWERTYUIOPLKJHGFDSAZXCVBNMĂĂĂĂĂĂĂĂĂĂ".Contains(c.ToString()))
+            {
+                return true;
+            }
+
+            return false;
+        }
+
+        /// <summary>
+        /// Counts the characters EsCaracterNormal rejects. A null string throws.
+        /// </summary>
+        public static int NumeroCaracteresRaros(string cadena)
+        {
+            return cadena.ToCharArray().Where(c => !EsCaracterNormal(c)).Count();
+        }
+
+        /// <summary>
+        /// A line break is prepended before parsing. Exactly one declaration is accepted, and zero
+        /// or several throw QueryException. A DeclareDatabase is returned as is and a DeclareQuery
+        /// is replaced by the result of its cif(). Anything else throws.
+        /// </summary>
+        public static object SydadexDeserialize(string sdl, Context context)
+        {
+            var declareDatabases = context.ParseDeclarations(Environment.NewLine + sdl);
+            if (declareDatabases.Count() != 1)
+                throw new QueryException("Se esperaba una sola declaraciĂłn");
+            var p = declareDatabases.Single();
+            if (p is DeclareDatabase)
+                return declareDatabases.Single();
+
+            if (!(p is DeclareQuery))
+                throw new QueryException("La instrucciĂłn no es valida, esperaba 'GO' o comando valido.");
+            var statement = (DeclareQuery)p;
+            return statement.cif();
+        }
+
+        /// <summary>
+        /// An AssignmentList result is mapped into T through its dictionary form. Any other result
+        /// goes through the Visual Basic runtime conversion to T.
+        /// </summary>
+        public static T SydadexDeserialize<T>(string sdl)
+        {
+            var deserializacion = SydadexDeserialize(sdl, new Context());
+            var dictionary = deserializacion as AssignmentList;
+            if (dictionary != null)
+            {
+                var dicc = dictionary.ToDictionary();
+                return ExtensionesDeDictionary.SydadexDeserialize<T>(dicc);
+            }
+            return Conversions.ToGenericParameter<T>(deserializacion);
+        }
+
+        /// <summary>
+        /// The cast throws when the parsed result is not an IEnumerable&lt;T&gt;.
+        /// </summary>
+        public static IEnumerable<T> SydadexDeserializeList<T>(string sdl)
+        {
+            return (IEnumerable<T>)SydadexDeserialize(sdl, new Context());
+        }
+
+        public static object SydadexDeserialize(string sdl)
+        {
+            return ExtensionesDeString.SydadexDeserialize(sdl, new Context());
+        }
+
+        /// <summary>
+        /// Separators are matched in array order, so a "\r\n" newline is consumed as one break
+        /// before the lone "\r" and "\n" are tried. With that newline, "a\r\nb\nc" gives three
+        /// lines. Empty entries are kept, so a trailing break yields a final empty line.
+        /// </summary>
+        public static IEnumerable<string> Lineas(string cadena)
+        {
+            return cadena.Split(new string[]
+			{
+				Environment.NewLine,
+				"\r",
+				"\n"
+			}, StringSplitOptions.None);
+        }
+
+        /// <summary>
+        /// Drops lines that are empty or contain only whitespace. The surviving lines are returned
+        /// untouched, keeping their trailing spaces.
+        /// </summary>
+        public static IEnumerable<string> LineasSinEspacios(string cadena)
+        {
+            return Lineas(cadena)
+                .Select(c => new { Original = c, SinEspacios = c.TrimEnd() })
+                .Where(c => !string.IsNullOrEmpty(c.SinEspacios))
+                .Select(c => c.Original)
+                .ToList();
+        }
+
+        /// <summary>
+        /// Only text containing Environment.NewLine is indented. Text broken only by "\n" counts as
+        /// one line and gets no prefix. Blank lines are dropped in both cases.
+        /// </summary>
+        public static string Tabulado(string cadena, string tabulacion)
+        {
+            tabulacion = (cadena.Contains(Environment.NewLine) ? tabulacion : string.Empty);
+            return string.Join<string>(Environment.NewLine, LineasSinEspacios(cadena).Select(c => tabulacion + c));
+        }
+
+        /// <summary>
+        /// The first kept line gets the prefix, and later lines get as many spaces as the prefix
+        /// has characters, so they align under the text. For example, prefix "AS " with lines x and
+        /// y gives "AS x" and "   y". All-blank input gives an empty string.
+        /// </summary>
+        public static string AgregaTabulado(string prefix, string cadena)
+        {
+            var lineTabulado = new String(' ', prefix.Count());
+            var lineasSinEspacios = LineasSinEspacios(cadena);
+            List<string> lst = new List<string>();
+            foreach (var lin in lineasSinEspacios)
+            {
+                if (lst.Count == 0)
+                {
+                    lst.Add(prefix + lin);
+                }
+                else
+                {
+                    lst.Add(lineTabulado + lin);
+                }
+            }
+            return string.Join<string>(Environment.NewLine, lst);
+        }
+
+        /// <summary>
+        /// Unlike Tabulado, every line is prefixed, including blank lines and single-line text.
+        /// </summary>
+        public static string TabuladoTalCual(string cadena, string tabulacion)
+        {
+            var lineas = Lineas(cadena).ToList().ConvertAll<string>(l => tabulacion + l);
+            return string.Join<string>(Environment.NewLine, lineas);
+        }
+
+        public static string Tabulado(string cadena)
+        {
+            if (cadena == null)
+            {
+                return null;
+            }
+            return ExtensionesDeString.Tabulado(cadena, "  ");
+        }
+
+        /// <summary>
+        /// Joins trimmed lines with one space. Lines are glued directly after a line ending in a
+        /// comma or before one starting with "join " (case-sensitive). For example, "a,\nb\nc"
+        /// gives "a,b c". Empty lines still add a space.
+        /// </summary>
+        public static string EnUnaLinea(string cadena)
+        {
+            if (cadena == null)
+            {
+                return null;
+            }
+            StringBuilder stringBuilder = new StringBuilder();
+            string value = null;
+            foreach (string text in ExtensionesDeString.Lineas(cadena))
+            {
+                string text2 = text.Trim();
+                if (value != null && !value.EndsWith(",") && !text2.StartsWith("join "))
+                {
+                    stringBuilder.Append(' ');
+                }
+                stringBuilder.Append(text2);
+                value = text2;
+            }
+            return stringBuilder.ToString().Trim();
+        }
+
+        public static string AgregarCrLf(string cadena)
+        {
+            return cadena + Environment.NewLine;
+        }
+
+        public static string AgregarCrLfAlInicio(string cadena)
+        {
+            return Environment.NewLine + cadena;
+        }
+
+        public static string TabuladoTalCual(string cadena)
+        {
+            return ExtensionesDeString.TabuladoTalCual(cadena, "  ");
+        }
+
+        /// <summary>
+        /// Repeats until the last character is not part of Environment.NewLine, so "x\r\n\r\n"
+        /// becomes "x". An emptied string ends the recursion.
+        /// </summary>
+        public static string TrimCrLf(string cadena)
+        {
+            if (cadena == null)
+            {
+                return null;
+            }
+            if (cadena == string.Empty)
+            {
+                return cadena;
+            }
+            if ((Environment.NewLine).ToCharArray().Contains(cadena.ToCharArray().Last()))
+            {
+                return ExtensionesDeString.TrimCrLf(cadena.TrimEnd(new char[]
+				{
+					'\r'
+				}).TrimEnd(new char[]
+				{
+					'\n'
+				}));
+            }
+            return cadena;
+        }
+
+        /// <summary>
+        /// Returns at most chars leading characters. A negative count reaches Substring and throws.
+        /// </summary>
+        public static string Left(string cadena, int chars)
+        {
+            if (cadena.Length <= chars)
+            {
+                return cadena;
+            }
+            return cadena.Substring(0, chars);
+        }
+
+        /// <summary>
+        /// Encoding.Default is the machine's ANSI code page, so the hash of non-ASCII text depends
+        /// on system settings.
+        /// </summary>
+        public static string Md5Hash(string input)
+        {
+            return ExtensionesDeBytes.Md5Hash(Encoding.Default.GetBytes(input));
+        }
+
+        /// <summary>
+        /// The text is encoded as UTF-8 before it reaches the stream compressor.
+        /// </summary>
+        public static string Zip(string s)
+        {
+            string result;
+            using (MemoryStream memoryStream = new MemoryStream(Encoding.UTF8.GetBytes(s.ToCharArray())))
+            {
+                result = ExtensionesDeStream.Zip(memoryStream);
+            }
+            return result;
+        }
+
+        /// <summary>
+        /// Maps Base64 to the URL-safe alphabet and drops the '=' padding. FromBase64Url restores
+        /// both.
+        /// </summary>
+        internal static string ToBase64Url(string cadena)
+        {
+            return cadena.Replace('+', '-').Replace('/', '_').Replace("=", string.Empty);
+        }
+
+        internal static string FromBase64Url(string encoded)
+        {
+            string s = encoded.Replace('-', '+').Replace('_', '/');
+            // Pads to a multiple of four, so a 6-character input gets "==". A length that leaves
+            // remainder 1 stays invalid, and Convert.FromBase64String throws.
+            while (s.Length % 4 != 0)
+            {
+                s += "=";
+            }
+            return s;
+        }
+
+        public static byte[] DecodeFromBase64String(string encoded)
+        {
+            return Convert.FromBase64String(ExtensionesDeString.FromBase64Url(encoded));
+        }
+
+        public static string UnZip(string encoded)
+        {
+            byte[] rawBytes = ExtensionesDeString.DecodeFromBase64String(encoded);
+            string result;
+            using (MemoryStream memoryStream = new MemoryStream(rawBytes))
+            {
+                result = ExtensionesDeStream.UnZip(memoryStream);
+            }
+            return result;
+        }
+
+        public static Stream UnZipToStream(string encoded)
+        {
+            byte[] rawBytes = ExtensionesDeString.DecodeFromBase64String(encoded);
+            Stream result;
+            using (MemoryStream memoryStream = new MemoryStream(rawBytes))
+            {
+                result = ExtensionesDeStream.ejd(memoryStream);
+            }
+            return result;
+        }
+
+        /// <summary>
+        /// The writer is not disposed because disposing it would close the memory stream. It writes
+        /// UTF-8, and the position is left at the end, so the stream must be rewound before
+        /// reading.
+        /// </summary>
+        public static Stream ToStream(string s)
+        {
+            MemoryStream memoryStream = new MemoryStream();
+            StreamWriter streamWriter = new StreamWriter(memoryStream);
+            streamWriter.Write(s);
+            streamWriter.Flush();
+            return memoryStream;
+        }
+
+        /// <summary>
+        /// Each dot-separated part is bracketed only if it needs it. For SQL Server, a four-part
+        /// name also gets its first part bracketed when the part was left bare.
+        /// </summary>
+        public static string EncorchetaConsiderandoPuntos(string cadena, SqlDialect estilo)
+        {
+            List<string> lst = DividePorPuntosConsiderandoCorchetes(cadena)
+                .Select(c => ExtensionesDeString.EncorchetaSiToca(c, estilo))
+                .ToList();
+            if ((estilo == SqlDialect.SQLServer) && (lst.Count == 4) && !lst.First().StartsWith("["))
+            {
+                lst[0] = $"[{ lst.First()}]";
+            }
+            return string.Join(".", lst);
+        }
+
+        public static string EncorchetaConsiderandoPuntos(string cadena)
+        {
+            return ExtensionesDeString.EncorchetaConsiderandoPuntos(cadena, SqlDialect.SQLServer);
+        }
+
+        /// <summary>
+        /// For SQL Server, every leading '[' and trailing ']' is trimmed, balanced or not, so
+        /// "[a]]" gives "a". Other dialects remove one pair of double quotes only when both ends
+        /// have one.
+        /// </summary>
+        public static string Desencorcheta(string cadena, SqlDialect estilo)
+        {
+            if (estilo == SqlDialect.SQLServer)
+            {
+                return cadena.TrimEnd(new char[]
+	            {
+		            ']'
+	            }).TrimStart(new char[]
+	            {
+		            '['
+	            });
+            }
+            else
+            {
+                if (cadena.StartsWith("\"") & cadena.EndsWith("\""))
+                {
+                    return cadena.Substring(1, cadena.Length - 2);
+                }
+                return cadena;
+            }
+        }
+
+        public static string Desencorcheta(string cadena)
+        {
+            return ExtensionesDeString.Desencorcheta(cadena, SqlDialect.SQLServer);
+        }
+
+        /// <summary>
+        /// SQL Server uses square brackets and other dialects use double quotes.
+        /// </summary>
+        public static string EncorchetaSiToca(string cadena, SqlDialect estilo)
+        {
+            if (estilo == SqlDialect.SQLServer)
+            {
+                return ExtensionesDeString.EncorchetaSiToca(cadena);
+            }
+            if (ExtensionesDeString.NecesitaEncorchetado(cadena))
+            {
+                return $"\"{cadena}\"";
+            }
+            return cadena;
+        }
+
+        public static string EncorchetaSiToca(string cadena)
+        {
+            if (ExtensionesDeString.NecesitaEncorchetado(cadena))
+            {
+                return StringUtils.Format("[{0}]", cadena);
+            }
+            return cadena;
+        }
+
+        /// <summary>
+        /// The literal "~REG~ISTRY~", empty text and names starting with '[' or '@' are left bare.
+        /// Otherwise a name stays bare only when every uppercased character is '_', a digit, '@',
+        /// 'S' or 'Y' and it is not a listed word. For example, "count" needs brackets while "_12"
+        /// does not.
+        /// </summary>
+        private static bool NecesitaEncorchetado(string c)
+        {
+            if (Operators.CompareString(c, "~REG~ISTRY~", false) == 0 | Operators.CompareString(c, string.Empty, false) == 0)
+                return false;
+
+            if (c.StartsWith("["))
+                return false;
+            if (c.StartsWith("@"))
+                return false;
+            string[] s;
+            s = new string[]
+	            {
+		            "NULL",
+		            "SUM(",
+		            "COUNT(",
+		            "DEFAULT",
+		            "MAX(",
+		            "MIN(",
+		            "SELECT",
+		            ".INI",
+		            "POW(",
+		            ".STEP"
+	            };
+            string[] array = s;
+            bool sqlPalabraReservada = array.Contains(c.ToUpperInvariant());
+            var caracteresNoVariables = c.ToUpperInvariant().ToList();
+            var comienzoSerie = "_1234567890@@@@@sys".ToUpperInvariant();
+            var caracteresPermitidos = comienzoSerie + "1234567890";
+            var primerCaracterNoVariable = caracteresNoVariables.TrueForAll(c2 => caracteresPermitidos.Contains(c2.ToString()));
+            // First() cannot fail here because the empty string already returned.
+            var primerCaracterVariable = comienzoSerie.Contains(caracteresNoVariables.First().ToString());
+            if (primerCaracterNoVariable & primerCaracterVariable & !sqlPalabraReservada)
+            {
+                return false;
+            }
+            return true;
+        }
+
+        /// <summary>
+        /// Strips only when both ends are bracketed, but then removes all repeated brackets at each
+        /// end.
+        /// </summary>
+        public static string SinCorchetes(string cadena)
+        {
+            if (cadena.StartsWith("[") & cadena.EndsWith("]"))
+            {
+                return cadena.TrimEnd(new char[]
+	            {
+		            ']'
+	            }).TrimStart(new char[]
+	            {
+		            '['
+	            });
+            }
+            return cadena;
+        }
+
+        /// <summary>
+        /// Removes every bracket, including inner ones, then trims and uppercases. For example,
+        /// "[dbo].[T]" gives "DBO.T".
+        /// </summary>
+        public static string ToIdentifierInvariant(string nombre)
+        {
+            return nombre.Replace("[", string.Empty).Replace("]", string.Empty).Trim().ToUpperInvariant();
+        }
+
+        /// <summary>
+        /// Ignores case and surrounding whitespace, but brackets still matter. Null arguments
+        /// throw.
+        /// </summary>
+        public static bool EsEquivalente(string s1, string s2)
+        {
+            return Operators.CompareString(s1.ToUpperInvariant().Trim(), s2.ToUpperInvariant().Trim(), false) == 0;
+        }
+
+        public static object ToEnum(string cadena, Type enumType, object @default = null)
+        {
+            if (System.Enum.IsDefined(enumType,cadena))
+            {
+                return System.Enum.Parse(enumType,cadena);
+            }
+            if (@default != null)
+            {
+                return System.Enum.Parse(enumType,@default.ToString());
+            }
+
+            var array = System.Enum.GetValues(enumType);
+            return array.GetValue(0);
+        }
+    }
+}

@@ -1,0 +1,894 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Text;
+using Microsoft.VisualBasic;
+
+namespace Sydadex.Sql
+{
+				public partial class SelectStm : ScriptNode, ISydadexConsulta, IExpression
+				{
+								internal readonly ColumnSelection selectList;
+								internal readonly IScriptLines wrappedQuery;
+								internal SelectJoins fromClause;
+								internal SubqueryScope predicateSource;
+								internal readonly KeyColumnList groupByClause;
+								internal readonly GroupNode havingClause;
+								internal ItemWrapper2 orderByClause;
+								internal NamedTable queryDefinition;
+
+								public string DatabaseName {
+												get { return fromClause == null || fromClause.bpb == null ? null : fromClause.bpb.bvl; }
+								}
+
+								public ISnowflakeTable SnowFlake()
+								{
+												return fromClause.esw();
+								}
+
+								private Dictionary<ITabla, List<ITabla>> joinedTables = new Dictionary<ITabla, List<ITabla>>();
+								private Dictionary<ITabla, List<ITabla>> validatedJoins = new Dictionary<ITabla, List<ITabla>>();
+
+								/// <summary>
+								/// Chequea si existe una relación física.<br/>
+								/// True: guarda en memoria las relaciones físicas para esta tabla.<br/>
+								/// False: guarda en memoria las relaciones falsas para esta tabla.
+								/// </summary>
+								/// <param name="tablaSource"></param>
+								/// <param name="tablaDest"></param>
+								/// <returns></returns>
+								internal bool AddJoinPair(ITabla tablaSource, ITabla tablaDest)
+								{
+												// A missing destination never counts as a join and
+												// is not recorded.
+												if (tablaDest == null)
+																return false;
+
+												// Both dictionaries get a key for the source table
+												// at the same time, so looking up validatedJoins
+												// later never fails.
+												if (!joinedTables.ContainsKey(tablaSource)) {
+																joinedTables.Add(tablaSource, new List<ITabla>());
+																validatedJoins.Add(tablaSource, new List<ITabla>());
+												}
+
+												// Each pair is checked against the catalog only
+												// once; after that, the cached result decides,
+												// whether the pair was found valid or not.
+												if (!joinedTables[tablaSource].Contains(tablaDest)) {
+																joinedTables[tablaSource].Add(tablaDest);
+																var ret = pq.dmd(tablaSource, Catalogo(), tablaDest);
+
+																if (ret)
+																				validatedJoins[tablaSource].Add(tablaDest);
+
+																return ret;
+												} else {
+																return validatedJoins[tablaSource].Contains(tablaDest);
+												}
+								}
+
+								/// <summary>
+								/// Obtiene las relaciones entre 
+								/// también las implícitas, en base a los alias
+								/// </summary>
+								/// <param name="tabla"></param>
+								/// <param name="entrantes"></param>
+								/// <returns></returns>
+								internal static IEnumerable<IRelacion> FindRelations(ICatalogo catalogo, ITabla tabla, IEnumerable<TableReference> entrantes)
+								{
+												var grs = new JoinPathFinder(catalogo, tabla, entrantes);
+												return grs.Relations;
+								}
+
+								internal string GetPrefix()
+								{
+												return prefix;
+								}
+
+								internal void SetPrefix(string value)
+								{
+												prefix = value;
+								}
+
+								public string PrefijoWithEfectivo()
+								{
+												string prWth = GetPrefix();
+												if ((fer().fel() is AliasedSelect)) {
+																var sr = (AliasedSelect)fer().fel();
+																if (sr.elm().Count() > 1) {
+																				// When the parent holds more than one select, the
+																				// prefix starts with the one-based position of this
+																				// select, for example 2 for the second one.
+																				prWth = string.Format(Messages.cqf(-594353881), (sr.elm().ToList().IndexOf(fer()) + 1)) + prWth;
+																}
+
+												}
+
+												return prWth;
+								}
+
+								public bool MostrarAusencias()
+								{
+												// Absences are shown only for a database-backed FROM
+												// whose query definition has the expected dlw value.
+												return fromClause.esv() && GetQueryDefinition().dlw == Messages.cqf(-594365315) ? true : false;
+								}
+
+								internal IEnumerable<ColumnProjection> GetColumnKeys()
+								{
+												return ColumnSources().Where(c => c.GetIdentifierExpression() != null).Select(c => c.GetIdentifierExpression()).ToList();
+								}
+
+								internal af GetScope()
+								{
+												return scope;
+								}
+
+								internal void SetScope(af value)
+								{
+												scope = value;
+												groupCache = null;
+								}
+
+								internal CompositePredicate GetParentSource()
+								{
+												if (GetScope() == null || GetScope().yt == null)
+																return null;
+
+												return GetScope().yt.ccs;
+								}
+
+								internal CompositePredicate GetPredicateSource()
+								{
+												return predicateSource == null ? null : predicateSource.ccs;
+								}
+
+								public bool EsSelectAsterisco()
+								{
+												if (GetQueryDefinition() == null || !GetQueryDefinition().dlz) {
+																return false;
+												}
+
+												return true;
+								}
+
+								public bool EstaEnSubquery()
+								{
+												if (fel() == null || (!(fel().fel() is JoinNode)))
+																return false;
+
+												return true;
+								}
+
+								public IEnumerable<Column> ColumnSources()
+								{
+												return GetQueryDefinition().dma();
+								}
+
+								internal bool HasCalculatedColumns()
+								{
+												return GetQueryDefinition().dma().Where(c => c.IsCalculated).Count() != 0;
+								}
+
+								internal NamedTable GetQueryDefinition()
+								{
+												if (queryDefinition != null)
+																return queryDefinition;
+
+												if (wrappedQuery != null)
+																return wrappedQuery.xt();
+
+												return null;
+								}
+
+								internal override IEnumerable<ScriptNode> GetChildNodes()
+								{
+												return TrimNodesList(selectList, queryDefinition, fromClause, predicateSource, groupByClause, havingClause, orderByClause, wrappedQuery);
+								}
+
+								internal IEnumerable<Column> GetPlainColumns()
+								{
+												var dims = GetQueryDefinition().dma().Where(c => !c.IsCalculated).ToList();
+
+												return dims;
+								}
+
+								internal SqlNode WrapWithAlias(SqlNode sinAd, string alias)
+								{
+												//ho hay ads
+												if (!HasCalculatedColumns())
+																return sinAd;
+
+												sinAd.Nombre = alias;
+												var conAd = new CompositeStatement();
+												conAd.bxm(new NamedMessage(GetQueryDefinition().dma().Select(c => c.GetReferenceSql())));
+												conAd.bxm((IClause)new TableReference3(Messages.cqf(-594372229) + sinAd.Nombre + Messages.cqf(-594372237)));
+
+												//Joins con columnas de otro select.
+												if (havingClause != null) {
+																// Only the HAVING clauses that pass etr and fail buy
+																// are kept as join conditions on the outer level.
+																var clausulasJoin = havingClause.clp().Where(c => c.etr() && !c.buy()).ToList();
+																conAd.bxm(new StringListClause(clausulasJoin.ConvertAll<string>(c => c.SQL())));
+												}
+
+												var resultado = new SqlNode(new SqlNode[] { sinAd }, (ISql)conAd);
+												resultado.eva(true);
+												return resultado;
+								}
+
+								internal IEnumerable<ExpressionNode2> GetColumnEntries()
+								{
+												// The column entries are cached on first use and
+												// never rebuilt afterwards, so changes to the plain
+												// columns or predicates made after the first call
+												// are not seen here.
+												if (cachedColumnEntries == null) {
+																var listRet = GetPlainColumns().SelectMany(c => c.expression.dhb()).ToList();
+																if (GetPredicateSource() != null) {
+																				// Union keeps only the first occurrence of an entry,
+																				// so a predicate entry that equals a column entry
+																				// does not create a duplicate group.
+																				listRet = listRet.Union(GetPredicateSource().emr.SelectMany(c => c.etq()).ToList()).ToList();
+																}
+
+																cachedColumnEntries = listRet;
+												}
+
+												return cachedColumnEntries;
+								}
+
+								/// <summary>
+								/// De la SELECT STM se obtienen las columnas que forman parte de la agrupación
+								/// </summary>
+								/// <returns></returns>
+								internal IEnumerable<SelectItem> GetGroups()
+								{
+												// The group list is built once and cached; SetScope
+												// clears it because the parent source, and with it
+												// the column entries, depend on the scope.
+												if (groupCache == null) {
+																groupCache = new List<SelectItem>();
+
+																// Entries that match an existing group by csm are
+																// merged into it rather than creating a second
+																// group, so the number of groups can be smaller than
+																// the number of entries.
+																foreach (ExpressionNode2 os in GetColumnEntries()) {
+																				var itSip = groupCache.Where(c => c.csm(os)).FirstOrDefault();
+
+																				//si no esta la agrupacion, la agregamos
+																				if (itSip == null) {
+																								itSip = new SelectItem(os, this);
+																								groupCache.Add(itSip);
+																				} else {
+																								//si ya existe esta agrupacion, solo agregamos la referencia de parcial de grupo
+																								itSip.eyf(os);
+																				}
+
+																				//Nuevamente agregamos grupo al nuevo elemento 
+																				os.dgz(itSip);
+																}
+												}
+
+												return groupCache;
+								}
+
+								internal IEnumerable<Column> GetDimensionColumns()
+								{
+												return GetPlainColumns().Where(c => c.EsDimension()).ToList();
+								}
+
+								public bool YaCalculada { get; set; }
+
+								private IEnumerable<SqlNode> BuildGroupedQueries()
+								{
+												// YaCalculada stays false while the group subqueries
+												// are being built and becomes true only after all of
+												// them are done; if exz throws, it stays false.
+												YaCalculada = false;
+												// ToList forces every group to build its subquery
+												// here, before YaCalculada is set to true.
+												var subconsultas = GetGroups().Select(c => c.exz()).ToList();
+												YaCalculada = true;
+												return subconsultas;
+								}
+
+								private SqlNode ChooseQuery(IEnumerable<SqlNode> subconsultas)
+								{
+												// With no groups there are no aggregated subqueries,
+												// so the result is the plain dimension query.
+												if (subconsultas.Count() == 0) {
+																return BuildDimensionQuery();
+												}
+
+												// The absence query is checked before the group
+												// count, so it is used even when there is only one
+												// group.
+												if (MostrarAusencias()) {
+																return BuildAbsenceQuery(subconsultas);
+												}
+
+												if (GetGroups().Count() > 1) {
+																return BuildUnifiedQuery(subconsultas);
+												}
+
+												// Single throws unless exactly one subquery remains,
+												// which matches the case of one group without
+												// absences.
+												return subconsultas.Single();
+								}
+
+								public bool HaySentenciaUnificadora()
+								{
+												// The non-short-circuit operator evaluates
+												// MostrarAusencias even when there is more than one
+												// group.
+												return GetGroups().Count() > 1 | MostrarAusencias();
+								}
+
+								private SqlNode BuildUnifiedQuery(IEnumerable<SqlNode> subconsultas)
+								{
+												var from = new CompositeStatement();
+												//la primera sentencia es la que se utiliza como base para mapear el resto de las consultas 
+												//la base es la agrupación que tenga más columnas
+
+												from.bxm(new NamedMessage(GetPlainColumns().Select(c => string.Format(Messages.cqf(-594367097), c.BuildDimensionSql(), c.AliasEncorchetado()))));
+
+												var crossApplys = new List<ExpressionAssignment>();
+
+												//Se genera el sql de las agrupaciones restantes, c/u con su respectivas Claves de agrupamiento propias 
+
+												var grupos = GetGroups().OrderByDescending(c => c.csa.Count()).ToList();
+
+												// The base group is skipped here; each remaining
+												// group is applied once and matched against the keys
+												// of every group that comes before it in the sorted
+												// order.
+												foreach (SelectItem sentencia in grupos.Skip(1)) {
+
+																// TakeWhile yields the groups ahead of the current
+																// one, for example the first two when the current
+																// group is third.
+																var gxs = grupos.TakeWhile(c => c != sentencia).ToList();
+																var subSlt = sentencia.csa.Select(c => new
+																{
+																				clave = c,
+																				sql = c.BuildAggregateSql(sentencia, gxs)
+																}).Where(c => c.sql != null).Select(c => c.sql).ToList();
+
+																// A group with no matching key SQL gets a different
+																// modifier than one that shares keys with the
+																// earlier groups.
+																string modif = subSlt.Count != 0 ? Messages.cqf(-594369997) : Messages.cqf(-594369905);
+
+																crossApplys.Add(new ExpressionAssignment(modif, sentencia.exx(), String.Join(Messages.cqf(-594366992), subSlt)));
+												}
+
+												// The largest group is the source table, and all the
+												// other groups are attached to it.
+												from.bxm((IClause)new TableReference3(grupos.First().exx(), crossApplys));
+
+												//claúsulas Where comunes a todas las subconsultas
+												var whereComun = ClausulasWhereEnComun().ToList();
+												if (whereComun.Count() > 0)
+																from.bxm(new StringListClause(whereComun));
+
+												return new SqlNode(subconsultas, (ISql)from);
+								}
+
+								private SqlNode BuildAbsenceQuery(IEnumerable<SqlNode> consultasAgrupadas)
+								{
+												// The prefix of the absence set is built from the
+												// effective prefix of the parent, so it differs
+												// between sibling selects.
+												string pref = fer().PrefijoWithEfectivo() + Messages.cqf(-594353837);
+
+												var sqlIsNull = new SqlNode(consultasAgrupadas, (ISql)BuildDimensionQuery())
+												{
+																Nombre = pref
+												};
+
+												// Passing null to bxm with a MessageSummary type
+												// removes the ordering from the inner dimension
+												// query.
+												sqlIsNull.eur().bxm((MessageSummary)null);
+
+												var sqlNombradoConjunto = new CompositeStatement();
+
+												sqlNombradoConjunto.bxm(new NamedMessage(GetPlainColumns().Select(c => c.BuildAliasedSql(pref))));
+
+												sqlNombradoConjunto.bxm((IClause)BuildExistenceClause(pref));
+
+												//claúsulas Where comunes a todas las subconsultas
+												var whereComun = ClausulasWhereEnComun().ToList();
+												if (whereComun.Count() > 0)
+																sqlNombradoConjunto.bxm(new StringListClause(whereComun));
+
+												var ejsl = new SqlNode(new SqlNode[] { sqlIsNull }, (ISql)sqlNombradoConjunto);
+												return ejsl;
+								}
+
+								private TableReference3 BuildExistenceClause(string tbKey)
+								{
+												var dimensiones = GetDimensionColumns().Select(c => c.GetAliasName()).ToList();
+
+												var lstAN = new List<string>();
+												lstAN.Add(tbKey);
+
+												foreach (SelectItem subQry in GetGroups()) {
+																// The absence set itself is skipped because it is
+																// the base of the existence clause, not one of the
+																// grouped subqueries.
+																if (subQry.exx() == tbKey) {
+																				continue;
+																}
+
+																string grupo = subQry.exx();
+																// Only keys whose alias is also a dimension column
+																// are used to match a group back to the absence set.
+																var cols = subQry.csa.Where(c => dimensiones.Contains(c.GetAliasName())).Select(c => StringUtils.Format(Messages.cqf(-594353859), ExtensionesDeString.EncorchetaSiToca(c.GetAliasName()), tbKey, grupo));
+
+																// A group that shares no dimension with the absence
+																// set gets the format without a join condition.
+																if (cols.Count() == 0) {
+																				lstAN.Add(StringUtils.Format(Messages.cqf(-594367072), grupo));
+																} else {
+																				lstAN.Add(StringUtils.Format(Messages.cqf(-594367019), grupo, String.Join(Messages.cqf(-594366992), cols)));
+																}
+												}
+
+												return new TableReference3(String.Join(Messages.cqf(-594366533), lstAN));
+								}
+
+								public override ICatalogo Catalogo()
+								{
+												if (fromClause == null)
+																return null;
+
+												return fromClause.Catalogo();
+								}
+
+								private SqlNode BuildDimensionQuery()
+								{
+												var dims = GetPlainColumns().Where(c => c.EsDimension()).ToList();
+												// Tables come from the dimensions, the predicate
+												// source and the parent source, so filters from the
+												// enclosing scope also take part in the joins.
+												var tablas = dims.SelectMany(c => c.Tablas()).ToList();
+
+												if (GetPredicateSource() != null)
+																tablas.AddRange(GetPredicateSource().GetDistinctTables());
+
+												if (GetParentSource() != null)
+																tablas.AddRange(GetParentSource().GetDistinctTables());
+
+												// References are taken from the full table list
+												// before csn is applied to it, so duplicates are
+												// still present in this list.
+												var referencias = tablas.ConvertAll<TableReference>(c => new TableReference(c));
+												tablas = (List<ITabla>)SelectItem.csn(tablas);
+
+												var caminos = tablas.Select(c => new JoinPathFinder(Catalogo(), c, referencias)).ToList();
+												var caminosPorTabla = caminos.ToDictionary(c => c.cur);
+												// A root is a table that no other table's path
+												// reaches; each root starts its own chain of joins.
+												var raices = tablas.Except(caminos.SelectMany(c => c.ReachableTables())).ToList();
+
+												var sentencia = new CompositeStatement();
+												sentencia.bxm(new NamedMessage(dims.ToList().ConvertAll<string>(c => c.SQL())));
+
+												// First throws when there are no roots, for example
+												// when there are no tables at all.
+												var origen = new TableReference3(raices.First());
+												foreach (ITabla tabla in raices) {
+																// Every root after the first is added as its own
+																// entry, followed by the relations that it reaches.
+																if (tabla != raices.First())
+																				origen.cqx.Add(new ExpressionAssignment(tabla));
+
+																origen.cqx.AddRange(caminosPorTabla[tabla].Relations.Select(c => new ExpressionAssignment(c)));
+												}
+
+												sentencia.bxm((IClause)origen);
+
+												var contexto = new QueryContext();
+												var condiciones = dims.Select(c => new
+												{
+																columna = c,
+																sql = c.JoinDependencies(contexto)
+												}).Where(c => !string.IsNullOrEmpty(c.sql)).Select(c => c.sql).ToList();
+
+												// Extra WHERE text declared on each table is added
+												// to the conditions together with the join
+												// dependencies.
+												condiciones.AddRange(tablas.Where(c => !string.IsNullOrEmpty(c.WhereAdicional)).Select(c => c.WhereAdicional));
+
+												if (GetPredicateSource() != null)
+																condiciones.AddRange(GetPredicateSource().GetClauses(contexto));
+
+												if (GetParentSource() != null)
+																condiciones.AddRange(GetParentSource().GetClauses(contexto));
+
+												sentencia.bxm(new StringListClause(condiciones));
+
+												// The dimension columns are grouped only when there
+												// is a single root; with several roots a label is
+												// set on the statement.
+												if (raices.Count == 1) {
+																sentencia.bxm(new KeyColumnSet(GetDimensionColumns().ToList().ConvertAll<string>(c => c.expression.SQL())));
+												} else {
+																sentencia.eug().SetLabel(Messages.cqf(-594365333));
+												}
+
+												if (orderByClause != null)
+																sentencia.bxm(new MessageSummary(orderByClause.emr.Select(c => c.dsf())));
+
+												return new SqlNode(Messages.cqf(-594353841), (ISql)sentencia);
+								}
+
+								internal override string RenderSql(QueryContext c)
+								{
+												// Inside a subquery the full generated query is
+												// rendered instead of the script text.
+												if (c.IsSubquery())
+																return BuildQuery(c).SQL();
+
+												var s = new StringBuilder();
+												s.Append(selectList.RenderSql(c));
+												if (wrappedQuery != null) {
+																s.Append(((ScriptNode)wrappedQuery).RenderSql(c));
+												} else {
+																s.Append(BuildBodyClauses(c).bxm(c));
+												}
+
+												return s.ToString();
+								}
+
+								internal IEnumerable<ge> GetSourceEntries()
+								{
+												if (IsDatabaseBacked()) {
+																var entradas = fep().Select(c => c.ddh()).ToList();
+																if (selectList != null)
+																				entradas.AddRange(selectList.emr);
+
+																return entradas;
+												}
+
+												var lsRt = selectList.emr.ToList<ge>();
+												lsRt.AddRange(fromClause.esu());
+												return lsRt;
+								}
+
+								internal SqlNode BuildQuery(QueryContext c)
+								{
+												SqlNode s;
+												if (IsDatabaseBacked()) {
+																// A database-backed select has no catalog if the
+																// FROM names an unknown database, so this fails
+																// early and names it.
+																if (Catalogo() == null)
+																				throw new QueryException(StringUtils.Format(Messages.cqf(-594353793), fromClause.bpb.bvl));
+
+																var partes = GetSourceEntries().Select(e => new SqlNode(e.ces.Nombre, e.cer.fch())).ToList();
+																s = new SqlNode(partes, (ISql)BuildFromQuery(c));
+												} else if (wrappedQuery is TableColumnsStatement) {
+																s = new SqlNode((ISql)((TableColumnsStatement)wrappedQuery).dta());
+												} else if (wrappedQuery != null) {
+																s = new SqlNode((ISql)new r(((ScriptNode)wrappedQuery).RenderSql(c)));
+												} else {
+																var partes = GetSourceEntries().Select(e => new SqlNode(e.ces.Nombre, e.ceu()));
+																s = new SqlNode(partes, (ISql)BuildBodyClauses(c));
+												}
+
+												// The wrappers are applied from the inside out:
+												// aggregate first, then the post-filter, and the
+												// ORDER BY last on the outermost level.
+												return AddOrderBy(WrapWithFilter(WrapWithAggregate(s)));
+								}
+
+								internal string GetPrefixedSql(string texto)
+								{
+												var s = BuildQuery(new QueryContext());
+												CompositeStatement t;
+												// The statement may be nested one SqlNode deep; any
+												// other shape cannot take the extra text and throws.
+												if (s.byt() is CompositeStatement) {
+																t = (CompositeStatement)s.byt();
+												} else if (s.byt() is SqlNode) {
+																t = (CompositeStatement)((SqlNode)s.byt()).byt();
+												} else {
+																throw new NotSupportedException();
+												}
+
+												t.bxm(texto);
+												return s.SQL();
+								}
+
+								private SqlNode AddOrderBy(SqlNode c)
+								{
+												// The ORDER BY is added only when the outer node
+												// already has a statement to hold it.
+												if (orderByClause != null && c.eur() != null)
+																c.eur().bxm(new MessageSummary(orderByClause.emr.Select(o => o.SQL())));
+
+												return c;
+								}
+
+								private TableOptions GetPostProcessor()
+								{
+												return queryDefinition != null ? queryDefinition.dlx : null;
+								}
+
+								private Projection GetPostFilter()
+								{
+												return GetPostProcessor() != null ? GetPostProcessor().dmm : null;
+								}
+
+								private SqlNode WrapWithAggregate(SqlNode c)
+								{
+												// Without group keys the query is returned as is,
+												// with no extra levels.
+												if (GetGroupKeys().Count() == 0)
+																return c;
+
+												c.Nombre = Messages.cqf(-594352505);
+												var interior = new SqlNode(Messages.cqf(-594352469));
+												var resultado = new SqlNode(new SqlNode[] { c, interior });
+												string alias = Messages.cqf(-594352430);
+
+												var columnas = queryDefinition.dma().Select(col => col.AliasEncorchetado()).ToList();
+												var seleccion = columnas.ToList();
+												string claves = String.Join(Messages.cqf(-594366992), GetGroupKeys().Select(k => k.SQL()));
+												// An extra column computed from the group keys is
+												// added to the inner level, so the outer level can
+												// filter on it by its alias.
+												seleccion.Add(string.Format(Messages.cqf(-594352446), claves, alias));
+
+												var stmInterior = new CompositeStatement();
+												stmInterior.bxm(new NamedMessage(seleccion));
+												stmInterior.bxm((IClause)new TableReference3(c.Nombre));
+												interior.byt((ISql)stmInterior);
+
+												var stmExterior = new CompositeStatement();
+												// The outer level selects only the original columns,
+												// so the helper column does not show up in the
+												// result.
+												stmExterior.bxm(new NamedMessage(columnas));
+												stmExterior.bxm((IClause)new TableReference3(interior.Nombre));
+												stmExterior.bxm(new StringListClause(new string[] { string.Format(Messages.cqf(-594352411), alias) }));
+												resultado.byt((ISql)stmExterior);
+
+												return resultado;
+								}
+
+								private SqlNode WrapWithFilter(SqlNode c)
+								{
+												if (GetPostProcessor() == null)
+																return c;
+
+												// A post-processor without a filter only sets a
+												// label, and adds no wrapping level.
+												if (GetPostFilter() == null) {
+																c.eur().eug().SetLabel(GetPostProcessor().SQL());
+																return c;
+												}
+
+												c.Nombre = Messages.cqf(-594352619);
+												var interior = new SqlNode(Messages.cqf(-594352633));
+												var resultado = new SqlNode(new SqlNode[] { c, interior });
+												string alias = Messages.cqf(-594352599);
+
+												var columnas = queryDefinition.dma().Select(col => col.AliasEncorchetado()).ToList();
+												var seleccion = columnas.ToList();
+												seleccion.Add(string.Format(Messages.cqf(-594352551), GetPostFilter().SQL(), alias));
+
+												var stmInterior = new CompositeStatement();
+												stmInterior.bxm(new NamedMessage(seleccion));
+												stmInterior.bxm((IClause)new TableReference3(c.Nombre));
+												interior.byt((ISql)stmInterior);
+
+												var stmExterior = new CompositeStatement();
+												stmExterior.bxm(new NamedMessage(columnas));
+												stmExterior.bxm((IClause)new TableReference3(interior.Nombre));
+												// The outer condition compares the computed filter
+												// column against dmn of the post-processor.
+												stmExterior.bxm(new StringListClause(new string[] { string.Format(Messages.cqf(-594352572), alias, queryDefinition.dlx.dmn) }));
+												resultado.byt((ISql)stmExterior);
+
+												return resultado;
+								}
+
+								internal CompositeStatement BuildBodyClauses(QueryContext c)
+								{
+												var s = new CompositeStatement();
+												s.bxm(GetQueryDefinition().dma(c));
+												s.bxm(fromClause.bpk(c));
+												if (GetPredicateSource() != null) {
+																s.bxm(GetPredicateSource().BuildPredicate(c));
+												}
+												if (groupByClause != null) {
+																s.bxm(groupByClause.GetKeyColumns(c));
+												}
+												if (havingClause != null) {
+																s.bxm(havingClause.clp(c));
+												}
+												// Ordering is left out inside subqueries.
+												if (orderByClause != null & !c.IsSubquery()) {
+																s.bxm(orderByClause.drw(c));
+												}
+												return s;
+								}
+
+								private bool isRoot;
+								private IEnumerable<ExpressionNode2> cachedColumnEntries;
+								private List<SelectItem> groupCache;
+
+								internal SelectStm(ColumnSelection c, IScriptLines s)
+								{
+												prefix = string.Empty;
+												wrappedQuery = s;
+												selectList = c;
+								}
+
+								internal SelectStm(ColumnSelection c, NamedTable s, SelectJoins t, SubqueryScope a, KeyColumnList by, GroupNode di, ItemWrapper2 @do)
+								{
+												prefix = string.Empty;
+												selectList = c;
+												queryDefinition = s;
+												fromClause = t;
+												predicateSource = a;
+												groupByClause = by;
+												havingClause = di;
+												orderByClause = @do;
+								}
+
+								internal SelectStm()
+								{
+												prefix = string.Empty;
+												isRoot = true;
+								}
+
+								private af scope;
+								private string prefix;
+
+								public override string SQL()
+								{
+												return base.SQL();
+								}
+
+								internal SqlNode BuildSelectQuery(QueryContext c, string customMask)
+								{
+												// Two of the mask values reset the prefix to empty;
+												// any other mask becomes the prefix followed by a
+												// separator.
+												if (customMask != Messages.cqf(-594353841) && customMask != Messages.cqf(-594352521)) {
+																SetPrefix(customMask + Messages.cqf(-594365994));
+												} else {
+																SetPrefix(string.Empty);
+												}
+
+												return ApplyFinalClauses(WrapWithAlias(ChooseQuery(BuildGroupedQueries()), customMask));
+								}
+
+								private SqlNode ApplyFinalClauses(SqlNode a)
+								{
+												// The post-processor label and the final ordering
+												// are applied only on the root select.
+												if (isRoot && GetPostProcessor() != null) {
+																a.eur().eug().SetLabel(GetPostProcessor().SQL());
+																// This reads orderByClause without checking it for
+																// null whenever a post-processor is present.
+																a.eur().bxm(new MessageSummary(orderByClause.emr.Select(c => c.dse())));
+												}
+
+												return a;
+								}
+
+								internal SqlNode BuildFromQuery(QueryContext c)
+								{
+												if (IsDatabaseBacked()) {
+																return BuildSelectQuery(c, Messages.cqf(-594353841));
+												}
+												r s = new r(SQL());
+												return new SqlNode((ISql)s);
+								}
+
+								internal SelectStm GetRootSelect()
+								{
+												if (few() == null) {
+																return this;
+												}
+
+												ScriptNode c = few();
+												// The search walks up through parents until it
+												// reaches a SelectStm; it returns null if none is
+												// found.
+												while (c != null && !(c is SelectStm)) {
+																c = c.fel();
+												}
+												return (SelectStm)c;
+								}
+
+								internal bool IsDatabaseBacked()
+								{
+					return fromClause == null || !fromClause.esv() ? false : true;
+								}
+
+				#region ICronosqlQuery
+
+								public System.Collections.Generic.IEnumerable<Sydadex.Sql.ISydadexColumn> Columns {
+												get { return GetQueryDefinition().dma(); }
+												set { throw new NotSupportedException(); }
+								}
+
+								public string SydadexSql() {
+												QueryContext c = new QueryContext();
+												c.due(default(SqlOptions));
+												return RenderSql(c);
+								}
+
+								public ICatalogo Database {
+												get { return Catalogo(); }
+												set { throw new NotSupportedException(); }
+								}
+
+								public Dictionary<string, object> Tags
+								{
+												get {
+																var r = (AliasedSelect)ffa(typeof(AliasedSelect));
+
+																return r!=null && r.dpo !=null ? r.dpo.dqn() : new Dictionary<string, object>();
+												}
+								}
+
+								public IMultiPredicate Predicates {
+												get { return this.predicateSource; }
+												set { throw new NotSupportedException(); }
+								}
+
+								private IObjeto businessObject;
+								public IObjeto BusinessObject {
+												get { return businessObject; }
+												set { businessObject = value; }
+								}
+				#endregion
+
+				#region "Propiedades para herencia de un Predicado (ISydadexQuery)"
+								public virtual string SydadexSql1()
+								{
+												return SydadexSql();
+								}
+
+								public IMultiPredicate Predicate { get; set; }
+
+								string IExpression.SydadexSql()
+								{
+												return SydadexSql1();
+								}
+
+								public object Value { get; set; }
+				#endregion
+
+				#region IObjetoDeContexto
+
+								public string Name {
+												get {
+																SqlStm sq = (SqlStm) ffa(typeof(SqlStm));
+																if (sq.erk() != null)
+																				return Microsoft.VisualBasic.CompilerServices.Conversions.ToString(sq.erk().dqn(Messages.cqf(-594352544)));
+
+																return null;
+												}
+												set { throw new NotSupportedException(); }
+								}
+
+								public IEnumerable<string> CamposPK()
+								{
+												return GetQueryDefinition().dma().Where(c => c.TieneMarcaPK()).Select(c => c.Alias).ToList();
+								}
+
+				#endregion
+				}
+}

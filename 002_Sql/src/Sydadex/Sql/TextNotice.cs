@@ -1,0 +1,13 @@
+namespace Sydadex.Sql
+{
+    sealed class TextNotice:ExpressionNode
+    {
+        internal bool IsFlagged;
+
+        public TextNotice(string c) : base(c)
+        {
+            // Every notice starts unflagged; callers set the flag later.
+            IsFlagged = false; 
+        }
+    }
+}

@@ -1,0 +1,17 @@
+using System.Linq;
+using Sydadex.Sql;
+
+internal sealed class TermWrapper : ScriptNodeList<TermExpression>
+{
+    public TermWrapper(TermExpression salida) : base(salida)
+    {
+    }
+
+    /// <summary>
+    /// Joins the script of each child with commas and no spaces.
+    /// </summary>
+    internal override string vu(QueryContext context)
+    {
+        return string.Join(",", emr.Select(item => item.vu(context)));
+    }
+}

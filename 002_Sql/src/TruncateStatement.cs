@@ -1,0 +1,23 @@
+using System.Collections.Generic;
+using Sydadex.Sql;
+
+internal sealed class TruncateStatement : DMLStm
+{
+    private TableIdentifier table;
+
+    public TruncateStatement(TableIdentifier l) : base(InstructionType.Truncate, l)
+    {
+        table = l;
+    }
+
+    internal override string wf(QueryContext context)
+    {
+        // The table identifier is written as it renders, with no added quoting.
+        return string.Format("TRUNCATE TABLE {0}", table.vu(context));
+    }
+
+    internal override IEnumerable<ScriptNode> vu()
+    {
+        return new ScriptNode[] { table };
+    }
+}

@@ -1,0 +1,62 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using Sydadex.Sql;
+
+internal sealed class ValueExpression2 : ScriptNode
+{
+    private readonly FileTreeKey key;
+    private readonly TermExpression term;
+
+    /// <summary>
+    /// Only a file term or a file-tree key is accepted. Any other node throws
+    /// NotSupportedException.
+    /// </summary>
+    public ValueExpression2(ScriptNode l)
+    {
+        if (l is TermExpression)
+        {
+            term = (TermExpression)l;
+        }
+        else if (l is FileTreeKey)
+        {
+            key = (FileTreeKey)l;
+        }
+        else
+        {
+            throw new NotSupportedException();
+        }
+    }
+
+    internal override string vu(QueryContext context)
+    {
+        if (term != null)
+        {
+            return string.Concat("System.IO.FileInfo(", term.vu(context));
+        }
+        return string.Concat("FILE.FILE(", key.bvl);
+    }
+
+    /// <summary>
+    /// A key is looked up by name through the context and throws a QueryException when no file set
+    /// has that name. An inline term yields its own files.
+    /// </summary>
+    internal IEnumerable<FileInfo> GetFiles()
+    {
+        if (key != null)
+        {
+            TermExpression found = Context.eda(key);
+            if (found == null)
+            {
+                throw new QueryException(string.Concat("No se encuentra la frt ", key.bvl));
+            }
+            return found.Files;
+        }
+        return term.Files;
+    }
+
+    internal override IEnumerable<ScriptNode> vu()
+    {
+        return TrimNodesList(new object[] { key, term });
+    }
+}

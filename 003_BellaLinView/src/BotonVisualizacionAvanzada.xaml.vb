@@ -1,0 +1,2 @@
+Public Class BotonVisualizacionAvanzada
+End Class

@@ -1,0 +1,38 @@
+Imports System.Windows
+Imports ValmeZo
+Imports Sydadex.Sql
+Imports DorsaVel
+Imports DorsaVel.Controls
+Imports DorsaVel.Paneles
+
+Public Class PanelVerSQL
+    Inherits PanelBase
+
+    Public Property Vista As VistasEditorSql
+    Public Property Catalog As ICommonCatalog
+
+    Public ReadOnly Property CheckJoinsCommand As Comando
+
+#Region "CheckJoins"
+
+    ''' <summary>
+    ''' Checks every join in the diagram, and does nothing when there are no joins.
+    ''' </summary>
+    Private Sub CheckJoins()
+        If Not Diagram.Joins.IsNullOrEmpty Then
+            For Each j In Diagram.Joins
+                j.Verificar()
+            Next
+        End If
+    End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' Sets the model view on load, then tells bindings to read the properties again.
+    ''' </summary>
+    Private Sub PanelBase_Loaded(sender As Object, e As RoutedEventArgs)
+        Vista = VistasEditorSql.Modelo
+        Me.NotifySomePropertiesMightHaveChanged
+    End Sub
+End Class

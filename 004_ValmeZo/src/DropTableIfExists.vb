@@ -1,0 +1,47 @@
+Imports Sydadex.Sql
+
+Public Class DropTableIfExists : Inherits EngineAction
+
+    Sub New(ByVal table As IIdentifier)
+        Me.Table = table
+    End Sub
+
+    Function DropSentence() As String
+        ' IF EXISTS makes a missing table a no-op; FullName is inserted as supplied.
+        Return $"DROP TABLE IF EXISTS {Me.Table.FullName}"
+    End Function
+
+    Protected Overrides Sub Invoke(ByVal engine As EngineContext, ByVal logger As SydadexLogger)
+        ' Runs through the action's Connection property, with the engine passed along.
+        Connection.ExecuteNonQuerySydadexSql(DropSentence(), engine)
+    End Sub
+
+    Public Overrides Function ToString() As String
+        Return DropSentence()
+    End Function
+
+    Public Shared Sub DropTable(ByVal table As IIdentifier, ByVal engine As EngineContext)
+        DropTable(table, Nothing, engine)
+    End Sub
+
+    ''' <summary>
+    ''' The action goes through engine.Execute rather than being invoked directly.
+    ''' </summary>
+    Public Shared Sub DropTable(ByVal table As IIdentifier, ByVal conn As IDataSource, ByVal engine As EngineContext)
+        Dim action As New DropTableIfExists(table) With {.Connection = conn}
+
+        engine.Execute(action)
+    End Sub
+
+    Private Property Table As IIdentifier
+    Private _Connection As IDataSource
+
+    Public Property Connection As IDataSource
+        Get
+            Return _Connection
+        End Get
+        Set(value As IDataSource)
+            _Connection = value
+        End Set
+    End Property
+End Class

@@ -1,0 +1,37 @@
+Imports System.Runtime.CompilerServices
+Imports Sydadex.Sql
+
+Public Module ExtensionesDeQuery
+
+    <Extension>
+    Function QueryToSydadexServerSchemaUri(c As Query, ds As IDataSource) As String
+
+        ' Nothing is returned, not an exception, when the data source has no server, so callers
+        ' must check for it.
+        Dim dts As SydadexServer = ds.GetSydadexServer
+        If dts IsNot Nothing Then
+            Dim cronocom = c.SydadexSqlSinGuids
+            ' SchemaUrl is a format string whose {0} receives the zipped query.
+            Dim url = String.Format(dts.SchemaUrl, cronocom.Zip)
+            Return url
+        Else
+            Return Nothing
+        End If
+
+    End Function
+
+    <Extension>
+    Function QueryToSydadexServerUri(c As Query, ds As IDataSource) As String
+
+        Dim dts As SydadexServer = ds.GetSydadexServer
+        If dts IsNot Nothing Then
+            Dim cronocom = c.SydadexSqlSinGuids
+            Dim url = String.Format(dts.DataUrl, cronocom.Zip)
+            Return url
+        Else
+            Return Nothing
+        End If
+
+    End Function
+
+End Module

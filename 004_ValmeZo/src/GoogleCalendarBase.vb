@@ -1,0 +1,16 @@
+Imports Sydadex.Sql
+
+<SerializationPriorityAttribute(3)> _
+Public Class GoogleCalendarBase
+	Implements IGoogleCalendar
+
+	Public Property CalendarID As String Implements IGoogleCalendar.CalendarID
+
+	''' <summary>
+	''' Throws unless a derived class overrides it; this base cannot create events.
+	''' </summary>
+	Public Overridable Function CreateEvent(ByVal [event] As IGoogleCalendarEvent) As String Implements IGoogleCalendar.CreateEvent
+		Throw New NotImplementedException()
+	End Function
+
+End Class

@@ -1,0 +1,9 @@
+Public Interface IReadableFileLocation
+    Inherits ILocation
+
+    ''' <summary>
+    ''' Returns the whole file as one array in memory.
+    ''' </summary>
+    Function ReadAllBytes() As Byte()
+
+End Interface

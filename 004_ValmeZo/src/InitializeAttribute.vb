@@ -1,0 +1,8 @@
+''' <summary>
+''' A marker with no data. Its meaning comes from code that looks for it.
+''' </summary>
+Public Class InitializeAttribute
+    Inherits Attribute
+    Sub New()
+    End Sub
+End Class

@@ -1,0 +1,8 @@
+''' <summary>
+''' List is 0 and is therefore the default display mode.
+''' </summary>
+Public Enum ServerFilesDisplayMode
+    List
+    Tree
+
+End Enum

@@ -1,0 +1,12 @@
+''' <summary>
+''' Type is read-only and fixed to SydadexXmlSite. Only the routing flags, index document and users
+''' can be set.
+''' </summary>
+Public Class SiteBindingProperties
+    Implements IBindingProperties
+    Public ReadOnly Property Type As SiteTypes = SiteTypes.SydadexXmlSite Implements IBindingProperties.Type
+    Public Property IndexDocument As String Implements IBindingProperties.IndexDocument
+    Public Property RouteMarkdownFiles As Boolean Implements IBindingProperties.RouteMarkdownFiles
+    Public Property RouteSydadexXmlFiles As Boolean Implements IBindingProperties.RouteSydadexXmlFiles
+    Public Property Users As IUserGroup Implements IBindingProperties.Users
+End Class

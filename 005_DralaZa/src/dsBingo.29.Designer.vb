@@ -1,0 +1,409 @@
+Option Strict Off
+Option Explicit On
+
+Partial Public Class dsBingo
+    Inherits Global.System.Data.DataSet
+    
+    Partial Public Class BI_PARAMETROS_ACCION_PANELDataTable
+        Inherits Global.System.Data.TypedTableBase(Of BI_PARAMETROS_ACCION_PANELRow)
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Overloads Function AddBI_PARAMETROS_ACCION_PANELRow(ByVal ID_PARAMETRO_ACCION_PANEL As Integer, ByVal parentBI_ACCIONES_PANELRowByFK_BI_ACCIONES_PANEL_BI_PARAMETROS_ACCION_PANEL As BI_ACCIONES_PANELRow, ByVal ID_OBJETO_CONSULTA As Integer, ByVal ID_PARAMETRO_ACCION As Integer, ByVal POSICION As Integer, ByVal VALOR_CONSTANTE As String, ByVal ES_CONSTANTE As Boolean, ByVal TIPO_ACCION As String) As BI_PARAMETROS_ACCION_PANELRow
+            Dim rowBI_PARAMETROS_ACCION_PANELRow As BI_PARAMETROS_ACCION_PANELRow = CType(Me.NewRow,BI_PARAMETROS_ACCION_PANELRow)
+            Dim columnValuesArray() As Object = New Object() {ID_PARAMETRO_ACCION_PANEL, Nothing, ID_OBJETO_CONSULTA, ID_PARAMETRO_ACCION, POSICION, VALOR_CONSTANTE, ES_CONSTANTE, TIPO_ACCION}
+            If (Not (parentBI_ACCIONES_PANELRowByFK_BI_ACCIONES_PANEL_BI_PARAMETROS_ACCION_PANEL) Is Nothing) Then
+                columnValuesArray(1) = parentBI_ACCIONES_PANELRowByFK_BI_ACCIONES_PANEL_BI_PARAMETROS_ACCION_PANEL(0)
+            End If
+            rowBI_PARAMETROS_ACCION_PANELRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowBI_PARAMETROS_ACCION_PANELRow)
+            Return rowBI_PARAMETROS_ACCION_PANELRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Function FindByID_PARAMETRO_ACCION_PANEL(ByVal ID_PARAMETRO_ACCION_PANEL As Integer) As BI_PARAMETROS_ACCION_PANELRow
+            Return CType(Me.Rows.Find(New Object() {ID_PARAMETRO_ACCION_PANEL}),BI_PARAMETROS_ACCION_PANELRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As BI_PARAMETROS_ACCION_PANELDataTable = CType(MyBase.Clone,BI_PARAMETROS_ACCION_PANELDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New BI_PARAMETROS_ACCION_PANELDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Friend Sub InitVars()
+            Me.columnID_PARAMETRO_ACCION_PANEL = MyBase.Columns("ID_PARAMETRO_ACCION_PANEL")
+            Me.columnID_ACCION_PANEL = MyBase.Columns("ID_ACCION_PANEL")
+            Me.columnID_OBJETO_CONSULTA = MyBase.Columns("ID_OBJETO_CONSULTA")
+            Me.columnID_PARAMETRO_ACCION = MyBase.Columns("ID_PARAMETRO_ACCION")
+            Me.columnPOSICION = MyBase.Columns("POSICION")
+            Me.columnVALOR_CONSTANTE = MyBase.Columns("VALOR_CONSTANTE")
+            Me.columnES_CONSTANTE = MyBase.Columns("ES_CONSTANTE")
+            Me.columnTIPO_ACCION = MyBase.Columns("TIPO_ACCION")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitClass()
+            Me.columnID_PARAMETRO_ACCION_PANEL = New Global.System.Data.DataColumn("ID_PARAMETRO_ACCION_PANEL", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnID_PARAMETRO_ACCION_PANEL)
+            Me.columnID_ACCION_PANEL = New Global.System.Data.DataColumn("ID_ACCION_PANEL", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnID_ACCION_PANEL)
+            Me.columnID_OBJETO_CONSULTA = New Global.System.Data.DataColumn("ID_OBJETO_CONSULTA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnID_OBJETO_CONSULTA)
+            Me.columnID_PARAMETRO_ACCION = New Global.System.Data.DataColumn("ID_PARAMETRO_ACCION", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnID_PARAMETRO_ACCION)
+            Me.columnPOSICION = New Global.System.Data.DataColumn("POSICION", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPOSICION)
+            Me.columnVALOR_CONSTANTE = New Global.System.Data.DataColumn("VALOR_CONSTANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnVALOR_CONSTANTE)
+            Me.columnES_CONSTANTE = New Global.System.Data.DataColumn("ES_CONSTANTE", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnES_CONSTANTE)
+            Me.columnTIPO_ACCION = New Global.System.Data.DataColumn("TIPO_ACCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTIPO_ACCION)
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnID_PARAMETRO_ACCION_PANEL}, true))
+            Me.columnID_PARAMETRO_ACCION_PANEL.AllowDBNull = false
+            Me.columnID_PARAMETRO_ACCION_PANEL.Unique = true
+            Me.columnPOSICION.AllowDBNull = false
+            Me.columnPOSICION.DefaultValue = CType(-1,Integer)
+            Me.columnVALOR_CONSTANTE.AllowDBNull = false
+            Me.columnVALOR_CONSTANTE.DefaultValue = CType("",String)
+            Me.columnVALOR_CONSTANTE.MaxLength = 100
+            Me.columnES_CONSTANTE.AllowDBNull = false
+            Me.columnES_CONSTANTE.DefaultValue = CType(true,Boolean)
+            Me.columnTIPO_ACCION.AllowDBNull = false
+            Me.columnTIPO_ACCION.DefaultValue = CType("",String)
+            Me.columnTIPO_ACCION.MaxLength = 100
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Function NewBI_PARAMETROS_ACCION_PANELRow() As BI_PARAMETROS_ACCION_PANELRow
+            Return CType(Me.NewRow,BI_PARAMETROS_ACCION_PANELRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New BI_PARAMETROS_ACCION_PANELRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(BI_PARAMETROS_ACCION_PANELRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent BI_PARAMETROS_ACCION_PANELRowChanged(Me, New BI_PARAMETROS_ACCION_PANELRowChangeEvent(CType(e.Row,BI_PARAMETROS_ACCION_PANELRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent BI_PARAMETROS_ACCION_PANELRowChanging(Me, New BI_PARAMETROS_ACCION_PANELRowChangeEvent(CType(e.Row,BI_PARAMETROS_ACCION_PANELRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent BI_PARAMETROS_ACCION_PANELRowDeleted(Me, New BI_PARAMETROS_ACCION_PANELRowChangeEvent(CType(e.Row,BI_PARAMETROS_ACCION_PANELRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent BI_PARAMETROS_ACCION_PANELRowDeleting(Me, New BI_PARAMETROS_ACCION_PANELRowChangeEvent(CType(e.Row,BI_PARAMETROS_ACCION_PANELRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Sub RemoveBI_PARAMETROS_ACCION_PANELRow(ByVal row As BI_PARAMETROS_ACCION_PANELRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As dsBingo = New dsBingo()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "BI_PARAMETROS_ACCION_PANELDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
+    Partial Public Class BI_DEPENDENCIASDataTable
+        Inherits Global.System.Data.TypedTableBase(Of BI_DEPENDENCIASRow)
+        
+        Private columnID_DEPENDENCIA As Global.System.Data.DataColumn
+        
+        Private columnID_INFORME As Global.System.Data.DataColumn
+        
+        Private columnID_ORIGEN As Global.System.Data.DataColumn
+        
+        Private columnID_DESTINO As Global.System.Data.DataColumn
+        
+        Private columnNOMBRE As Global.System.Data.DataColumn
+        
+        Private columnX0 As Global.System.Data.DataColumn
+        
+        Private columnY0 As Global.System.Data.DataColumn
+        
+        Private columnX1 As Global.System.Data.DataColumn
+        
+        Private columnY1 As Global.System.Data.DataColumn
+        
+        Private columnSOLO_ORIGEN_VISIBLE As Global.System.Data.DataColumn
+        
+        Private columnSOLO_HASTA_DESTINO As Global.System.Data.DataColumn
+        
+        Private columnAUTO_NOMBRE As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "BI_DEPENDENCIAS"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property ID_DEPENDENCIAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnID_DEPENDENCIA
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property ID_INFORMEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnID_INFORME
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property ID_ORIGENColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnID_ORIGEN
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property ID_DESTINOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnID_DESTINO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property NOMBREColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNOMBRE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property X0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnX0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property Y0Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnY0
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property X1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnX1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property Y1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnY1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property SOLO_ORIGEN_VISIBLEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSOLO_ORIGEN_VISIBLE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property SOLO_HASTA_DESTINOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSOLO_HASTA_DESTINO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property AUTO_NOMBREColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAUTO_NOMBRE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As BI_DEPENDENCIASRow
+            Get
+                Return CType(Me.Rows(index),BI_DEPENDENCIASRow)
+            End Get
+        End Property
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Event BI_DEPENDENCIASRowChanging As BI_DEPENDENCIASRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Event BI_DEPENDENCIASRowChanged As BI_DEPENDENCIASRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Event BI_DEPENDENCIASRowDeleting As BI_DEPENDENCIASRowChangeEventHandler
+        
+        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Event BI_DEPENDENCIASRowDeleted As BI_DEPENDENCIASRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Sub AddBI_DEPENDENCIASRow(ByVal row As BI_DEPENDENCIASRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+    End Class
+    
+End Class

@@ -1,0 +1,50 @@
+Imports System.Xml
+
+''' <summary>
+''' Clase que guarda los paths a los recursos
+''' </summary>
+Public Class ResourcePathString
+
+    Private Path As String
+
+    Public Sub New(path As String)
+        ' A Nothing path stays Nothing; trailing whitespace is removed.
+        Me.Path = path _
+                    ?.TrimEnd() 'Omite los espacios presentes en archivos.
+    End Sub
+
+    Public Overloads Shared Widening Operator CType(p1 As ResourcePathString) As String
+        Return p1.Path
+    End Operator
+
+    ''' <summary>
+    ''' Lets string literals be assigned directly, as the Paths fields do.
+    ''' </summary>
+    Public Overloads Shared Widening Operator CType(p1 As String) As ResourcePathString
+        Return New ResourcePathString(p1)
+    End Operator
+
+    Public Overrides Function ToString() As String
+        Return Path
+    End Function
+
+    Public ReadOnly Property Uri As Uri
+        Get
+            ' Path must be absolute; a relative string makes New Uri throw.
+            Return New Uri(Path)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Retorna el xml de una ruta a un recurso
+    ''' </summary>
+    Public Function ToXmlDocument() As XmlDocument
+        Dim doc As New XmlDocument
+        ' With no resolver, external DTDs and entities referenced by the XML are never fetched.
+        doc.XmlResolver = Nothing
+        Dim stream As IO.Stream = Recursos.GetResourceStream(Me)
+        doc.Load(stream)
+        Return doc
+    End Function
+
+End Class

@@ -1,0 +1,81 @@
+Namespace Aplicaciones
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmPanelGrupo
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmPanelGrupo))
+        Me.txtDescripcion = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.Label2 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.txtNombre = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.Label1 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.chkAutonombre = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
+        Me.SuspendLayout()
+        '
+        'txtDescripcion
+        '
+        resources.ApplyResources(Me.txtDescripcion, "txtDescripcion")
+        Me.txtDescripcion.Name = "txtDescripcion"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.Name = "Label2"
+        Me.Label2.Values.Text = resources.GetString("Label2.Values.Text")
+        '
+        'txtNombre
+        '
+        resources.ApplyResources(Me.txtNombre, "txtNombre")
+        Me.txtNombre.Name = "txtNombre"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.Name = "Label1"
+        Me.Label1.Values.Text = resources.GetString("Label1.Values.Text")
+        '
+        'chkAutonombre
+        '
+        resources.ApplyResources(Me.chkAutonombre, "chkAutonombre")
+        Me.chkAutonombre.Name = "chkAutonombre"
+        Me.chkAutonombre.Values.Text = resources.GetString("chkAutonombre.Values.Text")
+        '
+        'FrmPanelGrupo
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.chkAutonombre)
+        Me.Controls.Add(Me.txtDescripcion)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtNombre)
+        Me.Controls.Add(Me.Label1)
+        Me.MinimumSize = New System.Drawing.Size(306, 175)
+        Me.Name = "FrmPanelGrupo"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents txtDescripcion As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents Label2 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtNombre As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents Label1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents chkAutonombre As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+
+End Class
+End Namespace

@@ -1,0 +1,37 @@
+Namespace EditorAplicaciones
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+<Global.Sydadex.BI.Core.AttMetaClase(Global.Sydadex.BI.Core.TiposBase.bi_grid)> _
+Partial Class ucDataGrid
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        '
+        'ucDataGrid
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Name = "ucDataGrid"
+        Me.Size = New System.Drawing.Size(311, 344)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,175 @@
+Namespace EditorAplicaciones
+Partial Class ucMedidor
+  Inherits System.Windows.Forms.UserControl
+
+  'UserControl reemplaza a Dispose para limpiar la lista de componentes.
+  <System.Diagnostics.DebuggerNonUserCode()> _
+  Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+    If disposing AndAlso components IsNot Nothing Then
+      components.Dispose()
+    End If
+    MyBase.Dispose(disposing)
+  End Sub
+
+  'Requerido por el Diseñador de Windows Forms
+  Private components As System.ComponentModel.IContainer
+
+  Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+  Friend WithEvents BindingNavigatorAddNewItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorCountItem As System.Windows.Forms.ToolStripLabel
+  Friend WithEvents BindingNavigatorDeleteItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorMoveFirstItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorMovePreviousItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents BindingNavigatorPositionItem As System.Windows.Forms.ToolStripTextBox
+  Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents BindingNavigatorMoveNextItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorMoveLastItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorSeparator2 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents BindingSource1 As System.Windows.Forms.BindingSource
+
+  'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+  'Se puede modificar usando el Diseñador de Windows Forms.  
+  'No lo modifique con el editor de código.
+  <System.Diagnostics.DebuggerStepThrough()> _
+  Private Sub InitializeComponent()
+    Me.components = New System.ComponentModel.Container
+    Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ucMedidor))
+    Me.BindingNavigator1 = New System.Windows.Forms.BindingNavigator(Me.components)
+    Me.BindingNavigatorMoveFirstItem = New System.Windows.Forms.ToolStripButton
+    Me.BindingNavigatorMovePreviousItem = New System.Windows.Forms.ToolStripButton
+    Me.BindingNavigatorSeparator = New System.Windows.Forms.ToolStripSeparator
+    Me.BindingNavigatorPositionItem = New System.Windows.Forms.ToolStripTextBox
+    Me.BindingNavigatorCountItem = New System.Windows.Forms.ToolStripLabel
+    Me.BindingNavigatorSeparator1 = New System.Windows.Forms.ToolStripSeparator
+    Me.BindingNavigatorMoveNextItem = New System.Windows.Forms.ToolStripButton
+    Me.BindingNavigatorMoveLastItem = New System.Windows.Forms.ToolStripButton
+    Me.BindingNavigatorSeparator2 = New System.Windows.Forms.ToolStripSeparator
+    Me.BindingNavigatorAddNewItem = New System.Windows.Forms.ToolStripButton
+    Me.BindingNavigatorDeleteItem = New System.Windows.Forms.ToolStripButton
+    Me.BindingSource1 = New System.Windows.Forms.BindingSource(Me.components)
+    CType(Me.BindingNavigator1, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.BindingNavigator1.SuspendLayout()
+    CType(Me.BindingSource1, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.SuspendLayout()
+    '
+    'BindingNavigator1
+    '
+    Me.BindingNavigator1.AddNewItem = Me.BindingNavigatorAddNewItem
+    Me.BindingNavigator1.CountItem = Me.BindingNavigatorCountItem
+    Me.BindingNavigator1.DeleteItem = Me.BindingNavigatorDeleteItem
+    Me.BindingNavigator1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.BindingNavigatorAddNewItem, Me.BindingNavigatorDeleteItem})
+    Me.BindingNavigator1.Location = New System.Drawing.Point(0, 0)
+    Me.BindingNavigator1.MoveFirstItem = Me.BindingNavigatorMoveFirstItem
+    Me.BindingNavigator1.MoveLastItem = Me.BindingNavigatorMoveLastItem
+    Me.BindingNavigator1.MoveNextItem = Me.BindingNavigatorMoveNextItem
+    Me.BindingNavigator1.MovePreviousItem = Me.BindingNavigatorMovePreviousItem
+    Me.BindingNavigator1.Name = "BindingNavigator1"
+    Me.BindingNavigator1.PositionItem = Me.BindingNavigatorPositionItem
+    Me.BindingNavigator1.Size = New System.Drawing.Size(367, 25)
+    Me.BindingNavigator1.TabIndex = 1
+    Me.BindingNavigator1.Text = "BindingNavigator1"
+    '
+    'BindingNavigatorMoveFirstItem
+    '
+    Me.BindingNavigatorMoveFirstItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+    Me.BindingNavigatorMoveFirstItem.Image = CType(resources.GetObject("BindingNavigatorMoveFirstItem.Image"), System.Drawing.Image)
+    Me.BindingNavigatorMoveFirstItem.Name = "BindingNavigatorMoveFirstItem"
+    Me.BindingNavigatorMoveFirstItem.RightToLeftAutoMirrorImage = True
+    Me.BindingNavigatorMoveFirstItem.Size = New System.Drawing.Size(23, 22)
+    Me.BindingNavigatorMoveFirstItem.Text = "Move first"
+    '
+    'BindingNavigatorMovePreviousItem
+    '
+    Me.BindingNavigatorMovePreviousItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+    Me.BindingNavigatorMovePreviousItem.Image = CType(resources.GetObject("BindingNavigatorMovePreviousItem.Image"), System.Drawing.Image)
+    Me.BindingNavigatorMovePreviousItem.Name = "BindingNavigatorMovePreviousItem"
+    Me.BindingNavigatorMovePreviousItem.RightToLeftAutoMirrorImage = True
+    Me.BindingNavigatorMovePreviousItem.Size = New System.Drawing.Size(23, 22)
+    Me.BindingNavigatorMovePreviousItem.Text = "Move previous"
+    '
+    'BindingNavigatorSeparator
+    '
+    Me.BindingNavigatorSeparator.Name = "BindingNavigatorSeparator"
+    Me.BindingNavigatorSeparator.Size = New System.Drawing.Size(6, 25)
+    '
+    'BindingNavigatorPositionItem
+    '
+    Me.BindingNavigatorPositionItem.AccessibleName = "Position"
+    Me.BindingNavigatorPositionItem.AutoSize = False
+    Me.BindingNavigatorPositionItem.Name = "BindingNavigatorPositionItem"
+    Me.BindingNavigatorPositionItem.Size = New System.Drawing.Size(50, 21)
+    Me.BindingNavigatorPositionItem.Text = "0"
+    Me.BindingNavigatorPositionItem.ToolTipText = "Current position"
+    '
+    'BindingNavigatorCountItem
+    '
+    Me.BindingNavigatorCountItem.Name = "BindingNavigatorCountItem"
+    Me.BindingNavigatorCountItem.Size = New System.Drawing.Size(36, 22)
+    Me.BindingNavigatorCountItem.Text = "of {0}"
+    Me.BindingNavigatorCountItem.ToolTipText = "Total number of items"
+    '
+    'BindingNavigatorSeparator1
+    '
+    Me.BindingNavigatorSeparator1.Name = "BindingNavigatorSeparator"
+    Me.BindingNavigatorSeparator1.Size = New System.Drawing.Size(6, 25)
+    '
+    'BindingNavigatorMoveNextItem
+    '
+    Me.BindingNavigatorMoveNextItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+    Me.BindingNavigatorMoveNextItem.Image = CType(resources.GetObject("BindingNavigatorMoveNextItem.Image"), System.Drawing.Image)
+    Me.BindingNavigatorMoveNextItem.Name = "BindingNavigatorMoveNextItem"
+    Me.BindingNavigatorMoveNextItem.RightToLeftAutoMirrorImage = True
+    Me.BindingNavigatorMoveNextItem.Size = New System.Drawing.Size(23, 22)
+    Me.BindingNavigatorMoveNextItem.Text = "Move next"
+    '
+    'BindingNavigatorMoveLastItem
+    '
+    Me.BindingNavigatorMoveLastItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+    Me.BindingNavigatorMoveLastItem.Image = CType(resources.GetObject("BindingNavigatorMoveLastItem.Image"), System.Drawing.Image)
+    Me.BindingNavigatorMoveLastItem.Name = "BindingNavigatorMoveLastItem"
+    Me.BindingNavigatorMoveLastItem.RightToLeftAutoMirrorImage = True
+    Me.BindingNavigatorMoveLastItem.Size = New System.Drawing.Size(23, 22)
+    Me.BindingNavigatorMoveLastItem.Text = "Move last"
+    '
+    'BindingNavigatorSeparator2
+    '
+    Me.BindingNavigatorSeparator2.Name = "BindingNavigatorSeparator"
+    Me.BindingNavigatorSeparator2.Size = New System.Drawing.Size(6, 25)
+    '
+    'BindingNavigatorAddNewItem
+    '
+    Me.BindingNavigatorAddNewItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+    Me.BindingNavigatorAddNewItem.Image = CType(resources.GetObject("BindingNavigatorAddNewItem.Image"), System.Drawing.Image)
+    Me.BindingNavigatorAddNewItem.Name = "BindingNavigatorAddNewItem"
+    Me.BindingNavigatorAddNewItem.RightToLeftAutoMirrorImage = True
+    Me.BindingNavigatorAddNewItem.Size = New System.Drawing.Size(23, 22)
+    Me.BindingNavigatorAddNewItem.Text = "Add new"
+    '
+    'BindingNavigatorDeleteItem
+    '
+    Me.BindingNavigatorDeleteItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+    Me.BindingNavigatorDeleteItem.Image = CType(resources.GetObject("BindingNavigatorDeleteItem.Image"), System.Drawing.Image)
+    Me.BindingNavigatorDeleteItem.Name = "BindingNavigatorDeleteItem"
+    Me.BindingNavigatorDeleteItem.RightToLeftAutoMirrorImage = True
+    Me.BindingNavigatorDeleteItem.Size = New System.Drawing.Size(23, 22)
+    Me.BindingNavigatorDeleteItem.Text = "Delete"
+    '
+    'BindingSource1
+    '
+    '
+    'ucMedidor
+    '
+    Me.Controls.Add(Me.BindingNavigator1)
+    Me.Name = "ucMedidor"
+    Me.Size = New System.Drawing.Size(367, 225)
+    CType(Me.BindingNavigator1, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.BindingNavigator1.ResumeLayout(False)
+    Me.BindingNavigator1.PerformLayout()
+    CType(Me.BindingSource1, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.ResumeLayout(False)
+    Me.PerformLayout()
+
+  End Sub
+End Class
+End Namespace

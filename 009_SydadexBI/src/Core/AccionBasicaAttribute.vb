@@ -1,0 +1,9 @@
+Namespace Core
+
+  <AttributeUsage(AttributeTargets.Method Or AttributeTargets.Property)> _
+   Public NotInheritable Class AccionBasicaAttribute : Inherits Attribute
+    Public Sub New()
+    End Sub
+  End Class
+
+End Namespace

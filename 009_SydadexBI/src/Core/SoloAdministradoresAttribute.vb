@@ -1,0 +1,10 @@
+Namespace Core
+  <AttributeUsage(AttributeTargets.Method Or AttributeTargets.Property)> _
+   Public NotInheritable Class SoloAdministradoresAttribute
+    Inherits Attribute
+
+    Public Sub New()
+    End Sub
+
+  End Class
+End Namespace

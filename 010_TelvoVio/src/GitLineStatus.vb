@@ -1,0 +1,10 @@
+Imports System.Security.Cryptography
+Imports ValmeZo
+
+Public Enum GitLineStatus
+    Normal
+
+    Added
+
+    Deleted
+End Enum

@@ -1,0 +1,5 @@
+Public Enum ReplicationMode
+    Always
+    OnlyIfModified
+    OnlyIfNotExists
+End Enum

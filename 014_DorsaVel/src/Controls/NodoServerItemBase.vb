@@ -1,0 +1,21 @@
+Imports ValmeZo
+
+Namespace Controls
+Public MustInherit Class NodoServerItemBase
+    Inherits Nodo
+
+    Public ReadOnly ServerItem As Common.ServerFileDefinition
+
+    Public Sub New(ByVal serverItem As Common.ServerFileDefinition, ByVal showReadOnlyMark As Boolean)
+        Me.ServerItem = serverItem
+        ' The read-only mark appears only when the caller asks for it and the item itself is
+        ' read-only.
+        If showReadOnlyMark AndAlso serverItem.IsReadOnly Then
+            Texto = String.Format(Language.Literals.ParameterReadonlyBetweenSquareBrackets, serverItem.NameWithoutOrderString)
+        Else
+            Texto = serverItem.NameWithoutOrderString
+        End If
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,10 @@
+Namespace Paneles
+''' <summary>
+''' Views that can be selected in the action log panel.
+''' </summary>
+Public Enum PanelActionLogViews
+    Messages
+    SydadexSql
+    Sql
+End Enum
+End Namespace

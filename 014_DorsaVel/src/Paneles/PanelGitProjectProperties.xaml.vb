@@ -1,0 +1,5 @@
+Namespace Paneles
+Partial Public Class PanelGitProjectProperties
+
+End Class
+End Namespace

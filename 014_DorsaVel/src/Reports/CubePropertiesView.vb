@@ -1,0 +1,7 @@
+Namespace Reports
+Public Enum CubePropertiesView
+    Properties
+    SQL
+    Diagram
+End Enum
+End Namespace

@@ -1,0 +1,4 @@
+Namespace Reports
+Partial Class PanelPropiedadesFiltro
+End Class
+End Namespace

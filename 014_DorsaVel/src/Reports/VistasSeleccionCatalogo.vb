@@ -1,0 +1,6 @@
+Namespace Reports
+Public Enum VistasSeleccionCatalogo
+    Local
+    Server
+End Enum
+End Namespace
