@@ -1,0 +1,120 @@
+// Stand-in for RazorEngine 3.x (RazorEngine, .Templating, .Text), which is not served. It renders the
+// subset of Razor that the project's templates use: @Model.X / @ViewBag.X member paths (HTML-encoded
+// unless the value is a RawString), @Raw(...), @RenderBody() in layouts, and a leading
+// @{ Layout = "name"; } block that names a layout compiled earlier with Razor.Compile.
+using System;
+using System.Collections.Concurrent;
+using System.Collections.Generic;
+using System.Dynamic;
+using System.Net;
+using System.Reflection;
+using System.Text.RegularExpressions;
+using RazorEngine.Templating;
+using RazorEngine.Text;
+
+namespace RazorEngine.Text
+{
+    public interface IEncodedString { string ToEncodedString(); }
+
+    public class RawString : IEncodedString
+    {
+        private readonly string _value;
+        public RawString(string value) { _value = value; }
+        public string ToEncodedString() => _value ?? string.Empty;
+        public override string ToString() => ToEncodedString();
+    }
+}
+
+namespace RazorEngine.Templating
+{
+    public class DynamicViewBag : DynamicObject
+    {
+        private readonly Dictionary<string, object> _values = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
+
+        public override bool TryGetMember(GetMemberBinder binder, out object result)
+        {
+            _values.TryGetValue(binder.Name, out result);
+            return true;
+        }
+
+        public override bool TrySetMember(SetMemberBinder binder, object value)
+        {
+            _values[binder.Name] = value;
+            return true;
+        }
+
+        public override IEnumerable<string> GetDynamicMemberNames() => _values.Keys;
+
+        public void AddValue(string name, object value) => _values[name] = value;
+
+        internal object Get(string name) { _values.TryGetValue(name, out var v); return v; }
+    }
+}
+
+namespace RazorEngine
+{
+    public static class Razor
+    {
+        private static readonly ConcurrentDictionary<string, string> Cache = new ConcurrentDictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+        private static readonly Regex LayoutBlock = new Regex(@"^\s*@\{[^}]*?Layout\s*=\s*""(?<name>[^""]*)""\s*;[^}]*\}", RegexOptions.Singleline);
+        private static readonly Regex Expression = new Regex(@"@(?:(?<body>RenderBody\(\))|Raw\((?<raw>[A-Za-z_][\w.]*)\)|(?<path>(?:Model|ViewBag)(?:\.[A-Za-z_]\w*)+))");
+
+        public static void Compile(string template, Type modelType, string cacheName) => Cache[cacheName] = template;
+
+        public static string Parse(string template, object model = null, DynamicViewBag viewBag = null, string cacheName = null)
+        {
+            if (cacheName != null) Cache[cacheName] = template;
+            return Render(template, model, viewBag, null);
+        }
+
+        private static string Render(string template, object model, DynamicViewBag viewBag, string body)
+        {
+            string layout = null;
+            var m = LayoutBlock.Match(template);
+            if (m.Success)
+            {
+                layout = m.Groups["name"].Value;
+                template = template.Substring(m.Length);
+            }
+            var text = Expression.Replace(template, e =>
+            {
+                if (e.Groups["body"].Success) return body ?? string.Empty;
+                var raw = e.Groups["raw"].Success;
+                var value = Evaluate(raw ? e.Groups["raw"].Value : e.Groups["path"].Value, model, viewBag);
+                if (value is IEncodedString encoded) return encoded.ToEncodedString();
+                return raw ? Convert.ToString(value) : WebUtility.HtmlEncode(Convert.ToString(value));
+            });
+            if (string.IsNullOrEmpty(layout)) return text;
+            if (!Cache.TryGetValue(layout, out var layoutTemplate))
+                throw new InvalidOperationException("No template named '" + layout + "' has been compiled.");
+            return Render(layoutTemplate, model, viewBag, text);
+        }
+
+        private static object Evaluate(string path, object model, DynamicViewBag viewBag)
+        {
+            var parts = path.Split('.');
+            object current = parts[0] == "ViewBag" ? viewBag : model;
+            for (int i = 1; i < parts.Length && current != null; i++)
+                current = Member(current, parts[i]);
+            return current;
+        }
+
+        private static object Member(object target, string name)
+        {
+            if (target is DynamicViewBag bag) return bag.Get(name);
+            if (target is IDictionary<string, object> dict) return dict.TryGetValue(name, out var v) ? v : null;
+            if (target is IDynamicMetaObjectProvider)
+            {
+                var binder = Microsoft.CSharp.RuntimeBinder.Binder.GetMember(Microsoft.CSharp.RuntimeBinder.CSharpBinderFlags.None, name, typeof(Razor),
+                    new[] { Microsoft.CSharp.RuntimeBinder.CSharpArgumentInfo.Create(Microsoft.CSharp.RuntimeBinder.CSharpArgumentInfoFlags.None, null) });
+                var site = System.Runtime.CompilerServices.CallSite<Func<System.Runtime.CompilerServices.CallSite, object, object>>.Create(binder);
+                try { return site.Target(site, target); } catch (Microsoft.CSharp.RuntimeBinder.RuntimeBinderException) { return null; }
+            }
+            var t = target.GetType();
+            var p = t.GetProperty(name, BindingFlags.Public | BindingFlags.Instance | BindingFlags.IgnoreCase);
+            if (p != null) return p.GetValue(target);
+            var f = t.GetField(name, BindingFlags.Public | BindingFlags.Instance | BindingFlags.IgnoreCase);
+            return f?.GetValue(target);
+        }
+    }
+}
