@@ -400,7 +400,7 @@ Partial Public Class dsBingo
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Sub AddBI_DEPENDENCIASRow(ByVal row As BI_DEPENDENCIASRow)
+        Public Overloads Sub AddBI_DEPENDENCIASRow(ByVal row As BI_DEPENDENCIASRow)
             Me.Rows.Add(row)
         End Sub
         

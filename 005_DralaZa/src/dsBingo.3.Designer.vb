@@ -6,7 +6,7 @@ Partial Public Class dsBingo
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-    Friend Sub InitVars(ByVal initTable As Boolean)
+    Friend Overloads Sub InitVars(ByVal initTable As Boolean)
         Me.tableBI_REPOSITORIOS = CType(MyBase.Tables("BI_REPOSITORIOS"),BI_REPOSITORIOSDataTable)
         If (initTable = true) Then
             If (Not (Me.tableBI_REPOSITORIOS) Is Nothing) Then

@@ -97,6 +97,39 @@ Partial Public Class dsBingo
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
     Public Delegate Sub BI_PLANIFICACIONESRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_PLANIFICACIONESRowChangeEvent)
     
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_PLANTILLASRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_PLANTILLASRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_PROPIEDADESRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_PROPIEDADESRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_RELACIONESRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_RELACIONESRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_REPOSITORIOSRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_REPOSITORIOSRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_SERIESRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_SERIESRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_SERVIDORESRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_SERVIDORESRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_TABLASRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_TABLASRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_TABLAS_EN_HOJASRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_TABLAS_EN_HOJASRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_TECNOLOGIASRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_TECNOLOGIASRowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_TIPOS_DATORowChangeEventHandler(ByVal sender As Object, ByVal e As BI_TIPOS_DATORowChangeEvent)
+    
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub BI_USUARIOSRowChangeEventHandler(ByVal sender As Object, ByVal e As BI_USUARIOSRowChangeEvent)
+    
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
     Public Class BI_CATALOGOSRowChangeEvent
         Inherits Global.System.EventArgs
