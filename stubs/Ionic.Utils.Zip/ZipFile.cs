@@ -28,7 +28,7 @@ namespace Ionic.Utils.Zip
         public void AddFileFromString(string fileName, string directoryPathInArchive, string content)
         {
             var name = string.IsNullOrEmpty(directoryPathInArchive) ? fileName : directoryPathInArchive.TrimEnd('/', '\\') + "/" + fileName;
-            _zip.AddEntry(name, content);
+            _zip.AddEntry(name, content, new System.Text.UTF8Encoding(false));
         }
 
         public void Save()

@@ -49,7 +49,7 @@ Public Class PageMarkdown
         While line IsNot Nothing AndAlso line.Length = 0
             line = rd.ReadLine()
         End While
-        Dim sbHead As New Text.StringBuilder
+        Dim sbHead As New System.Text.StringBuilder
         If line = "---" Then
             line = rd.ReadLine()
             While line IsNot Nothing AndAlso line <> "---"
@@ -61,7 +61,7 @@ Public Class PageMarkdown
 
         ' With no header the Yaml is built from an empty string.
         Cabecera = New Yaml(sbHead.ToString())
-        Dim sbText As New Text.StringBuilder
+        Dim sbText As New System.Text.StringBuilder
         While line IsNot Nothing
             sbText.AppendLine(line)
             line = rd.ReadLine()
