@@ -34,12 +34,12 @@ Public Class ConsultaExcel
     Friend _Tabla As DataTable
     Friend Metahoja As MetaHoja
     Friend Dataset As dsBingoExcel
-    Private ws As Excel.Worksheet
+    Private ws As Microsoft.Office.Interop.Excel.Worksheet
     Friend Consulta As BI.Consultas.Consulta
-    Public NombreRango As Excel.Name
+    Public NombreRango As Microsoft.Office.Interop.Excel.Name
     Friend Columnas As New List(Of ColumnaExcel)
 
-    Public Sub New(ByVal mh As MetaHoja, ByVal n As Excel.Name)
+    Public Sub New(ByVal mh As MetaHoja, ByVal n As Microsoft.Office.Interop.Excel.Name)
         'Apunta a una consulta ya existente
         Me.Dataset = mh.Dataset
         Me.Metahoja = mh
@@ -57,7 +57,7 @@ Public Class ConsultaExcel
             Dim colExcel As ColumnaExcel
             ' Header cells become columns in sheet order. Each one with a BI object gets a new
             ' query object carrying its filters and name.
-            For Each c As Excel.Range In Me.FilaCabecera
+            For Each c As Microsoft.Office.Interop.Excel.Range In Me.FilaCabecera
                 colExcel = Me.NuevaColumna(c)
                 Dim objeto = colExcel.Objeto
                 If objeto Is Nothing = False Then
@@ -84,7 +84,7 @@ Public Class ConsultaExcel
         Return Me.ConsultaRow.ID_CONSULTA
     End Function
 
-    Public Sub New(ByVal mh As MetaHoja, ByVal miConsulta As BI.Consultas.Consulta, ByVal Cell As Excel.Range)
+    Public Sub New(ByVal mh As MetaHoja, ByVal miConsulta As BI.Consultas.Consulta, ByVal Cell As Microsoft.Office.Interop.Excel.Range)
         'Crear + Registrar
         Dim rowConsulta As dsBingoExcel.BIE_CONSULTASRow
         Dim minombre As String
@@ -94,16 +94,16 @@ Public Class ConsultaExcel
         Me.Consulta = miConsulta
         Me.ws = Cell.Worksheet
 
-        Dim wb As Excel.Workbook = ws.Parent
-        Dim app As Excel.Application = Cell.Application
+        Dim wb As Microsoft.Office.Interop.Excel.Workbook = ws.Parent
+        Dim app As Microsoft.Office.Interop.Excel.Application = Cell.Application
 
         rowConsulta = Me.Dataset.BIE_CONSULTAS.NewRow
         Me.Dataset.BIE_CONSULTAS.AddBIE_CONSULTASRow(rowConsulta)
 
         ' The range starts one row below the active cell and is 2 rows by N columns: the header
         ' plus one data row. With B5 active and 3 objects, the range is B6:D7.
-        Dim celda As Excel.Range = app.ActiveCell.Cells(2, 1)
-        Dim celdaFinal As Excel.Range = celda.Cells(2, (From h In Me.Consulta.ObjetosConsulta.Hijos Select h).Count)
+        Dim celda As Microsoft.Office.Interop.Excel.Range = app.ActiveCell.Cells(2, 1)
+        Dim celdaFinal As Microsoft.Office.Interop.Excel.Range = celda.Cells(2, (From h In Me.Consulta.ObjetosConsulta.Hijos Select h).Count)
 
         ' This name format must stay in step with the parsing in ConsultaRow. The row is added to
         ' the table before its ID_CONSULTA is read into the name.
@@ -115,7 +115,7 @@ Public Class ConsultaExcel
 
 
         'Crear Cabeceras
-        Dim ObjetoCelda As Excel.Range = celda
+        Dim ObjetoCelda As Microsoft.Office.Interop.Excel.Range = celda
         For Each h As BI.Consultas.ObjetoConsulta In Me.Consulta.ObjetosConsulta.Hijos
             Me.NuevaColumna(ObjetoCelda).ObjetoConsulta2 = h
             ' Cells(1, 2) is the cell to the right, so headers are laid out left to right in Hijos
@@ -159,8 +159,8 @@ Public Class ConsultaExcel
         End Set
     End Property
 
-    Public Function ColumnaRegistrada(c As Excel.Range) As Excel.Name
-        For Each n As Excel.Name In Me.ws.Application.ActiveWorkbook.Names
+    Public Function ColumnaRegistrada(c As Microsoft.Office.Interop.Excel.Range) As Microsoft.Office.Interop.Excel.Name
+        For Each n As Microsoft.Office.Interop.Excel.Name In Me.ws.Application.ActiveWorkbook.Names
             If n.Name.StartsWith("BIEOC_ID") Then
                 ' Names whose reference is broken are skipped, because RefersToRange throws for
                 ' them.
@@ -197,7 +197,7 @@ Public Class ConsultaExcel
         End Set
     End Property
 
-    Private Function BuscarColumna(ByVal c As Excel.Range) As ColumnaExcel
+    Private Function BuscarColumna(ByVal c As Microsoft.Office.Interop.Excel.Range) As ColumnaExcel
         For Each col In Me.Columnas
             If col.Rango Is Nothing = False Then
                 If col.Rango.Worksheet Is c.Worksheet Then
@@ -210,8 +210,8 @@ Public Class ConsultaExcel
         Return Nothing
     End Function
 
-    Public Function FilaCabecera() As Excel.Range
-        Dim Interseccion As Excel.Range = Me.Rango.Rows(1)
+    Public Function FilaCabecera() As Microsoft.Office.Interop.Excel.Range
+        Dim Interseccion As Microsoft.Office.Interop.Excel.Range = Me.Rango.Rows(1)
         Return Interseccion.Cells
     End Function
 
@@ -220,7 +220,7 @@ Public Class ConsultaExcel
         ' This is a copy, so removals do not touch Columnas. Whatever remains after the loop lost
         ' its header cell and is deleted.
         Dim viejasColumnas As List(Of ColumnaExcel) = (From o In Me.Columnas).ToList
-        For Each c As Excel.Range In FilaCabecera()
+        For Each c As Microsoft.Office.Interop.Excel.Range In FilaCabecera()
             Dim col = BuscarColumna(c)
             If col Is Nothing Then
                 'Columna Nueva
@@ -252,7 +252,7 @@ Public Class ConsultaExcel
         Next
 
         'Añadir Columnas
-        Dim segundaCabecera As Excel.Range = Me.Rango.Cells(1, Me.Columnas.Count + 1)
+        Dim segundaCabecera As Microsoft.Office.Interop.Excel.Range = Me.Rango.Cells(1, Me.Columnas.Count + 1)
         ' Picks up non-empty header cells just right of the range. Each new column raises
         ' Columnas.Count, which moves the probe one cell right, and the loop stops at the first
         ' empty cell.
@@ -287,7 +287,7 @@ Public Class ConsultaExcel
     Private Function EstaSincronizada() As Boolean
         Dim viejasColumnas As List(Of ColumnaExcel) = (From o In Me.Columnas).ToList
         Dim ObjetosAnteriores As New Queue(Of BI.Consultas.ObjetoConsulta)
-        For Each c As Excel.Range In FilaCabecera()
+        For Each c As Microsoft.Office.Interop.Excel.Range In FilaCabecera()
             Dim col = BuscarColumna(c)
             If col Is Nothing Then
                 'Columna Nueva
@@ -305,7 +305,7 @@ Public Class ConsultaExcel
             If h IsNot Objeto Then Return False
         Next
 
-        Dim anchoUltimo As Excel.Range = Me.Rango.Cells(1, Me.Columnas.Count + 1)
+        Dim anchoUltimo As Microsoft.Office.Interop.Excel.Range = Me.Rango.Cells(1, Me.Columnas.Count + 1)
         If anchoUltimo.Value Is Nothing Then Return True
 
         Return False
@@ -331,7 +331,7 @@ Public Class ConsultaExcel
 
     End Sub
 
-    Public Function Rango() As Excel.Range
+    Public Function Rango() As Microsoft.Office.Interop.Excel.Range
         ' Returns Nothing when the name no longer resolves to cells. ModificarConsulta relies on
         ' this.
         Try
@@ -376,7 +376,7 @@ Public Class ConsultaExcel
         End Set
     End Property
 
-    Friend Function NuevaColumna(ByVal c As Excel.Range) As ColumnaExcel
+    Friend Function NuevaColumna(ByVal c As Microsoft.Office.Interop.Excel.Range) As ColumnaExcel
         Dim col As New ColumnaExcel(Me, c)
         Me.Columnas.Add(col)
 
@@ -442,7 +442,7 @@ Public Class ConsultaExcel
                     ColAnterior.ObjetoConsulta2 = h
                 Else
                     ' Objeto Nuevo, Columna Nueva
-                    Call CType(ColAnterior.Celda.Cells(1, 2), Excel.Range).EntireColumn.Insert()
+                    Call CType(ColAnterior.Celda.Cells(1, 2), Microsoft.Office.Interop.Excel.Range).EntireColumn.Insert()
                     ColAnterior = Me.NuevaColumna(ColAnterior.Celda.Cells(1, 2))
                     ColAnterior.ObjetoConsulta2 = h
                 End If
@@ -473,7 +473,7 @@ Public Class ConsultaExcel
         Return _ConsultaRow
     End Function
 
-    Public Function ContieneCelda(ByVal Cell As Excel.Range)
+    Public Function ContieneCelda(ByVal Cell As Microsoft.Office.Interop.Excel.Range)
         If Me.ws Is Cell.Worksheet Then
             If Cell.Application.Intersect(Me.Rango, Cell) Is Nothing = False Then
                 Return True
@@ -501,14 +501,14 @@ Public Class ConsultaExcel
             ' A1:C2.
             If Me.NumFilas < 2 Then
                 'No quiere quedarse sin cabecera, ¡jodel¡
-                Dim celdaAntigua As Excel.Range = Me.Rango.Cells(2, Me.Rango.Columns.Count)
-                Dim celdaNueva As Excel.Range = Me.Rango.Cells(1, 1)
+                Dim celdaAntigua As Microsoft.Office.Interop.Excel.Range = Me.Rango.Cells(2, Me.Rango.Columns.Count)
+                Dim celdaNueva As Microsoft.Office.Interop.Excel.Range = Me.Rango.Cells(1, 1)
                 Me.NombreRango.RefersTo = Me.ws.Range(celdaNueva, celdaAntigua)
             End If
 
             ' Borrar todo y vaciar
-            Dim ancho As Excel.Range = Me.Rango.Cells(2, 1)
-            Dim alto As Excel.Range = Me.Rango.Cells(Me.Rango.Rows.Count, Me.Rango.Columns.Count)
+            Dim ancho As Microsoft.Office.Interop.Excel.Range = Me.Rango.Cells(2, 1)
+            Dim alto As Microsoft.Office.Interop.Excel.Range = Me.Rango.Cells(Me.Rango.Rows.Count, Me.Rango.Columns.Count)
             With Me.ws.Range(ancho, alto)
                 .ClearComments()
                 .ClearContents()
@@ -525,7 +525,7 @@ Public Class ConsultaExcel
             If Me.Rango.Rows.Count > nuevanumfilas Then
                 ancho = Me.Rango.Cells(1 + nuevanumfilas, 1)
                 alto = Me.Rango.Cells(Me.Rango.Rows.Count, Me.Rango.Columns.Count)
-                Dim opcion As Excel.XlDeleteShiftDirection = Excel.XlDeleteShiftDirection.xlShiftUp
+                Dim opcion As Microsoft.Office.Interop.Excel.XlDeleteShiftDirection = Microsoft.Office.Interop.Excel.XlDeleteShiftDirection.xlShiftUp
                 Me.ws.Range(ancho, alto).Delete(opcion)
             Else
                 ' Grows the range by inserting rows inside it, so the named reference stretches
@@ -540,7 +540,7 @@ Public Class ConsultaExcel
                     Else
                         alto = Me.Rango.Cells(1 + Me.Rango.Rows.Count - falta, Me.Rango.Columns.Count)
                     End If
-                    Dim opcion As Excel.XlInsertShiftDirection = Excel.XlInsertShiftDirection.xlShiftDown
+                    Dim opcion As Microsoft.Office.Interop.Excel.XlInsertShiftDirection = Microsoft.Office.Interop.Excel.XlInsertShiftDirection.xlShiftDown
                     Me.ws.Range(ancho, alto).Insert(opcion)
                     falta = nuevanumfilas - Me.Rango.Rows.Count
                 Loop
@@ -568,8 +568,8 @@ Public Class ConsultaExcel
         Set(value As Integer)
             ' Moves the bottom-right corner by value - NumColumnas columns. Going from 4 to 6
             ' columns offsets it by +2, and a smaller value moves it left.
-            Dim Ultima As Excel.Range = Me.Rango.Cells(Me.NumFilas, Me.NumColumnas)
-            Dim primera As Excel.Range = Me.Rango.Cells(1, 1)
+            Dim Ultima As Microsoft.Office.Interop.Excel.Range = Me.Rango.Cells(Me.NumFilas, Me.NumColumnas)
+            Dim primera As Microsoft.Office.Interop.Excel.Range = Me.Rango.Cells(1, 1)
             Me.NombreRango.RefersTo = Me.ws.Range(primera, Ultima.Cells(1, 1 + value - Me.NumColumnas))
         End Set
     End Property
@@ -595,7 +595,7 @@ Public Class ConsultaExcel
         If Me.NumFilas > 1000 Then
             Return False
         End If
-        For Each row As Excel.Range In Me.Rango.Rows
+        For Each row As Microsoft.Office.Interop.Excel.Range In Me.Rango.Rows
             If row.Hidden Then
                 Return True
             End If
@@ -836,7 +836,7 @@ Public Class ConsultaExcel
         Public Sub ResaltarCambios()
             For Each col In Me.ConsultaExcel.Columnas
                 If col.HaCambiado(NumReg) Then
-                    Dim c As Excel.Range = Me.ConsultaExcel.Rango.Cells(NumReg, col.NumColumna)
+                    Dim c As Microsoft.Office.Interop.Excel.Range = Me.ConsultaExcel.Rango.Cells(NumReg, col.NumColumna)
                     c.Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.LightBlue)
                 End If
             Next
@@ -853,7 +853,7 @@ Public Class ConsultaExcel
                     If DataRow.IsNull(i) = False Then
                         v = DataRow(i)
                     End If
-                    Dim c As Excel.Range = Me.ConsultaExcel.Rango.Cells(NumReg, col.NumColumna)
+                    Dim c As Microsoft.Office.Interop.Excel.Range = Me.ConsultaExcel.Rango.Cells(NumReg, col.NumColumna)
                     c.Value = v
                     ' Khaki marks cells that were restored, and LightBlue marks cells that were
                     ' changed.
