@@ -29,7 +29,7 @@ Namespace Catalogos
         ''' <summary>
         ''' Returns Nothing when the parent is the Acciones root instead of a folder.
         ''' </summary>
-        Public Function AccionPadre() As Catalogos.Accion
+        Public Function AccionPadre() As Accion
             If Padre.Tipo = TiposBase.Accion Then
                 Return Padre
             Else

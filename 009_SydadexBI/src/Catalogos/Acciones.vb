@@ -38,7 +38,7 @@ Namespace Catalogos
             Return a
         End Function
 
-        Public Function Catalogo() As Catalogos.Catalogo
+        Public Function Catalogo() As Catalogo
             Return Padre()
         End Function
 

@@ -13,13 +13,13 @@ Namespace Catalogos
     Inherits Core.ClaseBase
     Private Shared _IcoCampo16 As Bitmap
     Private Shared _IcoCampoPK16 As Bitmap
-    Public Function Campos() As Catalogos.Campos
+    Public Function Campos() As Campos
         Return Padre()
     End Function
-    Public Function Tabla() As Catalogos.Tabla
+    Public Function Tabla() As Tabla
         Return Campos.Tabla
     End Function
-    Public Function Catalogo() As Catalogos.Catalogo
+    Public Function Catalogo() As Catalogo
         Return Campos.Tabla.Catalogo()
     End Function
     Private Property MiTecnologiaTipoDato As Tecnologia
@@ -172,7 +172,7 @@ Namespace Catalogos
         End If
         Return _IcoCampoPK16
     End Function
-    Public Sub New(ByVal padre As Catalogos.Campos, ByVal dr As DataRow)
+    Public Sub New(ByVal padre As Campos, ByVal dr As DataRow)
         MyBase.New(padre, dr)
     End Sub
     Public Overrides Function IconoElemento() As Bitmap
@@ -191,7 +191,7 @@ Namespace Catalogos
             If h Is Nothing Then Throw New Framework.General.SydadexArgumentoNulo("h")
             ' Only fields are accepted, and only from a table in the same catalog, since
             ' relationships live in the catalog.
-            If h.Tipo = TiposBase.Campo AndAlso DirectCast(h, Catalogos.Campo).Tabla.Catalogo Is Tabla.Catalogo Then
+            If h.Tipo = TiposBase.Campo AndAlso DirectCast(h, Campo).Tabla.Catalogo Is Tabla.Catalogo Then
                 Return True
             Else
                 Return False

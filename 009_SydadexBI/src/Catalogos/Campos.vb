@@ -19,7 +19,7 @@ Namespace Catalogos
         Return New Campo(Me, dr)
     End Function
     ''' <summary>Devuelve un IEnumerator que se utiliza para realizar iteraciones a traves de la coleccion</summary>
-    Public Shadows Function GetEnumerator() As System.Collections.Generic.IEnumerator(Of Catalogos.Campo) Implements System.Collections.Generic.IEnumerable(Of Catalogos.Campo).GetEnumerator
+    Public Shadows Function GetEnumerator() As System.Collections.Generic.IEnumerator(Of Campo) Implements System.Collections.Generic.IEnumerable(Of Campo).GetEnumerator
         ' Iterates a copy of Hijos, so the collection can change while a caller loops without
         ' breaking the loop.
         Dim lista As New Generic.List(Of Campo)

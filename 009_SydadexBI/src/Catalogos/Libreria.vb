@@ -1,5 +1,4 @@
 Imports Sydadex.BI.Core
-Imports Sydadex.Framework
 Imports Sydadex.Framework.General
 
 Namespace Catalogos

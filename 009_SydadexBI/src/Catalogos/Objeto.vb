@@ -21,7 +21,7 @@ Namespace Catalogos
 		Public Function Objetos() As Objetos
 			Return Ascendiente(TiposBase.Objetos)
 		End Function
-		Public Function Catalogo() As Catalogos.Catalogo
+		Public Function Catalogo() As Catalogo
 			Return Objetos.Catalogo
 		End Function
 

@@ -231,7 +231,7 @@ Namespace Catalogos
         ''' Crea una carpeta en nuestros objetos de bingo que llevee los objetos de bingo
         ''' basados en la tabla t. Devuelve la carpeta con estos objetos
         ''' </summary>
-        Public Function CrearCarpetaTabla(ByVal t As Catalogos.Tabla) As Catalogos.Objeto
+        Public Function CrearCarpetaTabla(ByVal t As Tabla) As Objeto
             Return CrearCarpetaTabla(t, Me)
         End Function
 
@@ -239,8 +239,8 @@ Namespace Catalogos
         ''' Returns Nothing when t is Nothing. Otherwise it builds a folder named after the
         ''' capitalised table alias, with one dimension per field.
         ''' </summary>
-        Friend Function CrearCarpetaTabla(ByVal t As Catalogos.Tabla, ByVal padre As ClaseBase) As Catalogos.Objeto
-            Dim o As Catalogos.Objeto
+        Friend Function CrearCarpetaTabla(ByVal t As Tabla, ByVal padre As ClaseBase) As Objeto
+            Dim o As Objeto
 
             If t IsNot Nothing Then
                 o = NuevoObjeto(padre, TiposObjetos.ObjetoCarpeta)

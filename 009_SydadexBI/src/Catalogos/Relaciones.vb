@@ -42,7 +42,7 @@ Namespace Catalogos
 #Region "Eventos"
         Public Event RelacionesCambiadasEvent As EventHandler
         'conjunto de eventos 
-        Friend Sub RelacionEliminada() Handles MyBase.HijoEliminado
+        Friend Sub RelacionEliminada() Handles Me.HijoEliminadoEvent
             RelacionesCambiadas()
         End Sub
         Friend Sub RelacionesCambiadas()

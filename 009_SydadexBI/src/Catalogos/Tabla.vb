@@ -431,8 +431,8 @@ Namespace Catalogos
             Return String.Empty
         End Function
 
-        Private Function TieneTodos(camposNecesarios As IEnumerable(Of Catalogos.Campo)) As Boolean
-            For Each cr As Catalogos.Campo In camposNecesarios
+        Private Function TieneTodos(camposNecesarios As IEnumerable(Of Campo)) As Boolean
+            For Each cr As Campo In camposNecesarios
                 If BuscarCampo(cr.Nombre) Is Nothing Then Return False
             Next
             Return True

@@ -26,7 +26,7 @@ Namespace Recursos
             Return Servidores.Tecnologia.Recursos()
         End Function
 
-        Friend Function ServidorRow() As dsBingo.BI_SERVIDORESRow
+        Friend Function ServidorRow() As SydadexService.dsBingo.BI_SERVIDORESRow
             Return DataRow()
         End Function
 

@@ -1,0 +1,524 @@
+Imports System.IO
+Imports Sydadex.BI.Core
+Imports Sydadex.BI.SydadexService
+Imports Sydadex.Framework.Seguridad
+
+Namespace Repositorio
+    ''' <summary>
+    ''' The root of a solution: one dsBingo, either downloaded from the server (ManagerServicioBingo) or read
+    ''' from a local .bi file, with its catalogs, applications, resources and users as children.
+    ''' </summary>
+    <AttMetaClase(TiposBase.Repo)>
+    Public Class Repo
+        Inherits ClaseBase
+
+        Private _Ds As dsBingo
+        Private _Manager As ManagerServicioBingo
+        Private _DicElementos As Dictionary(Of Integer, ClaseBase)
+        Private _Congeladas As HashSet(Of DataRow)
+        Private _Sorter As BingoBaseSorter
+
+        Public ReadOnly Property Catalogos As Global.Sydadex.BI.Catalogos.Catalogos
+        Public ReadOnly Property Aplicaciones As Global.Sydadex.BI.Aplicaciones.Aplicaciones
+        Public ReadOnly Property Recursos As Global.Sydadex.BI.Recursos.Recursos
+        Public ReadOnly Property Seguridad As Seguridad
+
+        Public Property FileNameLocal As String
+        Public Property RecienCreado As Boolean
+        Public Property EsExcel As Boolean
+        Public Property LogComunicaciones As New Framework.Reflection.Log
+
+        Public Event IniciaEjecucion As EventHandler(Of SydadexAccionEventArgs)
+        Public Event FinalizaEjecucion As EventHandler(Of SydadexAccionEventArgs)
+
+#Region "Construcción"
+
+        ''' <summary>A repository downloaded from the server through the WCF service.</summary>
+        Public Sub New(ByVal manager As ManagerServicioBingo, ByVal ws As SydadexServiceClient, ByVal ds As dsBingo)
+            Me.New(ds, manager)
+        End Sub
+
+        Private Sub New(ByVal ds As dsBingo, ByVal manager As ManagerServicioBingo)
+            MyBase.New(Nothing)
+            _Ds = ds
+            _Manager = manager
+            SetDataRow(ds.BI_REPOSITORIOS(0))
+            _Catalogos = New Global.Sydadex.BI.Catalogos.Catalogos(Me)
+            _Aplicaciones = New Global.Sydadex.BI.Aplicaciones.Aplicaciones(Me)
+            _Recursos = New Global.Sydadex.BI.Recursos.Recursos(Me)
+            _Seguridad = New Seguridad(Me)
+        End Sub
+
+        ''' <summary>A new solution with one repository row and nothing else, not yet saved.</summary>
+        Public Shared Function NuevaSolucionEnBlanco() As Repo
+            Dim ds As New dsBingo
+            ds.BI_ID.AddBI_IDRow(1)
+            Dim r = ds.BI_REPOSITORIOS.NewBI_REPOSITORIOSRow
+            r.ID_REPOSITORIO = 1
+            r.NOMBRE = "Nueva solución"
+            ds.BI_REPOSITORIOS.AddBI_REPOSITORIOSRow(r)
+            ds.AcceptChanges()
+            Return New Repo(ds, CType(Nothing, ManagerServicioBingo))
+        End Function
+
+        Public Shared Function AbrirRepoLocal(ByVal fileName As String) As Repo
+            Return New Repo(LeeDataset(fileName), CType(Nothing, ManagerServicioBingo)) With {.FileNameLocal = fileName}
+        End Function
+
+        Public Shared Function AbrirRepoLocal(ByVal fi As FileInfo) As Repo
+            Return AbrirRepoLocal(fi.FullName)
+        End Function
+
+        ''' <summary>A .bi file holds the DataSet's XML, zipped and encrypted with 001's Criptografia, as text.</summary>
+        Public Shared Sub GuardaDataset(ByVal ds As DataSet, ByVal fileName As String)
+            Using sw As New StringWriter
+                ds.WriteXml(sw)
+                File.WriteAllText(fileName, Criptografia.EncriptaBytes(Criptografia.Zip(sw.ToString)))
+            End Using
+        End Sub
+
+        Public Shared Function LeeDataset(ByVal fileName As String) As dsBingo
+            Dim ds As New dsBingo
+            ds.EnforceConstraints = False
+            Using sr As New StringReader(Criptografia.UnZip(Criptografia.DesencriptaBytes(File.ReadAllText(fileName))))
+                ds.ReadXml(sr)
+            End Using
+            ds.AcceptChanges()
+            ds.EnforceConstraints = True
+            Return ds
+        End Function
+
+#End Region
+
+#Region "Datos"
+
+        Public Function Ds() As dsBingo
+            Return _Ds
+        End Function
+
+        Public Function EsLocal() As Boolean
+            Return _Manager Is Nothing
+        End Function
+
+        Public Function UbicacionSolucion() As String
+            Return If(EsLocal(), FileNameLocal, _Manager.ServidorWeb.AbsoluteUri)
+        End Function
+
+        Public Function SolucionSinNombre() As Boolean
+            Return EsLocal() AndAlso String.IsNullOrEmpty(FileNameLocal)
+        End Function
+
+        Private Function RepoRow() As dsBingo.BI_REPOSITORIOSRow
+            Return CType(DataRow(), dsBingo.BI_REPOSITORIOSRow)
+        End Function
+
+        Private Function GuidSesion() As String
+            Return If(Ds.BI_LOG_SESIONES.Count = 0, Nothing, Ds.BI_LOG_SESIONES(0).GUID_SESION)
+        End Function
+
+        Private Function Servicio() As SydadexServiceClient
+            Return _Manager.BingoWebService
+        End Function
+
+        ''' <summary>The next free id: locally from BI_ID, on the server through the service.</summary>
+        Public Function NuevoId() As Integer
+            If EsLocal() Then
+                Dim r = Ds.BI_ID(0)
+                r.ULTIMO_ID += 1
+                Return r.ULTIMO_ID
+            End If
+            Return Servicio.NuevoID(GuidSesion, 1)
+        End Function
+
+        Public Function TablasPadreDe(ByVal t As DataTable) As IEnumerable(Of DataTable)
+            Return t.ParentRelations.Cast(Of DataRelation).Select(Function(r) r.ParentTable).ToList
+        End Function
+
+        Public Function BingoBaseSorter() As BingoBaseSorter
+            If _Sorter Is Nothing Then _Sorter = New BingoBaseSorter
+            Return _Sorter
+        End Function
+
+        Public Function DicElementos() As Dictionary(Of Integer, ClaseBase)
+            If _DicElementos Is Nothing Then _DicElementos = New Dictionary(Of Integer, ClaseBase)
+            Return _DicElementos
+        End Function
+
+        Public Function ListaElementos() As IEnumerable(Of ClaseBase)
+            Return DicElementos.Values.ToList
+        End Function
+
+        ''' <summary>Registers each new element by its id and hands it to the UI, when there is one.</summary>
+        Public Sub InicializarElemento(ByVal b As ClaseBase)
+            If b.DataRow IsNot Nothing Then DicElementos()(b.Id) = b
+        End Sub
+
+        ''' <summary>Gives every row of every table a GUID in BI_GUIDS, so elements can be found again in another repository.</summary>
+        Public Sub ActualizaGuids()
+            If Not EsLocal() Then Ds.BI_GUIDS.Merge(Servicio.GUIDS(GuidSesion).BI_GUIDS)
+            For Each t As DataTable In Ds.Tables
+                If t.PrimaryKey.Length = 1 AndAlso t.PrimaryKey(0).DataType Is GetType(Integer) AndAlso t IsNot Ds.BI_GUIDS Then
+                    For Each r As DataRow In t.Select()
+                        Dim id = CInt(r(t.PrimaryKey(0)))
+                        If Ds.BI_GUIDS.FindByID_GUID(id) Is Nothing Then
+                            Dim g = Ds.BI_GUIDS.NewBI_GUIDSRow
+                            g.ID_GUID = id
+                            g.GUID = System.Guid.NewGuid.ToString
+                            g.BORRADO = False
+                            Ds.BI_GUIDS.AddBI_GUIDSRow(g)
+                        End If
+                    Next
+                End If
+            Next
+        End Sub
+
+        Public Function Guid(ByVal id As Integer) As String
+            If Ds.BI_GUIDS.FindByID_GUID(id) Is Nothing Then ActualizaGuids()
+            Return Ds.BI_GUIDS.FindByID_GUID(id)?.GUID
+        End Function
+
+        Public Function RowsConCambios(ByVal r As DataRow) As List(Of DataRow)
+            Dim l As New List(Of DataRow)
+            If r Is Nothing Then Return l
+            For Each rel As DataRelation In r.Table.ChildRelations
+                For Each h As DataRow In r.GetChildRows(rel)
+                    If h.RowState <> DataRowState.Unchanged Then l.Add(h)
+                    l.AddRange(RowsConCambios(h))
+                Next
+            Next
+            Return l
+        End Function
+
+#End Region
+
+#Region "Congelación"
+
+        Private Function Congeladas() As HashSet(Of DataRow)
+            If _Congeladas Is Nothing Then _Congeladas = New HashSet(Of DataRow)
+            Return _Congeladas
+        End Function
+
+        Public Function EstaCongelada(ByVal r As DataRow) As Boolean
+            Return Congeladas.Contains(r)
+        End Function
+
+        Public Sub Congelar(ByVal r As DataRow)
+            Congeladas.Add(r)
+        End Sub
+
+        Public Sub Descongelar(ByVal r As DataRow)
+            Congeladas.Remove(r)
+        End Sub
+
+#End Region
+
+#Region "Propiedades de la solución"
+
+        ''' <summary>A setting of the repository row; a null column reads as the type's default.</summary>
+        Private Function Valor(Of T)(ByVal columna As String) As T
+            Return If(RepoRow.IsNull(columna), Nothing, CType(RepoRow(columna), T))
+        End Function
+
+        Public Property PaletaColores As TipoPaletasColores
+            Get
+                Dim p = Valor(Of String)("PALETA_COLORES")
+                Return If([Enum].GetNames(GetType(TipoPaletasColores)).Contains(p), CType([Enum].Parse(GetType(TipoPaletasColores), p), TipoPaletasColores), TipoPaletasColores.Azul)
+            End Get
+            Set(value As TipoPaletasColores)
+                RepoRow.PALETA_COLORES = value.ToString
+            End Set
+        End Property
+
+        Public Property ActivarBeta As Boolean
+            Get
+                Return Valor(Of Boolean)("ACTIVAR_BETA")
+            End Get
+            Set(value As Boolean)
+                RepoRow.ACTIVAR_BETA = value
+            End Set
+        End Property
+
+        Public Property LogAcciones As Boolean
+            Get
+                Return Valor(Of Boolean)("LOG_ACCIONES")
+            End Get
+            Set(value As Boolean)
+                RepoRow.LOG_ACCIONES = value
+            End Set
+        End Property
+
+        Public Property Timeout As Integer
+            Get
+                Return Valor(Of Integer)("TIMEOUT")
+            End Get
+            Set(value As Integer)
+                RepoRow.TIMEOUT = value
+            End Set
+        End Property
+
+        Public Property MbMensaje As Integer
+            Get
+                Return Valor(Of Integer)("MB_MENSAJE")
+            End Get
+            Set(value As Integer)
+                RepoRow.MB_MENSAJE = value
+            End Set
+        End Property
+
+        Public Property NoGuardarCubosServidor As Boolean
+            Get
+                Return Valor(Of Boolean)("NO_GUARDAR_CUBOS_SERVIDOR")
+            End Get
+            Set(value As Boolean)
+                RepoRow.NO_GUARDAR_CUBOS_SERVIDOR = value
+            End Set
+        End Property
+
+        Public Property ModoSimplificado As Boolean
+            Get
+                Return Valor(Of Boolean)("MODO_SIMPLIFICADO")
+            End Get
+            Set(value As Boolean)
+                RepoRow.MODO_SIMPLIFICADO = value
+            End Set
+        End Property
+
+        Public Property SmtpServidor As String
+            Get
+                Return Valor(Of String)("SMTP_SERVIDOR")
+            End Get
+            Set(value As String)
+                RepoRow.SMTP_SERVIDOR = value
+            End Set
+        End Property
+
+        Public Property SmtpAutentificacion As Boolean
+            Get
+                Return Valor(Of Boolean)("SMTP_AUTENTIFICACION")
+            End Get
+            Set(value As Boolean)
+                RepoRow.SMTP_AUTENTIFICACION = value
+            End Set
+        End Property
+
+        Public Property SmtpUsuario As String
+            Get
+                Return Valor(Of String)("SMTP_USUARIO")
+            End Get
+            Set(value As String)
+                RepoRow.SMTP_USUARIO = value
+            End Set
+        End Property
+
+        Public Property SmtpPassword As String
+            Get
+                Return Valor(Of String)("SMTP_PASSWORD")
+            End Get
+            Set(value As String)
+                RepoRow.SMTP_PASSWORD = value
+            End Set
+        End Property
+
+        ''' <summary>The server's logo; a local solution has none.</summary>
+        Public Function Logo48() As Bitmap
+            Return If(EsLocal(), Nothing, _Manager.Logo48)
+        End Function
+
+        Public Function Logo32() As Bitmap
+            Dim l = Logo48()
+            Return If(l Is Nothing, Nothing, New Bitmap(l, 32, 32))
+        End Function
+
+        Public Function Logo32Efectivo() As Bitmap
+            Return If(Logo32(), IconoPredeterminado())
+        End Function
+
+#End Region
+
+#Region "Hijos"
+
+        Public Function Tecnologias() As Global.Sydadex.BI.Recursos.Tecnologias
+            Return Recursos.Tecnologias
+        End Function
+
+        Public Function Plantillas() As Global.Sydadex.BI.Recursos.Plantillas
+            Return Recursos.Plantillas
+        End Function
+
+        Public Function Usuarios() As Usuarios
+            Return Seguridad.Usuarios
+        End Function
+
+#End Region
+
+#Region "Usuario"
+
+        ''' <summary>The server's user for this Windows identity. A local solution has no users.</summary>
+        Public Function UsuarioConectado() As Usuario
+            If EsLocal() Then Return Nothing
+            Return Usuarios.BuscarUsuario(NombreUsuarioConectado)
+        End Function
+
+        Public Function NombreUsuarioConectado() As String
+            Return System.Security.Principal.WindowsIdentity.GetCurrent.Name
+        End Function
+
+        ''' <summary>Without users (a local solution) user management is hidden and the user has full control.</summary>
+        Public Property OcultarGestionUsuarios As Boolean
+            Get
+                Return _OcultarGestionUsuarios OrElse EsLocal()
+            End Get
+            Set(value As Boolean)
+                _OcultarGestionUsuarios = value
+            End Set
+        End Property
+        Private _OcultarGestionUsuarios As Boolean
+
+        Public Function SoyAdministrador() As Boolean
+            Return UsuarioConectado() Is Nothing OrElse UsuarioConectado.EsAdministrador
+        End Function
+
+#End Region
+
+#Region "Servidor"
+
+        ''' <summary>Downloads the deferred tables below element id and merges them into Ds.</summary>
+        Public Sub DownloadRegistros(ByVal id As Integer, ByVal tablas As IEnumerable(Of String))
+            If EsLocal() Then Exit Sub
+            Dim dr As DataRow = DicElementos(id).DataRow
+            Dim dsNuevo = Servicio.DownloadRegistros(GuidSesion, dr.Table.TableName, id, tablas.ToArray)
+            Ds.EnforceConstraints = False
+            Ds.Merge(dsNuevo, True)
+            Ds.EnforceConstraints = True
+        End Sub
+
+        ''' <summary>Saves the changes of element b: to the server, or, locally, the whole solution to its file.</summary>
+        Public Function GuardarCambios(ByVal b As ClaseBase) As SydadexMensaje
+            RaiseEvent IniciaEjecucion(Me, New SydadexAccionEventArgs("Guardar"))
+            Try
+                If EsLocal() Then
+                    If SolucionSinNombre() Then Return SydadexMensaje.Exclamacion("La solución no tiene nombre de archivo.")
+                    GuardaDataset(Ds, FileNameLocal)
+                    Ds.AcceptChanges()
+                    Return SydadexMensaje.Info("Los cambios se han guardado correctamente.")
+                End If
+                Dim cambios = CType(Ds.GetChanges, dsBingo)
+                If cambios Is Nothing Then Return SydadexMensaje.Info("No hay cambios que guardar.")
+                Dim r = Servicio.GuardarCambios(GuidSesion, cambios, b.DataRow?.Table.TableName, b.Id)
+                If r.TieneError Then Return SydadexMensaje.Critico(r.TextoError)
+                Ds.AcceptChanges()
+                Return SydadexMensaje.Info("Los cambios se han guardado correctamente.")
+            Finally
+                RaiseEvent FinalizaEjecucion(Me, New SydadexAccionEventArgs("Guardar"))
+            End Try
+        End Function
+
+        Public Function GuardarCambiosIncluyendoCongelados(ByVal b As ClaseBase) As SydadexMensaje
+            Return GuardarCambios(b)
+        End Function
+
+        ''' <summary>Runs sql on the server s: on this machine for a local solution or a server that connects locally.</summary>
+        Public Function EjecutarConsulta(ByVal sql As String, ByVal s As Global.Sydadex.BI.Recursos.Servidor, ByVal maxRegistros As Integer, ByVal segundosTimeout As Integer) As RespuestaWeb
+            Dim ci As New SydadexService.ConexionInfo With {.SQL = sql, .MaxRegistros = maxRegistros, .Timeout = segundosTimeout,
+                .Proveedor = s.Tecnologia.TipoProveedor.ToString, .ConnectionString = s.ConnectionString,
+                .AutentificacionWindows = s.TipoAutentificacion = Global.Sydadex.BI.Recursos.TiposAutentificacion.Windows, .AutentificacionWindowsSpecified = True}
+            If EsLocal() OrElse s.ConectarLocalmente Then
+                Try
+                    Return New RespuestaWeb With {.Tabla = DralaZa.Conexion.Create(ci).ExecuteQuery()}
+                Catch ex As Exception
+                    Return New RespuestaWeb With {.TieneError = True, .TextoError = ex.Message}
+                End Try
+            End If
+            Return Servicio.ZipConsulta(GuidSesion, ci)
+        End Function
+
+        Public Function TestConexion(ByVal ci As SydadexService.ConexionInfo, ByVal conectarLocalmente As Boolean) As RespuestaWeb
+            If EsLocal() OrElse conectarLocalmente Then
+                Try
+                    DralaZa.Conexion.Create(ci).TestConexion()
+                    Return New RespuestaWeb
+                Catch ex As Exception
+                    Return New RespuestaWeb With {.TieneError = True, .TextoError = ex.Message}
+                End Try
+            End If
+            Return Servicio.TestConexion(ci)
+        End Function
+
+        Public Function EstadoPlanificaciones() As dsPlanificaciones
+            If EsLocal() Then Return New dsPlanificaciones
+            Return Servicio.EstadoPlanificaciones(Ds.BI_LOG_SESIONES(0).ID_LOG_SESION)
+        End Function
+
+        Public Sub CerrarSesion()
+            If Not EsLocal() Then Servicio.CerrarSesion(GuidSesion, CType(Ds.GetChanges, dsBingo))
+        End Sub
+
+        Public Function Reconectar() As Boolean
+            Return EsLocal() OrElse _Manager.Reconectar()
+        End Function
+
+        Private Shared _SegundosTimeout As Integer = 30
+        Private Shared _MaxMessageSizeMb As Integer = 30
+
+        Public Shared Sub SetSegundosTimeout(ByVal segundos As Integer)
+            _SegundosTimeout = segundos
+        End Sub
+
+        Public Shared Function GetSegundosTimeout() As Integer
+            Return _SegundosTimeout
+        End Function
+
+        Public Shared Sub SetMaxMessageSizeMb(ByVal mb As Integer)
+            _MaxMessageSizeMb = mb
+        End Sub
+
+        Public Shared Function GetMaxMessageSizeMb() As Integer
+            Return _MaxMessageSizeMb
+        End Function
+
+#End Region
+
+#Region "Iconos"
+
+        Private Shared ReadOnly Iconos As New Dictionary(Of String, Bitmap)
+
+        ''' <summary>The icons' images are not in the tree: each is a blank 16x16 bitmap, one per name.</summary>
+        Private Shared Function Icono(ByVal nombre As String) As Bitmap
+            SyncLock Iconos
+                If Not Iconos.ContainsKey(nombre) Then Iconos(nombre) = New Bitmap(16, 16)
+                Return Iconos(nombre)
+            End SyncLock
+        End Function
+
+        Public Shared Function IcoCarpeta16() As Bitmap
+            Return Icono("Carpeta")
+        End Function
+        Public Shared Function IcoGenerico16() As Bitmap
+            Return Icono("Generico")
+        End Function
+        Public Shared Function IcoError16() As Bitmap
+            Return Icono("Error")
+        End Function
+        Public Shared Function IcoOK16() As Bitmap
+            Return Icono("OK")
+        End Function
+        Public Shared Function IcoWarning16() As Bitmap
+            Return Icono("Warning")
+        End Function
+        Public Shared Function IcoEliminar16() As Bitmap
+            Return Icono("Eliminar")
+        End Function
+        Public Shared Function IcoPropiedades16() As Bitmap
+            Return Icono("Propiedades")
+        End Function
+        Public Shared Function IcoFiltro16() As Bitmap
+            Return Icono("Filtro")
+        End Function
+        Public Shared Function IcoVista() As Bitmap
+            Return Icono("Vista")
+        End Function
+
+#End Region
+
+    End Class
+End Namespace
