@@ -67,6 +67,7 @@ Namespace Catalogos
 		ObjetoDimension
 		ObjetoIndicador
 		ObjetoFiltro
+		Ninguno
 	End Enum
 
 	''' <summary>

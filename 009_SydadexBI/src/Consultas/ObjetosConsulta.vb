@@ -2,12 +2,43 @@ Imports Sydadex.BI.Core
 Imports Sydadex.BI.SydadexService
 
 Namespace Consultas
+    ''' <summary>The columns of a query: its BI_OBJETOS_CONSULTA rows.</summary>
     <AttMetaClase(TiposBase.ObjetosConsulta, TiposBase.Consulta)>
     Public NotInheritable Class ObjetosConsulta
         Inherits ClaseBase
+        Implements IEnumerable(Of ObjetoConsulta)
 
-        Public Sub New(ByVal padre As ClaseBase, ByVal dr As DataRow)
-            MyBase.New(padre, dr)
+        Public Sub New(ByVal padre As Consulta)
+            MyBase.New(padre, Nothing)
+            Nombre = "Objetos consulta"
+            DefineHijos(Repo.Ds.BI_OBJETOS_CONSULTA)
         End Sub
+
+        Protected Overrides Function NewClaseHija(ByVal dr As DataRow) As ClaseBase
+            Return New ObjetoConsulta(Me, dr)
+        End Function
+
+        Public Function Consulta() As Consulta
+            Return Padre()
+        End Function
+
+        Public Function NuevoObjetoConsulta() As ObjetoConsulta
+            Dim r As dsBingo.BI_OBJETOS_CONSULTARow = TablaHijosNewRow()
+            r.ID_OBJETO_CONSULTA = Repo.NuevoId
+            r.ID_CONSULTA = Padre.Id
+            r.POSICION = Me.Count + 1
+            r.VISIBLE = True
+            r.AUTONOMBRE = True
+            TablaHijosRows().Add(r)
+            Return New ObjetoConsulta(Me, r)
+        End Function
+
+        Public Function GetEnumerator() As IEnumerator(Of ObjetoConsulta) Implements IEnumerable(Of ObjetoConsulta).GetEnumerator
+            Return Hijos.Cast(Of ObjetoConsulta).ToList.GetEnumerator
+        End Function
+
+        Public Function GetEnumerator1() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
+            Return Hijos.GetEnumerator
+        End Function
     End Class
 End Namespace
