@@ -126,7 +126,7 @@ Namespace Aplicaciones
         Public Function GetEnumerator() As System.Collections.Generic.IEnumerator(Of Permiso) Implements System.Collections.Generic.IEnumerable(Of Permiso).GetEnumerator
             ' Copies the children into a list, so iteration sees a snapshot and can add
             ' permissions safely.
-            Dim l As New List(Of Aplicaciones.Permiso)
+            Dim l As New List(Of Permiso)
             For Each p As Permiso In Me.Hijos
                 l.Add(p)
             Next

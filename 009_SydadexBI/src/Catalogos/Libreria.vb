@@ -11,7 +11,7 @@ Namespace Catalogos
         Private Shared _IcoLibreria As Bitmap
 
         Public Function Librerias() As Librerias
-            Return CType(Padre(), Catalogos.Librerias)
+            Return CType(Padre(), Librerias)
         End Function
 
         Public Function Catalogo() As Catalogo
@@ -189,7 +189,7 @@ Namespace Catalogos
 
             If Servidor IsNot Nothing Then
                 Db = Servidor.ServidorEfectivo.BaseDeDatos
-                Sv = Servidor.ServidorEfectivo.Srv
+                Sv = Servidor.ServidorEfectivo.tn
             End If
 
             DicParams.Clear()

@@ -4,7 +4,7 @@ Namespace Catalogos
     <AttMetaClase(TiposBase.Relaciones, TiposBase.Catalogo)>
     Public NotInheritable Class Relaciones
         Inherits ClaseBase
-        Implements System.Collections.IEnumerable
+        Implements IEnumerable(Of Relacion)
 #Region "General"
         Public Sub New(padre As Catalogo)
             MyBase.New(padre, Nothing)
@@ -23,7 +23,7 @@ Namespace Catalogos
         ''' Returns a copy, so the collection may change while iterating. The non-generic enumerator
         ''' walks Hijos directly.
         ''' </summary>
-        Public Function GetEnumerator() As IEnumerator(Of Relacion)
+        Public Function GetEnumerator() As IEnumerator(Of Relacion) Implements IEnumerable(Of Relacion).GetEnumerator
             Dim r As New List(Of Relacion)
             For Each ih As Relacion In Hijos
                 r.Add(ih)
@@ -32,6 +32,10 @@ Namespace Catalogos
         End Function
         Public Function GetEnumerator1() As IEnumerator
             Return Hijos.GetEnumerator
+        End Function
+
+        Public Function Elementos() As IEnumerable(Of Relacion)
+            Return Me.ToList
         End Function
 
         Private Function _GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator

@@ -774,7 +774,7 @@ Namespace Catalogos
             Dim s As String
             ' Catalogo.Servidor must be set before this call. Only SQL Server gets a TOP limit;
             ' other providers select every row.
-            If Catalogo.Servidor.Tecnologia.TipoProveedor <> TiposProveedores.SqlServer Then
+            If Catalogo.Servidor.Tecnologia.TipoProveedor <> TiposProveedor.SqlClient Then
                 'Oracle no acepta el "top". Si quisiera, puedo extender esta comprobación para limitar
                 'el número de resultados en Oracle.
                 s = "SELECT" & vbCrLf

@@ -71,7 +71,7 @@ Public Class ConsultaPreparada
                     pasos.Add(paso)
                 Next
 
-                Dim sb As New Text.StringBuilder
+                Dim sb As New System.Text.StringBuilder
                 Dim niveles = Enumerable.Range(0, pasos.Count).ToList.ConvertAll(Of String)(AddressOf SelectNivelEnSentenciaInMemoryUnionJerarquias)
                 sb.AppendLine(String.Join(vbCrLf & "UNION ALL" & vbCrLf, niveles))
 
@@ -133,7 +133,7 @@ Public Class ConsultaPreparada
         Dim nr = AliasWithNivel(nivel)
         Dim ns = AliasWithNivel(nivel - 1)
 
-        Dim sb As New Text.StringBuilder
+        Dim sb As New System.Text.StringBuilder
         If nivel = 0 Then
             ' UNION ALL takes column names from its first SELECT. Level 0 therefore fixes the name
             ' and integer type of the parent-id column, and each later level supplies its parent's

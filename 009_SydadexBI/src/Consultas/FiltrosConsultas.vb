@@ -204,7 +204,7 @@ Namespace Consultas
 			Else
 				datos.ES_CARPETA = True
 				datos.TIPO_UNION = Tipo.ToString
-				If Tipo = TiposUnionFiltros.Y Then
+				If Tipo = TiposUnionFiltros.AND Then
 					datos.NOMBRE = NombreFiltroAnd
 				Else
 					datos.NOMBRE = NombreFiltroOr

@@ -442,7 +442,7 @@ Namespace Consultas
                     Dim vmin As String = Me.IntervaloMin.ToString
                     ' Bounds of textual indicators are wrapped in double quotes. Bounds of other
                     ' indicators are inserted as typed, so they must already be valid literals.
-                    If Indicador.TipoDato = CatalogosBase.TiposDato.Textual Then
+                    If Indicador.TipoDato = Catalogos.TiposDatoBNG.Caracter Then
                         vmax = """" & vmax & """"
                         vmin = """" & vmin & """"
                     End If

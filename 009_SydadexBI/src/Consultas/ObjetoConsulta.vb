@@ -99,6 +99,10 @@ Namespace Consultas
             Return Objeto IsNot Nothing AndAlso Objeto.FiltrarObjeto
         End Function
 
+        Public Function FiltrosConParametros() As IEnumerable(Of FiltroConsulta)
+            Return FiltrosConsultas.FiltrosConParametros
+        End Function
+
         ''' <summary>The column's expression in the query's Sydadex SQL.</summary>
         Public Function Biql() As String
             If EsFormula() Then Return Consulta.BisqlFormula(If(ObjetoConsultaRow.IsNull("FORMULA"), "", ObjetoConsultaRow.FORMULA))

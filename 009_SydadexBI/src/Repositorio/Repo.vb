@@ -382,11 +382,10 @@ Namespace Repositorio
 
 #Region "Servidor"
 
-        ''' <summary>Downloads the deferred tables below element id and merges them into Ds.</summary>
-        Public Sub DownloadRegistros(ByVal id As Integer, ByVal tablas As IEnumerable(Of String))
+        ''' <summary>Downloads the deferred tables below row dr and merges them into Ds.</summary>
+        Public Sub DownloadRegistros(ByVal dr As DataRow, ByVal tablas As IEnumerable(Of String))
             If EsLocal() Then Exit Sub
-            Dim dr As DataRow = DicElementos(id).DataRow
-            Dim dsNuevo = Servicio.DownloadRegistros(GuidSesion, dr.Table.TableName, id, tablas.ToArray)
+            Dim dsNuevo = Servicio.DownloadRegistros(GuidSesion, dr.Table.TableName, CInt(dr(0)), tablas.ToArray)
             Ds.EnforceConstraints = False
             Ds.Merge(dsNuevo, True)
             Ds.EnforceConstraints = True
