@@ -49,7 +49,7 @@ internal sealed class AliasedExpression : Sydadex.Sql.ScriptNode
         return string.Format(format, cs, body);
     }
 
-    internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> ChildNodes()
+    internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> GetChildNodes()
     {
         AliasedExpression _this = this;
         return _this.TrimNodesList(new object[] { expression });

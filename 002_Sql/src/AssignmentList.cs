@@ -22,9 +22,9 @@ sealed class AssignmentList : ScriptNodeList<VariableAssignment>, global::System
         return values;
     }
 
-    internal override string Render(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
-        return string.Format(Messages.GetString(-594366561), base.Render(context)).EnUnaLinea();
+        return string.Format(Messages.GetString(-594366561), base.ToSql(context)).EnUnaLinea();
     }
 
     public global::System.Collections.Generic.IEnumerator<IVariableAssignment> GetEnumerator()

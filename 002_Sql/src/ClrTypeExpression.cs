@@ -17,12 +17,12 @@ internal sealed class ClrTypeExpression : vp
         return new ColumnExpression[0];
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         return string.Concat("clr.type(", typeName.vu(context));
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return TrimNodesList(new object[] { typeName });
     }

@@ -20,7 +20,7 @@ internal sealed class ColumnAssignNode : DMLStm
         this.elseNode = elseNode;
     }
 
-    internal override string Render(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         StringBuilder builder;
         // Only an else branch makes the output multi-line; without one, a single format string

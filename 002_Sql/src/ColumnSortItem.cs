@@ -29,7 +29,7 @@ sealed class ColumnSortItem : ScriptNode
         return this.TrimNodesList(column, clause, expression);
     }
 
-    internal override string Render(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         string result = string.Format(Messages.GetString(-594366932), ((ExpressionNode)column).Render(context), clause.Render(context));
         // The expression is null with the two-argument constructor. In that case only the column

@@ -8,13 +8,13 @@ internal sealed class CommitStatement : SqlStm {
         this.transactionName = transactionName;
     }
 
-    internal override string wf(QueryContext context) {
+    internal override string ToSql(QueryContext context) {
         // The transaction name only appears upper-cased in a trailing comment and must not be
         // null.
         return Strings.Trim("COMMIT -- Commit Transaction on " + transactionName.ToUpper());
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return new ScriptNode[0];
     }

@@ -9,7 +9,7 @@ internal sealed class ComparisonOperatorToken : RelationToken
         Operator = operador;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         // Only these four operators render; any other throws NotSupportedException.
         switch (Operator)

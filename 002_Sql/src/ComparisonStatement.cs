@@ -6,7 +6,7 @@ using Sydadex.Sql;
 /// Renders a key-based comparison of the target table against the source. The source must expose at
 /// least one primary key name.
 /// </summary>
-internal sealed class ComparisonStatement : SqlStm, IDmlSequence
+internal sealed partial class ComparisonStatement : SqlStm, IDmlSequence
 {
 
     private readonly TableIdentifier target;
@@ -32,7 +32,7 @@ internal sealed class ComparisonStatement : SqlStm, IDmlSequence
     #endregion
 
     #region "Overrides de ScriptNode"
-    internal override global::System.Collections.Generic.IEnumerable<string> Render(QueryContext context)
+    internal override global::System.Collections.Generic.IEnumerable<string> RenderStatements(QueryContext context)
     {
         // The key check runs before either mode. Without it, the join condition would be empty and
         // KeyNames().First() in BuildTableDefinition would throw.
@@ -240,7 +240,7 @@ internal sealed class ComparisonStatement : SqlStm, IDmlSequence
     /// Obtiene las claves de las columnas de la tabla destino de la sentencia Compare.
     /// </summary>
     /// <returns>Colección de claves de las columnas.</returns>
-    global::System.Collections.Generic.IEnumerable<string> IDmlSequence.GetKeys()
+    global::System.Collections.Generic.IEnumerable<string> IDmlSequence.GetKeyColumns()
     {
         return KeyNames();
     }

@@ -35,7 +35,7 @@ internal sealed class DmlStatementNode : ScriptNode
         return Context.fdz();
     }
 
-    internal override IEnumerable<ScriptNode> ChildNodes()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return base.TrimNodesList(new object[]
         {

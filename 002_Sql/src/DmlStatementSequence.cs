@@ -120,7 +120,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		return this.materialization;
 	}
 
-	internal override IEnumerable<string> RenderSql(QueryContext queryContext)
+	internal override IEnumerable<string> RenderStatements(QueryContext queryContext)
 	{
 		// Outside a subquery the statement is rendered back as one script text; inside, it expands
 		// to one string per generated statement.

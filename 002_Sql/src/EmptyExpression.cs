@@ -10,12 +10,12 @@ internal sealed class EmptyExpression : HavingTerm
     /// <summary>
     /// Always renders as the literal 0 and has no child nodes.
     /// </summary>
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         return "0";
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return new ScriptNode[0];
     }

@@ -33,7 +33,7 @@ internal sealed class FilterCondition : FilterItem
         return this.TrimNodesList(Left, Right);
     }
 
-    internal override string Render(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         object prefix = Negated ? Messages.GetString(-594363523) : string.Empty;
         // With no operator, the left expression alone is the condition, still preceded by the

@@ -33,7 +33,7 @@ internal sealed class FilterNode : ScriptNode
         this.filter = c;
     }
 
-    internal override IEnumerable<ScriptNode> ChildNodes()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         List<ScriptNode> c = new List<ScriptNode>();
         if (this.HasFilter())

@@ -23,9 +23,9 @@ internal sealed class FromSelectNode : ScriptNodeList<SourceNode>, IEnumerable<I
         multiLine = value;
     }
 
-    internal override string vu(QueryContext context) {
+    internal override string ToSql(QueryContext context) {
         if (!IsMultiLine()) {
-            return base.vu(context);
+            return base.ToSql(context);
         }
 
         // Multi-line form: "(" on its own line, the items joined by the separator and indented,

@@ -13,7 +13,7 @@ internal sealed class ItemSpec : ScriptNode
         this.operand = operand;
         this.direction = direction;
     }
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return new ScriptNode[] { operand };
     }
@@ -61,7 +61,7 @@ internal sealed class ItemSpec : ScriptNode
         return ResolveColumn().GetIdentifierExpression().dlo + DirectionSuffix();
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         string result;
         // The operand is rendered as written unless ffr holds; in that case the resolved column's

@@ -16,7 +16,7 @@ internal sealed class ItemWrapper2 : ScriptNodeList<ItemSpec> {
     /// Outside a subquery this renders a GROUP BY list with each item's direction. Subquery mode is
     /// not supported and throws.
     /// </summary>
-    internal override string vu(QueryContext context) {
+    internal override string ToSql(QueryContext context) {
         if (!context.IsSubquery()) {
             return string.Format("GROUP BY {0}", string.Join(", ", from t in emr
                                                                    select t.RenderWithDirection(context)));

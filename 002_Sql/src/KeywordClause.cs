@@ -40,7 +40,7 @@ internal sealed class KeywordClause : ScriptNode
         return string.Format(Messages.cqf(-594368691), text, this.body.ToSql(c));
     }
 
-    internal override IEnumerable<ScriptNode> ChildNodes()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         ScriptNode[] array = new ScriptNode[]
         {

@@ -22,12 +22,12 @@ internal sealed class LiteralNode : ScriptNode
         return Operators.CompareString(text, "&", false) == 0;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         return text;
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return new ScriptNode[0];
     }

@@ -9,7 +9,7 @@ internal sealed class LogicalOperatorToken : RelationToken
         Operator = operadorCondicional;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         // Only And and AndNot have text; any other value throws.
         switch (Operator)

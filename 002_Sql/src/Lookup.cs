@@ -1,3 +1,4 @@
+using Sydadex.Sql;
 /// <summary>
 /// Sealed and adds no state; behaviour comes entirely from JoinTypeNode.
 /// </summary>

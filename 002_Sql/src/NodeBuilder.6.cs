@@ -10,7 +10,7 @@ using Microsoft.VisualBasic.CompilerServices;
 /// Each override turns one grammar rule into a value; c holds that rule's parsed items in source
 /// order, so every index here is a position in the rule and must follow any change to the grammar.
 /// </summary>
-sealed class NodeBuilder : NodeVisitor
+sealed partial class NodeBuilder : NodeVisitor
 {
     /// <summary>
     /// Keyword rules return fixed strings from the message table, so the reduced value does not

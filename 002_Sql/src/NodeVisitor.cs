@@ -22,8 +22,8 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     /// The hooks are protected, so only this class and its subclasses can invoke them. Changing a
     /// signature here means changing every override and every caller together.
     /// </summary>
-    protected abstract object CollectScriptNodes(IEnumerable<ParseItem> items);
-    protected abstract object CreateSqFromNode(IEnumerable<ParseItem> items);
+    protected virtual object CollectScriptNodes(IEnumerable<ParseItem> items) { return CollectList(items); }
+    protected virtual object CreateSqFromNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object ReduceIntegerValue(IEnumerable<ParseItem> items);
     protected abstract object ReduceCleanedStringValue(IEnumerable<ParseItem> items);
     protected abstract object ReduceDoubleValue(IEnumerable<ParseItem> items);
@@ -34,24 +34,24 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReduceNegativeIntegerValue(IEnumerable<ParseItem> items);
     protected abstract object ReduceNegativeDoubleValue(IEnumerable<ParseItem> items);
     protected abstract object ReducePassFirstAb(IEnumerable<ParseItem> items);
-    protected abstract object CreateRkNode(IEnumerable<ParseItem> items);
+    protected virtual object CreateRkNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object ReduceUnaryExpression(IEnumerable<ParseItem> items);
-    protected abstract object CreateQbNode(IEnumerable<ParseItem> items);
+    protected virtual object CreateQbNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object ReduceParenExpression(IEnumerable<ParseItem> items);
     protected abstract object ReduceQuotedValue(IEnumerable<ParseItem> items);
     protected abstract object BuildSubqueryDistinct(IEnumerable<ParseItem> items);
-    protected abstract object ForwardSecondChild01(IEnumerable<ParseItem> items);
-    protected abstract object CreateEmptyNode(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild01(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild02(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild03(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild04(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild05(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild06(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild07(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild08(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild09(IEnumerable<ParseItem> items);
-    protected abstract object CreateRuNode(IEnumerable<ParseItem> items);
+    protected virtual object ForwardSecondChild01(IEnumerable<ParseItem> items) { return SecondValue(items); }
+    protected virtual object CreateEmptyNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ForwardFirstChild01(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild02(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild03(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild04(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild05(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild06(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild07(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild08(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild09(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object CreateRuNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object ReducePassFirst(IEnumerable<ParseItem> items);
     protected abstract object ReducePassFirstB(IEnumerable<ParseItem> items);
     protected abstract object ReducePassFirstC(IEnumerable<ParseItem> items);
@@ -63,122 +63,122 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     /// tell two of them apart by type, so swapping a call between two numbered hooks still
     /// compiles. Such a swap silently routes a rule's parts to the wrong builder.
     /// </summary>
-    protected abstract object ReduceProduction001(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction002(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction003(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction004(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction005(IEnumerable<ParseItem> items);
-    protected abstract object CreateFrNode(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild10(IEnumerable<ParseItem> items);
-    protected abstract object CreateHcNode(IEnumerable<ParseItem> items);
-    protected abstract object CreateNrNode(IEnumerable<ParseItem> items);
-    protected abstract object CreateExecuteAction(IEnumerable<ParseItem> items);
-    protected abstract object CreateCaNode(IEnumerable<ParseItem> items);
-    protected abstract object CollectCaNodes(IEnumerable<ParseItem> items);
-    protected abstract object CreateCfNode(IEnumerable<ParseItem> items);
-    protected abstract object ForwardSecondChild03(IEnumerable<ParseItem> items);
-    protected abstract object ReturnNull03(IEnumerable<ParseItem> items);
-    protected abstract object CreateYNode(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule39(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule40(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule41(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule42(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule43(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateFrNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ForwardFirstChild10(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object CreateHcNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateNrNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateExecuteAction(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateCaNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CollectCaNodes(IEnumerable<ParseItem> items) { return CollectList(items); }
+    protected virtual object CreateCfNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ForwardSecondChild03(IEnumerable<ParseItem> items) { return SecondValue(items); }
+    protected virtual object ReturnNull03(IEnumerable<ParseItem> items) { return null; }
+    protected virtual object CreateYNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object ReduceSmtpAddressItem(IEnumerable<ParseItem> items);
     protected abstract object ReduceNullO(IEnumerable<ParseItem> items);
     protected abstract object ReduceSmptAccount(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction006(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule58(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildLimit(IEnumerable<ParseItem> items);
     protected abstract object BuildLimitCount(IEnumerable<ParseItem> items);
     protected abstract object BuildLimitOffset(IEnumerable<ParseItem> items);
     protected abstract object BuildLimitAll(IEnumerable<ParseItem> items);
     protected abstract object BuildScriptList(IEnumerable<ParseItem> items);
     protected abstract object BuildStatement(IEnumerable<ParseItem> items);
-    protected abstract object AttachSqlStatement(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild15(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild16(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild17(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild18(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild19(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild20(IEnumerable<ParseItem> items);
-    protected abstract object ReturnNull06(IEnumerable<ParseItem> items);
-    protected abstract object AttachRjToRh(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild80(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild81(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild49(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild55(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild56(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild57(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild58(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild59(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild60(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild61(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild62(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild50(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild51(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild52(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild53(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild54(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild41(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild64(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild63(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild68(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild69(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild70(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild71(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild72(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild73(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild74(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild75(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild76(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild77(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild78(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild79(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild21(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild22(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild23(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild24(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild25(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild26(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild27(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild28(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild29(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild30(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild33(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild34(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild35(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild36(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild37(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild38(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild39(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild40(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild31(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild32(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild42(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild43(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild44(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild45(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild46(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild47(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild48(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild65(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild66(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild67(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction007(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction008(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction009(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction010(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction011(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction012(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction013(IEnumerable<ParseItem> items);
+    protected virtual object AttachSqlStatement(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ForwardFirstChild15(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild16(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild17(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild18(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild19(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild20(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ReturnNull06(IEnumerable<ParseItem> items) { return null; }
+    protected virtual object AttachRjToRh(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ForwardFirstChild80(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild81(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild49(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild55(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild56(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild57(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild58(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild59(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild60(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild61(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild62(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild50(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild51(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild52(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild53(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild54(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild41(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild64(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild63(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild68(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild69(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild70(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild71(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild72(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild73(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild74(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild75(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild76(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild77(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild78(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild79(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild21(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild22(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild23(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild24(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild25(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild26(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild27(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild28(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild29(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild30(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild33(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild34(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild35(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild36(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild37(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild38(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild39(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild40(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild31(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild32(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild42(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild43(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild44(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild45(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild46(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild47(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild48(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild65(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild66(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild67(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ReduceRule135(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule136(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule137(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule138(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule139(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule140(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule141(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildJoin(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction014(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction015(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction016(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction017(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction018(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction019(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction020(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction021(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction022(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction023(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction024(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction025(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule143(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule144(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule145(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule146(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule147(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule148(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule149(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule150(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule151(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule152(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule153(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule154(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildAliasedSelect(IEnumerable<ParseItem> items);
     protected abstract object BuildSelectWrapper(IEnumerable<ParseItem> items);
     protected abstract object ReturnLiteralText2(IEnumerable<ParseItem> items);
@@ -198,13 +198,13 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReduceStatementCastD(IEnumerable<ParseItem> items);
     protected abstract object ReduceStatementCastE(IEnumerable<ParseItem> items);
     protected abstract object ReduceStatementCastF(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction026(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule174(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildNamedTable(IEnumerable<ParseItem> items);
     protected abstract object BuildNamedTableWithColumn(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction027(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction028(IEnumerable<ParseItem> items);
-    protected abstract object CreateRmNode(IEnumerable<ParseItem> items);
-    protected abstract object ReturnNull04(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule177(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule178(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateRmNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReturnNull04(IEnumerable<ParseItem> items) { return null; }
     protected abstract object BuildReferenceSequence(IEnumerable<ParseItem> items);
     protected abstract object BuildReference(IEnumerable<ParseItem> items);
     protected abstract object BuildNameFromString(IEnumerable<ParseItem> items);
@@ -217,9 +217,9 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object BuildColumnWithKey(IEnumerable<ParseItem> items);
     protected abstract object BuildUnsupported(IEnumerable<ParseItem> items);
     protected abstract object BuildNamedColumn(IEnumerable<ParseItem> items);
-    protected abstract object CreatePmNode(IEnumerable<ParseItem> items);
-    protected abstract object ReturnTrue03(IEnumerable<ParseItem> items);
-    protected abstract object ReturnFalse03(IEnumerable<ParseItem> items);
+    protected virtual object CreatePmNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReturnTrue03(IEnumerable<ParseItem> items) { return true; }
+    protected virtual object ReturnFalse03(IEnumerable<ParseItem> items) { return false; }
     protected abstract object BuildSourceList2(IEnumerable<ParseItem> items);
     protected abstract object BuildSourceWrapper(IEnumerable<ParseItem> items);
     protected abstract object BuildSourceTerm(IEnumerable<ParseItem> items);
@@ -232,20 +232,20 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReturnFalse(IEnumerable<ParseItem> items);
     protected abstract object ReturnFirstNode(IEnumerable<ParseItem> items);
     protected abstract object ReturnNull(IEnumerable<ParseItem> items);
-    protected abstract object CreateSiNode(IEnumerable<ParseItem> items);
-    protected abstract object CreateSgNode(IEnumerable<ParseItem> items);
-    protected abstract object ForwardSecondChild04(IEnumerable<ParseItem> items);
-    protected abstract object CreateEmptyRc(IEnumerable<ParseItem> items);
-    protected abstract object CollectQxNodes(IEnumerable<ParseItem> items);
-    protected abstract object CreateRcFromQx(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild13(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild14(IEnumerable<ParseItem> items);
-    protected abstract object CreateQzTwo(IEnumerable<ParseItem> items);
-    protected abstract object CreateQzZero(IEnumerable<ParseItem> items);
-    protected abstract object CreateQzOne(IEnumerable<ParseItem> items);
-    protected abstract object CreateQzThree(IEnumerable<ParseItem> items);
-    protected abstract object CreateQyZero(IEnumerable<ParseItem> items);
-    protected abstract object CreateQyOne(IEnumerable<ParseItem> items);
+    protected virtual object CreateSiNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateSgNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ForwardSecondChild04(IEnumerable<ParseItem> items) { return SecondValue(items); }
+    protected virtual object CreateEmptyRc(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CollectQxNodes(IEnumerable<ParseItem> items) { return CollectList(items); }
+    protected virtual object CreateRcFromQx(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ForwardFirstChild13(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ForwardFirstChild14(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object CreateQzTwo(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateQzZero(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateQzOne(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateQzThree(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateQyZero(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateQyOne(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object ReduceItemList(IEnumerable<ParseItem> items);
     protected abstract object ReduceItemWrap(IEnumerable<ParseItem> items);
     protected abstract object ReturnThirdValue(IEnumerable<ParseItem> items);
@@ -256,8 +256,8 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReturnSecondValue(IEnumerable<ParseItem> items);
     protected abstract object BuildSourceList(IEnumerable<ParseItem> items);
     protected abstract object BuildSourceFromFirst(IEnumerable<ParseItem> items);
-    protected abstract object GetConstant02(IEnumerable<ParseItem> items);
-    protected abstract object GetConstant01(IEnumerable<ParseItem> items);
+    protected virtual object GetConstant02(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object GetConstant01(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildColumnRef2(IEnumerable<ParseItem> items);
     protected abstract object BuildNamedRef(IEnumerable<ParseItem> items);
     protected abstract object BuildRef(IEnumerable<ParseItem> items);
@@ -268,39 +268,39 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReduceFalseB(IEnumerable<ParseItem> items);
     protected abstract object ReducePassSecondE(IEnumerable<ParseItem> items);
     protected abstract object ReduceNullB(IEnumerable<ParseItem> items);
-    protected abstract object ReduceUnsupportedE(IEnumerable<ParseItem> items);
+    protected virtual object ReduceUnsupportedE(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object ReduceNull(IEnumerable<ParseItem> items);
-    protected abstract object ReduceUnsupportedD(IEnumerable<ParseItem> items);
-    protected abstract object ReduceUnsupportedC(IEnumerable<ParseItem> items);
-    protected abstract object ReduceUnsupportedA(IEnumerable<ParseItem> items);
-    protected abstract object ReduceUnsupportedB(IEnumerable<ParseItem> items);
-    protected abstract object CreateAjNode(IEnumerable<ParseItem> items);
-    protected abstract object GetTables(IEnumerable<ParseItem> items);
-    protected abstract object GetColumns(IEnumerable<ParseItem> items);
-    protected abstract object GetRoutines(IEnumerable<ParseItem> items);
-    protected abstract object GetStatements(IEnumerable<ParseItem> items);
-    protected abstract object ThrowNotSupported03(IEnumerable<ParseItem> items);
-    protected abstract object ThrowNotSupported02(IEnumerable<ParseItem> items);
-    protected abstract object ThrowNotSupported01(IEnumerable<ParseItem> items);
+    protected virtual object ReduceUnsupportedD(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceUnsupportedC(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceUnsupportedA(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceUnsupportedB(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object CreateAjNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object GetTables(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object GetColumns(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object GetRoutines(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object GetStatements(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ThrowNotSupported03(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ThrowNotSupported02(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ThrowNotSupported01(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object PassthroughSecondTwo(IEnumerable<ParseItem> items);
     protected abstract object BuildEmptyGroup(IEnumerable<ParseItem> items);
     protected abstract object BuildGroupList(IEnumerable<ParseItem> items);
     protected abstract object BuildGroupWrap(IEnumerable<ParseItem> items);
     protected abstract object BuildGroupWithTag(IEnumerable<ParseItem> items);
-    protected abstract object CreateAwNode(IEnumerable<ParseItem> items);
-    protected abstract object GetConstant03(IEnumerable<ParseItem> items);
-    protected abstract object GetConstant04(IEnumerable<ParseItem> items);
-    protected abstract object ForwardSecondChild02(IEnumerable<ParseItem> items);
-    protected abstract object ReturnNull02(IEnumerable<ParseItem> items);
+    protected virtual object CreateAwNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object GetConstant03(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object GetConstant04(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ForwardSecondChild02(IEnumerable<ParseItem> items) { return SecondValue(items); }
+    protected virtual object ReturnNull02(IEnumerable<ParseItem> items) { return null; }
     protected abstract object BuildVariable(IEnumerable<ParseItem> items);
     protected abstract object BuildIdentifier(IEnumerable<ParseItem> items);
-    protected abstract object ReturnTrue02(IEnumerable<ParseItem> items);
-    protected abstract object ReturnFalse02(IEnumerable<ParseItem> items);
+    protected virtual object ReturnTrue02(IEnumerable<ParseItem> items) { return true; }
+    protected virtual object ReturnFalse02(IEnumerable<ParseItem> items) { return false; }
     protected abstract object BuildColumnFlag(IEnumerable<ParseItem> items);
     protected abstract object ReturnNullColumn(IEnumerable<ParseItem> items);
     protected abstract object BuildColumnName(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction029(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction030(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule275(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule276(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildStatementList(IEnumerable<ParseItem> items);
     protected abstract object BuildBlock(IEnumerable<ParseItem> items);
     protected abstract object BuildClause(IEnumerable<ParseItem> items);
@@ -314,12 +314,12 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReducePassFirstF(IEnumerable<ParseItem> items);
     protected abstract object ReducePassFirstG(IEnumerable<ParseItem> items);
     protected abstract object ReducePassFirstH(IEnumerable<ParseItem> items);
-    protected abstract object CreateKmNode(IEnumerable<ParseItem> items);
-    protected abstract object ReturnNull01(IEnumerable<ParseItem> items);
+    protected virtual object CreateKmNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReturnNull01(IEnumerable<ParseItem> items) { return null; }
     protected abstract object BuildOptions(IEnumerable<ParseItem> items);
     protected abstract object BuildOptionsFrom(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild11(IEnumerable<ParseItem> items);
-    protected abstract object CreateNnNode(IEnumerable<ParseItem> items);
+    protected virtual object ForwardFirstChild11(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object CreateNnNode(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildMerge(IEnumerable<ParseItem> items);
     protected abstract object BuildMergeWithoutFlag(IEnumerable<ParseItem> items);
     protected abstract object BuildMergeWithFlag(IEnumerable<ParseItem> items);
@@ -452,9 +452,9 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object CreateColumnReferenceSecond(IEnumerable<ParseItem> items);
     protected abstract object CreateColumnReferenceFourth(IEnumerable<ParseItem> items);
     protected abstract object CreateColumnReferenceWithAlias(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction031(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction032(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction033(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule428(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule429(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule430(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildJoinDefault(IEnumerable<ParseItem> items);
     protected abstract object BuildJoinFirst(IEnumerable<ParseItem> items);
     protected abstract object BuildJoinSecond(IEnumerable<ParseItem> items);
@@ -520,11 +520,11 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object BuildSimpleFunctionCall(IEnumerable<ParseItem> items);
     protected abstract object BuildFunctionCall(IEnumerable<ParseItem> items);
     protected abstract object BuildFunctionCallWithArgs(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction034(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction035(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction036(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction037(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction038(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule496(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule497(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule498(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule499(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule500(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildIif(IEnumerable<ParseItem> items);
     protected abstract object BuildSumIf(IEnumerable<ParseItem> items);
     protected abstract object BuildMaxIf(IEnumerable<ParseItem> items);
@@ -550,22 +550,22 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReturnNullE(IEnumerable<ParseItem> items);
     protected abstract object BuildValueAssign(IEnumerable<ParseItem> items);
     protected abstract object BuildUpsert(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction039(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule526(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildUpdateSetClause(IEnumerable<ParseItem> items);
     protected abstract object BuildInsertStatement(IEnumerable<ParseItem> items);
     protected abstract object BuildStatementFromSecond(IEnumerable<ParseItem> items);
     protected abstract object BuildStatementFromFirst(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction040(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction041(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction042(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction043(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction044(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction045(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction046(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction047(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction048(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction049(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction050(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule531(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule532(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule533(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule534(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule535(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule536(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule537(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule538(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule539(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule540(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule541(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildMergeOn(IEnumerable<ParseItem> items);
     protected abstract object BuildUpdateStatement(IEnumerable<ParseItem> items);
     protected abstract object BuildFromItemWithAlias(IEnumerable<ParseItem> items);
@@ -630,18 +630,18 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object BuildModifier(IEnumerable<ParseItem> items);
     protected abstract object BuildModifierWithSpec(IEnumerable<ParseItem> items);
     protected abstract object BuildModifierWithScope(IEnumerable<ParseItem> items);
-    protected abstract object CollectStrategies(IEnumerable<ParseItem> items);
-    protected abstract object CreateStrategyList(IEnumerable<ParseItem> items);
+    protected virtual object CollectStrategies(IEnumerable<ParseItem> items) { return CollectList(items); }
+    protected virtual object CreateStrategyList(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildDistinct(IEnumerable<ParseItem> items);
     protected abstract object BuildSubqueryOption(IEnumerable<ParseItem> items);
     protected abstract object BuildColumnListItem(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction051(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction052(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule611(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule612(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildTextNode(IEnumerable<ParseItem> items);
     protected abstract object BuildGrouping(IEnumerable<ParseItem> items);
     protected abstract object BuildSelectOptions(IEnumerable<ParseItem> items);
-    protected abstract object ReturnTrue04(IEnumerable<ParseItem> items);
-    protected abstract object ReturnFalse04(IEnumerable<ParseItem> items);
+    protected virtual object ReturnTrue04(IEnumerable<ParseItem> items) { return true; }
+    protected virtual object ReturnFalse04(IEnumerable<ParseItem> items) { return false; }
     protected abstract object BuildSourceNode(IEnumerable<ParseItem> items);
     protected abstract object PassThroughZeroA(IEnumerable<ParseItem> items);
     protected abstract object PassThroughZeroB(IEnumerable<ParseItem> items);
@@ -649,13 +649,13 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReturnNullG(IEnumerable<ParseItem> items);
     protected abstract object BuildIdentifier2(IEnumerable<ParseItem> items);
     protected abstract object BuildKeyword2(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction053(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction054(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction055(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction056(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction057(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction058(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction059(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule625(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule626(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule627(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule628(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule629(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule630(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule631(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildSubquerySequence(IEnumerable<ParseItem> items);
     protected abstract object BuildSubquery(IEnumerable<ParseItem> items);
     protected abstract object BuildEmptySubquery(IEnumerable<ParseItem> items);
@@ -675,8 +675,8 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object BuildColumnDefShort(IEnumerable<ParseItem> items);
     protected abstract object BuildAtNode(IEnumerable<ParseItem> items);
     protected abstract object BuildAtNull(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction060(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction061(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule651(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule652(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildOrderClause(IEnumerable<ParseItem> items);
     protected abstract object ReduceOrderedExpression(IEnumerable<ParseItem> items);
     protected abstract object ReduceSelectExpression(IEnumerable<ParseItem> items);
@@ -689,29 +689,29 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReduceExpressionSingle(IEnumerable<ParseItem> items);
     protected abstract object ReducePassSecondG(IEnumerable<ParseItem> items);
     protected abstract object ReduceNullH(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction062(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction063(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction064(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction065(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction066(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction067(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction068(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction069(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction070(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction071(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction072(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction073(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction074(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction075(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction076(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule665(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule666(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule667(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule668(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule669(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule670(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule671(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule672(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule673(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule674(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule675(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule676(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule677(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule678(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule679(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildCondition(IEnumerable<ParseItem> items);
     protected abstract object BuildSourceWithOwner(IEnumerable<ParseItem> items);
     protected abstract object BuildSourceWithOwnerAndOrdinal(IEnumerable<ParseItem> items);
     protected abstract object BuildExpressionSequence(IEnumerable<ParseItem> items);
     protected abstract object BuildExpressionList(IEnumerable<ParseItem> items);
     protected abstract object ReduceKeywordFirst(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction077(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction078(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule686(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule687(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildWhereClause(IEnumerable<ParseItem> items);
     protected abstract object BuildAlias(IEnumerable<ParseItem> items);
     protected abstract object BuildFromSequence(IEnumerable<ParseItem> items);
@@ -733,12 +733,12 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object ReturnNullJ(IEnumerable<ParseItem> items);
     protected abstract object BuildScalar(IEnumerable<ParseItem> items);
     protected abstract object ReturnNullI(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction079(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule709(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object GetCreateModeCreateOrAlter(IEnumerable<ParseItem> items);
     protected abstract object GetCreateModeCreateOrReplace(IEnumerable<ParseItem> items);
     protected abstract object GetCreateModeCreate(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction080(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction081(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule713(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule714(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object ReturnTrue2(IEnumerable<ParseItem> items);
     protected abstract object ReturnFalse2(IEnumerable<ParseItem> items);
     protected abstract object BuildObjectSequence(IEnumerable<ParseItem> items);
@@ -747,7 +747,7 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object BuildObjectWithKind(IEnumerable<ParseItem> items);
     protected abstract object BuildCreateNodeAlias(IEnumerable<ParseItem> items);
     protected abstract object BuildCreateNode(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction082(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule723(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildCreateOptions(IEnumerable<ParseItem> items);
     protected abstract object BuildCreateOptionsAlt(IEnumerable<ParseItem> items);
     protected abstract object BuildIndexDefNode(IEnumerable<ParseItem> items);
@@ -772,10 +772,10 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object NegateIntValue(IEnumerable<ParseItem> items);
     protected abstract object ToIntPlain(IEnumerable<ParseItem> items);
     protected abstract object ToIntValue(IEnumerable<ParseItem> items);
-    protected abstract object ForwardFirstChild12(IEnumerable<ParseItem> items);
-    protected abstract object ReturnNull05(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction083(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction084(IEnumerable<ParseItem> items);
+    protected virtual object ForwardFirstChild12(IEnumerable<ParseItem> items) { return FirstValue(items); }
+    protected virtual object ReturnNull05(IEnumerable<ParseItem> items) { return null; }
+    protected virtual object ReduceRule745(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule746(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object GetTextA(IEnumerable<ParseItem> items);
     protected abstract object GetTextB(IEnumerable<ParseItem> items);
     protected abstract object GetTextC(IEnumerable<ParseItem> items);
@@ -783,69 +783,69 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     protected abstract object GetEmptyTextAlt(IEnumerable<ParseItem> items);
     protected abstract object PassThroughThird(IEnumerable<ParseItem> items);
     protected abstract object BuildEmptyStatement(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction085(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction086(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction087(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction088(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction089(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction090(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule754(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule755(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule756(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule757(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule758(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule759(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object BuildEmptyArgument(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction091(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction092(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction093(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction094(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction095(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction096(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction097(IEnumerable<ParseItem> items);
-    protected abstract object ReturnTrue01(IEnumerable<ParseItem> items);
-    protected abstract object ReturnFalse01(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction098(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction099(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction100(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction101(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction102(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction103(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction104(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction105(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction106(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction107(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction108(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction109(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction110(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction111(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction112(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction113(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction114(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction115(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction116(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction117(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction118(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction119(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction120(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction121(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction122(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction123(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction124(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction125(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction126(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction127(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction128(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction129(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction130(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction131(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction132(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction133(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction134(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction135(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction136(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction137(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction138(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction139(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction140(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction141(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction142(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction143(IEnumerable<ParseItem> items);
-    protected abstract object ReduceProduction144(IEnumerable<ParseItem> items);
+    protected virtual object ReduceRule761(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule762(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule763(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule764(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule765(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule766(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule767(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReturnTrue01(IEnumerable<ParseItem> items) { return true; }
+    protected virtual object ReturnFalse01(IEnumerable<ParseItem> items) { return false; }
+    protected virtual object ReduceRule770(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule771(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule772(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule773(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule774(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule775(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule776(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule777(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule778(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule779(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule780(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule781(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule782(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule783(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule784(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule785(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule786(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule787(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule788(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule789(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule790(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule791(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule792(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule793(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule794(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule795(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule796(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule797(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule798(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule799(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule800(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule801(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule802(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule803(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule804(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule805(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule806(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule807(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule808(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule809(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule810(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule811(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule812(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule813(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule814(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule815(IEnumerable<ParseItem> items) { throw Unsupported(items); }
+    protected virtual object ReduceRule816(IEnumerable<ParseItem> items) { throw Unsupported(items); }
     protected abstract object ReduceComment(IEnumerable<ParseItem> items);
     protected abstract object ReducePassSecondC(IEnumerable<ParseItem> items);
     protected abstract object ReducePassSecondD(IEnumerable<ParseItem> items);

@@ -1,7 +1,7 @@
 /// <summary>
 /// Evaluates to null and renders as the keyword NULL.
 /// </summary>
-internal sealed class NullValue : j
+internal sealed class NullValue : ValueNode
 {
     public NullValue()
     {
@@ -12,7 +12,7 @@ internal sealed class NullValue : j
         return null;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         return "NULL";
     }

@@ -11,7 +11,7 @@ sealed class OrderClause : ScriptNode
     /// <summary>
     /// A fixed prefix followed by the rendered items. No separator is added here.
     /// </summary>
-    internal override string Render(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         return Messages.GetString(-594378258) + items.Render(context);
     }

@@ -12,7 +12,7 @@ internal sealed class PeriodFunction : vp
         this.value = value;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         // Inside a subquery the period wrapper is dropped and only the inner column is written.
         if (context.IsSubquery())
@@ -23,7 +23,7 @@ internal sealed class PeriodFunction : vp
         return string.Format("{0}({1})", Period.ToString().ToUpperInvariant(), value.vu(context));
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return new ScriptNode[] { value };
     }

@@ -12,7 +12,7 @@ internal sealed class PrintStatement : SqlStm
         this.expression = c;
     }
 
-    internal override string FormatOutput(QueryContext c)
+    internal override string ToSql(QueryContext c)
     {
         return string.Format(Messages.cqf(-594351030), ((ExpressionNode2)this.expression).ToSql(c));
     }
@@ -21,7 +21,7 @@ internal sealed class PrintStatement : SqlStm
     /// The expression is not checked for null, so a null expression yields a one-item array holding
     /// null.
     /// </summary>
-    internal override System.Collections.Generic.IEnumerable<ScriptNode> ChildNodes()
+    internal override System.Collections.Generic.IEnumerable<ScriptNode> GetChildNodes()
     {
         ScriptNode[] array = new ScriptNode[]
         {

@@ -16,7 +16,7 @@ internal sealed class Projection : ScriptNode {
     /// Present parts are joined by spaces in the order head, GROUP BY, trailer, then wrapped in
     /// parentheses. If all three are null the result is "()".
     /// </summary>
-    internal override string vu(QueryContext context) {
+    internal override string ToSql(QueryContext context) {
         var parts = new List<string>();
         if (head != null) {
             parts.Add(head.Render(context));
@@ -36,7 +36,7 @@ internal sealed class Projection : ScriptNode {
     /// <summary>
     /// The trailer is rendered but not returned as a child node.
     /// </summary>
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         var nodes = new List<ScriptNode>();
         if (head != null) {

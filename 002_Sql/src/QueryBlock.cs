@@ -77,7 +77,7 @@ internal sealed class QueryBlock : Sydadex.Sql.ScriptNode
         filter = value;
     }
 
-    internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> ChildNodes()
+    internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> GetChildNodes()
     {
         QueryBlock _this = this;
         return _this.TrimNodesList(new object[]

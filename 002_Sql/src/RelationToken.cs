@@ -10,7 +10,7 @@ internal class RelationToken : ScriptNode
     {
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return new ScriptNode[0];
     }

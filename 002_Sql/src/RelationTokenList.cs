@@ -66,7 +66,7 @@ internal sealed class RelationTokenList : ScriptNodeList<RelationToken>
         return ra.AndNot;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         if (emr.Count == 0)
         {
@@ -74,6 +74,6 @@ internal sealed class RelationTokenList : ScriptNodeList<RelationToken>
         }
         // The leading space separates the tokens from the preceding text. An empty list adds
         // nothing.
-        return string.Concat(" ", base.vu(context));
+        return string.Concat(" ", base.ToSql(context));
     }
 }

@@ -1,3 +1,4 @@
+using Sydadex.Sql;
 /// <summary>
 /// A reference to a schema object or value that renders in one of several forms, chosen by which of
 /// its parts is set.
@@ -176,7 +177,7 @@ internal sealed class SchemaReference : Sydadex.Sql.ScriptNode
         return string.Format(Messages.Get(-594347840), this.Expression2().ToSql(c));
     }
 
-    internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> ChildNodes()
+    internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> GetChildNodes()
     {
         SchemaReference _this = this;
         return _this.TrimNodesList(new object[]

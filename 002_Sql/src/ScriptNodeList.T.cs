@@ -1,7 +1,7 @@
 using System.Collections.Generic;
 using Sydadex.Sql;
 
-internal sealed partial class ScriptNodeViewList : ScriptNodeList<ScriptNode> {
+internal abstract partial class ScriptNodeList<T> : ScriptNode where T : ScriptNode {
 
     /// <summary>
     /// Lazily yields only the items that are Source instances, in list order; other node kinds are

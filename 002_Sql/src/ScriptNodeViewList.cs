@@ -44,7 +44,7 @@ sealed class ScriptNodeViewList : ScriptNodeList<ScriptNode>
             return GetValueNodes().Select(GetValue).ToList();
         }
     }
-    internal override string Render(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         global::System.Collections.Generic.List<string> lines = Items.Select(m => m.Render(context).TrimCrLf()).ToList();
         // The separator depends on whether every item rendered on a single line.

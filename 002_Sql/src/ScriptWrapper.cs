@@ -15,7 +15,7 @@ internal sealed class ScriptWrapper : Sydadex.Sql.ScriptNode
         return predicate.ToSql(c);
     }
 
-    internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> ChildNodes()
+    internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> GetChildNodes()
     {
         return new Sydadex.Sql.ScriptNode[] { predicate };
     }

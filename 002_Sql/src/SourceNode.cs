@@ -14,7 +14,7 @@ internal sealed class SourceNode : ScriptNode, IParameter {
         this.hasElse = hasElse;
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return TrimNodesList(limit, owner, defaultValue);
     }
@@ -23,7 +23,7 @@ internal sealed class SourceNode : ScriptNode, IParameter {
     /// Without a limit only the owner is rendered. Otherwise the form is "owner = limit",
     /// optionally followed by " THEN default" and a trailing " ELSE".
     /// </summary>
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         if (limit == null) {
             return ((ExpressionNode)owner).vu(context);

@@ -51,7 +51,7 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
         return statement;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         var builder = new StringBuilder();
         if (context.IsSubquery())
@@ -164,7 +164,7 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
         return string.Format("COALESCE({0})", string.Join(", ", parts));
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return TrimNodesList(selection, xt(), scope);
     }

@@ -43,7 +43,7 @@ sealed class TableListNode : ScriptNode
     {
         return new ScriptNode[] { source };
     }
-    internal override string Render(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         // Table lists can be rendered only in plain mode.
         if (context.IsSubquery())

@@ -17,7 +17,7 @@ internal sealed class TableOptions : ScriptNode
         Condicion = condicion;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         // With no condition the node writes the count directly. With a condition it opens an If
         // block, and inside a subquery it writes nothing.
@@ -33,7 +33,7 @@ internal sealed class TableOptions : ScriptNode
         return string.Format("If TABLE_COUNT({0}) {1} Then", TableCount, Condicion.vu(context));
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return TrimNodesList(new object[] { Condicion });
     }

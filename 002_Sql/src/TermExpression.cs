@@ -64,7 +64,7 @@ internal sealed class TermExpression : ScriptNode, IFilesTree
         return FilePattern != null;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         if (IsFile())
         {
@@ -85,7 +85,7 @@ internal sealed class TermExpression : ScriptNode, IFilesTree
         return ExtensionesDeString.TrimCrLf(stringBuilder.ToString());
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return TrimNodesList(new object[] { key, children });
     }

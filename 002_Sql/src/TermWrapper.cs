@@ -10,7 +10,7 @@ internal sealed class TermWrapper : ScriptNodeList<TermExpression>
     /// <summary>
     /// Joins the script of each child with commas and no spaces.
     /// </summary>
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         return string.Join(",", emr.Select(item => item.vu(context)));
     }

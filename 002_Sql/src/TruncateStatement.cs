@@ -10,13 +10,13 @@ internal sealed class TruncateStatement : DMLStm
         table = l;
     }
 
-    internal override string wf(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         // The table identifier is written as it renders, with no added quoting.
         return string.Format("TRUNCATE TABLE {0}", table.vu(context));
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return new ScriptNode[] { table };
     }

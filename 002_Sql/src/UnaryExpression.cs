@@ -17,13 +17,13 @@ internal sealed class UnaryExpression : vp
         return new ColumnExpression[0];
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         // The opening parenthesis is not closed here.
         return string.Concat("System.IO.FileInfo(", node.vu(context));
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return TrimNodesList(new object[] { node });
     }

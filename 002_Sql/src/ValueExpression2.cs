@@ -28,7 +28,7 @@ internal sealed class ValueExpression2 : ScriptNode
         }
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         if (term != null)
         {
@@ -55,7 +55,7 @@ internal sealed class ValueExpression2 : ScriptNode
         return term.Files;
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return TrimNodesList(new object[] { key, term });
     }

@@ -20,7 +20,7 @@ internal sealed class ValuesNode : Sydadex.Sql.ScriptNode {
     /// <summary>
     /// When both are set, the predicate wins and the constraint is ignored.
     /// </summary>
-    internal override string vu(QueryContext context) {
+    internal override string ToSql(QueryContext context) {
         if (predicate != null) {
             return predicate.ToSql(context);
         }
@@ -96,7 +96,7 @@ internal sealed class ValuesNode : Sydadex.Sql.ScriptNode {
         throw new QueryException("No se encontró tabla para selector");
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return TrimNodesList(predicate, constraint);
     }

@@ -13,7 +13,7 @@ sealed class VariableAssignment : ScriptNode, global::Sydadex.Sql.IVariableAssig
         assignedValue = valueNode;
     }
 
-    internal override string Render(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         return string.Format(Messages.GetString(-594366544), ((ExpressionNode)variable).Render(context), ((ExpressionNode2)assignedValue).Render(context));
     }

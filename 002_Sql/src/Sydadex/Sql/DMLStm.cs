@@ -51,7 +51,7 @@ namespace Sydadex.Sql {
 					// Left(50) keeps names inside the 50-wide column of the header box.
 					c.AppendLine(string.Format("--=| Stm:            {0,50} |=", ((DMLStm)a).Nombre().Left(50)));
 					c.AppendLine(string.Format("--=| Main Identifier {0,50} |=", ((DMLStm)a).IdentificadorPrincipal().Left(50)));
-					var j = a.Render(e);
+					var j = ((DMLStm)a).RenderStatements(e);
 					foreach (string d in j) {
 						// k counts results across all statements and g within one: statements with
 						// 2 and 1 results give k 1,2,3 and g 1,2,1.
