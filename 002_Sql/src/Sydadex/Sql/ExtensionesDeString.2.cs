@@ -6,7 +6,7 @@ namespace Sydadex.Sql
     /// <summary>
     /// Extensiones de String.
     /// </summary>
-    public static class ExtensionesDeString
+    public static partial class ExtensionesDeString
     {
         /// <summary>
         /// Descompone una lista de comandos separado por comas en sus partes. Esto es, un <see cref="IEnumerable{String}"/> de String. Nótese que no simplemente no solamente 

@@ -2,7 +2,7 @@ using System.Collections.Generic;
 using System.Collections;
 
 namespace Sydadex.Sql.DataSources {
-    public abstract class DatasourceBase : Source, IDataSource {
+    public abstract partial class DatasourceBase : Source, IDataSource {
 
         /// <summary>
         /// Yields nothing by default; derived sources override to supply elements.

@@ -5,12 +5,12 @@ using System.Linq;
 using Microsoft.VisualBasic.CompilerServices;
 
 namespace Sydadex.Sql.DataSources {
-    public abstract class DatasourceBase : Source, IDataSource {
+    public abstract partial class DatasourceBase : Source, IDataSource {
         private SqlDialect dialect;
         private DataSourceType dataSourceType;
         private string name;
         private DataSourceDefinition configSource;
-        internal abstract IEnumerable<SqlElement> GetParts();
+        public abstract IEnumerable<SqlElement> Parameters();
         /// <summary>
         /// New sources default to the SQL Server dialect until configuration or a caller changes
         /// it.
@@ -98,16 +98,16 @@ namespace Sydadex.Sql.DataSources {
         /// Picks between two formats depending on whether a name is set. The parts are rendered,
         /// each trimmed of line breaks, joined and flattened to one line.
         /// </summary>
-        internal override string ToSqlScript(QueryContext context) {
+        internal override string ToSql(QueryContext context) {
             string format;
             if (string.IsNullOrEmpty(Name)) {
                 format = Messages.cqf(-594375881);
             } else {
                 format = Messages.cqf(-594375861);
             }
-            return string.Format(format, Name, Type.ToString(), ExtensionesDeString.EnUnaLinea(string.Join(Messages.cqf(-594366558), GetParts().Select(part => ExtensionesDeString.TrimCrLf(part.RenderSql(context))))));
+            return string.Format(format, Name, Type.ToString(), ExtensionesDeString.EnUnaLinea(string.Join(Messages.cqf(-594366558), Parameters().Select(part => ExtensionesDeString.TrimCrLf(part.RenderSql(context))))));
         }
-        internal override IEnumerable<ScriptNode> GetScriptNodes() {
+        internal override IEnumerable<ScriptNode> GetChildNodes() {
             return TrimNodesList(configSource);
         }
         public override string ToString() {
@@ -119,7 +119,7 @@ namespace Sydadex.Sql.DataSources {
         public virtual string ConnectionString() {
             return null;
         }
-        internal override IEnumerable<ColumnExpression> GetChildNodes() {
+        internal IEnumerable<ColumnExpression> wg() {
             return new ColumnExpression[0];
         }
         public override object Value() {
@@ -280,6 +280,84 @@ namespace Sydadex.Sql.DataSources {
                     c.Password = Password;
                 }
             }
+            return c.ConnectionString;
+        }
+    }
+    public partial class DatasourceSqlServerFile : DatasourceBase {
+        private string server;
+        private string databaseName;
+        private string attach;
+        private string download;
+        private string downloadDirectory;
+        public DatasourceSqlServerFile() : base(DataSourceType.SqlServerFile) {
+        }
+        /// <summary>
+        /// Reads the entries under the names that Parameters() writes them with.
+        /// </summary>
+        internal DatasourceSqlServerFile(DataSourceDefinition definition) : this() {
+            Server = Conversions.ToString(definition.bub("Server", null));
+            DatabaseName = Conversions.ToString(definition.bub("DatabaseName", null));
+            Attach = Conversions.ToString(definition.bub("Attach", null));
+            Download = Conversions.ToString(definition.bub("Download", null));
+            DownloadDirectory = Conversions.ToString(definition.bub("DownloadDirectory", null));
+        }
+        public string Server {
+            get {
+                return server;
+            }
+            set {
+                server = value;
+            }
+        }
+        public string DatabaseName {
+            get {
+                return databaseName;
+            }
+            set {
+                databaseName = value;
+            }
+        }
+        /// <summary>The database file that the server attaches.</summary>
+        public string Attach {
+            get {
+                return attach;
+            }
+            set {
+                attach = value;
+            }
+        }
+        /// <summary>The address the database file is downloaded from.</summary>
+        public string Download {
+            get {
+                return download;
+            }
+            set {
+                download = value;
+            }
+        }
+        public string DownloadDirectory {
+            get {
+                return downloadDirectory;
+            }
+            set {
+                downloadDirectory = value;
+            }
+        }
+        /// <summary>
+        /// A SQL Server connection with integrated security that attaches the database file.
+        /// </summary>
+        public override string ConnectionString() {
+            SqlConnectionStringBuilder c = new SqlConnectionStringBuilder();
+            if (Server != null) {
+                c.DataSource = Server;
+            }
+            if (DatabaseName != null) {
+                c.InitialCatalog = DatabaseName;
+            }
+            if (Attach != null) {
+                c.AttachDBFilename = Attach;
+            }
+            c.IntegratedSecurity = true;
             return c.ConnectionString;
         }
     }
