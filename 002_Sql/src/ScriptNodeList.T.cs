@@ -1,6 +1,7 @@
 using System.Collections.Generic;
 using Sydadex.Sql;
 
+namespace Sydadex.Sql {
 internal abstract partial class ScriptNodeList<T> : ScriptNode where T : ScriptNode {
 
     /// <summary>
@@ -12,4 +13,5 @@ internal abstract partial class ScriptNodeList<T> : ScriptNode where T : ScriptN
             if (item is Source) yield return (Source)item;
         }
     }
+}
 }

@@ -69,6 +69,10 @@ internal sealed class ParseItem
     }
 
     public object GetValue() { return Value; }
+    public object GetNode() { return Value; }
+    /// <summary>The text read for the token.</summary>
+    public object Raw { get { return Text; } }
+    public object cfc { get { return Text; } }
     public object ewc() { return Value; }
     public object eth() { return Value; }
 

@@ -99,6 +99,39 @@ namespace Sydadex.Sql
         /// <summary>The SQL text of the node, rendered in a new query context.</summary>
         public virtual string SQL() { return ToSql(new QueryContext()); }
 
+        /// <summary>The nodes among the values given, in order; lists of nodes are opened.</summary>
+        internal IEnumerable<ScriptNode> TrimNodesList(params object[] values)
+        {
+            foreach (object value in values)
+            {
+                if (value is ScriptNode) yield return (ScriptNode)value;
+                else if (value is IEnumerable<ScriptNode>)
+                {
+                    foreach (ScriptNode node in (IEnumerable<ScriptNode>)value)
+                        if (node != null) yield return node;
+                }
+            }
+        }
+
+        /// <summary>The parent node.</summary>
+        internal ScriptNode fel() { return GetParent(); }
+        internal ScriptNode few() { return GetParent(); }
+
+        /// <summary>The nearest node above this one of the given type.</summary>
+        internal ScriptNode ffa(Type type)
+        {
+            ScriptNode node = GetParent();
+            while (node != null && !type.IsInstanceOfType(node)) node = node.GetParent();
+            return node;
+        }
+
+        /// <summary>The SELECT this node is part of.</summary>
+        internal SelectStm fer() { return (SelectStm)ffa(typeof(SelectStm)); }
+        internal SelectStm GetParentSelect() { return fer(); }
+
+        /// <summary>The SQL dialect of the script's context.</summary>
+        internal SqlDialect fey() { return Context == null ? SqlDialect.SQLServer : Context.Dialect; }
+
         /// <summary>The value the node stands for.</summary>
         public virtual object Value() { throw new NotSupportedException(GetType().Name); }
     }
@@ -135,54 +168,56 @@ namespace Sydadex.Sql
         public override InstructionType Type { get { return Tipo; } }
         internal CommentTarget MainIdentifier { get; set; }
     }
-}
 
-internal abstract partial class ScriptNodeList<T> : Sydadex.Sql.ScriptNode, INodeList where T : Sydadex.Sql.ScriptNode
-{
-    internal readonly List<T> emr = new List<T>();
-
-    protected ScriptNodeList() { }
-
-    protected ScriptNodeList(T node)
+    internal abstract partial class ScriptNodeList<T> : ScriptNode, INodeList, IEnumerable<T> where T : ScriptNode
     {
-        emr.Add(node);
-    }
+        internal readonly List<T> emr = new List<T>();
 
-    public List<T> Items { get { return emr; } }
-    public int Count { get { return emr.Count; } }
-    public void Add(T node) { emr.Add(node); }
-    public IEnumerable<T> GetNodes() { return emr; }
-    void INodeList.InsertNode(int index, object node) { emr.Insert(index, (T)node); }
+        protected ScriptNodeList() { }
 
-    internal override IEnumerable<Sydadex.Sql.ScriptNode> GetChildNodes() { return emr; }
-
-    internal override string ToSql(QueryContext context)
-    {
-        return string.Join(", ", emr.Select(n => n.ToSql(context)));
-    }
-
-    /// <summary>
-    /// Reduces a list rule ("list item" or "item list", with or without a separator): the list
-    /// built by the inner rule gets the other items, before or after its own as the text has them.
-    /// </summary>
-    public static ScriptNodeList<T> Consolidate(IEnumerable<ParseItem> tokens)
-    {
-        ParseItem[] items = tokens.ToArray();
-        int listIndex = Array.FindIndex(items, t => t.Value is ScriptNodeList<T>);
-        var list = (ScriptNodeList<T>)items[listIndex].Value;
-        int position = 0;
-        for (int i = 0; i < items.Length; i++)
+        protected ScriptNodeList(T node)
         {
-            if (i == listIndex || !(items[i].Value is T)) continue;
-            if (i < listIndex) list.emr.Insert(position++, (T)items[i].Value);
-            else list.emr.Add((T)items[i].Value);
+            emr.Add(node);
         }
-        return list;
-    }
 
-    public static ScriptNodeList<T> ems(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
-    public static ScriptNodeList<T> Make(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
-    public static ScriptNodeList<T> FromTokens(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
-    public static ScriptNodeList<T> CreateInstance(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
-    public static ScriptNodeList<T> Create(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
+        public List<T> Items { get { return emr; } }
+        public int Count { get { return emr.Count; } }
+        public void Add(T node) { emr.Add(node); }
+        public IEnumerable<T> GetNodes() { return emr; }
+        void INodeList.InsertNode(int index, object node) { emr.Insert(index, (T)node); }
+        IEnumerator<T> IEnumerable<T>.GetEnumerator() { return emr.GetEnumerator(); }
+        System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return emr.GetEnumerator(); }
+
+        internal override IEnumerable<ScriptNode> GetChildNodes() { return emr; }
+
+        internal override string ToSql(QueryContext context)
+        {
+            return string.Join(", ", emr.Select(n => n.ToSql(context)));
+        }
+
+        /// <summary>
+        /// Reduces a list rule ("list item" or "item list", with or without a separator): the list
+        /// built by the inner rule gets the other items, before or after its own as the text has them.
+        /// </summary>
+        public static ScriptNodeList<T> Consolidate(IEnumerable<ParseItem> tokens)
+        {
+            ParseItem[] items = tokens.ToArray();
+            int listIndex = Array.FindIndex(items, t => t.Value is ScriptNodeList<T>);
+            var list = (ScriptNodeList<T>)items[listIndex].Value;
+            int position = 0;
+            for (int i = 0; i < items.Length; i++)
+            {
+                if (i == listIndex || !(items[i].Value is T)) continue;
+                if (i < listIndex) list.emr.Insert(position++, (T)items[i].Value);
+                else list.emr.Add((T)items[i].Value);
+            }
+            return list;
+        }
+
+        public static ScriptNodeList<T> ems(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
+        public static ScriptNodeList<T> Make(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
+        public static ScriptNodeList<T> FromTokens(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
+        public static ScriptNodeList<T> CreateInstance(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
+        public static ScriptNodeList<T> Create(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
+    }
 }
