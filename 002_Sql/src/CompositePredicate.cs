@@ -10,7 +10,7 @@ using Microsoft.VisualBasic.CompilerServices;
 /// A list of filter items joined by one operator, AND or OR, with AND as the default until one is
 /// set.
 /// </summary>
-internal sealed class CompositePredicate : ScriptNodeList<FilterItem>, IMultiPredicate
+internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, IMultiPredicate
 {
     private bool unionOperatorSet;
     private TiposUnionFiltros unionOperator;

@@ -1,7 +1,7 @@
 /// <summary>
 /// Names a file set so that other nodes can refer to it by its text.
 /// </summary>
-internal sealed class FileTreeKey : ExpressionNode
+internal sealed partial class FileTreeKey : ExpressionNode
 {
     public FileTreeKey(string valor) : base(valor)
     {

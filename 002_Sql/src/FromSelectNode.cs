@@ -7,7 +7,7 @@ using Sydadex.Sql;
 /// <summary>
 /// A list of source nodes that can also be enumerated as parameters.
 /// </summary>
-internal sealed class FromSelectNode : ScriptNodeList<SourceNode>, IEnumerable<IParameter> {
+internal sealed partial class FromSelectNode : ScriptNodeList<SourceNode>, IEnumerable<IParameter> {
     private bool multiLine;
     public FromSelectNode() {
         SetMultiLine(false);

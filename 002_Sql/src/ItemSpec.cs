@@ -4,7 +4,7 @@ using System.Linq;
 using Sydadex.Sql;
 using Microsoft.VisualBasic.CompilerServices;
 
-internal sealed class ItemSpec : ScriptNode
+internal sealed partial class ItemSpec : ScriptNode
 {
     internal readonly ColumnExpression operand;
     internal readonly string direction;

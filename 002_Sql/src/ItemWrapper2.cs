@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.Linq;
 using Sydadex.Sql;
 
-internal sealed class ItemWrapper2 : ScriptNodeList<ItemSpec> {
+internal sealed partial class ItemWrapper2 : ScriptNodeList<ItemSpec> {
     public ItemWrapper2() {
     }
     public ItemWrapper2(ItemSpec item) : base(item) {

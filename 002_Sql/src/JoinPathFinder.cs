@@ -2,7 +2,7 @@
 /// Starting from a root table, walks catalog relations depth first to collect the relations that
 /// reach every table the references use, and the order those tables join in.
 /// </summary>
-internal sealed class JoinPathFinder
+internal sealed partial class JoinPathFinder
 {
     internal global::System.Collections.Generic.List<Sydadex.Sql.IRelacion> Relations;
 

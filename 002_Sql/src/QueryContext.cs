@@ -5,7 +5,7 @@ using System.Linq;
 /// Rendering options. The default mode is Filtrado, so IsSubquery is true unless Mode is set to
 /// something else.
 /// </summary>
-sealed class QueryContext {
+sealed partial class QueryContext {
 	private SqlOptions mode;
 	private global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ITabla> tables;
 	internal global::System.Collections.Generic.Dictionary<Sydadex.Sql.ITabla, Sydadex.Sql.ITabla> aliasMap;

@@ -1,7 +1,7 @@
 using System.Collections.Generic;
 using Sydadex.Sql;
 
-internal sealed class TableOptions : ScriptNode
+internal sealed partial class TableOptions : ScriptNode
 {
     internal readonly Projection Condicion;
     internal int TableCount;

@@ -183,11 +183,11 @@ internal class ColumnBinding : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class ColumnConstraint : Sydadex.Sql.ScriptNode
+internal class ColumnConstraint : ScriptNodeList<ColumnProjection>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnConstraint(params object[] parts) { Parts = parts; }
+    public ColumnConstraint(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is ColumnProjection) Add((ColumnProjection)part); } }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic GetNodes(params object[] args) { return Find("GetNodes", args); }
@@ -209,11 +209,11 @@ internal class ColumnDefinition : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class ColumnDefinitionList : Sydadex.Sql.ScriptNode
+internal class ColumnDefinitionList : ScriptNodeList<OptionItem>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnDefinitionList(params object[] parts) { Parts = parts; }
+    public ColumnDefinitionList(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is OptionItem) Add((OptionItem)part); } }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic GetNodes(params object[] args) { return Find("GetNodes", args); }
@@ -235,9 +235,9 @@ internal class ColumnExpression : ExpressionNode2
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic FindNodes(params object[] args) { return Find("FindNodes", args); }
     public dynamic GetColumnReference(params object[] args) { return Find("GetColumnReference", args); }
-    public List<dynamic> GetPredicates(params object[] args) { return new List<dynamic>(); }
+    public List<CompositePredicate> GetPredicates(params object[] args) { return new List<CompositePredicate>(); }
     public dynamic GetReference(params object[] args) { return Find("GetReference", args); }
-    public List<dynamic> GetReferences(params object[] args) { return new List<dynamic>(); }
+    public List<ColumnReference2> GetReferences(params object[] args) { return new List<ColumnReference2>(); }
     public dynamic HasAllColumns(params object[] args) { return Find("HasAllColumns", args); }
     public dynamic IsAggregate(params object[] args) { return Find("IsAggregate", args); }
     public dynamic IsColumn(params object[] args) { return Find("IsColumn", args); }
@@ -246,10 +246,10 @@ internal class ColumnExpression : ExpressionNode2
     public dynamic IsSimple(params object[] args) { return Find("IsSimple", args); }
     public dynamic IsUpdatable(params object[] args) { return Find("IsUpdatable", args); }
     public dynamic SupportsEnumeration(params object[] args) { return Find("SupportsEnumeration", args); }
-    public List<dynamic> TableReferences(params object[] args) { return new List<dynamic>(); }
+    public List<TableReference> TableReferences(params object[] args) { return new List<TableReference>(); }
     public dynamic __n206660364d96c45d03f238e1(params object[] args) { return Find("__n206660364d96c45d03f238e1", args); }
     public dynamic __n8853654503838ae36238a0d6(params object[] args) { return Find("__n8853654503838ae36238a0d6", args); }
-    public List<dynamic> dhb(params object[] args) { return new List<dynamic>(); }
+    public List<ExpressionNode2> dhb(params object[] args) { return new List<ExpressionNode2>(); }
     public dynamic dih(params object[] args) { return Find("dih", args); }
     public dynamic fbj(params object[] args) { return Find("fbj", args); }
 }
@@ -366,7 +366,7 @@ internal class ColumnRef2 : Sydadex.Sql.ScriptNode
     public ColumnRef2(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public List<dynamic> GetColumns(params object[] args) { return new List<dynamic>(); }
+    public List<Sydadex.Sql.Column> GetColumns(params object[] args) { return new List<Sydadex.Sql.Column>(); }
 }
 internal class ColumnReference : ValueNode
 {
@@ -385,13 +385,14 @@ internal class ColumnReference2 : Sydadex.Sql.ScriptNode
     public ColumnReference2(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public List<CompositePredicate> GetPredicates(params object[] args) { return new List<CompositePredicate>(); }
     public dynamic Target { get; set; }
 }
-internal class ColumnSelection : Sydadex.Sql.ScriptNode
+internal class ColumnSelection : ScriptNodeList<GroupEntry>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnSelection(params object[] parts) { Parts = parts; }
+    public ColumnSelection(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is GroupEntry) Add((GroupEntry)part); } }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic GetItems(params object[] args) { return Find("GetItems", args); }
@@ -711,12 +712,12 @@ internal class FilterItem : Sydadex.Sql.ScriptNode, IPredicateBase
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic IsColumn(params object[] args) { return Find("IsColumn", args); }
-    public List<dynamic> buv(params object[] args) { return new List<dynamic>(); }
+    public List<ColumnExpression> buv(params object[] args) { return new List<ColumnExpression>(); }
     public dynamic buw(params object[] args) { return Find("buw", args); }
     public dynamic bux(params object[] args) { return Find("bux", args); }
     public dynamic buy(params object[] args) { return Find("buy", args); }
-    public List<dynamic> etq(params object[] args) { return new List<dynamic>(); }
-    public List<dynamic> ets(params object[] args) { return new List<dynamic>(); }
+    public List<ExpressionNode2> etq(params object[] args) { return new List<ExpressionNode2>(); }
+    public List<TableReference> ets(params object[] args) { return new List<TableReference>(); }
     public virtual TiposOperador Operator { get; set; }
 }
 internal class FormattedNode : Sydadex.Sql.ScriptNode
@@ -1192,11 +1193,11 @@ internal class NamedTable : Sydadex.Sql.ScriptNode
     public NamedTable(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public List<dynamic> GetColumns(params object[] args) { return new List<dynamic>(); }
+    public List<Sydadex.Sql.Column> GetColumns(params object[] args) { return new List<Sydadex.Sql.Column>(); }
     public dynamic dlw { get; set; }
     public dynamic dlx { get; set; }
     public dynamic dlz { get; set; }
-    public List<dynamic> dma(params object[] args) { return new List<dynamic>(); }
+    public List<Sydadex.Sql.Column> dma(params object[] args) { return new List<Sydadex.Sql.Column>(); }
 }
 internal class NegatableFlag : Sydadex.Sql.ScriptNode
 {
@@ -1256,11 +1257,11 @@ internal class OptionItem : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class OptionList : Sydadex.Sql.ScriptNode
+internal class OptionList : ScriptNodeList<OptionItem>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public OptionList(params object[] parts) { Parts = parts; }
+    public OptionList(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is OptionItem) Add((OptionItem)part); } }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
@@ -1719,6 +1720,12 @@ internal class SqlNode : Sydadex.Sql.ScriptNode
     public dynamic eur(params object[] args) { return Find("eur", args); }
     public dynamic eva(params object[] args) { return Find("eva", args); }
 }
+namespace Sydadex.Sql {
+partial class SqlStm
+{
+    internal dynamic erk(params object[] args) { throw new NotSupportedException("erk"); }
+}
+}
 internal class SqlText : Sydadex.Sql.ScriptNode
 {
     internal readonly object[] Parts;
@@ -1882,7 +1889,7 @@ internal class TableReference : Sydadex.Sql.ScriptNode
     public dynamic LinkedTables(params object[] args) { return Find("LinkedTables", args); }
     public dynamic Tabla { get; set; }
 }
-internal class TableReference3 : Sydadex.Sql.ScriptNode
+internal class TableReference3 : Sydadex.Sql.ScriptNode, IClause
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
@@ -1940,6 +1947,12 @@ internal class TextNode : Sydadex.Sql.ScriptNode
     public TextNode(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+}
+namespace Sydadex.Sql {
+partial class TextNotice
+{
+    internal dynamic Message { get; set; }
+}
 }
 internal class TryBlockNode : Sydadex.Sql.ScriptNode
 {

@@ -21,6 +21,9 @@ internal abstract class CommentTarget : ScriptNode, IIdentifier
     public string NombreCompleto { get; }
 
     public string FullName { get { return NombreCompleto; } }
+    public string Nombre { get { return NombreCompleto; } }
+    internal string GetText() { return NombreCompleto; }
+    internal SqlDialect GetDialect() { return fey(); }
 
     /// <summary>Whether the name carries its schema.</summary>
     public virtual bool IsQualified() { return NombreCompleto.Contains("."); }

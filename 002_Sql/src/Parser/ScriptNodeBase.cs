@@ -83,7 +83,7 @@ namespace Sydadex.Sql
         /// <summary>The functions the script under this node defines.</summary>
         internal IEnumerable<OrderedExpression> GetFunctions() { return Descendants().OfType<OrderedExpression>(); }
 
-        private IEnumerable<ScriptNode> Descendants()
+        internal IEnumerable<ScriptNode> Descendants()
         {
             yield return this;
             foreach (ScriptNode child in GetChildNodes())
@@ -154,7 +154,7 @@ namespace Sydadex.Sql
     }
 
     /// <summary>A statement of the Sydadex SQL language.</summary>
-    public abstract class SqlStm : Source
+    public abstract partial class SqlStm : Source
     {
         internal SqlStm(InstructionType tipo) : this(tipo, null) { }
 
@@ -182,6 +182,7 @@ namespace Sydadex.Sql
 
         public List<T> Items { get { return emr; } }
         public int Count { get { return emr.Count; } }
+        internal int ems() { return emr.Count; }
         public void Add(T node) { emr.Add(node); }
         public IEnumerable<T> GetNodes() { return emr; }
         void INodeList.InsertNode(int index, object node) { emr.Insert(index, (T)node); }

@@ -5,7 +5,7 @@ namespace Sydadex.Sql
     using System.Linq;
 
     /// <summary>Representa una referencia simple a una tabla, columna o procedimiento</summary>
-    internal sealed class Clause : Sydadex.Sql.ScriptNode
+    internal sealed partial class Clause : Sydadex.Sql.ScriptNode
     {
         /// <summary>Referencia</summary>
         internal readonly TableIdentifier Reference;
@@ -91,7 +91,7 @@ namespace Sydadex.Sql
         }
 
         /// <summary>Representa la referencia como un nodo en el árbol de sintáxis SQL</summary>
-        internal override string vu(QueryContext context)
+        internal override string ToSql(QueryContext context)
         {
             if (this.GetReceiver() == null)
             {
@@ -110,7 +110,7 @@ namespace Sydadex.Sql
         }
 
         /// <summary>Obtiene los operandos</summary>
-        internal override IEnumerable<ScriptNode> vu()
+        internal override IEnumerable<ScriptNode> GetChildNodes()
         {
             return this.TrimNodesList(this.Reference, this.arguments, this.GetReceiver());
         }

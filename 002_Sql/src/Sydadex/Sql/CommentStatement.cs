@@ -5,7 +5,7 @@ using System.Text;
 
 namespace Sydadex.Sql
 {
-    public class CommentStatement : SqlStm
+    public partial class CommentStatement : SqlStm
     {
         /// <summary>
         /// The commented element, used both as the comment target and as the only child node.
@@ -30,7 +30,7 @@ namespace Sydadex.Sql
             }
         }
 
-        internal override string RenderCommentSql(QueryContext c)
+        internal override string ToSql(QueryContext c)
         {
             // Comments are not rendered inside subqueries. Null means nothing is written.
             if (c.IsSubquery())

@@ -4,7 +4,7 @@ using System.Linq;
 using System.Text;
 
 namespace Sydadex.Sql {
-	public abstract class DMLStm : SqlStm {
+	public abstract partial class DMLStm : SqlStm {
 		#region Constructores (2)
 		internal DMLStm(InstructionType c) : base(c) { }
 		internal DMLStm(InstructionType c, CommentTarget s) : base(c, s) { }

@@ -3,7 +3,7 @@ namespace Sydadex.Sql
     /// <summary>
     /// Has no state or behaviour beyond its public parameterless constructor.
     /// </summary>
-    public class Merge
+    public partial class Merge : ScriptNode
     {
         // Methods
         public Merge()

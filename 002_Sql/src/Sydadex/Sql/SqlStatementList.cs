@@ -7,7 +7,7 @@ namespace Sydadex.Sql
     /// <summary>
     /// Representa un bloque de instrucciones
     /// </summary>
-    internal sealed class SqlStatementList : ScriptNodeList<SqlStm>
+    internal sealed partial class SqlStatementList : ScriptNodeList<SqlStm>
     {
 
         /// <summary>
@@ -25,7 +25,7 @@ namespace Sydadex.Sql
         /// <summary>
         /// Each statement is followed by a blank line.
         /// </summary>
-        internal override string RenderSql(QueryContext c)
+        internal override string ToSql(QueryContext c)
         {
             var strSQL = new StringBuilder();
             foreach (ScriptNode N in GetChildNodes())

@@ -1,6 +1,6 @@
 namespace Sydadex.Sql
 {
-    sealed class TextNotice:ExpressionNode
+    sealed partial class TextNotice:ExpressionNode
     {
         internal bool IsFlagged;
 

@@ -1,0 +1,91 @@
+// Members that the statement classes call on each other under names their files do not declare;
+// each hands on to the member that does the work.
+using System.Collections.Generic;
+using System.Linq;
+
+namespace Sydadex.Sql
+{
+    public partial class CommentStatement
+    {
+        private string _Comment;
+        public string Comment { get { return _Comment; } }
+    }
+
+    public abstract partial class SqlStm
+    {
+        /// <summary>The name of the statement: what it acts on, or its kind.</summary>
+        public string Nombre() { return MainIdentifier != null ? MainIdentifier.NombreCompleto : Tipo.ToString(); }
+
+        /// <summary>The SELECT the statement holds, if any.</summary>
+        public SelectStm SentenciaSelect() { return Descendants().OfType<SelectStm>().FirstOrDefault(); }
+    }
+
+    public abstract partial class DMLStm
+    {
+        internal string ehb(QueryContext c, Logger logger) { return BuildScript(c, logger); }
+    }
+
+    public abstract partial class ScriptNode
+    {
+        /// <summary>The positioned DML sequences under this node.</summary>
+        internal IEnumerable<IDmlSequence> GetDmlSequences() { return MEnumChildrenRecursivo; }
+    }
+
+    internal sealed partial class Clause
+    {
+        internal TableIdentifier Target { get { return Reference; } }
+        internal void SetNotice(TextNotice notice) { SetReceiver(notice); }
+        internal string GetAlias() { return LocalName(); }
+    }
+
+    internal sealed partial class SqlStatementList
+    {
+        /// <summary>The text of the statements, one after another.</summary>
+        private string GetBodySql() { return string.Join("\r\n", GetChildNodes().Select(n => n.ToString())); }
+    }
+
+    public partial class Merge
+    {
+        private readonly JoinTypeNode join;
+        private readonly JoinMode mode;
+        private readonly string name;
+        private readonly ValuesNode values;
+        private readonly bool flag;
+
+        internal Merge(JoinMode mode, string name, JoinTypeNode join, ValuesNode values)
+        {
+            this.mode = mode;
+            this.name = name;
+            this.join = join;
+            this.values = values;
+        }
+
+        internal Merge(JoinTypeNode join, bool flag)
+        {
+            this.join = join;
+            this.flag = flag;
+        }
+
+        /// <summary>The join settings of the merge.</summary>
+        internal JoinTypeNode daz { get { return join; } }
+
+        internal override IEnumerable<ScriptNode> GetChildNodes() { return TrimNodesList(join, values); }
+    }
+}
+
+internal sealed partial class QueryContext
+{
+    public void SetMode(SqlOptions value) { Mode(value); }
+    public void due(SqlOptions value) { Mode(value); }
+}
+
+internal sealed partial class NodeBuilder
+{
+    /// <summary>A source made of one column reference.</summary>
+    private static RefList CreateStatementNode(ColumnRef column) { return new RefList(column); }
+}
+
+/// <summary>A clause of a composite SQL statement.</summary>
+internal interface IClause
+{
+}
