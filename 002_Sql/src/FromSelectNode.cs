@@ -7,7 +7,7 @@ using Sydadex.Sql;
 /// <summary>
 /// A list of source nodes that can also be enumerated as parameters.
 /// </summary>
-internal sealed class FromSelectNode : ScriptNodeList<SourceNode>, IEnumerable<IParameter> {
+internal sealed partial class FromSelectNode : ScriptNodeList<SourceNode>, IEnumerable<IParameter> {
     private bool multiLine;
     public FromSelectNode() {
         SetMultiLine(false);
@@ -23,9 +23,9 @@ internal sealed class FromSelectNode : ScriptNodeList<SourceNode>, IEnumerable<I
         multiLine = value;
     }
 
-    internal override string vu(QueryContext context) {
+    internal override string ToSql(QueryContext context) {
         if (!IsMultiLine()) {
-            return base.vu(context);
+            return base.ToSql(context);
         }
 
         // Multi-line form: "(" on its own line, the items joined by the separator and indented,

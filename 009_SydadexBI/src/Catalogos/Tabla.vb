@@ -431,8 +431,8 @@ Namespace Catalogos
             Return String.Empty
         End Function
 
-        Private Function TieneTodos(camposNecesarios As IEnumerable(Of Catalogos.Campo)) As Boolean
-            For Each cr As Catalogos.Campo In camposNecesarios
+        Private Function TieneTodos(camposNecesarios As IEnumerable(Of Campo)) As Boolean
+            For Each cr As Campo In camposNecesarios
                 If BuscarCampo(cr.Nombre) Is Nothing Then Return False
             Next
             Return True
@@ -774,7 +774,7 @@ Namespace Catalogos
             Dim s As String
             ' Catalogo.Servidor must be set before this call. Only SQL Server gets a TOP limit;
             ' other providers select every row.
-            If Catalogo.Servidor.Tecnologia.TipoProveedor <> TiposProveedores.SqlServer Then
+            If Catalogo.Servidor.Tecnologia.TipoProveedor <> TiposProveedor.SqlClient Then
                 'Oracle no acepta el "top". Si quisiera, puedo extender esta comprobación para limitar
                 'el número de resultados en Oracle.
                 s = "SELECT" & vbCrLf
