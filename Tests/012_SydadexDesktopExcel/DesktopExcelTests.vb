@@ -1,0 +1,81 @@
+Imports Microsoft.Office.Interop.Excel
+Imports Sydadex.BI.Repositorio
+Imports Sydadex.Desktop.Excel
+Imports Xunit
+
+Public Class DesktopExcelTests
+
+    Private ReadOnly App As New Application
+    Private ReadOnly Manager As QuanoRexManager
+    Private ReadOnly Hoja As Worksheet
+    Private ReadOnly Consulta As ConsultaExcel
+    Private ReadOnly IdCatalogo As Integer
+
+    ''' <summary>
+    ''' A workbook whose part names a saved local solution, connected as the add-in does it, with a
+    ''' one-column query inserted at B5 (header row 5, data from B6).
+    ''' </summary>
+    Public Sub New()
+        Dim solucion = Repo.NuevaSolucionEnBlanco()
+        IdCatalogo = solucion.Catalogos.NuevoCatalogoRolap().Id
+        Dim fichero = IO.Path.GetTempFileName()
+        Repo.GuardaDataset(solucion.Ds, fichero)
+
+        Dim wb = App.Workbooks.Add()
+        Manager = New QuanoRexManager(App, GetType(QuanoRexManager).Assembly, True)
+        Dim mh As New MetaHoja(Manager, wb) With {.SolucionLocal = New IO.FileInfo(fichero)}
+        Manager.Conectar()
+
+        Dim q = Manager.Repo.Catalogos.BuscaCatalogo(IdCatalogo).Consultas.NuevaConsulta()
+        q.ObjetosConsulta.NuevoObjetoConsulta().Nombre = "Importe"
+        Hoja = App.ActiveSheet
+        Hoja.Range("B5").Select()
+        Consulta = Manager.MetaHoja.NuevaConsultaExcel(q, App.ActiveCell)
+    End Sub
+
+    Private Sub Refrescar(ParamArray valores As Decimal())
+        Dim dt As New DataTable
+        dt.Columns.Add(Consulta.Consulta.ObjetosConsulta.Single.CampoAlias, GetType(Decimal))
+        For Each v In valores
+            dt.Rows.Add(v)
+        Next
+        Consulta.Tabla = dt
+        Manager.FinAccionUsuario()
+    End Sub
+
+    <Fact>
+    Public Sub QueryResultBoundToRange_IsReadBackFromTheWorkbookPart()
+        Refrescar(10, 20, 30)
+
+        Dim leida = New MetaHoja(Manager, App.ActiveWorkbook).ConsultasExcel.Single
+        Assert.Equal("$B$6:$B$8", leida.Rango.Address)
+        Assert.Equal(IdCatalogo, leida.Catalogo.Id)
+        Assert.Equal("Importe", leida.Columnas.Single.NombreColumna)
+        Assert.Equal(30.0, Hoja.Range("B8").Value)
+    End Sub
+
+    <Fact>
+    Public Sub RefreshWithFewerRows_ShrinksTheRangeToTwoRowsAtLeast()
+        Refrescar(10, 20, 30, 40)
+        Hoja.Range("B12").Value = "debajo"
+
+        Refrescar(5)
+
+        Assert.Equal("$B$6:$B$7", Consulta.Rango.Address)
+        Assert.Equal(5.0, Hoja.Range("B6").Value)
+        Assert.Null(Hoja.Range("B7").Value)
+        Assert.Equal("debajo", Hoja.Range("B10").Value)
+    End Sub
+
+    <Fact>
+    Public Sub EditedDataInputCell_IsDetectedAndUndone()
+        Consulta.Columnas.Single.EsDataInput = True
+        Refrescar(10, 20, 30)
+        Hoja.Range("B7").Value = 99
+
+        Assert.Equal({False, True, False}, Consulta.Registros.Select(Function(r) r.HaCambiado).ToArray)
+        Consulta.DeshacerCambios()
+        Assert.Equal(20.0, Hoja.Range("B7").Value)
+        Assert.False(Consulta.Registros.Any(Function(r) r.HaCambiado))
+    End Sub
+End Class
