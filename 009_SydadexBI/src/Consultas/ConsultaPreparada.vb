@@ -387,7 +387,7 @@ Public Class ConsultaPreparada
             Dim pasosAsql = Pasos.Except({PasoEnMemoria()})
             dsMaterializadas = New DataSet
             dsMaterializadas.Locale = CultureInfo.InvariantCulture
-            For Each sql In pasosAsql
+            For Each sql As ISql In pasosAsql
 
                 Dim t = EjecutarSentencia(sql)
                 t.TableName = sql.Nombre

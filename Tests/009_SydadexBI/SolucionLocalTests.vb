@@ -1,0 +1,69 @@
+Imports System.IO
+Imports Sydadex.BI.Catalogos
+Imports Sydadex.BI.Repositorio
+Imports Xunit
+
+Namespace SydadexBI
+
+    ''' <summary>A local solution (no server): a catalog with tables, fields and a relation, kept in a .bi file.</summary>
+    Public Class SolucionLocalTests
+
+        Private Shared Function NuevaSolucionConCatalogo(ByRef rel As Relacion) As Repo
+            Dim solucion = Repo.NuevaSolucionEnBlanco()
+            Dim cat = solucion.Catalogos.NuevoCatalogoRolap()
+            cat.Nombre = "Ventas"
+            Dim clientes = cat.Tablas.NuevaTabla()
+            clientes.NombreTabla = "CLIENTES"
+            clientes.Campos.NuevoCampo("ID_CLIENTE")
+            clientes.Campos.NuevoCampo("NOMBRE")
+            Dim pedidos = cat.Tablas.NuevaTabla()
+            pedidos.NombreTabla = "PEDIDOS"
+            pedidos.Campos.NuevoCampo("ID_PEDIDO")
+            pedidos.Campos.NuevoCampo("ID_CLIENTE")
+            rel = cat.Relaciones.NuevaRelacion(pedidos, clientes)
+            Return solucion
+        End Function
+
+        <Fact>
+        Public Sub UnaSolucionNuevaSeGuardaEnUnArchivoBiYSeLeeIgual()
+            Dim rel As Relacion = Nothing
+            Dim repo = NuevaSolucionConCatalogo(rel)
+            Dim fichero = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
+            Try
+                repo.FileNameLocal = fichero
+                repo.GuardarCambios(repo)
+
+                Dim leido = Repo.AbrirRepoLocal(fichero)
+                Dim cat = leido.Catalogos.Single
+                Assert.Equal("Ventas", cat.Nombre)
+                Assert.Equal({"CLIENTES", "PEDIDOS"}, cat.Tablas.Hijos.Cast(Of Tabla).Select(Function(t) t.NombreTabla).OrderBy(Function(n) n).ToArray)
+                Assert.Equal({"ID_CLIENTE", "ID_PEDIDO"}, cat.Tablas.Hijos.Cast(Of Tabla).Single(Function(t) t.NombreTabla = "PEDIDOS").Campos.Select(Function(c) c.Nombre).OrderBy(Function(n) n).ToArray)
+                Dim relLeida = cat.Relaciones.Single
+                Assert.Equal("PEDIDOS", relLeida.Tabla1.NombreTabla)
+                Assert.Equal("CLIENTES", relLeida.Tabla2.NombreTabla)
+                Assert.Equal(repo.Ds.GetXml, leido.Ds.GetXml)
+            Finally
+                File.Delete(fichero)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub EliminarLaRelacionAvisaALasVistasYLaQuita()
+            Dim rel As Relacion = Nothing
+            Dim repo = NuevaSolucionConCatalogo(rel)
+            Dim relaciones = repo.Catalogos.Single.Relaciones
+            Dim hijoEliminado = 0, relacionesCambiadas = 0
+            AddHandler relaciones.HijoEliminadoEvent, Sub() hijoEliminado += 1
+            AddHandler relaciones.RelacionesCambiadasEvent, Sub() relacionesCambiadas += 1
+
+            rel.EliminaElemento()
+
+            Assert.Equal(1, hijoEliminado)
+            Assert.Equal(1, relacionesCambiadas)
+            Assert.Empty(relaciones.Elementos)
+            Assert.Equal(0, CType(repo.Ds.BI_RELACIONES, DataTable).Select().Length)
+        End Sub
+
+    End Class
+
+End Namespace
