@@ -1,3 +1,6 @@
+Imports System
+Imports System.Data
+Imports System.Linq
 Imports System.IO
 Imports Sydadex.BI.Catalogos
 Imports Sydadex.BI.Repositorio

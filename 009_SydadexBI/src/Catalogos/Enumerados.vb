@@ -295,6 +295,61 @@ Namespace Core
         <GrupoRestriccion("Librería")> Libreria
         <GrupoRestriccion("Complementos")> Complementos
         <GrupoRestriccion("Complemento")> Complemento
+        ''' <summary>
+        ''' Other names that 007's screens, controls and action classes tag themselves with. Each stands for the
+        ''' model type it works on, so every value keeps its one AttMetaClase class (UIRepo.CargarInfoTipos).
+        ''' </summary>
+        AplicacionAdHoc = Aplicacion
+        Carpeta = Objeto
+        CarpetaObjeto = Objeto
+        ColumnaGrid = ObjetoConsulta
+        Conexion = Tecnologias
+        Cualquiera = Repo
+        DataProfiling = Campo
+        Database = Databases
+        Departamento = Usuario
+        ElementoFiltroConsulta = FiltroConsulta
+        Filtro = FiltroConsulta
+        FiltroConsultaGrupo = FiltroConsulta
+        FiltroDeConsulta = FiltrosConsultas
+        Filtro_consulta = FiltroConsulta
+        FiltrosConsultasNodo = FiltrosConsultas
+        Generica = Repo
+        HojasCatalogo = Hojas
+        Indicador = Objeto
+        Jerarquia = JerarquiaConsulta
+        Libreria_Clase = Libreria
+        MotorBi = Consulta
+        NADA = Repo
+        NODO_OBJETO_EN_TABLA = Objeto
+        NODO_TABLA_RELACIONADA = Tabla
+        NONE = Repo
+        Ninguno = Repo
+        ObjetoConsultadoConjunto = ObjetoConsulta
+        Opciones = Objeto
+        ParamentroAccionPanel = ParametroAccionPanel
+        Parametro_dinamico = FiltroConsulta
+        PlantillaGlobal = Plantilla
+        Plantyilla = Plantilla
+        Repositorio = Repo
+        SeleccionCampoConsulta = ObjetoConsulta
+        Seleccionador = Campo
+        SincronizarTablas = Tablas
+        TablaCatalogoReal = TablaReal
+        TablasCatalogo = Tablas
+        TablasReal = TablaReal
+        TareaAccion = Accion
+        Tareas = Planificaciones
+        UCRELACION = Relacion
+        UI_Catalogo = Catalogos
+        Undefined = Repo
+        Variable = Objeto
+        bi_grid = Panel
+        cInfoTuent = Objeto
+        frmVerTexto = Repo
+        generales = Repo
+        iRepositorio = Repo
+        ucBotonFiltrosPanel = FiltrosConsultas
     End Enum
     Public Interface IUIBase
         Function AbrirPropiedades() As Boolean
