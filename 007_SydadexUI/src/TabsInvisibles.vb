@@ -1,3 +1,4 @@
+Namespace Controles
 Friend Class TabsInvisibles
     Private Dic As New Dictionary(Of ComponentFactory.Krypton.Navigator.KryptonPage, ComponentFactory.Krypton.Toolkit.KryptonPanel)
     Private PanelPadre As ComponentFactory.Krypton.Toolkit.KryptonPanel
@@ -40,3 +41,4 @@ Friend Class TabsInvisibles
         End If
     End Function
 End Class
+End Namespace

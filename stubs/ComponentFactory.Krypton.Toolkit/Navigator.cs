@@ -21,8 +21,9 @@ namespace ComponentFactory.Krypton.Navigator
     public enum BarMultiline { Singleline, Multiline, Exactline, Shrinkline, Expandline }
     public enum BarItemSizing { Individual, SameHeight, SameWidth, SameWidthAndHeight }
 
-    public class KryptonPage : TabPage
+    public class KryptonPage : TabPage, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonPage() { }
         public KryptonPage(string text) : base(text) { }
         public string TextTitle { get; set; }
@@ -75,8 +76,9 @@ namespace ComponentFactory.Krypton.Navigator
         public bool ShowContextMenu { get; set; }
     }
 
-    public class KryptonNavigator : TabControl
+    public class KryptonNavigator : TabControl, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         private readonly NavigatorSettings settings = new NavigatorSettings();
         public KryptonNavigator() { Pages = new KryptonPageCollection(this); StateCommon = new PaletteState(this); }
         public KryptonPageCollection Pages { get; private set; }

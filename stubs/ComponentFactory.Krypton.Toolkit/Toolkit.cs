@@ -80,8 +80,9 @@ namespace ComponentFactory.Krypton.Toolkit
         public PaletteState StateCommon { get { return stateCommon ?? (stateCommon = new PaletteState()); } }
     }
 
-    public class KryptonLabel : Label
+    public class KryptonLabel : Label, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonLabel() { AutoSize = true; Values = new ContentValues(this); StateCommon = new PaletteState(this); StateNormal = new PaletteState(this); }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)] public ContentValues Values { get; private set; }
         public PaletteState StateCommon { get; private set; }
@@ -91,23 +92,26 @@ namespace ComponentFactory.Krypton.Toolkit
         public VisualOrientation Orientation { get; set; }
     }
 
-    public class KryptonWrapLabel : Label
+    public class KryptonWrapLabel : Label, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonWrapLabel() { StateCommon = new PaletteState(this); }
         public LabelStyle LabelStyle { get; set; }
         public PaletteState StateCommon { get; private set; }
         public PaletteMode PaletteMode { get; set; }
     }
 
-    public class KryptonLinkLabel : LinkLabel
+    public class KryptonLinkLabel : LinkLabel, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonLinkLabel() { AutoSize = true; Values = new ContentValues(this); }
         public ContentValues Values { get; private set; }
         public LabelStyle LabelStyle { get; set; }
     }
 
-    public class KryptonTextBox : TextBox
+    public class KryptonTextBox : TextBox, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonTextBox() { StateCommon = new PaletteState(this); }
         public PaletteState StateCommon { get; private set; }
         public PaletteMode PaletteMode { get; set; }
@@ -116,24 +120,27 @@ namespace ComponentFactory.Krypton.Toolkit
         public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get { return buttonSpecs ?? (buttonSpecs = new ButtonSpecCollection<ButtonSpecAny>()); } }
     }
 
-    public class KryptonCheckBox : CheckBox
+    public class KryptonCheckBox : CheckBox, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonCheckBox() { AutoSize = true; Values = new ContentValues(this); StateCommon = new PaletteState(this); }
         public ContentValues Values { get; private set; }
         public PaletteState StateCommon { get; private set; }
         public LabelStyle LabelStyle { get; set; }
     }
 
-    public class KryptonRadioButton : RadioButton
+    public class KryptonRadioButton : RadioButton, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonRadioButton() { AutoSize = true; Values = new ContentValues(this); StateCommon = new PaletteState(this); }
         public ContentValues Values { get; private set; }
         public PaletteState StateCommon { get; private set; }
         public LabelStyle LabelStyle { get; set; }
     }
 
-    public class KryptonButton : Button
+    public class KryptonButton : Button, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonButton() { Values = new ContentValues(this); StateCommon = new PaletteState(this); }
         public ContentValues Values { get; private set; }
         public PaletteState StateCommon { get; private set; }
@@ -142,8 +149,9 @@ namespace ComponentFactory.Krypton.Toolkit
         public VisualOrientation Orientation { get; set; }
     }
 
-    public class KryptonPanel : Panel
+    public class KryptonPanel : Panel, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonPanel() { StateCommon = new PaletteState(this); StateNormal = new PaletteState(this); }
         public PaletteState StateCommon { get; private set; }
         public PaletteState StateNormal { get; private set; }
@@ -154,8 +162,9 @@ namespace ComponentFactory.Krypton.Toolkit
     public class KryptonGroupPanel : KryptonPanel { }
 
     /// <summary>A panel with an inner client panel (Panel) that takes the child controls.</summary>
-    public class KryptonGroup : Control
+    public class KryptonGroup : Control, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonGroup()
         {
             Panel = new KryptonGroupPanel { Dock = DockStyle.Fill };
@@ -171,8 +180,9 @@ namespace ComponentFactory.Krypton.Toolkit
         public PaletteMode PaletteMode { get; set; }
     }
 
-    public class KryptonGroupBox : GroupBox
+    public class KryptonGroupBox : GroupBox, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonGroupBox()
         {
             Panel = new KryptonGroupPanel { Dock = DockStyle.Fill };
@@ -189,8 +199,9 @@ namespace ComponentFactory.Krypton.Toolkit
     }
 
     /// <summary>A header group: a heading label above an inner client panel (Panel) that takes the child controls.</summary>
-    public class KryptonHeaderGroup : Control
+    public class KryptonHeaderGroup : Control, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         private readonly Label heading = new Label { Dock = DockStyle.Top, AutoSize = false, Height = 22, TextAlign = ContentAlignment.MiddleLeft };
         private readonly Label secondary = new Label { Dock = DockStyle.Bottom, AutoSize = false, Height = 20, Visible = false };
         public KryptonHeaderGroup()
@@ -222,8 +233,9 @@ namespace ComponentFactory.Krypton.Toolkit
         public bool AutoCollapseArrow { get; set; }
     }
 
-    public class KryptonHeader : Label
+    public class KryptonHeader : Label, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonHeader()
         {
             AutoSize = false; Dock = DockStyle.Top; Height = 30; TextAlign = ContentAlignment.MiddleLeft;
@@ -237,16 +249,18 @@ namespace ComponentFactory.Krypton.Toolkit
         public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get; private set; }
     }
 
-    public class KryptonBorderEdge : Control
+    public class KryptonBorderEdge : Control, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonBorderEdge() { Size = new Size(50, 1); BackColor = SystemColors.ControlDark; }
         public Orientation Orientation { get; set; }
         public PaletteBorderStyle BorderStyle { get; set; }
         public PaletteState StateCommon { get { return new PaletteState(this); } }
     }
 
-    public class KryptonListBox : ListBox
+    public class KryptonListBox : ListBox, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonListBox() { StateCommon = new PaletteState(this); }
         public PaletteState StateCommon { get; private set; }
         public PaletteBackStyle BackStyle { get; set; }
@@ -254,8 +268,9 @@ namespace ComponentFactory.Krypton.Toolkit
         public PaletteMode PaletteMode { get; set; }
     }
 
-    public class KryptonCheckedListBox : CheckedListBox
+    public class KryptonCheckedListBox : CheckedListBox, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonCheckedListBox() { StateCommon = new PaletteState(this); }
         public PaletteState StateCommon { get; private set; }
         public PaletteBackStyle BackStyle { get; set; }
@@ -276,8 +291,9 @@ namespace ComponentFactory.Krypton.Toolkit
         public override string ToString() { return ShortText ?? string.Empty; }
     }
 
-    public class KryptonComboBox : ComboBox
+    public class KryptonComboBox : ComboBox, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonComboBox() { StateCommon = new PaletteState(this); }
         public PaletteState StateCommon { get; private set; }
         public PaletteMode PaletteMode { get; set; }
@@ -300,17 +316,31 @@ namespace ComponentFactory.Krypton.Toolkit
         public PaletteMode PaletteMode { get; set; }
     }
 
-    public class KryptonSplitContainer : SplitContainer
+    public class KryptonSplitterPanel : KryptonPanel { }
+
+    public class KryptonSplitContainer : SplitContainer, ISupportInitialize
     {
-        public KryptonSplitContainer() { StateCommon = new PaletteState(this); }
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
+        public KryptonSplitContainer()
+        {
+            StateCommon = new PaletteState(this);
+            Panel1 = new KryptonSplitterPanel { Dock = DockStyle.Fill };
+            Panel2 = new KryptonSplitterPanel { Dock = DockStyle.Fill };
+            base.Panel1.Controls.Add(Panel1);
+            base.Panel2.Controls.Add(Panel2);
+        }
+        /// <summary>The client panels: each fills one side of the split.</summary>
+        public new KryptonSplitterPanel Panel1 { get; private set; }
+        public new KryptonSplitterPanel Panel2 { get; private set; }
         public PaletteState StateCommon { get; private set; }
         public PaletteMode PaletteMode { get; set; }
         public PaletteBackStyle ContainerBackStyle { get; set; }
         public PaletteBackStyle SeparatorStyle { get; set; }
     }
 
-    public class KryptonTreeView : TreeView
+    public class KryptonTreeView : TreeView, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonTreeView() { StateCommon = new PaletteState(this); }
         public PaletteState StateCommon { get; private set; }
         public PaletteBackStyle BackStyle { get; set; }

@@ -1,0 +1,153 @@
+Imports Sydadex.BI.Core
+
+Namespace Controles
+''' <summary>
+''' Árbol de elementos del modelo: muestra como raíces los hijos de <see cref="ElementoPadre"/> (o los
+''' elementos añadidos con <see cref="NuevoHijo"/>), filtrados por <see cref="ElementosPermitidos"/>, y carga
+''' cada rama al expandirla (<see cref="BingoTreeNode"/>). El botón derecho muestra las acciones del elemento.
+''' </summary>
+Friend Class BingoTreeView
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonTreeView
+
+    Private _ElementoPadre As ClaseBase
+    Private _ElementosPermitidos As New List(Of TiposBase)
+
+    Public Property MostrarOcultos As Boolean = False
+
+    ''' <summary>Doble clic sobre un nodo: lleva su elemento.</summary>
+    Public Event DobleClicEvent As EventHandler(Of SydadexBaseEventArgs)
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub New(ByVal elementoPermitido As TiposBase)
+        Me.New()
+        _ElementosPermitidos.Add(elementoPermitido)
+    End Sub
+
+    Public Sub New(ByVal miPadre As ClaseBase, ByVal elementoPermitido As TiposBase)
+        Me.New(elementoPermitido)
+        ElementoPadre = miPadre
+    End Sub
+
+    Public ReadOnly Property ElementosPermitidos As IEnumerable(Of TiposBase)
+        Get
+            Return _ElementosPermitidos
+        End Get
+    End Property
+
+    Public Sub EstablecerUnSoloElementoPermitido(ByVal t As TiposBase)
+        _ElementosPermitidos = New List(Of TiposBase) From {t}
+        Recargar()
+    End Sub
+
+    Public Property ElementoPadre As ClaseBase
+        Get
+            Return _ElementoPadre
+        End Get
+        Set(ByVal value As ClaseBase)
+            _ElementoPadre = value
+            Recargar()
+        End Set
+    End Property
+
+    Private Sub Recargar()
+        LimpiarNodos()
+        If _ElementoPadre Is Nothing Then Return
+        If ImageList Is Nothing AndAlso TypeOf _ElementoPadre.Repo.UI Is Repositorio.UIRepo Then
+            ImageList = CType(_ElementoPadre.Repo.UI, Repositorio.UIRepo).ImageList16
+        End If
+        BeginUpdate()
+        For Each h As ClaseBase In _ElementoPadre.Hijos()
+            AgregarRaiz(h, True)
+        Next
+        EndUpdate()
+    End Sub
+
+    Private Sub LimpiarNodos()
+        For Each n As TreeNode In Nodes
+            If TypeOf n Is BingoTreeNode Then CType(n, BingoTreeNode).EliminaHandlers()
+        Next
+        Nodes.Clear()
+    End Sub
+
+    ''' <summary>Añade el elemento como raíz del árbol (sin filtrar su tipo).</summary>
+    Public Sub NuevoHijo(ByVal elemento As ClaseBase)
+        AgregarRaiz(elemento, False)
+    End Sub
+
+    Private Sub AgregarRaiz(ByVal h As ClaseBase, ByVal filtrar As Boolean)
+        If h Is Nothing Then Throw New ArgumentNullException("h")
+        If filtrar AndAlso _ElementosPermitidos.Count > 0 AndAlso Not _ElementosPermitidos.Contains(h.Tipo) Then Return
+        If Not h.AccesoPermitido() OrElse (h.Oculto AndAlso Not MostrarOcultos) Then Return
+        If ImageList Is Nothing AndAlso TypeOf h.Repo.UI Is Repositorio.UIRepo Then
+            ImageList = CType(h.Repo.UI, Repositorio.UIRepo).ImageList16
+        End If
+        Dim nodo As New BingoTreeNode(Me, h)
+        Nodes.Add(nodo)
+        nodo.ElementosPermitidos = _ElementosPermitidos
+    End Sub
+
+    ''' <summary>El elemento del nodo seleccionado; al asignarlo se cargan las ramas hasta él.</summary>
+    Public Property ElementoSeleccionado As ClaseBase
+        Get
+            If TypeOf SelectedNode Is BingoTreeNode Then Return CType(SelectedNode, BingoTreeNode).Elemento
+            Return Nothing
+        End Get
+        Set(ByVal value As ClaseBase)
+            If value Is Nothing Then
+                SelectedNode = Nothing
+                Return
+            End If
+            For Each n As TreeNode In Nodes
+                If TypeOf n Is BingoTreeNode Then
+                    Dim bn = CType(n, BingoTreeNode)
+                    If bn.Elemento Is value OrElse bn.Elemento.EsDescendienteMio(value) Then bn.SeleccionarElemento(value)
+                End If
+            Next
+        End Set
+    End Property
+
+    ''' <summary>Ordena las raíces y las ramas cargadas según la posición de sus elementos.</summary>
+    Public Sub OrdenarNodos()
+        Dim seleccionado = ElementoSeleccionado
+        BeginUpdate()
+        Ordenar(Nodes)
+        EndUpdate()
+        If seleccionado IsNot Nothing Then ElementoSeleccionado = seleccionado
+    End Sub
+
+    Private Sub Ordenar(ByVal nodos As TreeNodeCollection)
+        Dim lista = nodos.OfType(Of BingoTreeNode)().Where(Function(n) n.Elemento IsNot Nothing).ToList
+        If lista.Count <> nodos.Count Then Return
+        lista.Sort(New BingoNodeSorter(New BingoBaseSorter))
+        nodos.Clear()
+        For Each n In lista
+            nodos.Add(n)
+            If Not n.TieneNodoFicticio Then Ordenar(n.Nodes)
+        Next
+    End Sub
+
+    Protected Overrides Sub OnBeforeExpand(ByVal e As TreeViewCancelEventArgs)
+        If TypeOf e.Node Is BingoTreeNode Then CType(e.Node, BingoTreeNode).BeforeExpand()
+        MyBase.OnBeforeExpand(e)
+    End Sub
+
+    Protected Overrides Sub OnNodeMouseClick(ByVal e As TreeNodeMouseClickEventArgs)
+        MyBase.OnNodeMouseClick(e)
+        If e.Button = MouseButtons.Right AndAlso TypeOf e.Node Is BingoTreeNode Then
+            SelectedNode = e.Node
+            Dim el = CType(e.Node, BingoTreeNode).Elemento
+            If el IsNot Nothing AndAlso TypeOf el.UI Is Comun.UIBase Then CType(el.UI, Comun.UIBase).AutoAcciones.ShowContextMenu(Me)
+        End If
+    End Sub
+
+    Protected Overrides Sub OnNodeMouseDoubleClick(ByVal e As TreeNodeMouseClickEventArgs)
+        MyBase.OnNodeMouseDoubleClick(e)
+        If TypeOf e.Node Is BingoTreeNode Then
+            RaiseEvent DobleClicEvent(Me, New SydadexBaseEventArgs(CType(e.Node, BingoTreeNode).Elemento))
+        End If
+    End Sub
+End Class
+End Namespace
