@@ -61,7 +61,7 @@ namespace Sydadex.Sql
             return !(this.predicate == null);
         }
 
-        internal override IEnumerable<ScriptNode> ChildNodes()
+        internal override IEnumerable<ScriptNode> GetChildNodes()
         {
             return base.TrimNodesList(new object[]
             {

@@ -168,7 +168,7 @@ namespace Sydadex.Sql {
         internal void SetLoggers(Dictionary<string, Logger> value) {
             loggers = value;
         }
-        internal Dictionary<string, TempTableDeclaration> GetNamedDataSources() {
+        internal Dictionary<string, TempTableDeclaration> GetTableDeclarations() {
             return namedDataSources;
         }
         internal void SetNamedDataSources(Dictionary<string, TempTableDeclaration> value) {
@@ -227,10 +227,10 @@ namespace Sydadex.Sql {
         /// <summary>
         /// Same matching rule as GetCatalogo. Two trees with equivalent names make this throw.
         /// </summary>
-        internal TermExpression FindFileTree(FileTreeKey key) {
+        internal TermExpression eda(FileTreeKey key) {
             return fileTrees.Where(tree => Operators.CompareString(ExtensionesDeString.ToIdentifierInvariant(tree.dmu()), ExtensionesDeString.ToIdentifierInvariant(key.bvl), false) == 0).SingleOrDefault();
         }
-        internal void AddFileTree(TermExpression tree) {
+        internal void eda(TermExpression tree) {
             fileTrees.Add(tree);
         }
         /// <summary>
@@ -238,6 +238,9 @@ namespace Sydadex.Sql {
         /// </summary>
         internal Logger FindDefaultLogger() {
             return GetLoggers().Values.Where(new Func<Logger, bool>(IsDefaultLogger)).SingleOrDefault();
+        }
+        internal Logger fdz() {
+            return FindDefaultLogger();
         }
         public string Parse(string sydadexSQl) {
             Programa c = (Programa)ParseScript(sydadexSQl);
@@ -255,6 +258,12 @@ namespace Sydadex.Sql {
         }
         public IEnumerable<string> ParseSentencias(IEnumerable<FileInfo> files) {
             return ParseSentencias(ReadConcatenated(files));
+        }
+        /// <summary>
+        /// The SQL sentences that the script translates to, in order.
+        /// </summary>
+        public IEnumerable<string> ParseSentencias(string sydadexSql) {
+            return ParseScript(sydadexSql).SentenciasSQL();
         }
         /// <summary>
         /// Add and remove are synchronized on the instance, so handlers attached concurrently are

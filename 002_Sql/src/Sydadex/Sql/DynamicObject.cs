@@ -16,6 +16,11 @@ namespace Sydadex.Sql
     /// </summary>
     public partial class DynamicObject : System.Dynamic.DynamicObject
     {
+        private readonly Dictionary<string, object> _members;
+
+        /// <summary>The object whose properties this one's lookups fall back to.</summary>
+        internal DynamicObject Parent { get; private set; }
+
         /// <summary>
         /// Inicializa una nueva instancia de la clase <see cref="DynamicObject"/>.
         /// </summary>

@@ -17,7 +17,7 @@ namespace Sydadex.Sql
         /// <summary>
         /// Renders the expression unchanged, without the IF prefix that ValueExpression adds.
         /// </summary>
-        internal override string RenderSql(QueryContext c)
+        internal override string ToSql(QueryContext c)
         {
             return expression.RenderSql(c);
         }

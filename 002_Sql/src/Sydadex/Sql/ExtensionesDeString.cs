@@ -16,7 +16,7 @@ namespace Sydadex.Sql
         /// Line-break characters from Environment.NewLine and the characters listed in the literal
         /// count as normal. Everything else is unusual, including space and tab.
         /// </summary>
-        public static bool EsCaracterNormal(char c)
+        public static bool EsCaracterNormal(this char c)
         {
             if (Environment.NewLine.Contains(c.ToString()))
             {
@@ -34,7 +34,7 @@ namespace Sydadex.Sql
         /// <summary>
         /// Counts the characters EsCaracterNormal rejects. A null string throws.
         /// </summary>
-        public static int NumeroCaracteresRaros(string cadena)
+        public static int NumeroCaracteresRaros(this string cadena)
         {
             return cadena.ToCharArray().Where(c => !EsCaracterNormal(c)).Count();
         }
@@ -44,7 +44,7 @@ namespace Sydadex.Sql
         /// or several throw QueryException. A DeclareDatabase is returned as is and a DeclareQuery
         /// is replaced by the result of its cif(). Anything else throws.
         /// </summary>
-        public static object SydadexDeserialize(string sdl, Context context)
+        public static object SydadexDeserialize(this string sdl, Context context)
         {
             var declareDatabases = context.ParseDeclarations(Environment.NewLine + sdl);
             if (declareDatabases.Count() != 1)
@@ -63,7 +63,7 @@ namespace Sydadex.Sql
         /// An AssignmentList result is mapped into T through its dictionary form. Any other result
         /// goes through the Visual Basic runtime conversion to T.
         /// </summary>
-        public static T SydadexDeserialize<T>(string sdl)
+        public static T SydadexDeserialize<T>(this string sdl)
         {
             var deserializacion = SydadexDeserialize(sdl, new Context());
             var dictionary = deserializacion as AssignmentList;
@@ -78,12 +78,12 @@ namespace Sydadex.Sql
         /// <summary>
         /// The cast throws when the parsed result is not an IEnumerable&lt;T&gt;.
         /// </summary>
-        public static IEnumerable<T> SydadexDeserializeList<T>(string sdl)
+        public static IEnumerable<T> SydadexDeserializeList<T>(this string sdl)
         {
             return (IEnumerable<T>)SydadexDeserialize(sdl, new Context());
         }
 
-        public static object SydadexDeserialize(string sdl)
+        public static object SydadexDeserialize(this string sdl)
         {
             return ExtensionesDeString.SydadexDeserialize(sdl, new Context());
         }
@@ -93,7 +93,7 @@ namespace Sydadex.Sql
         /// before the lone "\r" and "\n" are tried. With that newline, "a\r\nb\nc" gives three
         /// lines. Empty entries are kept, so a trailing break yields a final empty line.
         /// </summary>
-        public static IEnumerable<string> Lineas(string cadena)
+        public static IEnumerable<string> Lineas(this string cadena)
         {
             return cadena.Split(new string[]
 			{
@@ -107,7 +107,7 @@ namespace Sydadex.Sql
         /// Drops lines that are empty or contain only whitespace. The surviving lines are returned
         /// untouched, keeping their trailing spaces.
         /// </summary>
-        public static IEnumerable<string> LineasSinEspacios(string cadena)
+        public static IEnumerable<string> LineasSinEspacios(this string cadena)
         {
             return Lineas(cadena)
                 .Select(c => new { Original = c, SinEspacios = c.TrimEnd() })
@@ -120,7 +120,7 @@ namespace Sydadex.Sql
         /// Only text containing Environment.NewLine is indented. Text broken only by "\n" counts as
         /// one line and gets no prefix. Blank lines are dropped in both cases.
         /// </summary>
-        public static string Tabulado(string cadena, string tabulacion)
+        public static string Tabulado(this string cadena, string tabulacion)
         {
             tabulacion = (cadena.Contains(Environment.NewLine) ? tabulacion : string.Empty);
             return string.Join<string>(Environment.NewLine, LineasSinEspacios(cadena).Select(c => tabulacion + c));
@@ -131,7 +131,7 @@ namespace Sydadex.Sql
         /// has characters, so they align under the text. For example, prefix "AS " with lines x and
         /// y gives "AS x" and "   y". All-blank input gives an empty string.
         /// </summary>
-        public static string AgregaTabulado(string prefix, string cadena)
+        public static string AgregaTabulado(this string prefix, string cadena)
         {
             var lineTabulado = new String(' ', prefix.Count());
             var lineasSinEspacios = LineasSinEspacios(cadena);
@@ -153,13 +153,13 @@ namespace Sydadex.Sql
         /// <summary>
         /// Unlike Tabulado, every line is prefixed, including blank lines and single-line text.
         /// </summary>
-        public static string TabuladoTalCual(string cadena, string tabulacion)
+        public static string TabuladoTalCual(this string cadena, string tabulacion)
         {
             var lineas = Lineas(cadena).ToList().ConvertAll<string>(l => tabulacion + l);
             return string.Join<string>(Environment.NewLine, lineas);
         }
 
-        public static string Tabulado(string cadena)
+        public static string Tabulado(this string cadena)
         {
             if (cadena == null)
             {
@@ -173,7 +173,7 @@ namespace Sydadex.Sql
         /// comma or before one starting with "join " (case-sensitive). For example, "a,\nb\nc"
         /// gives "a,b c". Empty lines still add a space.
         /// </summary>
-        public static string EnUnaLinea(string cadena)
+        public static string EnUnaLinea(this string cadena)
         {
             if (cadena == null)
             {
@@ -194,17 +194,17 @@ namespace Sydadex.Sql
             return stringBuilder.ToString().Trim();
         }
 
-        public static string AgregarCrLf(string cadena)
+        public static string AgregarCrLf(this string cadena)
         {
             return cadena + Environment.NewLine;
         }
 
-        public static string AgregarCrLfAlInicio(string cadena)
+        public static string AgregarCrLfAlInicio(this string cadena)
         {
             return Environment.NewLine + cadena;
         }
 
-        public static string TabuladoTalCual(string cadena)
+        public static string TabuladoTalCual(this string cadena)
         {
             return ExtensionesDeString.TabuladoTalCual(cadena, "  ");
         }
@@ -213,7 +213,7 @@ namespace Sydadex.Sql
         /// Repeats until the last character is not part of Environment.NewLine, so "x\r\n\r\n"
         /// becomes "x". An emptied string ends the recursion.
         /// </summary>
-        public static string TrimCrLf(string cadena)
+        public static string TrimCrLf(this string cadena)
         {
             if (cadena == null)
             {
@@ -239,7 +239,7 @@ namespace Sydadex.Sql
         /// <summary>
         /// Returns at most chars leading characters. A negative count reaches Substring and throws.
         /// </summary>
-        public static string Left(string cadena, int chars)
+        public static string Left(this string cadena, int chars)
         {
             if (cadena.Length <= chars)
             {
@@ -252,7 +252,7 @@ namespace Sydadex.Sql
         /// Encoding.Default is the machine's ANSI code page, so the hash of non-ASCII text depends
         /// on system settings.
         /// </summary>
-        public static string Md5Hash(string input)
+        public static string Md5Hash(this string input)
         {
             return ExtensionesDeBytes.Md5Hash(Encoding.Default.GetBytes(input));
         }
@@ -260,7 +260,7 @@ namespace Sydadex.Sql
         /// <summary>
         /// The text is encoded as UTF-8 before it reaches the stream compressor.
         /// </summary>
-        public static string Zip(string s)
+        public static string Zip(this string s)
         {
             string result;
             using (MemoryStream memoryStream = new MemoryStream(Encoding.UTF8.GetBytes(s.ToCharArray())))
@@ -291,12 +291,12 @@ namespace Sydadex.Sql
             return s;
         }
 
-        public static byte[] DecodeFromBase64String(string encoded)
+        public static byte[] DecodeFromBase64String(this string encoded)
         {
             return Convert.FromBase64String(ExtensionesDeString.FromBase64Url(encoded));
         }
 
-        public static string UnZip(string encoded)
+        public static string UnZip(this string encoded)
         {
             byte[] rawBytes = ExtensionesDeString.DecodeFromBase64String(encoded);
             string result;
@@ -307,7 +307,7 @@ namespace Sydadex.Sql
             return result;
         }
 
-        public static Stream UnZipToStream(string encoded)
+        public static Stream UnZipToStream(this string encoded)
         {
             byte[] rawBytes = ExtensionesDeString.DecodeFromBase64String(encoded);
             Stream result;
@@ -323,7 +323,7 @@ namespace Sydadex.Sql
         /// UTF-8, and the position is left at the end, so the stream must be rewound before
         /// reading.
         /// </summary>
-        public static Stream ToStream(string s)
+        public static Stream ToStream(this string s)
         {
             MemoryStream memoryStream = new MemoryStream();
             StreamWriter streamWriter = new StreamWriter(memoryStream);
@@ -336,7 +336,7 @@ namespace Sydadex.Sql
         /// Each dot-separated part is bracketed only if it needs it. For SQL Server, a four-part
         /// name also gets its first part bracketed when the part was left bare.
         /// </summary>
-        public static string EncorchetaConsiderandoPuntos(string cadena, SqlDialect estilo)
+        public static string EncorchetaConsiderandoPuntos(this string cadena, SqlDialect estilo)
         {
             List<string> lst = DividePorPuntosConsiderandoCorchetes(cadena)
                 .Select(c => ExtensionesDeString.EncorchetaSiToca(c, estilo))
@@ -348,7 +348,38 @@ namespace Sydadex.Sql
             return string.Join(".", lst);
         }
 
-        public static string EncorchetaConsiderandoPuntos(string cadena)
+        /// <summary>
+        /// The dot-separated parts of a name; a dot inside brackets does not separate, so
+        /// "a.[b.c].d" gives "a", "[b.c]" and "d".
+        /// </summary>
+        private static IEnumerable<string> DividePorPuntosConsiderandoCorchetes(string cadena)
+        {
+            List<string> partes = new List<string>();
+            StringBuilder actual = new StringBuilder();
+            bool enCorchetes = false;
+            foreach (char c in cadena)
+            {
+                if (c == '.' && !enCorchetes)
+                {
+                    partes.Add(actual.ToString());
+                    actual.Clear();
+                    continue;
+                }
+                if (c == '[') enCorchetes = true;
+                else if (c == ']') enCorchetes = false;
+                actual.Append(c);
+            }
+            partes.Add(actual.ToString());
+            return partes;
+        }
+
+        /// <summary>The folder at the path the text holds.</summary>
+        public static DirectoryInfo ToDirectoryInfo(this string path)
+        {
+            return new DirectoryInfo(path);
+        }
+
+        public static string EncorchetaConsiderandoPuntos(this string cadena)
         {
             return ExtensionesDeString.EncorchetaConsiderandoPuntos(cadena, SqlDialect.SQLServer);
         }
@@ -358,7 +389,7 @@ namespace Sydadex.Sql
         /// "[a]]" gives "a". Other dialects remove one pair of double quotes only when both ends
         /// have one.
         /// </summary>
-        public static string Desencorcheta(string cadena, SqlDialect estilo)
+        public static string Desencorcheta(this string cadena, SqlDialect estilo)
         {
             if (estilo == SqlDialect.SQLServer)
             {
@@ -380,7 +411,7 @@ namespace Sydadex.Sql
             }
         }
 
-        public static string Desencorcheta(string cadena)
+        public static string Desencorcheta(this string cadena)
         {
             return ExtensionesDeString.Desencorcheta(cadena, SqlDialect.SQLServer);
         }
@@ -388,7 +419,7 @@ namespace Sydadex.Sql
         /// <summary>
         /// SQL Server uses square brackets and other dialects use double quotes.
         /// </summary>
-        public static string EncorchetaSiToca(string cadena, SqlDialect estilo)
+        public static string EncorchetaSiToca(this string cadena, SqlDialect estilo)
         {
             if (estilo == SqlDialect.SQLServer)
             {
@@ -401,7 +432,7 @@ namespace Sydadex.Sql
             return cadena;
         }
 
-        public static string EncorchetaSiToca(string cadena)
+        public static string EncorchetaSiToca(this string cadena)
         {
             if (ExtensionesDeString.NecesitaEncorchetado(cadena))
             {
@@ -458,7 +489,7 @@ namespace Sydadex.Sql
         /// Strips only when both ends are bracketed, but then removes all repeated brackets at each
         /// end.
         /// </summary>
-        public static string SinCorchetes(string cadena)
+        public static string SinCorchetes(this string cadena)
         {
             if (cadena.StartsWith("[") & cadena.EndsWith("]"))
             {
@@ -477,7 +508,7 @@ namespace Sydadex.Sql
         /// Removes every bracket, including inner ones, then trims and uppercases. For example,
         /// "[dbo].[T]" gives "DBO.T".
         /// </summary>
-        public static string ToIdentifierInvariant(string nombre)
+        public static string ToIdentifierInvariant(this string nombre)
         {
             return nombre.Replace("[", string.Empty).Replace("]", string.Empty).Trim().ToUpperInvariant();
         }
@@ -486,12 +517,12 @@ namespace Sydadex.Sql
         /// Ignores case and surrounding whitespace, but brackets still matter. Null arguments
         /// throw.
         /// </summary>
-        public static bool EsEquivalente(string s1, string s2)
+        public static bool EsEquivalente(this string s1, string s2)
         {
             return Operators.CompareString(s1.ToUpperInvariant().Trim(), s2.ToUpperInvariant().Trim(), false) == 0;
         }
 
-        public static object ToEnum(string cadena, Type enumType, object @default = null)
+        public static object ToEnum(this string cadena, Type enumType, object @default = null)
         {
             if (System.Enum.IsDefined(enumType,cadena))
             {

@@ -15,7 +15,7 @@ namespace Sydadex.Sql
         /// Serializable means SDL is found on the type or an interface, or the type is a data
         /// source or query type.
         /// </summary>
-        public static bool EsSerializable(Type classType)
+        public static bool EsSerializable(this Type classType)
         {
             if (ResolveSdlType(classType) == null && !EsTipoSydadexSqlEstandar(classType))
             {
@@ -29,7 +29,7 @@ namespace Sydadex.Sql
         /// Also true when tipo2 derives from tipo1, so the test accepts either direction along a
         /// class hierarchy.
         /// </summary>
-        public static bool Es(Type tipo1, Type tipo2)
+        public static bool Es(this Type tipo1, Type tipo2)
         {
             if (!tipo2.IsAssignableFrom(tipo1) && !tipo2.IsSubclassOf(tipo1))
             {
@@ -39,7 +39,7 @@ namespace Sydadex.Sql
             return true;
         }
 
-        public static bool EsTipoSydadexSqlEstandar(Type classType)
+        public static bool EsTipoSydadexSqlEstandar(this Type classType)
         {
             if (Es(classType, typeof(IDataSource)))
             {
@@ -52,7 +52,7 @@ namespace Sydadex.Sql
             return false;
         }
 
-        public static string NombreSdl(Type t)
+        public static string NombreSdl(this Type t)
         {
             var tipo = ResolveSdlType(t);
             if (tipo != null)
@@ -106,7 +106,7 @@ namespace Sydadex.Sql
         /// Builds List&lt;type&gt; by reflection and adds every item of values. An item of the
         /// wrong type makes Invoke throw, and null values throws in the loop.
         /// </summary>
-        public static IList CreatreGenericList(Type type, object values)
+        public static IList CreatreGenericList(this Type type, object values)
         {
             Type genericListType = typeof(List<>);
             Type specificType = genericListType.MakeGenericType(new Type[]

@@ -6,7 +6,7 @@ namespace Sydadex.Sql
 {
     public static class ExtensionesDeUri
     {
-        public static object SydadexDeserialize(Uri uri)
+        public static object SydadexDeserialize(this Uri uri)
         {
             return ExtensionesDeString.SydadexDeserialize(DownloadString(uri));
         }
@@ -15,7 +15,7 @@ namespace Sydadex.Sql
         /// The bytes are decoded by ExtensionesDeBytes.GetString, not by WebClient's text decoding.
         /// Network failures surface as WebException.
         /// </summary>
-        public static string DownloadString(Uri uri)
+        public static string DownloadString(this Uri uri)
         {
             byte[] buffer;
             using (WebClient wc = new WebClient())

@@ -78,7 +78,7 @@ namespace Sydadex.Sql
         /// Renders nothing inside a subquery. Clauses follow in the order prologue, enter, exit,
         /// epilogue, each on its own line.
         /// </summary>
-        internal override string Render(QueryContext c)
+        internal override string ToSql(QueryContext c)
         {
             if (c.IsSubquery())
             {

@@ -528,7 +528,7 @@ namespace Sydadex.Sql
 												return new SqlNode(Messages.cqf(-594353841), (ISql)sentencia);
 								}
 
-								internal override string RenderSql(QueryContext c)
+								internal override string ToSql(QueryContext c)
 								{
 												// Inside a subquery the full generated query is
 												// rendered instead of the script text.

@@ -15,7 +15,7 @@ namespace Sydadex.Sql
         /// <summary>
         /// Emits the text given to the constructor unchanged; the statement has no child nodes.
         /// </summary>
-        internal override string BuildScript(QueryContext c)
+        internal override string ToSql(QueryContext c)
         {
             return text;
         }

@@ -225,7 +225,7 @@ namespace Sydadex.Sql
             return null;
         }
 
-        internal override string RenderSql(QueryContext c)
+        internal override string ToSql(QueryContext c)
         {
             StringBuilder strSQL = new StringBuilder();
             // DISTINCT is written only at the top level, never inside a subquery.

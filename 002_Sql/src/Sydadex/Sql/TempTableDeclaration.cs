@@ -63,7 +63,7 @@ namespace Sydadex.Sql
             Context.GetTableDeclarations().Add(GetTableName().ToUpperInvariant(), this);
         }
 
-        internal override string BuildScript(QueryContext c)
+        internal override string ToSql(QueryContext c)
         {
             // Inside a subquery the declaration produces no text.
             if (c.IsSubquery())

@@ -34,7 +34,7 @@ namespace Sydadex.Sql
         }
         #endregion
 
-        internal override string RenderSql(QueryContext c)
+        internal override string ToSql(QueryContext c)
         {
             if (joinClause != null)
             {

@@ -33,28 +33,28 @@ namespace Sydadex.Sql {
         UpdateSet
     }
 
-    /// <summary>How an ETL statement writes its rows into the destination table.</summary>
-    public enum WriteMode {
-        Insert,
-        Update,
-        UpdateAll,
-        UpdateHistory,
-        Merge,
-        MergeAll,
-        DeleteInsert,
-        TruncateInsert
-    }
-
-    /// <summary>How a load statement bulk-inserts a file into its table.</summary>
-    public enum LoadMode {
-        BulkInsert,
-        DeleteAndBulkInsert,
-        TruncateAndBulkInsert
-    }
-
     /// <summary>Outcome of an action.</summary>
     public enum ActionResultType {
         Done,
         Info
     }
+}
+
+/// <summary>How an ETL statement writes its rows into the destination table.</summary>
+internal enum WriteMode {
+    Insert,
+    Update,
+    UpdateAll,
+    UpdateHistory,
+    Merge,
+    MergeAll,
+    DeleteInsert,
+    TruncateInsert
+}
+
+/// <summary>How a load statement bulk-inserts a file into its table.</summary>
+internal enum LoadMode {
+    BulkInsert,
+    DeleteAndBulkInsert,
+    TruncateAndBulkInsert
 }

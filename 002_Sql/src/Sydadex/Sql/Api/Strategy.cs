@@ -19,7 +19,7 @@ namespace Sydadex.Sql {
             get { return key.Text; }
         }
 
-        public WriteMode Mode { get; }
+        internal WriteMode Mode { get; }
 
         internal override IEnumerable<ScriptNode> GetChildNodes() {
             return new ScriptNode[] { key, block };
