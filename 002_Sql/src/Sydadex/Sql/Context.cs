@@ -228,7 +228,7 @@ namespace Sydadex.Sql {
         /// Same matching rule as GetCatalogo. Two trees with equivalent names make this throw.
         /// </summary>
         internal TermExpression eda(FileTreeKey key) {
-            return fileTrees.Where(tree => Operators.CompareString(ExtensionesDeString.ToIdentifierInvariant(tree.dmu()), ExtensionesDeString.ToIdentifierInvariant(key.bvl), false) == 0).SingleOrDefault();
+            return fileTrees.Where(tree => Operators.CompareString(ExtensionesDeString.ToIdentifierInvariant(((IFilesTree)tree).Name), ExtensionesDeString.ToIdentifierInvariant(key.bvl), false) == 0).SingleOrDefault();
         }
         internal void eda(TermExpression tree) {
             fileTrees.Add(tree);
@@ -393,7 +393,7 @@ namespace Sydadex.Sql {
             return result;
         }
         private static bool IsDeclaratedFile(TermExpression tree) {
-            return tree.dmt();
+            return !tree.IsParameterValue();
         }
         private static DeclarationStm ToDeclaration(IInstruccion instruction) {
             return (DeclarationStm)instruction;
