@@ -8,7 +8,7 @@ using Sydadex.Sql;
 /// A file-set node. It is either a single file pattern (FilePattern set) or a named box (key) that
 /// holds child terms and may be nested inside a parent path.
 /// </summary>
-internal sealed class TermExpression : ScriptNode, IFilesTree
+internal sealed partial class TermExpression : ScriptNode, IFilesTree
 {
     internal readonly string FilePattern;
 

@@ -169,10 +169,11 @@ namespace Sydadex.Sql {
 partial class Column
 {
     internal dynamic EnumerateDimensions(params object[] args) { throw new NotSupportedException("EnumerateDimensions"); }
-    internal dynamic GetColumnReferences(params object[] args) { throw new NotSupportedException("GetColumnReferences"); }
-    internal dynamic GetDialect(params object[] args) { throw new NotSupportedException("GetDialect"); }
+    internal List<ColumnReference> GetColumnReferences(params object[] args) { throw new NotSupportedException("GetColumnReferences"); }
+    internal Sydadex.Sql.SqlDialect GetDialect(params object[] args) { throw new NotSupportedException("GetDialect"); }
     internal dynamic GetOwnerNode(params object[] args) { throw new NotSupportedException("GetOwnerNode"); }
-    internal dynamic GetSelect(params object[] args) { throw new NotSupportedException("GetSelect"); }
+    internal Sydadex.Sql.SelectStm GetSelect(params object[] args) { throw new NotSupportedException("GetSelect"); }
+    internal ge ddh(params object[] args) { throw new NotSupportedException("ddh"); }
 }
 }
 internal class ColumnBinding : Sydadex.Sql.ScriptNode
@@ -190,8 +191,6 @@ internal class ColumnConstraint : ScriptNodeList<ColumnProjection>
     public ColumnConstraint(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is ColumnProjection) Add((ColumnProjection)part); } }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public dynamic GetNodes(params object[] args) { return Find("GetNodes", args); }
-    public dynamic emr { get; set; }
 }
 internal class ColumnDefNode : Sydadex.Sql.ScriptNode
 {
@@ -216,7 +215,6 @@ internal class ColumnDefinitionList : ScriptNodeList<OptionItem>
     public ColumnDefinitionList(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is OptionItem) Add((OptionItem)part); } }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public dynamic GetNodes(params object[] args) { return Find("GetNodes", args); }
 }
 internal class ColumnDefinitionNode : Sydadex.Sql.ScriptNode
 {
@@ -226,32 +224,27 @@ internal class ColumnDefinitionNode : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class ColumnExpression : ExpressionNode2
+partial class ColumnExpression
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnExpression(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public dynamic FindNodes(params object[] args) { return Find("FindNodes", args); }
-    public dynamic GetColumnReference(params object[] args) { return Find("GetColumnReference", args); }
-    public List<CompositePredicate> GetPredicates(params object[] args) { return new List<CompositePredicate>(); }
-    public dynamic GetReference(params object[] args) { return Find("GetReference", args); }
-    public List<ColumnReference2> GetReferences(params object[] args) { return new List<ColumnReference2>(); }
-    public dynamic HasAllColumns(params object[] args) { return Find("HasAllColumns", args); }
-    public dynamic IsAggregate(params object[] args) { return Find("IsAggregate", args); }
-    public dynamic IsColumn(params object[] args) { return Find("IsColumn", args); }
-    public dynamic IsDynamic(params object[] args) { return Find("IsDynamic", args); }
-    public dynamic IsReference(params object[] args) { return Find("IsReference", args); }
-    public dynamic IsSimple(params object[] args) { return Find("IsSimple", args); }
-    public dynamic IsUpdatable(params object[] args) { return Find("IsUpdatable", args); }
-    public dynamic SupportsEnumeration(params object[] args) { return Find("SupportsEnumeration", args); }
-    public List<TableReference> TableReferences(params object[] args) { return new List<TableReference>(); }
-    public dynamic __n206660364d96c45d03f238e1(params object[] args) { return Find("__n206660364d96c45d03f238e1", args); }
-    public dynamic __n8853654503838ae36238a0d6(params object[] args) { return Find("__n8853654503838ae36238a0d6", args); }
-    public List<ExpressionNode2> dhb(params object[] args) { return new List<ExpressionNode2>(); }
-    public dynamic dih(params object[] args) { return Find("dih", args); }
-    public dynamic fbj(params object[] args) { return Find("fbj", args); }
+    internal dynamic FindNodes(params object[] args) { throw new NotSupportedException("FindNodes"); }
+    internal dynamic GetColumnReference(params object[] args) { throw new NotSupportedException("GetColumnReference"); }
+    internal List<CompositePredicate> GetPredicates(params object[] args) { throw new NotSupportedException("GetPredicates"); }
+    internal dynamic GetReference(params object[] args) { throw new NotSupportedException("GetReference"); }
+    internal List<ColumnReference2> GetReferences(params object[] args) { throw new NotSupportedException("GetReferences"); }
+    internal dynamic HasAllColumns(params object[] args) { throw new NotSupportedException("HasAllColumns"); }
+    internal dynamic IsAggregate(params object[] args) { throw new NotSupportedException("IsAggregate"); }
+    internal dynamic IsColumn(params object[] args) { throw new NotSupportedException("IsColumn"); }
+    internal dynamic IsDynamic(params object[] args) { throw new NotSupportedException("IsDynamic"); }
+    internal dynamic IsReference(params object[] args) { throw new NotSupportedException("IsReference"); }
+    internal dynamic IsSimple(params object[] args) { throw new NotSupportedException("IsSimple"); }
+    internal dynamic IsUpdatable(params object[] args) { throw new NotSupportedException("IsUpdatable"); }
+    internal dynamic SupportsEnumeration(params object[] args) { throw new NotSupportedException("SupportsEnumeration"); }
+    internal List<TableReference> TableReferences(params object[] args) { throw new NotSupportedException("TableReferences"); }
+    internal dynamic __n206660364d96c45d03f238e1(params object[] args) { throw new NotSupportedException("__n206660364d96c45d03f238e1"); }
+    internal List<TableReference> __n8853654503838ae36238a0d6(params object[] args) { throw new NotSupportedException("__n8853654503838ae36238a0d6"); }
+    internal List<ExpressionNode2> dhb(params object[] args) { throw new NotSupportedException("dhb"); }
+    internal dynamic dih(params object[] args) { throw new NotSupportedException("dih"); }
+    internal dynamic fbj(params object[] args) { throw new NotSupportedException("fbj"); }
 }
 internal class ColumnItem : Sydadex.Sql.ScriptNode
 {
@@ -300,8 +293,10 @@ internal class ColumnMapping : Sydadex.Sql.ScriptNode
     public ColumnMapping(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public dynamic GetAlias(params object[] args) { return Find("GetAlias", args); }
-    public dynamic GetName(params object[] args) { return Find("GetName", args); }
+    public string GetAlias(params object[] args) { return (string)Find("GetAlias", args); }
+    public string GetName(params object[] args) { return (string)Find("GetName", args); }
+    public List<string> fbn(params object[] args) { return new List<string>(); }
+    public dynamic fbp(params object[] args) { return Find("fbp", args); }
 }
 internal class ColumnMappingList : Sydadex.Sql.ScriptNode
 {
@@ -329,7 +324,7 @@ internal class ColumnName : Sydadex.Sql.ScriptNode
     public ColumnName(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public dynamic GetName(params object[] args) { return Find("GetName", args); }
+    public string GetName(params object[] args) { return (string)Find("GetName", args); }
     public dynamic GetProjection(params object[] args) { return Find("GetProjection", args); }
     public dynamic HasPrimaryKeyMark(params object[] args) { return Find("HasPrimaryKeyMark", args); }
 }
@@ -350,6 +345,8 @@ internal class ColumnProjection : ColumnReference
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic ColumnName { get; set; }
     public dynamic dlo { get; set; }
+    public string dlq(params object[] args) { return (string)Find("dlq", args); }
+    public dynamic dlr(params object[] args) { return Find("dlr", args); }
 }
 internal class ColumnRef : Sydadex.Sql.ScriptNode
 {
@@ -377,6 +374,7 @@ internal class ColumnReference : ValueNode
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public static dynamic FindTable(params object[] args) { return null; }
     public dynamic GetColumn(params object[] args) { return Find("GetColumn", args); }
+    public string GetName(params object[] args) { return (string)Find("GetName", args); }
 }
 internal class ColumnReference2 : Sydadex.Sql.ScriptNode
 {
@@ -385,6 +383,8 @@ internal class ColumnReference2 : Sydadex.Sql.ScriptNode
     public ColumnReference2(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public dynamic GetColumn(params object[] args) { return Find("GetColumn", args); }
+    public string GetName(params object[] args) { return (string)Find("GetName", args); }
     public List<CompositePredicate> GetPredicates(params object[] args) { return new List<CompositePredicate>(); }
     public dynamic Target { get; set; }
 }
@@ -397,7 +397,6 @@ internal class ColumnSelection : ScriptNodeList<GroupEntry>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic GetItems(params object[] args) { return Find("GetItems", args); }
     public dynamic cgf(params object[] args) { return Find("cgf", args); }
-    public dynamic emr { get; set; }
 }
 internal class ColumnSet : Sydadex.Sql.ScriptNode
 {
@@ -435,6 +434,10 @@ internal class CompareNode : Sydadex.Sql.ScriptNode
     public CompareNode(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+}
+partial class CompositePredicate
+{
+    internal List<ColumnMapping> feo(params object[] args) { throw new NotSupportedException("feo"); }
 }
 internal class CompositeStatement : Sydadex.Sql.ScriptNode
 {
@@ -479,15 +482,6 @@ internal class ConstraintNode : Sydadex.Sql.ScriptNode
     public ConstraintNode(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-}
-namespace Sydadex.Sql {
-partial class Context
-{
-    internal dynamic Dialect { get; set; }
-    internal dynamic GetTableDeclarations(params object[] args) { throw new NotSupportedException("GetTableDeclarations"); }
-    internal dynamic eda(params object[] args) { throw new NotSupportedException("eda"); }
-    internal dynamic fdz(params object[] args) { throw new NotSupportedException("fdz"); }
-}
 }
 internal enum CreateMode { Create, CreateOrAlter, CreateOrReplace }
 internal class CreateStatement : Sydadex.Sql.ScriptNode
@@ -550,6 +544,11 @@ internal class DmlSqlStatement : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
+partial class DmlStatementSequence
+{
+    internal dynamic EnumerateStatements(params object[] args) { throw new NotSupportedException("EnumerateStatements"); }
+    internal dynamic SentenciasMaterializacion(params object[] args) { throw new NotSupportedException("SentenciasMaterializacion"); }
+}
 internal class DoubleValue : Sydadex.Sql.ScriptNode
 {
     internal readonly object[] Parts;
@@ -557,14 +556,6 @@ internal class DoubleValue : Sydadex.Sql.ScriptNode
     public DoubleValue(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-}
-namespace Sydadex.Sql {
-partial class DynamicObject
-{
-    internal dynamic Parent { get; set; }
-    internal dynamic SydadexSerialize(params object[] args) { throw new NotSupportedException("SydadexSerialize"); }
-    internal dynamic _members { get; set; }
-}
 }
 internal class EmptyArgumentNode : Sydadex.Sql.ScriptNode
 {
@@ -624,7 +615,8 @@ internal class ExecutionScope : Sydadex.Sql.ScriptNode
     public ExecutionScope(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public dynamic GetTableReference(params object[] args) { return Find("GetTableReference", args); }
+    public dynamic GetTableName(params object[] args) { return Find("GetTableName", args); }
+    public Sydadex.Sql.TableReference2 GetTableReference(params object[] args) { return (Sydadex.Sql.TableReference2)Find("GetTableReference", args); }
     public dynamic SetFlag(params object[] args) { return Find("SetFlag", args); }
 }
 internal class ExistsNode : Sydadex.Sql.ScriptNode
@@ -700,6 +692,10 @@ internal class ExpressionWrapper2 : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
+partial class FileTreeKey
+{
+    internal dynamic bvl { get; set; }
+}
 internal class FilterItem : Sydadex.Sql.ScriptNode, IPredicateBase
 {
     internal readonly object[] Parts;
@@ -756,6 +752,10 @@ internal class FromItemNode : Sydadex.Sql.ScriptNode
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic SetSelection(params object[] args) { return Find("SetSelection", args); }
 }
+partial class FromSelectNode
+{
+    internal dynamic SetDistinct(params object[] args) { throw new NotSupportedException("SetDistinct"); }
+}
 internal class FunctionCall : Sydadex.Sql.ScriptNode
 {
     internal readonly object[] Parts;
@@ -796,13 +796,16 @@ internal class GroupClause : Sydadex.Sql.ScriptNode
     public dynamic esq(params object[] args) { return Find("esq", args); }
     public dynamic esr(params object[] args) { return Find("esr", args); }
 }
-internal class GroupEntry : Sydadex.Sql.ScriptNode
+internal class GroupEntry : ge
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
     public GroupEntry(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public dynamic cer { get; set; }
+    public string evw(params object[] args) { return (string)Find("evw", args); }
+    public List<Sydadex.Sql.Column> evx(params object[] args) { return new List<Sydadex.Sql.Column>(); }
 }
 internal class GroupItem : Sydadex.Sql.ScriptNode
 {
@@ -961,6 +964,11 @@ internal class ItemReference : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
+partial class ItemSpec
+{
+    internal string dse(params object[] args) { throw new NotSupportedException("dse"); }
+    internal string dsf(params object[] args) { throw new NotSupportedException("dsf"); }
+}
 internal class ItemWrapper : Sydadex.Sql.ScriptNode
 {
     internal readonly object[] Parts;
@@ -968,6 +976,10 @@ internal class ItemWrapper : Sydadex.Sql.ScriptNode
     public ItemWrapper(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+}
+partial class ItemWrapper2
+{
+    internal dynamic drw(params object[] args) { throw new NotSupportedException("drw"); }
 }
 internal class Join : Sydadex.Sql.DMLStm
 {
@@ -1020,6 +1032,10 @@ internal class JoinNode2 : Sydadex.Sql.ScriptNode
     public JoinNode2(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+}
+partial class JoinPathFinder
+{
+    internal dynamic cur { get; set; }
 }
 internal enum JoinType { Normal, Step, Catch, Try }
 internal class JoinTypeNode : Sydadex.Sql.ScriptNode
@@ -1104,7 +1120,7 @@ internal class LoadStatement : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class LogName : Sydadex.Sql.ScriptNode
+internal class LogName : Identifier2
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
@@ -1120,7 +1136,7 @@ internal class LogRun : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class LogSection : Sydadex.Sql.ScriptNode
+internal class LogSection : ScriptClause
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
@@ -1194,6 +1210,7 @@ internal class NamedTable : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public List<Sydadex.Sql.Column> GetColumns(params object[] args) { return new List<Sydadex.Sql.Column>(); }
+    public List<Sydadex.Sql.ITabla> bpl(params object[] args) { return new List<Sydadex.Sql.ITabla>(); }
     public dynamic dlw { get; set; }
     public dynamic dlx { get; set; }
     public dynamic dlz { get; set; }
@@ -1256,6 +1273,10 @@ internal class OptionItem : Sydadex.Sql.ScriptNode
     public OptionItem(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public string GetName(params object[] args) { return (string)Find("GetName", args); }
+    public dynamic IsFlagged(params object[] args) { return Find("IsFlagged", args); }
+    public dynamic IsPrimary(params object[] args) { return Find("IsPrimary", args); }
+    public dynamic IsRequired(params object[] args) { return Find("IsRequired", args); }
 }
 internal class OptionList : ScriptNodeList<OptionItem>
 {
@@ -1380,7 +1401,7 @@ internal class PeriodFilter : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class Predicate2 : Sydadex.Sql.ScriptNode
+internal class Predicate2 : ValueNode
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
@@ -1415,16 +1436,6 @@ internal class ProcedureNodeList : ScriptNodeList<PrefixedExpression>
     public ProcedureNodeList(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is PrefixedExpression) Add((PrefixedExpression)part); } }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-}
-internal class Programa : Sydadex.Sql.ScriptNode
-{
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Programa(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public dynamic SentenciasSQL(params object[] args) { return Find("SentenciasSQL", args); }
-    public dynamic SubInstrucciones(params object[] args) { return Find("SubInstrucciones", args); }
 }
 internal class ProjectionClause : Sydadex.Sql.ScriptNode
 {
@@ -1593,12 +1604,12 @@ internal class SelectItem : Sydadex.Sql.ScriptNode
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic Columns { get; set; }
     public static dynamic DistinctTables(params object[] args) { return null; }
-    public dynamic GetName(params object[] args) { return Find("GetName", args); }
+    public string GetName(params object[] args) { return (string)Find("GetName", args); }
     public List<dynamic> csa { get; set; } = new List<dynamic>();
     public dynamic csm(params object[] args) { return Find("csm", args); }
     public static dynamic csn(params object[] args) { return null; }
     public dynamic exx(params object[] args) { return Find("exx", args); }
-    public dynamic exz(params object[] args) { return Find("exz", args); }
+    public SqlNode exz(params object[] args) { return (SqlNode)Find("exz", args); }
     public dynamic eyf(params object[] args) { return Find("eyf", args); }
 }
 internal class SelectJoins : Sydadex.Sql.ScriptNode
@@ -1634,8 +1645,8 @@ internal class SelectStatement : Sydadex.Sql.ScriptNode
 namespace Sydadex.Sql {
 partial class SelectStm
 {
-    internal dynamic emz { get; set; }
-    internal dynamic ffe(params object[] args) { throw new NotSupportedException("ffe"); }
+    internal NamedTable emz { get; set; }
+    internal NamedTable ffe(params object[] args) { throw new NotSupportedException("ffe"); }
     internal dynamic ffr(params object[] args) { throw new NotSupportedException("ffr"); }
 }
 }
@@ -1708,17 +1719,11 @@ internal static class SqlFormattingHelper
     public static dynamic dim(params object[] args) { return null; }
     public static dynamic din(params object[] args) { return null; }
 }
-internal class SqlNode : Sydadex.Sql.ScriptNode
+partial class SqlNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SqlNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public dynamic Nombre { get; set; }
-    public dynamic byt(params object[] args) { return Find("byt", args); }
-    public dynamic eur(params object[] args) { return Find("eur", args); }
-    public dynamic eva(params object[] args) { return Find("eva", args); }
+    internal dynamic byt(params object[] args) { throw new NotSupportedException("byt"); }
+    internal dynamic eur(params object[] args) { throw new NotSupportedException("eur"); }
+    internal dynamic eva(params object[] args) { throw new NotSupportedException("eva"); }
 }
 namespace Sydadex.Sql {
 partial class SqlStm
@@ -1801,16 +1806,6 @@ internal class SubqueryHolderNode : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class SubqueryScope : Sydadex.Sql.ScriptNode
-{
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SubqueryScope(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public dynamic Filters { get; set; }
-    public dynamic ccs { get; set; }
-}
 internal class TableColumn : Sydadex.Sql.ScriptNode
 {
     internal readonly object[] Parts;
@@ -1819,6 +1814,10 @@ internal class TableColumn : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic HasName(params object[] args) { return Find("HasName", args); }
+}
+partial class TableColumnsStatement
+{
+    internal dynamic dta(params object[] args) { throw new NotSupportedException("dta"); }
 }
 internal class TableCommand : Sydadex.Sql.ScriptNode
 {
@@ -1878,6 +1877,10 @@ internal class TableNameNode : Sydadex.Sql.ScriptNode
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
+partial class TableOptions
+{
+    internal dynamic dmm { get; set; }
+}
 internal class TableReference : Sydadex.Sql.ScriptNode
 {
     internal readonly object[] Parts;
@@ -1887,7 +1890,7 @@ internal class TableReference : Sydadex.Sql.ScriptNode
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic IsTime(params object[] args) { return Find("IsTime", args); }
     public dynamic LinkedTables(params object[] args) { return Find("LinkedTables", args); }
-    public dynamic Tabla { get; set; }
+    public Sydadex.Sql.ITabla Tabla { get; set; }
 }
 internal class TableReference3 : Sydadex.Sql.ScriptNode, IClause
 {
@@ -2056,6 +2059,7 @@ internal class ht<T0, T1> : Sydadex.Sql.ScriptNode
     public ht(params object[] parts) { Parts = parts; }
     /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Sydadex.Sql.ITabla ckv(params object[] args) { return (Sydadex.Sql.ITabla)Find("ckv", args); }
 }
 internal static class pq
 {

@@ -89,3 +89,62 @@ internal sealed partial class NodeBuilder
 internal interface IClause
 {
 }
+
+namespace Sydadex.Sql
+{
+    public partial class SelectStm
+    {
+        internal SqlNode BuildSelectQuery(QueryContext c) { return BuildSelectQuery(c, null); }
+
+        /// <summary>The WHERE conditions that every sub-query of the SELECT shares: its own filters.</summary>
+        private IEnumerable<string> ClausulasWhereEnComun()
+        {
+            if (predicateSource == null) return Enumerable.Empty<string>();
+            return predicateSource.Filters.Select(f => f.SQL());
+        }
+
+        /// <summary>The columns the SELECT groups by.</summary>
+        private IEnumerable<ScriptNode> GetGroupKeys()
+        {
+            return groupByClause == null ? Enumerable.Empty<ScriptNode>() : groupByClause.GetChildNodes();
+        }
+
+        /// <summary>The columns of the catalogue query the SELECT reads.</summary>
+        private IEnumerable<Column> fep() { return GetQueryDefinition().dma(); }
+    }
+
+    internal sealed partial class TableReference2
+    {
+        /// <summary>The script this reference is part of.</summary>
+        private ScriptNode GetBatch() { return GetRoot(); }
+    }
+
+    public abstract partial class ScriptNode
+    {
+        /// <summary>The execution scopes under this node.</summary>
+        internal IEnumerable<ExecutionScope> GetScopes() { return Descendants().OfType<ExecutionScope>(); }
+    }
+}
+
+internal sealed partial class TableColumnsStatement
+{
+    /// <summary>The key columns the statement combines on.</summary>
+    private IEnumerable<string> EnumeratePrimaryKeyColumns() { return GetKeyColumns().Select(c => c.GetAliasName()); }
+
+    /// <summary>The columns of the combined row, one a line.</summary>
+    private IEnumerable<string> EnumerateHeader()
+    {
+        return GetSourceNames().SelectMany(s => GetKeyColumns().Select(c => s.EncorchetaSiToca() + "." + c.GetAliasName().EncorchetaSiToca())).Distinct();
+    }
+
+    /// <summary>The source names the statement reads, one a line.</summary>
+    private IEnumerable<string> EnumerateFooter() { return GetSourceNames().Select(s => s.EncorchetaSiToca()); }
+}
+
+internal sealed partial class TermExpression
+{
+    internal string dmu() { return ((IFilesTree)this).Name; }
+
+    /// <summary>Whether the node declares a file rather than a box of files.</summary>
+    internal bool dmt() { return IsFile(); }
+}

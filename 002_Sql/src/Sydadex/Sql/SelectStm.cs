@@ -844,7 +844,7 @@ namespace Sydadex.Sql
 								}
 
 								public IMultiPredicate Predicates {
-												get { return this.predicateSource; }
+												get { return this.predicateSource == null ? null : this.predicateSource.Filters; }
 												set { throw new NotSupportedException(); }
 								}
 

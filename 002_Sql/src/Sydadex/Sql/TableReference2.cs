@@ -8,7 +8,7 @@ namespace Sydadex.Sql
     /// <summary>
     /// Representa la parte de las columnas de una instrucción SELECT
     /// </summary>
-    internal sealed class TableReference2 : ScriptNode
+    internal sealed partial class TableReference2 : ScriptNode
     {
         /// <summary>
         /// Exactly one source is normally set: a table, a SELECT statement, or insert columns with
