@@ -1,7 +1,8 @@
 using System.Collections.Generic;
 using Sydadex.Sql;
 
-internal sealed partial class ScriptNodeViewList : ScriptNodeList<ScriptNode> {
+namespace Sydadex.Sql {
+internal abstract partial class ScriptNodeList<T> : ScriptNode where T : ScriptNode {
 
     /// <summary>
     /// Lazily yields only the items that are Source instances, in list order; other node kinds are
@@ -12,4 +13,5 @@ internal sealed partial class ScriptNodeViewList : ScriptNodeList<ScriptNode> {
             if (item is Source) yield return (Source)item;
         }
     }
+}
 }
