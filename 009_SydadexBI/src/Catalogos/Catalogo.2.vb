@@ -11,6 +11,7 @@ Namespace Catalogos
     <AttMetaClase(TiposBase.Catalogo, TiposBase.Catalogos)>
     Public NotInheritable Class Catalogo
         Inherits ClaseBase
+        Implements Sydadex.Sql.ICatalogo
 
         Public Event ServidorCambiado As EventHandler
         Public Event OcultosCambiadosEvent As EventHandler
@@ -138,7 +139,7 @@ Namespace Catalogos
         End Property
 
         ''' <summary>Wildcard patterns of the tables listed; "*" when unset.</summary>
-        Public Property FiltroTablas As String
+        Public Property ExpressionTablasVisibles As String
             Get
                 Return If(CatalogoRow.IsNull("FILTRO_TABLAS") OrElse CatalogoRow.FILTRO_TABLAS.Trim = "", "*", CatalogoRow.FILTRO_TABLAS)
             End Get
@@ -147,8 +148,45 @@ Namespace Catalogos
             End Set
         End Property
 
+        Public Property Timeout As Integer
+            Get
+                Return If(CatalogoRow.IsNull("TIMEOUT"), 0, CatalogoRow.TIMEOUT)
+            End Get
+            Set(value As Integer)
+                CatalogoRow.TIMEOUT = value
+            End Set
+        End Property
+
+        Public Property MaxNumRegistros As Integer
+            Get
+                Return If(CatalogoRow.IsNull("MAX_NUM_REGISTROS"), 0, CatalogoRow.MAX_NUM_REGISTROS)
+            End Get
+            Set(value As Integer)
+                CatalogoRow.MAX_NUM_REGISTROS = value
+            End Set
+        End Property
+
+        Public Property MostrarEditorBSQL As Boolean
+            Get
+                Return Not CatalogoRow.IsNull("MOSTRAR_EDITOR_BIQL") AndAlso CatalogoRow.MOSTRAR_EDITOR_BIQL
+            End Get
+            Set(value As Boolean)
+                CatalogoRow.MOSTRAR_EDITOR_BIQL = value
+            End Set
+        End Property
+
+        Public Property UbicacionCubo As TiposUbicacionCubo
+            Get
+                Dim u As TiposUbicacionCubo
+                Return If(Not CatalogoRow.IsNull("UBICACION_CUBO") AndAlso [Enum].TryParse(CatalogoRow.UBICACION_CUBO, u), u, TiposUbicacionCubo.NoGuardar)
+            End Get
+            Set(value As TiposUbicacionCubo)
+                CatalogoRow.UBICACION_CUBO = value.ToString
+            End Set
+        End Property
+
         Public Function TablaVisible(ByVal t As DralaZa.TablaRealInfo) As Boolean
-            Return StringUtils.MatchWildCards(FiltroTablas, t.NombreCompleto)
+            Return StringUtils.MatchWildCards(ExpressionTablasVisibles, t.NombreCompleto)
         End Function
 
         Public Sub OcultosCambiados()
@@ -156,6 +194,18 @@ Namespace Catalogos
         End Sub
 
 #End Region
+
+        Private ReadOnly Property ICatalogo_Name As String Implements Sydadex.Sql.ICatalogo.Name
+            Get
+                Return Nombre
+            End Get
+        End Property
+
+        Private ReadOnly Property ICatalogo_Relaciones As IEnumerable(Of Sydadex.Sql.IRelacion) Implements Sydadex.Sql.ICatalogo.Relaciones
+            Get
+                Return Relaciones.Cast(Of Sydadex.Sql.IRelacion).ToList
+            End Get
+        End Property
 
 #Region "Contenido"
 
@@ -175,20 +225,78 @@ Namespace Catalogos
 
 #Region "Ejecución"
 
-        ''' <summary>The cube's data set, built (once) by a TareaCubo from ConsultaCubo.</summary>
+        ''' <summary>The cube's data in memory: Nothing until it is calculated (a TareaCubo run) or read back by TratarRecargarCubo.</summary>
+        Public Property Cubo As Global.Sydadex.BI.Consultas.TareaCubo
+            Get
+                Return _Cubo
+            End Get
+            Set(value As Global.Sydadex.BI.Consultas.TareaCubo)
+                _Cubo = value
+                If value IsNot Nothing Then
+                    TareaUltimaEjecucionCubo = value
+                    GuardarCubo()
+                End If
+            End Set
+        End Property
         Private _Cubo As Global.Sydadex.BI.Consultas.TareaCubo
-        Public Function Cubo() As Global.Sydadex.BI.Consultas.TareaCubo
-            If _Cubo Is Nothing Then _Cubo = New Global.Sydadex.BI.Consultas.TareaCubo(Me)
-            Return _Cubo
+
+        Public Property TareaUltimaEjecucionCubo As Global.Sydadex.BI.Consultas.TareaCubo
+
+        Private Function NombreArchivoCubo() As String
+            Return Guid() & ".cubo"
         End Function
 
-        ''' <summary>The query of the origin catalog that a cube's data come from: the first query under this catalog.</summary>
+        ''' <summary>Keeps the calculated cube where UbicacionCubo says: in the solution (column CUBO) or in isolated storage.</summary>
+        Private Sub GuardarCubo()
+            If _Cubo?.ds Is Nothing OrElse UbicacionCubo = TiposUbicacionCubo.NoGuardar Then Exit Sub
+            Using sw As New IO.StringWriter
+                _Cubo.ds.WriteXml(sw, XmlWriteMode.WriteSchema)
+                Dim datos = Sydadex.Framework.Seguridad.Criptografia.EncriptaBytes(Sydadex.Framework.Seguridad.Criptografia.Zip(sw.ToString))
+                If UbicacionCubo = TiposUbicacionCubo.EnSolucion Then
+                    CatalogoRow.CUBO = datos
+                Else
+                    Using iso = IO.IsolatedStorage.IsolatedStorageFile.GetUserStoreForAssembly,
+                          f As New IO.StreamWriter(New IO.IsolatedStorage.IsolatedStorageFileStream(NombreArchivoCubo, IO.FileMode.Create, iso))
+                        f.Write(datos)
+                    End Using
+                End If
+            End Using
+        End Sub
+
+        ''' <summary>Reads back the cube kept by an earlier session, when there is one; Cubo stays Nothing otherwise.</summary>
+        Public Sub TratarRecargarCubo()
+            Dim datos As String = Nothing
+            If UbicacionCubo = TiposUbicacionCubo.EnSolucion AndAlso Not CatalogoRow.IsNull("CUBO") Then
+                datos = CatalogoRow.CUBO
+            ElseIf UbicacionCubo = TiposUbicacionCubo.EnIsoStore Then
+                Using iso = IO.IsolatedStorage.IsolatedStorageFile.GetUserStoreForAssembly
+                    If iso.FileExists(NombreArchivoCubo) Then
+                        Using f As New IO.StreamReader(New IO.IsolatedStorage.IsolatedStorageFileStream(NombreArchivoCubo, IO.FileMode.Open, iso))
+                            datos = f.ReadToEnd
+                        End Using
+                    End If
+                End Using
+            End If
+            If String.IsNullOrEmpty(datos) Then Exit Sub
+            Dim ds As New DataSet
+            Using sr As New IO.StringReader(Sydadex.Framework.Seguridad.Criptografia.UnZip(Sydadex.Framework.Seguridad.Criptografia.DesencriptaBytes(datos)))
+                ds.ReadXml(sr, XmlReadMode.ReadSchema)
+            End Using
+            _Cubo = New Global.Sydadex.BI.Consultas.TareaCubo(Me, ds)
+            TareaUltimaEjecucionCubo = _Cubo
+        End Sub
+
+        ''' <summary>The query that a cube's data come from: the first query under this catalog.</summary>
         Public Function ConsultaCubo() As Global.Sydadex.BI.Consultas.Consulta
             Return If(Consultas.FirstOrDefault(), Consultas.NuevaConsulta())
         End Function
 
         Public Function ParseSingleSelect(ByVal sql As String, ByVal nombreResultado As String) As Sydadex.Sql.ISql
-            Return New Sydadex.Sql.Context(CType(Me, Object)).ParseSingleSelect(sql, nombreResultado)
+            Return New Sydadex.Sql.Context(Me).ParseSingleSelect(sql, nombreResultado)
+        End Function
+
+        Public Function CompilaSelect(ByVal sql As String) As Object
+            Return New Sydadex.Sql.Context(Me).ParseSingleSelect(sql)
         End Function
 
         Public Function ExecuteQuery(ByVal sql As String) As DataTable
@@ -204,23 +312,30 @@ Namespace Catalogos
         End Function
 
         ''' <summary>A value written as a literal of the catalog's SQL: quoted text, invariant numbers, dates in the technology's format.</summary>
-        Public Function ExpresionSQL(ByVal valor As String, ByVal tipo As TiposDatoBNG) As String
-            If valor Is Nothing Then Return "NULL"
+        Public Function ValorSQL(ByVal valor As Object, ByVal tipo As TiposDatoBNG) As String
+            If valor Is Nothing OrElse valor Is DBNull.Value Then Return "NULL"
+            Dim texto = Convert.ToString(valor, Globalization.CultureInfo.InvariantCulture)
             Select Case tipo
                 Case TiposDatoBNG.Numero
-                    Return valor.Replace(",", ".")
+                    Return If(TypeOf valor Is String, texto.Replace(",", "."), texto)
                 Case TiposDatoBNG.Booleano
-                    Return If(valor.Trim.ToUpperInvariant = "TRUE" Or valor.Trim = "1", "1", "0")
+                    Return If(texto.Trim.ToUpperInvariant = "TRUE" Or texto.Trim = "1", "1", "0")
                 Case TiposDatoBNG.Fecha
                     Dim f As Date
-                    If Date.TryParse(valor, f) Then
-                        Dim formato = If(TecnologiaActiva()?.FormatoFecha, "'[[FECHA]]'")
-                        Return formato.Replace("[[FECHA]]", f.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture))
+                    If TypeOf valor Is Date Then
+                        f = CDate(valor)
+                    ElseIf Not Date.TryParse(texto, f) Then
+                        Return "'" & texto.Replace("'", "''") & "'"
                     End If
-                    Return "'" & valor.Replace("'", "''") & "'"
+                    Dim formato = If(TecnologiaActiva()?.FormatoFecha, "'[[FECHA]]'")
+                    Return formato.Replace("[[FECHA]]", f.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture))
                 Case Else
-                    Return "'" & valor.Replace("'", "''") & "'"
+                    Return "'" & texto.Replace("'", "''") & "'"
             End Select
+        End Function
+
+        Public Function ExpresionSQL(ByVal valor As Object, ByVal tipo As TiposDatoBNG) As String
+            Return ValorSQL(valor, tipo)
         End Function
 
         Public Function ExpresionesSQL(ByVal valores As IEnumerable(Of String), ByVal tipo As TiposDatoBNG) As String
@@ -241,6 +356,10 @@ Namespace Catalogos
 
         Public Shared Function IcoCheckVerde16() As Bitmap
             Return Repositorio.Repo.IcoOK16
+        End Function
+
+        Public Shared Function IcoActualizar16() As Bitmap
+            Return Repositorio.Repo.IcoGenerico16
         End Function
 
         Public Shared Function IcoServidorDatabase16() As Bitmap

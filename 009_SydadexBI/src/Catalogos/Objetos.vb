@@ -191,7 +191,7 @@ Namespace Catalogos
 
             If vObjeto Is Nothing Then Throw New Sydadex.Sql.SydadexException("TablaHijosNewRow nulo")
             If Repo() Is Nothing Then Throw New Sydadex.Sql.SydadexException("Repo nulo")
-            If Catalogo() Is Nothing Then Throw New SydadexException("Catálogo nulo")
+            If Catalogo() Is Nothing Then Throw New Sydadex.Sql.SydadexException("Catálogo nulo")
 
             vObjeto.ID_OBJETO = Repo.NuevoId()
             vObjeto.ID_CATALOGO = Catalogo.Id

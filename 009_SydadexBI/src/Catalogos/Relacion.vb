@@ -387,7 +387,7 @@ Namespace Catalogos
                 End If
             End Set
         End Property
-        Public Property ClausulaWhere() As String
+        Public Property ClausulaWhere() As String Implements Sql.IRelacion.ClausulaWhere
             Get
                 ' An empty stored clause falls back to the computed one even with AutoWhere off,
                 ' so clearing the text re-enables the automatic condition in effect.
@@ -407,7 +407,7 @@ Namespace Catalogos
         End Property
 #End Region
 
-        Public Function TipoRelacion() As String
+        Public Function TipoRelacion() As String Implements Sql.IRelacion.TipoRelacion
             If RelacionExterna1 Then
                 If RelacionExterna2 Then
                     Return "FULL JOIN"

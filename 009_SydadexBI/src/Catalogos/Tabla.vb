@@ -604,7 +604,7 @@ Namespace Catalogos
             Next
         End Sub
 
-        Public Property NombreAlias As String Implements Sql.ITabla.Alias
+        Public Property NombreAlias As String Implements Sql.ITabla.Alias, Sql.ITabla.NombreAlias
             Get
                 ' An empty or null alias falls back to NombreTabla, so the alias is never empty.
                 If MiNombreAlias = "" Then Return NombreTabla
@@ -697,7 +697,7 @@ Namespace Catalogos
             Return False
         End Function
 
-        Public Function TablasAdicionales() As IEnumerable(Of Sql.ITabla)
+        Public Function TablasAdicionales() As IEnumerable(Of Sql.ITabla) Implements Sql.ITabla.TablasAdicionales
             Dim lista = New List(Of Sql.ITabla)
 
             If TablaAdicional1 IsNot Nothing Then lista.Add(TablaAdicional1)
@@ -712,7 +712,7 @@ Namespace Catalogos
             Return lista.Where(Function(t) Not t Is Me).Distinct().ToArray()
         End Function
 
-        Public Property NombreCompleto As String Implements Sql.ITabla.Name
+        Public Property NombreCompleto As String Implements Sql.ITabla.Name, Sql.ITabla.NombreCompleto
             Get
                 If EsTablaDerivada Then
                     ' A derived table's name is its free SQL wrapped in parentheses, so it can

@@ -365,7 +365,7 @@ Namespace Consultas
                 s.AppendLine()
                 s.AppendLine(ex.Message)
 
-                Throw New SydadexException(s.ToString, ex)
+                Throw New Sydadex.Framework.General.SydadexException(s.ToString, ex)
 
             End Try
 
@@ -571,7 +571,7 @@ Namespace Consultas
                 Filas = Catalogo().ExecuteNonQuery(Codigo)
                 Me.ResultadoCorto = Cadena.Format("{0} filas afectadas.", Filas)
             Catch ex As Exception
-                Me.Excepcion = New SydadexException(ex.Message, ex)
+                Me.Excepcion = New Sydadex.Framework.General.SydadexException(ex.Message, ex)
                 Me.ResultadoCorto = "Error"
                 Me.Resultado = ex.Message
             End Try
