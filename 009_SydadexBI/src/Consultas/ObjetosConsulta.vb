@@ -33,6 +33,18 @@ Namespace Consultas
             Return New ObjetoConsulta(Me, r)
         End Function
 
+        Public Function BuscaObjetoConsulta(ByVal id As Integer) As ObjetoConsulta
+            Return Me.FirstOrDefault(Function(o) o.Id = id)
+        End Function
+
+        Public Function PrimerIndicador() As ObjetoConsulta
+            Return Me.FirstOrDefault(Function(o) o.EsIndicador)
+        End Function
+
+        Public Function PrimeraDimensionVisible() As ObjetoConsulta
+            Return Me.FirstOrDefault(Function(o) o.EsDimension AndAlso o.Visible)
+        End Function
+
         Public Function GetEnumerator() As IEnumerator(Of ObjetoConsulta) Implements IEnumerable(Of ObjetoConsulta).GetEnumerator
             Return Hijos.Cast(Of ObjetoConsulta).ToList.GetEnumerator
         End Function

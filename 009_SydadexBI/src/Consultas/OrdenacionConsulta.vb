@@ -15,8 +15,12 @@ Namespace Consultas
             Return CType(DataRow(), dsBingo.BI_ORDENACIONES_CONSULTARow)
         End Function
 
+        Public Function OrdenacionesConsulta() As OrdenacionesConsulta
+            Return Padre()
+        End Function
+
         Public Function Consulta() As Consulta
-            Return CType(Padre, OrdenacionesConsulta).Consulta
+            Return OrdenacionesConsulta.Consulta
         End Function
 
         Public Property ObjetoConsulta As ObjetoConsulta
@@ -40,6 +44,9 @@ Namespace Consultas
                 OrdenacionRow.TIPO_ORDENACION = value.ToString
             End Set
         End Property
+
+        ''' <summary>In a pivoted grid, the copy of the column (from 1) that the rows are sorted by; 0 for the column itself.</summary>
+        Public Property NumColumnaPivot As Integer
 
         Public Overrides Property Nombre As String
             Get

@@ -32,6 +32,15 @@ Namespace Consultas
             Return New OrdenacionConsulta(Me, r)
         End Function
 
+        ''' <summary>Sorts the query's result in memory (its default view) by these keys, in order.</summary>
+        Public Sub OrdenarTabla(ByVal dt As DataTable)
+            Dim claves = Me.Where(Function(o) o.ObjetoConsulta IsNot Nothing AndAlso o.TipoOrdenacion <> TiposOrdenacion.Ninguno) _
+                           .Select(Function(o) New With {.c = o.ObjetoConsulta.CampoAlias(o.NumColumnaPivot), o.TipoOrdenacion}) _
+                           .Where(Function(k) dt.Columns.Contains(k.c)) _
+                           .Select(Function(k) "[" & k.c & "]" & If(k.TipoOrdenacion = TiposOrdenacion.Descendente, " DESC", " ASC"))
+            dt.DefaultView.Sort = String.Join(", ", claves)
+        End Sub
+
         Public Function GetEnumerator() As IEnumerator(Of OrdenacionConsulta) Implements IEnumerable(Of OrdenacionConsulta).GetEnumerator
             Return Hijos.Cast(Of OrdenacionConsulta).ToList.GetEnumerator
         End Function

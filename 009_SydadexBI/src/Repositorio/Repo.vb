@@ -15,6 +15,7 @@ Namespace Repositorio
         Private _Ds As dsBingo
         Private _Manager As ManagerServicioBingo
         Private _DicElementos As Dictionary(Of Integer, ClaseBase)
+        Private _Elementos As List(Of ClaseBase)
         Private _Congeladas As HashSet(Of DataRow)
         Private _Sorter As BingoBaseSorter
 
@@ -28,6 +29,8 @@ Namespace Repositorio
         Public Property EsExcel As Boolean
         Public Property LogComunicaciones As New Framework.Reflection.Log
 
+        ''' <summary>Each element of the solution as it is made, so that the UI (UIRepo) attaches its presenter.</summary>
+        Public Event ElementoInicializado As EventHandler(Of SydadexBaseEventArgs)
         Public Event IniciaEjecucion As EventHandler(Of SydadexAccionEventArgs)
         Public Event FinalizaEjecucion As EventHandler(Of SydadexAccionEventArgs)
 
@@ -61,6 +64,11 @@ Namespace Repositorio
             Return New Repo(ds, CType(Nothing, ManagerServicioBingo))
         End Function
 
+        ''' <summary>A new, unsaved solution made from the demo repository that ships with the framework.</summary>
+        Public Shared Function NuevaSolucionLaBiblio() As Repo
+            Return New Repo(DesencriptaDataset(Criptografia.RepoDemoEncriptado()), CType(Nothing, ManagerServicioBingo))
+        End Function
+
         Public Shared Function AbrirRepoLocal(ByVal fileName As String) As Repo
             Return New Repo(LeeDataset(fileName), CType(Nothing, ManagerServicioBingo)) With {.FileNameLocal = fileName}
         End Function
@@ -78,9 +86,13 @@ Namespace Repositorio
         End Sub
 
         Public Shared Function LeeDataset(ByVal fileName As String) As dsBingo
+            Return DesencriptaDataset(File.ReadAllText(fileName))
+        End Function
+
+        Private Shared Function DesencriptaDataset(ByVal texto As String) As dsBingo
             Dim ds As New dsBingo
             ds.EnforceConstraints = False
-            Using sr As New StringReader(Criptografia.UnZip(Criptografia.DesencriptaBytes(File.ReadAllText(fileName))))
+            Using sr As New StringReader(Criptografia.UnZip(Criptografia.DesencriptaBytes(texto)))
                 ds.ReadXml(sr)
             End Using
             ds.AcceptChanges()
@@ -144,13 +156,17 @@ Namespace Repositorio
             Return _DicElementos
         End Function
 
+        ''' <summary>Every element made so far, the repository first; the UI reads it to attach presenters to those made before it.</summary>
         Public Function ListaElementos() As IEnumerable(Of ClaseBase)
-            Return DicElementos.Values.ToList
+            If _Elementos Is Nothing Then _Elementos = New List(Of ClaseBase)
+            Return _Elementos
         End Function
 
-        ''' <summary>Registers each new element by its id and hands it to the UI, when there is one.</summary>
+        ''' <summary>Registers each new element, by its id when it has a row, and hands it to the UI.</summary>
         Public Sub InicializarElemento(ByVal b As ClaseBase)
+            CType(ListaElementos(), List(Of ClaseBase)).Add(b)
             If b.DataRow IsNot Nothing Then DicElementos()(b.Id) = b
+            RaiseEvent ElementoInicializado(Me, SydadexBaseEventArgs.Create(b))
         End Sub
 
         ''' <summary>Gives every row of every table a GUID in BI_GUIDS, so elements can be found again in another repository.</summary>
