@@ -295,7 +295,7 @@ Namespace Catalogos
             Return New Sydadex.Sql.Context(Me).ParseSingleSelect(sql, nombreResultado)
         End Function
 
-        Public Function CompilaSelect(ByVal sql As String) As Object
+        Public Function CompilaSelect(ByVal sql As String) As Sydadex.Sql.SelectStm
             Return New Sydadex.Sql.Context(Me).ParseSingleSelect(sql)
         End Function
 
