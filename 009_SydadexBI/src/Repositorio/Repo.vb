@@ -398,6 +398,28 @@ Namespace Repositorio
 
 #Region "Servidor"
 
+        ''' <summary>A user action starts (the screens show the hourglass until it ends).</summary>
+        Public Sub IniciaAccion(ByVal accion As String)
+            RaiseEvent IniciaEjecucion(Me, New SydadexAccionEventArgs(accion))
+        End Sub
+
+        ''' <summary>A user action ends; with LogAcciones on, it is counted in the session's BI_LOG_ACCIONES.</summary>
+        Public Sub FinalizaAccion(ByVal accion As String)
+            If LogAcciones AndAlso Ds.BI_LOG_SESIONES.Count <> 0 Then
+                Dim sesion = Ds.BI_LOG_SESIONES(0)
+                Dim r = Ds.BI_LOG_ACCIONES.FirstOrDefault(Function(x) x.RowState <> DataRowState.Deleted AndAlso x.ID_LOG_SESION = sesion.ID_LOG_SESION AndAlso x.ACCION = accion)
+                If r Is Nothing Then
+                    r = Ds.BI_LOG_ACCIONES.NewBI_LOG_ACCIONESRow
+                    r.ID_LOG_SESION = sesion.ID_LOG_SESION
+                    r.ACCION = accion
+                    r.CANTIDAD = 0
+                    Ds.BI_LOG_ACCIONES.AddBI_LOG_ACCIONESRow(r)
+                End If
+                r.CANTIDAD += 1
+            End If
+            RaiseEvent FinalizaEjecucion(Me, New SydadexAccionEventArgs(accion))
+        End Sub
+
         ''' <summary>Downloads the deferred tables below row dr and merges them into Ds.</summary>
         Public Sub DownloadRegistros(ByVal dr As DataRow, ByVal tablas As IEnumerable(Of String))
             If EsLocal() Then Exit Sub
