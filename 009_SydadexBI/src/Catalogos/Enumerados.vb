@@ -215,6 +215,9 @@ Namespace Core
         Catalogos
         Recursos
         Seguridad
+        Datos
+        Testing
+        Auditoria
     End Enum
     ''' <summary>
     ''' Only members that start a section pass a TipoSuperGrupo. The rest pass just a label, and a
