@@ -130,7 +130,7 @@ namespace Sydadex.Sql
         internal SelectStm GetParentSelect() { return fer(); }
 
         /// <summary>The SQL dialect of the script's context.</summary>
-        internal SqlDialect fey() { return Context == null ? SqlDialect.SQLServer : Context.Dialect; }
+        internal SqlDialect fey() { return Context == null ? SqlDialect.SQLServer : Context.SqlDialect; }
 
         /// <summary>The value the node stands for.</summary>
         public virtual object Value() { throw new NotSupportedException(GetType().Name); }
