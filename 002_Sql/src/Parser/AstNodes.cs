@@ -1,169 +1,96 @@
-// Node types that the grammar rules and the statement classes use and that the tree lacks.
-// Each keeps the values it is built with; members give back what they were set to.
+// Node types that the grammar rules (NodeBuilder*.cs) and the statement classes build and
+// call, and that the tree lacks. Each is a GrammarNode: it keeps the values of its rule's
+// symbols, renders them in order and hands its node values on as children. Members that
+// the callers read are kept values: called with no argument they give back what was set,
+// with one they set it.
 using System;
 using System.Collections.Generic;
 using System.Linq;
 using Sydadex.Sql;
 
 internal enum AggregateFunction { Iif, SumIf, MaxIf, MinIf, CountIf, AvgIf }
-internal class AggregateItem : Sydadex.Sql.ScriptNode
+internal class AggregateItem : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public AggregateItem(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public AggregateItem(params object[] parts) : base(parts) { }
 }
-internal class Alias : Sydadex.Sql.ScriptNode
+internal class Alias : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Alias(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Alias(params object[] parts) : base(parts) { }
 }
-internal class Alias2 : Sydadex.Sql.ScriptNode
+internal class Alias2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Alias2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Alias2(params object[] parts) : base(parts) { }
 }
-internal class AliasName : Sydadex.Sql.ScriptNode
+internal class AliasName : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public AliasName(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public AliasName(params object[] parts) : base(parts) { }
 }
-internal class AliasNode : Sydadex.Sql.ScriptNode
+internal class AliasNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public AliasNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public AliasNode(params object[] parts) : base(parts) { }
 }
-internal class AliasedSelect : Sydadex.Sql.ScriptNode
+internal class AliasedSelect : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public AliasedSelect(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public AliasedSelect(params object[] parts) : base(parts) { }
     public dynamic Ejecutar(params object[] args) { return Find("Ejecutar", args); }
     public dynamic GetNodes(params object[] args) { return Find("GetNodes", args); }
     public dynamic dpo { get; set; }
     public dynamic elm(params object[] args) { return Find("elm", args); }
 }
-internal class AltNode : Sydadex.Sql.ScriptNode
+internal class AltNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public AltNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public AltNode(params object[] parts) : base(parts) { }
     public dynamic Text { get; set; }
 }
-internal class ArgumentClause : Sydadex.Sql.ScriptNode
+internal class ArgumentClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ArgumentClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ArgumentClause(params object[] parts) : base(parts) { }
 }
-internal class AssignmentSelect : Sydadex.Sql.ScriptNode
+internal class AssignmentSelect : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public AssignmentSelect(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public AssignmentSelect(params object[] parts) : base(parts) { }
 }
-internal class AssignmentTarget : Sydadex.Sql.ScriptNode
+internal class AssignmentTarget : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public AssignmentTarget(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public AssignmentTarget(params object[] parts) : base(parts) { }
 }
-internal class BinaryExpression : Sydadex.Sql.ScriptNode
+internal class BinaryExpression : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public BinaryExpression(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public BinaryExpression(params object[] parts) : base(parts) { }
 }
-internal class Block : Sydadex.Sql.ScriptNode
+internal class Block : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Block(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Block(params object[] parts) : base(parts) { }
 }
-internal class BlockIdentifier : Sydadex.Sql.ScriptNode
+internal class BlockIdentifier : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public BlockIdentifier(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public BlockIdentifier(params object[] parts) : base(parts) { }
 }
-internal class Bound : Sydadex.Sql.ScriptNode
+internal class Bound : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Bound(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Bound(params object[] parts) : base(parts) { }
     public virtual string Text() { throw new NotSupportedException(GetType().Name); }
 }
-internal class BusinessItem : Sydadex.Sql.ScriptNode
+internal class BusinessItem : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public BusinessItem(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public BusinessItem(params object[] parts) : base(parts) { }
 }
-internal class CheckNode : Sydadex.Sql.ScriptNode
+internal class CheckNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public CheckNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public CheckNode(params object[] parts) : base(parts) { }
 }
-internal class ChildNodeCollection : Sydadex.Sql.ScriptNode
+internal class ChildNodeCollection : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ChildNodeCollection(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ChildNodeCollection(params object[] parts) : base(parts) { }
     public dynamic SetHolding(params object[] args) { return Find("SetHolding", args); }
 }
-internal class Clause2 : Sydadex.Sql.ScriptNode
+internal class Clause2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Clause2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Clause2(params object[] parts) : base(parts) { }
 }
-internal class CleanedStringValue : Sydadex.Sql.ScriptNode
+internal class CleanedStringValue : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public CleanedStringValue(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public CleanedStringValue(params object[] parts) : base(parts) { }
 }
 namespace Sydadex.Sql {
 partial class Column
@@ -176,53 +103,35 @@ partial class Column
     internal ge ddh(params object[] args) { throw new NotSupportedException("ddh"); }
 }
 }
-internal class ColumnBinding : Sydadex.Sql.ScriptNode
+internal class ColumnBinding : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnBinding(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnBinding(params object[] parts) : base(parts) { }
 }
 internal class ColumnConstraint : ScriptNodeList<ColumnProjection>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
+    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public ColumnConstraint(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is ColumnProjection) Add((ColumnProjection)part); } }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class ColumnDefNode : Sydadex.Sql.ScriptNode
+internal class ColumnDefNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnDefNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnDefNode(params object[] parts) : base(parts) { }
 }
-internal class ColumnDefinition : Sydadex.Sql.ScriptNode
+internal class ColumnDefinition : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnDefinition(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnDefinition(params object[] parts) : base(parts) { }
 }
 internal class ColumnDefinitionList : ScriptNodeList<OptionItem>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
+    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public ColumnDefinitionList(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is OptionItem) Add((OptionItem)part); } }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class ColumnDefinitionNode : Sydadex.Sql.ScriptNode
+internal class ColumnDefinitionNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnDefinitionNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnDefinitionNode(params object[] parts) : base(parts) { }
 }
 partial class ColumnExpression
 {
@@ -246,551 +155,331 @@ partial class ColumnExpression
     internal dynamic dih(params object[] args) { throw new NotSupportedException("dih"); }
     internal dynamic fbj(params object[] args) { throw new NotSupportedException("fbj"); }
 }
-internal class ColumnItem : Sydadex.Sql.ScriptNode
+internal class ColumnItem : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnItem(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnItem(params object[] parts) : base(parts) { }
 }
-internal class ColumnList : Sydadex.Sql.ScriptNode
+internal class ColumnList : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnList(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnList(params object[] parts) : base(parts) { }
 }
-internal class ColumnList2 : Sydadex.Sql.ScriptNode
+internal class ColumnList2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnList2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnList2(params object[] parts) : base(parts) { }
 }
-internal class ColumnListClause : Sydadex.Sql.ScriptNode
+internal class ColumnListClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnListClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnListClause(params object[] parts) : base(parts) { }
 }
-internal class ColumnListItemNode : Sydadex.Sql.ScriptNode
+internal class ColumnListItemNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnListItemNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnListItemNode(params object[] parts) : base(parts) { }
 }
-internal class ColumnMapping : Sydadex.Sql.ScriptNode
+internal class ColumnMapping : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnMapping(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnMapping(params object[] parts) : base(parts) { }
     public string GetAlias(params object[] args) { return (string)Find("GetAlias", args); }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
-    public List<string> fbn(params object[] args) { return new List<string>(); }
+    public List<string> fbn(params object[] args) { return (List<string>)Find("fbn", args) ?? new List<string>(); }
     public dynamic fbp(params object[] args) { return Find("fbp", args); }
 }
-internal class ColumnMappingList : Sydadex.Sql.ScriptNode
+internal class ColumnMappingList : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnMappingList(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnMappingList(params object[] parts) : base(parts) { }
 }
-internal class ColumnMetadata : Sydadex.Sql.ScriptNode
+internal class ColumnMetadata : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnMetadata(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnMetadata(params object[] parts) : base(parts) { }
     public dynamic Marked { get; set; }
     public dynamic SourceInfo { get; set; }
     public dynamic TagSource { get; set; }
 }
-internal class ColumnName : Sydadex.Sql.ScriptNode
+internal class ColumnName : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnName(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnName(params object[] parts) : base(parts) { }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
     public dynamic GetProjection(params object[] args) { return Find("GetProjection", args); }
     public dynamic HasPrimaryKeyMark(params object[] args) { return Find("HasPrimaryKeyMark", args); }
 }
-internal class ColumnNode : Sydadex.Sql.ScriptNode
+internal class ColumnNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnNode(params object[] parts) : base(parts) { }
 }
 internal class ColumnProjection : ColumnReference
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnProjection(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnProjection(params object[] parts) : base(parts) { }
     public dynamic ColumnName { get; set; }
     public dynamic dlo { get; set; }
     public string dlq(params object[] args) { return (string)Find("dlq", args); }
     public dynamic dlr(params object[] args) { return Find("dlr", args); }
 }
-internal class ColumnRef : Sydadex.Sql.ScriptNode
+internal class ColumnRef : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnRef(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnRef(params object[] parts) : base(parts) { }
 }
-internal class ColumnRef2 : Sydadex.Sql.ScriptNode
+internal class ColumnRef2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnRef2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public List<Sydadex.Sql.Column> GetColumns(params object[] args) { return new List<Sydadex.Sql.Column>(); }
+    public ColumnRef2(params object[] parts) : base(parts) { }
+    public List<Sydadex.Sql.Column> GetColumns(params object[] args) { return (List<Sydadex.Sql.Column>)Find("GetColumns", args) ?? new List<Sydadex.Sql.Column>(); }
 }
 internal class ColumnReference : ValueNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnReference(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnReference(params object[] parts) : base(parts) { }
     public static dynamic FindTable(params object[] args) { return null; }
     public dynamic GetColumn(params object[] args) { return Find("GetColumn", args); }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
 }
-internal class ColumnReference2 : Sydadex.Sql.ScriptNode
+internal class ColumnReference2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnReference2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnReference2(params object[] parts) : base(parts) { }
     public dynamic GetColumn(params object[] args) { return Find("GetColumn", args); }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
-    public List<CompositePredicate> GetPredicates(params object[] args) { return new List<CompositePredicate>(); }
+    public List<CompositePredicate> GetPredicates(params object[] args) { return (List<CompositePredicate>)Find("GetPredicates", args) ?? new List<CompositePredicate>(); }
     public dynamic Target { get; set; }
 }
 internal class ColumnSelection : ScriptNodeList<GroupEntry>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnSelection(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is GroupEntry) Add((GroupEntry)part); } }
-    /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnSelection(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is GroupEntry) Add((GroupEntry)part); } }
     public dynamic GetItems(params object[] args) { return Find("GetItems", args); }
     public dynamic cgf(params object[] args) { return Find("cgf", args); }
 }
-internal class ColumnSet : Sydadex.Sql.ScriptNode
+internal class ColumnSet : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnSet(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnSet(params object[] parts) : base(parts) { }
     public dynamic GetColumnNames(params object[] args) { return Find("GetColumnNames", args); }
     public dynamic HasColumns(params object[] args) { return Find("HasColumns", args); }
 }
-internal class ColumnStatement : Sydadex.Sql.ScriptNode
+internal class ColumnStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ColumnStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ColumnStatement(params object[] parts) : base(parts) { }
     public dynamic GetCalls(params object[] args) { return Find("GetCalls", args); }
     public dynamic GetProcedure(params object[] args) { return Find("GetProcedure", args); }
     public dynamic GetTableName(params object[] args) { return Find("GetTableName", args); }
 }
-internal class CompareExtended : Sydadex.Sql.ScriptNode
+internal class CompareExtended : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public CompareExtended(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public CompareExtended(params object[] parts) : base(parts) { }
 }
-internal class CompareNode : Sydadex.Sql.ScriptNode
+internal class CompareNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public CompareNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public CompareNode(params object[] parts) : base(parts) { }
 }
 partial class CompositePredicate
 {
     internal List<ColumnMapping> feo(params object[] args) { throw new NotSupportedException("feo"); }
 }
-internal class CompositeStatement : Sydadex.Sql.ScriptNode
+internal class CompositeStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public CompositeStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public CompositeStatement(params object[] parts) : base(parts) { }
     public dynamic Add(params object[] args) { return Find("Add", args); }
     public dynamic bxm(params object[] args) { return Find("bxm", args); }
     public dynamic eug(params object[] args) { return Find("eug", args); }
 }
-internal class Condition : Sydadex.Sql.ScriptNode
+internal class Condition : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Condition(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Condition(params object[] parts) : base(parts) { }
 }
-internal class ConflictNode : Sydadex.Sql.ScriptNode
+internal class ConflictNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ConflictNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ConflictNode(params object[] parts) : base(parts) { }
     public dynamic SetSelection(params object[] args) { return Find("SetSelection", args); }
 }
-internal class ConstraintClause : Sydadex.Sql.ScriptNode
+internal class ConstraintClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ConstraintClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ConstraintClause(params object[] parts) : base(parts) { }
 }
-internal class ConstraintNode : Sydadex.Sql.ScriptNode
+internal class ConstraintNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ConstraintNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ConstraintNode(params object[] parts) : base(parts) { }
 }
 internal enum CreateMode { Create, CreateOrAlter, CreateOrReplace }
-internal class CreateStatement : Sydadex.Sql.ScriptNode
+internal class CreateStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public CreateStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public CreateStatement(params object[] parts) : base(parts) { }
 }
-internal class DatabaseName : Sydadex.Sql.ScriptNode
+internal class DatabaseName : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public DatabaseName(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public DatabaseName(params object[] parts) : base(parts) { }
 }
-internal class DeclareDatabase : Sydadex.Sql.ScriptNode
+internal class DeclareDatabase : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public DeclareDatabase(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public DeclareDatabase(params object[] parts) : base(parts) { }
 }
 internal class DeclareQuery : Sydadex.Sql.DeclarationStm
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public DeclareQuery(params object[] parts) : base(default(InstructionType)) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public DeclareQuery(params object[] parts) : base(default(InstructionType)) { Parts = parts; }
     public dynamic cif(params object[] args) { return Find("cif", args); }
 }
 namespace Sydadex.Sql {
-public class DeclareTableStm : Sydadex.Sql.ScriptNode
+public class DeclareTableStm : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public DeclareTableStm(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public DeclareTableStm(params object[] parts) : base(parts) { }
     public dynamic Source { get; set; }
 }
 }
-internal class DistinctNode : Sydadex.Sql.ScriptNode
+internal class DistinctNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public DistinctNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public DistinctNode(params object[] parts) : base(parts) { }
 }
-internal class DmlSqlStatement : Sydadex.Sql.ScriptNode
+internal class DmlSqlStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public DmlSqlStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public DmlSqlStatement(params object[] parts) : base(parts) { }
 }
 partial class DmlStatementSequence
 {
     internal dynamic EnumerateStatements(params object[] args) { throw new NotSupportedException("EnumerateStatements"); }
     internal dynamic SentenciasMaterializacion(params object[] args) { throw new NotSupportedException("SentenciasMaterializacion"); }
 }
-internal class DoubleValue : Sydadex.Sql.ScriptNode
+internal class DoubleValue : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public DoubleValue(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public DoubleValue(params object[] parts) : base(parts) { }
 }
-internal class EmptyArgumentNode : Sydadex.Sql.ScriptNode
+internal class EmptyArgumentNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public EmptyArgumentNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public EmptyArgumentNode(params object[] parts) : base(parts) { }
 }
-internal class EmptyClause : Sydadex.Sql.ScriptNode
+internal class EmptyClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public EmptyClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public EmptyClause(params object[] parts) : base(parts) { }
 }
-internal class EmptyNode : Sydadex.Sql.ScriptNode
+internal class EmptyNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public EmptyNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public EmptyNode(params object[] parts) : base(parts) { }
 }
-internal class EmptyStatementNode : Sydadex.Sql.ScriptNode
+internal class EmptyStatementNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public EmptyStatementNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public EmptyStatementNode(params object[] parts) : base(parts) { }
     public dynamic SetArgument(params object[] args) { return Find("SetArgument", args); }
     public dynamic elm(params object[] args) { return Find("elm", args); }
 }
-internal class EncabezadoResultado : Sydadex.Sql.ScriptNode
+internal class EncabezadoResultado : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public EncabezadoResultado(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public EncabezadoResultado(params object[] parts) : base(parts) { }
 }
 internal class ExecuteAction : Sydadex.Sql.SqlStm
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExecuteAction(params object[] parts) : base(default(InstructionType)) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExecuteAction(params object[] parts) : base(default(InstructionType)) { Parts = parts; }
     public dynamic OmitirKeyWordExecute { get; set; }
 }
-internal class ExecutionScope : Sydadex.Sql.ScriptNode
+internal class ExecutionScope : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExecutionScope(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExecutionScope(params object[] parts) : base(parts) { }
     public dynamic GetTableName(params object[] args) { return Find("GetTableName", args); }
     public Sydadex.Sql.TableReference2 GetTableReference(params object[] args) { return (Sydadex.Sql.TableReference2)Find("GetTableReference", args); }
     public dynamic SetFlag(params object[] args) { return Find("SetFlag", args); }
 }
-internal class ExistsNode : Sydadex.Sql.ScriptNode
+internal class ExistsNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExistsNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExistsNode(params object[] parts) : base(parts) { }
 }
-internal class ExpressionAlias : Sydadex.Sql.ScriptNode
+internal class ExpressionAlias : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExpressionAlias(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExpressionAlias(params object[] parts) : base(parts) { }
 }
-internal class ExpressionAssignment : Sydadex.Sql.ScriptNode
+internal class ExpressionAssignment : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExpressionAssignment(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExpressionAssignment(params object[] parts) : base(parts) { }
 }
-internal class ExpressionClause : Sydadex.Sql.ScriptNode
+internal class ExpressionClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExpressionClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExpressionClause(params object[] parts) : base(parts) { }
 }
-internal class ExpressionGroup : Sydadex.Sql.ScriptNode
+internal class ExpressionGroup : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExpressionGroup(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExpressionGroup(params object[] parts) : base(parts) { }
 }
 internal class ExpressionList : ScriptNodeList<ColumnExpression>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
+    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public ExpressionList(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is ColumnExpression) Add((ColumnExpression)part); } }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class ExpressionNode : Sydadex.Sql.ScriptNode
+internal class ExpressionNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExpressionNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExpressionNode(params object[] parts) : base(parts) { }
 }
-internal class ExpressionNode2 : Sydadex.Sql.ScriptNode
+internal class ExpressionNode2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExpressionNode2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExpressionNode2(params object[] parts) : base(parts) { }
     public dynamic dgz(params object[] args) { return Find("dgz", args); }
 }
-internal class ExpressionWrapper2 : Sydadex.Sql.ScriptNode
+internal class ExpressionWrapper2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ExpressionWrapper2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ExpressionWrapper2(params object[] parts) : base(parts) { }
 }
 partial class FileTreeKey
 {
     internal dynamic bvl { get; set; }
 }
-internal class FilterItem : Sydadex.Sql.ScriptNode, IPredicateBase
+internal class FilterItem : GrammarNode, IPredicateBase
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public FilterItem(params object[] parts) { Parts = parts; }
+    public FilterItem(params object[] parts) : base(parts) { }
     protected ColumnExpression Left;
     protected ColumnExpression Right;
     protected bool Negated;
     protected bool IsReference() { return Left is ColumnExpression && Right == null; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public dynamic IsColumn(params object[] args) { return Find("IsColumn", args); }
-    public List<ColumnExpression> buv(params object[] args) { return new List<ColumnExpression>(); }
+    public List<ColumnExpression> buv(params object[] args) { return (List<ColumnExpression>)Find("buv", args) ?? new List<ColumnExpression>(); }
     public dynamic buw(params object[] args) { return Find("buw", args); }
     public dynamic bux(params object[] args) { return Find("bux", args); }
     public dynamic buy(params object[] args) { return Find("buy", args); }
-    public List<ExpressionNode2> etq(params object[] args) { return new List<ExpressionNode2>(); }
-    public List<TableReference> ets(params object[] args) { return new List<TableReference>(); }
+    public List<ExpressionNode2> etq(params object[] args) { return (List<ExpressionNode2>)Find("etq", args) ?? new List<ExpressionNode2>(); }
+    public List<TableReference> ets(params object[] args) { return (List<TableReference>)Find("ets", args) ?? new List<TableReference>(); }
     public virtual TiposOperador Operator { get; set; }
 }
-internal class FormattedNode : Sydadex.Sql.ScriptNode
+internal class FormattedNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public FormattedNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public FormattedNode(params object[] parts) : base(parts) { }
 }
-internal class FromClause : Sydadex.Sql.ScriptNode
+internal class FromClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public FromClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public FromClause(params object[] parts) : base(parts) { }
     public static dynamic Subselect { get; set; }
     public static dynamic Table(params object[] args) { return null; }
 }
-internal class FromClause2 : Sydadex.Sql.ScriptNode
+internal class FromClause2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public FromClause2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public FromClause2(params object[] parts) : base(parts) { }
     public dynamic Predicate { get; set; }
 }
-internal class FromItemNode : Sydadex.Sql.ScriptNode
+internal class FromItemNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public FromItemNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public FromItemNode(params object[] parts) : base(parts) { }
     public dynamic SetSelection(params object[] args) { return Find("SetSelection", args); }
 }
 partial class FromSelectNode
 {
     internal dynamic SetDistinct(params object[] args) { throw new NotSupportedException("SetDistinct"); }
 }
-internal class FunctionCall : Sydadex.Sql.ScriptNode
+internal class FunctionCall : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public FunctionCall(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public FunctionCall(params object[] parts) : base(parts) { }
 }
-internal class FunctionCall2 : Sydadex.Sql.ScriptNode
+internal class FunctionCall2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public FunctionCall2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public FunctionCall2(params object[] parts) : base(parts) { }
 }
-internal class GroupBody : Sydadex.Sql.ScriptNode
+internal class GroupBody : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public GroupBody(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public GroupBody(params object[] parts) : base(parts) { }
     public dynamic Add(params object[] args) { return Find("Add", args); }
     public dynamic AddPair(params object[] args) { return Find("AddPair", args); }
     public dynamic Complete(params object[] args) { return Find("Complete", args); }
     public dynamic GetCount(params object[] args) { return Find("GetCount", args); }
 }
-internal class GroupClause : Sydadex.Sql.ScriptNode
+internal class GroupClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public GroupClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public GroupClause(params object[] parts) : base(parts) { }
     public dynamic bon { get; set; }
     public dynamic boo(params object[] args) { return Find("boo", args); }
     public dynamic esq(params object[] args) { return Find("esq", args); }
@@ -798,184 +487,100 @@ internal class GroupClause : Sydadex.Sql.ScriptNode
 }
 internal class GroupEntry : ge
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public GroupEntry(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public GroupEntry(params object[] parts) : base(parts) { }
     public dynamic cer { get; set; }
     public string evw(params object[] args) { return (string)Find("evw", args); }
-    public List<Sydadex.Sql.Column> evx(params object[] args) { return new List<Sydadex.Sql.Column>(); }
+    public List<Sydadex.Sql.Column> evx(params object[] args) { return (List<Sydadex.Sql.Column>)Find("evx", args) ?? new List<Sydadex.Sql.Column>(); }
 }
-internal class GroupItem : Sydadex.Sql.ScriptNode
+internal class GroupItem : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public GroupItem(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public GroupItem(params object[] parts) : base(parts) { }
 }
-internal class GroupNode : Sydadex.Sql.ScriptNode
+internal class GroupNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public GroupNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public GroupNode(params object[] parts) : base(parts) { }
     public dynamic Predicate { get; set; }
-    public List<dynamic> clp(params object[] args) { return new List<dynamic>(); }
+    public List<dynamic> clp(params object[] args) { return (List<dynamic>)Find("clp", args) ?? new List<dynamic>(); }
 }
-internal class GroupPair : Sydadex.Sql.ScriptNode
+internal class GroupPair : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public GroupPair(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public GroupPair(params object[] parts) : base(parts) { }
 }
-internal class Grouping : Sydadex.Sql.ScriptNode
+internal class Grouping : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Grouping(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Grouping(params object[] parts) : base(parts) { }
     public dynamic IsCompound(params object[] args) { return Find("IsCompound", args); }
 }
-internal class Grouping2 : Sydadex.Sql.ScriptNode
+internal class Grouping2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Grouping2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Grouping2(params object[] parts) : base(parts) { }
 }
-internal class GroupingNode : Sydadex.Sql.ScriptNode
+internal class GroupingNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public GroupingNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public GroupingNode(params object[] parts) : base(parts) { }
 }
-internal class HandlerIdentifier : Sydadex.Sql.ScriptNode
+internal class HandlerIdentifier : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public HandlerIdentifier(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public HandlerIdentifier(params object[] parts) : base(parts) { }
 }
-internal class HavingClause : Sydadex.Sql.ScriptNode
+internal class HavingClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public HavingClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public HavingClause(params object[] parts) : base(parts) { }
 }
-internal class HavingTerm : Sydadex.Sql.ScriptNode
+internal class HavingTerm : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public HavingTerm(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public HavingTerm(params object[] parts) : base(parts) { }
 }
-internal class Identifier : Sydadex.Sql.ScriptNode
+internal class Identifier : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Identifier(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Identifier(params object[] parts) : base(parts) { }
 }
-internal class Identifier2 : Sydadex.Sql.ScriptNode
+internal class Identifier2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Identifier2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Identifier2(params object[] parts) : base(parts) { }
     public dynamic bvm(params object[] args) { return Find("bvm", args); }
 }
-internal class InNode : Sydadex.Sql.ScriptNode
+internal class InNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public InNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public InNode(params object[] parts) : base(parts) { }
 }
-internal class InValues : Sydadex.Sql.ScriptNode
+internal class InValues : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public InValues(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public InValues(params object[] parts) : base(parts) { }
 }
-internal class IndexNode : Sydadex.Sql.ScriptNode
+internal class IndexNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public IndexNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public IndexNode(params object[] parts) : base(parts) { }
 }
-internal class InsertClause : Sydadex.Sql.ScriptNode
+internal class InsertClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public InsertClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public InsertClause(params object[] parts) : base(parts) { }
 }
 internal enum InsertMode { All, Distinct }
-internal class InsertSource : Sydadex.Sql.ScriptNode
+internal class InsertSource : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public InsertSource(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public InsertSource(params object[] parts) : base(parts) { }
 }
 internal class IntegerValue : ValueNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public IntegerValue(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public IntegerValue(params object[] parts) : base(parts) { }
 }
-internal class ItemName : Sydadex.Sql.ScriptNode
+internal class ItemName : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ItemName(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ItemName(params object[] parts) : base(parts) { }
 }
-internal class ItemReference : Sydadex.Sql.ScriptNode
+internal class ItemReference : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ItemReference(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ItemReference(params object[] parts) : base(parts) { }
 }
 partial class ItemSpec
 {
     internal string dse(params object[] args) { throw new NotSupportedException("dse"); }
     internal string dsf(params object[] args) { throw new NotSupportedException("dsf"); }
 }
-internal class ItemWrapper : Sydadex.Sql.ScriptNode
+internal class ItemWrapper : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ItemWrapper(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ItemWrapper(params object[] parts) : base(parts) { }
 }
 partial class ItemWrapper2
 {
@@ -985,190 +590,105 @@ internal class Join : Sydadex.Sql.DMLStm
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Join(params object[] parts) : base(default(InstructionType)) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Join(params object[] parts) : base(default(InstructionType)) { Parts = parts; }
     public dynamic wk { get; set; }
 }
-internal class JoinClause : Sydadex.Sql.ScriptNode
+internal class JoinClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public JoinClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public JoinClause(params object[] parts) : base(parts) { }
 }
-internal class JoinClause2 : Sydadex.Sql.ScriptNode
+internal class JoinClause2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public JoinClause2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public JoinClause2(params object[] parts) : base(parts) { }
     public dynamic cnw { get; set; }
 }
-internal class JoinClause3 : Sydadex.Sql.ScriptNode
+internal class JoinClause3 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public JoinClause3(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public JoinClause3(params object[] parts) : base(parts) { }
 }
 internal enum JoinKind { First, Rest, Last }
 internal enum JoinMode { InnerJoin, LeftJoin, RightJoin, FullJoin }
-internal class JoinNode : Sydadex.Sql.ScriptNode
+internal class JoinNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public JoinNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public JoinNode(params object[] parts) : base(parts) { }
 }
-internal class JoinNode2 : Sydadex.Sql.ScriptNode
+internal class JoinNode2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public JoinNode2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public JoinNode2(params object[] parts) : base(parts) { }
 }
 partial class JoinPathFinder
 {
     internal dynamic cur { get; set; }
 }
 internal enum JoinType { Normal, Step, Catch, Try }
-internal class JoinTypeNode : Sydadex.Sql.ScriptNode
+internal class JoinTypeNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public JoinTypeNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public JoinTypeNode(params object[] parts) : base(parts) { }
     public dynamic NombreAlias { get; set; }
 }
-internal class KeyColumnSet : Sydadex.Sql.ScriptNode
+internal class KeyColumnSet : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public KeyColumnSet(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public KeyColumnSet(params object[] parts) : base(parts) { }
 }
-internal class KeyDefinition : Sydadex.Sql.ScriptNode
+internal class KeyDefinition : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public KeyDefinition(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public KeyDefinition(params object[] parts) : base(parts) { }
 }
-internal class KeywordCommand : Sydadex.Sql.ScriptNode
+internal class KeywordCommand : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public KeywordCommand(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public KeywordCommand(params object[] parts) : base(parts) { }
 }
-internal class KeywordNode : Sydadex.Sql.ScriptNode
+internal class KeywordNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public KeywordNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public KeywordNode(params object[] parts) : base(parts) { }
 }
-internal class KeywordStatement : Sydadex.Sql.ScriptNode
+internal class KeywordStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public KeywordStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public KeywordStatement(params object[] parts) : base(parts) { }
 }
-internal class LimitClause : Sydadex.Sql.ScriptNode
+internal class LimitClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public LimitClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public LimitClause(params object[] parts) : base(parts) { }
 }
-internal class LimitSource : Sydadex.Sql.ScriptNode
+internal class LimitSource : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public LimitSource(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public LimitSource(params object[] parts) : base(parts) { }
 }
-internal class ListNode : Sydadex.Sql.ScriptNode
+internal class ListNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ListNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ListNode(params object[] parts) : base(parts) { }
     public dynamic SetItem(params object[] args) { return Find("SetItem", args); }
 }
-internal class LoadStatement : Sydadex.Sql.ScriptNode
+internal class LoadStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public LoadStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public LoadStatement(params object[] parts) : base(parts) { }
 }
 internal class LogName : Identifier2
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public LogName(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public LogName(params object[] parts) : base(parts) { }
 }
-internal class LogRun : Sydadex.Sql.ScriptNode
+internal class LogRun : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public LogRun(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public LogRun(params object[] parts) : base(parts) { }
 }
 internal class LogSection : ScriptClause
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public LogSection(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public LogSection(params object[] parts) : base(parts) { }
 }
 internal enum LogSectionKind { Start, Finish, Success, Failure }
-internal class MappingName : Sydadex.Sql.ScriptNode
+internal class MappingName : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public MappingName(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public MappingName(params object[] parts) : base(parts) { }
 }
-internal class MergeClause : Sydadex.Sql.ScriptNode
+internal class MergeClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public MergeClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public MergeClause(params object[] parts) : base(parts) { }
 }
 internal enum MergeKind { None, Insert, Update, Composite }
-internal class MergeOptions : Sydadex.Sql.ScriptNode
+internal class MergeOptions : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public MergeOptions(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public MergeOptions(params object[] parts) : base(parts) { }
     public dynamic Columns(params object[] args) { return Find("Columns", args); }
     public dynamic GetCondition(params object[] args) { return Find("GetCondition", args); }
     public dynamic HasRows(params object[] args) { return Find("HasRows", args); }
@@ -1177,102 +697,58 @@ internal class MergeOptions : Sydadex.Sql.ScriptNode
     public dynamic IsForced(params object[] args) { return Find("IsForced", args); }
     public dynamic SetUpdate(params object[] args) { return Find("SetUpdate", args); }
 }
-internal class MessageBase : Sydadex.Sql.ScriptNode
+internal class MessageBase : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public MessageBase(params object[] parts) { Parts = parts; }
+    public MessageBase(params object[] parts) : base(parts) { }
     protected readonly List<string> _items = new List<string>();
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class NameValue : Sydadex.Sql.ScriptNode
+internal class NameValue : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public NameValue(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public NameValue(params object[] parts) : base(parts) { }
 }
-internal class NamedJoin : Sydadex.Sql.ScriptNode
+internal class NamedJoin : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public NamedJoin(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public NamedJoin(params object[] parts) : base(parts) { }
 }
-internal class NamedTable : Sydadex.Sql.ScriptNode
+internal class NamedTable : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public NamedTable(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public List<Sydadex.Sql.Column> GetColumns(params object[] args) { return new List<Sydadex.Sql.Column>(); }
-    public List<Sydadex.Sql.ITabla> bpl(params object[] args) { return new List<Sydadex.Sql.ITabla>(); }
+    public NamedTable(params object[] parts) : base(parts) { }
+    public List<Sydadex.Sql.Column> GetColumns(params object[] args) { return (List<Sydadex.Sql.Column>)Find("GetColumns", args) ?? new List<Sydadex.Sql.Column>(); }
+    public List<Sydadex.Sql.ITabla> bpl(params object[] args) { return (List<Sydadex.Sql.ITabla>)Find("bpl", args) ?? new List<Sydadex.Sql.ITabla>(); }
     public dynamic dlw { get; set; }
     public dynamic dlx { get; set; }
     public dynamic dlz { get; set; }
-    public List<Sydadex.Sql.Column> dma(params object[] args) { return new List<Sydadex.Sql.Column>(); }
+    public List<Sydadex.Sql.Column> dma(params object[] args) { return (List<Sydadex.Sql.Column>)Find("dma", args) ?? new List<Sydadex.Sql.Column>(); }
 }
-internal class NegatableFlag : Sydadex.Sql.ScriptNode
+internal class NegatableFlag : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public NegatableFlag(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public NegatableFlag(params object[] parts) : base(parts) { }
 }
-internal class NegatedCompare : Sydadex.Sql.ScriptNode
+internal class NegatedCompare : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public NegatedCompare(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public NegatedCompare(params object[] parts) : base(parts) { }
 }
-internal class ObjectDefinition : Sydadex.Sql.ScriptNode
+internal class ObjectDefinition : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ObjectDefinition(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ObjectDefinition(params object[] parts) : base(parts) { }
 }
-internal class ObjectName : Sydadex.Sql.ScriptNode
+internal class ObjectName : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ObjectName(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ObjectName(params object[] parts) : base(parts) { }
 }
-internal class ObjectNode : Sydadex.Sql.ScriptNode
+internal class ObjectNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ObjectNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ObjectNode(params object[] parts) : base(parts) { }
     public dynamic Name(params object[] args) { return Find("Name", args); }
     public dynamic SetContent(params object[] args) { return Find("SetContent", args); }
 }
-internal class ObjectTableBinding : Sydadex.Sql.ScriptNode
+internal class ObjectTableBinding : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ObjectTableBinding(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ObjectTableBinding(params object[] parts) : base(parts) { }
 }
-internal class OptionItem : Sydadex.Sql.ScriptNode
+internal class OptionItem : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public OptionItem(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public OptionItem(params object[] parts) : base(parts) { }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
     public dynamic IsFlagged(params object[] args) { return Find("IsFlagged", args); }
     public dynamic IsPrimary(params object[] args) { return Find("IsPrimary", args); }
@@ -1282,148 +758,79 @@ internal class OptionList : ScriptNodeList<OptionItem>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
+    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public OptionList(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is OptionItem) Add((OptionItem)part); } }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class OptionValue : Sydadex.Sql.ScriptNode
+internal class OptionValue : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public OptionValue(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public OptionValue(params object[] parts) : base(parts) { }
 }
-internal class OrderBy : Sydadex.Sql.ScriptNode
+internal class OrderBy : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public OrderBy(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public OrderBy(params object[] parts) : base(parts) { }
 }
-internal class OrderItem : Sydadex.Sql.ScriptNode
+internal class OrderItem : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public OrderItem(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public OrderItem(params object[] parts) : base(parts) { }
 }
-internal class OrderedExpression : Sydadex.Sql.ScriptNode
+internal class OrderedExpression : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public OrderedExpression(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public OrderedExpression(params object[] parts) : base(parts) { }
     public dynamic Calls { get; set; }
     public dynamic GetFunction(params object[] args) { return Find("GetFunction", args); }
 }
-internal class OrderingNode : Sydadex.Sql.ScriptNode
+internal class OrderingNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public OrderingNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public OrderingNode(params object[] parts) : base(parts) { }
 }
 internal class Owner : ExpressionNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Owner(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Owner(params object[] parts) : base(parts) { }
     public dynamic bvl { get; set; }
 }
-internal class Pair : Sydadex.Sql.ScriptNode
+internal class Pair : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Pair(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Pair(params object[] parts) : base(parts) { }
 }
-internal class Parameter : Sydadex.Sql.ScriptNode
+internal class Parameter : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Parameter(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Parameter(params object[] parts) : base(parts) { }
 }
-internal class ParameterItem : Sydadex.Sql.ScriptNode
+internal class ParameterItem : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ParameterItem(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ParameterItem(params object[] parts) : base(parts) { }
 }
-internal class ParameterType : Sydadex.Sql.ScriptNode
+internal class ParameterType : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ParameterType(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ParameterType(params object[] parts) : base(parts) { }
 }
-internal class ParenExpression : Sydadex.Sql.ScriptNode
+internal class ParenExpression : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ParenExpression(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ParenExpression(params object[] parts) : base(parts) { }
 }
-internal class PathNode : Sydadex.Sql.ScriptNode
+internal class PathNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public PathNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public PathNode(params object[] parts) : base(parts) { }
 }
-internal class PeriodExpression : Sydadex.Sql.ScriptNode
+internal class PeriodExpression : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public PeriodExpression(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public PeriodExpression(params object[] parts) : base(parts) { }
 }
-internal class PeriodFilter : Sydadex.Sql.ScriptNode
+internal class PeriodFilter : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public PeriodFilter(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public PeriodFilter(params object[] parts) : base(parts) { }
 }
 internal class Predicate2 : ValueNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Predicate2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Predicate2(params object[] parts) : base(parts) { }
 }
-internal class PredicateGroup : Sydadex.Sql.ScriptNode
+internal class PredicateGroup : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public PredicateGroup(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public PredicateGroup(params object[] parts) : base(parts) { }
 }
-internal class ProcedureNode : Sydadex.Sql.ScriptNode
+internal class ProcedureNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ProcedureNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ProcedureNode(params object[] parts) : base(parts) { }
     public dynamic Calls { get; set; }
     public dynamic GetArguments(params object[] args) { return Find("GetArguments", args); }
     public dynamic GetTarget(params object[] args) { return Find("GetTarget", args); }
@@ -1433,144 +840,83 @@ internal class ProcedureNodeList : ScriptNodeList<PrefixedExpression>
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
+    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public ProcedureNodeList(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is PrefixedExpression) Add((PrefixedExpression)part); } }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
 }
-internal class ProjectionClause : Sydadex.Sql.ScriptNode
+internal class ProjectionClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ProjectionClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ProjectionClause(params object[] parts) : base(parts) { }
     public dynamic GetConditions(params object[] args) { return Find("GetConditions", args); }
     public dynamic SetConditions(params object[] args) { return Find("SetConditions", args); }
 }
-internal class PropertyValueMapper : Sydadex.Sql.ScriptNode
+internal class PropertyValueMapper : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public PropertyValueMapper(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public PropertyValueMapper(params object[] parts) : base(parts) { }
 }
-internal class QueryRequest : Sydadex.Sql.ScriptNode
+internal class QueryRequest : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public QueryRequest(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public QueryRequest(params object[] parts) : base(parts) { }
     public dynamic AddClause(params object[] args) { return Find("AddClause", args); }
     public dynamic GetColumnListClause(params object[] args) { return Find("GetColumnListClause", args); }
     public dynamic GetMergeClause(params object[] args) { return Find("GetMergeClause", args); }
     public dynamic GetProjectionClause(params object[] args) { return Find("GetProjectionClause", args); }
 }
-internal class RangeNode : Sydadex.Sql.ScriptNode
+internal class RangeNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public RangeNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public RangeNode(params object[] parts) : base(parts) { }
 }
-internal class RangeNode2 : Sydadex.Sql.ScriptNode
+internal class RangeNode2 : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public RangeNode2(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public RangeNode2(params object[] parts) : base(parts) { }
 }
-internal class RefList : Sydadex.Sql.ScriptNode
+internal class RefList : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public RefList(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public RefList(params object[] parts) : base(parts) { }
     public dynamic coleccion { get; set; }
 }
 internal static class RelationHelper
 {
     public static dynamic Tables(params object[] args) { return null; }
 }
-internal class RowLimit : Sydadex.Sql.ScriptNode
+internal class RowLimit : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public RowLimit(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public RowLimit(params object[] parts) : base(parts) { }
     public dynamic bor(params object[] args) { return Find("bor", args); }
 }
 internal enum RowScope { AllRows, PreviousRows, Range, Rows }
-internal class ScalarOptionNode : Sydadex.Sql.ScriptNode
+internal class ScalarOptionNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ScalarOptionNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ScalarOptionNode(params object[] parts) : base(parts) { }
 }
-internal class SchemaInfoStatement : Sydadex.Sql.ScriptNode
+internal class SchemaInfoStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SchemaInfoStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SchemaInfoStatement(params object[] parts) : base(parts) { }
     public dynamic GetTableName(params object[] args) { return Find("GetTableName", args); }
 }
-internal class SchemaObjectName : Sydadex.Sql.ScriptNode
+internal class SchemaObjectName : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SchemaObjectName(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SchemaObjectName(params object[] parts) : base(parts) { }
 }
-internal class SchemaObjectReference : Sydadex.Sql.ScriptNode
+internal class SchemaObjectReference : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SchemaObjectReference(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SchemaObjectReference(params object[] parts) : base(parts) { }
 }
-internal class SchemaObjectStatement : Sydadex.Sql.ScriptNode
+internal class SchemaObjectStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SchemaObjectStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SchemaObjectStatement(params object[] parts) : base(parts) { }
 }
-internal class ScopedTable : Sydadex.Sql.ScriptNode
+internal class ScopedTable : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ScopedTable(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ScopedTable(params object[] parts) : base(parts) { }
 }
-internal class ScriptClause : Sydadex.Sql.ScriptNode
+internal class ScriptClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ScriptClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ScriptClause(params object[] parts) : base(parts) { }
     public dynamic dfh { get; set; }
 }
-internal class ScriptFooter : Sydadex.Sql.ScriptNode
+internal class ScriptFooter : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ScriptFooter(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ScriptFooter(params object[] parts) : base(parts) { }
 }
 namespace Sydadex.Sql {
 partial class ScriptNode
@@ -1578,30 +924,18 @@ partial class ScriptNode
     internal dynamic Identifier(params object[] args) { throw new NotSupportedException("Identifier"); }
 }
 }
-internal class ScriptStatementList : Sydadex.Sql.ScriptNode
+internal class ScriptStatementList : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ScriptStatementList(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ScriptStatementList(params object[] parts) : base(parts) { }
 }
-internal class SelectBuilder : Sydadex.Sql.ScriptNode
+internal class SelectBuilder : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SelectBuilder(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SelectBuilder(params object[] parts) : base(parts) { }
     public dynamic AddClause(params object[] args) { return Find("AddClause", args); }
 }
-internal class SelectItem : Sydadex.Sql.ScriptNode
+internal class SelectItem : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SelectItem(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SelectItem(params object[] parts) : base(parts) { }
     public dynamic Columns { get; set; }
     public static dynamic DistinctTables(params object[] args) { return null; }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
@@ -1612,35 +946,23 @@ internal class SelectItem : Sydadex.Sql.ScriptNode
     public SqlNode exz(params object[] args) { return (SqlNode)Find("exz", args); }
     public dynamic eyf(params object[] args) { return Find("eyf", args); }
 }
-internal class SelectJoins : Sydadex.Sql.ScriptNode
+internal class SelectJoins : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SelectJoins(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SelectJoins(params object[] parts) : base(parts) { }
     public dynamic bpb { get; set; }
     public dynamic bpk(params object[] args) { return Find("bpk", args); }
     public dynamic esu(params object[] args) { return Find("esu", args); }
     public dynamic esv(params object[] args) { return Find("esv", args); }
     public dynamic esw(params object[] args) { return Find("esw", args); }
 }
-internal class SelectList : Sydadex.Sql.ScriptNode
+internal class SelectList : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SelectList(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SelectList(params object[] parts) : base(parts) { }
     public dynamic Columns(params object[] args) { return Find("Columns", args); }
 }
-internal class SelectStatement : Sydadex.Sql.ScriptNode
+internal class SelectStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SelectStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SelectStatement(params object[] parts) : base(parts) { }
 }
 namespace Sydadex.Sql {
 partial class SelectStm
@@ -1650,63 +972,35 @@ partial class SelectStm
     internal dynamic ffr(params object[] args) { throw new NotSupportedException("ffr"); }
 }
 }
-internal class SelectTargetNode : Sydadex.Sql.ScriptNode
+internal class SelectTargetNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SelectTargetNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SelectTargetNode(params object[] parts) : base(parts) { }
 }
-internal class Selection : Sydadex.Sql.ScriptNode
+internal class Selection : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Selection(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Selection(params object[] parts) : base(parts) { }
 }
-internal class SmptAccount : Sydadex.Sql.ScriptNode
+internal class SmptAccount : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SmptAccount(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SmptAccount(params object[] parts) : base(parts) { }
 }
-internal class SmtpAddress : Sydadex.Sql.ScriptNode
+internal class SmtpAddress : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SmtpAddress(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SmtpAddress(params object[] parts) : base(parts) { }
 }
-internal class SortCondition : Sydadex.Sql.ScriptNode
+internal class SortCondition : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SortCondition(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SortCondition(params object[] parts) : base(parts) { }
 }
 internal enum SortOrder { Bottom1u100pc }
-internal class SourceKind : Sydadex.Sql.ScriptNode
+internal class SourceKind : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SourceKind(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SourceKind(params object[] parts) : base(parts) { }
     public dynamic Items { get; set; }
 }
-internal class SourceName : Sydadex.Sql.ScriptNode
+internal class SourceName : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SourceName(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SourceName(params object[] parts) : base(parts) { }
 }
 internal static class SqlFormattingHelper
 {
@@ -1731,225 +1025,125 @@ partial class SqlStm
     internal dynamic erk(params object[] args) { throw new NotSupportedException("erk"); }
 }
 }
-internal class SqlText : Sydadex.Sql.ScriptNode
+internal class SqlText : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SqlText(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SqlText(params object[] parts) : base(parts) { }
 }
-internal class StatementBlock : Sydadex.Sql.ScriptNode
+internal class StatementBlock : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public StatementBlock(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public StatementBlock(params object[] parts) : base(parts) { }
 }
-internal class StatementTarget : Sydadex.Sql.ScriptNode
+internal class StatementTarget : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public StatementTarget(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public StatementTarget(params object[] parts) : base(parts) { }
     public dynamic doy(params object[] args) { return Find("doy", args); }
     public dynamic fcb(params object[] args) { return Find("fcb", args); }
     public dynamic fcc(params object[] args) { return Find("fcc", args); }
 }
-internal class StatementWrapperNode : Sydadex.Sql.ScriptNode
+internal class StatementWrapperNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public StatementWrapperNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public StatementWrapperNode(params object[] parts) : base(parts) { }
 }
-internal class StrategyWrapper : Sydadex.Sql.ScriptNode
+internal class StrategyWrapper : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public StrategyWrapper(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public StrategyWrapper(params object[] parts) : base(parts) { }
 }
-internal class StringListClause : Sydadex.Sql.ScriptNode
+internal class StringListClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public StringListClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public StringListClause(params object[] parts) : base(parts) { }
 }
-internal class StringValue : Sydadex.Sql.ScriptNode
+internal class StringValue : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public StringValue(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public StringValue(params object[] parts) : base(parts) { }
 }
-internal class SubqueryExpression : Sydadex.Sql.ScriptNode
+internal class SubqueryExpression : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SubqueryExpression(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SubqueryExpression(params object[] parts) : base(parts) { }
 }
-internal class SubqueryHolderNode : Sydadex.Sql.ScriptNode
+internal class SubqueryHolderNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public SubqueryHolderNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public SubqueryHolderNode(params object[] parts) : base(parts) { }
 }
-internal class TableColumn : Sydadex.Sql.ScriptNode
+internal class TableColumn : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableColumn(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableColumn(params object[] parts) : base(parts) { }
     public dynamic HasName(params object[] args) { return Find("HasName", args); }
 }
 partial class TableColumnsStatement
 {
     internal dynamic dta(params object[] args) { throw new NotSupportedException("dta"); }
 }
-internal class TableCommand : Sydadex.Sql.ScriptNode
+internal class TableCommand : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableCommand(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableCommand(params object[] parts) : base(parts) { }
 }
-internal class TableDefinition : Sydadex.Sql.ScriptNode
+internal class TableDefinition : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableDefinition(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableDefinition(params object[] parts) : base(parts) { }
 }
-internal class TableDescriptorNode : Sydadex.Sql.ScriptNode
+internal class TableDescriptorNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableDescriptorNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableDescriptorNode(params object[] parts) : base(parts) { }
 }
-internal class TableExport : Sydadex.Sql.ScriptNode
+internal class TableExport : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableExport(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableExport(params object[] parts) : base(parts) { }
 }
-internal class TableInfoStatement : Sydadex.Sql.ScriptNode
+internal class TableInfoStatement : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableInfoStatement(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableInfoStatement(params object[] parts) : base(parts) { }
     public dynamic GetTableName(params object[] args) { return Find("GetTableName", args); }
 }
-internal class TableMetadataStm : Sydadex.Sql.ScriptNode
+internal class TableMetadataStm : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableMetadataStm(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableMetadataStm(params object[] parts) : base(parts) { }
     public dynamic SetOption(params object[] args) { return Find("SetOption", args); }
 }
-internal class TableNameNode : Sydadex.Sql.ScriptNode
+internal class TableNameNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableNameNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableNameNode(params object[] parts) : base(parts) { }
 }
 partial class TableOptions
 {
     internal dynamic dmm { get; set; }
 }
-internal class TableReference : Sydadex.Sql.ScriptNode
+internal class TableReference : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableReference(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableReference(params object[] parts) : base(parts) { }
     public dynamic IsTime(params object[] args) { return Find("IsTime", args); }
     public dynamic LinkedTables(params object[] args) { return Find("LinkedTables", args); }
     public Sydadex.Sql.ITabla Tabla { get; set; }
 }
-internal class TableReference3 : Sydadex.Sql.ScriptNode, IClause
+internal class TableReference3 : GrammarNode, IClause
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableReference3(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableReference3(params object[] parts) : base(parts) { }
     public dynamic Assignments { get; set; }
     public dynamic cqx { get; set; }
 }
-internal class TableReferenceNode : Sydadex.Sql.ScriptNode
+internal class TableReferenceNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableReferenceNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableReferenceNode(params object[] parts) : base(parts) { }
 }
-internal class TableSelector : Sydadex.Sql.ScriptNode
+internal class TableSelector : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TableSelector(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TableSelector(params object[] parts) : base(parts) { }
 }
-internal class Tag : Sydadex.Sql.ScriptNode
+internal class Tag : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Tag(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Tag(params object[] parts) : base(parts) { }
 }
-internal class TagHolder : Sydadex.Sql.ScriptNode
+internal class TagHolder : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TagHolder(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TagHolder(params object[] parts) : base(parts) { }
     public dynamic GetTags(params object[] args) { return Find("GetTags", args); }
 }
-internal class TextLiteral : Sydadex.Sql.ScriptNode
+internal class TextLiteral : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TextLiteral(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TextLiteral(params object[] parts) : base(parts) { }
 }
-internal class TextNode : Sydadex.Sql.ScriptNode
+internal class TextNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TextNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TextNode(params object[] parts) : base(parts) { }
 }
 namespace Sydadex.Sql {
 partial class TextNotice
@@ -1957,136 +1151,78 @@ partial class TextNotice
     internal dynamic Message { get; set; }
 }
 }
-internal class TryBlockNode : Sydadex.Sql.ScriptNode
+internal class TryBlockNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public TryBlockNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public TryBlockNode(params object[] parts) : base(parts) { }
     public dynamic SetEnabled(params object[] args) { return Find("SetEnabled", args); }
 }
-internal class UpdateSetNode : Sydadex.Sql.ScriptNode
+internal class UpdateSetNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public UpdateSetNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public UpdateSetNode(params object[] parts) : base(parts) { }
     public dynamic SetSelection(params object[] args) { return Find("SetSelection", args); }
 }
-internal class UpsertNode : Sydadex.Sql.ScriptNode
+internal class UpsertNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public UpsertNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public UpsertNode(params object[] parts) : base(parts) { }
 }
-internal class ValueAssignNode : Sydadex.Sql.ScriptNode
+internal class ValueAssignNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ValueAssignNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ValueAssignNode(params object[] parts) : base(parts) { }
 }
-internal class ValueListNode : Sydadex.Sql.ScriptNode
+internal class ValueListNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ValueListNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ValueListNode(params object[] parts) : base(parts) { }
 }
-internal class ValueNode : Sydadex.Sql.ScriptNode
+internal class ValueNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ValueNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ValueNode(params object[] parts) : base(parts) { }
     public dynamic ValueType(params object[] args) { return Find("ValueType", args); }
 }
-internal class ValuesClause : Sydadex.Sql.ScriptNode
+internal class ValuesClause : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ValuesClause(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ValuesClause(params object[] parts) : base(parts) { }
 }
-internal class WhereNode : Sydadex.Sql.ScriptNode
+internal class WhereNode : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public WhereNode(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public WhereNode(params object[] parts) : base(parts) { }
 }
-internal class Wrapper : Sydadex.Sql.ScriptNode
+internal class Wrapper : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public Wrapper(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public Wrapper(params object[] parts) : base(parts) { }
 }
-internal class af : Sydadex.Sql.ScriptNode
+internal class af : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public af(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public af(params object[] parts) : base(parts) { }
     public dynamic yt { get; set; }
 }
-internal class ge : Sydadex.Sql.ScriptNode
+internal class ge : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ge(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ge(params object[] parts) : base(parts) { }
     public dynamic cer { get; set; }
     public dynamic ces { get; set; }
     public dynamic ceu(params object[] args) { return Find("ceu", args); }
 }
-internal class ht<T0, T1> : Sydadex.Sql.ScriptNode
+internal class ht<T0, T1> : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public ht(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public ht(params object[] parts) : base(parts) { }
     public Sydadex.Sql.ITabla ckv(params object[] args) { return (Sydadex.Sql.ITabla)Find("ckv", args); }
 }
 internal static class pq
 {
     public static dynamic dmd(params object[] args) { return null; }
 }
-internal class r : Sydadex.Sql.ScriptNode
+internal class r : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public r(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public r(params object[] parts) : base(parts) { }
 }
-internal class rk : Sydadex.Sql.ScriptNode
+internal class rk : GrammarNode
 {
-    internal readonly object[] Parts;
-    private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public rk(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
-    private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
+    public rk(params object[] parts) : base(parts) { }
 }
 internal class vp : ColumnExpression
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
-    public vp(params object[] parts) { Parts = parts; }
-    /// <summary>Read with no argument, set with one.</summary>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    internal virtual IEnumerable<ColumnExpression> wg() { throw new NotSupportedException(GetType().Name); }
+    public vp(params object[] parts) { Parts = parts; }
 }
