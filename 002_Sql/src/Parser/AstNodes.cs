@@ -96,10 +96,7 @@ namespace Sydadex.Sql {
 partial class Column
 {
     internal dynamic EnumerateDimensions(params object[] args) { throw new NotSupportedException("EnumerateDimensions"); }
-    internal List<ColumnReference> GetColumnReferences(params object[] args) { throw new NotSupportedException("GetColumnReferences"); }
-    internal Sydadex.Sql.SqlDialect GetDialect(params object[] args) { throw new NotSupportedException("GetDialect"); }
     internal dynamic GetOwnerNode(params object[] args) { throw new NotSupportedException("GetOwnerNode"); }
-    internal Sydadex.Sql.SelectStm GetSelect(params object[] args) { throw new NotSupportedException("GetSelect"); }
     internal ge ddh(params object[] args) { throw new NotSupportedException("ddh"); }
 }
 }
@@ -135,20 +132,10 @@ internal class ColumnDefinitionNode : GrammarNode
 }
 partial class ColumnExpression
 {
-    internal dynamic FindNodes(params object[] args) { throw new NotSupportedException("FindNodes"); }
-    internal dynamic GetColumnReference(params object[] args) { throw new NotSupportedException("GetColumnReference"); }
-    internal List<CompositePredicate> GetPredicates(params object[] args) { throw new NotSupportedException("GetPredicates"); }
-    internal dynamic GetReference(params object[] args) { throw new NotSupportedException("GetReference"); }
-    internal List<ColumnReference2> GetReferences(params object[] args) { throw new NotSupportedException("GetReferences"); }
     internal dynamic HasAllColumns(params object[] args) { throw new NotSupportedException("HasAllColumns"); }
     internal dynamic IsAggregate(params object[] args) { throw new NotSupportedException("IsAggregate"); }
-    internal dynamic IsColumn(params object[] args) { throw new NotSupportedException("IsColumn"); }
     internal dynamic IsDynamic(params object[] args) { throw new NotSupportedException("IsDynamic"); }
     internal dynamic IsReference(params object[] args) { throw new NotSupportedException("IsReference"); }
-    internal dynamic IsSimple(params object[] args) { throw new NotSupportedException("IsSimple"); }
-    internal dynamic IsUpdatable(params object[] args) { throw new NotSupportedException("IsUpdatable"); }
-    internal dynamic SupportsEnumeration(params object[] args) { throw new NotSupportedException("SupportsEnumeration"); }
-    internal List<TableReference> TableReferences(params object[] args) { throw new NotSupportedException("TableReferences"); }
     internal dynamic __n206660364d96c45d03f238e1(params object[] args) { throw new NotSupportedException("__n206660364d96c45d03f238e1"); }
     internal List<TableReference> __n8853654503838ae36238a0d6(params object[] args) { throw new NotSupportedException("__n8853654503838ae36238a0d6"); }
     internal List<ExpressionNode2> dhb(params object[] args) { throw new NotSupportedException("dhb"); }
@@ -234,7 +221,9 @@ internal class ColumnReference2 : GrammarNode
     public ColumnReference2(params object[] parts) : base(parts) { }
     public dynamic GetColumn(params object[] args) { return Find("GetColumn", args); }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
+    public dynamic GetNameParts(params object[] args) { return Find("GetNameParts", args); }
     public List<CompositePredicate> GetPredicates(params object[] args) { return (List<CompositePredicate>)Find("GetPredicates", args) ?? new List<CompositePredicate>(); }
+    public dynamic IsPrimaryKey { get; set; }
     public dynamic Target { get; set; }
 }
 internal class ColumnSelection : ScriptNodeList<GroupEntry>
@@ -419,7 +408,6 @@ internal class ExpressionWrapper2 : GrammarNode
 }
 partial class FileTreeKey
 {
-    internal dynamic bvl { get; set; }
 }
 internal class FilterItem : GrammarNode, IPredicateBase
 {
@@ -968,7 +956,6 @@ namespace Sydadex.Sql {
 partial class SelectStm
 {
     internal NamedTable emz { get; set; }
-    internal NamedTable ffe(params object[] args) { throw new NotSupportedException("ffe"); }
     internal dynamic ffr(params object[] args) { throw new NotSupportedException("ffr"); }
 }
 }
@@ -1148,7 +1135,6 @@ internal class TextNode : GrammarNode
 namespace Sydadex.Sql {
 partial class TextNotice
 {
-    internal dynamic Message { get; set; }
 }
 }
 internal class TryBlockNode : GrammarNode

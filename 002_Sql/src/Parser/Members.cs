@@ -148,3 +148,49 @@ internal sealed partial class TermExpression
     /// <summary>Whether the node declares a file rather than a box of files.</summary>
     internal bool dmt() { return IsFile(); }
 }
+
+internal partial class ColumnExpression
+{
+    /// <summary>The nodes of the expression of the given type.</summary>
+    internal IEnumerable<ScriptNode> FindNodes(System.Type type) { return Descendants().Where(type.IsInstanceOfType); }
+
+    internal List<TableReference> TableReferences() { return Descendants().OfType<TableReference>().ToList(); }
+    internal List<ColumnReference2> GetReferences() { return Descendants().OfType<ColumnReference2>().ToList(); }
+    internal List<CompositePredicate> GetPredicates() { return Descendants().OfType<CompositePredicate>().ToList(); }
+
+    /// <summary>The column the expression reads, when it is only a column.</summary>
+    internal ColumnReference2 GetReference() { return node as ColumnReference2; }
+    internal ColumnReference2 GetColumnReference() { return GetReference(); }
+    internal bool IsColumn() { return GetReference() != null; }
+    internal bool IsUpdatable() { return IsColumn(); }
+    internal bool IsSimple() { return IsColumn() || node is ValueNode; }
+
+    /// <summary>Whether the expression is a list of values.</summary>
+    internal bool SupportsEnumeration() { return node is ScriptNodeViewList; }
+}
+
+namespace Sydadex.Sql
+{
+    public partial class Column
+    {
+        internal SelectStm GetSelect() { return fer(); }
+        internal SqlDialect GetDialect() { return fey(); }
+        internal List<ColumnReference> GetColumnReferences() { return expression == null ? new List<ColumnReference>() : expression.Descendants().OfType<ColumnReference>().ToList(); }
+    }
+
+    public partial class SelectStm
+    {
+        internal NamedTable ffe() { return GetQueryDefinition(); }
+    }
+
+    internal sealed partial class TextNotice
+    {
+        internal string Message { get { return System.Convert.ToString(Parts[0]); } }
+    }
+}
+
+internal sealed partial class FileTreeKey
+{
+    /// <summary>The name of the file tree.</summary>
+    internal string bvl { get { return System.Convert.ToString(Parts[0]); } }
+}
