@@ -586,10 +586,13 @@ internal class JoinClause : GrammarNode
 {
     public JoinClause(params object[] parts) : base(parts) { }
 }
-internal class JoinClause2 : GrammarNode
+internal class JoinClause2 : ValueNode
 {
     public JoinClause2(params object[] parts) : base(parts) { }
-    public dynamic cnw { get; set; }
+    /// <summary>The text of a quoted string, without its quotes.</summary>
+    public string cnw { get { return Convert.ToString(Value()); } }
+    /// <summary>A SQL string literal.</summary>
+    internal override string ToSql(QueryContext c) { return "'" + cnw.Replace("'", "''") + "'"; }
 }
 internal class JoinClause3 : GrammarNode
 {
@@ -1162,7 +1165,9 @@ internal class ValueListNode : GrammarNode
 internal class ValueNode : GrammarNode
 {
     public ValueNode(params object[] parts) : base(parts) { }
-    public dynamic ValueType(params object[] args) { return Find("ValueType", args); }
+    /// <summary>The value the node stands for: the first value of its rule.</summary>
+    public override object Value() { return Parts.Length > 0 ? Parts[0] : null; }
+    public virtual Type ValueType() { object value = Value(); return value == null ? typeof(object) : value.GetType(); }
 }
 internal class ValuesClause : GrammarNode
 {
