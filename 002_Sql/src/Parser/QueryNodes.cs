@@ -125,5 +125,5 @@ internal partial class SqlNode : ScriptNode, ISql
 /// <summary>Messages of errors in statements.</summary>
 internal static class Errors
 {
-    public const string INSERTING_IN_NON_UPDATEABLE_COLUMN = "A value is inserted in a column that can not be updated.";
+    public const string INSERTING_IN_NON_UPDATEABLE_COLUMN = "Se inserta un valor en una columna que no se puede actualizar.";
 }

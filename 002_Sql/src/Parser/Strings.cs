@@ -19,7 +19,7 @@ namespace Sydadex
         public const string CLAUSE_SELECT_SQL_S_IN_T_ST_S = "SELECT {0} FROM {1} WHERE {2}";
         /// <summary>Insert into table {0}, columns {1}.</summary>
         public const string CLAUSE_CHUNK_INSERT_INTO_S_COLUMNS_S = "INSERT INTO {0} ({1})";
-        public const string OBJECT_X_HAS_ALREADY_BEEN_DECLARED = "The object {0} has already been declared.";
+        public const string OBJECT_X_HAS_ALREADY_BEEN_DECLARED = "El objeto {0} ya fue declarado.";
         /// <summary>Parameter names of the Tokenizer.</summary>
         public const string ITERATOR = "iter";
         public const string AUTOMATA = "m";
