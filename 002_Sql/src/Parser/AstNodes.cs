@@ -865,10 +865,6 @@ internal class RefList : GrammarNode
     public RefList(params object[] parts) : base(parts) { }
     public dynamic coleccion { get; set; }
 }
-internal static class RelationHelper
-{
-    public static dynamic Tables(params object[] args) { return null; }
-}
 internal class RowLimit : GrammarNode
 {
     public RowLimit(params object[] parts) : base(parts) { }
@@ -991,17 +987,6 @@ internal class SourceKind : GrammarNode
 internal class SourceName : GrammarNode
 {
     public SourceName(params object[] parts) : base(parts) { }
-}
-internal static class SqlFormattingHelper
-{
-    public static dynamic GetCustomSource(params object[] args) { return null; }
-    public static dynamic GetSequenceLines(params object[] args) { return null; }
-    public static dynamic GetTempSchema(params object[] args) { return null; }
-    public static dynamic HasCustomSource(params object[] args) { return null; }
-    public static dynamic Posicionado(params object[] args) { return null; }
-    public static dynamic UsesTempSchema(params object[] args) { return null; }
-    public static dynamic dim(params object[] args) { return null; }
-    public static dynamic din(params object[] args) { return null; }
 }
 partial class SqlNode
 {
@@ -1197,10 +1182,6 @@ internal class ht<T0, T1> : GrammarNode
 {
     public ht(params object[] parts) : base(parts) { }
     public Sydadex.Sql.ITabla ckv(params object[] args) { return (Sydadex.Sql.ITabla)Find("ckv", args); }
-}
-internal static class pq
-{
-    public static dynamic dmd(params object[] args) { return null; }
 }
 internal class r : GrammarNode
 {
