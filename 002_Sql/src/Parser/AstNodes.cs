@@ -905,12 +905,6 @@ internal class ScriptFooter : GrammarNode
 {
     public ScriptFooter(params object[] parts) : base(parts) { }
 }
-namespace Sydadex.Sql {
-partial class ScriptNode
-{
-    internal dynamic Identifier(params object[] args) { throw new NotSupportedException("Identifier"); }
-}
-}
 internal class ScriptStatementList : GrammarNode
 {
     public ScriptStatementList(params object[] parts) : base(parts) { }

@@ -27,6 +27,9 @@ namespace Sydadex.Sql
 
     public abstract partial class ScriptNode
     {
+        /// <summary>The column this node is, if it is one.</summary>
+        internal Column Identifier() { return this as Column; }
+
         /// <summary>The positioned DML sequences under this node.</summary>
         internal IEnumerable<IDmlSequence> GetDmlSequences() { return MEnumChildrenRecursivo; }
     }
