@@ -373,6 +373,53 @@ namespace Sydadex.Sql
             return partes;
         }
 
+        /// <summary>
+        /// The text whose UTF-8 bytes the hexadecimal digits spell, so "E29C85" gives a check-mark
+        /// emoji.
+        /// </summary>
+        public static string ToEmoji(this string utf8Hex)
+        {
+            byte[] bytes = new byte[utf8Hex.Length / 2];
+            for (int i = 0; i < bytes.Length; i++)
+            {
+                bytes[i] = Convert.ToByte(utf8Hex.Substring(i * 2, 2), 16);
+            }
+            return Encoding.UTF8.GetString(bytes);
+        }
+
+        /// <summary>The text escaped for a URL query ("a b&amp;c" gives "a%20b%26c").</summary>
+        public static string UrlEncoded(this string cadena)
+        {
+            return Uri.EscapeDataString(cadena);
+        }
+
+        /// <summary>The text, or an empty text for null.</summary>
+        public static string EmptyIfNull(this string cadena)
+        {
+            return cadena ?? string.Empty;
+        }
+
+        /// <summary>
+        /// True for a path or address that has to be resolved against another one: neither rooted
+        /// nor an absolute URI.
+        /// </summary>
+        public static bool IsRelativePath(this string path)
+        {
+            return !Uri.IsWellFormedUriString(path, UriKind.Absolute) && !Path.IsPathRooted(path);
+        }
+
+        /// <summary>A random identifier of that many characters.</summary>
+        public static string CreateGuid(this int length)
+        {
+            return Maths.CreateGuid(length);
+        }
+
+        /// <summary>Whether the text is a single Sydadex SQL SELECT (see Context.IsValidSelect).</summary>
+        public static bool IsValidSelect(this string sydadexSql)
+        {
+            return Context.IsValidSelect(sydadexSql);
+        }
+
         /// <summary>The folder at the path the text holds.</summary>
         public static DirectoryInfo ToDirectoryInfo(this string path)
         {
