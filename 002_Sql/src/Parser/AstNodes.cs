@@ -263,8 +263,11 @@ partial class CompositePredicate
 internal class CompositeStatement : GrammarNode
 {
     public CompositeStatement(params object[] parts) : base(parts) { }
-    public dynamic Add(params object[] args) { return Find("Add", args); }
-    public dynamic bxm(params object[] args) { return Find("bxm", args); }
+    public void bxm(object part) { Append(part); }
+    public string bxm(QueryContext c) { return ToSql(c); }
+    public void Add(object part) { Append(part); }
+    /// <summary>One part a line.</summary>
+    internal override string ToSql(QueryContext c) { return RenderParts(c, "\r\n"); }
     public dynamic eug(params object[] args) { return Find("eug", args); }
 }
 internal class Condition : GrammarNode
@@ -692,6 +695,8 @@ internal class MessageBase : GrammarNode
 {
     public MessageBase(params object[] parts) : base(parts) { }
     protected readonly List<string> _items = new List<string>();
+    public MessageBase(IEnumerable<string> items) : base(new object[] { items }) { _items.AddRange(items); }
+    internal override string ToSql(QueryContext c) { return ToString(); }
 }
 internal class NameValue : GrammarNode
 {
@@ -1020,6 +1025,8 @@ internal class StrategyWrapper : GrammarNode
 internal class StringListClause : GrammarNode
 {
     public StringListClause(params object[] parts) : base(parts) { }
+    /// <summary>One text a line.</summary>
+    internal override string ToSql(QueryContext c) { return RenderParts(c, "\r\n"); }
 }
 internal class StringValue : GrammarNode
 {

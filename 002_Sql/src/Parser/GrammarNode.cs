@@ -1,5 +1,6 @@
 // The base of the node types in AstNodes.cs.
 using System;
+using System.Collections;
 using System.Collections.Generic;
 using System.Linq;
 using Sydadex.Sql;
@@ -8,11 +9,13 @@ using Sydadex.Sql;
 public abstract class GrammarNode : ScriptNode
 {
     internal readonly object[] Parts;
+    private readonly List<object> items;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
 
     protected GrammarNode(object[] parts)
     {
         Parts = parts ?? new object[0];
+        items = new List<object>(Parts);
     }
 
     /// <summary>A kept value: read with no argument, set with one.</summary>
@@ -28,11 +31,27 @@ public abstract class GrammarNode : ScriptNode
         return null;
     }
 
-    /// <summary>The parts in the order of the rule: nodes rendered, other values as text.</summary>
-    internal override string ToSql(QueryContext c)
+    /// <summary>Adds a part after those the node was built with.</summary>
+    internal void Append(object part) { items.Add(part); }
+
+    /// <summary>The text of a part: nodes and queries rendered, lists item by item.</summary>
+    internal static string Render(object part, QueryContext c)
     {
-        return string.Join(" ", Parts.Select(p => p is ScriptNode ? ((ScriptNode)p).ToSql(c) : Convert.ToString(p)).Where(s => !string.IsNullOrEmpty(s)));
+        if (part == null) return string.Empty;
+        if (part is string) return (string)part;
+        if (part is ScriptNode) return ((ScriptNode)part).ToSql(c);
+        if (part is ISql) return ((ISql)part).SQL();
+        if (part is IEnumerable) return string.Join(", ", ((IEnumerable)part).Cast<object>().Select(p => Render(p, c)));
+        return Convert.ToString(part);
     }
 
-    internal override IEnumerable<ScriptNode> GetChildNodes() { return TrimNodesList(Parts); }
+    /// <summary>The parts in order, separated by the separator.</summary>
+    internal string RenderParts(QueryContext c, string separator)
+    {
+        return string.Join(separator, items.Select(p => Render(p, c)).Where(s => !string.IsNullOrEmpty(s)));
+    }
+
+    internal override string ToSql(QueryContext c) { return RenderParts(c, " "); }
+
+    internal override IEnumerable<ScriptNode> GetChildNodes() { return TrimNodesList(items.ToArray()); }
 }
