@@ -19,7 +19,6 @@ internal enum ParseState
     Accept,
     LexicalError,
     SyntaxError,
-    CommentError,
     InternalError,
     GrammarMismatch
 }
@@ -253,7 +252,7 @@ internal abstract class ValueSourceBase
                 {
                     case SymbolKind.CommentStart: commentLevel++; break;
                     case SymbolKind.CommentEnd: commentLevel--; break;
-                    case SymbolKind.End: return ParseState.CommentError;
+                    case SymbolKind.End: return ParseState.SyntaxError; // the script ends inside a comment
                 }
             }
             else
