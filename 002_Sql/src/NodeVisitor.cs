@@ -11,10 +11,10 @@ internal abstract partial class NodeVisitor : ValueSourceBase
     /// </summary>
     protected abstract object ReturnFirst(IEnumerable<ParseItem> items);
     /// <summary>
-    /// Every member here is abstract, so a concrete subclass must override all of them before it
-    /// compiles. Adding a hook to this list breaks every existing subclass until each one supplies
-    /// an override. Removing or renaming a hook turns the matching override into a compile error,
-    /// because that override no longer has a base member to override.
+    /// The abstract members here must be overridden by a concrete subclass before it compiles;
+    /// the virtual ones pass a child's value on, gather a list or refuse the rule. Removing or
+    /// renaming a hook turns the matching override into a compile error, because that override
+    /// no longer has a base member to override.
     /// </summary>
     protected abstract object BuildExecute(IEnumerable<ParseItem> items);
     protected abstract object ReduceSmtpAddress(IEnumerable<ParseItem> items);
