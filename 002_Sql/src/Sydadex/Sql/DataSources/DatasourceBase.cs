@@ -1,6 +1,8 @@
 using System;
 using System.Collections.Generic;
 using System.Data.SqlClient;
+using System.IO;
+using System.Net;
 using System.Linq;
 using Microsoft.VisualBasic.CompilerServices;
 
@@ -342,6 +344,27 @@ namespace Sydadex.Sql.DataSources {
             set {
                 downloadDirectory = value;
             }
+        }
+        public event DownloadProgressChangedEventHandler DownloadProgressChanged;
+        public event DownloadDataCompletedEventHandler DownloadDataCompleted;
+        /// <summary>
+        /// Downloads the database file from Download in the background and saves it in
+        /// DownloadDirectory under the name it has in the address; the events report the progress
+        /// and the end.
+        /// </summary>
+        public void DownloadDataAsync() {
+            Uri source = new Uri(Download);
+            string target = Path.Combine(DownloadDirectory, Path.GetFileName(source.LocalPath));
+            WebClient client = new WebClient();
+            client.DownloadProgressChanged += (sender, e) => DownloadProgressChanged?.Invoke(this, e);
+            client.DownloadDataCompleted += (sender, e) => {
+                if (e.Error == null && !e.Cancelled) {
+                    File.WriteAllBytes(target, e.Result);
+                }
+                client.Dispose();
+                DownloadDataCompleted?.Invoke(this, e);
+            };
+            client.DownloadDataAsync(source);
         }
         /// <summary>
         /// A SQL Server connection with integrated security that attaches the database file.
