@@ -1,3 +1,4 @@
+Imports Sydadex.Sql
 Imports Sydadex.Sql.DataSources
 Imports Xunit
 
@@ -22,6 +23,48 @@ Public Class SqlTests
         Assert.Equal("u", cs.UserID)
         Assert.Equal("p", cs.Password)
         Assert.Equal("", cs.InitialCatalog)
+    End Sub
+
+    <Fact>
+    Public Sub IdentifiersAreQuotedPartByPartInTheDialectsStyle()
+        Assert.Equal("[dbo].[count].[a.b]", "dbo.count.[a.b]".EncorchetaConsiderandoPuntos())
+        Assert.Equal("""count""", "count".EncorchetaSiToca(SqlDialect.Postgres))
+        Assert.Equal("_12", "_12".EncorchetaSiToca())
+        Assert.Equal("count", "[count]".Desencorcheta())
+    End Sub
+
+    <Fact>
+    Public Sub QuotedCommasDoNotSplitAList()
+        Assert.Equal({"a", "b,c", "d"}, "a,""b,c"",d".Descomponer())
+    End Sub
+
+    Private Class Replacement
+        Implements IReplacement
+        Private ReadOnly Find, ReplaceWith As String
+        Sub New(find As String, replaceWith As String)
+            Me.Find = find
+            Me.ReplaceWith = replaceWith
+        End Sub
+        Public Function Replace(text As String) As String Implements IReplacement.Replace
+            Return text.Replace(Find, ReplaceWith)
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub SubstitutionsRepeatUntilTheTextSettles()
+        Dim context As New Context With {.Sustituciones = {New Replacement("$b", "x"), New Replacement("$a", "$b")}}
+        Assert.Equal("x x", context.AplicarSustituciones("$a $b"))
+    End Sub
+
+    <Fact>
+    Public Sub DynamicPropertiesFallBackToTheParentObject()
+        Dim parent As New DynamicObject()
+        Dim child As New DynamicObject()
+        parent.Setter("Server", "srv")
+        parent.Setter("Child", child)
+        Assert.Equal("srv", child.Getter("server"))
+        Assert.True(child.ExistsProperty("Server"))
+        Assert.Throws(Of SydadexException)(Function() child.Getter("Missing"))
     End Sub
 
 End Class
