@@ -1,0 +1,70 @@
+Imports Sydadex.BI.Aplicaciones
+Imports Sydadex.BI.Catalogos
+Imports Sydadex.BI.Core
+Imports ComponentFactory.Krypton.Navigator
+Imports Sydadex.UI.Controles
+
+Namespace EditorAplicaciones
+''' <summary>
+''' Panel lateral del editor de aplicaciones: los informes de la aplicación (elegir uno lo activa), los
+''' objetos del catálogo del informe activo (para arrastrarlos a los paneles) y el formato del panel.
+''' </summary>
+Friend Class WorkspaceInformes
+    Inherits KryptonNavigator
+
+    Public Event InformeActivoCambiado As EventHandler(Of SydadexInformeEventArgs)
+
+    Friend WithEvents tvInformes As BingoTreeView
+    Private tvCatalogo As BingoTreeView
+    Private ReadOnly PageInformes As New KryptonPage("Informes")
+    Private ReadOnly PageCatalogo As New KryptonPage("Catálogo")
+    Public ReadOnly Property PageFormatos As New KryptonPage("Formato")
+    Private _Aplicacion As Aplicacion
+    Private _Catalogo As Catalogo
+
+    Public Sub New()
+        Dock = DockStyle.Fill
+        Pages.AddRange({PageInformes, PageCatalogo, PageFormatos})
+    End Sub
+
+    Public Property Aplicacion As Aplicacion
+        Get
+            Return _Aplicacion
+        End Get
+        Set(ByVal value As Aplicacion)
+            _Aplicacion = value
+            PageInformes.Controls.Clear()
+            tvInformes = Nothing
+            If value IsNot Nothing Then
+                tvInformes = New BingoTreeView(value.Informes, TiposBase.Informe) With {.Dock = DockStyle.Fill, .HideSelection = False}
+                PageInformes.Controls.Add(tvInformes)
+            End If
+        End Set
+    End Property
+
+    Public Property Catalogo As Catalogo
+        Get
+            Return _Catalogo
+        End Get
+        Set(ByVal value As Catalogo)
+            If value Is _Catalogo Then Return
+            _Catalogo = value
+            PageCatalogo.Controls.Clear()
+            If value IsNot Nothing Then
+                tvCatalogo = New BingoTreeView(value.Objetos, TiposBase.Objeto) With {.Dock = DockStyle.Fill}
+                AddHandler tvCatalogo.ItemDrag, Sub(s, e) tvCatalogo.DoDragDrop(CType(e.Item, BingoTreeNode).Elemento, DragDropEffects.Copy)
+                PageCatalogo.Controls.Add(tvCatalogo)
+            End If
+        End Set
+    End Property
+
+    Public Sub MostrarFormato()
+        SelectedPage = PageFormatos
+    End Sub
+
+    Private Sub tvInformes_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles tvInformes.AfterSelect
+        Dim inf = TryCast(tvInformes.ElementoSeleccionado, Informe)
+        If inf IsNot Nothing AndAlso Not inf.EsCarpeta Then RaiseEvent InformeActivoCambiado(Me, New SydadexInformeEventArgs(inf))
+    End Sub
+End Class
+End Namespace
