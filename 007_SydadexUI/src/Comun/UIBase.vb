@@ -38,6 +38,14 @@ Namespace Comun
             End Get
         End Property
 
+        Friend Function TengoPermiso(ByVal d As AddressOfAccion) As Boolean
+            Return _AutoAcciones.TengoPermiso(d)
+        End Function
+
+        Friend Sub EjecutarAccion(ByVal d As AddressOfAccion)
+            _AutoAcciones.Item(d).Ejecutar()
+        End Sub
+
         ''' <summary>Se llama al final del constructor, con las acciones ya leídas.</summary>
         Public Overridable Sub PostConstructor()
         End Sub

@@ -1,0 +1,173 @@
+Imports Sydadex.BI.Core
+Imports Sydadex.BI.Recursos
+Imports Sydadex.UI.Comun
+
+Namespace Recursos
+    ''' <summary>Presentador de los recursos de la solución (tecnologías y plantillas globales).</summary>
+    <AttMetaClase(TiposBase.Recursos)> _
+    Friend Class UIRecursos
+        Inherits UIBase
+        Public Sub New(ByVal miBase As BI.Recursos.Recursos)
+            MyBase.New(miBase)
+        End Sub
+    End Class
+
+    <AttMetaClase(TiposBase.Tecnologias)> _
+    Friend Class UITecnologias
+        Inherits UIBase
+
+        Public Sub New(ByVal miBase As Tecnologias)
+            MyBase.New(miBase)
+        End Sub
+
+        Public Function Tecnologias() As Tecnologias
+            Return CType(Base(), Tecnologias)
+        End Function
+
+        Public Sub AdministrarTecnologias()
+            Using frm As New FrmAdminTecnologias(Tecnologias)
+                FrmBasico.AbrirAdministrador(frm, Tecnologias.Repo)
+            End Using
+        End Sub
+
+        ''' <summary>La tecnología nueva se elimina si no se aceptan sus propiedades.</summary>
+        <Accion("Nueva tecnología", 2), SoloDisenadores()> _
+        Public Sub NuevaTecnologia()
+            Dim t = Tecnologias.NuevaTecnologia
+            If Not t.UI.AbrirPropiedades Then t.EliminaElemento()
+        End Sub
+    End Class
+
+    <AttMetaClase(TiposBase.Tecnologia)> _
+    Friend Class UITecnologia
+        Inherits UIBase
+
+        Public Sub New(ByVal miBase As Tecnologia)
+            MyBase.New(miBase)
+        End Sub
+
+        Public Function Tecnologia() As Tecnologia
+            Return CType(Base(), Tecnologia)
+        End Function
+
+        Public Overrides Function FormPropiedades() As UserControl
+            Return New FrmTecnologia(Tecnologia)
+        End Function
+
+        <Accion("Propiedades", 1), SoloDisenadores()> _
+        Public Sub AbrirPropiedades()
+            AbrePropiedades()
+        End Sub
+
+        <Accion("Eliminar", 3), SoloDisenadores()> _
+        Public Sub EliminaElemento()
+            If Box.Question("¿Eliminar la tecnología " & Tecnologia.Nombre & "?") Then Tecnologia.EliminaElemento()
+        End Sub
+    End Class
+
+    <AttMetaClase(TiposBase.Servidores)> _
+    Friend Class UIServidores
+        Inherits UIBase
+
+        Public Sub New(ByVal miBase As Servidores)
+            MyBase.New(miBase)
+        End Sub
+
+        Public Function Servidores() As Servidores
+            Return CType(Base(), Servidores)
+        End Function
+
+        ''' <summary>La conexión nueva se elimina si no se aceptan sus propiedades.</summary>
+        <Accion("Nueva conexión", 2), SoloDisenadores()> _
+        Public Sub NuevoServidor()
+            Dim s = Servidores.NuevoServidor
+            If Not UIServidor.AbrirPropiedadesYTestconexion(s) Then s.EliminaElemento()
+        End Sub
+    End Class
+
+    <AttMetaClase(TiposBase.Servidor)> _
+    Friend Class UIServidor
+        Inherits UIBase
+
+        Public Sub New(ByVal miBase As Servidor)
+            MyBase.New(miBase)
+        End Sub
+
+        Public Function Servidor() As Servidor
+            Return CType(Base(), Servidor)
+        End Function
+
+        Public Overrides Function FormPropiedades() As UserControl
+            Return New FrmServidor(Servidor, False)
+        End Function
+
+        <Accion("Propiedades", 1), SoloDisenadores()> _
+        Public Sub AbrirPropiedades()
+            AbrePropiedades()
+        End Sub
+
+        ''' <summary>Las propiedades de la conexión, exigiendo que la prueba de conexión pase.</summary>
+        Public Sub PropiedadesConexion()
+            AbrirPropiedadesYTestconexion(Servidor)
+        End Sub
+
+        Public Shared Function AbrirPropiedadesYTestconexion(ByVal s As Servidor) As Boolean
+            Using frm As New FrmServidor(s, True)
+                Return FrmBasico.Abrir(frm, s)
+            End Using
+        End Function
+
+        <Accion("Eliminar", 3), SoloDisenadores()> _
+        Public Sub EliminaElemento()
+            If Box.Question("¿Eliminar la conexión " & Servidor.Nombre & "?") Then Servidor.EliminaElemento()
+        End Sub
+    End Class
+
+    <AttMetaClase(TiposBase.Plantillas)> _
+    Friend Class UIPlantillas
+        Inherits UIBase
+        Public Sub New(ByVal miBase As Plantillas)
+            MyBase.New(miBase)
+        End Sub
+    End Class
+
+    <AttMetaClase(TiposBase.Plantilla)> _
+    Friend Class UIPlantilla
+        Inherits UIBase
+
+        Public Sub New(ByVal miBase As Plantilla)
+            MyBase.New(miBase)
+        End Sub
+
+        Public Function Plantilla() As Plantilla
+            Return CType(Base(), Plantilla)
+        End Function
+
+        ''' <summary>El formato de la plantilla según su tipo de presentación.</summary>
+        Public Function PropiedadesPanelBase() As PropiedadesGraficos.PropiedadesPanelBase
+            Return PropiedadesGraficos.VinculadorPropiedades.CreaPropiedadesPanelBase(Plantilla.TipoPresentacion, Plantilla.Propiedades)
+        End Function
+
+        Public Overrides Function FormPropiedades() As UserControl
+            Return New FrmPlantilla(Plantilla)
+        End Function
+
+        <Accion("Propiedades", 1)> _
+        Public Sub AbrirPropiedades()
+            AbrePropiedades()
+        End Sub
+
+        <Accion("Eliminar", 3)> _
+        Public Sub EliminaElemento()
+            Plantilla.EliminaElemento()
+        End Sub
+    End Class
+
+    <AttMetaClase(TiposBase.Propiedad)> _
+    Friend Class UIPropiedad
+        Inherits UIBase
+        Public Sub New(ByVal miBase As Propiedad)
+            MyBase.New(miBase)
+        End Sub
+    End Class
+End Namespace
