@@ -4,7 +4,7 @@ Namespace Catalogos
     <AttMetaClase(TiposBase.Relaciones, TiposBase.Catalogo)>
     Public NotInheritable Class Relaciones
         Inherits ClaseBase
-        Implements System.Collections.IEnumerable
+        Implements IEnumerable(Of Relacion)
 #Region "General"
         Public Sub New(padre As Catalogo)
             MyBase.New(padre, Nothing)
@@ -23,7 +23,7 @@ Namespace Catalogos
         ''' Returns a copy, so the collection may change while iterating. The non-generic enumerator
         ''' walks Hijos directly.
         ''' </summary>
-        Public Function GetEnumerator() As IEnumerator(Of Relacion)
+        Public Function GetEnumerator() As IEnumerator(Of Relacion) Implements IEnumerable(Of Relacion).GetEnumerator
             Dim r As New List(Of Relacion)
             For Each ih As Relacion In Hijos
                 r.Add(ih)
@@ -34,6 +34,10 @@ Namespace Catalogos
             Return Hijos.GetEnumerator
         End Function
 
+        Public Function Elementos() As IEnumerable(Of Relacion)
+            Return Me.ToList
+        End Function
+
         Private Function _GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
             Return GetEnumerator1()
         End Function
@@ -42,7 +46,7 @@ Namespace Catalogos
 #Region "Eventos"
         Public Event RelacionesCambiadasEvent As EventHandler
         'conjunto de eventos 
-        Friend Sub RelacionEliminada() Handles MyBase.HijoEliminado
+        Friend Sub RelacionEliminada() Handles Me.HijoEliminadoEvent
             RelacionesCambiadas()
         End Sub
         Friend Sub RelacionesCambiadas()
