@@ -32,7 +32,9 @@ Friend Class WorkspaceInformes
             Return _Aplicacion
         End Get
         Set(ByVal value As Aplicacion)
+            If _Aplicacion IsNot Nothing AndAlso TypeOf _Aplicacion.UI Is Sydadex.UI.Aplicaciones.UIAplicacion Then RemoveHandler CType(_Aplicacion.UI, Sydadex.UI.Aplicaciones.UIAplicacion).NuevoInformeCreadoEvent, AddressOf NuevoInformeCreado
             _Aplicacion = value
+            If value IsNot Nothing AndAlso TypeOf value.UI Is Sydadex.UI.Aplicaciones.UIAplicacion Then AddHandler CType(value.UI, Sydadex.UI.Aplicaciones.UIAplicacion).NuevoInformeCreadoEvent, AddressOf NuevoInformeCreado
             PageInformes.Controls.Clear()
             tvInformes = Nothing
             If value IsNot Nothing Then
@@ -57,6 +59,14 @@ Friend Class WorkspaceInformes
             End If
         End Set
     End Property
+
+    ''' <summary>Un informe recién creado en la aplicación pasa a ser el activo.</summary>
+    Private Sub NuevoInformeCreado(ByVal sender As Object, ByVal e As SydadexBaseEventArgs)
+        Dim inf = TryCast(e.Elemento, Informe)
+        If inf Is Nothing Then Return
+        If tvInformes IsNot Nothing Then tvInformes.ElementoSeleccionado = inf
+        RaiseEvent InformeActivoCambiado(Me, New SydadexInformeEventArgs(inf))
+    End Sub
 
     Public Sub MostrarFormato()
         SelectedPage = PageFormatos

@@ -43,11 +43,11 @@ Friend Class ucGrafico
 
 
     Public Event Pintando(ByVal sender As Object) Implements IControlPanelBase.Pintando
-    Public Sub App_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+    Public Sub App_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Chart1.Paint
         RaiseEvent Pintando(Me)
     End Sub
     Public Event DragOverDependencia(ByVal sender As Object, ByVal e As DragEventArgs) Implements IControlPanelBase.DragOverDependencia
-    Private Sub App_DragOver(ByVal sender As Object, ByVal e As DragEventArgs)
+    Private Sub App_DragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles Chart1.DragOver
         ' Only drags carrying a Dependencia are forwarded; other drag data is ignored.
         If e.Data.GetDataPresent(GetType(Dependencia)) Then RaiseEvent DragOverDependencia(Me, e)
     End Sub
@@ -55,7 +55,7 @@ Friend Class ucGrafico
     Public Event BeginDragDependencia(ByVal sender As Object, ByVal e As MouseEventArgs) Implements IControlPanelBase.BeginDragDependencia
 
     Public Event DropDependencia(ByVal sender As Object, ByVal e As DragEventArgs) Implements IControlPanelBase.DropDependencia
-    Private Sub App_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
+    Private Sub App_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles Chart1.DragDrop
         If e.Data.GetDataPresent(GetType(Dependencia)) Then RaiseEvent DropDependencia(Me, e)
     End Sub
 
@@ -292,7 +292,7 @@ Friend Class ucGrafico
 
     End Sub
 
-    Private Sub Chart1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Chart1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Chart1.MouseMove
         Dim h As HitTestResult
         Try
             ' A failed hit test shows a message and leaves the tooltip unchanged.

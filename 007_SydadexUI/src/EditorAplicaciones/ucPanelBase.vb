@@ -26,6 +26,7 @@ Friend Class ucPanelBase
     Private Estructura As ucPanelEstructura
     Friend ToolStripFiltros As ucToolStripFiltros
     Private ToolStripAdHocs As ucToolStripAdHocs
+    Private WithEvents DataInputStrip As ucDataInputStrip
 
     Public Sub New(ByVal miWorkspace As ucWorkspace, ByVal miPanel As Panel)
         If miPanel Is Nothing Then Throw New ArgumentNullException("miPanel")
@@ -43,6 +44,8 @@ Friend Class ucPanelBase
         End If
         ToolStripFiltros = New ucToolStripFiltros(Me)
         Controls.Add(ToolStripFiltros)
+        DataInputStrip = New ucDataInputStrip(Me)
+        Controls.Add(DataInputStrip)
         CrearToolStripAdhoc()
     End Sub
 
@@ -172,6 +175,13 @@ Friend Class ucPanelBase
         End Try
         DesactualizarHijos()
         ucInforme.ActualizarQueriesPendientes()
+    End Sub
+
+    ''' <summary>Tras guardar los datos introducidos en el panel se vuelven a leer.</summary>
+    Private Sub DataInputStrip_CambiosGuardados(ByVal sender As Object) Handles DataInputStrip.CambiosGuardados
+        DesactualizarQuery()
+        DesactualizarHijos()
+        ActualizarQuery()
     End Sub
 
     Public Sub EstructuraCambiada(ByVal sender As Object) Handles ControlPanel.EstructuraCambiada

@@ -111,7 +111,7 @@ Friend Class FrmAbrir
         End If
     End Function
 
-    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonListBox1.DoubleClick
         If Me.ElementoSeleccionado IsNot Nothing Then
             CType(Me.ParentForm, FrmBasico).btnAceptar_Click(sender, e)
         End If
