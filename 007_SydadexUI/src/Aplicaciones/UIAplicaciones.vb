@@ -9,11 +9,11 @@ Namespace Aplicaciones
 <AttMetaClase(TiposBase.Aplicaciones)> Class UIAplicaciones
     Inherits UIBase
 
-    Public Function Aplicaciones() As Aplicaciones
+    Public Function Aplicaciones() As BI.Aplicaciones.Aplicaciones
         Return Base
     End Function
 
-    Public Sub New(ByVal miBase As Aplicaciones)
+    Public Sub New(ByVal miBase As BI.Aplicaciones.Aplicaciones)
         MyBase.New(miBase)
     End Sub
 

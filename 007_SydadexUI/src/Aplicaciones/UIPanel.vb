@@ -42,7 +42,7 @@ Friend Class UIPanel
    ''' goes to the first series, and one is created if the panel has none. The change event is
    ''' raised only after everything is copied.
    ''' </summary>
-   Public Sub CopiarFormatoPlantilla(ByVal p As Recursos.Plantilla)
+   Public Sub CopiarFormatoPlantilla(ByVal p As BI.Recursos.Plantilla)
       If p Is Nothing Then Throw New ArgumentNullException(NameOf(p))
       Panel.Propiedades.CopiarDe(p.Propiedades)
       Panel.TipoPresentacion = p.TipoPresentacion

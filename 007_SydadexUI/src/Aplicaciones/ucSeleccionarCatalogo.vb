@@ -8,7 +8,7 @@ Friend Class ucSeleccionarCatalogo
     Private ListaCatalogos As Controles.BingoListBox
     Private Aplicacion As BI.Aplicaciones.Aplicacion
 
-    Public Sub New(ByVal a As BI.Aplicaciones.Aplicacion, ByVal c As Catalogos.Catalogo)
+    Public Sub New(ByVal a As BI.Aplicaciones.Aplicacion, ByVal c As BI.Catalogos.Catalogo)
 
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
@@ -21,11 +21,11 @@ Friend Class ucSeleccionarCatalogo
         ' SelectedIndexChanged, which loads that group's list before the item is selected.
         CatalogoSeleccionado = c
     End Sub
-    Property CatalogoSeleccionado() As Catalogos.Catalogo
+    Property CatalogoSeleccionado() As BI.Catalogos.Catalogo
         Get
             Return ListaCatalogos.ElementoSeleccionado
         End Get
-        Set(ByVal value As Catalogos.Catalogo)
+        Set(ByVal value As BI.Catalogos.Catalogo)
             ' With no catalog given, the general group is shown.
             If value Is Nothing Then
                 KryptonListBox1.SelectedIndex = 0

@@ -5,11 +5,11 @@ Imports Sydadex.UI.Comun
 Namespace Catalogos
 
   <AttMetaClase(TiposBase.Tabla)> Friend Class UITabla : Inherits UIBase
-    Public Function Tabla() As Catalogos.Tabla
+    Public Function Tabla() As BI.Catalogos.Tabla
       Return Base
     End Function
 
-    Public Sub New(miBase As Catalogos.Tabla)
+    Public Sub New(miBase As BI.Catalogos.Tabla)
       MyBase.New(miBase)
     End Sub
 

@@ -5,12 +5,12 @@ Imports Sydadex.BI.Catalogos
 
 Namespace Catalogos
 
-  <AttMetaClase(Core.TiposBase.TablaEnHoja)> Friend Class UITablaEnHoja : Inherits UIBase
-    Public Function TablaEnHoja() As Catalogos.TablaEnHoja
+  <AttMetaClase(BI.Core.TiposBase.TablaEnHoja)> Friend Class UITablaEnHoja : Inherits UIBase
+    Public Function TablaEnHoja() As BI.Catalogos.TablaEnHoja
       Return Base
     End Function
 
-    Public Sub New(miBase As Catalogos.TablaEnHoja)
+    Public Sub New(miBase As BI.Catalogos.TablaEnHoja)
       MyBase.New(miBase)
     End Sub
 

@@ -5,16 +5,16 @@ Imports Sydadex.UI.Comun
 Namespace Catalogos
 
   <AttMetaClase(TiposBase.Tablas)> Friend Class UITablas : Inherits UIBase
-    Public Function Tablas() As Catalogos.Tablas
+    Public Function Tablas() As BI.Catalogos.Tablas
       Return Base
     End Function
 
-    Public Sub New(miBase As Catalogos.Tablas)
+    Public Sub New(miBase As BI.Catalogos.Tablas)
       MyBase.New(miBase)
     End Sub
 
     <Accion("Nueva tabla", 2)> Public Sub NuevaTabla()
-      Dim miTabla As Catalogos.Tabla
+      Dim miTabla As BI.Catalogos.Tabla
       miTabla = Tablas.NuevaTabla()
       ' If AbrirPropiedades returns False, the table just created is deleted again.
       If Not miTabla.UI.AbrirPropiedades Then
@@ -23,7 +23,7 @@ Namespace Catalogos
     End Sub
 
     <Accion("Nueva tabla derivada", 3)> Public Sub NuevaTablaDerivada()
-      Dim miTabla As Catalogos.Tabla
+      Dim miTabla As BI.Catalogos.Tabla
       miTabla = Tablas.NuevaTablaDerivada
       ' Same rule: the derived table is discarded when AbrirPropiedades returns False.
       If Not miTabla.UI.AbrirPropiedades Then

@@ -80,6 +80,12 @@ Namespace Comun
             Test()
         End Sub
 
+        ''' <summary>La tecla Supr sobre el elemento: ejecuta su acción EliminaElemento si la tiene y está permitida.</summary>
+        Friend Overridable Sub DeletePulsado()
+            Dim a = _AutoAcciones.Items.FirstOrDefault(Function(x) x.Nombre = "EliminaElemento")
+            If a IsNot Nothing AndAlso a.ConPermiso Then a.Ejecutar()
+        End Sub
+
         ''' <summary>Pide el nombre de una carpeta recién creada; si se cancela, la carpeta se elimina.</summary>
         Public Shared Sub PreguntaNombreNuevaCarpeta(ByVal carpeta As ClaseBase)
             If carpeta Is Nothing Then Throw New ArgumentNullException("carpeta")

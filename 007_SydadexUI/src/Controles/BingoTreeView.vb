@@ -143,6 +143,12 @@ Friend Class BingoTreeView
         End If
     End Sub
 
+    Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+        MyBase.OnKeyDown(e)
+        Dim el = ElementoSeleccionado
+        If e.KeyCode = Keys.Delete AndAlso el IsNot Nothing AndAlso TypeOf el.UI Is Comun.UIBase Then CType(el.UI, Comun.UIBase).DeletePulsado()
+    End Sub
+
     Protected Overrides Sub OnNodeMouseDoubleClick(ByVal e As TreeNodeMouseClickEventArgs)
         MyBase.OnNodeMouseDoubleClick(e)
         If TypeOf e.Node Is BingoTreeNode Then

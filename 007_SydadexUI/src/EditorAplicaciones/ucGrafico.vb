@@ -30,7 +30,7 @@ Friend Class ucGrafico
     ''' Both map chart objects to the property objects shown in frmPropiedades; DicSeries is rebuilt
     ''' on every Actualizar.
     ''' </summary>
-    Dim DicSeries As New Dictionary(Of Series, PropiedadesSerie)
+    Dim DicSeries As New Dictionary(Of System.Windows.Forms.DataVisualization.Charting.Series, PropiedadesSerie)
     Dim DicEjes As New Dictionary(Of Axis, PropiedadesEje)
 
     Public PanelBase As Panel

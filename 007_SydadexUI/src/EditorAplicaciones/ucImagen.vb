@@ -5,13 +5,13 @@ Partial Class ucImagen
     Inherits System.Windows.Forms.UserControl
     Implements IControlPanelBase
 
-    Public WithEvents PanelBase As Aplicaciones.Panel
+    Public WithEvents PanelBase As BI.Aplicaciones.Panel
     Public Event SeleccionCambiada(sender As Object) Implements IControlPanelBase.SeleccionCambiada
-    Dim Query As Consultas.TareaQuery
-    Dim PrimeraDimension As Consultas.ObjetoConsulta
+    Dim Query As BI.Consultas.TareaQuery
+    Dim PrimeraDimension As BI.Consultas.ObjetoConsulta
     Private WithEvents ControlInforme As ucInforme
 
-    Public Sub New(ByVal miControlInforme As ucInforme, ByVal pb As Aplicaciones.Panel)
+    Public Sub New(ByVal miControlInforme As ucInforme, ByVal pb As BI.Aplicaciones.Panel)
         InitializeComponent()
         ControlInforme = miControlInforme
         PanelBase = pb
@@ -29,7 +29,7 @@ Partial Class ucImagen
 
     End Sub
 
-    Sub Actualizar(ByVal q As Consultas.TareaQuery) Implements IControlPanelBase.Actualizar
+    Sub Actualizar(ByVal q As BI.Consultas.TareaQuery) Implements IControlPanelBase.Actualizar
         If PanelBase.ConsultaPrincipal.EsPivot Then Throw New Framework.General.SydadexException("No se puede transformar una tabla cruzada en un velocímetro!")
 
         ' Re-adds the picture box if it was detached, filling the control and in front of the
@@ -48,7 +48,7 @@ Partial Class ucImagen
 
 
         ' Only the first dimension column supplies the picture location.
-        For Each o As Consultas.ObjetoConsulta In q.ObjetosConsulta
+        For Each o As BI.Consultas.ObjetoConsulta In q.ObjetosConsulta
             If o.EsDimension Then
                 PrimeraDimension = o
                 Exit For
@@ -138,7 +138,7 @@ Partial Class ucImagen
     Public Event DragOverDependencia(sender As Object, e As DragEventArgs) Implements IControlPanelBase.DragOverDependencia
     Private Sub App_DragOver(sender As Object, e As DragEventArgs) Handles PictureBox1.DragOver
 
-        If e.Data.GetDataPresent(GetType(Aplicaciones.Dependencia)) Then
+        If e.Data.GetDataPresent(GetType(BI.Aplicaciones.Dependencia)) Then
             RaiseEvent DragOverDependencia(Me, e)
         End If
 
@@ -154,7 +154,7 @@ Partial Class ucImagen
 
     Public Event DropDependencia(sender As Object, e As DragEventArgs) Implements IControlPanelBase.DropDependencia
     Private Sub App_DragDrop(sender As Object, e As DragEventArgs) Handles PictureBox1.DragDrop
-        If e.Data.GetDataPresent(GetType(Aplicaciones.Dependencia)) Then
+        If e.Data.GetDataPresent(GetType(BI.Aplicaciones.Dependencia)) Then
             RaiseEvent DropDependencia(Me, e)
         End If
 
@@ -166,7 +166,7 @@ Partial Class ucImagen
         Clipboard.SetDataObject(Me.PictureBox1.Image)
     End Sub
 
-    ReadOnly Property ClausulaWhere(ByVal deps As IEnumerable(Of Aplicaciones.Dependencia)) As IEnumerable(Of Consultas.FiltroEntrada)
+    ReadOnly Property ClausulaWhere(ByVal deps As IEnumerable(Of BI.Aplicaciones.Dependencia)) As IEnumerable(Of BI.Consultas.FiltroEntrada)
         Get
             Return Nothing
         End Get

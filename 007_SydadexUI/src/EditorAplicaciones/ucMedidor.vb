@@ -34,7 +34,7 @@ Friend Class ucMedidor
   Private PrimerIndicador As ObjetoConsulta
 
   Private WithEvents ControlInforme As ucInforme
-  Public Sub New(ByVal miControlInforme As ucInforme, ByVal pb As Aplicaciones.Panel)
+  Public Sub New(ByVal miControlInforme As ucInforme, ByVal pb As BI.Aplicaciones.Panel)
 
     InitializeComponent()
 
@@ -122,7 +122,7 @@ Friend Class ucMedidor
 
   Private Sub App_DragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles gc.DragOver
     ' Only drags that carry a Dependencia are passed on. Other data is ignored.
-    If e.Data.GetDataPresent(GetType(Aplicaciones.Dependencia)) Then
+    If e.Data.GetDataPresent(GetType(BI.Aplicaciones.Dependencia)) Then
       RaiseEvent DragOverDependencia(Me, e)
     End If
   End Sub
@@ -140,7 +140,7 @@ Friend Class ucMedidor
   Public Event DropDependencia(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Implements IControlPanelBase.DropDependencia
 
   Private Sub App_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles gc.DragDrop
-    If e.Data.GetDataPresent(GetType(Aplicaciones.Dependencia)) Then
+    If e.Data.GetDataPresent(GetType(BI.Aplicaciones.Dependencia)) Then
       RaiseEvent DropDependencia(Me, e)
     End If
   End Sub

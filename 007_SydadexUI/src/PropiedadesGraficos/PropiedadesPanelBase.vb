@@ -10,11 +10,11 @@ Namespace PropiedadesGraficos
 		''' Kept out of the property grid so it is not offered as an editable panel setting.
 		''' </summary>
 		<Browsable(False)>
-		Public Property Propiedades As Recursos.Propiedades
+		Public Property Propiedades As BI.Recursos.Propiedades
 
 		Public MustOverride Function TipoPresentacion() As TiposPresentacion
 
-		Protected Sub New(p As Recursos.Propiedades)
+		Protected Sub New(p As BI.Recursos.Propiedades)
 			Propiedades = p
 		End Sub
 
@@ -32,7 +32,7 @@ Namespace PropiedadesGraficos
 
 		End Sub
 
-		Public Shared Function CreaPropiedadesPanelBase(t As TiposPresentacion, p As Recursos.Propiedades) As PropiedadesPanelBase
+		Public Shared Function CreaPropiedadesPanelBase(t As TiposPresentacion, p As BI.Recursos.Propiedades) As PropiedadesPanelBase
 			Select Case t
 				Case TiposPresentacion.Tabla
 					Return New PropiedadesGrid(p)

@@ -411,11 +411,11 @@ Namespace PropiedadesGraficos
 
         Private Serie As Serie
 
-        Private DundasSerie As Series
+        Private DundasSerie As System.Windows.Forms.DataVisualization.Charting.Series
 
 #End Region
 
-        Public Sub New(ByVal s As Serie, ByVal ds As Series)
+        Public Sub New(ByVal s As Serie, ByVal ds As System.Windows.Forms.DataVisualization.Charting.Series)
             Serie = s
             DundasSerie = ds
             Reset()

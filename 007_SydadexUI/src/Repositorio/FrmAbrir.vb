@@ -12,7 +12,7 @@ Friend Class FrmAbrir
         Me.Repo = r
     End Sub
     Public Property TipoElemento As Core.TiposBase
-    Public Function AbrirAplicacion() As Aplicaciones.Aplicacion
+    Public Function AbrirAplicacion() As BI.Aplicaciones.Aplicacion
         ' Set before the dialog opens, since Aceptar picks its warning text from this value.
         Me.TipoElemento = Core.TiposBase.Aplicacion
         Using f As New FrmBasico(Me)
@@ -42,7 +42,7 @@ Friend Class FrmAbrir
         End Using
 
     End Function
-    Public Function AbrirCatalogo() As Catalogos.Catalogo
+    Public Function AbrirCatalogo() As BI.Catalogos.Catalogo
         Me.TipoElemento = Core.TiposBase.Catalogo
         Using f As New FrmBasico(Me)
             f.Text = "Abrir catálogo"

@@ -461,11 +461,11 @@ Namespace Repositorio
     <Global.Sydadex.BI.Core.AttMetaClase(Core.TiposBase.Seguridad)> _
     Class UISeguridad : Inherits UIBase
 
-        Public Function Seguridad() As Repositorio.Seguridad
-            Return CType(Me.Base(), Repositorio.Seguridad)
+        Public Function Seguridad() As BI.Repositorio.Seguridad
+            Return CType(Me.Base(), BI.Repositorio.Seguridad)
         End Function
 
-        Sub New(ByVal miBase As Repositorio.Seguridad)
+        Sub New(ByVal miBase As BI.Repositorio.Seguridad)
             MyBase.New(miBase)
         End Sub
 
