@@ -38,6 +38,14 @@ Namespace Comun
             End Get
         End Property
 
+        Friend Function TengoPermiso(ByVal d As AddressOfAccion) As Boolean
+            Return _AutoAcciones.TengoPermiso(d)
+        End Function
+
+        Friend Sub EjecutarAccion(ByVal d As AddressOfAccion)
+            _AutoAcciones.Item(d).Ejecutar()
+        End Sub
+
         ''' <summary>Se llama al final del constructor, con las acciones ya leídas.</summary>
         Public Overridable Sub PostConstructor()
         End Sub
@@ -70,6 +78,12 @@ Namespace Comun
 
         Private Sub EjecutarTests() Implements IUIBase.EjecutarTests
             Test()
+        End Sub
+
+        ''' <summary>La tecla Supr sobre el elemento: ejecuta su acción EliminaElemento si la tiene y está permitida.</summary>
+        Friend Overridable Sub DeletePulsado()
+            Dim a = _AutoAcciones.Items.FirstOrDefault(Function(x) x.Nombre = "EliminaElemento")
+            If a IsNot Nothing AndAlso a.ConPermiso Then a.Ejecutar()
         End Sub
 
         ''' <summary>Pide el nombre de una carpeta recién creada; si se cancela, la carpeta se elimina.</summary>
