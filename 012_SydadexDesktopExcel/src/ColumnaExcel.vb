@@ -514,15 +514,15 @@ Public Class FiltroExcel
         If TypeOf padre Is Consulta Then
 
             catalogo = CType(padre, Consulta).Catalogo()
-            fConsulta = CType(padre, Consulta).FiltrosConsulta.NuevoFiltroConsulta(Tipo)
+            fConsulta = CType(padre, Consulta).FiltrosConsulta.NuevaUnion(Tipo)
 
         ElseIf TypeOf padre Is ObjetoConsulta Then
 
             catalogo = CType(padre, ObjetoConsulta).Consulta.Catalogo()
-            fConsulta = CType(padre, ObjetoConsulta).FiltrosConsulta.NuevoFiltroConsulta(Tipo)
+            fConsulta = CType(padre, ObjetoConsulta).FiltrosConsulta.NuevaUnion(Tipo)
         Else
             catalogo = CType(padre, FiltroConsulta).FiltrosConsultas.Catalogo
-            fConsulta = CType(padre, FiltroConsulta).NuevoFiltroConsulta(Tipo)
+            fConsulta = CType(padre, FiltroConsulta).NuevaUnion(Tipo)
         End If
 
         If Not FiltroRow.IsACTIVONull Then fConsulta.Activo = FiltroRow.ACTIVO

@@ -25,7 +25,7 @@ Public Class OrdenacionExcel
                 OrdenacionRow = .BIE_ORDENACIONES.NewBIE_ORDENACIONESRow
                 OrdenacionRow.ID_CONSULTA = consulta.ID
                 OrdenacionRow.ID_OBJETO = col.ID
-                OrdenacionRow.ORDENACION = IIf(oc.TipoOrdenacion = Sydadex.BI.Consultas.TiposOrdenacion.ASC, "ASC", "DESC")
+                OrdenacionRow.ORDENACION = IIf(oc.TipoOrdenacion = Sydadex.BI.Consultas.TiposOrdenacion.Ascendente, "ASC", "DESC")
                 .BIE_ORDENACIONES.AddBIE_ORDENACIONESRow(OrdenacionRow)
             End With
         End If
@@ -49,9 +49,9 @@ Public Class OrdenacionExcel
         If Me.Columna IsNot Nothing Then
             With c.OrdenacionesConsulta.NuevaOrdenacion
                 .ObjetoConsulta = Me.Columna.ObjetoConsulta
-                .TipoOrdenacion = Sydadex.BI.Consultas.TiposOrdenacion.ASC
+                .TipoOrdenacion = Sydadex.BI.Consultas.TiposOrdenacion.Ascendente
                 ' Any stored value other than "DESC" is restored as ascending.
-                If Me.OrdenacionRow.ORDENACION = "DESC" Then .TipoOrdenacion = Sydadex.BI.Consultas.TiposOrdenacion.DESC
+                If Me.OrdenacionRow.ORDENACION = "DESC" Then .TipoOrdenacion = Sydadex.BI.Consultas.TiposOrdenacion.Descendente
             End With
         End If
     End Sub

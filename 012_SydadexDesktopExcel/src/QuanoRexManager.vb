@@ -640,7 +640,7 @@ Public Class QuanoRexManager
         Else
             ' Editing needs both the designer profile on the catalog and the designer flag on
             ' the repository. And is not short-circuit, so both sides are evaluated.
-            Return Catalogo.Perfil = PerfilesPredeterminados.Diseñador And Repo.SoyDisenador
+            Return Catalogo.Perfil = PerfilesPredeterminados.ControlTotal And Repo.SoyDisenador
         End If
     End Function
 
