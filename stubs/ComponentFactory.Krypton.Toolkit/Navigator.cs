@@ -34,7 +34,11 @@ namespace ComponentFactory.Krypton.Navigator
         public Image ImageLarge { get; set; }
         public string UniqueName { get; set; }
         public int LastVisibleSet { get; set; }
-        public Size MinimumSize2 { get; set; }
+        public Size AutoHiddenSlideSize { get; set; }
+        public int Flags { get; set; }
+        public LabelStyle ToolTipStyle { get; set; }
+        public KryptonContextMenu KryptonContextMenu { get; set; }
+        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get; } = new ButtonSpecCollection<ButtonSpecAny>();
         public PaletteState StateCommon { get { return new PaletteState(this); } }
     }
 
@@ -93,6 +97,8 @@ namespace ComponentFactory.Krypton.Navigator
         public PaletteState StateCommon { get; private set; }
         public bool AllowPageDrag { get; set; }
         public bool AllowTabFocus { get; set; }
+        public bool AllowPageReorder { get; set; }
+        public PaletteBackStyle PageBackStyle { get; set; }
         public string UniqueName { get; set; }
         public KryptonPage SelectedPage { get { return (KryptonPage)SelectedTab; } set { SelectedTab = value; } }
         public event EventHandler SelectedPageChanged;

@@ -90,6 +90,8 @@ namespace ComponentFactory.Krypton.Toolkit
         public LabelStyle LabelStyle { get; set; }
         public PaletteMode PaletteMode { get; set; }
         public VisualOrientation Orientation { get; set; }
+        /// <summary>The control that takes the focus for this label's mnemonic.</summary>
+        public Control Target { get; set; }
     }
 
     public class KryptonWrapLabel : Label, ISupportInitialize
@@ -226,6 +228,7 @@ namespace ComponentFactory.Krypton.Toolkit
         public bool HeaderVisibleSecondary { get { return secondary.Visible; } set { secondary.Visible = value; } }
         public HeaderStyle HeaderStylePrimary { get; set; }
         public HeaderStyle HeaderStyleSecondary { get; set; }
+        public VisualOrientation HeaderPositionPrimary { get; set; }
         public PaletteBackStyle GroupBackStyle { get; set; }
         public PaletteBorderStyle GroupBorderStyle { get; set; }
         public PaletteMode PaletteMode { get; set; }
@@ -266,6 +269,8 @@ namespace ComponentFactory.Krypton.Toolkit
         public PaletteBackStyle BackStyle { get; set; }
         public ButtonStyle ItemStyle { get; set; }
         public PaletteMode PaletteMode { get; set; }
+        /// <summary>The inner list: this control itself.</summary>
+        public ListBox ListBox { get { return this; } }
     }
 
     public class KryptonCheckedListBox : CheckedListBox, ISupportInitialize
@@ -311,10 +316,12 @@ namespace ComponentFactory.Krypton.Toolkit
     {
         public KryptonDataGridView() { StateCommon = new PaletteState(this); }
         public PaletteState StateCommon { get; private set; }
-        public DataGridViewStyle GridStyles { get; set; }
+        public GridStyles GridStyles { get; } = new GridStyles();
         public bool HideOuterBorders { get; set; }
         public PaletteMode PaletteMode { get; set; }
     }
+
+    public class GridStyles { public DataGridViewStyle Style { get; set; } public PaletteBackStyle StyleBackground { get; set; } }
 
     public class KryptonSplitterPanel : KryptonPanel { }
 
@@ -345,6 +352,8 @@ namespace ComponentFactory.Krypton.Toolkit
         public PaletteState StateCommon { get; private set; }
         public PaletteBackStyle BackStyle { get; set; }
         public ButtonStyle ItemStyle { get; set; }
+        /// <summary>The inner tree: this control itself.</summary>
+        public TreeView TreeView { get { return this; } }
     }
 
     public class KryptonTreeNode : TreeNode

@@ -120,8 +120,8 @@ Namespace Aplicaciones
         Me.chkSoloVisible.Checked = Dependencia.SoloSiOrigenVisible
         Me.tvObjetosConsulta.CheckBoxes = True
         Me.tvFiltros.CheckBoxes = True
-        Me.tvFiltros.ImageList = Dependencia.Repo.UI.ImageList16
-        Me.tvObjetosConsulta.ImageList = Dependencia.Repo.UI.ImageList16
+        Me.tvFiltros.ImageList = CType(Dependencia.Repo.UI, Repositorio.UIRepo).ImageList16
+        Me.tvObjetosConsulta.ImageList = CType(Dependencia.Repo.UI, Repositorio.UIRepo).ImageList16
         Me.PanelOrigen = Dependencia.Origen
         Me.PanelDestino = Dependencia.Destino
         Me.txtNombre.Text = Dependencia.Nombre
@@ -142,7 +142,7 @@ Namespace Aplicaciones
             Dim indice As Integer
             ' The index refers to the repository's ImageList16, the same list the trees use, so
             ' icons line up.
-            indice = Elemento.Repo.UI.BuscarImageIndex(Elemento)
+            indice = CType(Elemento.Repo.UI, Repositorio.UIRepo).BuscarImageIndex(Elemento)
             Me.ImageIndex = indice
             Me.SelectedImageIndex = indice
             Me.Text = Elemento.Nombre

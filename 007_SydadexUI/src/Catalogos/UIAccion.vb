@@ -26,8 +26,8 @@ Namespace Catalogos
             If Not Accion.EsCarpeta Then Me.AutoAcciones.OcultarAccion(AddressOf NuevoAccion)
             If Accion.EsCarpeta Then Me.AutoAcciones.OcultarAccion(AddressOf NuevoParametro)
 
-            Me.AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, Repositorio.Repo.IcoPropiedades16)
-            Me.AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, Repositorio.Repo.IcoEliminar16)
+            Me.AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, BI.Repositorio.Repo.IcoPropiedades16)
+            Me.AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, BI.Repositorio.Repo.IcoEliminar16)
             If Accion.EsCarpeta Then Me.AutoAcciones.OcultarAccion(AddressOf NuevoParametroConObjeto)
         End Sub
 

@@ -18,8 +18,8 @@ Namespace Catalogos
         End Sub
 
         Overrides Sub PostConstructor()
-            Me.AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, Repositorio.Repo.IcoPropiedades16)
-            Me.AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, Repositorio.Repo.IcoEliminar16)
+            Me.AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, BI.Repositorio.Repo.IcoPropiedades16)
+            Me.AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, BI.Repositorio.Repo.IcoEliminar16)
         End Sub
 
         Overrides Function FormPropiedades() As System.Windows.Forms.UserControl

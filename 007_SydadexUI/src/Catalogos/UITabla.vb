@@ -14,8 +14,8 @@ Namespace Catalogos
     End Sub
 
     Public Overrides Sub PostConstructor()
-      AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, Repositorio.Repo.IcoPropiedades16)
-      AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, Repositorio.Repo.IcoEliminar16)
+      AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, BI.Repositorio.Repo.IcoPropiedades16)
+      AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, BI.Repositorio.Repo.IcoEliminar16)
     End Sub
 
     Public Overrides Function FormPropiedades() As UserControl

@@ -19,6 +19,15 @@ Public Class Seleccionador
         MyBase.New(elementoPermitido)
     End Sub
 
+    Public Property MostrarOcultos As Boolean
+        Get
+            Return tv.MostrarOcultos
+        End Get
+        Set(ByVal value As Boolean)
+            tv.MostrarOcultos = value
+        End Set
+    End Property
+
     Public Sub FijarTitulos(ByVal miTituloCorto As String, Optional ByVal miTitulo As String = "")
         TituloCorto = miTituloCorto
         Titulo = miTitulo
@@ -38,6 +47,15 @@ Public Class Seleccionador
         AddHandler tv.BeforeExpand, Sub(s, e) e.Cancel = True
         Return Seleccionar(padre, actual)
     End Function
+
+    ''' <summary>Elige una conexión (servidor) entre las de las tecnologías.</summary>
+    Public Function SeleccionarServidor(ByVal tecnologias As BI.Recursos.Tecnologias, Optional ByVal actual As ClaseBase = Nothing) As Boolean
+        SoloServidores = True
+        tv.EstablecerElementosPermitidos(TiposBase.Tecnologia, TiposBase.Servidores, TiposBase.Servidor)
+        Return Seleccionar(tecnologias, actual)
+    End Function
+
+    Private SoloServidores As Boolean
 
     ''' <summary>Elige una columna de las consultas de los paneles de un informe.</summary>
     Public Function SeleccionarObjetoConsulta(ByVal paneles As BI.Aplicaciones.Paneles, Optional ByVal actual As ClaseBase = Nothing) As Boolean
@@ -61,6 +79,10 @@ Public Class Seleccionador
         End If
         If el IsNot Nothing AndAlso el.EsCarpeta AndAlso Not AdmitirCarpetas Then
             Box.MensajeExclamativo("No puede seleccionar una carpeta.")
+            Return False
+        End If
+        If el IsNot Nothing AndAlso SoloServidores AndAlso el.Tipo <> TiposBase.Servidor Then
+            Box.MensajeExclamativo("Seleccione una conexión.")
             Return False
         End If
         If el IsNot Nothing AndAlso tv.ElementosPermitidos.Count > 0 AndAlso Not tv.ElementosPermitidos.Contains(el.Tipo) Then

@@ -80,6 +80,19 @@ Namespace Comun
             Test()
         End Sub
 
+        Private Shared _Portapapeles As ClaseBase
+
+        ''' <summary>Copia el elemento para pegarlo en otra carpeta, aplicación o catálogo de esta sesión.</summary>
+        Public Sub CopiarEnPortapapeles()
+            _Portapapeles = _Base
+        End Sub
+
+        ''' <summary>El último elemento copiado, si no se ha eliminado después.</summary>
+        Public Shared Function ElementoEnPortapapeles() As ClaseBase
+            If _Portapapeles IsNot Nothing AndAlso _Portapapeles.HaSidoBorrado Then _Portapapeles = Nothing
+            Return _Portapapeles
+        End Function
+
         ''' <summary>La tecla Supr sobre el elemento: ejecuta su acción EliminaElemento si la tiene y está permitida.</summary>
         Friend Overridable Sub DeletePulsado()
             Dim a = _AutoAcciones.Items.FirstOrDefault(Function(x) x.Nombre = "EliminaElemento")

@@ -34,7 +34,7 @@ Friend Class UIConsulta
 
         ' ==================== Iconos de acciones mágicas ====================
 
-        AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, Repositorio.Repo.IcoPropiedades16)
+        AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, BI.Repositorio.Repo.IcoPropiedades16)
 
     End Sub
 

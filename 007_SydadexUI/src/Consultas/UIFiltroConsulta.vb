@@ -27,8 +27,8 @@ Friend Class UIFiltroConsulta
 
     Public Overrides Sub PostConstructor()
 
-        AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, Repositorio.Repo.IcoPropiedades16)
-        AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, Repositorio.Repo.IcoEliminar16)
+        AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, BI.Repositorio.Repo.IcoPropiedades16)
+        AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, BI.Repositorio.Repo.IcoEliminar16)
 
         ' Only folders can hold children, so plain filters hide the three actions that create
         ' children. The actions still check EsCarpeta themselves, so a call that skips the menu

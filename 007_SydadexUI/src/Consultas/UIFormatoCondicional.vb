@@ -27,8 +27,8 @@ Friend Class UIFormatoCondicional
 
     Public Overrides Sub PostConstructor()
 
-        AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, Repositorio.Repo.IcoPropiedades16)
-        AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, Repositorio.Repo.IcoEliminar16)
+        AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, BI.Repositorio.Repo.IcoPropiedades16)
+        AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, BI.Repositorio.Repo.IcoEliminar16)
 
     End Sub
 

@@ -34,7 +34,7 @@ Friend Class UIJerarquiaConsulta
         ' ==================== Iconos de acciones mágicas ====================
         '========================================================================
 
-        AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, Repositorio.Repo.IcoEliminar16)
+        AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, BI.Repositorio.Repo.IcoEliminar16)
 
     End Sub
 

@@ -33,8 +33,8 @@ Friend Class UIObjetoConsulta
         ' ==================== Iconos de acciones mágicas ====================
         '========================================================================
 
-        AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, Repositorio.Repo.IcoPropiedades16)
-        AutoAcciones.EstablecerIcono(AddressOf EliminarColumna, Repositorio.Repo.IcoEliminar16)
+        AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, BI.Repositorio.Repo.IcoPropiedades16)
+        AutoAcciones.EstablecerIcono(AddressOf EliminarColumna, BI.Repositorio.Repo.IcoEliminar16)
 
     End Sub
 

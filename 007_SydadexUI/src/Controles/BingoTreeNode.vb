@@ -47,7 +47,7 @@ Friend Class BingoTreeNode
 
     Public Sub IconoCambiado() Handles _Elemento.IconoCambiado
         If Elemento.Repo().UI IsNot Nothing Then
-            ImageIndex = Elemento.Repo().UI.BuscarImageIndex(Elemento)
+            ImageIndex = CType(Elemento.Repo().UI, Repositorio.UIRepo).BuscarImageIndex(Elemento)
         End If
         SelectedImageIndex = ImageIndex
     End Sub

@@ -23,7 +23,7 @@ Friend Class BingoTreeNodeSimple
         Elemento = e
         Me.Text = Elemento.Nombre
         ' The icon is read once here and does not follow later changes to the element.
-        Me.ImageIndex = Elemento.Repo.UI.BuscarImageIndex(Elemento)
+        Me.ImageIndex = CType(Elemento.Repo.UI, Repositorio.UIRepo).BuscarImageIndex(Elemento)
         Me.SelectedImageIndex = Me.ImageIndex
     End Sub
 

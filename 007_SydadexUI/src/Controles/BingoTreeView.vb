@@ -38,7 +38,11 @@ Friend Class BingoTreeView
     End Property
 
     Public Sub EstablecerUnSoloElementoPermitido(ByVal t As TiposBase)
-        _ElementosPermitidos = New List(Of TiposBase) From {t}
+        EstablecerElementosPermitidos(t)
+    End Sub
+
+    Public Sub EstablecerElementosPermitidos(ByVal ParamArray tipos() As TiposBase)
+        _ElementosPermitidos = New List(Of TiposBase)(tipos)
         Recargar()
     End Sub
 

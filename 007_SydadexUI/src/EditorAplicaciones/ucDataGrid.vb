@@ -698,7 +698,7 @@ Partial Friend Class ucDataGrid
                 DataGridView1.BorderStyle = BorderStyle.None
                 Dim b As New SolidBrush(Color.Gray)
 
-                Dim s As New Text.StringBuilder
+                Dim s As New System.Text.StringBuilder
                 If DataGridView1.Rows.Count = 0 Then
                     ' No exception means the query ran and returned nothing. An exception picks
                     ' one of the explanations below.

@@ -137,7 +137,7 @@ Friend Class ucGrafico
                 Do While indicador IsNot Nothing
                     If indicador.EsIndicador And indicador.Visible Then
                         If Not PanelBase.ConsultaPrincipal.EsPivot Then
-                            Dim Serie As Series = Nothing
+                            Dim Serie As System.Windows.Forms.DataVisualization.Charting.Series = Nothing
 
                             ' Series names must be unique within the chart's collection, so two
                             ' visible indicators with the same name cannot both be added.
@@ -178,7 +178,7 @@ Friend Class ucGrafico
                             For Each rv As DataRowView In q.ColumnasPivotadas
                                 contador += 1
                                 Dim valorpivot As String = q.NombreColumnaPivotada(contador - 1)
-                                Dim Serie As Series = Chart1.Series.Add(indicador.Nombre & " " & valorpivot)
+                                Dim Serie As System.Windows.Forms.DataVisualization.Charting.Series = Chart1.Series.Add(indicador.Nombre & " " & valorpivot)
 
                                 Serie.LabelFormat = indicador.Formato
                                 Serie.Item("PieDrawingStyle") = "SoftEdge"
@@ -344,7 +344,7 @@ Friend Class ucGrafico
         ElseIf HR.ChartElementType = ChartElementType.LegendItem Then
             Dim li As LegendItem = HR.Object
             ' Legend items are matched to series by name.
-            For Each serieleyenda As Series In Chart1.Series
+            For Each serieleyenda As System.Windows.Forms.DataVisualization.Charting.Series In Chart1.Series
                 If serieleyenda.Name = li.Name Then
                     If DicSeries.ContainsKey(serieleyenda) Then
                         frmPropiedades.SelectedObject = DicSeries.Item(serieleyenda)

@@ -161,7 +161,7 @@ Friend Class ucPanelBase
         Next
         Cursor = Cursors.WaitCursor
         Try
-            Query = PanelBase.ConsultaPrincipal.Consultas.NuevaTareaQuery(filtros)
+            Query = PanelBase.ConsultaPrincipal.NuevaTareaQuery(filtros)
             Query.Ejecutar(Nothing)
             EjecutadoOK = Query.Excepcion Is Nothing
             _Desactualizada = False

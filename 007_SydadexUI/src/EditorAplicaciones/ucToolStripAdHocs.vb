@@ -13,7 +13,7 @@ Friend Class ucToolStripAdHocs
 
 
     Friend Sub New(ByVal uc As ucPanelBase)
-
+        MyBase.New()
         Me.ucPanelBase = uc
         ' Assigning through the WithEvents field subscribes to InformeAdHocCreado, so uc.PanelBase
         ' must be set before this strip is built.

@@ -72,7 +72,7 @@ Friend Class ucTuent
                 ' Each row must hold an Integer-convertible bi_id_geografico and a
                 ' Double-convertible indicator value. A DBNull or non-numeric value throws, and
                 ' the catch below shows the message instead of the map.
-                Dim data() As Tuent.DataPoint = (From r In q.DataTable.Rows Select CType(r, DataRow) Select New Tuent.DataPoint(
+                Dim data() As Tuent.DataPoint = (From r In q.DataTable.Rows.Cast(Of DataRow)() Select New Tuent.DataPoint(
                                                  CType(r("bi_id_geografico"), Integer),
                                                  CType(r(Indicador.CampoAlias()), Double))).ToArray()
                 uri = Tuent.Request.CreateMap(data)

@@ -25,10 +25,23 @@ Friend Class WorkspaceDisenyador
 
     End Sub
 
-    Public ReadOnly Property Catalogo() As BI.Catalogos.Catalogo
+    Public Property Catalogo() As BI.Catalogos.Catalogo
         Get
             Return _Catalogo
         End Get
+        Set(ByVal value As BI.Catalogos.Catalogo)
+            _Catalogo = value
+            PageCatalogos.Controls.Clear()
+            PageTablas.Controls.Clear()
+            If value Is Nothing Then Return
+            tvCatalogo = NuevoTV(value.Objetos, BI.Core.TiposBase.Objeto)
+            tvTablas = NuevoTV()
+            tvTablas.ElementoPadre = value.Databases
+            uiTablas = CType(value.Tablas.UI, Catalogos.UITablas)
+            PageCatalogos.Controls.Add(tvCatalogo)
+            PageTablas.Controls.Add(tvTablas)
+            SeleccionarPrimeraTablaReal()
+        End Set
     End Property
 
     Private Sub SeleccionarPrimeraTablaReal()

@@ -74,6 +74,24 @@ Namespace PropiedadesGraficos
             End Set
         End Property
 
+        Public Property BackColor2() As Color
+            Get
+                Return Propiedades("BackColor2").Color
+            End Get
+            Set(ByVal value As Color)
+                Propiedades("BackColor2").Color = value
+            End Set
+        End Property
+
+        Public Property BackChartColor2() As Color
+            Get
+                Return Propiedades("BackChartColor2").Color
+            End Get
+            Set(ByVal value As Color)
+                Propiedades("BackChartColor2").Color = value
+            End Set
+        End Property
+
         Public Property BackHatchStyle() As ChartHatchStyle
             Get
                 Return CType(Propiedades("BackHatchStyle").TipoDato, ChartHatchStyle)

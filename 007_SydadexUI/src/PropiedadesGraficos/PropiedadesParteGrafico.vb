@@ -609,7 +609,7 @@ Namespace PropiedadesGraficos
                             If a.Indicador Is Serie.Indicador And a.ChartType <> value And Not a Is Me Then
                                 a.ChartType = value
                             End If
-                            Dim s As Series = CType(a.DundasSerie, Series)
+                            Dim s As System.Windows.Forms.DataVisualization.Charting.Series = CType(a.DundasSerie, System.Windows.Forms.DataVisualization.Charting.Series)
                             If s IsNot Nothing AndAlso s.ChartType <> value Then
                                 s.ChartType = value
                             End If

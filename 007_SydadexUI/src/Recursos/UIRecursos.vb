@@ -143,8 +143,8 @@ Namespace Recursos
             Return CType(Base(), Plantilla)
         End Function
 
-        ''' <summary>El formato de la plantilla según su tipo de presentación.</summary>
-        Public Function PropiedadesPanelBase() As PropiedadesGraficos.PropiedadesPanelBase
+        ''' <summary>El formato de la plantilla según su tipo de presentación (Object: FrmPlantilla llama a los miembros del tipo concreto).</summary>
+        Public Function PropiedadesPanelBase() As Object
             Return PropiedadesGraficos.VinculadorPropiedades.CreaPropiedadesPanelBase(Plantilla.TipoPresentacion, Plantilla.Propiedades)
         End Function
 

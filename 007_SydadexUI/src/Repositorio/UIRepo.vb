@@ -202,63 +202,63 @@ Namespace Repositorio
                     Try
                         Select Case b.Tipo
                             Case Core.TiposBase.Acciones
-                                b.UI = New Catalogos.UIAcciones(CType(b, Catalogos.Acciones))
+                                b.UI = New Catalogos.UIAcciones(CType(b, BI.Catalogos.Acciones))
                             Case Core.TiposBase.Consultas
-                                b.UI = New Consultas.UIConsultas(CType(b, Consultas.Consultas))
+                                b.UI = New Consultas.UIConsultas(CType(b, BI.Consultas.Consultas))
                             Case Core.TiposBase.ParametrosCatalogo
-                                b.UI = New Catalogos.UIParametrosCatalogo(CType(b, Catalogos.ParametrosCatalogo))
+                                b.UI = New Catalogos.UIParametrosCatalogo(CType(b, BI.Catalogos.ParametrosCatalogo))
                             Case Core.TiposBase.Objetos
-                                b.UI = New Catalogos.UIObjetos(CType(b, Catalogos.Objetos))
+                                b.UI = New Catalogos.UIObjetos(CType(b, BI.Catalogos.Objetos))
                             Case Core.TiposBase.Relaciones
-                                b.UI = New Catalogos.UIRelaciones(CType(b, Catalogos.Relaciones))
+                                b.UI = New Catalogos.UIRelaciones(CType(b, BI.Catalogos.Relaciones))
                             Case Core.TiposBase.HojasCatalogo
-                                b.UI = New Catalogos.UIHojas(CType(b, Catalogos.Hojas))
+                                b.UI = New Catalogos.UIHojas(CType(b, BI.Catalogos.Hojas))
                             Case Core.TiposBase.TablasCatalogo
-                                b.UI = New Catalogos.UITablas(CType(b, Catalogos.Tablas))
+                                b.UI = New Catalogos.UITablas(CType(b, BI.Catalogos.Tablas))
                             Case Core.TiposBase.Databases
-                                b.UI = New Catalogos.UIDatabase(CType(b, Recursos.Databases))
+                                b.UI = New Catalogos.UIDatabase(CType(b, BI.Recursos.Databases))
                             Case Core.TiposBase.Permisos
                                 b.UI = New Aplicaciones.UIPermisos(CType(b, Permisos))
                             Case Core.TiposBase.Catalogo
-                                b.UI = New Catalogos.UICatalogo(CType(b, Catalogos.Catalogo))
+                                b.UI = New Catalogos.UICatalogo(CType(b, BI.Catalogos.Catalogo))
                             Case Core.TiposBase.Permiso
                                 b.UI = New Aplicaciones.UIPermiso(CType(b, Permiso))
                             Case Core.TiposBase.Catalogos
-                                b.UI = New Catalogos.UICatalogos(CType(b, Catalogos.Catalogos))
+                                b.UI = New Catalogos.UICatalogos(CType(b, BI.Catalogos.Catalogos))
                             Case Core.TiposBase.Plantillas
-                                b.UI = New Recursos.UIPlantillas(CType(b, Recursos.Plantillas))
+                                b.UI = New Recursos.UIPlantillas(CType(b, BI.Recursos.Plantillas))
                             Case Core.TiposBase.Informes
-                                b.UI = New Aplicaciones.UIInformes(CType(b, Aplicaciones.Informes))
+                                b.UI = New Aplicaciones.UIInformes(CType(b, BI.Aplicaciones.Informes))
                             Case Core.TiposBase.Aplicacion
-                                b.UI = New Aplicaciones.UIAplicacion(CType(b, Aplicaciones.Aplicacion))
+                                b.UI = New Aplicaciones.UIAplicacion(CType(b, BI.Aplicaciones.Aplicacion))
                             Case Core.TiposBase.Aplicaciones
-                                b.UI = New Aplicaciones.UIAplicaciones(CType(b, Aplicaciones.Aplicaciones))
+                                b.UI = New Aplicaciones.UIAplicaciones(CType(b, BI.Aplicaciones.Aplicaciones))
                             Case Core.TiposBase.Tecnologias
-                                b.UI = New Recursos.UITecnologias(CType(b, Recursos.Tecnologias))
+                                b.UI = New Recursos.UITecnologias(CType(b, BI.Recursos.Tecnologias))
                             Case Core.TiposBase.Recursos
-                                b.UI = New Recursos.UIRecursos(CType(b, Recursos.Recursos))
+                                b.UI = New Recursos.UIRecursos(CType(b, BI.Recursos.Recursos))
                             Case Core.TiposBase.Usuarios
-                                b.UI = New UIUsuarios(CType(b, Repositorio.Usuarios))
+                                b.UI = New UIUsuarios(CType(b, BI.Repositorio.Usuarios))
                             Case Core.TiposBase.Seguridad
-                                b.UI = New Repositorio.UISeguridad(CType(b, Repositorio.Seguridad))
+                                b.UI = New Repositorio.UISeguridad(CType(b, BI.Repositorio.Seguridad))
                             Case Core.TiposBase.Campo
-                                b.UI = New Catalogos.UIObjeto(CType(b, Catalogos.Objeto))
+                                b.UI = New Catalogos.UIObjeto(CType(b, BI.Catalogos.Objeto))
                             Case Core.TiposBase.Propiedad
-                                b.UI = New Recursos.UIPropiedad(CType(b, Recursos.Propiedad))
+                                b.UI = New Recursos.UIPropiedad(CType(b, BI.Recursos.Propiedad))
                             Case Core.TiposBase.Informe
-                                b.UI = New Aplicaciones.UIInforme(CType(b, Aplicaciones.Informe))
+                                b.UI = New Aplicaciones.UIInforme(CType(b, BI.Aplicaciones.Informe))
                             Case Core.TiposBase.Libreria
-                                b.UI = New Catalogos.UILibrerias(CType(b, Catalogos.Librerias))
+                                b.UI = New Catalogos.UILibrerias(CType(b, BI.Catalogos.Librerias))
                             Case Core.TiposBase.Libreria_Clase
-                                b.UI = New Catalogos.UILibreria(CType(b, Catalogos.Libreria))
+                                b.UI = New Catalogos.UILibreria(CType(b, BI.Catalogos.Libreria))
                             Case Core.TiposBase.Complementos
-                                b.UI = New Aplicaciones.UIComplementos(CType(b, Aplicaciones.Complementos))
+                                b.UI = New Aplicaciones.UIComplementos(CType(b, BI.Aplicaciones.Complementos))
                             Case Core.TiposBase.Complemento
-                                b.UI = New Aplicaciones.UIComplemento(CType(b, Aplicaciones.Complemento))
+                                b.UI = New Aplicaciones.UIComplemento(CType(b, BI.Aplicaciones.Complemento))
                             Case Core.TiposBase.TablaCatalogoReal
-                                b.UI = New Catalogos.UITablaReal(CType(b, Recursos.TablaReal))
+                                b.UI = New Catalogos.UITablaReal(CType(b, BI.Recursos.TablaReal))
                             Case Core.TiposBase.CampoReal
-                                b.UI = New Catalogos.UICampoReal(CType(b, Recursos.CampoReal))
+                                b.UI = New Catalogos.UICampoReal(CType(b, BI.Recursos.CampoReal))
                             Case Else
                                 ' This needs a public constructor on inf.UI that takes a single
                                 ' argument accepting b.
