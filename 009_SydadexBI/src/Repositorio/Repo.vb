@@ -52,7 +52,17 @@ Namespace Repositorio
             _Seguridad = New Seguridad(Me)
         End Sub
 
-        ''' <summary>A new solution with one repository row and nothing else, not yet saved.</summary>
+        ''' <summary>
+        ''' The technologies a new solution offers for its first server: name, provider and the connection-string
+        ''' template (Bngml over the server's SERVIDOR, DATABASE, TIPO_AUTENTIFICACION, USUARIO and PASSWORD).
+        ''' </summary>
+        Private Shared ReadOnly TecnologiasPredeterminadas As String()() = {
+            New String() {"SQL Server", Global.Sydadex.BI.Recursos.TiposProveedor.SqlClient.ToString,
+                "Data Source=[[SERVIDOR]];Initial Catalog=[[DATABASE]];¿¿TIPO_AUTENTIFICACION='Windows'??Integrated Security=True|?¿¿TIPO_AUTENTIFICACION!='Windows'??User ID=[[USUARIO]];Password=[[PASSWORD]]|?"},
+            New String() {"ODBC", Global.Sydadex.BI.Recursos.TiposProveedor.ODBC.ToString,
+                "DSN=[[SERVIDOR]];¿¿DATABASE!=''??Database=[[DATABASE]];|?¿¿TIPO_AUTENTIFICACION!='Windows'??UID=[[USUARIO]];PWD=[[PASSWORD]]|?"}}
+
+        ''' <summary>A new solution with its repository row and the default technologies, not yet saved.</summary>
         Public Shared Function NuevaSolucionEnBlanco() As Repo
             Dim ds As New dsBingo
             ds.BI_ID.AddBI_IDRow(1)
@@ -60,8 +70,15 @@ Namespace Repositorio
             r.ID_REPOSITORIO = 1
             r.NOMBRE = "Nueva solución"
             ds.BI_REPOSITORIOS.AddBI_REPOSITORIOSRow(r)
+            Dim repo As New Repo(ds, CType(Nothing, ManagerServicioBingo))
+            For Each t In TecnologiasPredeterminadas
+                Dim tecnologia = repo.Tecnologias.NuevaTecnologia()
+                tecnologia.Nombre = t(0)
+                tecnologia.TipoProveedor = CType([Enum].Parse(GetType(Global.Sydadex.BI.Recursos.TiposProveedor), t(1)), Global.Sydadex.BI.Recursos.TiposProveedor)
+                tecnologia.ConnectionString = t(2)
+            Next
             ds.AcceptChanges()
-            Return New Repo(ds, CType(Nothing, ManagerServicioBingo))
+            Return repo
         End Function
 
         ''' <summary>A new, unsaved solution made from the demo repository that ships with the framework.</summary>
