@@ -64,7 +64,7 @@ Namespace SydadexBI
             Assert.Equal(1, hijoEliminado)
             Assert.Equal(1, relacionesCambiadas)
             Assert.Empty(relaciones.Elementos)
-            Assert.Equal(0, CType(repo.Ds.BI_RELACIONES, DataTable).Select().Length)
+            Assert.Equal(0, repo.Ds.Tables("BI_RELACIONES").Select().Length)
         End Sub
 
     End Class
