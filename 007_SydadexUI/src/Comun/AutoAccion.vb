@@ -86,13 +86,13 @@ Namespace Comun
 
         ''' <summary>
         ''' El usuario conectado puede ver la acción según los atributos del miembro y el estado de la solución.
-        ''' Sin solución abierta sólo quedan las que no piden nada de ella.
+        ''' Sin solución abierta (trabajo local, sin servidor) quedan las que no piden nada de ella.
         ''' </summary>
         Public Function ConPermiso() As Boolean
             Dim r As Sydadex.BI.Repositorio.Repo = Acciones.Repo
             If r Is Nothing Then
                 Return Not (Tiene(GetType(SoloModoConectado)) Or Tiene(GetType(SoloServidorAttribute)) Or Tiene(GetType(SoloAdministradoresAttribute)) _
-                    Or Tiene(GetType(SoloDisenadoresAttribute)) Or Tiene(GetType(SoloPropietarioAttribute)) Or Tiene(GetType(SoloLocalYAdmins)) _
+                    Or Tiene(GetType(SoloDisenadoresAttribute)) Or Tiene(GetType(SoloPropietarioAttribute)) _
                     Or Tiene(GetType(BetaAttribute)) Or Tiene(GetType(GrupoBetaAttribute)))
             End If
             If Tiene(GetType(SoloServidorAttribute)) AndAlso r.EsLocal Then Return False

@@ -29,7 +29,6 @@ Namespace Comun
             Text = "Sydadex Classic"
             Size = New Size(1200, 800)
             StartPosition = FormStartPosition.CenterScreen
-            Icon = Framework.General.Graficos.SydadexLogo
             Archivo = New AccionesArchivo(Me)
             Controls.Add(Split)
             Controls.Add(Estado)
@@ -82,7 +81,7 @@ Namespace Comun
 
         Public Sub AbrirSolucion(ByVal r As Repo) Implements IFrmBingo.AbrirSolucion
             If r Is Nothing Then Return
-            InicializarUI(r)
+            If r.UI Is Nothing Then InicializarUI(r)
             _Repo = r
             If Not String.IsNullOrEmpty(r.FileNameLocal) Then dsSolucionesRecientes.Registrar(r.FileNameLocal, True)
             AccionesRepositorio = New AccionesRepo(r, Me)

@@ -1,0 +1,81 @@
+Imports System
+Imports System.Linq
+Imports System.Windows.Forms
+Imports Sydadex.BI.Catalogos
+Imports Sydadex.BI.Repositorio
+Imports Sydadex.UI.Comun
+Imports Xunit
+
+Namespace SydadexUI
+
+    ''' <summary>The command menus that AutoAcciones builds from the presenters' and the desktop's Accion methods.</summary>
+    Public Class MenusTests
+
+        Private Shared Function SolucionConCatalogo(ByRef cat As Catalogo) As Repo
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            cat = r.Catalogos.NuevoCatalogoRolap()
+            frmDesktop.InicializarUI(r)
+            Return r
+        End Function
+
+        Private Shared Function Textos(ByVal menu As ToolStrip) As String()
+            Return menu.Items.OfType(Of ToolStripMenuItem).Select(Function(i) i.Text).ToArray
+        End Function
+
+        <Fact>
+        Public Sub ElMenuDeUnObjetoVaPorPosicionYSinLasAccionesOcultas()
+            Dim cat As Catalogo = Nothing
+            SolucionConCatalogo(cat)
+            Dim objeto = cat.Objetos.NuevoObjeto(TiposObjetos.Objeto)
+            Dim carpeta = cat.Objetos.NuevaCarpeta("Carpeta")
+
+            Dim menuObjeto = Textos(CType(objeto.UI, UIBase).AutoAcciones.ContextMenuStrip)
+            Dim menuCarpeta = Textos(CType(carpeta.UI, UIBase).AutoAcciones.ContextMenuStrip)
+
+            ' UIObjeto hides "Nueva carpeta" and "Pegar" on an object, "Convertir en indicador" and
+            ' "Ver valores" on a folder, and the list-of-values refresh on both.
+            Assert.DoesNotContain("Nueva carpeta", menuObjeto)
+            Assert.Contains("Convertir en indicador", menuObjeto)
+            Assert.Contains("Nueva carpeta", menuCarpeta)
+            Assert.DoesNotContain("Convertir en indicador", menuCarpeta)
+            Assert.DoesNotContain("Actualizar lista de valores", menuObjeto.Concat(menuCarpeta))
+            ' Position order: Propiedades (1) first, then Nueva carpeta (3), Nuevo objeto (4).
+            Assert.Equal("Propiedades", menuCarpeta.First)
+            Assert.True(Array.IndexOf(menuCarpeta, "Nueva carpeta") < Array.IndexOf(menuCarpeta, "Nuevo objeto"))
+        End Sub
+
+        <Fact>
+        Public Sub ElEscritorioSoloOfreceLoQueLaSolucionAbiertaPermite()
+            Using frm As New frmDesktop
+                ' No solution: only the File actions, in position order.
+                Assert.Equal({"Nueva solución", "Abrir solución", "Conectar con servidor"}, Textos(CType(frm.MainMenuStrip.Items(0), ToolStripMenuItem).DropDown))
+                Assert.DoesNotContain("Guardar", frm.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).SelectMany(Function(m) Textos(m.DropDown)))
+
+                Dim cat As Catalogo = Nothing
+                frm.AbrirSolucion(SolucionConCatalogo(cat))
+                Dim todas = frm.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).SelectMany(Function(m) Textos(m.DropDown)).ToArray
+                ' A solution is open: Save appears; user administration needs a server.
+                Assert.Contains("Guardar", todas)
+                Assert.DoesNotContain("Administración de usuarios", todas)
+            End Using
+        End Sub
+    End Class
+
+    ''' <summary>UIRepo gives every element of a solution the presenter of its model class.</summary>
+    Public Class UIRepoTests
+
+        <Fact>
+        Public Sub CadaElementoRecibeElPresentadorDeSuClase()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim antes = r.Catalogos.NuevoCatalogoRolap()
+            frmDesktop.InicializarUI(r)
+            Dim despues = r.Catalogos.NuevoCatalogoRolap()
+
+            Assert.IsType(Of Sydadex.UI.Repositorio.UIRepo)(r.UI)
+            Assert.IsType(Of Sydadex.UI.Catalogos.UICatalogo)(antes.UI)
+            Assert.IsType(Of Sydadex.UI.Catalogos.UITablas)(antes.Tablas.UI)
+            Assert.IsType(Of Sydadex.UI.Catalogos.UICatalogo)(despues.UI)
+            Assert.IsType(Of Sydadex.UI.Catalogos.UICatalogos)(r.Catalogos.UI)
+        End Sub
+    End Class
+End Namespace
