@@ -18,8 +18,8 @@ namespace Sydadex.Sql {
         RequiresInternalHandler = 512
     }
 
-    /// <summary>Gives a class or interface its name in SDL, the Sydadex serialisation language.</summary>
-    [AttributeUsage(AttributeTargets.Class | AttributeTargets.Interface, Inherited = true)]
+    /// <summary>Gives a type or member its name in SDL, the Sydadex serialisation language.</summary>
+    [AttributeUsage(AttributeTargets.All, Inherited = true)]
     public sealed class SDL : Attribute {
         internal readonly string emy;
 
@@ -39,12 +39,12 @@ namespace Sydadex.Sql {
     }
 
     /// <summary>Marks a property that SDL serialisation leaves out.</summary>
-    [AttributeUsage(AttributeTargets.Property | AttributeTargets.Field)]
+    [AttributeUsage(AttributeTargets.All)]
     public sealed class NoSerialize : Attribute {
     }
 
     /// <summary>Marks the property that holds an object's content, and the types that content may be.</summary>
-    [AttributeUsage(AttributeTargets.Property | AttributeTargets.Field, AllowMultiple = true)]
+    [AttributeUsage(AttributeTargets.All, AllowMultiple = true)]
     public sealed class Content : Attribute {
         public Content(params Type[] types) {
             Types = types;
@@ -58,24 +58,24 @@ namespace Sydadex.Sql {
     /// written out, or the name of a static string property of a resource class.
     /// </summary>
     [AttributeUsage(AttributeTargets.All)]
-    public sealed class Description : Attribute {
+    public class DescriptionAttribute : Attribute {
         private readonly string text;
         private readonly Type resourceType;
 
-        public Description(string text) {
+        public DescriptionAttribute(string text) {
             this.text = text;
         }
 
-        public Description(Type resourceType, string resourceName) {
+        public DescriptionAttribute(Type resourceType, string resourceName) {
             this.resourceType = resourceType;
             text = resourceName;
         }
 
-        public Description(string resourceName, Type resourceType) : this(resourceType, resourceName) {
+        public DescriptionAttribute(string resourceName, Type resourceType) : this(resourceType, resourceName) {
         }
 
         /// <summary>The text, read from the resource class when the attribute names one.</summary>
-        public string Text {
+        public string Description {
             get {
                 if (resourceType == null) {
                     return text;
@@ -95,8 +95,8 @@ namespace Sydadex.Sql {
 
         /// <summary>The Description text of the enumeration value, or its name when it has none.</summary>
         public static string DescriptionAttribute(this Enum value) {
-            Description description = value.GetEnumAttribute<Description>();
-            return description == null ? value.ToString() : description.Text;
+            global::Sydadex.Sql.DescriptionAttribute description = value.GetEnumAttribute<global::Sydadex.Sql.DescriptionAttribute>();
+            return description == null ? value.ToString() : description.Description;
         }
     }
 }

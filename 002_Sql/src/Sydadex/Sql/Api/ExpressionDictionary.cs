@@ -2,14 +2,22 @@ using System;
 using System.Collections.Generic;
 
 namespace Sydadex.Sql {
-    /// <summary>Expressions by name (names compared without regard to case): the variables of a script or job.</summary>
-    public class ExpressionDictionary : Dictionary<string, IExpression> {
-        public ExpressionDictionary() : base(StringComparer.OrdinalIgnoreCase) {
+    /// <summary>Values by name, names compared without regard to case.</summary>
+    public class StringDictionary<T> : Dictionary<string, T> {
+        public StringDictionary() : base(StringComparer.OrdinalIgnoreCase) {
         }
+    }
 
+    /// <summary>Expressions by name: the variables of a script or job.</summary>
+    public class ExpressionDictionary : StringDictionary<IExpression> {
         /// <summary>Sets the expression of the name, adding the name when it is new.</summary>
         public void AddOrUpdate(string key, IExpression value) {
             this[key] = value;
         }
+    }
+
+    /// <summary>An object that finishes setting itself up once all its properties are read.</summary>
+    public interface IInitialize {
+        void Initialize();
     }
 }
