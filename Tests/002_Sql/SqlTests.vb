@@ -38,18 +38,6 @@ Public Class SqlTests
         Assert.Equal({"a", "b,c", "d"}, "a,""b,c"",d".Descomponer())
     End Sub
 
-    Private Class Replacement
-        Implements IReplacement
-        Private ReadOnly Find, ReplaceWith As String
-        Sub New(find As String, replaceWith As String)
-            Me.Find = find
-            Me.ReplaceWith = replaceWith
-        End Sub
-        Public Function Replace(text As String) As String Implements IReplacement.Replace
-            Return text.Replace(Find, ReplaceWith)
-        End Function
-    End Class
-
     <Fact>
     Public Sub SubstitutionsRepeatUntilTheTextSettles()
         Dim context As New Context With {.Sustituciones = {New Replacement("$b", "x"), New Replacement("$a", "$b")}}
