@@ -206,7 +206,7 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
     /// Always null, and the setter always throws, so this object cannot be given a nested
     /// predicate.
     /// </summary>
-    IMultiPredicate IExpression.Predicate
+    public IMultiPredicate Predicate
     {
         get
         {
@@ -229,4 +229,8 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
             this.storedValue = RuntimeHelpers.GetObjectValue(value);
         }
     }
+
+    public ICatalog Catalog { get; set; }
+
+    public FilterType FilterType { get; set; }
 }

@@ -615,7 +615,7 @@ partial class JoinPathFinder
 {
     internal dynamic cur { get; set; }
 }
-internal enum JoinType { Normal, Step, Catch, Try }
+namespace Sydadex.Sql.Parsing { internal enum JoinType { Normal, Step, Catch, Try } }
 internal class JoinTypeNode : GrammarNode
 {
     public JoinTypeNode(params object[] parts) : base(parts) { }

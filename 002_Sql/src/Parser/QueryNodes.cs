@@ -45,9 +45,8 @@ internal partial class ColumnExpression : ExpressionNode2, IExpression
     }
 
     string IExpression.SydadexSql() { return SQL(); }
-    IObjeto IExpression.BusinessObject { get; set; }
-    IMultiPredicate IExpression.Predicate { get; set; }
-    object IExpression.Value { get; set; }
+    ICatalog IExpression.Catalog { get; set; }
+    FilterType IExpression.FilterType { get; set; }
 }
 
 /// <summary>The WHERE part of a query: the filters its rows must meet.</summary>

@@ -49,12 +49,15 @@ namespace Sydadex.Sql {
         string Formato { get; set; }
     }
 
-    /// <summary>A piece of Sydadex SQL that can be written back as Sydadex SQL.</summary>
+    /// <summary>A piece of Sydadex SQL that can be written back as Sydadex SQL, over the catalogue it is read in.</summary>
     public interface IExpression {
         string SydadexSql();
-        IObjeto BusinessObject { get; set; }
-        IMultiPredicate Predicate { get; set; }
-        object Value { get; set; }
+        ICatalog Catalog { get; set; }
+        FilterType FilterType { get; set; }
+    }
+
+    /// <summary>An expression whose value, once evaluated, is of type T.</summary>
+    public interface IExpression<T> : IExpression {
     }
 
     /// <summary>One predicate of a filter.</summary>
