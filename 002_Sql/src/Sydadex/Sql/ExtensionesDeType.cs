@@ -9,7 +9,7 @@ using Sydadex.Sql.DataSources;
 
 namespace Sydadex.Sql
 {
-    public static class ExtensionesDeType
+    public static partial class ExtensionesDeType
     {
         /// <summary>
         /// Serializable means SDL is found on the type or an interface, or the type is a data
@@ -57,7 +57,7 @@ namespace Sydadex.Sql
             var tipo = ResolveSdlType(t);
             if (tipo != null)
             {   
-                SDL s = (SDL)t.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
+                SDL s = (SDL)tipo.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
                 return s.emy;
             }
             return String.Empty;

@@ -74,6 +74,13 @@ namespace Sydadex.Sql {
         public DescriptionAttribute(string resourceName, Type resourceType) : this(resourceType, resourceName) {
         }
 
+        /// <summary>A description that also gives the member a short code (a language's two letters).</summary>
+        public DescriptionAttribute(string code, Type resourceType, string resourceName) : this(resourceType, resourceName) {
+            Code = code;
+        }
+
+        public string Code { get; }
+
         /// <summary>The text, read from the resource class when the attribute names one.</summary>
         public string Description {
             get {
@@ -91,6 +98,12 @@ namespace Sydadex.Sql {
         public static T GetEnumAttribute<T>(this Enum value) where T : Attribute {
             FieldInfo field = value.GetType().GetField(value.ToString());
             return field == null ? null : field.GetCustomAttribute<T>(false);
+        }
+
+        /// <summary>The code its Description gives the enumeration value, or null.</summary>
+        public static string CodeAttribute(this Enum value) {
+            global::Sydadex.Sql.DescriptionAttribute description = value.GetEnumAttribute<global::Sydadex.Sql.DescriptionAttribute>();
+            return description == null ? null : description.Code;
         }
 
         /// <summary>The Description text of the enumeration value, or its name when it has none.</summary>

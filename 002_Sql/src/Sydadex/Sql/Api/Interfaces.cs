@@ -120,7 +120,7 @@ namespace Sydadex.Sql {
         string Name { get; set; }
         SqlDialect Dialect { get; set; }
         DataSourceType Type { get; set; }
-        string ConnectionString();
+        string ConnectionString { get; }
     }
 
     /// <summary>Kind of a business object.</summary>

@@ -85,4 +85,35 @@ namespace Sydadex.Sql {
         Internal,
         SydadexSql
     }
+
+    /// <summary>The column (or columns) that identify an entity's row; AutoIncrement when the database numbers it.</summary>
+    [AttributeUsage(AttributeTargets.All)]
+    public sealed class PrimaryKeyAttribute : Attribute {
+        public bool AutoIncrement { get; set; }
+    }
+
+    /// <summary>The type is written as the text it converts to and from (its widening operators).</summary>
+    [AttributeUsage(AttributeTargets.All)]
+    public sealed class StringWideningAttribute : Attribute {
+    }
+
+    /// <summary>The property is written encrypted.</summary>
+    [AttributeUsage(AttributeTargets.All)]
+    public sealed class SerializeEncryptedAttrribute : Attribute {
+    }
+
+    /// <summary>The group an action or a type is listed under.</summary>
+    [AttributeUsage(AttributeTargets.All)]
+    public sealed class CategoryAttribute : Attribute {
+        public CategoryAttribute(string category) {
+            Category = category;
+        }
+
+        public string Category { get; }
+    }
+
+    /// <summary>An object that is written as another one (a location as its file, folder or address).</summary>
+    public interface ICustomSerialize {
+        object SerializeAs();
+    }
 }

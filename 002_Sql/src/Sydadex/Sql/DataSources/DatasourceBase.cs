@@ -118,9 +118,9 @@ namespace Sydadex.Sql.DataSources {
         /// <summary>
         /// Returns null for every source that has no connection string of its own.
         /// </summary>
-        public virtual string ConnectionString() {
+        public virtual string ConnectionString { get {
             return null;
-        }
+        } set { throw new NotSupportedException(); } }
         internal IEnumerable<ColumnExpression> wg() {
             return new ColumnExpression[0];
         }
@@ -175,9 +175,9 @@ namespace Sydadex.Sql.DataSources {
                 providerName = value;
             }
         }
-        public override string ConnectionString() {
+        public override string ConnectionString { get {
             return connectionString;
-        }
+        } set { connectionString = value; } }
     }
     public partial class DatasourceNamed : DatasourceBase {
         private string datasourceName;
@@ -265,7 +265,7 @@ namespace Sydadex.Sql.DataSources {
         /// "srv", database "db" and integrated security give a string with Data Source=srv, Initial
         /// Catalog=db and Integrated Security=True.
         /// </summary>
-        public override string ConnectionString() {
+        public override string ConnectionString { get {
             SqlConnectionStringBuilder c = new SqlConnectionStringBuilder();
             if (Server != null) {
                 c.DataSource = Server;
@@ -283,7 +283,7 @@ namespace Sydadex.Sql.DataSources {
                 }
             }
             return c.ConnectionString;
-        }
+        } }
     }
     public partial class DatasourceSqlServerFile : DatasourceBase {
         private string server;
@@ -369,7 +369,7 @@ namespace Sydadex.Sql.DataSources {
         /// <summary>
         /// A SQL Server connection with integrated security that attaches the database file.
         /// </summary>
-        public override string ConnectionString() {
+        public override string ConnectionString { get {
             SqlConnectionStringBuilder c = new SqlConnectionStringBuilder();
             if (Server != null) {
                 c.DataSource = Server;
@@ -382,6 +382,6 @@ namespace Sydadex.Sql.DataSources {
             }
             c.IntegratedSecurity = true;
             return c.ConnectionString;
-        }
+        } }
     }
 }
