@@ -59,7 +59,6 @@ Public Class MetaHoja
         End Get
         Set(ByVal value As IO.FileInfo)
             Ubicacion(True, value?.FullName)
-            GuardarCambios()
         End Set
     End Property
 
@@ -70,7 +69,6 @@ Public Class MetaHoja
         End Get
         Set(ByVal value As Uri)
             Ubicacion(False, value?.AbsoluteUri)
-            GuardarCambios()
         End Set
     End Property
 

@@ -308,6 +308,7 @@ Public Class QuanoRexManager
                     ElseIf Inspector.FileInfo IsNot Nothing Then
                         MH.SolucionLocal = Inspector.FileInfo
                     End If
+                    MH.GuardarCambios()
                 End If
             End If
         End If

@@ -24,6 +24,7 @@ Public Class DesktopExcelTests
         Dim wb = App.Workbooks.Add()
         Manager = New QuanoRexManager(App, GetType(QuanoRexManager).Assembly, True)
         Dim mh As New MetaHoja(Manager, wb) With {.SolucionLocal = New IO.FileInfo(fichero)}
+        mh.GuardarCambios()
         Manager.Conectar()
 
         Dim q = Manager.Repo.Catalogos.BuscaCatalogo(IdCatalogo).Consultas.NuevaConsulta()
