@@ -39,6 +39,12 @@ namespace Sydadex.Sql {
             return catalog.ParseSingleSelect(sydadexSql, options);
         }
 
+        /// <summary>True for a SELECT over a catalogue (FROM DATABASE), false for one over plain tables.</summary>
+        public static bool IsCatalogQuery(this ISydadexConsulta query) {
+            SelectStm select = query as SelectStm;
+            return select != null && select.IsDatabaseBacked();
+        }
+
         /// <summary>Every business item of the catalogue, each before the items it holds.</summary>
         public static IEnumerable<IBusinessItem> AllItems(this ICatalog catalog) {
             return AllItems(catalog.Items);

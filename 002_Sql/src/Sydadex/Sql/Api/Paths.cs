@@ -1,0 +1,60 @@
+using System;
+using System.IO;
+
+namespace Sydadex.Sql {
+    /// <summary>
+    /// The text of a path of any kind (a file, a folder, a web address), as SDL writes it; it turns
+    /// into the object it names.
+    /// </summary>
+    [StringWidening]
+    public class GenericPathString {
+        private readonly string path;
+
+        public GenericPathString(string path) {
+            this.path = path;
+        }
+
+        public static implicit operator GenericPathString(string path) {
+            return path == null ? null : new GenericPathString(path);
+        }
+
+        public static implicit operator string(GenericPathString path) {
+            return path == null ? null : path.path;
+        }
+
+        /// <summary>The file, folder, address or other value the path names, as T.</summary>
+        public T ConvertTo<T>(object argument = null) {
+            if (typeof(T) == typeof(FileInfo)) {
+                return (T)(object)new FileInfo(path);
+            }
+            if (typeof(T) == typeof(DirectoryInfo)) {
+                return (T)(object)new DirectoryInfo(path);
+            }
+            if (typeof(T) == typeof(Uri)) {
+                return (T)(object)path.ToUri();
+            }
+            return (T)typeof(T).CreateFrom(path, argument);
+        }
+
+        public override string ToString() {
+            return path;
+        }
+    }
+
+    public static class ExtensionesDeGenericPathString {
+        public static GenericPathString ToGenericPathString(this FileSystemInfo location) {
+            return location == null ? null : new GenericPathString(location.FullName);
+        }
+    }
+
+    /// <summary>What the queries of a job or a panel share: the catalogue and the connection they run on.</summary>
+    public interface ISharedContext {
+        ICatalog Catalog { get; set; }
+        IDataSource Connection { get; set; }
+    }
+
+    /// <summary>Base of the test classes of the programs that use this library.</summary>
+    public abstract class SydadexSqlTest {
+    }
+
+}
