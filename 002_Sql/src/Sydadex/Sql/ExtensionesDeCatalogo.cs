@@ -92,7 +92,7 @@ namespace Sydadex.Sql {
 
         /// <summary>The variables (@NAME) that the Sydadex SQL uses, each once, outside texts and bracketed names.</summary>
         public static IEnumerable<string> SqlVariablesEn(this ICatalog catalog, string sydadexSql) {
-            return Regex.Matches(sydadexSql ?? string.Empty, @"'(?:[^']|'')*'|\[[^\]]*\]|(@\w+)").Cast<Match>()
+            return Regex.Matches(sydadexSql ?? string.Empty, @"'(?:[^']|'')*'|\[[^\]]*\]|(@\w+)").OfType<Match>()
                 .Where(m => m.Groups[1].Success).Select(m => m.Groups[1].Value)
                 .Distinct(StringComparer.OrdinalIgnoreCase).ToList();
         }

@@ -1,7 +1,7 @@
 using System.IO;
 
 namespace Sydadex.Sql {
-    public static class ExtensionesDeFileInfo {
+    public static partial class ExtensionesDeFileInfo {
         /// <summary>The whole text of the file; the encoding is taken from its byte order mark, UTF-8 without one.</summary>
         public static string ReadAllText(this FileInfo file) {
             return File.ReadAllText(file.FullName);

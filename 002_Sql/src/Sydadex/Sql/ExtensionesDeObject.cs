@@ -50,7 +50,7 @@ namespace Sydadex.Sql {
                 return sdlName + " (" + string.Join(", ", properties) + ")";
             }
             if (value is IEnumerable) {
-                return "(" + string.Join(", ", ((IEnumerable)value).Cast<object>().Select(SydadexSerialize)) + ")";
+                return "(" + string.Join(", ", Enumerable.Cast<object>((IEnumerable)value).Select(SydadexSerialize)) + ")";
             }
             throw new NotSupportedException(value.GetType().FullName);
         }

@@ -4,7 +4,7 @@ using System.Net;
 
 namespace Sydadex.Sql
 {
-    public static class ExtensionesDeUri
+    public static partial class ExtensionesDeUri
     {
         public static object SydadexDeserialize(this Uri uri)
         {

@@ -1,0 +1,75 @@
+using System;
+using System.IO;
+using System.Reflection;
+
+namespace Sydadex.Sql {
+    public static partial class ExtensionesDeString {
+        /// <summary>The SDL read as T, its relative paths taken from the folder given.</summary>
+        public static T SydadexDeserialize<T>(this string sdl, GenericPathString baseDirectory) {
+            string current = Directory.GetCurrentDirectory();
+            if (baseDirectory != null) {
+                Directory.SetCurrentDirectory(baseDirectory);
+            }
+            try {
+                return sdl.SydadexDeserialize<T>();
+            } finally {
+                Directory.SetCurrentDirectory(current);
+            }
+        }
+
+        /// <summary>Reads the SDL into the object: each property that SDL writes takes the value read.</summary>
+        public static void SydadexDeserializeInto(this string sdl, object target, GenericPathString baseDirectory = null) {
+            object read = sdl.SydadexDeserialize<object>(baseDirectory);
+            if (read == null) {
+                return;
+            }
+            foreach (PropertyInfo property in ExtensionesDeObject.SerializedProperties(target.GetType())) {
+                PropertyInfo source = read.GetType().GetProperty(property.Name, BindingFlags.Public | BindingFlags.Instance);
+                if (source != null && source.CanRead) {
+                    property.SetValue(target, source.GetValue(read));
+                }
+            }
+        }
+
+        /// <summary>The enumeration value the text names, or the default given.</summary>
+        public static T ToEnum<T>(this string text, T @default) {
+            return (T)text.ToEnum(typeof(T), @default);
+        }
+    }
+
+    public static partial class ExtensionesDeUri {
+        public static T SydadexDeserialize<T>(this Uri uri) {
+            return DownloadString(uri).SydadexDeserialize<T>();
+        }
+    }
+
+    public static partial class ExtensionesDeFileInfo {
+        /// <summary>The SDL of the file read as T, its relative paths taken from the file's folder.</summary>
+        public static T SydadexDeserialize<T>(this FileInfo file) {
+            return file.ReadAllText().SydadexDeserialize<T>(file.Directory.ToGenericPathString());
+        }
+
+        /// <summary>The SDL of the file read as T, or the default when the file is missing or can't be read.</summary>
+        public static T TrySydadexDeserialize<T>(this FileInfo file) {
+            return CoreModule.Try(() => file.Exists ? file.SydadexDeserialize<T>() : default(T), default(T));
+        }
+    }
+
+    public static partial class ExtensionesDeObject {
+        public static bool Is<T>(this object value) {
+            return value is T;
+        }
+
+        /// <summary>The object as T. (In this library's own namespace it hides LINQ's Cast: lists there use Enumerable.Cast.)</summary>
+        public static T Cast<T>(this object value) {
+            return (T)value;
+        }
+    }
+
+    public static class ExtensionesDeSqlDialect {
+        /// <summary>True where the database has the catalogue views that foreign keys are read from (SQL Server).</summary>
+        public static bool SydadexForeignKeyViewAvailable(this SqlDialect dialect) {
+            return dialect == SqlDialect.SQLServer;
+        }
+    }
+}
