@@ -1,7 +1,7 @@
 using System.IO;
 
 namespace Sydadex.Sql {
-    public static class ExtensionesDeDirectoryInfo {
+    public static partial class ExtensionesDeDirectoryInfo {
         /// <summary>The subfolder with that name (it need not exist).</summary>
         public static DirectoryInfo CombineDirectory(this DirectoryInfo directory, string name) {
             return new DirectoryInfo(Path.Combine(directory.FullName, name));
