@@ -8,7 +8,7 @@ namespace Sydadex.Sql {
     /// Parsing over an <see cref="ICatalog"/>: the catalogue is read by the parser as the
     /// <see cref="ICatalogo"/> it joins tables through, with its tables and joins as they are.
     /// </summary>
-    public static class ExtensionesDeCatalogo {
+    public static partial class ExtensionesDeCatalogo {
         /// <summary>A context that parses over the catalogue, with the variables of the options put in place.</summary>
         public static Context ToContext(this ICatalog catalog, ParseOptions options) {
             Context context = catalog == null ? new Context() : new Context(new CatalogoDeCatalog(catalog));

@@ -290,6 +290,10 @@ namespace Sydadex.Sql {
             for (int attempt = 0; ; attempt++) {
                 try {
                     using (WebClient client = new WebClient()) {
+                        NetworkCredential credential;
+                        if (Globals.CredentialsProvider != null && Globals.CredentialsProvider.TryGetValue(uri.Host, out credential)) {
+                            client.Credentials = credential;
+                        }
                         return client.DownloadData(uri);
                     }
                 } catch (WebException) when (attempt < retries) {

@@ -55,6 +55,10 @@ namespace Sydadex.Sql {
 
     /// <summary>Base of the test classes of the programs that use this library.</summary>
     public abstract class SydadexSqlTest {
+        /// <summary>The git repository the tests run from.</summary>
+        public DirectoryInfo GitDirectory {
+            get { return new DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).GitDirectory(); }
+        }
     }
 
 }
