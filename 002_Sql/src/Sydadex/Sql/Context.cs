@@ -316,11 +316,15 @@ namespace Sydadex.Sql {
         /// than Empty or Accept throws, with the builder's state as the message.
         /// </summary>
         private IInstruccion ParseFromSource(NodeBuilder builder) {
-            switch (builder.ParseScript()) {
+            ParseState state = builder.ParseScript();
+            switch (state) {
             case ParseState.Empty:
                 return new Programa(this, new SqlStatementList());
             case ParseState.Accept:
                 return new Programa(this, (SqlStatementList)builder.esa().eth());
+            }
+            if (state == ParseState.SyntaxError || state == ParseState.LexicalError) {
+                throw new SyntaxErrorException(builder.yv.ToString());
             }
             throw new QueryException(builder.yv.ToString());
         }

@@ -49,6 +49,9 @@ namespace Sydadex.Sql {
                     .Select(p => p.Name + " = " + p.Value.SydadexSerialize());
                 return sdlName + " (" + string.Join(", ", properties) + ")";
             }
+            if (value is IDictionary) {
+                return SerializeDictionary((IDictionary)value);
+            }
             if (value is IEnumerable) {
                 return "(" + string.Join(", ", Enumerable.Cast<object>((IEnumerable)value).Select(SydadexSerialize)) + ")";
             }

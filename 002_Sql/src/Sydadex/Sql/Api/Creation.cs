@@ -2,6 +2,7 @@ using System;
 using System.Collections;
 using System.Collections.Generic;
 using System.Linq;
+using System.IO;
 using System.Reflection;
 using Microsoft.VisualBasic.CompilerServices;
 
@@ -67,6 +68,9 @@ namespace Sydadex.Sql {
             }
             if (type == typeof(string)) {
                 return value.ToString();
+            }
+            if (value is string && (type == typeof(FileInfo) || type == typeof(DirectoryInfo) || type == typeof(Uri))) {
+                return type == typeof(FileInfo) ? new FileInfo((string)value) : type == typeof(DirectoryInfo) ? (object)new DirectoryInfo((string)value) : ((string)value).ToUri();
             }
             if (type.IsEnum) {
                 return value.ToString().ToEnum(type);

@@ -24,15 +24,6 @@ namespace Sydadex.Sql {
 
         /// <summary>The file, folder, address or other value the path names, as T.</summary>
         public T ConvertTo<T>(object argument = null) {
-            if (typeof(T) == typeof(FileInfo)) {
-                return (T)(object)new FileInfo(path);
-            }
-            if (typeof(T) == typeof(DirectoryInfo)) {
-                return (T)(object)new DirectoryInfo(path);
-            }
-            if (typeof(T) == typeof(Uri)) {
-                return (T)(object)path.ToUri();
-            }
             return (T)typeof(T).CreateFrom(path, argument);
         }
 

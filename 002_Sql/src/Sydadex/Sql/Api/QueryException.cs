@@ -17,4 +17,11 @@ namespace Sydadex.Sql {
         protected QueryException(SerializationInfo info, StreamingContext context) : base(info, context) {
         }
     }
+
+    /// <summary>A query or script that breaks the rules of the language (a token or a construction the grammar doesn't know).</summary>
+    [Serializable()]
+    public class SyntaxErrorException : QueryException {
+        public SyntaxErrorException(string message) : base(message) {
+        }
+    }
 }

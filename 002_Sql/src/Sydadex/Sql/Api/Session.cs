@@ -126,6 +126,11 @@ namespace Sydadex.Sql {
             }
         }
 
+        /// <summary>The first of the values that is not null.</summary>
+        public static T FirstNotNull<T>(params T[] values) {
+            return values.FirstOrDefault(v => v != null);
+        }
+
         /// <summary>The value as T.</summary>
         public static T Cast<T>(object value) {
             return (T)value;

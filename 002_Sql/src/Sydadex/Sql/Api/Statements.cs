@@ -8,7 +8,7 @@ using System.Text.RegularExpressions;
 
 namespace Sydadex.Sql {
     /// <summary>Parsed instructions as the job engine reads them.</summary>
-    public static class ExtensionesDeInstruccion {
+    public static partial class ExtensionesDeInstruccion {
         /// <summary>The tags (&lt;&lt;name=value&gt;&gt;) written before the instruction; none when it has no tags.</summary>
         public static Dictionary<string, object> Tags(this IInstruccion instruction) {
             SelectStm select = instruction as SelectStm;
