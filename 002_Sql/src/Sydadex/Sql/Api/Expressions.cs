@@ -14,7 +14,7 @@ namespace Sydadex.Sql {
     /// What an expression is, read from its Sydadex SQL: a literal, NULL, a variable (@NAME) or a
     /// business item of its catalogue ([Name]); and its value where that is all it is.
     /// </summary>
-    public static class ExtensionesDeIExpression {
+    public static partial class ExtensionesDeIExpression {
         private static readonly Regex variableName = new Regex(@"^@\w+$");
         private static readonly Regex bracketedName = new Regex(@"\[([^\]]+)\]");
 
@@ -294,6 +294,38 @@ namespace Sydadex.Sql {
         /// <summary>A dictionary written as "(name = value, ...)".</summary>
         internal static string SerializeDictionary(IDictionary dictionary) {
             return "(" + string.Join(", ", Enumerable.Cast<object>(dictionary.Keys).Select(k => k + " = " + dictionary[k].SydadexSerialize())) + ")";
+        }
+    }
+}
+
+namespace Sydadex.Sql {
+    public static partial class ExtensionesDeIExpression {
+        /// <summary>The value of a constant expression (see GetExpressionValue).</summary>
+        public static object ConstantValue(this IExpression expression) {
+            return expression.GetExpressionValue();
+        }
+    }
+
+    /// <summary>An instruction whose result is rows: a query.</summary>
+    public interface IQueryInstruction : IInstruccion {
+    }
+
+    /// <summary>A state the program should never reach.</summary>
+    [Serializable()]
+    public class NotExpectedException : SydadexException {
+        public NotExpectedException() {
+        }
+
+        public NotExpectedException(string message) : base(message) {
+        }
+    }
+
+    /// <summary>A row of a query result whose columns are read as its properties (@row.Name in a template).</summary>
+    public class SydadexFila : DynamicObject {
+        public SydadexFila(DataRow row) {
+            foreach (DataColumn column in row.Table.Columns) {
+                Setter(column.ColumnName, row[column] is DBNull ? null : row[column]);
+            }
         }
     }
 }
