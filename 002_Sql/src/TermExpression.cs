@@ -8,7 +8,7 @@ using Sydadex.Sql;
 /// A file-set node. It is either a single file pattern (FilePattern set) or a named box (key) that
 /// holds child terms and may be nested inside a parent path.
 /// </summary>
-internal sealed class TermExpression : ScriptNode, IFilesTree
+internal sealed partial class TermExpression : ScriptNode, IFilesTree
 {
     internal readonly string FilePattern;
 
@@ -64,7 +64,7 @@ internal sealed class TermExpression : ScriptNode, IFilesTree
         return FilePattern != null;
     }
 
-    internal override string vu(QueryContext context)
+    internal override string ToSql(QueryContext context)
     {
         if (IsFile())
         {
@@ -85,7 +85,7 @@ internal sealed class TermExpression : ScriptNode, IFilesTree
         return ExtensionesDeString.TrimCrLf(stringBuilder.ToString());
     }
 
-    internal override IEnumerable<ScriptNode> vu()
+    internal override IEnumerable<ScriptNode> GetChildNodes()
     {
         return TrimNodesList(new object[] { key, children });
     }
