@@ -431,8 +431,8 @@ Namespace Catalogos
             Return String.Empty
         End Function
 
-        Private Function TieneTodos(camposNecesarios As IEnumerable(Of Catalogos.Campo)) As Boolean
-            For Each cr As Catalogos.Campo In camposNecesarios
+        Private Function TieneTodos(camposNecesarios As IEnumerable(Of Campo)) As Boolean
+            For Each cr As Campo In camposNecesarios
                 If BuscarCampo(cr.Nombre) Is Nothing Then Return False
             Next
             Return True
@@ -604,7 +604,7 @@ Namespace Catalogos
             Next
         End Sub
 
-        Public Property NombreAlias As String Implements Sql.ITabla.Alias
+        Public Property NombreAlias As String Implements Sql.ITabla.Alias, Sql.ITabla.NombreAlias
             Get
                 ' An empty or null alias falls back to NombreTabla, so the alias is never empty.
                 If MiNombreAlias = "" Then Return NombreTabla
@@ -697,7 +697,7 @@ Namespace Catalogos
             Return False
         End Function
 
-        Public Function TablasAdicionales() As IEnumerable(Of Sql.ITabla)
+        Public Function TablasAdicionales() As IEnumerable(Of Sql.ITabla) Implements Sql.ITabla.TablasAdicionales
             Dim lista = New List(Of Sql.ITabla)
 
             If TablaAdicional1 IsNot Nothing Then lista.Add(TablaAdicional1)
@@ -712,7 +712,7 @@ Namespace Catalogos
             Return lista.Where(Function(t) Not t Is Me).Distinct().ToArray()
         End Function
 
-        Public Property NombreCompleto As String Implements Sql.ITabla.Name
+        Public Property NombreCompleto As String Implements Sql.ITabla.Name, Sql.ITabla.NombreCompleto
             Get
                 If EsTablaDerivada Then
                     ' A derived table's name is its free SQL wrapped in parentheses, so it can
@@ -774,7 +774,7 @@ Namespace Catalogos
             Dim s As String
             ' Catalogo.Servidor must be set before this call. Only SQL Server gets a TOP limit;
             ' other providers select every row.
-            If Catalogo.Servidor.Tecnologia.TipoProveedor <> TiposProveedores.SqlServer Then
+            If Catalogo.Servidor.Tecnologia.TipoProveedor <> TiposProveedor.SqlClient Then
                 'Oracle no acepta el "top". Si quisiera, puedo extender esta comprobación para limitar
                 'el número de resultados en Oracle.
                 s = "SELECT" & vbCrLf
