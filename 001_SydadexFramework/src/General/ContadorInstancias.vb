@@ -42,10 +42,12 @@ Namespace General
         ''' </summary>
         Public Sub New(o As Object)
             Dim t As Type = o.GetType
-            If Not ContadorInstancias.Counter.ContainsKey(t) Then
-                ContadorInstancias.Counter.Add(t, New TypeInfo(t))
-            End If
-            ContadorInstancias.Counter(t).NuevaInstanciaCreada()
+            SyncLock ContadorInstancias.Counter
+                If Not ContadorInstancias.Counter.ContainsKey(t) Then
+                    ContadorInstancias.Counter.Add(t, New TypeInfo(t))
+                End If
+                ContadorInstancias.Counter(t).NuevaInstanciaCreada()
+            End SyncLock
         End Sub
 
 
