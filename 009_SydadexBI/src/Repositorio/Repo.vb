@@ -39,6 +39,7 @@ Namespace Repositorio
         ''' <summary>A repository downloaded from the server through the WCF service.</summary>
         Public Sub New(ByVal manager As ManagerServicioBingo, ByVal ws As SydadexServiceClient, ByVal ds As dsBingo)
             Me.New(ds, manager)
+            _UsuarioConectado = Usuarios.BuscarUsuario(NombreUsuarioConectado)
         End Sub
 
         Private Sub New(ByVal ds As dsBingo, ByVal manager As ManagerServicioBingo)
@@ -382,15 +383,20 @@ Namespace Repositorio
             Return Seguridad.Usuarios
         End Function
 
+        ''' <summary>The climb of DownloadRegistrosHijos ends at the root: the tables no element defers come with the session.</summary>
+        Protected Overrides Function TablasPosponibles() As IEnumerable(Of String)
+            Return New List(Of String)
+        End Function
+
 #End Region
 
 #Region "Usuario"
 
-        ''' <summary>The server's user for this Windows identity. A local solution has no users.</summary>
+        ''' <summary>The server's user for this Windows identity, found once at log-on (while it is looked for, there is none). A local solution has no users.</summary>
         Public Function UsuarioConectado() As Usuario
-            If EsLocal() Then Return Nothing
-            Return Usuarios.BuscarUsuario(NombreUsuarioConectado)
+            Return _UsuarioConectado
         End Function
+        Private _UsuarioConectado As Usuario
 
         Public Function NombreUsuarioConectado() As String
             Return System.Security.Principal.WindowsIdentity.GetCurrent.Name
