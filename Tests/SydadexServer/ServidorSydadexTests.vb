@@ -3,6 +3,7 @@ Imports System.IO
 Imports System.Linq
 Imports System.Net
 Imports System.Net.Sockets
+Imports Sydadex.BI.Catalogos
 Imports Sydadex.BI.Core
 Imports Sydadex.BI.Repositorio
 Imports Xunit
@@ -11,40 +12,54 @@ Namespace Servidor
 
     ''' <summary>The desktop client's log-on (009's ManagerServicioBingo) against the stand-in server on a free loopback port.</summary>
     Public Class ServidorSydadexTests
+        Implements IDisposable
 
-        Private Shared Function IniciarServidor(ByVal fichero As String) As Global.SydadexServer.ServidorSydadex
+        Private ReadOnly _Fichero As String = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
+        Private ReadOnly _Servidor As Global.SydadexServer.ServidorSydadex
+
+        Public Sub New()
             Dim libre As New TcpListener(IPAddress.Loopback, 0)
             libre.Start()
             Dim puerto = CType(libre.LocalEndpoint, IPEndPoint).Port
             libre.Stop()
-            Dim servidor As New Global.SydadexServer.ServidorSydadex(puerto, fichero)
-            servidor.Iniciar()
-            Return servidor
+            _Servidor = New Global.SydadexServer.ServidorSydadex(puerto, _Fichero)
+            _Servidor.Iniciar()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _Servidor.Detener()
+            File.Delete(_Fichero)
+        End Sub
+
+        Private Function LogOn() As Repo
+            Return New ManagerServicioBingo(_Servidor.Direccion).DescargarRepo()
         End Function
 
         <Fact>
-        Public Sub UnLogOnDescargaElRepositorioYLosCambiosGuardadosLleganAlSiguiente()
-            Dim fichero = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
-            Dim servidor = IniciarServidor(fichero)
-            Try
-                Dim repo = New ManagerServicioBingo(servidor.Direccion).DescargarRepo()
-                Assert.True(repo.UsuarioConectado.EsAdministrador)
-                Assert.Equal({"ODBC", "SQL Server"}, repo.Tecnologias.Hijos.Select(Function(t) t.Nombre).OrderBy(Function(n) n).ToArray)
+        Public Sub UnLogOnDescargaElRepositorio()
+            Dim repo = LogOn()
+            Assert.False(repo.EsLocal)
+            Assert.True(repo.UsuarioConectado.EsAdministrador)
+            Assert.Equal({"ODBC", "SQL Server"}, repo.Tecnologias.Hijos.Select(Function(t) t.Nombre).OrderBy(Function(n) n).ToArray)
+        End Sub
 
-                Dim cat = repo.Catalogos.NuevoCatalogoRolap()
-                cat.Nombre = "Ventas"
-                cat.Tablas.NuevaTabla().NombreTabla = "CLIENTES"
-                Assert.False(repo.GuardarCambios(repo).EsCritico)
-                repo.CerrarSesion()
+        <Fact>
+        Public Sub LosCambiosGuardadosLleganAlSiguienteLogOn()
+            Dim repo = LogOn()
+            Dim cat = repo.Catalogos.NuevoCatalogoRolap()
+            cat.Nombre = "Ventas"
+            cat.Tablas.NuevaTabla().NombreTabla = "CLIENTES"
+            Assert.False(repo.GuardarCambios(repo).EsCritico)
+            repo.CerrarSesion()
 
-                Dim siguiente = New ManagerServicioBingo(servidor.Direccion).DescargarRepo()
-                Dim catLeido = siguiente.Catalogos.Single
-                Assert.Equal("Ventas", catLeido.Nombre)
-                Assert.Equal("CLIENTES", catLeido.Tablas.Hijos.Cast(Of Global.Sydadex.BI.Catalogos.Tabla).Single.NombreTabla)
-            Finally
-                servidor.Detener()
-                File.Delete(fichero)
-            End Try
+            Dim siguiente = LogOn()
+            Dim catLeido = siguiente.Catalogos.Single
+            Assert.Equal("Ventas", catLeido.Nombre)
+            Assert.Equal("CLIENTES", catLeido.Tablas.Hijos.Cast(Of Tabla).Single.NombreTabla)
+
+            catLeido.EliminaElemento()
+            Assert.False(siguiente.GuardarCambios(siguiente).EsCritico)
+            Assert.Empty(LogOn().Catalogos.Hijos)
         End Sub
 
     End Class

@@ -110,7 +110,11 @@ Public Class ServicioSydadex
         Dim respuesta As New RespuestaWeb
         Try
             Sesion(request.GuidSesion)
-            Dim r As DataRow = request.ds.Tables(request.Tabla).Rows.Find(request.id)
+            Dim t = request.ds.Tables(request.Tabla)
+            Dim guardada = _Ds.Tables(request.Tabla).Rows.Find(request.id)
+            ' With only deletions below it, the client's changes lack the row: it is taken from the repository.
+            If t.Rows.Find(request.id) Is Nothing AndAlso guardada IsNot Nothing Then t.ImportRow(guardada)
+            Dim r As DataRow = t.Rows.Find(request.id)
             If r IsNot Nothing Then GuardarCascada(r)
             If request.ds.BI_LOG_SESIONES.Count = 1 Then GuardarCascada(request.ds.BI_LOG_SESIONES(0))
             For Each g As DataRow In request.ds.BI_GUIDS.Rows
