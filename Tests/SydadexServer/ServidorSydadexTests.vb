@@ -62,6 +62,14 @@ Namespace Servidor
             Assert.Empty(LogOn().Catalogos.Hijos)
         End Sub
 
+        <Fact>
+        Public Sub UnaPruebaDeConexionSeHaceEnElServidorYDevuelveSuError()
+            Dim ci As New Global.Sydadex.BI.SydadexService.ConexionInfo With {.Proveedor = "ODBC", .ConnectionString = "DSN=" & Guid.NewGuid.ToString}
+            Dim respuesta = LogOn().TestConexion(ci, False)
+            Assert.True(respuesta.TieneError)
+            Assert.NotEmpty(respuesta.TextoError)
+        End Sub
+
     End Class
 
 End Namespace

@@ -37,8 +37,9 @@ Namespace SydadexService
 
     ''' <summary>
     ''' The service reference's copy of 005's DralaZa.ConexionInfo, with the flag that makes XmlSerializer send
-    ''' AutentificacionWindows.
+    ''' AutentificacionWindows. Its XML type is named apart from the base's.
     ''' </summary>
+    <XmlType("ConexionInfoServicio")>
     Public Class ConexionInfo
         Inherits Global.DralaZa.ConexionInfo
 
