@@ -1,0 +1,115 @@
+Imports Sydadex.Sql
+Imports Sydadex.Sql.DataSources
+Imports Xunit
+
+''' <summary>
+''' The newer surface that the dashboard parts call: catalogues read through their joins, business
+''' items named in expressions, file headers, SDL writing and data sources given as text.
+''' </summary>
+Public Class CatalogTests
+
+    Private Class Table
+        Implements ITable
+        Public Property TableName As String Implements ITable.TableName
+        Public Property TableAlias As String Implements ITable.TableAlias
+        Public Property Catalog As ICatalog Implements ITable.Catalog
+        Public Property DetailTableAlias As String Implements ITable.DetailTableAlias
+        Public Property AdditionalTables As IEnumerable(Of String) Implements ITable.AdditionalTables
+        Public Property WhereClause As IExpression Implements ITable.WhereClause
+        Public Property RowsCount As Integer Implements ITable.RowsCount
+        Public Property IsTimeTable As Boolean Implements ITable.IsTimeTable
+        Public Property YearColumn As String Implements ITable.YearColumn
+        Public Property QuarterColumn As String Implements ITable.QuarterColumn
+        Public Property MonthColumn As String Implements ITable.MonthColumn
+        Public Property OrderColumns As IEnumerable(Of String) Implements ITable.OrderColumns
+    End Class
+
+    Private Class Join
+        Implements IJoin
+        Public From, [To] As ITable
+        Public Property JoinType As JoinType Implements IJoin.JoinType
+        Public Property Catalog As ICatalog Implements IJoin.Catalog
+        Public Property Predicate As IExpression Implements IJoin.Predicate
+        Public Property UsingColumnsTable1 As IEnumerable(Of String) Implements IJoin.UsingColumnsTable1
+        Public Property UsingColumnsTable2 As IEnumerable(Of String) Implements IJoin.UsingColumnsTable2
+        Public Function Table1() As ITable Implements IJoin.Table1
+            Return From
+        End Function
+        Public Function Table2() As ITable Implements IJoin.Table2
+            Return [To]
+        End Function
+    End Class
+
+    Private Class Item
+        Implements IBusinessItem
+        Public Property Guid As String Implements IBusinessItem.Guid
+        Public Property Name As String Implements IBusinessItem.Name
+        Public Property Items As IEnumerable(Of IBusinessItem) Implements IBusinessItem.Items
+    End Class
+
+    Private Class Catalog
+        Implements ICatalog
+        Public Property Guid As String Implements ICatalog.Guid
+        Public Property Name As String Implements ICatalog.Name
+        Public Property DataSource As IDataSource Implements ICatalog.DataSource
+        Public Property Items As IEnumerable(Of IBusinessItem) Implements ICatalog.Items
+        Public Property Tables As New List(Of ITable) Implements ICatalog.Tables
+        Public Property Joins As New List(Of IJoin) Implements ICatalog.Joins
+        Public Property Snowflakes As IEnumerable(Of ISnowflake) Implements ICatalog.Snowflakes
+        Public Property Authorizations As IEnumerable(Of IAuthorization) Implements ICatalog.Authorizations
+    End Class
+
+    ''' <summary>Sales -> Customers -> Countries, and Sales -> Products.</summary>
+    Private Shared Function SalesCatalog() As Catalog
+        Dim cat As New Catalog With {.Name = "Sales"}
+        Dim names = {"Sales", "Customers", "Countries", "Products"}
+        For Each name In names
+            cat.Tables.Add(New Table With {.TableName = name, .TableAlias = name.Substring(0, 2), .Catalog = cat})
+        Next
+        For Each pair In {(0, 1), (1, 2), (0, 3)}
+            cat.Joins.Add(New Join With {.From = cat.Tables(pair.Item1), .To = cat.Tables(pair.Item2), .Catalog = cat})
+        Next
+        Return cat
+    End Function
+
+    <Fact>
+    Public Sub TheWayToATableGoesThroughTheJoinsInOrderFromTheCentralTable()
+        Dim cat = SalesCatalog()
+        Dim central = cat.CentralTables().Single()
+        Assert.Equal("Sales", central.TableName)
+        Dim path = central.JoinsWithPathTo(cat.Tables(2)).ToList()
+        Assert.Equal({"Customers", "Countries"}, path.Select(Function(j) j.Table2().TableName))
+        Assert.Empty(cat.Tables(3).JoinsWithPathTo(cat.Tables(0)))
+    End Sub
+
+    <Fact>
+    Public Sub BusinessItemsAreNamedByTheirGuidsAndBack()
+        Dim cat = SalesCatalog()
+        Dim amount As New Item With {.Name = "Amount", .Guid = "g1"}
+        cat.Items = {New Item With {.Name = "Folder", .Guid = "f", .Items = {amount}}}
+        Dim expression = "[Amount] * 2 + @RATE".ToExpression(cat)
+        Assert.Equal("[g1] * 2 + @RATE", expression.SydadexSqlWithGuids())
+        Assert.Equal("[Amount] * 2", "[g1] * 2".ToExpression(cat).SydadexSqlWithoutGuids())
+        Assert.Same(amount, "[Amount]".ToExpression(cat).BusinessItem())
+        Assert.Equal({"@RATE"}, expression.SqlVariables())
+    End Sub
+
+    <Fact>
+    Public Sub AFileHeaderIsReadBackAsItWasWritten()
+        Dim header As New ExpressionDictionary
+        header.SetItemOrNull("Title", "It's here")
+        header.SetItemOrNull("Order", 3)
+        Dim text = header.SydadexXmlHeader() & "Body" & vbLf
+        Dim read = text.YamlHeader().ReadExpressionDictionaryHeader()
+        Assert.Equal("It's here", read.GetItem(Of String)("Title"))
+        Assert.Equal(3, read.GetItem(Of Integer)("Order"))
+        Assert.Equal("Body" & vbLf, text.RemoveYamlHeader())
+    End Sub
+
+    <Fact>
+    Public Sub AGenericDataSourceTakesItsConnectionStringAsText()
+        Dim ds As IDataSource = New DatasourceGeneric With {.ConnectionString = "Dsn=x"}
+        Assert.Equal("Dsn=x", ds.ConnectionString)
+    End Sub
+
+End Class
