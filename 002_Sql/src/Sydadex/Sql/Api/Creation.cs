@@ -37,7 +37,7 @@ namespace Sydadex.Sql {
         }
 
         /// <summary>A new object of the type's class, built with the argument when one is given; null when the program has no such class.</summary>
-        public static object Create(this Type type, object argument) {
+        public static object Create(this Type type, object argument = null) {
             Type concrete = type.ConcreteType();
             if (concrete == null) {
                 return null;

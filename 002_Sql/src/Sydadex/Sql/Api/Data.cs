@@ -117,6 +117,20 @@ namespace Sydadex.Sql {
             return ResolveSdlType(type);
         }
 
+        /// <summary>The property's value on the object.</summary>
+        public static object Get(this PropertyInfo property, object target) {
+            return property.GetValue(target);
+        }
+
+        public static void Set(this PropertyInfo property, object target, object value) {
+            property.SetValue(target, value);
+        }
+
+        /// <summary>True when the property's value on the object is null.</summary>
+        public static bool IsNull(this PropertyInfo property, object target) {
+            return property.GetValue(target) == null;
+        }
+
         public static bool HasAttribute<T>(this MemberInfo member) where T : Attribute {
             return member.IsDefined(typeof(T), true);
         }

@@ -131,6 +131,11 @@ namespace Sydadex.Sql {
             return values.FirstOrDefault(v => v != null);
         }
 
+        /// <summary>The value written as SDL (see ExtensionesDeObject.SydadexSerialize), for modules that call it as a function.</summary>
+        public static string SydadexSerialize(object value) {
+            return ExtensionesDeObject.SydadexSerialize(value);
+        }
+
         /// <summary>The value as T.</summary>
         public static T Cast<T>(object value) {
             return (T)value;

@@ -19,6 +19,11 @@ namespace Sydadex.Sql {
             return sydadexSql == null ? null : new SqlExpression(sydadexSql) { Catalog = catalog };
         }
 
+        /// <summary>The Sydadex SQL text as an expression whose value is of type T.</summary>
+        public static IExpression<T> ToExpression<T>(this string sydadexSql, ICatalog catalog = null) {
+            return sydadexSql == null ? null : new SqlExpression<T>(sydadexSql) { Catalog = catalog };
+        }
+
         /// <summary>The text with its HTML character references (&amp;aacute; &amp;#225;) put back as characters.</summary>
         public static string Decode(this string text) {
             return WebUtility.HtmlDecode(text);
