@@ -141,7 +141,7 @@ namespace Sydadex.Sql {
         }
     }
 
-    public static class ExtensionesDeCollections {
+    public static partial class ExtensionesDeCollections {
         public static bool IsEmpty<T>(this IReadOnlyCollection<T> items) {
             return items.Count == 0;
         }
@@ -290,6 +290,67 @@ namespace Sydadex.Sql {
         public static IEnumerable<string> SentenciasSQL(this IInstruccion instruction, ISydadexDictionary<string, IExpression> variables) {
             return instruction.SentenciasSQL().Select(sentence => System.Text.RegularExpressions.Regex.Replace(sentence, @"@\w+",
                 m => variables != null && variables.ContainsKey(m.Value) ? variables.Item(m.Value).SydadexSql() : m.Value)).ToList();
+        }
+    }
+}
+
+namespace Sydadex.Sql {
+    /// <summary>Marks the static method that sets up a new object of its class (a database once deployed).</summary>
+    [AttributeUsage(AttributeTargets.Method)]
+    public sealed class InitializeAttribute : Attribute {
+    }
+
+    public static partial class ExtensionesDeType {
+        /// <summary>The static method of the type marked Initialize, or null.</summary>
+        public static MethodInfo InitializationMethod(this Type type) {
+            return type.GetMethods(BindingFlags.Public | BindingFlags.NonPublic | BindingFlags.Static).FirstOrDefault(m => m.IsDefined(typeof(InitializeAttribute), true));
+        }
+
+        public static object InvokeStatic(this MethodInfo method, params object[] arguments) {
+            return method.Invoke(null, arguments);
+        }
+
+        /// <summary>The classes that objects of the type are created as (see ConcreteTypes).</summary>
+        public static IEnumerable<Type> CreatorClasses(this Type type) {
+            return type.ConcreteTypes();
+        }
+    }
+
+    public static partial class ExtensionesDeString {
+        /// <summary>The single instruction of the Sydadex SQL, or null when it isn't one.</summary>
+        public static IInstruccion TryToInstruction(this string sydadexSql) {
+            return CoreModule.Try(() => sydadexSql.ToInstructions().Single(), null);
+        }
+
+        public static System.Globalization.CultureInfo ToCultureInfo(this string name) {
+            return System.Globalization.CultureInfo.GetCultureInfo(name);
+        }
+
+        public static System.Xml.Linq.XDocument ToXml(this string xml) {
+            return System.Xml.Linq.XDocument.Parse(xml);
+        }
+    }
+
+    public static partial class ExtensionesDeFileInfo {
+        /// <summary>The MD5 hash of the file's bytes, in hexadecimal (as a text's Md5Hash).</summary>
+        public static string Md5Hash(this FileInfo file) {
+            return ExtensionesDeBytes.Md5Hash(File.ReadAllBytes(file.FullName));
+        }
+
+        /// <summary>True when both name the same file or folder.</summary>
+        public static bool EsIgualA(this FileSystemInfo item, FileSystemInfo other) {
+            return other != null && string.Equals(item.FullName.TrimEnd(Path.DirectorySeparatorChar), other.FullName.TrimEnd(Path.DirectorySeparatorChar), StringComparison.OrdinalIgnoreCase);
+        }
+    }
+
+    public static partial class ExtensionesDeCollections {
+        public static bool Add<TKey, TValue>(this System.Collections.Concurrent.ConcurrentDictionary<TKey, TValue> dictionary, TKey key, TValue value) {
+            return dictionary.TryAdd(key, value);
+        }
+
+        /// <summary>The dictionary, or null when it is empty.</summary>
+        public static StringDictionary<TValue> NullIfEmpty<TValue>(this StringDictionary<TValue> dictionary) {
+            return dictionary == null || dictionary.Count == 0 ? null : dictionary;
         }
     }
 }
