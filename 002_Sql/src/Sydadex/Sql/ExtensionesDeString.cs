@@ -352,7 +352,7 @@ namespace Sydadex.Sql
         /// The dot-separated parts of a name; a dot inside brackets does not separate, so
         /// "a.[b.c].d" gives "a", "[b.c]" and "d".
         /// </summary>
-        private static IEnumerable<string> DividePorPuntosConsiderandoCorchetes(string cadena)
+        public static IEnumerable<string> DividePorPuntosConsiderandoCorchetes(this string cadena)
         {
             List<string> partes = new List<string>();
             StringBuilder actual = new StringBuilder();

@@ -136,6 +136,16 @@ namespace Sydadex.Sql {
             return ExtensionesDeObject.SydadexSerialize(value);
         }
 
+        /// <summary>The exception that tells what went wrong (see ExtensionesDeException.RelevantException).</summary>
+        public static Exception RelevantException(Exception ex) {
+            return ExtensionesDeException.RelevantException(ex);
+        }
+
+        /// <summary>The file of that name in the folder.</summary>
+        public static System.IO.FileInfo Combine(System.IO.DirectoryInfo directory, string fileName) {
+            return directory.Combine(fileName);
+        }
+
         /// <summary>The value as T.</summary>
         public static T Cast<T>(object value) {
             return (T)value;

@@ -39,6 +39,25 @@ namespace Sydadex.Sql {
             return element.Attribute(NameOf(name)) != null;
         }
 
+        public static void RemoveAttributeIfExists(this XElement element, object name) {
+            element.SetAttributeValue(NameOf(name), null);
+        }
+
+        /// <summary>Adds the CSS class to the element's classes, once.</summary>
+        public static XElement AddClass(this XElement element, string cssClass) {
+            List<string> classes = (element.GetAttribute("class") ?? string.Empty).Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries).ToList();
+            if (!classes.Contains(cssClass)) {
+                classes.Add(cssClass);
+            }
+            element.SetAttributeValue("class", string.Join(" ", classes));
+            return element;
+        }
+
+        public static XElement AddText(this XElement element, string text) {
+            element.Add(new XText(text ?? string.Empty));
+            return element;
+        }
+
         public static IEnumerable<XElement> MeAndDescendants(this XElement element) {
             return element.DescendantsAndSelf();
         }
