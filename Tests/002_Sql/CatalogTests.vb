@@ -112,4 +112,26 @@ Public Class CatalogTests
         Assert.Equal("Dsn=x", ds.ConnectionString)
     End Sub
 
+    Public Class SessionRow
+        <PrimaryKey(AutoIncrement:=True)>
+        Public Property SessionId As Integer
+        Public Property UserName As String
+    End Class
+
+    Public Class EventRow
+        <PrimaryKey(AutoIncrement:=True)>
+        Public Property EventId As Integer
+        Public Property EndDate As Date?
+        Public Property Session As SessionRow
+    End Class
+
+    <Fact>
+    Public Sub AnEntityTableIsCreatedWithItsKeyAndGetsTheColumnsOfItsRelations()
+        Dim ddl = DB.CreateOrAlterTableOf(GetType(EventRow))
+        Assert.Contains("CREATE TABLE [EventRow] ([EventId] INT IDENTITY(1, 1) NOT NULL, [EndDate] DATETIME2 NULL, CONSTRAINT [PK_EventRow] PRIMARY KEY ([EventId]))", ddl)
+        Assert.Contains("ALTER TABLE [EventRow] ADD [SessionId] INT NULL", ddl)
+        Assert.Equal("Session", DB.EntityTypeOf(GetType(EventRow)).Relations.Single().Name)
+        Assert.Equal("SELECT COUNT(*) FROM [SessionRow] WHERE UserName IS NULL", DB.SelectCount(Of SessionRow)("UserName IS NULL"))
+    End Sub
+
 End Class
