@@ -136,6 +136,11 @@ namespace Sydadex.Sql {
         public static string CreateOrAlterTableOf(Type type) {
             EntityType entity = EntityTypeOf(type);
             string table = type.TableNameOf().EncorchetaSiToca();
+            if (type.IsEnumEntityType()) {
+                // An enumeration's table: one row a value, its number and its name.
+                return string.Format("IF OBJECT_ID(N'{0}', N'U') IS NULL CREATE TABLE {0} ([Id] INT NOT NULL, [Name] NVARCHAR(450) NOT NULL, CONSTRAINT {1} PRIMARY KEY ([Id]))",
+                    table, ("PK_" + type.TableNameOf()).EncorchetaSiToca());
+            }
             List<string> keys = entity.PrimaryKeyColumns.ToList();
             List<PropertyInfo> columns = entity.ColumnProperties().ToList();
             List<PropertyInfo> relationColumns = entity.Relations.SelectMany(r => EntityTypeOf(r.PropertyType).ColumnProperties()
@@ -172,6 +177,7 @@ namespace Sydadex.Sql {
     public static partial class ExtensionesDeType {
         /// <summary>The table of the entity class: its TableName, or its own name.</summary>
         public static string TableNameOf(this Type type) {
+            type = Nullable.GetUnderlyingType(type) ?? type;
             TableNameAttribute table = type.GetCustomAttribute<TableNameAttribute>(true);
             return table == null ? type.Name : table.Name;
         }
