@@ -126,11 +126,6 @@ namespace Sydadex.Sql {
             }
         }
 
-        /// <summary>The first of the values that is not null.</summary>
-        public static T FirstNotNull<T>(params T[] values) {
-            return values.FirstOrDefault(v => v != null);
-        }
-
         /// <summary>The value written as SDL (see ExtensionesDeObject.SydadexSerialize), for modules that call it as a function.</summary>
         public static string SydadexSerialize(object value) {
             return ExtensionesDeObject.SydadexSerialize(value);
