@@ -83,7 +83,8 @@ namespace Sydadex.Sql {
     public enum FilterType {
         None,
         Internal,
-        SydadexSql
+        SydadexSql,
+        AndAlso
     }
 
     /// <summary>The column (or columns) that identify an entity's row; AutoIncrement when the database numbers it.</summary>

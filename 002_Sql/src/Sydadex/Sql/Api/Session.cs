@@ -158,8 +158,8 @@ namespace Sydadex.Sql {
     }
 
     public static class ExtensionesDeDouble {
-        /// <summary>Count whole numbers from start on.</summary>
-        public static IEnumerable<int> Range(int start, int count) {
+        /// <summary>Count whole numbers from start on (Range(370, 0) gives 0 to 369, as its callers read it).</summary>
+        public static IEnumerable<int> Range(int count, int start) {
             return Enumerable.Range(start, count);
         }
     }

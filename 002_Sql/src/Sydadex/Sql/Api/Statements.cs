@@ -10,14 +10,16 @@ namespace Sydadex.Sql {
     /// <summary>Parsed instructions as the job engine reads them.</summary>
     public static partial class ExtensionesDeInstruccion {
         /// <summary>The tags (&lt;&lt;name=value&gt;&gt;) written before the instruction; none when it has no tags.</summary>
-        public static Dictionary<string, object> Tags(this IInstruccion instruction) {
+        public static StringDictionary<object> Tags(this IInstruccion instruction) {
             SelectStm select = instruction as SelectStm;
-            if (select != null) {
-                return select.Tags;
-            }
             ScriptNode node = instruction as ScriptNode;
-            AliasedSelect tagged = node == null ? null : (AliasedSelect)node.ffa(typeof(AliasedSelect));
-            return tagged != null && tagged.dpo != null ? (Dictionary<string, object>)tagged.dpo.dqn() : new Dictionary<string, object>();
+            AliasedSelect tagged = select != null || node == null ? null : (AliasedSelect)node.ffa(typeof(AliasedSelect));
+            Dictionary<string, object> tags = select != null ? select.Tags : tagged != null && tagged.dpo != null ? (Dictionary<string, object>)tagged.dpo.dqn() : null;
+            StringDictionary<object> result = new StringDictionary<object>();
+            foreach (KeyValuePair<string, object> tag in tags ?? new Dictionary<string, object>()) {
+                result[tag.Key] = tag.Value;
+            }
+            return result;
         }
 
         /// <summary>The instruction written back as Sydadex SQL.</summary>

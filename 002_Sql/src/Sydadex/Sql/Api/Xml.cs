@@ -10,7 +10,7 @@ namespace Sydadex.Sql {
     /// elements found with CSS selectors (tag, #id, .class, [attribute], [attribute=value], and
     /// descendants separated by spaces).
     /// </summary>
-    public static class ExtensionesDeXml {
+    public static partial class ExtensionesDeXml {
         private static XName NameOf(object name) {
             return name is Enum ? ((Enum)name).DescriptionAttribute() : name.ToString();
         }
