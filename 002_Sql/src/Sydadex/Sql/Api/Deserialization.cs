@@ -32,7 +32,7 @@ namespace Sydadex.Sql {
         }
 
         /// <summary>The enumeration value the text names, or the default given.</summary>
-        public static T ToEnum<T>(this string text, T @default) {
+        public static T ToEnum<T>(this string text, T @default = default(T)) {
             return (T)text.ToEnum(typeof(T), @default);
         }
     }

@@ -9,7 +9,12 @@ namespace Sydadex.Sql {
     }
 
     /// <summary>Expressions by name: the variables of a script or job.</summary>
-    public class ExpressionDictionary : StringDictionary<IExpression> {
+    public class ExpressionDictionary : StringDictionary<IExpression>, ISydadexDictionary<string, IExpression> {
+        IExpression ISydadexDictionary<string, IExpression>.Item(string key) {
+            IExpression value;
+            return TryGetValue(key, out value) ? value : null;
+        }
+
         /// <summary>Sets the expression of the name, adding the name when it is new.</summary>
         public void AddOrUpdate(string key, IExpression value) {
             this[key] = value;

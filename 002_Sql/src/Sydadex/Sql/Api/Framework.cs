@@ -68,11 +68,6 @@ namespace Sydadex.Sql {
             object result = expression.GetExpressionValue();
             return result is DBNull ? null : result;
         }
-
-        /// <summary>A whole number from 0 up to, not including, the maximum.</summary>
-        public static int NextInteger(this Random random, int maxValue) {
-            return random.Next(maxValue);
-        }
     }
 
     public static partial class ExtensionesDeDirectoryInfo {

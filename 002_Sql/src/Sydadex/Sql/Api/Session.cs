@@ -141,6 +141,21 @@ namespace Sydadex.Sql {
             return directory.Combine(fileName);
         }
 
+        /// <summary>The text, or an empty text for null.</summary>
+        public static string EmptyIfNull(string text) {
+            return text ?? string.Empty;
+        }
+
+        /// <summary>The file's name without its extension.</summary>
+        public static string NameWithoutExtension(System.IO.FileInfo file) {
+            return file.NameWithoutExtension();
+        }
+
+        /// <summary>Count whole numbers from start on (see ExtensionesDeDouble.Range).</summary>
+        public static IEnumerable<int> Range(int count, int start) {
+            return ExtensionesDeDouble.Range(count, start);
+        }
+
         /// <summary>The value as T.</summary>
         public static T Cast<T>(object value) {
             return (T)value;
