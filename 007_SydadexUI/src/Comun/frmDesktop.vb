@@ -34,8 +34,8 @@ Namespace Comun
             Controls.Add(Estado)
             Controls.Add(Menu)
             MainMenuStrip = Menu
-            AddHandler _VisionCatalogo.TituloCambiado, AddressOf ActualizarTitulo
-            AddHandler _VisionInformes.TituloCambiado, AddressOf ActualizarTitulo
+            AddHandler _VisionCatalogo.TituloCambiado, AddressOf VisionCambiada
+            AddHandler _VisionInformes.TituloCambiado, AddressOf VisionCambiada
             KeyPreview = True
             AbrirBienvenida()
         End Sub
@@ -183,6 +183,12 @@ Namespace Comun
                 Next
                 Menu.Items.Add(menuGrupo)
             Next
+        End Sub
+
+        ''' <summary>La visión ha cambiado de aplicación, informe o catálogo: sus acciones y su título también.</summary>
+        Private Sub VisionCambiada(ByVal sender As Object, ByVal e As SydadexEmptyEventArgs)
+            If sender Is _VisionAbierta Then ConstruirMenus()
+            ActualizarTitulo(sender, e)
         End Sub
 
         Private Sub ActualizarTitulo(ByVal sender As Object, ByVal e As SydadexEmptyEventArgs)

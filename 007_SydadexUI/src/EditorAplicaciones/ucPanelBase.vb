@@ -42,6 +42,8 @@ Friend Class ucPanelBase
             Controls.Add(ControlPanelBase)
             If PropiedadesPanelBase IsNot Nothing Then PropiedadesPanelBase.VincularA(ControlPanel.ControlVinculable)
         End If
+        ' The panel shows its data (or why it has none) from the start.
+        ActualizarQuery()
         ToolStripFiltros = New ucToolStripFiltros(Me)
         Controls.Add(ToolStripFiltros)
         DataInputStrip = New ucDataInputStrip(Me)
@@ -151,7 +153,7 @@ Friend Class ucPanelBase
         Return True
     End Function
 
-    ''' <summary>Ejecuta la consulta del panel con la selección de sus paneles de origen y muestra el resultado.</summary>
+    ''' <summary>Ejecuta la consulta del panel con la selección de sus paneles de origen y se la pasa al control.</summary>
     Public Sub ActualizarQuery()
         If ControlPanel Is Nothing OrElse PanelBase.ConsultaPrincipal Is Nothing Then Return
         Dim filtros As New List(Of FiltroEntrada)
@@ -165,11 +167,8 @@ Friend Class ucPanelBase
             Query.Ejecutar(Nothing)
             EjecutadoOK = Query.Excepcion Is Nothing
             _Desactualizada = False
-            If EjecutadoOK Then
-                ControlPanel.Actualizar(Query)
-            Else
-                Box.MensajeCritico("Error al ejecutar la consulta del panel " & PanelBase.Nombre, Query.Excepcion)
-            End If
+            ' A failed query is handed on too: the panel shows why it has no data.
+            ControlPanel.Actualizar(Query)
         Finally
             Cursor = Cursors.Default
         End Try

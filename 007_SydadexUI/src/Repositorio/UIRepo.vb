@@ -241,7 +241,7 @@ Namespace Repositorio
                                 b.UI = New UIUsuarios(CType(b, BI.Repositorio.Usuarios))
                             Case Core.TiposBase.Seguridad
                                 b.UI = New Repositorio.UISeguridad(CType(b, BI.Repositorio.Seguridad))
-                            Case Core.TiposBase.Campo
+                            Case Core.TiposBase.Objeto
                                 b.UI = New Catalogos.UIObjeto(CType(b, BI.Catalogos.Objeto))
                             Case Core.TiposBase.Propiedad
                                 b.UI = New Recursos.UIPropiedad(CType(b, BI.Recursos.Propiedad))
