@@ -162,7 +162,7 @@ Friend Class ColumnaExcel
 
             ColumnaRow.ID_OBJETO_CONSULTA = oc.Id
             ColumnaRow.ES_FORMULA = oc.EsFormula
-            ColumnaRow.FORMULA = oc.Formula
+            ColumnaRow.FORMULA = oc.FormulaHumana
 
             If oc.Objeto IsNot Nothing Then
                 ColumnaRow.ID_OBJETO = oc.Objeto.Id
