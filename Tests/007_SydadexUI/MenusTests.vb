@@ -8,7 +8,9 @@ Imports Xunit
 
 Namespace SydadexUI
 
+    ' WinForms runs on one thread: the part's test classes share one collection, so they never run in parallel.
     ''' <summary>The command menus that AutoAcciones builds from the presenters' and the desktop's Accion methods.</summary>
+    <Collection("Escritorio")>
     Public Class MenusTests
 
         Private Shared Function SolucionConCatalogo(ByRef cat As Catalogo) As Repo
@@ -61,7 +63,35 @@ Namespace SydadexUI
         End Sub
     End Class
 
+    ''' <summary>The desktop's own File commands: a new solution saved as .bi and opened again.</summary>
+    <Collection("Escritorio")>
+    Public Class EscritorioTests
+
+        <Fact>
+        Public Sub UnaSolucionNuevaSeGuardaDesdeElMenuYSeVuelveAAbrir()
+            Dim fichero = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
+            Try
+                Using frm As New frmDesktop
+                    Dim r = Repo.NuevaSolucionEnBlanco()
+                    r.Catalogos.NuevoCatalogoRolap().Nombre = "Ventas"
+                    r.FileNameLocal = fichero
+                    frm.AbrirSolucion(r)
+                    Dim guardar = frm.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)).Single(Function(i) i.Text = "Guardar")
+                    guardar.PerformClick()
+                    frm.Cerrar()
+                    Assert.Null(frm.Repo)
+
+                    frm.AbrirSolucion(fichero, True)
+                    Assert.Equal("Ventas", frm.Repo.Catalogos.Hijos.Cast(Of Catalogo).Single.Nombre)
+                End Using
+            Finally
+                IO.File.Delete(fichero)
+            End Try
+        End Sub
+    End Class
+
     ''' <summary>UIRepo gives every element of a solution the presenter of its model class.</summary>
+    <Collection("Escritorio")>
     Public Class UIRepoTests
 
         <Fact>
