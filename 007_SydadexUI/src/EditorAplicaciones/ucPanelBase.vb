@@ -202,8 +202,9 @@ Friend Class ucPanelBase
         FrmExcepcion.Mostrar(PanelBase.Repo, e)
     End Sub
 
-    ''' <summary>Empieza a arrastrar una dependencia nueva desde este panel (el punto, en porcentaje del panel).</summary>
+    ''' <summary>Mientras el informe muestra sus dependencias, empieza a arrastrar una nueva desde este panel (el punto, en porcentaje del panel).</summary>
     Friend Sub ucPanelBase_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ControlPanel.BeginDragDependencia
+        If Not PanelBase.Informe.VerDependencias Then Return
         Dim d As Dependencia = PanelBase.Informe.Dependencias.NuevaDependencia
         d.Origen = PanelBase
         Dim p = PointToClient(CType(sender, Control).PointToScreen(e.Location))
