@@ -1,6 +1,7 @@
-// Parser engine: the tables of a compiled grammar (".cgt", GOLD Parser Tables v1 file format) and
-// the symbols, rules and automaton states they hold. NodeBuilder reads the grammar from the
-// embedded resource Sydadex.Sql.SQLC4.cgt, which the tree does not ship.
+// Parser engine: the tables of a compiled grammar (".cgt", GOLD Parser Tables v1 file format, or
+// ".egt", v5.0) and the symbols, rules and automaton states they hold. NodeBuilder reads the
+// grammar from the embedded resource Sydadex.Sql.SQLC4.cgt, which the tree does not ship; the
+// public GoldParser classes read the .egt tables of other parts.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -25,7 +26,8 @@ internal sealed class StateNode
 {
     public readonly int Index;
     public readonly string Name;
-    public readonly SymbolKind Kind;
+    /// <summary>Set again when a v5.0 group makes its start symbol a line comment.</summary>
+    public SymbolKind Kind;
 
     public StateNode(int index, string name, SymbolKind kind)
     {
@@ -80,10 +82,30 @@ internal sealed class GrammarRule
     }
 }
 
+/// <summary>The characters of an edge: listed one by one (v1.0) or as ranges of codes (v5.0).</summary>
+internal sealed class CharSet
+{
+    private readonly string chars;
+    private readonly int[] ranges;
+
+    public CharSet(string chars) { this.chars = chars; }
+    public CharSet(int[] ranges) { this.ranges = ranges; }
+
+    public bool Contains(char c)
+    {
+        if (chars != null) return chars.IndexOf(c) >= 0;
+        for (int i = 0; i + 1 < ranges.Length; i += 2)
+        {
+            if (c >= ranges[i] && c <= ranges[i + 1]) return true;
+        }
+        return false;
+    }
+}
+
 /// <summary>A state of the lexer's automaton: its edges by character set and the symbol it accepts.</summary>
 internal sealed class DfaState
 {
-    internal readonly List<KeyValuePair<string, int>> Edges = new List<KeyValuePair<string, int>>();
+    internal readonly List<KeyValuePair<CharSet, int>> Edges = new List<KeyValuePair<CharSet, int>>();
 
     /// <summary>The symbol accepted in this state, or null.</summary>
     public StateNode Token { get; internal set; }
@@ -91,9 +113,9 @@ internal sealed class DfaState
     /// <summary>The state reached with the character, or -1 when no edge takes it.</summary>
     public int NextState(char c)
     {
-        foreach (KeyValuePair<string, int> edge in Edges)
+        foreach (KeyValuePair<CharSet, int> edge in Edges)
         {
-            if (edge.Key.IndexOf(c) >= 0) return edge.Value;
+            if (edge.Key.Contains(c)) return edge.Value;
         }
         return -1;
     }
@@ -130,7 +152,7 @@ internal struct LalrAction
 internal sealed class BinaryTableReader
 {
     private StateCollection symbols;
-    private string[] charSets;
+    private CharSet[] charSets;
     private GrammarRule[] rules;
     private TransitionTable dfa;
     private Dictionary<int, LalrAction>[] lalr;
@@ -161,8 +183,9 @@ internal sealed class BinaryTableReader
                 startSymbol = Int(e[6]);
                 break;
             case 'T':
+            case 't':
                 symbols = new StateCollection(Int(e[1]));
-                charSets = new string[Int(e[2])];
+                charSets = new CharSet[Int(e[2])];
                 rules = new GrammarRule[Int(e[3])];
                 dfa = new TransitionTable(Int(e[4]));
                 lalr = new Dictionary<int, LalrAction>[Int(e[5])];
@@ -172,7 +195,21 @@ internal sealed class BinaryTableReader
                 initialLalrState = Int(e[2]);
                 break;
             case 'C':
-                charSets[Int(e[1])] = (string)e[2];
+                charSets[Int(e[1])] = new CharSet((string)e[2]);
+                break;
+            case 'c':
+            {
+                // v5.0: index, plane, range count, reserved, then the first and last code of each range.
+                var ranges = new int[e.Length - 5];
+                for (int i = 0; i < ranges.Length; i++) ranges[i] = Int(e[5 + i]);
+                charSets[Int(e[1])] = new CharSet(ranges);
+                break;
+            }
+            case 'g':
+                // v5.0 lexical group: index, name, container, start, end, advance mode, ending
+                // mode, ... A group left open at its end (a line comment) is read to the end of
+                // the line; a closed one (a block comment) keeps its start and end symbols.
+                if (Int(e[7]) == 0) symbols[Int(e[4])].Kind = SymbolKind.CommentLine;
                 break;
             case 'S':
                 symbols[Int(e[1])] = new StateNode(Int(e[1]), (string)e[2], (SymbolKind)Int(e[3]));
@@ -189,7 +226,7 @@ internal sealed class BinaryTableReader
                 DfaState state = dfa.GetState(Int(e[1]));
                 if ((bool)e[2]) state.Token = symbols[Int(e[3])];
                 for (int i = 5; i + 1 < e.Length; i += 3)
-                    state.Edges.Add(new KeyValuePair<string, int>(charSets[Int(e[i])], Int(e[i + 1])));
+                    state.Edges.Add(new KeyValuePair<CharSet, int>(charSets[Int(e[i])], Int(e[i + 1])));
                 break;
             }
             case 'L':
@@ -212,7 +249,7 @@ internal sealed class BinaryTableReader
             case 'E': return null;
             case 'b': return reader.ReadByte();
             case 'B': return reader.ReadByte() != 0;
-            case 'I': return (int)reader.ReadInt16();
+            case 'I': return (int)reader.ReadUInt16();
             case 'S': return ReadString(reader);
             default: throw new InvalidDataException();
         }

@@ -30,6 +30,11 @@ namespace Sydadex.Sql {
     public sealed class DontSerializeInOneLine : Attribute {
     }
 
+    /// <summary>A member that the lists of an object's items leave out.</summary>
+    [AttributeUsage(AttributeTargets.All)]
+    public sealed class IgnoreItemAttribute : Attribute {
+    }
+
     /// <summary>The property is written as text.</summary>
     [AttributeUsage(AttributeTargets.All)]
     public sealed class SerializeAsString : Attribute {
