@@ -161,6 +161,17 @@ namespace Sydadex.Sql {
             return (T)value;
         }
 
+        /// <summary>Sets the variable to the value and gives the value back, for use inside an expression.</summary>
+        public static T SetAndReturn<T>(ref T variable, T value) {
+            variable = value;
+            return value;
+        }
+
+        /// <summary>Runs the action in the background; a failure is ignored.</summary>
+        public static System.Threading.Tasks.Task AsyncTry(Action action) {
+            return System.Threading.Tasks.Task.Run(() => Try(action));
+        }
+
         /// <summary>The seconds from the moment until now, rounded to that many decimals.</summary>
         public static double SecondsElapsed(this DateTime since, int decimals) {
             return Math.Round((DateTime.Now - since).TotalSeconds, decimals);

@@ -1,0 +1,129 @@
+using System;
+using System.Data;
+using System.Collections.Generic;
+using System.Globalization;
+using System.IO;
+using System.Linq;
+using System.Text;
+using System.Text.RegularExpressions;
+using System.Xml;
+using System.Xml.Linq;
+
+namespace Sydadex.Sql {
+    // Folders, paths and names as the site generator, the drives and the sync actions read them.
+
+    public static partial class ExtensionesDeDirectoryInfo {
+        /// <summary>True when the file or folder is this folder or lies below it.</summary>
+        public static bool Contains(this DirectoryInfo directory, FileSystemInfo item) {
+            return item != null && directory.Contains(item.FullName);
+        }
+
+        /// <summary>True when the path is this folder or lies below it.</summary>
+        public static bool Contains(this DirectoryInfo directory, string path) {
+            if (directory == null || string.IsNullOrEmpty(path)) {
+                return false;
+            }
+            char[] separators = { Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar };
+            string root = directory.FullName.TrimEnd(separators);
+            string full = Path.GetFullPath(path).TrimEnd(separators);
+            return full.Equals(root, StringComparison.OrdinalIgnoreCase)
+                || full.StartsWith(root + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase);
+        }
+
+        /// <summary>The path of the file or folder from this folder (see RelativePath).</summary>
+        public static string RutaRelativa(this DirectoryInfo directory, FileSystemInfo item) {
+            return directory.RelativePath(item);
+        }
+
+        /// <summary>The files of the folder itself, not of its subfolders, that the pattern matches.</summary>
+        public static IEnumerable<FileInfo> GetFilesTopDirectory(this DirectoryInfo directory, string pattern) {
+            return directory.GetFiles(pattern, SearchOption.TopDirectoryOnly);
+        }
+    }
+
+    public static class ExtensionesDeFileSystemInfo {
+        /// <summary>True when the file or folder is marked hidden.</summary>
+        public static bool Hidden(this FileSystemInfo item) {
+            return (item.Attributes & FileAttributes.Hidden) == FileAttributes.Hidden;
+        }
+    }
+
+    public static partial class ExtensionesDeString {
+        public static bool IsNullOrEmpty(this string text) {
+            return string.IsNullOrEmpty(text);
+        }
+
+        /// <summary>The file at the path; a relative path is taken from the folder. Null for no path.</summary>
+        public static FileInfo ToFileInfo(this string path, DirectoryInfo directory) {
+            if (string.IsNullOrEmpty(path)) {
+                return null;
+            }
+            return new FileInfo(directory == null || Path.IsPathRooted(path) ? path : Path.Combine(directory.FullName, path));
+        }
+
+        /// <summary>The folder at the path; a relative path is taken from the folder. Null for no path.</summary>
+        public static DirectoryInfo ToDirectoryInfo(this string path, DirectoryInfo directory) {
+            if (string.IsNullOrEmpty(path)) {
+                return null;
+            }
+            return new DirectoryInfo(directory == null || Path.IsPathRooted(path) ? path : Path.Combine(directory.FullName, path));
+        }
+
+        /// <summary>The folder at the path (see ToDirectoryInfo), or null when the text is no valid path.</summary>
+        public static DirectoryInfo TryToDirectoryInfo(this string path, DirectoryInfo directory) {
+            return CoreModule.Try(() => path.ToDirectoryInfo(directory), null);
+        }
+
+        /// <summary>
+        /// The text as a name for an address: lower case, accents dropped, and every run of other
+        /// characters than letters and digits made one hyphen ("¿Qué es SQL?" gives "que-es-sql").
+        /// </summary>
+        public static string NiceUrlName(this string text) {
+            if (text == null) {
+                return null;
+            }
+            var plain = new StringBuilder();
+            foreach (char c in text.Normalize(NormalizationForm.FormD)) {
+                if (CharUnicodeInfo.GetUnicodeCategory(c) != UnicodeCategory.NonSpacingMark) {
+                    plain.Append(c);
+                }
+            }
+            return Regex.Replace(plain.ToString().ToLowerInvariant(), "[^a-z0-9]+", "-").Trim('-');
+        }
+
+        /// <summary>
+        /// True when the text matches the patterns: wildcards (* any run, ? one character), separated
+        /// by commas, a leading ! excluding what it matches ("*.txt,!log*.txt"). The last pattern
+        /// that matches decides; no pattern means "*". Case is ignored.
+        /// </summary>
+        public static bool MatchWildCards(this string text, string patterns) {
+            List<string> list = (patterns ?? string.Empty).Split(',').Select(p => p.Trim()).Where(p => p.Length > 0).ToList();
+            if (list.Count == 0) {
+                list.Add("*");
+            }
+            for (int i = list.Count - 1; i >= 0; i--) {
+                string pattern = "^" + Regex.Escape(list[i].TrimStart('!')).Replace("\\*", ".*").Replace("\\?", ".") + "$";
+                if (Regex.IsMatch(text ?? string.Empty, pattern, RegexOptions.IgnoreCase | RegexOptions.Singleline)) {
+                    return !list[i].StartsWith("!");
+                }
+            }
+            return false;
+        }
+    }
+
+    public static partial class ExtensionesDeXml {
+        /// <summary>Adds an element of that name and gives it back.</summary>
+        public static XElement AddElement(this XContainer container, string name) {
+            return container.AddElement(new XElement(name));
+        }
+
+        /// <summary>The tables the XML holds, their columns inferred from it.</summary>
+        public static DataSet InferDataset(this XDocument document) {
+            var data = new DataSet();
+            using (XmlReader reader = document.CreateReader()) {
+                data.ReadXml(reader, XmlReadMode.InferSchema);
+            }
+            return data;
+        }
+    }
+}
