@@ -65,6 +65,9 @@ namespace Sydadex.Sql
         /// </summary>
         public static T SydadexDeserialize<T>(this string sdl)
         {
+            // The form SydadexSerialize writes is read without the grammar; other SDL is parsed.
+            object read;
+            if (SdlText.TryRead(sdl, typeof(T), out read)) return read == null ? default(T) : (T)read;
             var deserializacion = SydadexDeserialize(sdl, new Context());
             var dictionary = deserializacion as AssignmentList;
             if (dictionary != null)

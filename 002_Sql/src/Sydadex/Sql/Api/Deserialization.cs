@@ -6,19 +6,33 @@ namespace Sydadex.Sql {
     public static partial class ExtensionesDeString {
         /// <summary>The SDL read as T, its relative paths taken from the folder given.</summary>
         public static T SydadexDeserialize<T>(this string sdl, GenericPathString baseDirectory) {
+            return InDirectory(baseDirectory, () => sdl.SydadexDeserialize<T>());
+        }
+
+        /// <summary>The value of the function run with the folder given as current, so that relative paths are taken from it.</summary>
+        private static T InDirectory<T>(GenericPathString baseDirectory, Func<T> function) {
             string current = Directory.GetCurrentDirectory();
             if (baseDirectory != null) {
                 Directory.SetCurrentDirectory(baseDirectory);
             }
             try {
-                return sdl.SydadexDeserialize<T>();
+                return function();
             } finally {
                 Directory.SetCurrentDirectory(current);
             }
         }
 
+        /// <summary>The SDL read as the type, or null when it can't be read.</summary>
+        public static object TrySydadexDeserializeOf(this string sdl, Type type) {
+            object value;
+            return CoreModule.Try(() => SdlText.TryRead(sdl, type, out value) ? value : null, null);
+        }
+
         /// <summary>Reads the SDL into the object: each property that SDL writes takes the value read.</summary>
         public static void SydadexDeserializeInto(this string sdl, object target, GenericPathString baseDirectory = null) {
+            if (InDirectory(baseDirectory, () => SdlText.TryReadInto(sdl, target))) {
+                return;
+            }
             object read = sdl.SydadexDeserialize<object>(baseDirectory);
             if (read == null) {
                 return;
@@ -47,6 +61,22 @@ namespace Sydadex.Sql {
         /// <summary>The SDL of the file read as T, its relative paths taken from the file's folder.</summary>
         public static T SydadexDeserialize<T>(this FileInfo file) {
             return file.ReadAllText().SydadexDeserialize<T>(file.Directory.ToGenericPathString());
+        }
+
+        /// <summary>Reads the SDL of the file into the object, its relative paths taken from the file's folder.</summary>
+        public static void SydadexDeserializeInto(this FileInfo file, object target) {
+            file.ReadAllText().SydadexDeserializeInto(target, file.Directory.ToGenericPathString());
+        }
+
+        /// <summary>Writes the text to the file, making its folder, unless the file already holds it.</summary>
+        public static void CreateOrUpdate(this FileInfo file, string text) {
+            file.Refresh();
+            if (file.Exists && file.ReadAllText() == text) {
+                return;
+            }
+            file.Directory.Create();
+            File.WriteAllText(file.FullName, text);
+            file.Refresh();
         }
 
         /// <summary>The SDL of the file read as T, or the default when the file is missing or can't be read.</summary>
