@@ -6,6 +6,16 @@ namespace Sydadex.Sql {
     public class StringDictionary<T> : Dictionary<string, T> {
         public StringDictionary() : base(StringComparer.OrdinalIgnoreCase) {
         }
+
+        /// <summary>Sets the value of the key, adding the key when it is new.</summary>
+        public void AddOrUpdate(string key, T value) {
+            this[key] = value;
+        }
+
+        /// <summary>Sets the value of the key, adding the key when it is new.</summary>
+        public void AddOrUpdateItem(string key, T value) {
+            this[key] = value;
+        }
     }
 
     /// <summary>Expressions by name: the variables of a script or job.</summary>
@@ -16,8 +26,17 @@ namespace Sydadex.Sql {
         }
 
         /// <summary>Sets the expression of the name, adding the name when it is new.</summary>
-        public void AddOrUpdate(string key, IExpression value) {
+        public new void AddOrUpdate(string key, IExpression value) {
             this[key] = value;
+        }
+
+        /// <summary>The value of each expression, its variables taken from the dictionary given (a job's engine).</summary>
+        public StringDictionary<object> Evaluate(ISydadexDictionary<string, IExpression> variables) {
+            var values = new StringDictionary<object>();
+            foreach (KeyValuePair<string, IExpression> item in this) {
+                values[item.Key] = item.Value == null ? null : item.Value.Evaluate(variables);
+            }
+            return values;
         }
     }
 

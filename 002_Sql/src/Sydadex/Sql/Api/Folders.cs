@@ -70,7 +70,7 @@ namespace Sydadex.Sql {
         }
 
         /// <summary>The folder at the path (see ToDirectoryInfo), or null when the text is no valid path.</summary>
-        public static DirectoryInfo TryToDirectoryInfo(this string path, DirectoryInfo directory) {
+        public static DirectoryInfo TryToDirectoryInfo(this string path, DirectoryInfo directory = null) {
             return CoreModule.Try(() => path.ToDirectoryInfo(directory), null);
         }
 

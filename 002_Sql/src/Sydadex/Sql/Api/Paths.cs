@@ -22,6 +22,16 @@ namespace Sydadex.Sql {
             return path == null ? null : path.path;
         }
 
+        /// <summary>The address the path names.</summary>
+        public static implicit operator Uri(GenericPathString path) {
+            return path == null ? null : path.path.ToUri();
+        }
+
+        /// <summary>The text of the path.</summary>
+        public string Path {
+            get { return path; }
+        }
+
         /// <summary>The file, folder, address or other value the path names, as T.</summary>
         public T ConvertTo<T>(object argument = null) {
             return (T)typeof(T).CreateFrom(path, argument);

@@ -178,6 +178,20 @@ namespace Sydadex.Sql.DataSources {
         public override string ConnectionString { get {
             return connectionString;
         } set { connectionString = value; } }
+
+        /// <summary>The rows the query gives, read through the provider (ProviderName) with the connection string.</summary>
+        public System.Data.DataTable ExecuteQuery(string sql) {
+            System.Data.Common.DbProviderFactory factory = System.Data.Common.DbProviderFactories.GetFactory(ProviderName);
+            using (System.Data.Common.DbConnection connection = factory.CreateConnection())
+            using (System.Data.Common.DbDataAdapter adapter = factory.CreateDataAdapter()) {
+                connection.ConnectionString = ConnectionString;
+                adapter.SelectCommand = connection.CreateCommand();
+                adapter.SelectCommand.CommandText = sql;
+                var table = new System.Data.DataTable();
+                adapter.Fill(table);
+                return table;
+            }
+        }
     }
     public partial class DatasourceNamed : DatasourceBase {
         private string datasourceName;
