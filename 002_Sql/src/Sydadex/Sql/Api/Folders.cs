@@ -10,7 +10,7 @@ using System.Xml;
 using System.Xml.Linq;
 
 namespace Sydadex.Sql {
-    // Folders, paths and names as the site generator, the drives and the sync actions read them.
+    // Folders, paths, names and texts as the site generator, the drives and the sync actions read them.
 
     public static partial class ExtensionesDeDirectoryInfo {
         /// <summary>True when the file or folder is this folder or lies below it.</summary>
@@ -33,6 +33,11 @@ namespace Sydadex.Sql {
         /// <summary>The path of the file or folder from this folder (see RelativePath).</summary>
         public static string RutaRelativa(this DirectoryInfo directory, FileSystemInfo item) {
             return directory.RelativePath(item);
+        }
+
+        /// <summary>True when the folder holds no file and no folder.</summary>
+        public static bool IsEmpty(this DirectoryInfo directory) {
+            return !directory.EnumerateFileSystemInfos().Any();
         }
 
         /// <summary>The files of the folder itself, not of its subfolders, that the pattern matches.</summary>
@@ -108,6 +113,69 @@ namespace Sydadex.Sql {
                 }
             }
             return false;
+        }
+    }
+
+    public static partial class ExtensionesDeString {
+        /// <summary>The text without control characters other than line breaks and tabs.</summary>
+        public static string RemoveNotNormalChars(this string text) {
+            return text == null ? null : new string(text.Where(c => !char.IsControl(c) || c == '\n' || c == '\r' || c == '\t').ToArray());
+        }
+
+        /// <summary>The text as UTF-8 bytes.</summary>
+        public static byte[] GetBytes(this string text) {
+            return Encoding.UTF8.GetBytes(text);
+        }
+
+        /// <summary>The text as a file name: the characters a file name can't hold (on Windows too) made "_".</summary>
+        public static string ToValidFilename(this string text) {
+            return text == null ? null : string.Concat(text.Select(c => char.IsControl(c) || "<>:\"/\\|?*".IndexOf(c) >= 0 || Path.GetInvalidFileNameChars().Contains(c) ? '_' : c));
+        }
+
+        public static bool IsFirstLetterCapitalized(this string text) {
+            return !string.IsNullOrEmpty(text) && char.IsUpper(text[0]);
+        }
+
+        public static string CapitalizeFirstLetter(this string text) {
+            return string.IsNullOrEmpty(text) ? text : char.ToUpper(text[0]) + text.Substring(1);
+        }
+
+        /// <summary>
+        /// The values that filled the placeholders ({0}, {1}...) of the format to give the text, in
+        /// the order of their numbers; none when the text doesn't follow the format.
+        /// </summary>
+        public static IEnumerable<string> UnFormat(this string text, string format) {
+            var numbers = new List<int>();
+            string pattern = "^" + Regex.Replace(Regex.Escape(format).Replace("\\{", "{"), @"\{(\d+)}", m => {
+                numbers.Add(int.Parse(m.Groups[1].Value));
+                return "(.*?)";
+            }) + "$";
+            Match match = Regex.Match(text ?? string.Empty, pattern, RegexOptions.Singleline);
+            if (!match.Success) {
+                return Enumerable.Empty<string>();
+            }
+            return numbers.Select((n, i) => new { n, value = match.Groups[i + 1].Value }).OrderBy(v => v.n).Select(v => v.value).ToList();
+        }
+    }
+
+    public static class ExtensionesDeNonGenericEnumerable {
+        /// <summary>The first item that is not null, or null.</summary>
+        public static object FirstNotNull(this System.Collections.IEnumerable items) {
+            return items.OfType<object>().FirstOrDefault();
+        }
+    }
+
+    public static class ExtensionesDeNumbers {
+        /// <summary>The value without its sign.</summary>
+        public static double Absolute(this double value) {
+            return Math.Abs(value);
+        }
+    }
+
+    public static partial class ExtensionesDeUri {
+        /// <summary>The path of the address, unescaped; for a relative address, its text before any query.</summary>
+        public static string GetAbsolutePath(this Uri uri) {
+            return Uri.UnescapeDataString(uri.IsAbsoluteUri ? uri.AbsolutePath : uri.OriginalString.Split('?')[0]);
         }
     }
 
