@@ -131,6 +131,11 @@ namespace Sydadex.Sql {
             return ExtensionesDeObject.SydadexSerialize(value);
         }
 
+        /// <summary>Reads the SDL into the object (see ExtensionesDeString.SydadexDeserializeInto), for modules that call it as a function.</summary>
+        public static void SydadexDeserializeInto(string sdl, object target) {
+            sdl.SydadexDeserializeInto(target);
+        }
+
         /// <summary>The exception that tells what went wrong (see ExtensionesDeException.RelevantException).</summary>
         public static Exception RelevantException(Exception ex) {
             return ExtensionesDeException.RelevantException(ex);
