@@ -73,7 +73,7 @@ namespace Sydadex.Sql {
                 return type == typeof(FileInfo) ? new FileInfo((string)value) : type == typeof(DirectoryInfo) ? (object)new DirectoryInfo((string)value) : ((string)value).ToUri();
             }
             if (type.IsEnum) {
-                return value.ToString().ToEnum(type);
+                return value.ToString().ToEnum(type, null);
             }
             MethodInfo widening = value is string ? type.GetMethods(BindingFlags.Public | BindingFlags.Static)
                 .FirstOrDefault(m => m.Name == "op_Implicit" && m.ReturnType == type && m.GetParameters().Single().ParameterType == typeof(string)) : null;

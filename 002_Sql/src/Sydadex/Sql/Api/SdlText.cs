@@ -43,7 +43,7 @@ namespace Sydadex.Sql {
             if (node == null || node.Properties == null) {
                 return false;
             }
-            Fill(target, node);
+            Fill(target, node.Properties);
             return true;
         }
 
@@ -240,9 +240,12 @@ namespace Sydadex.Sql {
             if (node.IsLiteral) {
                 return ConvertLiteral(node.Literal, type);
             }
-            if (node.Items != null || node.Properties.Count == 0 && node.Name == null && !typeof(IDictionary).IsAssignableFrom(type)) {
+            bool dictionary = typeof(IDictionary).IsAssignableFrom(type);
+            if (node.Items != null && !(node.Items.Count == 0 && dictionary) || node.Properties != null && node.Properties.Count == 0 && node.Name == null && !dictionary) {
                 return ConvertList(node.Items ?? new List<Node>(), type);
             }
+            // "()" read as an empty dictionary.
+            List<KeyValuePair<string, Node>> properties = node.Properties ?? new List<KeyValuePair<string, Node>>();
             Type concrete = TypeNamed(node.Name, type) ?? type;
             if (concrete.IsInterface || concrete.IsAbstract || concrete == typeof(object)) {
                 concrete = ConcreteType(concrete);
@@ -253,11 +256,11 @@ namespace Sydadex.Sql {
             object result = Activator.CreateInstance(concrete, true);
             if (result is IDictionary) {
                 Type valueType = ItemType(concrete, typeof(IDictionary<,>), 1);
-                foreach (KeyValuePair<string, Node> property in node.Properties) {
+                foreach (KeyValuePair<string, Node> property in properties) {
                     ((IDictionary)result)[property.Key] = Convert(property.Value, valueType);
                 }
             } else {
-                Fill(result, node);
+                Fill(result, properties);
             }
             return result;
         }
@@ -297,9 +300,9 @@ namespace Sydadex.Sql {
             return list;
         }
 
-        private static void Fill(object target, Node node) {
+        private static void Fill(object target, List<KeyValuePair<string, Node>> values) {
             List<PropertyInfo> properties = Properties(target.GetType()).ToList();
-            foreach (KeyValuePair<string, Node> value in node.Properties) {
+            foreach (KeyValuePair<string, Node> value in values) {
                 PropertyInfo property = properties.FirstOrDefault(p => p.Name.Equals(value.Key, StringComparison.OrdinalIgnoreCase))
                     ?? properties.FirstOrDefault(p => p.GetCustomAttributes(typeof(ObsoleteName), true).OfType<ObsoleteName>().Any(o => o.Name.Equals(value.Key, StringComparison.OrdinalIgnoreCase)));
                 if (property != null) {
