@@ -28,9 +28,9 @@ namespace Sydadex.Sql {
             return CoreModule.Try(() => SdlText.TryRead(sdl, type, out value) ? value : null, null);
         }
 
-        /// <summary>Reads the SDL into the object: each property that SDL writes takes the value read.</summary>
+        /// <summary>Reads the SDL into the object: each property that SDL writes takes the value read; no text reads nothing.</summary>
         public static void SydadexDeserializeInto(this string sdl, object target, GenericPathString baseDirectory = null) {
-            if (InDirectory(baseDirectory, () => SdlText.TryReadInto(sdl, target))) {
+            if (string.IsNullOrWhiteSpace(sdl) || InDirectory(baseDirectory, () => SdlText.TryReadInto(sdl, target))) {
                 return;
             }
             object read = sdl.SydadexDeserialize<object>(baseDirectory);
@@ -63,8 +63,12 @@ namespace Sydadex.Sql {
             return file.ReadAllText().SydadexDeserialize<T>(file.Directory.ToGenericPathString());
         }
 
-        /// <summary>Reads the SDL of the file into the object, its relative paths taken from the file's folder.</summary>
+        /// <summary>Reads the SDL of the file into the object, its relative paths taken from the file's folder; a missing file leaves the object as it is.</summary>
         public static void SydadexDeserializeInto(this FileInfo file, object target) {
+            file.Refresh();
+            if (!file.Exists) {
+                return;
+            }
             file.ReadAllText().SydadexDeserializeInto(target, file.Directory.ToGenericPathString());
         }
 
