@@ -288,8 +288,13 @@ namespace Sydadex.Sql {
     public static partial class ExtensionesDeInstruccion {
         /// <summary>The SQL sentences of the instruction, each variable (@NAME) that the variables hold put as its value.</summary>
         public static IEnumerable<string> SentenciasSQL(this IInstruccion instruction, ISydadexDictionary<string, IExpression> variables) {
-            return instruction.SentenciasSQL().Select(sentence => System.Text.RegularExpressions.Regex.Replace(sentence, @"@\w+",
-                m => variables != null && variables.ContainsKey(m.Value) ? variables.Item(m.Value).SydadexSql() : m.Value)).ToList();
+            return instruction.SentenciasSQL().Select(sentence => PutVariables(sentence, variables)).ToList();
+        }
+
+        /// <summary>The sentence with each variable (@NAME) that the variables hold put as its value.</summary>
+        internal static string PutVariables(string sentence, ISydadexDictionary<string, IExpression> variables) {
+            return System.Text.RegularExpressions.Regex.Replace(sentence, @"@\w+",
+                m => variables != null && variables.ContainsKey(m.Value) ? variables.Item(m.Value).SydadexSql() : m.Value);
         }
     }
 }

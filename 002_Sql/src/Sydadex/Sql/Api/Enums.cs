@@ -3,7 +3,12 @@ namespace Sydadex.Sql {
     public enum SqlDialect {
         SQLServer,
         Postgres,
-        Other
+        Other,
+        /// <summary>No dialect given.</summary>
+        NotSet,
+        /// <summary>Names of other versions.</summary>
+        TransactSql = SQLServer,
+        Unknown = NotSet
     }
 
     /// <summary>Kind of data source, as written in a data-source definition.</summary>

@@ -138,4 +138,44 @@ namespace Sydadex.Sql {
             return text.Replace("'", "''");
         }
     }
+
+    public static partial class ExtensionesDeInstruccion {
+        /// <summary>The SQL sentences of the query, each variable (@NAME) that the variables hold put as its value.</summary>
+        public static IEnumerable<string> SentenciasSQL(this ISydadexConsulta query, ISydadexDictionary<string, IExpression> variables) {
+            IInstruccion instruction = query as IInstruccion;
+            if (instruction != null) {
+                return instruction.SentenciasSQL(variables);
+            }
+            ScriptNode node = query as ScriptNode;
+            return new[] { PutVariables(node != null ? node.SQL() : query.SydadexSql(), variables) };
+        }
+
+        /// <summary>The value of the tag as T (an expression's value where it holds one); the default when there is no such tag.</summary>
+        public static T Eval<T>(this Dictionary<string, object> tags, string key) {
+            object value;
+            if (tags == null || key == null || !tags.TryGetValue(key, out value) || value == null) {
+                return default(T);
+            }
+            IExpression expression = value as IExpression;
+            value = expression == null ? value : expression.GetExpressionValue();
+            return value is DBNull ? default(T) : (T)typeof(T).CreateFrom(value);
+        }
+
+        /// <summary>One object of T a row: each column sets the property of its name; empty cells leave the property as it is.</summary>
+        public static IEnumerable<T> SydadexDeserializeList<T>(this DataTable table) {
+            var items = new List<T>();
+            Type type = typeof(T).ConcreteType();
+            foreach (DataRow row in table.Rows) {
+                object item = Activator.CreateInstance(type, true);
+                foreach (DataColumn column in table.Columns) {
+                    System.Reflection.PropertyInfo property = type.GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.IgnoreCase);
+                    if (property != null && property.CanWrite && !(row[column] is DBNull)) {
+                        property.SetValue(item, property.PropertyType.CreateFrom(row[column]));
+                    }
+                }
+                items.Add((T)item);
+            }
+            return items;
+        }
+    }
 }

@@ -32,6 +32,11 @@ namespace Sydadex.Sql {
             get { return path; }
         }
 
+        /// <summary>The host of the address the path names (a bucket's "name.s3.amazonaws.com").</summary>
+        public string Host {
+            get { return ((Uri)this).Host; }
+        }
+
         /// <summary>The file, folder, address or other value the path names, as T.</summary>
         public T ConvertTo<T>(object argument = null) {
             return (T)typeof(T).CreateFrom(path, argument);
