@@ -150,7 +150,7 @@ Namespace Repositorio
                 End If
             Next
 
-            For Each nt As Core.TiposBase In [Enum].GetValues(GetType(Core.TiposBase))
+            For Each nt As Core.TiposBase In [Enum].GetValues(GetType(Core.TiposBase)).Cast(Of Core.TiposBase).Distinct()
                 ' Every value of TiposBase must have a BI class with AttMetaClase. Otherwise this
                 ' lookup throws KeyNotFoundException before the checks at the end are reached.
                 inf = Me.DicInfoTipos(nt)

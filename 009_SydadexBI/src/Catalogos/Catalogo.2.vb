@@ -15,6 +15,7 @@ Namespace Catalogos
 
         Public Event ServidorCambiado As EventHandler
         Public Event OcultosCambiadosEvent As EventHandler
+        Public Event MostrarEditorBIQLCambiado As EventHandler
 
         Public ReadOnly Property Tablas As Global.Sydadex.BI.Catalogos.Tablas
         Public ReadOnly Property Relaciones As Global.Sydadex.BI.Catalogos.Relaciones
@@ -172,6 +173,7 @@ Namespace Catalogos
             End Get
             Set(value As Boolean)
                 CatalogoRow.MOSTRAR_EDITOR_BIQL = value
+                RaiseEvent MostrarEditorBIQLCambiado(Me, EventArgs.Empty)
             End Set
         End Property
 

@@ -11,6 +11,15 @@ Namespace Catalogos
 		ConError
 		Warning
 		OK
+		''' <summary>Other names of the same states: the outcome of the three checks (CC, REL, REG) and the diagram's colours.</summary>
+		Indefinido = NoProbado
+		[Error] = ConError
+		Alerta = Warning
+		Correcto = OK
+		CCCeroRELCeroREGCero = Warning
+		CCCeroRELCeroREGUno = Warning
+		CCUnoRELCeroREG = ConError
+		CCUnoRELUnoREGUno = OK
 	End Enum
 
 	''' <summary>
@@ -33,17 +42,24 @@ Namespace Catalogos
 		<Framework.Reflection.AttEnumDescripcion("Número")> Numero
 		Fecha
 		Booleano
+		Numerico = Numero
 	End Enum
 	Public Enum TiposEstadoCampo
 		Correcto
 		TipoNoRegistrado
 		NoExiste
 		TipoDesincronizado
+		OK = Correcto
+		ErrorTipo = TipoDesincronizado
 	End Enum
 	Public Enum TiposEstadoTabla
 		Correcta
 		NoExiste
 		CamposDesincronizados
+		NoVerificada
+		Errores
+		Sincronizada = Correcta
+		Modificada = CamposDesincronizados
 	End Enum
 	''' <summary>
 	''' NoAplicable takes the implicit value 0, which makes it the default for an unset field.
@@ -68,6 +84,11 @@ Namespace Catalogos
 		ObjetoIndicador
 		ObjetoFiltro
 		Ninguno
+		Carpeta = ObjetoCarpeta
+		Objeto = ObjetoDimension
+		Dimension = ObjetoDimension
+		Indicador = ObjetoIndicador
+		Filtro = ObjetoFiltro
 	End Enum
 
 	''' <summary>
@@ -77,6 +98,8 @@ Namespace Catalogos
 		NoGuardar
 		EnIsoStore
 		EnSolucion
+		IsolatedStorage = EnIsoStore
+		SolucionBi = EnSolucion
 	End Enum
 End Namespace
 
@@ -110,6 +133,19 @@ Namespace Consultas
 		<Framework.Reflection.AttEnumDescripcion("Como")> Como
 		<Framework.Reflection.AttEnumDescripcion("No como")> NoComo
 		<Framework.Reflection.AttEnumDescripcion("Expresión")> Expresion
+		''' <summary>A filter on a column's total (bound to its ObjetoConsulta); the names below are other names of the operators above.</summary>
+		TotalColumna
+		Igual_a = Igual
+		Sin_Operador = Igual
+		EsIgualAlValor = Igual
+		Distinto_de = Distinto
+		EnLista = En
+		EnLista_Codificado = En
+		EnLista_Mixto = En
+		EntreValores = Entre
+		EsMayorQueValor = MayorQue
+		EsNula = Nulo
+		IsNull = Nulo
 	End Enum
 
 	''' <summary>
@@ -126,6 +162,8 @@ Namespace Consultas
 		<Framework.Reflection.AttEnumDescripcion("Valores extremos (Top/Bottom)")> TopBottom
 		<Framework.Reflection.AttEnumDescripcion("Intervalo")> Intervalo
 		<Framework.Reflection.AttEnumDescripcion("Fórmula")> Formula
+		Escala2 = Rango2Colores
+		Escala3 = Rango3Colores
 	End Enum
 	Public Enum TiposIntervalo
 		<Framework.Reflection.AttEnumDescripcion("Entre")> Entre
@@ -135,6 +173,7 @@ Namespace Consultas
 		<Framework.Reflection.AttEnumDescripcion("Distinto de")> Distinto
 		<Framework.Reflection.AttEnumDescripcion("Mayor o igual que")> MayorIgualQue
 		<Framework.Reflection.AttEnumDescripcion("Menor o igual que")> MenorIgualQue
+		Intervalo = Entre
 	End Enum
 	Public Enum EstilosFormatoCelda
 		ColorFondo
@@ -152,6 +191,10 @@ Namespace Consultas
 		''' </summary>
 		[AND]
 		[OR]
+		AND_ = [AND]
+		Y = [AND]
+		OR_ = [OR]
+		O = [OR]
 	End Enum
 	Public Enum TiposTopBottom
 		Top
@@ -165,6 +208,8 @@ Namespace Consultas
 		Ascendente
 		Descendente
 		Ninguno
+		ASC = Ascendente
+		DESC = Descendente
 	End Enum
 	''' <summary>
 	''' Each position is a single bit, and each row uses its own hex digit: top 0x1 to 0x4, middle
@@ -337,6 +382,8 @@ Namespace Core
         Repositorio = Repo
         SeleccionCampoConsulta = ObjetoConsulta
         Seleccionador = Campo
+        SeleccionadorCatalogos = Catalogos
+        SeleccionadorPaneles = Paneles
         SincronizarTablas = Tablas
         TablaCatalogoReal = TablaReal
         TablasCatalogo = Tablas
@@ -370,12 +417,18 @@ Namespace Aplicaciones
 		SoloLectura
 		ControlTotal
 		Oculto
+		Admin = ControlTotal
+		Concesion = ControlTotal
+		Restriccion = Oculto
+		SinControl = Oculto
 	End Enum
 
 	Public Enum TipoTamanyoColumna
 		Completo
 		Automatico
 		Manual
+		Fijo = Manual
+		Variable = Automatico
 	End Enum
 	Public Enum TiposPresentacion
 		Tabla
@@ -388,11 +441,24 @@ Namespace Aplicaciones
 		Texto
 		Formulario
 		Mapa
+		QBasic
+		Grid = Tabla
+		bip_pnl_table = Tabla
+		PlantillaTabla = Tabla
+		Chart = Grafico
+		PlantillaGrafico = Grafico
+		Gauge = Medidor
+		PlantillaMedidor = Medidor
+		Form = Formulario
 	End Enum
 	Public Enum TiposAccionPanel
 		Accion
 		Preaccion
 		Posaccion
+		ActualizarPrincipal = Accion
+		Antes = Preaccion
+		Postaccion = Posaccion
+		Eliminar = Posaccion
 	End Enum
 	Public Enum TiposDivisionPanel
 		DivisionHorizontal

@@ -7,6 +7,8 @@ Namespace Consultas
         ''' Desconocido is pinned to 9, so adding members after Popup never changes its value.
         ''' </summary>
         Desconocido = 9
+        LovInput = Combo
+        BotonInput = Popup
     End Enum
     Public Enum TiposDataInput
         Libre
@@ -14,5 +16,8 @@ Namespace Consultas
         LovLibre
         LovObjetoPk
         PopupObjeto
+        TextoLibre = Libre
+        Select_ = LovObjetoPk
+        MatrizMonoCategoria = PopupObjeto
     End Enum
 End Namespace

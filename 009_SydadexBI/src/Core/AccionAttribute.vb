@@ -14,6 +14,10 @@ Namespace Core
       EsSeparador = True
     End Sub
 
+    Public Sub New(descripcion As String)
+      Me.New(descripcion, "", 0)
+    End Sub
+
     Public Sub New(descripcion As String, posicion As Integer)
       Me.New(descripcion, "", posicion)
     End Sub

@@ -20,6 +20,7 @@ Namespace Recursos
     Public Enum TiposAutentificacion
         Windows
         Otro
+        Credenciales = Otro
     End Enum
 
 End Namespace

@@ -56,7 +56,7 @@ Namespace Recursos
         ''' Only a Propiedad that is already one of these children is accepted. A Nothing argument
         ''' throws.
         ''' </summary>
-        Default Public Overloads Overrides ReadOnly Property AdmiteElHijo(ByVal h As ClaseBase) As Boolean
+        Public Overloads Overrides ReadOnly Property AdmiteElHijo(ByVal h As ClaseBase) As Boolean
             Get
                 If h Is Nothing Then Throw New General.SydadexArgumentoNulo("h")
                 If h.Tipo = TiposBase.Propiedad AndAlso Hijos.Contains(h) Then
@@ -71,7 +71,7 @@ Namespace Recursos
         ''' Never returns Nothing unless this set has been deleted. A name that is not found gets a
         ''' new row with a fresh id, added to the table, so reading a missing name creates it.
         ''' </summary>
-        Public Overloads ReadOnly Property Item(ByVal nombrePropiedad As String) As Propiedad
+        Default Public Overloads ReadOnly Property Item(ByVal nombrePropiedad As String) As Propiedad
             Get
                 If HaSidoBorrado() Then Return Nothing
                 For Each p As Propiedad In Me

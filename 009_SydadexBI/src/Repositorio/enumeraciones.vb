@@ -35,6 +35,9 @@ Namespace Repositorio
         ''' </summary>
         <AttEnumDescripcion("(predeterminado)")> _
         Ninguno
+        Movi1 = Azul
+        SistemaSecundario = Ninguno
+        Ninguna = Ninguno
     End Enum
 
     ''' <summary>
@@ -73,5 +76,6 @@ Namespace Repositorio
 
         'Administrador de informes
         Administrador
+        Diseñador = Disenador
     End Enum
 End Namespace
