@@ -58,10 +58,10 @@ Friend Class UIFiltrosConsultas
     ''' the same way.
     ''' </summary>
     <Accion("Nuevo filtro Y", 2), ExcelVisible()> Public Sub NuevoGrupoAND()
-        FiltrosConsultas.NuevoFiltroConsulta(TiposUnionFiltros.Y)
+        FiltrosConsultas.NuevaUnion(TiposUnionFiltros.Y)
     End Sub
     <Accion("Nuevo filtro O", 3), ExcelVisible()> Public Sub NuevoGrupoOR()
-        FiltrosConsultas.NuevoFiltroConsulta(TiposUnionFiltros.O)
+        FiltrosConsultas.NuevaUnion(TiposUnionFiltros.O)
     End Sub
 
 #End Region

@@ -93,7 +93,7 @@ Class mnuAgregarFiltro
     ''' </summary>
     Protected Overrides Sub ObjetoSeleccionado(o As Objeto)
         If o IsNot Nothing AndAlso Not o.EsCarpeta Then
-            With Consulta.FiltrosConsulta.NuevoFiltroConsulta()
+            With Consulta.FiltrosConsulta.NuevoFiltro()
                 .TipoOperador = TiposOperador.EnLista
                 If o.EsFiltro Then
                     .ObjetoFiltrado = o
@@ -118,7 +118,7 @@ Class mnuAgregarFiltro
             ObjetoSeleccionado(ObjetoConsulta.Objeto)
             Exit Sub
         End If
-        With Consulta.FiltrosConsulta.NuevoFiltroConsulta()
+        With Consulta.FiltrosConsulta.NuevoFiltro()
             .TipoOperador = TiposOperador.TotalColumna
             .ObjetoConsultaFiltrado = ObjetoConsulta()
             If Not .UI.AbrirPropiedades Then

@@ -38,7 +38,7 @@ Class mnuAgregarFiltroColumna
     ''' </summary>
     Protected Overrides Sub ObjetoSeleccionado(o As Objeto)
         If o IsNot Nothing AndAlso Not o.EsCarpeta Then
-            With ObjetoConsulta.FiltrosConsulta.NuevoFiltroConsulta()
+            With ObjetoConsulta.FiltrosConsulta.NuevoFiltro()
                 If o.EsFiltro Then
                     .ObjetoFiltrado = o
                 Else

@@ -123,7 +123,7 @@ Public Class ucAplicacion
                     For Each Cat In catalogos
                         Cat.Objetos.LeeDescendientes()
                         Cat.Relaciones.LeeDescendientes()
-                        For Each tab In Cat.Tablas
+                        For Each tab As BI.Catalogos.Tabla In Cat.Tablas
                             tab.Campos.LeeDescendientes()
                         Next
                     Next

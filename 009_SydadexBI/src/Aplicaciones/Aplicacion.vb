@@ -8,6 +8,8 @@ Namespace Aplicaciones
 Public NotInheritable Class Aplicacion
     Inherits ClaseBase
 
+    Public Shared ReadOnly TB As TiposBase = TiposBase.Aplicacion
+
     Public Sub New(padre As Object, dr As DataRow)
         ' The base class receives the row first. The child collections are built afterwards
         ' because each one is given Me as its parent.

@@ -39,11 +39,27 @@ Namespace Aplicaciones
             Return CType(Ascendiente(TiposBase.Paneles), Paneles).Informe
         End Function
 
-        Public Function Catalogo() As Catalogos.Catalogo
-            If PanelRow.IsID_CATALOGONull Then Return Informe.CatalogoEfectivo
-            Dim id = PanelRow.ID_CATALOGO
-            Return If(Informe.AplicacionEfectiva?.BuscarCatalogo(id), Repo.Catalogos.BuscaCatalogo(id))
-        End Function
+        Public Property Catalogo() As Catalogos.Catalogo
+            Get
+                If PanelRow.IsID_CATALOGONull Then Return Informe.CatalogoEfectivo
+                Dim id = PanelRow.ID_CATALOGO
+                Return If(Informe.AplicacionEfectiva?.BuscarCatalogo(id), Repo.Catalogos.BuscaCatalogo(id))
+            End Get
+            Set(value As Catalogos.Catalogo)
+                If value Is Nothing Then PanelRow.SetID_CATALOGONull() Else PanelRow.ID_CATALOGO = value.Id
+            End Set
+        End Property
+
+        ''' <summary>The size the panel was last shown at in its report (ANCHO_APLICACION x ALTO_APLICACION).</summary>
+        Public Property Size As Size
+            Get
+                Return New Size(Valor("ANCHO_APLICACION", 0), Valor("ALTO_APLICACION", 0))
+            End Get
+            Set(value As Size)
+                PanelRow.ANCHO_APLICACION = value.Width
+                PanelRow.ALTO_APLICACION = value.Height
+            End Set
+        End Property
 
         Public Function EsBase() As Boolean
             Return Not PanelRow.IsNull("ES_BASE") AndAlso PanelRow.ES_BASE

@@ -787,6 +787,12 @@ Public NotInheritable Class Series
     Public Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
         Return Hijos.GetEnumerator
     End Function
+    ''' <summary>The series at a position (from 0), in the chart's order.</summary>
+    Default Public Overloads ReadOnly Property Item(ByVal indice As Integer) As Serie
+        Get
+            Return Hijos.ElementAt(indice)
+        End Get
+    End Property
     Public Function NuevaSerie() As Serie
         Dim ND As SydadexService.dsBingo.BI_SERIESRow = TablaHijosNewRow()
         ND.ID_SERIE = Repo.NuevoId

@@ -32,6 +32,12 @@ Namespace Catalogos
         ' The non-generic path enumerates Hijos directly, without taking a copy.
         Return Me.Hijos.GetEnumerator
     End Function
+    ''' <summary>The field at a position (from 0), in the table's order.</summary>
+    Default Public Overloads ReadOnly Property Item(ByVal indice As Integer) As Campo
+        Get
+            Return Hijos.ElementAt(indice)
+        End Get
+    End Property
     Public Function NuevoCampo(ByVal nombreCampo As String) As Campo
         If nombreCampo Is Nothing Then Throw New Framework.General.SydadexArgumentoNulo("nombreCampo")
         Dim dr As SydadexService.dsBingo.BI_CAMPOSRow = Me.TablaHijosNewRow

@@ -370,9 +370,35 @@ Namespace Consultas
 #End Region
 
 
-        Public Function EsFormula() As Boolean
-            Return Not ObjetoConsultaRow.IsNull("ES_FORMULA") AndAlso ObjetoConsultaRow.ES_FORMULA
+        Public Property EsFormula() As Boolean
+            Get
+                Return Not ObjetoConsultaRow.IsNull("ES_FORMULA") AndAlso ObjetoConsultaRow.ES_FORMULA
+            End Get
+            Set(value As Boolean)
+                ObjetoConsultaRow.ES_FORMULA = value
+            End Set
+        End Property
+
+        ''' <summary>The column's width in the grid; 100 (a grid column's default weight) until one is stored.</summary>
+        Public Property AnchoColumna As Integer
+            Get
+                Return If(ObjetoConsultaRow.IsNull("ANCHO_COLUMNA"), 100, ObjetoConsultaRow.ANCHO_COLUMNA)
+            End Get
+            Set(value As Integer)
+                ObjetoConsultaRow.ANCHO_COLUMNA = value
+            End Set
+        End Property
+
+        ''' <summary>The values a data-input column offers in its combo: its object's list of values; Nothing for free input or without an object.</summary>
+        Public Function Lov() As IEnumerable(Of Object)
+            If Objeto Is Nothing OrElse ModoDataInput() <> ModosDataInput.Combo Then Return Nothing
+            Return Objeto.ListaValores
         End Function
+
+        ''' <summary>Drops the loaded list of values, so the next Lov reads it again.</summary>
+        Public Sub AnularLov()
+            Objeto?.AnularLOV()
+        End Sub
 
         ''' <summary>The column's kind: its object's, an indicator for a formula, Ninguno for neither.</summary>
         Public Function TipoObjeto() As Catalogos.TiposObjetos

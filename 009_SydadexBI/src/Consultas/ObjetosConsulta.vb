@@ -33,6 +33,19 @@ Namespace Consultas
             Return New ObjetoConsulta(Me, r)
         End Function
 
+        Public Function NuevoObjetoConsulta(ByVal objeto As Catalogos.Objeto) As ObjetoConsulta
+            Dim oc = NuevoObjetoConsulta()
+            oc.Objeto = objeto
+            Return oc
+        End Function
+
+        ''' <summary>The column at a position (from 0), in the query's order.</summary>
+        Default Public Overloads ReadOnly Property Item(ByVal indice As Integer) As ObjetoConsulta
+            Get
+                Return Hijos.ElementAt(indice)
+            End Get
+        End Property
+
         Public Function BuscaObjetoConsulta(ByVal id As Integer) As ObjetoConsulta
             Return Me.FirstOrDefault(Function(o) o.Id = id)
         End Function

@@ -490,6 +490,22 @@ Namespace Core
 
         End Sub
 
+        ''' <summary>The element a drag carries, whatever its type's format; Nothing when it carries none.</summary>
+        Private Shared Function ElementoArrastrado(ByVal e As DragEventArgs) As ClaseBase
+            Return e.Data.GetFormats.Select(Function(f) TryCast(e.Data.GetData(f), ClaseBase)).FirstOrDefault(Function(b) b IsNot Nothing)
+        End Function
+
+        ''' <summary>A list showing this element's children: a drag over it may move what this element admits.</summary>
+        Public Sub Elemento_DragOver(ByVal sender As Object, ByVal e As DragEventArgs)
+            Dim h = ElementoArrastrado(e)
+            e.Effect = If(h IsNot Nothing AndAlso AdmiteElDrop(h), DragDropEffects.Move, DragDropEffects.None)
+        End Sub
+
+        Public Sub Elemento_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
+            Dim h = ElementoArrastrado(e)
+            If h IsNot Nothing AndAlso AdmiteElDrop(h) Then ElementoDrop(h)
+        End Sub
+
         ''***************************************
         ''* ELEMENTO ELIMINADO
         ''***************************************

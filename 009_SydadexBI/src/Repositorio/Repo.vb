@@ -353,15 +353,30 @@ Namespace Repositorio
             End Set
         End Property
 
-        ''' <summary>The server's logo; a local solution has none.</summary>
-        Public Function Logo48() As Bitmap
-            Return If(EsLocal(), Nothing, _Manager.Logo48)
-        End Function
+        ''' <summary>The solution's own logo (LOGO48), else the server's; a local solution without one has none.</summary>
+        Public Property Logo48() As Bitmap
+            Get
+                Dim b = Valor(Of Byte())("LOGO48")
+                If b IsNot Nothing Then Return New Bitmap(New IO.MemoryStream(b))
+                Return If(EsLocal(), Nothing, _Manager.Logo48)
+            End Get
+            Set(value As Bitmap)
+                If value Is Nothing Then RepoRow.SetLOGO48Null() Else RepoRow.LOGO48 = CType(New ImageConverter().ConvertTo(value, GetType(Byte())), Byte())
+            End Set
+        End Property
 
-        Public Function Logo32() As Bitmap
-            Dim l = Logo48()
-            Return If(l Is Nothing, Nothing, New Bitmap(l, 32, 32))
-        End Function
+        ''' <summary>The solution's own small logo (LOGO32), else the large one at 32 x 32.</summary>
+        Public Property Logo32() As Bitmap
+            Get
+                Dim b = Valor(Of Byte())("LOGO32")
+                If b IsNot Nothing Then Return New Bitmap(New IO.MemoryStream(b))
+                Dim l = Logo48()
+                Return If(l Is Nothing, Nothing, New Bitmap(l, 32, 32))
+            End Get
+            Set(value As Bitmap)
+                If value Is Nothing Then RepoRow.SetLOGO32Null() Else RepoRow.LOGO32 = CType(New ImageConverter().ConvertTo(value, GetType(Byte())), Byte())
+            End Set
+        End Property
 
         Public Function Logo32Efectivo() As Bitmap
             Return If(Logo32(), IconoPredeterminado())
@@ -415,6 +430,16 @@ Namespace Repositorio
 
         Public Function SoyAdministrador() As Boolean
             Return UsuarioConectado() Is Nothing OrElse UsuarioConectado.EsAdministrador
+        End Function
+
+        ''' <summary>Designers and administrators design; so does everyone in a solution without users.</summary>
+        Public Function SoyDisenador() As Boolean
+            Return SoyAdministrador() OrElse UsuarioConectado.EsDisenador
+        End Function
+
+        ''' <summary>The functions a formula may use, by group: the aggregations that catalog objects know (TiposAgregacion).</summary>
+        Public Shared Function FuncionesBingo() As Dictionary(Of String, List(Of String))
+            Return New Dictionary(Of String, List(Of String)) From {{"Agregación", [Enum].GetNames(GetType(Catalogos.TiposAgregacion)).Skip(1).Select(Function(n) n.ToUpper).ToList}}
         End Function
 
 #End Region
