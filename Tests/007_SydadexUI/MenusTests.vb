@@ -28,7 +28,7 @@ Namespace SydadexUI
         Public Sub ElMenuDeUnObjetoVaPorPosicionYSinLasAccionesOcultas()
             Dim cat As Catalogo = Nothing
             SolucionConCatalogo(cat)
-            Dim objeto = cat.Objetos.NuevoObjeto(TiposObjetos.Objeto)
+            Dim objeto = cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoDimension)
             Dim carpeta = cat.Objetos.NuevaCarpeta("Carpeta")
 
             Dim menuObjeto = Textos(CType(objeto.UI, UIBase).AutoAcciones.ContextMenuStrip)

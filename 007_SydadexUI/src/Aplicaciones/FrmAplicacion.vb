@@ -135,7 +135,7 @@ Friend Class FrmAplicacion
                 _PlantillaTabla = value
                 txtPlantillaTablas.Text = ""
             Else
-                If value.TipoPresentacion() = TiposPresentacion.PlantillaTabla Then
+                If value.TipoPresentacion() = TiposPresentacion.Tabla Then
                     _PlantillaTabla = value
                     txtPlantillaTablas.Text = value.Nombre
                 End If
@@ -149,12 +149,12 @@ Friend Class FrmAplicacion
             Return _PlantillaGrafico
         End Get
         Set(ByVal value As BI.Recursos.Plantilla)
-            ' Same rule as PlantillaTabla, keyed on TiposPresentacion.PlantillaGrafico.
+            ' Same rule as PlantillaTabla, keyed on TiposPresentacion.Grafico.
             If value Is Nothing Then
                 _PlantillaGrafico = value
                 txtPlantillaGraficos.Text = ""
             Else
-                If value.TipoPresentacion() = TiposPresentacion.PlantillaGrafico Then
+                If value.TipoPresentacion() = TiposPresentacion.Grafico Then
                     _PlantillaGrafico = value
                     txtPlantillaGraficos.Text = value.Nombre
                 End If
@@ -168,12 +168,12 @@ Friend Class FrmAplicacion
             Return _PlantillaVelocimetro
         End Get
         Set(ByVal value As BI.Recursos.Plantilla)
-            ' Same rule as PlantillaTabla, keyed on TiposPresentacion.PlantillaMedidor.
+            ' Same rule as PlantillaTabla, keyed on TiposPresentacion.Medidor.
             If value Is Nothing Then
                 _PlantillaVelocimetro = value
                 txtPlantillaVelocimetro.Text = ""
             Else
-                If value.TipoPresentacion() = TiposPresentacion.PlantillaMedidor Then
+                If value.TipoPresentacion() = TiposPresentacion.Medidor Then
                     _PlantillaVelocimetro = value
                     txtPlantillaVelocimetro.Text = value.Nombre
                 End If
@@ -193,7 +193,7 @@ Friend Class FrmAplicacion
                 ' keeps the current one. Cancelling the dialog changes nothing.
                 If Not sel.ElementoSeleccionado Is Nothing AndAlso sel.ElementoSeleccionado.Tipo = TiposBase.Plantyilla AndAlso Not sel.ElementoSeleccionado.EsCarpeta Then
                     Dim p As Plantilla = DirectCast(sel.ElementoSeleccionado, Plantilla)
-                    If p.TipoPresentacion() = TiposPresentacion.PlantillaTabla Then
+                    If p.TipoPresentacion() = TiposPresentacion.Tabla Then
                         PlantillaTabla = p
                     Else
                         Box.MensajeExclamativo("Debe seleccionar una plantilla de tablas.")
@@ -213,7 +213,7 @@ Friend Class FrmAplicacion
                 ' Same outcome rules as btnPlantillaTabla_Click, for chart templates.
                 If Not sel.ElementoSeleccionado Is Nothing AndAlso sel.ElementoSeleccionado.Tipo = TiposBase.Plantyilla AndAlso Not sel.ElementoSeleccionado.EsCarpeta Then
                     Dim p As Plantilla = DirectCast(sel.ElementoSeleccionado, Plantilla)
-                    If p.TipoPresentacion() = TiposPresentacion.PlantillaGrafico Then
+                    If p.TipoPresentacion() = TiposPresentacion.Grafico Then
                         PlantillaGrafico = p
                     Else
                         Box.MensajeExclamativo("Debe seleccionar una plantilla de gráficos.")
@@ -233,7 +233,7 @@ Friend Class FrmAplicacion
                 ' Same outcome rules as btnPlantillaTabla_Click, for gauge templates.
                 If Not sel.ElementoSeleccionado Is Nothing AndAlso sel.ElementoSeleccionado.Tipo = TiposBase.Plantyilla AndAlso Not sel.ElementoSeleccionado.EsCarpeta Then
                     Dim p As Plantilla = DirectCast(sel.ElementoSeleccionado, Plantilla)
-                    If p.TipoPresentacion() = TiposPresentacion.PlantillaMedidor Then
+                    If p.TipoPresentacion() = TiposPresentacion.Medidor Then
                         PlantillaVelocimetro = p
                     Else
                         Box.MensajeExclamativo("Debe seleccionar una plantilla de velocímetros.")

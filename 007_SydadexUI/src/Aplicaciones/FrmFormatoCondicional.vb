@@ -34,8 +34,8 @@ Friend Class FrmFormatoCondicional
         FormatoCondicional = fc                                 'Tomamos el formato condicional que nos han pedido
         DicTabs.Add(TiposFormatoCondicional.Formula, TabFormula)'y cargamos el diccionario de tabs
         DicTabs.Add(TiposFormatoCondicional.Intervalo, TabIntervalo)
-        DicTabs.Add(TiposFormatoCondicional.Escala2, TabEscala2)
-        DicTabs.Add(TiposFormatoCondicional.Escala3, TabEscala3)
+        DicTabs.Add(TiposFormatoCondicional.Rango2Colores, TabEscala2)
+        DicTabs.Add(TiposFormatoCondicional.Rango3Colores, TabEscala3)
         DicTabs.Add(TiposFormatoCondicional.TopBottom, TabTopBottom)
 
         ' The lists must be filled before the property setters below, because each setter only
@@ -108,8 +108,8 @@ Friend Class FrmFormatoCondicional
         ' Only two- and three-colour scales need a numeric indicator, and only when one has been
         ' chosen. Returning False here happens before anything is written, so the definition keeps
         ' its previous values.
-        If Not Indicador Is Nothing AndAlso Indicador.TipoDato() <> TiposDatoBNG.Numerico AndAlso _
-           (TipoFormatoCondicional = TiposFormatoCondicional.Escala2 Or TipoFormatoCondicional = TiposFormatoCondicional.Escala3) Then
+        If Not Indicador Is Nothing AndAlso Indicador.TipoDato() <> TiposDatoBNG.Numero AndAlso _
+           (TipoFormatoCondicional = TiposFormatoCondicional.Rango2Colores Or TipoFormatoCondicional = TiposFormatoCondicional.Rango3Colores) Then
 
             Dim sb As New System.Text.StringBuilder
             sb.AppendLine("La definición de este formato condicional no es correcta.")
@@ -444,7 +444,7 @@ Friend Class FrmFormatoCondicional
             Next
             ' Only the Intervalo type uses both limits. With one limit, the min box is widened to
             ' end where the max box ends; for example, Left 10 and Right 200 give a width of 190.
-            Dim visible As Boolean = value = TiposIntervalo.Intervalo
+            Dim visible As Boolean = value = TiposIntervalo.Entre
             lblY.Visible = visible
             txtMaxIntervalo.Visible = visible
             If visible Then

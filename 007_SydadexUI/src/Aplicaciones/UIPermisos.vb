@@ -43,7 +43,7 @@ Friend Class UIPermisos
       ' The profile and icon are set before the user is picked. Cancelling the picker deletes the
       ' permission.
       Dim p As Permiso = Permisos.NuevoPermiso
-      p.PerfilPredeterminado = PerfilesPredeterminados.Concesion
+      p.PerfilPredeterminado = PerfilesPredeterminados.ControlTotal
       p.ActualizarIcono()
       Dim s As New Seleccionador(TiposBase.Usuario)
       s.FijarTitulos("Usuarios", "Seleccione un usuario de la siguiente lista")
@@ -55,7 +55,7 @@ Friend Class UIPermisos
    <Accion("Nueva restricción", 3), SoloPropietario()> Public Sub NuevaRestriccion()
       ' Same flow as NuevaConcesion, but with the restriction profile.
       Dim p As Permiso = Permisos.NuevoPermiso
-      p.PerfilPredeterminado = PerfilesPredeterminados.Restriccion
+      p.PerfilPredeterminado = PerfilesPredeterminados.Oculto
       p.ActualizarIcono()
       Dim s As New Seleccionador(TiposBase.Usuario)
       s.FijarTitulos("Usuarios", "Seleccione un usuario de la siguiente lista")

@@ -90,7 +90,7 @@ Friend Class FrmAccionPanel
         Get
             ' With no radio checked the type reads as Accion.
             If RadioPostaccion.Checked Then
-                Return TiposAccionPanel.Postaccion
+                Return TiposAccionPanel.Posaccion
             Else
                 If RadioPreaccion.Checked Then
                     Return TiposAccionPanel.Preaccion
@@ -104,7 +104,7 @@ Friend Class FrmAccionPanel
             Select Case value
                 Case TiposAccionPanel.Accion
                     RadioAccion.Checked = True
-                Case TiposAccionPanel.Postaccion
+                Case TiposAccionPanel.Posaccion
                     RadioPostaccion.Checked = True
                 Case TiposAccionPanel.Preaccion
                     RadioPreaccion.Checked = True
@@ -168,7 +168,7 @@ Friend Class FrmAccionPanel
     End Sub
 
     Private Sub RadioPostaccion_CheckedChanged(sender As Object, e As EventArgs) Handles RadioPostaccion.CheckedChanged
-        If RadioPostaccion.Checked Then TipoAccionPanel = TiposAccionPanel.Postaccion
+        If RadioPostaccion.Checked Then TipoAccionPanel = TiposAccionPanel.Posaccion
 
     End Sub
 End Class

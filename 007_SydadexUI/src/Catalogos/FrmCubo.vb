@@ -168,18 +168,18 @@ Friend Class FrmCubo : Inherits UserControl : Implements Comun.IBingoForm
 
     Public Property UbicacionCubo() As TiposUbicacionCubo
         Get
-            If RadioIsolated.Checked Then Return BI.Catalogos.TiposUbicacionCubo.IsolatedStorage
-            If RadioSolucion.Checked Then Return BI.Catalogos.TiposUbicacionCubo.SolucionBi
+            If RadioIsolated.Checked Then Return BI.Catalogos.TiposUbicacionCubo.EnIsoStore
+            If RadioSolucion.Checked Then Return BI.Catalogos.TiposUbicacionCubo.EnSolucion
             Return BI.Catalogos.TiposUbicacionCubo.NoGuardar
         End Get
         Set(ByVal value As TiposUbicacionCubo)
             Dim s As String
-            If value = TiposUbicacionCubo.IsolatedStorage Then
+            If value = TiposUbicacionCubo.EnIsoStore Then
                 RadioIsolated.Checked = True
                 s = "El cubo se guardará en un espacio privado de su equipo " & _
                     "(Isolated Storage). Si se conecta otro usuario o se conecta desde otro equipo " & _
                     "será necesario generar el cubo de nuevo."
-            ElseIf value = BI.Catalogos.TiposUbicacionCubo.SolucionBi Then
+            ElseIf value = BI.Catalogos.TiposUbicacionCubo.EnSolucion Then
                 RadioSolucion.Checked = True
                 If Catalogo.Repo.EsLocal Then
                     s = "El cubo se guardará en el propio archivo de la solución. La información " & _

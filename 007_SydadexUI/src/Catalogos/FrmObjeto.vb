@@ -229,8 +229,8 @@ Partial Friend Class FrmObjeto
 
             ' A filter that now has a SELECT becomes an indicator before ActualizarTipoObjeto
             ' runs.
-            If Objeto.TipoObjeto = BI.Catalogos.TiposObjetos.Filtro And Not [String].IsNullOrEmpty(synSelect.Text) Then
-                Objeto.TipoObjeto = BI.Catalogos.TiposObjetos.Indicador
+            If Objeto.TipoObjeto = BI.Catalogos.TiposObjetos.ObjetoFiltro And Not [String].IsNullOrEmpty(synSelect.Text) Then
+                Objeto.TipoObjeto = BI.Catalogos.TiposObjetos.ObjetoIndicador
             End If
 
             Objeto.ClausulaSelect = synSelect.Text

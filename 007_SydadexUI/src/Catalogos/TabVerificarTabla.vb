@@ -33,7 +33,7 @@ Friend Class TabVerificarTabla
             Dim tecno As Sydadex.BI.Recursos.Tecnologia = tab.Tablas.Catalogo.Servidor.Tecnologia
             ' Estado starts as Sincronizada. A mismatch below lowers it to Modificada, and a
             ' missing table or an empty real field list makes it NoExiste.
-            tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.Sincronizada
+            tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.Correcta
 
             If real Is Nothing Or tecno Is Nothing Then
                 tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.NoExiste
@@ -64,23 +64,23 @@ Friend Class TabVerificarTabla
                     If rc Is Nothing Then 'No existe el campo
                         hayError = True
                         f(3) = "El campo no existe en base de datos"
-                        tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.Modificada
+                        tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.CamposDesincronizados
                         c.Estado = TiposEstadoCampo.NoExiste
 
                     ElseIf c.TipoDato Is Nothing Then 'No tiene tipo asignado
                         hayError = True
                         f(3) = "El campo no tiene tipo asignado"
-                        tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.Modificada
-                        c.Estado = TiposEstadoCampo.ErrorTipo
+                        tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.CamposDesincronizados
+                        c.Estado = TiposEstadoCampo.TipoDesincronizado
                     ElseIf c.TipoDato Is rc.TipoDato And c.CharLongitud = rc.CharLongitud And c.Precision = rc.NumericPrecision And c.Escala = rc.NumericEscala And c.EsPK = rc.EsPK Then
                         Me.btnSincronizarCampos.Enabled = ComponentFactory.Krypton.Toolkit.ButtonEnabled.True
                         f(3) = "OK"
-                        c.Estado = TiposEstadoCampo.OK
+                        c.Estado = TiposEstadoCampo.Correcto
                     Else
                         hayError = True
                         f(3) = "El tipo de dato de no coincide con el de la base de datos"
-                        c.Estado = TiposEstadoCampo.ErrorTipo
-                        tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.Modificada
+                        c.Estado = TiposEstadoCampo.TipoDesincronizado
+                        tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.CamposDesincronizados
                     End If
                 End If
 
@@ -97,7 +97,7 @@ Friend Class TabVerificarTabla
                         f(0) = cr.Nombre
                         If cr.TipoDato IsNot Nothing Then f(2) = cr.TipoDato.Nombre
                         f(3) = "El campo " & cr.Nombre & " no está importado."
-                        tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.Modificada
+                        tab.Estado = Sydadex.BI.Catalogos.TiposEstadoTabla.CamposDesincronizados
                         Me.tabCampos.Rows.Add(f)
                     End If
                 Next

@@ -52,7 +52,7 @@ Namespace Catalogos
         Public Overrides Function FormPropiedades() As System.Windows.Forms.UserControl
             ' Non-folders always get FrmObjeto. Folders get TabCarpetaObjeto when the repository
             ' hides user management, and FrmCarpetaObjeto otherwise.
-            If Objeto.TipoObjeto <> BI.Catalogos.TiposObjetos.Carpeta Then
+            If Objeto.TipoObjeto <> BI.Catalogos.TiposObjetos.ObjetoCarpeta Then
                 Return New FrmObjeto(Objeto)
             Else
                 If Objeto.Repo.OcultarGestionUsuarios Then
@@ -77,12 +77,12 @@ Namespace Catalogos
 
         <BI.Core.AccionAttribute("Nueva carpeta", 3), BI.Core.SoloDisenadoresAttribute()> _
        Public Sub NuevaCarpeta()
-            NuevoObjeto(BI.Catalogos.TiposObjetos.Carpeta)
+            NuevoObjeto(BI.Catalogos.TiposObjetos.ObjetoCarpeta)
         End Sub
 
         <BI.Core.AccionAttribute("Nuevo objeto", 4), BI.Core.SoloDisenadoresAttribute()> _
        Public Sub NuevoObjeto()
-            NuevoObjeto(BI.Catalogos.TiposObjetos.Objeto)
+            NuevoObjeto(BI.Catalogos.TiposObjetos.ObjetoDimension)
         End Sub
 
         <BI.Core.AccionAttribute("Actualizar lista de valores", 10)> _

@@ -35,12 +35,12 @@ Namespace Catalogos
 
         <BI.Core.AccionAttribute("Nueva carpeta", 1), BI.Core.SoloDisenadoresAttribute()> _
        Public Sub NuevaCarpeta()
-            NuevoObjeto(BI.Catalogos.TiposObjetos.Carpeta)
+            NuevoObjeto(BI.Catalogos.TiposObjetos.ObjetoCarpeta)
         End Sub
 
         <BI.Core.AccionAttribute("Nuevo objeto", 2), BI.Core.SoloDisenadoresAttribute()> _
        Public Sub NuevoObjeto()
-            NuevoObjeto(BI.Catalogos.TiposObjetos.Objeto)
+            NuevoObjeto(BI.Catalogos.TiposObjetos.ObjetoDimension)
         End Sub
 
         <BI.Core.AccionAttribute("Pegar", 3)> _

@@ -41,20 +41,18 @@ Namespace Catalogos
         End Sub
 
         ''' <summary>
-        ''' Runs the check, then reports the resulting EstadoComprobacion. Both CCCeroRELCero states
-        ''' show the same message. Any state not listed shows nothing.
+        ''' Runs the check, then reports the resulting EstadoComprobacion. A warning (a check left off)
+        ''' says the relation has no validation rule. Any state not listed shows nothing.
         ''' </summary>
         <BI.Core.AccionAttribute("Comprobar relación", 2)> _
         Public Sub ComprobarRelacion()
             Relacion.ComprobarRelacion()
             Select Case Relacion.EstadoComprobacion
-                Case BI.Catalogos.EstadosComprobacionRelacion.CCCeroRELCeroREGCero
+                Case BI.Catalogos.EstadosComprobacionRelacion.Warning
                     Comun.Box.MensajeInfo("Esta relación no tiene ninguna regla de validación.")
-                Case BI.Catalogos.EstadosComprobacionRelacion.CCCeroRELCeroREGUno
-                    Comun.Box.MensajeInfo("Esta relación no tiene ninguna regla de validación.")
-                Case BI.Catalogos.EstadosComprobacionRelacion.CCUnoRELUnoREGUno
+                Case BI.Catalogos.EstadosComprobacionRelacion.OK
                     Comun.Box.MensajeInfo("Ha finalizado correctamente la comprobación de esta relación.")
-                Case BI.Catalogos.EstadosComprobacionRelacion.CCUnoRELCeroREG
+                Case BI.Catalogos.EstadosComprobacionRelacion.ConError
                     Comun.Box.MensajeInfo("Se ha encontrado algún error durante la comprobación. Revise la definición de esta relación.")
             End Select
         End Sub

@@ -158,7 +158,7 @@ Namespace Consultas
 
         ' Equal and not-equal with a list of values need at least one chosen value. This returns
         ' False before the filter is touched.
-        If (OperadorSeleccionado = TiposOperador.Igual_a Or OperadorSeleccionado = TiposOperador.Distinto_de) AndAlso MostrarLOV And ucFiltro.ValoresSeleccionados = "" Then
+        If (OperadorSeleccionado = TiposOperador.En Or OperadorSeleccionado = TiposOperador.NoEn) AndAlso MostrarLOV And ucFiltro.ValoresSeleccionados = "" Then
             BI.Core.BoxBI.MensajeInfo("Debe mover los elementos al panel derecho para seleccionarlos.")
             Return False
         End If
@@ -187,12 +187,12 @@ Namespace Consultas
 
         FiltroConsulta.OrigenFiltrado = OrigenSeleccionado
         If chkExploracion.Checked Then
-            If {TiposOperador.Igual_a, TiposOperador.Sin_Operador}.Contains(FiltroConsulta.TipoOperador) Then
+            If {TiposOperador.En, TiposOperador.Igual}.Contains(FiltroConsulta.TipoOperador) Then
                 FiltroConsulta.FiltroExploracion = True
                 ' With one value and no earlier text, the exploration filter is stored as
-                ' Sin_Operador; TipoOperador was just set from the combo, so this overrides it.
+                ' Igual; TipoOperador was just set from the combo, so this overrides it.
                 If FiltroConsulta.ListaValores.Count = 1 And textoAnterior = "" Then
-                    FiltroConsulta.TipoOperador = TiposOperador.Sin_Operador
+                    FiltroConsulta.TipoOperador = TiposOperador.Igual
                 End If
             Else
                 FiltroConsulta.FiltroExploracion = False
@@ -201,7 +201,7 @@ Namespace Consultas
             FiltroConsulta.FiltroExploracion = False
         End If
         ' The name is built from the combo's operator, not from FiltroConsulta.TipoOperador, so a
-        ' switch to Sin_Operador above does not change the name.
+        ' switch to Igual above does not change the name.
         FiltroConsulta.Nombre = AutoNombre()
 
         Return True

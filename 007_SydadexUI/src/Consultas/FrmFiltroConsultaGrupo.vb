@@ -30,8 +30,8 @@ Class FrmFiltroConsultaGrupo
             Me.CheckArrastrar.Checked = False
         End If
         ' A union type other than AND_ or OR_ leaves both radios unchecked.
-        RadioAND.Checked = FiltroConsulta.TipoUnion = TiposUnionFiltros.AND_
-        RadioOR.Checked = FiltroConsulta.TipoUnion = TiposUnionFiltros.OR_
+        RadioAND.Checked = FiltroConsulta.TipoUnion = TiposUnionFiltros.[AND]
+        RadioOR.Checked = FiltroConsulta.TipoUnion = TiposUnionFiltros.[OR]
 
     End Sub
 
@@ -42,9 +42,9 @@ Class FrmFiltroConsultaGrupo
         FiltroConsulta.ArrastrarFiltro = Me.CheckArrastrar.Checked
         ' Anything but AND checked, including neither radio checked, saves OR_.
         If RadioAND.Checked Then
-            FiltroConsulta.TipoUnion = TiposUnionFiltros.AND_
+            FiltroConsulta.TipoUnion = TiposUnionFiltros.[AND]
         Else
-            FiltroConsulta.TipoUnion = TiposUnionFiltros.OR_
+            FiltroConsulta.TipoUnion = TiposUnionFiltros.[OR]
         End If
 
         Return res

@@ -137,7 +137,7 @@ Friend Class FrmObjetoConsulta
             ' With no combo selection none of the branches return, so the getter yields the enum's
             ' default value.
             If comboModoDataInput.SelectedIndex = 0 Then
-                Return BI.Consultas.TiposDataInput.TextoLibre
+                Return BI.Consultas.TiposDataInput.Libre
             ElseIf comboModoDataInput.SelectedIndex = 1 Then
                 If RadioLovObjeto.Checked Then
                     Return BI.Consultas.TiposDataInput.LOVObjeto
@@ -147,18 +147,18 @@ Friend Class FrmObjetoConsulta
                     Return BI.Consultas.TiposDataInput.LOVLibre
                 End If
             ElseIf comboModoDataInput.SelectedIndex = 2 Then
-                Return BI.Consultas.TiposDataInput.MatrizMonoCategoria
+                Return BI.Consultas.TiposDataInput.PopupObjeto
             End If
         End Get
         Set(Value As TiposDataInput)
-            If Value = BI.Consultas.TiposDataInput.TextoLibre Then
+            If Value = BI.Consultas.TiposDataInput.Libre Then
                 comboModoDataInput.SelectedIndex = 0
                 RadioLovObjeto.Enabled = False
                 RadioLovLibre.Enabled = False
                 RadioLovObjetoPk.Enabled = False
                 txtLovDataInput.Enabled = False
                 lblLOV.Enabled = False
-            ElseIf Value = BI.Consultas.TiposDataInput.MatrizMonoCategoria Then
+            ElseIf Value = BI.Consultas.TiposDataInput.PopupObjeto Then
                 comboModoDataInput.SelectedIndex = 2
                 RadioLovObjeto.Enabled = True
                 RadioLovObjeto.Checked = True
@@ -172,8 +172,8 @@ Friend Class FrmObjetoConsulta
                 RadioLovLibre.Enabled = True
                 RadioLovObjetoPk.Enabled = True
                 txtLovDataInput.Enabled = True
-                ' Assigning all three keeps exactly one radio checked for a list type; TextoLibre
-                ' and MatrizMonoCategoria never reach here.
+                ' Assigning all three keeps exactly one radio checked for a list type; Libre
+                ' and PopupObjeto never reach here.
                 RadioLovObjeto.Checked = Value = BI.Consultas.TiposDataInput.LOVObjeto
                 RadioLovLibre.Checked = Value = BI.Consultas.TiposDataInput.LOVLibre
                 RadioLovObjetoPk.Checked = Value = BI.Consultas.TiposDataInput.LOVObjetoPK

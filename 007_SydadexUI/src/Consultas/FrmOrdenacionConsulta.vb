@@ -47,11 +47,11 @@ Namespace Consultas
         End If
 
         OrdenacionConsulta.ObjetoConsulta = ObjetoConsultaSeleccionado
-        ' Any state other than ASC checked is stored as DESC.
+        ' Any state other than Ascendente checked is stored as Descendente.
         If RadioASC.Checked Then
-            OrdenacionConsulta.TipoOrdenacion = TiposOrdenacion.ASC
+            OrdenacionConsulta.TipoOrdenacion = TiposOrdenacion.Ascendente
         Else
-            OrdenacionConsulta.TipoOrdenacion = TiposOrdenacion.DESC
+            OrdenacionConsulta.TipoOrdenacion = TiposOrdenacion.Descendente
         End If
 
         Return True
@@ -74,8 +74,8 @@ Namespace Consultas
 
 
     Private Sub frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Any value other than ASC is shown as DESC.
-        If OrdenacionConsulta.TipoOrdenacion = TiposOrdenacion.ASC Then
+        ' Any value other than Ascendente is shown as Descendente.
+        If OrdenacionConsulta.TipoOrdenacion = TiposOrdenacion.Ascendente Then
             RadioASC.Checked = True
         Else
             RadioDESC.Checked = True

@@ -99,7 +99,7 @@ Friend Class UIFiltroConsulta
     <Accion("Nuevo filtro Y", 3), ExcelVisible()> Public Sub NuevoGrupoAND()
         'Sólo permitimos creación de hijos si el filtro es de tipo carpeta
         If FiltroConsulta.EsCarpeta Then
-            FiltroConsulta.NuevaUnion(TiposUnionFiltros.Y)
+            FiltroConsulta.NuevaUnion(TiposUnionFiltros.[AND])
         Else
             Sydadex.UI.Comun.Box.MensajeCritico("Operación no disponible")
         End If
@@ -107,7 +107,7 @@ Friend Class UIFiltroConsulta
     <Accion("Nuevo filtro O", 4), ExcelVisible()> Public Sub NuevoGrupoOR()
         'Sólo permitimos creación de hijos si el filtro es de tipo carpeta
         If FiltroConsulta.EsCarpeta Then
-            FiltroConsulta.NuevaUnion(TiposUnionFiltros.O)
+            FiltroConsulta.NuevaUnion(TiposUnionFiltros.[OR])
         Else
             Sydadex.UI.Comun.Box.MensajeCritico("Operación no disponible")
         End If

@@ -58,10 +58,10 @@ Friend Class UIFiltrosConsultas
     ''' the same way.
     ''' </summary>
     <Accion("Nuevo filtro Y", 2), ExcelVisible()> Public Sub NuevoGrupoAND()
-        FiltrosConsultas.NuevaUnion(TiposUnionFiltros.Y)
+        FiltrosConsultas.NuevaUnion(TiposUnionFiltros.[AND])
     End Sub
     <Accion("Nuevo filtro O", 3), ExcelVisible()> Public Sub NuevoGrupoOR()
-        FiltrosConsultas.NuevaUnion(TiposUnionFiltros.O)
+        FiltrosConsultas.NuevaUnion(TiposUnionFiltros.[OR])
     End Sub
 
 #End Region

@@ -73,8 +73,8 @@ Friend Class ucFiltro
         Dim EP As EnumPanelesFiltro = EnumPanelesFiltro.Nada
         Me.Operador = o
         If obj Is Nothing Then
-            ' Only the local o becomes EsNula. TipoDato keeps the value from the previous load.
-            o = TiposOperador.EsNula
+            ' Only the local o becomes Nulo. TipoDato keeps the value from the previous load.
+            o = TiposOperador.Nulo
             l = Nothing
         ElseIf TypeOf obj Is ObjetoConsulta Then
             l = Nothing
@@ -95,10 +95,10 @@ Friend Class ucFiltro
         MonthCalendar2.Visible = TipoDato = TiposDatoBNG.Fecha
         MonthCalendar3.Visible = TipoDato = TiposDatoBNG.Fecha
         Select Case o
-            Case TiposOperador.EsNula, TiposOperador.IsNull
+            Case TiposOperador.Nulo
                 l = Nothing
                 EP = EnumPanelesFiltro.Nada
-            Case TiposOperador.EnLista_Codificado, TiposOperador.EnLista_Mixto
+            Case TiposOperador.En
                 If MostrarLOV Then
                     EP = EnumPanelesFiltro.ListaLov
                 Else
@@ -106,7 +106,7 @@ Friend Class ucFiltro
                 End If
             ' These operators always use the Valor panel without a list, even when MostrarLOV is
             ' True.
-            Case TiposOperador.EntreValores, TiposOperador.EsIgualAlValor, TiposOperador.EsMayorQueValor
+            Case TiposOperador.Entre, TiposOperador.Igual, TiposOperador.MayorQue
                 l = Nothing
                 EP = EnumPanelesFiltro.Valor
             Case Else
@@ -117,9 +117,9 @@ Friend Class ucFiltro
                 End If
         End Select
         'Pongo los paneles de números
-        lblEntre.Visible = o = TiposOperador.EntreValores
-        txtValorSeleccionadoEntre.Visible = o = TiposOperador.EntreValores
-        MonthCalendar3.Visible = o = TiposOperador.EntreValores And TipoDato = TiposDatoBNG.Fecha
+        lblEntre.Visible = o = TiposOperador.Entre
+        txtValorSeleccionadoEntre.Visible = o = TiposOperador.Entre
+        MonthCalendar3.Visible = o = TiposOperador.Entre And TipoDato = TiposDatoBNG.Fecha
         ' The list of values must be assigned before PanelVisible, whose setter falls back from
         ' ListaLov to Lista and from ValorLov to Valor when there is no list.
         ListaValores = l
@@ -335,7 +335,7 @@ Friend Class ucFiltro
                 For Each stritem As String In ListaSeleccion1.Items
                     ListaSeleccionada.Add(stritem)
                 Next
-            ElseIf Operador = TiposOperador.EntreValores Then
+            ElseIf Operador = TiposOperador.Entre Then
                 ListaSeleccionada.Add(PrimerValor)
                 ListaSeleccionada.Add(SegundoValor)
             ElseIf EsValor() Then
@@ -358,7 +358,7 @@ Friend Class ucFiltro
                     SB.AppendLine(ho)
                 Next
                 ListaSeleccion2.Text = SB.ToString
-            ElseIf Operador = TiposOperador.EntreValores Then
+            ElseIf Operador = TiposOperador.Entre Then
                 'Pongo el valor entre los 2 seleccionados
                 PrimerValor = sf.PrimerValorHumano()
                 SegundoValor = sf.SegundoValorHumano()

@@ -94,7 +94,7 @@ Class mnuAgregarFiltro
     Protected Overrides Sub ObjetoSeleccionado(o As Objeto)
         If o IsNot Nothing AndAlso Not o.EsCarpeta Then
             With Consulta.FiltrosConsulta.NuevoFiltro()
-                .TipoOperador = TiposOperador.EnLista
+                .TipoOperador = TiposOperador.En
                 If o.EsFiltro Then
                     .ObjetoFiltrado = o
                     .FiltroExploracion = False

@@ -316,7 +316,7 @@ Public Class ucAplicacion
     Public Sub PropiedadesAplicacion()
         ' Only the Admin profile may open the properties. An application must be assigned, or this
         ' line throws.
-        If Me.Aplicacion.Perfil = PerfilesPredeterminados.Admin Then
+        If Me.Aplicacion.Perfil = PerfilesPredeterminados.ControlTotal Then
             Me.Aplicacion.UI.AbrirPropiedades()
 
             'Actualizamos el título si se han cambiado las propiedades de la aplicación
@@ -479,7 +479,7 @@ Public Class ucAplicacion
     ''' <remarks></remarks>
     Public Function PaletaColores() As TipoPaletasColores Implements Vision.PaletaColores
         If Me.Aplicacion Is Nothing Then
-            Return TipoPaletasColores.Ninguna
+            Return TipoPaletasColores.Ninguno
         Else
             Return Me.Aplicacion.PaletaColoresEfectiva
         End If

@@ -76,7 +76,7 @@ Friend Class ucArbol
             For Each objquery As Sydadex.BI.Consultas.ObjetoConsulta In q.ObjetosConsulta
                 ' Only non-pivoted dimensions become tree levels; indicators and pivoted
                 ' dimensions are skipped and do not count toward nivel.
-                If objquery.TipoObjeto = Sydadex.BI.Catalogos.TiposObjetos.Dimension And Not objquery.Pivotar Then
+                If objquery.TipoObjeto = Sydadex.BI.Catalogos.TiposObjetos.ObjetoDimension And Not objquery.Pivotar Then
                     nivel = nivel + 1
 
                     Dim valor As String = ""

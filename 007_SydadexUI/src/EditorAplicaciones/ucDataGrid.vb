@@ -65,9 +65,9 @@ Partial Friend Class ucDataGrid
         DataGridView1.BackgroundColor = Color.White
         DataGridView1.RowHeadersVisible = PanelBase.PermitirDataInput
 
-        If PanelBase.TipoTamanyoColumna = TipoTamanyoColumna.Fijo Then
+        If PanelBase.TipoTamanyoColumna = TipoTamanyoColumna.Manual Then
             DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
-        ElseIf PanelBase.TipoTamanyoColumna = TipoTamanyoColumna.Variable Then
+        ElseIf PanelBase.TipoTamanyoColumna = TipoTamanyoColumna.Automatico Then
             DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         Else
             DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
@@ -524,7 +524,7 @@ Partial Friend Class ucDataGrid
             Dim toc As TiposOrdenacion = 0
             Dim Ant = oc.OrdenacionConsulta
             If Not Ant Is Nothing Then
-                If Ant.TipoOrdenacion = TiposOrdenacion.ASC Then toc = TiposOrdenacion.DESC
+                If Ant.TipoOrdenacion = TiposOrdenacion.Ascendente Then toc = TiposOrdenacion.Descendente
                 CType(Ant, ClaseBase).EliminaElemento()
             End If
             ' Holding Ctrl keeps the other columns' orderings, so several columns can be sorted
@@ -772,7 +772,7 @@ Partial Friend Class ucDataGrid
 
     Private Sub PanelBase_MaximizadoCambiado() Handles PanelBase.MaximizadoCambiado
         'En teoria un panel jamás deja de ser maximizable
-        If Not Me.DataGridView1 Is Nothing AndAlso PanelBase.TipoPresentacion = TiposPresentacion.bip_pnl_table Then
+        If Not Me.DataGridView1 Is Nothing AndAlso PanelBase.TipoPresentacion = TiposPresentacion.Tabla Then
             For Each dc As DataGridViewColumn In Me.DataGridView1.Columns
                 Dim b As ucDataGridColumn = BuscaucDatagridColum(dc)
                 If Not b Is Nothing Then

@@ -45,9 +45,9 @@ Friend Class ucDataGridColumn
           CType(Me._Column, DataGridViewCheckBoxColumn).ThreeState = True
         End If
         CType(Me._Column, DataGridViewCheckBoxColumn).IndeterminateValue = DBNull.Value
-      ElseIf Me.ObjetoConsulta.EsDataInput And Me.ObjetoConsulta.ModoDataInput = ModosDataInput.LovInput Then
+      ElseIf Me.ObjetoConsulta.EsDataInput And Me.ObjetoConsulta.ModoDataInput = ModosDataInput.Combo Then
         Me._Column = New DataGridViewComboBoxColumn
-      ElseIf Me.ObjetoConsulta.EsDataInput And Me.ObjetoConsulta.ModoDataInput = ModosDataInput.BotonInput Then
+      ElseIf Me.ObjetoConsulta.EsDataInput And Me.ObjetoConsulta.ModoDataInput = ModosDataInput.Popup Then
         Me._Column = New DataGridViewButtonColumn
       Else
         Me._Column = New DataGridViewTextBoxColumn

@@ -85,14 +85,14 @@ Namespace EditorAplicaciones
             Dim Panel As Panel = ucPanelBase.PanelBase
             Dim AccionesActualizacion As List(Of AccionPanel) = Panel.AccionesPanel.Where(Function(a) Not a.Accion Is Nothing).ToList
             'Un registro por cada cambio en la consulta principal
-            Dim ListaAcciones As List(Of TareaAccion) = AccionesActualizacion.Where(Function(a) a.TipoAccion = TiposAccionPanel.ActualizarPrincipal).Select(Function(a) NuevaTarea(a)).ToList
+            Dim ListaAcciones As List(Of TareaAccion) = AccionesActualizacion.Where(Function(a) a.TipoAccion = TiposAccionPanel.Accion).Select(Function(a) NuevaTarea(a)).ToList
 
             ucPanelBase.Tabla.Rows.Cast(Of Object).Where(Function(r) r.RowState <> DataRowState.Unchanged) _
                 .ToList.ForEach(Sub(r)
                                     'Generamos acciones Antes
-                                    ListaAcciones.AddRange(AccionesActualizacion.Where(Function(a) a.TipoAccion = TiposAccionPanel.Antes).Select(Function(a) NuevaTarea(a, r)).ToList)
+                                    ListaAcciones.AddRange(AccionesActualizacion.Where(Function(a) a.TipoAccion = TiposAccionPanel.Preaccion).Select(Function(a) NuevaTarea(a, r)).ToList)
                                 End Sub)
-            ListaAcciones.AddRange(AccionesActualizacion.Where(Function(a) a.TipoAccion = TiposAccionPanel.Eliminar).Select(Function(a) NuevaTarea(a)).ToList)
+            ListaAcciones.AddRange(AccionesActualizacion.Where(Function(a) a.TipoAccion = TiposAccionPanel.Posaccion).Select(Function(a) NuevaTarea(a)).ToList)
 
             If ListaAcciones.Count = 0 Then
                 Box.MensajeCritico("Esta consulta no tiene ninguna acción pendiente de ejecutar.")
@@ -150,7 +150,7 @@ Namespace EditorAplicaciones
                     If oParametro.ObjetoConsulta.Consulta Is ucPanelBase.PanelBase.ConsultaPrincipal Then
                         OriginalValue = r(oParametro.ObjetoConsulta.CampoAlias, vOriginal)
                         'Si este objeto es un select y la integridad de datos se basa en PK, hay que convertir el nombre a PK
-                        If oParametro.ObjetoConsulta.TipoDataInput = TiposDataInput.Select_ Then
+                        If oParametro.ObjetoConsulta.TipoDataInput = TiposDataInput.LovObjetoPk Then
                             OriginalValue = oParametro.ObjetoConsulta.ObtenerPK(OriginalValue)
                         End If
                     Else

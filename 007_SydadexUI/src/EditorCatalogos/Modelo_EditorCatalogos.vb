@@ -409,13 +409,13 @@ Namespace EditorCatalogos
             Dim color_relacion As Color
             If Me.Hoja.ColorearRelaciones Then
                 Select Case Me.Relacion.EstadoComprobacion
-                    Case EstadosComprobacionRelacion.Indefinido
+                    Case EstadosComprobacionRelacion.NoProbado
                         color_relacion = Color.Gray
-                    Case EstadosComprobacionRelacion.Error
+                    Case EstadosComprobacionRelacion.ConError
                         color_relacion = Color.Red
-                    Case EstadosComprobacionRelacion.Correcto
+                    Case EstadosComprobacionRelacion.OK
                         color_relacion = Color.Green
-                    Case EstadosComprobacionRelacion.Alerta
+                    Case EstadosComprobacionRelacion.Warning
                         color_relacion = Color.FromArgb(255, 0, 0, 0)
                 End Select
             Else

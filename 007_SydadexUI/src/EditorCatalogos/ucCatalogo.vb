@@ -403,7 +403,7 @@ Namespace EditorCatalogos
 
         Public Function PaletaColores() As TipoPaletasColores Implements Vision.PaletaColores
             If Me.Catalogo Is Nothing Then
-                Return TipoPaletasColores.SistemaSecundario
+                Return TipoPaletasColores.Ninguno
             Else
                 Return Me.Catalogo.Repo.PaletaColores
             End If

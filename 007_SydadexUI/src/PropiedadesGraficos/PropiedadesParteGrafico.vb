@@ -907,7 +907,7 @@ Namespace PropiedadesGraficos
 #Region "Tipo de presentación"
 
         Public Overloads Overrides Function TipoPresentacion() As TiposPresentacion
-            Return TiposPresentacion.Form
+            Return TiposPresentacion.Formulario
         End Function
 
 #End Region

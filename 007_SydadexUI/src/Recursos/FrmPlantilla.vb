@@ -67,11 +67,11 @@ Friend Class FrmPlantilla
         tablaDatos.Rows.Add("Diciembre", 25)
 
         Select Case Plantilla.TipoPresentacion
-            Case TiposPresentacion.Grid
+            Case TiposPresentacion.Tabla
                 Dim Grid As New DataGridView
                 Grid.DataSource = tablaDatos
                 MiControl = Grid
-            Case TiposPresentacion.Chart
+            Case TiposPresentacion.Grafico
                 Dim serie As String = "demo"
                 Me.Chart1 = New Chart
                 ' Chart errors are suppressed instead of thrown while properties are being edited.
@@ -90,7 +90,7 @@ Friend Class FrmPlantilla
                 Me.Chart1.Series.Add(serie)
                 propiedades.PegarFormatoSerie(Me.Chart1.Series(0))
                 Me.Chart1.Series(0).Points.DataBind(tablaDatos.DefaultView, "Mes", "Valor", "")
-            Case TiposPresentacion.Gauge
+            Case TiposPresentacion.Medidor
                 Me.MiControl = New UI.Controles.BingoGauge
             Case Else
                 Box.MensajeInfo("Formulario no preparado para este tipo de plantilla")

@@ -172,7 +172,7 @@ Namespace Recursos
             ' Any state where radioWindows is unchecked, including neither radio checked, reports
             ' Credenciales.
             If Me.radioWindows.Checked Then Return TiposAutentificacion.Windows
-            Return TiposAutentificacion.Credenciales
+            Return TiposAutentificacion.Otro
         End Get
         Set(ByVal value As TiposAutentificacion)
             If value = TiposAutentificacion.Windows Then

@@ -60,7 +60,7 @@ Namespace Repositorio
                     RadioSoloLectura.Checked = True
                     Exit Property
                 End If
-                If value = PerfilesPredeterminados.SinControl Then
+                If value = PerfilesPredeterminados.Oculto Then
                     RadioSinAcceso.Checked = True
                 End If
             End Set
@@ -116,7 +116,7 @@ Namespace Repositorio
         End Sub
 
         Private Sub RadioSinAcceso_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioSinAcceso.CheckedChanged
-            If RadioSinAcceso.Checked Then PerfilPredeterminado = PerfilesPredeterminados.SinControl
+            If RadioSinAcceso.Checked Then PerfilPredeterminado = PerfilesPredeterminados.Oculto
         End Sub
     End Class
 End Namespace

@@ -41,11 +41,11 @@ Friend Class FrmRepositorio
         Repo.LogAcciones = chkLog.Checked
         Repo.Timeout = cboTimeout.Value
         Repo.MbMensaje = cboMessageSize.Value
-        ' With no palette selected, Movi1 is stored.
+        ' With no palette selected, Azul is stored.
         If cboPaletaColores.SelectedItem IsNot Nothing Then
             Repo.PaletaColores = CType(cboPaletaColores.SelectedItem, EnumItem).Valor()
         Else
-            Repo.PaletaColores = TipoPaletasColores.Movi1
+            Repo.PaletaColores = TipoPaletasColores.Azul
         End If
         Repo.NoGuardarCubosServidor = Me.chkNoGuardarCubosServidor.Checked
         Repo.ModoSimplificado = Me.chkModoMonoAplicacion.Checked

@@ -57,13 +57,13 @@ Friend Class FrmUsuario
             ' Setting Checked fires the radio handlers, which call this setter again with the same
             ' value. That repeat does not change Checked, so the chain stops.
             Me.RadioUsuario.Checked = (value = TiposUsuario.Usuario)
-            Me.RadioDisenador.Checked = (value = TiposUsuario.Diseñador)
+            Me.RadioDisenador.Checked = (value = TiposUsuario.Disenador)
             Me.RadioAdministrador.Checked = (value = TiposUsuario.Administrador)
             Select Case Me.TipoUsuario
                 Case TiposUsuario.Usuario
                     Me.LabelInfoUsuario.Text = "Un usuario solo tiene acceso a las aplicaciones del repositorio. No puede crear ni modificar catálogos, ni establecer las configuraciones de seguridad."
                     Me.IcoTipoUsuario.Image = BI.Repositorio.Usuario.IcoUsuarioNormal32
-                Case TiposUsuario.Diseñador
+                Case TiposUsuario.Disenador
                     Me.LabelInfoUsuario.Text = "Un usuario diseñador de catálogos puede acceder a los catálogos y a las aplicaciones, pero no puede modificar las configuraciones de seguridad (permisos, usuarios, etc.)."
                     Me.IcoTipoUsuario.Image = BI.Repositorio.Usuario.IcoUsuarioDisenador32
                 ' Administrador and any other value share this branch.
@@ -233,7 +233,7 @@ Friend Class FrmUsuario
 
     Private Sub RadioDisenador_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioDisenador.CheckedChanged
         If Me.RadioDisenador.Checked Then
-            Me.TipoUsuario = BI.Repositorio.TiposUsuario.Diseñador
+            Me.TipoUsuario = BI.Repositorio.TiposUsuario.Disenador
         End If
     End Sub
 

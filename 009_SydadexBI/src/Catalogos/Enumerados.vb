@@ -11,15 +11,6 @@ Namespace Catalogos
 		ConError
 		Warning
 		OK
-		''' <summary>Other names of the same states: the outcome of the three checks (CC, REL, REG) and the diagram's colours.</summary>
-		Indefinido = NoProbado
-		[Error] = ConError
-		Alerta = Warning
-		Correcto = OK
-		CCCeroRELCeroREGCero = Warning
-		CCCeroRELCeroREGUno = Warning
-		CCUnoRELCeroREG = ConError
-		CCUnoRELUnoREGUno = OK
 	End Enum
 
 	''' <summary>
@@ -42,15 +33,12 @@ Namespace Catalogos
 		<Framework.Reflection.AttEnumDescripcion("Número")> Numero
 		Fecha
 		Booleano
-		Numerico = Numero
 	End Enum
 	Public Enum TiposEstadoCampo
 		Correcto
 		TipoNoRegistrado
 		NoExiste
 		TipoDesincronizado
-		OK = Correcto
-		ErrorTipo = TipoDesincronizado
 	End Enum
 	Public Enum TiposEstadoTabla
 		Correcta
@@ -58,8 +46,6 @@ Namespace Catalogos
 		CamposDesincronizados
 		NoVerificada
 		Errores
-		Sincronizada = Correcta
-		Modificada = CamposDesincronizados
 	End Enum
 	''' <summary>
 	''' NoAplicable takes the implicit value 0, which makes it the default for an unset field.
@@ -84,11 +70,6 @@ Namespace Catalogos
 		ObjetoIndicador
 		ObjetoFiltro
 		Ninguno
-		Carpeta = ObjetoCarpeta
-		Objeto = ObjetoDimension
-		Dimension = ObjetoDimension
-		Indicador = ObjetoIndicador
-		Filtro = ObjetoFiltro
 	End Enum
 
 	''' <summary>
@@ -98,8 +79,6 @@ Namespace Catalogos
 		NoGuardar
 		EnIsoStore
 		EnSolucion
-		IsolatedStorage = EnIsoStore
-		SolucionBi = EnSolucion
 	End Enum
 End Namespace
 
@@ -133,19 +112,8 @@ Namespace Consultas
 		<Framework.Reflection.AttEnumDescripcion("Como")> Como
 		<Framework.Reflection.AttEnumDescripcion("No como")> NoComo
 		<Framework.Reflection.AttEnumDescripcion("Expresión")> Expresion
-		''' <summary>A filter on a column's total (bound to its ObjetoConsulta); the names below are other names of the operators above.</summary>
+		''' <summary>A filter on a column's total (bound to its ObjetoConsulta).</summary>
 		TotalColumna
-		Igual_a = Igual
-		Sin_Operador = Igual
-		EsIgualAlValor = Igual
-		Distinto_de = Distinto
-		EnLista = En
-		EnLista_Codificado = En
-		EnLista_Mixto = En
-		EntreValores = Entre
-		EsMayorQueValor = MayorQue
-		EsNula = Nulo
-		IsNull = Nulo
 	End Enum
 
 	''' <summary>
@@ -162,8 +130,6 @@ Namespace Consultas
 		<Framework.Reflection.AttEnumDescripcion("Valores extremos (Top/Bottom)")> TopBottom
 		<Framework.Reflection.AttEnumDescripcion("Intervalo")> Intervalo
 		<Framework.Reflection.AttEnumDescripcion("Fórmula")> Formula
-		Escala2 = Rango2Colores
-		Escala3 = Rango3Colores
 	End Enum
 	Public Enum TiposIntervalo
 		<Framework.Reflection.AttEnumDescripcion("Entre")> Entre
@@ -173,7 +139,6 @@ Namespace Consultas
 		<Framework.Reflection.AttEnumDescripcion("Distinto de")> Distinto
 		<Framework.Reflection.AttEnumDescripcion("Mayor o igual que")> MayorIgualQue
 		<Framework.Reflection.AttEnumDescripcion("Menor o igual que")> MenorIgualQue
-		Intervalo = Entre
 	End Enum
 	Public Enum EstilosFormatoCelda
 		ColorFondo
@@ -191,10 +156,6 @@ Namespace Consultas
 		''' </summary>
 		[AND]
 		[OR]
-		AND_ = [AND]
-		Y = [AND]
-		OR_ = [OR]
-		O = [OR]
 	End Enum
 	Public Enum TiposTopBottom
 		Top
@@ -208,8 +169,6 @@ Namespace Consultas
 		Ascendente
 		Descendente
 		Ninguno
-		ASC = Ascendente
-		DESC = Descendente
 	End Enum
 	''' <summary>
 	''' Each position is a single bit, and each row uses its own hex digit: top 0x1 to 0x4, middle
@@ -417,18 +376,12 @@ Namespace Aplicaciones
 		SoloLectura
 		ControlTotal
 		Oculto
-		Admin = ControlTotal
-		Concesion = ControlTotal
-		Restriccion = Oculto
-		SinControl = Oculto
 	End Enum
 
 	Public Enum TipoTamanyoColumna
 		Completo
 		Automatico
 		Manual
-		Fijo = Manual
-		Variable = Automatico
 	End Enum
 	Public Enum TiposPresentacion
 		Tabla
@@ -442,23 +395,11 @@ Namespace Aplicaciones
 		Formulario
 		Mapa
 		QBasic
-		Grid = Tabla
-		bip_pnl_table = Tabla
-		PlantillaTabla = Tabla
-		Chart = Grafico
-		PlantillaGrafico = Grafico
-		Gauge = Medidor
-		PlantillaMedidor = Medidor
-		Form = Formulario
 	End Enum
 	Public Enum TiposAccionPanel
 		Accion
 		Preaccion
 		Posaccion
-		ActualizarPrincipal = Accion
-		Antes = Preaccion
-		Postaccion = Posaccion
-		Eliminar = Posaccion
 	End Enum
 	Public Enum TiposDivisionPanel
 		DivisionHorizontal

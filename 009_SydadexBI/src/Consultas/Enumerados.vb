@@ -7,8 +7,6 @@ Namespace Consultas
         ''' Desconocido is pinned to 9, so adding members after Popup never changes its value.
         ''' </summary>
         Desconocido = 9
-        LovInput = Combo
-        BotonInput = Popup
     End Enum
     Public Enum TiposDataInput
         Libre
@@ -16,8 +14,5 @@ Namespace Consultas
         LovLibre
         LovObjetoPk
         PopupObjeto
-        TextoLibre = Libre
-        Select_ = LovObjetoPk
-        MatrizMonoCategoria = PopupObjeto
     End Enum
 End Namespace

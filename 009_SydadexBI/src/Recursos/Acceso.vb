@@ -20,7 +20,6 @@ Namespace Recursos
     Public Enum TiposAutentificacion
         Windows
         Otro
-        Credenciales = Otro
     End Enum
 
 End Namespace

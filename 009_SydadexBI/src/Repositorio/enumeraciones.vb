@@ -35,9 +35,6 @@ Namespace Repositorio
         ''' </summary>
         <AttEnumDescripcion("(predeterminado)")> _
         Ninguno
-        Movi1 = Azul
-        SistemaSecundario = Ninguno
-        Ninguna = Ninguno
     End Enum
 
     ''' <summary>
@@ -76,6 +73,5 @@ Namespace Repositorio
 
         'Administrador de informes
         Administrador
-        Diseñador = Disenador
     End Enum
 End Namespace
