@@ -389,9 +389,9 @@ Namespace Consultas
             End Set
         End Property
 
-        ''' <summary>The values a data-input column offers in its combo: its object's list of values; Nothing for free input or without an object.</summary>
+        ''' <summary>The values a data-input column offers in its combo or popup: its object's list of values; Nothing for free input or without an object.</summary>
         Public Function Lov() As IEnumerable(Of Object)
-            If Objeto Is Nothing OrElse ModoDataInput() <> ModosDataInput.Combo Then Return Nothing
+            If Objeto Is Nothing OrElse ModoDataInput() = ModosDataInput.Libre Then Return Nothing
             Return Objeto.ListaValores
         End Function
 
