@@ -12,7 +12,7 @@ Public Class DesktopExcelTests
     Private ReadOnly IdCatalogo As Integer
 
     ''' <summary>
-    ''' A workbook whose part names a saved local solution, connected as the add-in does it, with a
+    ''' A workbook whose part names a saved local solution, connected by the add-in, with a
     ''' one-column query inserted at B5 (header row 5, data from B6).
     ''' </summary>
     Public Sub New()
@@ -22,7 +22,9 @@ Public Class DesktopExcelTests
         Repo.GuardaDataset(solucion.Ds, fichero)
 
         Dim wb = App.Workbooks.Add()
-        Manager = New QuanoRexManager(App, GetType(QuanoRexManager).Assembly, True)
+        Dim AddIn As New ThisAddIn
+        AddIn.OnConnection(App)
+        Manager = AddIn.Manager
         Dim mh As New MetaHoja(Manager, wb) With {.SolucionLocal = New IO.FileInfo(fichero)}
         mh.GuardarCambios()
         Manager.Conectar()
