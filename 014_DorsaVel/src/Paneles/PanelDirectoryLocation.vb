@@ -174,7 +174,7 @@ Namespace Paneles
         ''' </summary>
         Public Shared Function Show(ByVal defaultValue As IDirectoryLocation) As IDirectoryLocation
             Dim panel As New PanelDirectoryLocation(defaultValue)
-            If MostrarVentana(panel) Then
+            If VentanaBase.MostrarVentana(panel) Then
                 Return panel.DirectoryLocationViewModel.SelectedLocation
             End If
 

@@ -242,7 +242,7 @@ Public Class PanelGitProjectProperties
             gitProject.Directory = newDirectory
         End If
 
-        Return MostrarVentana(New PanelGitProjectProperties(gitProject, action))
+        Return VentanaBase.MostrarVentana(New PanelGitProjectProperties(gitProject, action))
     End Function
 End Class
 

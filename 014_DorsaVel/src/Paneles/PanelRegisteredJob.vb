@@ -47,7 +47,7 @@ Namespace Paneles
         End Function
 
         Public Shared Function Show(ByVal job As IRegisteredJob) As Boolean
-            Return MostrarVentana(New PanelRegisteredJob(job))
+            Return VentanaBase.MostrarVentana(New PanelRegisteredJob(job))
         End Function
     End Class
 End Namespace

@@ -53,7 +53,7 @@ Namespace Paneles
 
 
         Public Shared Sub Show(ByVal showHelpButton As Boolean)
-            MostrarVentana(Create(showHelpButton))
+            VentanaBase.MostrarVentana(Create(showHelpButton))
         End Sub
 #End Region
 

@@ -31,7 +31,7 @@ Namespace Paneles
         ''' is ignored.
         ''' </summary>
         Public Shared Sub Show(ByVal sv As RegisteredServer)
-            MostrarVentana(New PanelRegisteredServerExplorer(sv))
+            VentanaBase.MostrarVentana(New PanelRegisteredServerExplorer(sv))
         End Sub
 
 #End Region

@@ -26,7 +26,7 @@ Namespace Paneles
         ''' </summary>
         Public Shared Function Show(ByVal replacements As List(Of Replacement)) As List(Of Replacement)
             Dim panel = New PanelReplacements(replacements.SydadexClone)
-            If panel.MostrarVentana() Then
+            If VentanaBase.MostrarVentana(panel) Then
                 Return panel.Replacements
             End If
 

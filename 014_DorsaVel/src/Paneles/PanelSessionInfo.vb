@@ -56,7 +56,7 @@ Namespace Paneles
 #End Region
 
         Public Shared Sub Show()
-            MostrarVentana(New PanelSessionInfo())
+            VentanaBase.MostrarVentana(New PanelSessionInfo())
         End Sub
 
 

@@ -27,8 +27,7 @@ Partial Public Class PanelValores
 
         ' Created after Connection, MaxRows and SydadexSql are set, because the XAML reads them
         ' through it.
-        Me.Clon = New Clon(Me)
-        Me.DataContext = Me.Clon
+        Me.DataContext = New Clon(Me)
     End Sub
 
     ''' <summary>

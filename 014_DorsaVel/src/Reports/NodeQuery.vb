@@ -25,7 +25,7 @@ Namespace Reports
 
         Public WithEvents Query As Common.Query
 
-        Protected Overridable Sub OnQueryNeedUpdate() Handles Query.SolicitudActualizar
+        Protected Overridable Sub OnQueryNeedUpdate() Handles Query.SolicitudActualizarEvent
             Actualizar()
         End Sub
 

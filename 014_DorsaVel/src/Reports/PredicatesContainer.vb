@@ -91,10 +91,10 @@ Namespace Reports
         ''' </summary>
         Private Shared Sub OnMultipredicateChanged(pc As PredicatesContainer, e As DependencyPropertyChangedEventArgs)
             If e.OldValue IsNot Nothing Then
-                RemoveHandler CType(e.OldValue, MultiPredicate).SolicitudActualizar, AddressOf pc.OnMultipredicateSolicitudActualizar
+                RemoveHandler CType(e.OldValue, MultiPredicate).SolicitudActualizarEvent, AddressOf pc.OnMultipredicateSolicitudActualizar
             End If
             If e.NewValue IsNot Nothing Then
-                AddHandler pc.MultiPredicate.SolicitudActualizar, AddressOf pc.OnMultipredicateSolicitudActualizar
+                AddHandler pc.MultiPredicate.SolicitudActualizarEvent, AddressOf pc.OnMultipredicateSolicitudActualizar
             End If
             pc.CalculateVisiblePredicates()
         End Sub
