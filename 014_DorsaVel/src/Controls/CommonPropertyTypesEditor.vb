@@ -193,6 +193,7 @@ Namespace Controls
     ''' </summary>
     Public Class EngineActionPropertyEditor
         Inherits PropertyEditor(Of EngineAction)
+        Friend NewCommand As Comando
 
         Sub New(obj As Object)
             MyBase.New(obj)
@@ -275,6 +276,7 @@ Namespace Controls
 
     Public Class CultureInfoPropertyEditor
         Inherits PropertyEditor(Of Globalization.CultureInfo)
+        Friend SetInvariantCommand, SetUICommand As Comando
 
         Sub New(obj As Object)
             MyBase.New(obj)
@@ -328,6 +330,7 @@ Namespace Controls
 
     Public Class ISydadexConsultaPropertyEditor
         Inherits PropertyEditor(Of ISydadexConsulta)
+        Friend ShowValuesCommand As Comando
 
         Sub New(obj As Object)
             MyBase.New(obj)
