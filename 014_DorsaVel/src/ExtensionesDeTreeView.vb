@@ -52,7 +52,7 @@ Public Module ExtensionesDeTreeView
         For Each n In items.Items.OfType(Of Nodo).ToList
             If TypeOf n Is T Then Yield CType(n, T)
             If recursive Then
-                If n.Items.Count = 0 Then n.ActualizarSinEventos()
+                n.LeerHijosSiHaceFalta()
                 For Each d In n.TodosLosSubNodos(Of T)(True)
                     Yield d
                 Next

@@ -25,3 +25,18 @@ Public Interface INodeNotifyChanges
     Event NodeChanged As EventHandler
     Sub RaiseNodeChanged()
 End Interface
+
+''' <summary>A node that stands for one model item.</summary>
+Public Interface INodeReorganizable(Of Out T)
+    ReadOnly Property Item As T
+End Interface
+
+''' <summary>
+''' A container that takes dropped items only with Ctrl held (RejectChildrenByDefault) or never
+''' (RejectChildrenInAnyCase); the drop then goes to its parent.
+''' </summary>
+Public Interface INodeContainerRejectChildren(Of In T)
+    Inherits INodeContainer(Of T)
+    ReadOnly Property RejectChildrenByDefault As Boolean
+    ReadOnly Property RejectChildrenInAnyCase As Boolean
+End Interface

@@ -148,6 +148,10 @@ Public Class Nodo
         ExpandirNodosComoAnteriorMente(Me, expandidos)
     End Sub
 
+    Friend Sub LeerHijosSiHaceFalta()
+        If Not HijosCargados Then ActualizarSinEventos()
+    End Sub
+
     Public Sub AddNodo(n As Nodo)
         n._NodoPadre = Me
         Items.Add(n)
@@ -167,11 +171,31 @@ Public Class Nodo
 
     ''' <summary>Adds item to the model (when the node holds one) and its node to the tree.</summary>
     Public Sub AddNewChild(Of T)(item As T)
-        Dim container = TryCast(Me, INodeContainer(Of T))
-        If container IsNot Nothing Then container.AddItemInModel(item)
+        Dim ops = TryCast(Me, INodeContainerOnItemOperations(Of T))
+        ops?.OnItemOperationStarted()
+        TryCast(Me, INodeContainer(Of T))?.AddItemInModel(item)
+        ops?.OnItemOperationCompleted()
         AddItem(item)
         NotifyNodeChanged()
     End Sub
+
+    ''' <summary>Takes this node's item out of its parent's model, and the node out of the tree.</summary>
+    Public Sub RemoveFromParent(Of T)()
+        Dim parent = NodoPadre
+        Dim ops = TryCast(parent, INodeContainerOnItemOperations(Of T))
+        ops?.OnItemOperationStarted()
+        TryCast(parent, INodeContainer(Of T))?.RemoveItemFromModel(CType(Me, INodeReorganizable(Of T)).Item)
+        ops?.OnItemOperationCompleted()
+        EliminarNodo()
+        parent?.NotifyNodeChanged()
+    End Sub
+
+    ''' <summary>The tree that shows the node.</summary>
+    Public ReadOnly Property TreeView As System.Windows.Controls.TreeView
+        Get
+            Return Me.VisualTreeAncestor(Of System.Windows.Controls.TreeView)()
+        End Get
+    End Property
 
     ''' <summary>Takes the node out of its parent (or of the tree that shows it).</summary>
     Public Sub EliminarNodo()
@@ -199,9 +223,14 @@ Public Class Nodo
         MyBase.OnExpanded(e)
     End Sub
 
+    ''' <summary>Reads the children as soon as the node loads, not only when it is expanded.</summary>
+    Public Property AutoLeerHijos As Boolean
+
     Private Sub Nodo_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
-        If Not HijosCargados Then ActualizarSinEventos()
+        If Not HijosCargados AndAlso (AutoLeerHijos OrElse AutoExpandir) Then ActualizarSinEventos()
         If AutoExpandir Then IsExpanded = True
+        ' Until its children are read, a stand-in child gives the node its expander.
+        If Not HijosCargados AndAlso ObtenedorHijos IsNot Nothing AndAlso Items.Count = 0 Then Items.Add(New TreeViewItem)
     End Sub
 
     ''' <summary>Expands the nodes of items whose text matches a node expanded before.</summary>
@@ -222,7 +251,7 @@ Public Class Nodo
     Public Shared Function FiltrarElementos(items As ItemCollection, pattern As String) As Boolean
         Dim anyVisible = False
         For Each n In items.OfType(Of Nodo)()
-            If Not n.HijosCargados Then n.ActualizarSinEventos()
+            n.LeerHijosSiHaceFalta()
             Dim childVisible = FiltrarElementos(n.Items, pattern)
             Dim visible = childVisible OrElse (n.Texto IsNot Nothing AndAlso n.Texto Like pattern.Replace("[", "[[]"))
             n.Visibility = If(visible, Visibility.Visible, Visibility.Collapsed)
@@ -308,6 +337,9 @@ Public Class Nodo
                 If chooser IsNot Nothing Then item = chooser.GetMethod("ChooseItem").Invoke(Me, {dragged})
             End If
             If item Is Nothing Then Continue For
+            Dim rejecter = GetType(INodeContainerRejectChildren(Of )).MakeGenericType(itemType)
+            If rejecter.IsInstanceOfType(Me) AndAlso (CBool(rejecter.GetProperty("RejectChildrenInAnyCase").GetValue(Me)) OrElse
+                                                     (CBool(rejecter.GetProperty("RejectChildrenByDefault").GetValue(Me)) AndAlso Not Keyboard.Modifiers.HasFlag(ModifierKeys.Control))) Then Exit Sub
             Dim validator = GetType(INodeContainerChooseItemValidator(Of )).MakeGenericType(itemType)
             If validator.IsInstanceOfType(Me) AndAlso Not CBool(validator.GetMethod("IsValidItem").Invoke(Me, {dragged, item})) Then Continue For
             GetType(Nodo).GetMethod(NameOf(AddNewChild)).MakeGenericMethod(itemType).Invoke(Me, {item})

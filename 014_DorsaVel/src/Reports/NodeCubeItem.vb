@@ -22,6 +22,21 @@ Namespace Reports
         Private ReadOnly RemoveCommand As Comando
         Private ReadOnly RemoveSelectedCommand As Comando
 
+        Public Sub New(item As CubeItem)
+            MyBase.New(item.Subitems)
+            _CubeItem = item
+            _RejectChildrenByDefault = Not item.IsFolder()
+            UpdateText()
+            AllowEdit = True
+            UpdateTextSource = AddressOf ChangeCubeName
+            Dropable = True
+            PropertiesCommand = New Comando(Literals.Properties, AddressOf Properties)
+            RemoveCommand = New Comando(Literals.Delete, AddressOf RemoveAsking)
+            RemoveSelectedCommand = New Comando(Literals.DeleteSelected, AddressOf RemoveAsking)
+            Comandos = {NewFolderCommand, PropertiesCommand, RemoveCommand, RemoveSelectedCommand}
+            ComandoDobleClick = PropertiesCommand
+        End Sub
+
         Private ReadOnly Property Item As CubeItem Implements INodeReorganizable(Of CubeItem).Item
             Get
                 Return _CubeItem

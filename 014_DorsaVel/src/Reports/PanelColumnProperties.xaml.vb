@@ -52,6 +52,7 @@ Partial Public Class PanelColumnProperties
         End Get
         Set(value As VistasPropiedadesColumna)
             Me._VistaSeleccionada = value
+            PageView.SelectedItem = Modules?.FirstOrDefault(Function(m) m.LinkedView = value)
         End Set
     End Property
 
@@ -61,6 +62,17 @@ Partial Public Class PanelColumnProperties
 
         Me.New(c, con)
         _StartView = v
+    End Sub
+
+    Private Sub New(c As QueryColumn, con As Common.Query)
+        MyBase.New(Language.Literals.ColumnProperties)
+        InitializeComponent()
+        Modules = RegisteredModules.Values.Select(Function(fabric) fabric(c, con)).ToList
+        For Each m In Modules
+            PageView.Items.Add(m)
+            If m.RibbonButton IsNot Nothing Then RibbonGroup.Items.Add(m.RibbonButton)
+        Next
+        DataContext = New Clon(Me)
     End Sub
 
     Private Sub PanelBase_Loaded(sender As Object, e As RoutedEventArgs)

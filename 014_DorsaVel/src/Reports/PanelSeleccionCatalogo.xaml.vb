@@ -190,6 +190,22 @@ Partial Public Class PanelSeleccionCatalogo
         Me.New(catalogPath.ToCatalogDefinition, True, catalogGuid)
     End Sub
 
+    Private Sub New(catalogDefinition As CatalogDefinition, allowCubes As Boolean, catalogGuid As String)
+        MyBase.New(Global.ValmeZo.Language.Literals.Catalog)
+        InitializeComponent()
+        Me.RegisteredServers = Config.Common.Servers
+        Me._CatalogosRecientes = If(Files.RecentCatalogs.Exists, Files.RecentCatalogs.ReadAllText().SydadexDeserialize(Of List(Of RecentCatalog))(), New List(Of RecentCatalog))
+        Me.RecentCollectionView = CType(CollectionViewSource.GetDefaultView(Me._CatalogosRecientes), CollectionView)
+        Me.RecentCollectionView.Filter = AddressOf FilterRecent
+        Me.CatalogGuidFilter = catalogGuid
+        Me.SelectNewCubeCommand = New Comando(Sub() SelectNewCube(), Function() allowCubes AndAlso Me.SelectedCatalogLocation IsNot Nothing)
+        Me.SeleccionarLocalCommand = New Comando(Sub() SeleccionarLocal())
+        Me.CatalogDefinitionSeleccionado = catalogDefinition
+        AddHandler Loaded, Sub() OnPanelLoaded()
+        AddHandler CommonConfiguration.ConfigurationChanged, Sub() OnCommonConfigurationChanged()
+        Me.DataContext = New Clon(Me)
+    End Sub
+
     ''' <summary>
     ''' Restores the Server view for a server preselected before the panel loaded.
     ''' </summary>
