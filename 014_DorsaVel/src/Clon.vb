@@ -77,16 +77,23 @@ End Class
 ''' </summary>
 Public Class ViewModelClon(Of T)
     Inherits Clon
+    Implements IViewModel
 
     Public ReadOnly Model As T
 
     Public Sub New(model As T, view As Object)
         MyBase.New(view)
         Me.Model = model
+        LoadModel()
+    End Sub
+
+    ''' <summary>Sets the view's ModelProperty properties from the model again.</summary>
+    Public Sub LoadModel() Implements IViewModel.LoadModel
         For Each p In ModelProperties()
             Dim mp = ModelPropertyOf(p)
-            If mp IsNot Nothing AndAlso mp.CanRead AndAlso p.CanWrite Then p.SetValue(view, mp.GetValue(model))
+            If mp IsNot Nothing AndAlso mp.CanRead AndAlso p.CanWrite Then p.SetValue(Clon, mp.GetValue(Model))
         Next
+        NotifySomePropertiesMightHaveChanged()
     End Sub
 
     Protected Function ModelProperties() As IEnumerable(Of PropertyInfo)
@@ -103,7 +110,7 @@ Public Class ViewModelClon(Of T)
         If mp IsNot Nothing AndAlso mp.CanWrite Then mp.SetValue(Model, p.GetValue(Clon))
     End Sub
 
-    Public Sub SaveModel()
+    Public Sub SaveModel() Implements IViewModel.SaveModel
         For Each p In ModelProperties()
             SaveProperty(p)
         Next

@@ -1,5 +1,5 @@
-Imports System.Data.SqlClient
 Imports System.Windows.Controls
+Imports ValmeZo
 
 Namespace Controls
     ''' <summary>Read-only grid of the first MaxRows rows that Query returns from DataSource.</summary>
@@ -43,14 +43,12 @@ Namespace Controls
             End Set
         End Property
 
-        ''' <summary>Runs the query again and shows its rows.</summary>
+        ''' <summary>Runs the query again and shows its first MaxRows rows.</summary>
         Public Sub Actualizar()
-            Dim table As New DataTable
-            Using connection As New SqlConnection(DataSource.ConnectionString())
-                Using adapter As New SqlDataAdapter(Query, connection)
-                    adapter.Fill(0, MaxRows, table)
-                End Using
-            End Using
+            Dim table = DataSource.ExecuteSelect(Query)
+            For i = table.Rows.Count - 1 To MaxRows Step -1
+                table.Rows.RemoveAt(i)
+            Next
             ItemsSource = table.DefaultView
         End Sub
 

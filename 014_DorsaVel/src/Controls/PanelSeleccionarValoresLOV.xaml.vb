@@ -10,6 +10,7 @@ Partial Public Class PanelSeleccionarValoresLOV
         MyBase.New(Language.Literals.SelectValues)
         InitializeComponent()
         Me.Object = Obj
+        ControlValores.ItemsSource = Obj.ListOfValues()
         StartSize = New System.Windows.Size(275, 400)
         AcceptIconVisible = False
         CerrarSinPreguntar = True

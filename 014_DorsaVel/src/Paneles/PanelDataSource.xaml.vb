@@ -64,6 +64,7 @@ Namespace Paneles
       ' DataSourceControlContainer exists only after InitializeComponent, so the source can be
       ' handed over only here.
       If TipoConexionSeleccionado IsNot Nothing Then
+        DataSourceControlContainer.Content = NewDataSourceControl(TipoConexionSeleccionado)
         DataSourceControl.DataSource = ds
       End If
       ' Sizing is disabled below, so these sizes are fixed: 520x395 for a named source, 600x500
@@ -78,6 +79,13 @@ Namespace Paneles
       AcceptIconVisible = False
       CerrarSinPreguntar = True
     End Sub
+
+    ''' <summary>The editor of a kind of data source.</summary>
+    Private Shared Function NewDataSourceControl(tipo As Type) As DataSourceBaseControl
+      If tipo Is GetType(DatasourceSqlServerFile) Then Return New SqlServerFileDatasourceControl
+      If tipo Is GetType(DatasourceGeneric) Then Return New GenericDatasourceControl
+      Return New SqlServerDatasourceControl
+    End Function
 
     Overloads Shared Function AllDataSourceTypes() As IEnumerable(Of Type)
       Return GetType(IDataSource).CreatorClasses().ToList

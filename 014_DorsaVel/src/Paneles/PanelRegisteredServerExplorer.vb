@@ -18,6 +18,7 @@ Namespace Paneles
             MyBase.New(Common.Language.Literals.ServerExplorer)
             InitializeComponent()
             Server = sv
+            ServerItems.Mostrar(sv.Catalogs, sv.Reports)
             DataContext = New Clon(Me)
             StartSize = New System.Windows.Size(500, 550)
             AcceptIconVisible = False
