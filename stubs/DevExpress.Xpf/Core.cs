@@ -1,4 +1,4 @@
-// Stand-in for DevExpress.Xpf.Core, DevExpress.Utils.Serializing and DevExpress.Data (DevExpress WPF 16.2): window, theme registry, wait indicator and serialization hooks.
+// Stand-in for DevExpress.Xpf.Core (with Core.Serialization), DevExpress.Utils.Serializing and DevExpress.Data (DevExpress WPF 16.2): window, theme registry, wait indicator and serialization hooks.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -40,15 +40,15 @@ namespace DevExpress.Xpf.Core {
     }
 }
 
-namespace DevExpress.Xpf.Core.Serialization {
-    public static class DXSerializer {
-        public static readonly RoutedEvent AllowPropertyEvent = EventManager.RegisterRoutedEvent("AllowProperty", RoutingStrategy.Direct, typeof(Utils.Serializing.AllowPropertyEventHandler), typeof(DXSerializer));
-    }
-}
-
 namespace DevExpress.Utils.Serializing {
     [AttributeUsage(AttributeTargets.Property)]
     public class XtraSerializablePropertyAttribute : Attribute { }
+}
+
+namespace DevExpress.Xpf.Core.Serialization {
+    public static class DXSerializer {
+        public static readonly RoutedEvent AllowPropertyEvent = EventManager.RegisterRoutedEvent("AllowProperty", RoutingStrategy.Direct, typeof(AllowPropertyEventHandler), typeof(DXSerializer));
+    }
 
     public class AllowPropertyEventArgs : RoutedEventArgs {
         public AllowPropertyEventArgs(PropertyDescriptor property) { Property = property; }
