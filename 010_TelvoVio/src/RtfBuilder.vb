@@ -103,7 +103,7 @@ Public Class RtfBuilder
                     recurse = True
 
                 Case BlockTag.ListItem
-                    Dim ListStyle = If(block.ListData.ListType = ListType.Ordered, RtfStyles.OrderedList, RtfStyles.UnorderedList)
+                    Dim ListStyle = If(block.ListData.ListType = ListType.Ordered, RtfStyles.OrderedList, RtfStyles.BulletList)
                     writer.Write($"{{\pard{ListStyle.ListStyle(OrdererdListCreated)} ")
                     childLiteral = "\par}" & vbCrLf
                     childtight = True

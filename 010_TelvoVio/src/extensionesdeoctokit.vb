@@ -2,8 +2,8 @@ Imports Octokit
 
 Public Module ExtensionesDeOctokit
     <Runtime.CompilerServices.Extension>
-    Public Function CreateNewClient(productHeader As ProductHeaderValue, credentials As GitHubToken) As GitHubClient
-        Dim result = New GitHubClient(productHeader)
+    Public Function CreateNewClient(productHeader As ProductHeaderValue, credentials As GitHubToken) As Octokit.GitHubClient
+        Dim result = New Octokit.GitHubClient(productHeader)
         ' When the token is Nothing, the client gets no credentials and its requests go
         ' unauthenticated.
         If credentials IsNot Nothing Then

@@ -44,7 +44,7 @@ Public Class GitHubDirectoryLocation
         ' Example: Path "docs/" with "/a.md" gives "docs/a.md"; from an empty Path, "/a.md" is
         ' trimmed to "a.md".
         Dim path = $"{Me.Path.TrimFinalSlash()}/{filePath.TrimStartingSlash()}".TrimStartingSlash
-        Return New GitHubFileLocation(GitHub, path)
+        Return New GitHubLocation(GitHub, path)
     End Function
 
     Function CombineDirectory(directoryPath As String) As IDirectoryLocation Implements IDirectoryLocation.CombineDirectory
