@@ -11,10 +11,10 @@ Public Module ExtensionesDeFileInfo
     <System.Runtime.CompilerServices.Extension()>
     Public Function IsDocument(fi As System.IO.FileInfo) As Boolean
         Select Case fi.FileExtension
-            Case FileExtensions.txt
+            Case FileExtensions.txt, FileExtensions.md
                 Return True
             Case FileExtensions.png, FileExtensions.bmp
-                Throw New NotImplementedException
+                Return False
             Case FileExtensions.doc, FileExtensions.pdf
                 Return True
             Case Else
@@ -28,7 +28,6 @@ Public Module ExtensionesDeFileInfo
     <System.Runtime.CompilerServices.Extension()>
     Public Function PublicationRelativePath(fi As System.IO.FileInfo) As String
         If fi Is Nothing Then Return Nothing
-        If fi.IsDocument Then Throw New NotImplementedException
         Dim d As DirectoryInfo = fi.Directory
         ' Walks up from the file's own folder to the nearest site or template root.
         While d IsNot Nothing AndAlso Not (d.IsSite OrElse d.IsTemplate)
@@ -70,7 +69,7 @@ Public Module ExtensionesDeFileInfo
         ' A missing file on either side gives False, so two missing files never count as
         ' identical.
         If Not file1.ExistsNow Or Not file2.ExistsNow Then Return False
-        If file1.Length <> file1.Length Then Return False
+        If file1.Length <> file2.Length Then Return False
         ' Both files are read whole into memory before comparing.
         Dim content1 As Byte() = My.Computer.FileSystem.ReadAllBytes(file1.FullName)
         Dim content2 As Byte() = My.Computer.FileSystem.ReadAllBytes(file2.FullName)
