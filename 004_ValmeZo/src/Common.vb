@@ -278,6 +278,7 @@ Public Enum CommonAttributeNames
 End Enum
 #End Region
 
+#If False Then ' Other version of MessageStyleEnum; MessageStyleEnum.vb holds the one built.
 ''' <summary>
 ''' Starts at 1, so an unset field (0) matches no member.
 ''' </summary>
@@ -288,6 +289,7 @@ Public Enum MessageStyleEnum
     Warning = 4
     [Error] = 5
 End Enum
+#End If
 
 Namespace Mail
 Namespace SMTP

@@ -266,6 +266,7 @@ Public Enum SheetFilterMode
 End Enum
 
 
+#If False Then ' Other version of OrderMode; IColumnOrder.vb holds the one built.
 ''' <summary>
 ''' The values are explicit, so reordering these members keeps 0, 1 and 2.
 ''' </summary>
@@ -279,6 +280,7 @@ Public Enum OrderMode
     <Description(GetType(Language.Literals), "Descending")>
     Desc = 2
 End Enum
+#End If
 
 ''' <summary>
 ''' None is 0, so an unset format means no output format.

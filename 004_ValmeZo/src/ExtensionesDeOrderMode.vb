@@ -6,8 +6,8 @@ Public Module ExtensionesDeOrderMode
     <Extension>
     Public Function SydadexSql(order As OrderMode) As String
         Select Case order
-            Case OrderMode.Asc : Return "ASC"
-            Case OrderMode.Desc : Return "DESC"
+            Case OrderMode.Ascending : Return "ASC"
+            Case OrderMode.Descending : Return "DESC"
             Case Else : Return String.Empty
         End Select
     End Function

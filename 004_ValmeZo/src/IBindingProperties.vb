@@ -4,4 +4,7 @@
 Public Interface IBindingProperties
     ReadOnly Property Type As SiteTypes
     Property Users As IUserGroup
+    Property IndexDocument As String
+    Property RouteMarkdownFiles As Boolean
+    Property RouteSydadexXmlFiles As Boolean
 End Interface

@@ -30,4 +30,10 @@ Public Interface ICommonConfiguration
 
 
 
+    ReadOnly Property CultureInfo As System.Globalization.CultureInfo
+    Sub Save()
+    Sub Init()
+    Sub SetNetworkCredentials()
+    Sub AddConnection(ds As IDataSource)
+    Sub RefreshThreadLanguage()
 End Interface

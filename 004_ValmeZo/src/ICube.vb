@@ -33,4 +33,14 @@ Public Interface ICube
 
     Property CubePredicates() As IEnumerable(Of IQueryPredicateBase)
 
+    Property SourceCatalog As ICommonCatalog
+    ReadOnly Property DataBaseSchema As String
+    ReadOnly Property Name As String
+    Property CubeLocation As FileLocation
+    ReadOnly Property SydadexSqlSentence As String
+    Function AtomicQueries() As IEnumerable(Of IAtomicQuery)
+    Function FullJoinQuery() As ISydadexConsulta
+    Sub Save()
+    Sub Delete()
+    ReadOnly Property IsSydadexServerSource As Boolean
 End Interface

@@ -17,4 +17,5 @@ Public Interface IDirectoryLocation
     Function GetDirectories() As IEnumerable(Of IDirectoryLocation)
     Function GenerateAccessiblePath() As AccessiblePath
 
+    ReadOnly Property DirectoryName As String
 End Interface

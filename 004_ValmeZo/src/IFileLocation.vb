@@ -2,6 +2,7 @@ Public Interface IFileLocation
     Inherits IReadableFileLocation
     Sub WriteBytes(bytes As Byte())
     Sub UpdateReadOnlyState()
+    ReadOnly Property IsReadOnly As Boolean
 End Interface
 
 ''' <summary>

@@ -41,5 +41,6 @@ Public Interface IFontProperties
     ''' </summary>
     Property Subscript As Boolean
     Property Superscript As Boolean
+    Function IsEmpty() As Boolean
 End Interface
 #Enable Warning SA1629 ' Documentation text must end with a period

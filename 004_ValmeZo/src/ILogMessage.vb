@@ -4,4 +4,5 @@ Public Interface ILogMessage
     ''' MessageStyleEnum starts at 1, so an unset style (0) names no member.
     ''' </summary>
     Property TextStyle As MessageStyleEnum
+    Property [Date] As DateTime
 End Interface

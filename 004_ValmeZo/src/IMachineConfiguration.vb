@@ -7,4 +7,5 @@ Public Interface IMachineConfiguration
     ''' </summary>
     Property ConfigurationDirectory As IO.DirectoryInfo
 
+    Sub Save()
 End Interface

@@ -6,4 +6,5 @@ Public Interface IReadableFileLocation
     ''' </summary>
     Function ReadAllBytes() As Byte()
 
+    ReadOnly Property FileName() As String
 End Interface

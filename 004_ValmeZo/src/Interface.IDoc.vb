@@ -10,6 +10,7 @@ End Interface
 Public Interface IDocumentableTreeItem
     Inherits IDocumentable
     Function DocumentationParent() As IDocumentableTreeItemContainer
+    Property UrlDocumentation As String
 End Interface
 
 ''' <summary>

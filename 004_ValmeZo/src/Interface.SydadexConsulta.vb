@@ -49,6 +49,19 @@ Public Interface IQueryColumn
     <DefaultValue(ValmeZo.OrderMode.None)>
     Property OrderMode As OrderMode
 
+    Property IsKey As Boolean
+    Property Format As IFormat
+    Property IsEnabled As Boolean
+    ReadOnly Property Columns As QueryColumnCollection
+    ReadOnly Property AliasInterno As String
+    Property [Alias] As String
+    ReadOnly Property FormatString As String
+    ReadOnly Property AggregationFunction As AggregationTypes
+    ReadOnly Property ConditionalFormatting As String
+    Function TieneListaValores() As Boolean
+    Function HasHyperlinkFieldDefined() As Boolean
+    Function CompararValoresDeOrdenacionPersonalizada(value1 As Object, value2 As Object) As Integer
+    Function EsCompatibleCon(objetoFiltrado As IExpression) As Boolean
 End Interface
 
 ''' <summary>

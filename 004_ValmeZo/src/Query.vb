@@ -233,7 +233,7 @@ Partial Public Class Query
     End Function
 
     Public Shared Function OrderByClause(col As QueryColumn, mode As OrderMode)
-        Return If(mode = OrderMode.Desc, $"{col.AliasInterno.EncorchetaSiToca()} DESC", col.AliasInterno.EncorchetaSiToca)
+        Return If(mode = OrderMode.Descending, $"{col.AliasInterno.EncorchetaSiToca()} DESC", col.AliasInterno.EncorchetaSiToca)
     End Function
     ''' <param name="filtroAdicional">Un string con la parte del WHERE generado deseada en la SELECT generada.</param>
     ''' <param name="paramList">Lista de parámetros para añadir como cabecera en <see cref="SydadexSqlSinGuids(String, IEnumerable(Of Parameter))">
@@ -423,7 +423,7 @@ Partial Public Class Query
     Private ReadOnly _TopOrderBy As New Dictionary(Of QueryColumn, OrderMode)
     Private _TopGroupBy As IEnumerable(Of QueryColumn)
 
-    Public Event SolicitudActualizarEvent As EventHandler Implements IActualizador.SolicitudActualizar
+    Public Event SolicitudActualizarEvent As EventHandler Implements IActualizador.SolicitudActualizarEvent
     ''' <summary>
     ''' The sender is passed on unchanged, so listeners get the predicate set, the column
     ''' collection, or this query.

@@ -1,0 +1,3 @@
+Public Interface IAuthorizable
+    Property Authorizations As IEnumerable(Of IAuthorization)
+End Interface

@@ -1,0 +1,8 @@
+Public Interface ICalendarSession
+    Property SessionGuid As String
+    Property CreationDate As Date
+    Property ApplicationName As String
+    Property ApplicationVersion As String
+    Property UserDevice As CalendarUserDevice
+    Property Licence As Licence
+End Interface

@@ -1,0 +1,3 @@
+Public Interface ICatalogDefinition
+    Inherits IFileDefinition, ILocalCollectionGroup(Of CatalogDefinition, ICatalogDefinition)
+End Interface

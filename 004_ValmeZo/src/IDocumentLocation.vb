@@ -1,0 +1,3 @@
+Public Interface IDocumentLocation
+    ReadOnly Property IsReadOnly As Boolean
+End Interface

@@ -1,0 +1,4 @@
+Public Interface IDriveCredentials
+    Property User As String
+    Property Password As String
+End Interface

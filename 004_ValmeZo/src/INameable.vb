@@ -1,0 +1,3 @@
+Public Interface INameable
+    Property Name As String
+End Interface

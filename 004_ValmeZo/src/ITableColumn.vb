@@ -1,0 +1,5 @@
+Public Interface ITableColumn
+    Property Table As ITable
+    Property Name As String
+    Property IsNullable As Boolean
+End Interface

@@ -1,0 +1,3 @@
+Public Interface IWritableFileLocation
+    Sub WriteBytes(bytes() As Byte)
+End Interface
