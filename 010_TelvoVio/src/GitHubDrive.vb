@@ -8,7 +8,7 @@ Imports Octokit
 Public Class GitHubDrive
     Implements IGitHubDrive
 
-    Public ReadOnly Property UniqueName As String Implements ICanUseUrlAsUniqueName.UniqueName
+    Public ReadOnly Property UniqueName As String Implements IDrive.UniqueName
         Get
             Return $"https://github.com/{RepositoryOwner}/{RepositoryName}"
         End Get
@@ -20,13 +20,13 @@ Public Class GitHubDrive
         End Get
     End Property
 
-    Public ReadOnly Property Icon16 As Images16 Implements IImageDrive.Icon16
+    Public ReadOnly Property Icon16 As Images16 Implements IDrive.Icon16
         Get
             Return Images16.GitHub
         End Get
     End Property
 
-    Public ReadOnly Property Icon32 As Images32 Implements IImageDrive.Icon32
+    Public ReadOnly Property Icon32 As Images32 Implements IDrive.Icon32
         Get
             Return Images32.Github
         End Get
@@ -151,7 +151,7 @@ Public Class GitHubDrive
     ''' <summary>
     ''' Nothing for any location that is not a GitHub file location.
     ''' </summary>
-    Public Function FilePathFromLocation(location As ILocation) As String Implements IFileFromStorage.FilePathFromLocation
+    Public Function FilePathFromLocation(location As ILocation) As String Implements IDrive.FilePathFromLocation
         Dim gitLocation = TryCast(location, GitHubLocation)
         If gitLocation IsNot Nothing Then
             Return gitLocation.Path
@@ -300,7 +300,7 @@ Public Class GitHubDrive
     ''' can be read. Any other path exists when the parent's direct listing contains exactly that
     ''' path.
     ''' </summary>
-    Public Function Exists(location As IRelativePathLocation) As Boolean Implements IExists.Exists
+    Public Function Exists(location As IRelativePathLocation) As Boolean
         Dim gh = CreateClient()
         If location?.Path?.
             TrimEnd("/").IsNullOrEmpty Then
@@ -311,7 +311,7 @@ Public Class GitHubDrive
         End If
     End Function
 
-    Public Function GetLocationSha(location As IRelativePathLocation) As String Implements ISha.GetLocationSha
+    Public Function GetLocationSha(location As IRelativePathLocation) As String
         ' Returns Nothing instead of throwing when the file is missing or the lookup fails.
         Return TryGetLocationSha(location, CreateClient)
     End Function
@@ -339,7 +339,7 @@ Public Class GitHubDrive
     End Function
 #End Region
 
-    Public Function GetServerInfo() As IRegisteredServerInfo Implements IHasRegisteredServerInfo.GetServerInfo
+    Public Function GetServerInfo() As IRegisteredServerInfo
         Return GetServerInfo(Nothing)
     End Function
 
@@ -420,6 +420,26 @@ Public Class GitHubDrive
                                     content1.Path & "/", content1.Path))
 
         Return Me.CreateFileLocationsFromPaths(files)
+    End Function
+
+    ''' <summary>
+    ''' The files under dir whose path matches the pattern; subfolders too unless mode is TopDirectoryOnly.
+    ''' </summary>
+    Public Function GetFiles(dir As GitHubDirectoryLocation, pattern As String, mode As IO.SearchOption) As IEnumerable(Of IFileLocation)
+        Return GetFiles(CreateClient(), dir, mode = IO.SearchOption.AllDirectories) _
+            .Where(Function(c) c.Type = ContentType.File AndAlso c.Path.MatchWildCards(pattern)) _
+            .Select(Function(c) CreateFileLocation(c.Path)).ToList
+    End Function
+
+    Public Function GetDirectories(dir As GitHubDirectoryLocation) As IEnumerable(Of IDirectoryLocation)
+        Return GetFiles(CreateClient(), dir, False).Where(Function(c) c.Type = ContentType.Dir) _
+            .Select(Function(c) CreateDirectoryLocation(c.Path & "/")).ToList
+    End Function
+
+    Public Function GenerateAccessiblePath(dir As GitHubDirectoryLocation) As AccessiblePath
+        ' Folders end with a slash, as in GetFiles(dir).
+        Return GetFiles(CreateClient(), dir, True) _
+            .Select(Function(c) If(c.Type = ContentType.Dir, c.Path & "/", c.Path)).ToList.ToAccessiblePath(False)
     End Function
 
     Private Function GetFiles(client As Octokit.GitHubClient, dir As GitHubDirectoryLocation, Optional recursive As Boolean = True) As IEnumerable(Of RepositoryContent)

@@ -78,19 +78,19 @@ Public Class AmazonS3Bucket
     ''' Two instances with the same bucket and region produce the same Uri, so they share this
     ''' identity.
     ''' </summary>
-    Public ReadOnly Property UniqueName As String Implements IHierarchicalLocation.UniqueName
+    Public ReadOnly Property UniqueName As String Implements IDrive.UniqueName
         Get
             Return Uri.ToString()
         End Get
     End Property
 
-    Public ReadOnly Property Icon16 As Images16 Implements ISecureStorage.Icon16
+    Public ReadOnly Property Icon16 As Images16 Implements IDrive.Icon16
         Get
             Return Images16.AmazonS3
         End Get
     End Property
 
-    Public ReadOnly Property Icon32 As Images32 Implements ISecureStorage.Icon32
+    Public ReadOnly Property Icon32 As Images32 Implements IDrive.Icon32
         Get
             Return Images32.AmazonS3
         End Get

@@ -1,0 +1,3 @@
+Public Interface IAuthor
+    Inherits IMetaDato
+End Interface

@@ -1,0 +1,3 @@
+Public Interface ICategory
+    Inherits IMetaDato
+End Interface

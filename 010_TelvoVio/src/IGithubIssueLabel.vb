@@ -1,0 +1,4 @@
+Public Interface IGithubIssueLabel
+    Property Issue As GithubIssue
+    Property Label As GithubLabel
+End Interface

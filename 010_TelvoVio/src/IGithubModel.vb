@@ -1,0 +1,3 @@
+Public Interface IGithubModel
+    Property Id As Long
+End Interface

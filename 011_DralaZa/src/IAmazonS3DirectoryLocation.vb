@@ -1,0 +1,3 @@
+Public Interface IAmazonS3DirectoryLocation
+    ReadOnly Property DirectoryName As String
+End Interface
