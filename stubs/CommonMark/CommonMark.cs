@@ -37,6 +37,15 @@ namespace CommonMark.Syntax
         public StringContent StringContent { get; set; }
     }
 
+    public struct StringPart
+    {
+        public StringPart(string source, int startIndex, int length) { Source = source; StartIndex = startIndex; Length = length; }
+        public string Source { get; }
+        public int StartIndex { get; }
+        public int Length { get; }
+        public override string ToString() => Source?.Substring(StartIndex, Length);
+    }
+
     public class StringContent
     {
         private readonly string _text;
@@ -49,7 +58,7 @@ namespace CommonMark.Syntax
         public Inline(InlineTag tag, string literal = null) { Tag = tag; LiteralContent = literal ?? string.Empty; }
         public InlineTag Tag { get; set; }
         public string LiteralContent { get; set; }
-        public string LiteralContentValue => LiteralContent;
+        public StringPart LiteralContentValue => new StringPart(LiteralContent, 0, LiteralContent.Length);
         public string TargetUrl { get; set; }
         public Inline FirstChild { get; set; }
         public Inline NextSibling { get; set; }
