@@ -33,7 +33,7 @@ Public Class CalendarSession
                     .CreationDate = DateTime.Now,
                     .ApplicationVersion = EntryAssembly.VersionDisplayString,
                     .ApplicationName = Sydadex.Sql.ExtensionesDeEnum.DescriptionAttribute(EntryAssembly.Product),
-                    .UserDevice = CalendarUserDevice.Current(),
+                    .UserDevice = UserDeviceEntity.Current(),
                     .Licence = LicenceConfiguration.Licence
                     }
         End If
@@ -46,7 +46,7 @@ Public Class CalendarSession
     Public Property CreationDate As Date Implements ICalendarSession.CreationDate
     Public Property ApplicationName As String Implements ICalendarSession.ApplicationName
     Public Property ApplicationVersion As String Implements ICalendarSession.ApplicationVersion
-    Public Property UserDevice As CalendarUserDevice Implements ICalendarSession.UserDevice
+    Public Property UserDevice As UserDeviceEntity Implements ICalendarSession.UserDevice
     Public Property Licence As Licence Implements ICalendarSession.Licence
 
 End Class

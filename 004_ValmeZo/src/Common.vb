@@ -94,6 +94,11 @@ Public Enum FileExtensions
     ''' Unknown has no ExtensionDescription, so nothing can be read from it.
     ''' </summary>
     Unknown
+
+    ' Second extensions that the patterns above name: zip, html and md take them.
+    zipx
+    htm
+    markdown
 End Enum
 #End Region
 

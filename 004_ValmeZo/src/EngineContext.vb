@@ -2,6 +2,7 @@ Imports System.IO
 Imports Sydadex.Sql
 Public Class EngineContext
 	Implements IEngineContext
+	Public Property Algorythm As String Implements IEngineContext.Algorythm
 	Public Property EtlOptions As IEtlOptions Implements IEngineContext.EtlOptions
 	Public Shared Function [Default]() As EngineContext
 		Dim kk As New EngineContext

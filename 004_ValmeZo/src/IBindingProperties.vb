@@ -4,7 +4,4 @@
 Public Interface IBindingProperties
     ReadOnly Property Type As SiteTypes
     Property Users As IUserGroup
-    Property IndexDocument As String
-    Property RouteMarkdownFiles As Boolean
-    Property RouteSydadexXmlFiles As Boolean
 End Interface

@@ -3,6 +3,6 @@ Public Interface ICalendarSession
     Property CreationDate As Date
     Property ApplicationName As String
     Property ApplicationVersion As String
-    Property UserDevice As CalendarUserDevice
+    Property UserDevice As UserDeviceEntity
     Property Licence As Licence
 End Interface

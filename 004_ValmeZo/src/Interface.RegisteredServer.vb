@@ -27,12 +27,18 @@ Public Interface IEngineContext
     Function Log() As String
     Property CurrentComponents As StringDictionary(Of CmlComponent)
     Property CurrentRequest As ServerRequest
-    Sub AddVariables(queries As IEnumerable(Of ISydadexConsulta))
+    Sub AddVariables(var As ISqlVariable)
     Sub AddVariable(key As String, value As Object)
+    Sub AddVariables(key As String, expr As IExpression)
+    Sub AddVariables(source As StringDictionary(Of String))
+    Sub AddVariables(dic As ExpressionDictionary)
+    Sub AddVariables(queries As IEnumerable(Of ISydadexConsulta))
     Function Keys() As IEnumerable(Of String)
+    Function ApplyValues(query As ISydadexConsulta) As ISydadexConsulta
     Function ApplyValues(query As ScriptNode) As IInstruccion
-    Sub StackAndExecute(props As IEnumerable(Of ISqlVariable), action As Action)
+    Sub StackAndExecute(dic As ExpressionDictionary, action As Action)
     Function StackAndExecuteFunction(Of T)(dic As ExpressionDictionary, action As Func(Of T)) As T
+    Sub StackAndExecute(props As IEnumerable(Of ISqlVariable), action As Action)
     Function Simplify(exp As IExpression) As IExpression
     ReadOnly Property ExpressionDictionary As ExpressionDictionary
     Function StartResponse(converter As CmlConverter) As IEnumerable(Of Xml.Linq.XNode)

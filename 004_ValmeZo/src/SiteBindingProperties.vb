@@ -5,8 +5,8 @@
 Public Class SiteBindingProperties
     Implements IBindingProperties
     Public ReadOnly Property Type As SiteTypes = SiteTypes.SydadexXmlSite Implements IBindingProperties.Type
-    Public Property IndexDocument As String Implements IBindingProperties.IndexDocument
-    Public Property RouteMarkdownFiles As Boolean Implements IBindingProperties.RouteMarkdownFiles
-    Public Property RouteSydadexXmlFiles As Boolean Implements IBindingProperties.RouteSydadexXmlFiles
+    Public Property IndexDocument As String
+    Public Property RouteMarkdownFiles As Boolean
+    Public Property RouteSydadexXmlFiles As Boolean
     Public Property Users As IUserGroup Implements IBindingProperties.Users
 End Class

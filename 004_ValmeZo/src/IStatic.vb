@@ -1,0 +1,5 @@
+''' <summary>
+''' Marks a class that holds only shared members.
+''' </summary>
+Public Interface IStatic
+End Interface
