@@ -1,7 +1,8 @@
 // Stand-in for RazorEngine 3.x (RazorEngine, .Templating, .Text), which is not served. It renders the
 // subset of Razor that the project's templates use: @Model.X / @ViewBag.X member paths (HTML-encoded
-// unless the value is a RawString), @Raw(...), @RenderBody() in layouts, and a leading
-// @{ Layout = "name"; } block that names a layout compiled earlier with Razor.Compile.
+// unless the value is a RawString), @Raw(...), @RenderBody() in layouts, @using lines (dropped), and a
+// leading @{ ... } block that may name a layout compiled earlier with Razor.Compile and declare locals
+// that stand for Model or ViewBag members (var Page = Model; Website Site = ViewBag.Site;).
 using System;
 using System.Collections.Concurrent;
 using System.Collections.Generic;
@@ -56,10 +57,15 @@ namespace RazorEngine
     public static class Razor
     {
         private static readonly ConcurrentDictionary<string, string> Cache = new ConcurrentDictionary<string, string>(StringComparer.OrdinalIgnoreCase);
-        private static readonly Regex LayoutBlock = new Regex(@"^\s*@\{[^}]*?Layout\s*=\s*""(?<name>[^""]*)""\s*;[^}]*\}", RegexOptions.Singleline);
-        private static readonly Regex Expression = new Regex(@"@(?:(?<body>RenderBody\(\))|Raw\((?<raw>[A-Za-z_][\w.]*)\)|(?<path>(?:Model|ViewBag)(?:\.[A-Za-z_]\w*)+))");
+        private static readonly Regex Using = new Regex(@"^\s*@using\s+[\w.]+\s*;?", RegexOptions.Multiline);
+        private static readonly Regex CodeBlock = new Regex(@"^\s*@\{(?<code>[^}]*)\}", RegexOptions.Singleline);
+        private static readonly Regex LayoutStatement = new Regex(@"\bLayout\s*=\s*""(?<name>[^""]*)""\s*;");
+        private static readonly Regex Declaration = new Regex(@"(?:\bvar|\b[A-Za-z_][\w.]*)\s+(?<name>[A-Za-z_]\w*)\s*=\s*(?<path>[A-Za-z_][\w.]*)\s*;");
+        private static readonly Regex Expression = new Regex(@"@(?:(?<body>RenderBody\(\))|Raw\((?<raw>[A-Za-z_][\w.]*)\)|(?<path>[A-Za-z_]\w*(?:\.[A-Za-z_]\w*)*))");
 
         public static void Compile(string template, Type modelType, string cacheName) => Cache[cacheName] = template;
+
+        public static void Compile<T>(string template, string cacheName) => Cache[cacheName] = template;
 
         public static string Parse(string template, object model = null, DynamicViewBag viewBag = null, string cacheName = null)
         {
@@ -67,20 +73,39 @@ namespace RazorEngine
             return Render(template, model, viewBag, null);
         }
 
+        /// <summary>Renders the template compiled earlier under cacheName.</summary>
+        public static string Run<T>(string cacheName, T model = default(T), DynamicViewBag viewBag = null)
+        {
+            if (!Cache.TryGetValue(cacheName, out var template))
+                throw new InvalidOperationException("No template named '" + cacheName + "' has been compiled.");
+            return Render(template, model, viewBag, null);
+        }
+
         private static string Render(string template, object model, DynamicViewBag viewBag, string body)
         {
+            // A leading code block may name the layout and declare locals that stand for
+            // Model or ViewBag members ("var Page = Model;", "Website Site = ViewBag.Site;").
             string layout = null;
-            var m = LayoutBlock.Match(template);
+            var aliases = new Dictionary<string, string>(StringComparer.Ordinal) { ["Model"] = "Model", ["ViewBag"] = "ViewBag" };
+            template = Using.Replace(template, string.Empty);
+            var m = CodeBlock.Match(template);
             if (m.Success)
             {
-                layout = m.Groups["name"].Value;
+                var code = m.Groups["code"].Value;
+                var l = LayoutStatement.Match(code);
+                if (l.Success) layout = l.Groups["name"].Value;
+                foreach (Match d in Declaration.Matches(LayoutStatement.Replace(code, string.Empty)))
+                    aliases[d.Groups["name"].Value] = d.Groups["path"].Value;
                 template = template.Substring(m.Length);
             }
             var text = Expression.Replace(template, e =>
             {
                 if (e.Groups["body"].Success) return body ?? string.Empty;
                 var raw = e.Groups["raw"].Success;
-                var value = Evaluate(raw ? e.Groups["raw"].Value : e.Groups["path"].Value, model, viewBag);
+                var path = raw ? e.Groups["raw"].Value : e.Groups["path"].Value;
+                var root = path.Split('.')[0];
+                if (!aliases.TryGetValue(root, out var target)) return e.Value;
+                var value = Evaluate(target + path.Substring(root.Length), model, viewBag);
                 if (value is IEncodedString encoded) return encoded.ToEncodedString();
                 return raw ? Convert.ToString(value) : WebUtility.HtmlEncode(Convert.ToString(value));
             });
