@@ -1,0 +1,45 @@
+Imports System.IO
+Imports ValmeZo
+Imports Xunit
+
+Public Class StaticWebTests
+
+    <Fact>
+    Public Sub GenerateSite_RendersEachMarkdownFileInTheLayout()
+        Dim root = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "telvovio-" & Guid.NewGuid.ToString("N")))
+        Try
+            Dim siteDir = root.CreateSubdirectory("site")
+            Dim templateDir = siteDir.CreateSubdirectory("template")
+            File.WriteAllText(Path.Combine(templateDir.FullName, "page.cshtml"),
+                              "<html><head><title>@Page.Title</title></head><body>" & vbCrLf & "@RenderBody()" & vbCrLf & "</body></html>")
+            Dim template As New TelvoVio.Template(templateDir) With {.DefaultLayout = "page.cshtml"}
+            template.Save()
+            Dim site As New TelvoVio.SydadexSite(siteDir) With {.SiteTemplate = "template"}
+            site.Save()
+            File.WriteAllText(Path.Combine(siteDir.FullName, "index.md"), "---" & vbLf & "Title: Home" & vbLf & "---" & vbLf & "# Hello" & vbLf & vbLf & "Some *text*.")
+            File.WriteAllText(Path.Combine(siteDir.FullName, "about.md"), "---" & vbLf & "Title: About" & vbLf & "---" & vbLf & "About [home](index.html).")
+            Dim output = root.CreateSubdirectory("out")
+
+            Call New EngineContext().Execute(New TelvoVio.GenerateSiteAction With {.SiteDirectory = siteDir, .OutputDirectory = output})
+
+            Dim pages = output.GetFiles("*", SearchOption.AllDirectories).Select(Function(f) File.ReadAllText(f.FullName)).ToList
+            Dim home = pages.Single(Function(p) p.Contains("<h1>Hello</h1>"))
+            Assert.Contains("<title>Home</title>", home)
+            Assert.Contains("<em>text</em>", home)
+            Assert.Contains(pages, Function(p) p.Contains("<title>About</title>") AndAlso p.Contains("index.html"))
+        Finally
+            root.Delete(True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RtfBuilder_WritesMarkdownAsRtfThatMarkdownBuilderReadsBack()
+        Dim rtf = TelvoVio.RtfBuilder.BuildWithImages("# Title" & vbLf & vbLf & "- one" & vbLf & "- **two**", New DirectoryInfo(Path.GetTempPath()), True)
+        Assert.Contains("\b ", rtf.Text)
+        Dim markdown = TelvoVio.MarkdownBuilder.Build(rtf.Text, New DirectoryInfo(Path.GetTempPath()), rtf.Images)
+        Assert.Contains("# Title", markdown)
+        Assert.Contains("- one", markdown)
+        Assert.Contains("**two**", markdown)
+    End Sub
+
+End Class
