@@ -8,7 +8,7 @@ Public MustInherit Class EngineAction
 	Public Property StartExecutionDate As DateTime Implements ILogMessage.Date
 	Private _EndExecutionDate As Date = Nothing
 	<NoSerialize>
-	Public Property EndDate As Date
+	Public Property EndDate As Date Implements IGoogleCalendarEvent.EndDate
 		Get
 			Return _EndExecutionDate
 		End Get
@@ -150,7 +150,7 @@ Public MustInherit Class EngineAction
 		End Get
 	End Property
 	<NoSerialize>
-	Public ReadOnly Property Success As Boolean
+	Public ReadOnly Property Success As Boolean Implements IGoogleCalendarEvent.Success
 		Get
 			Return Me.Status = ActionStatus.Correct
 		End Get

@@ -22,7 +22,7 @@ Public Class ExecuteJobAction
     ''' </summary>
     <DontSerializeDefaultValue>
     <DefaultValue(True)>
-    Public Property BackupEnabled As Boolean
+    Public Property BackupEnabled As Boolean Implements IBackableAction.BackupEnabled
 
     ''' <summary>
     ''' Job a ejecutar

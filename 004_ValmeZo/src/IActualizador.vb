@@ -1,6 +1,3 @@
 Public Interface IActualizador
     Event SolicitudActualizarEvent As EventHandler
-    Sub BeginUpdate()
-    Sub EndUpdate()
-    Sub NotifySomePropertiesMightHaveChanges(sender As Object, e As EventArgs)
 End Interface

@@ -2,7 +2,7 @@ Imports Sydadex.Sql
 
 Public Interface ICommonBusinessItem
     Inherits IAuthorizable
-    Inherits IDocumentableTreeItem
+    Inherits IDocumentableTreeItemContainer
     Property ConditionalFormatting As String
     Property BackgroundColor As NamedColor
     Property LovOrderBy As IExpression

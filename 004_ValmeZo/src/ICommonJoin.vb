@@ -1,6 +1,7 @@
 Imports Sydadex.Sql
 
 Public Interface ICommonJoin
+    Inherits IJoinVerifiable
     Property JoinSubtype As JoinSubType
     Property JoinType As JoinType
     Property Predicate As IExpression

@@ -9,8 +9,5 @@ Public Interface ILocation
     ''' </summary>
     Function ParentDirectory() As IDirectoryLocation
 
-    Property Path As String
-    ReadOnly Property Uri As Uri
-    Function Name() As String
     ReadOnly Property Localizator As String
 End Interface

@@ -129,11 +129,11 @@ Public MustInherit Class PredicateBase
     Private _RaiseUpdatedOnEndUpdate As Boolean
     Private _IsBeingUpdated As Boolean
 
-    Public Sub BeginUpdate() Implements IActualizador.BeginUpdate
+    Public Sub BeginUpdate()
         ' A single flag, so calls do not nest: the first EndUpdate ends the batch.
         _IsBeingUpdated = True
     End Sub
-    Public Sub EndUpdate() Implements IActualizador.EndUpdate
+    Public Sub EndUpdate()
         ' The flag is cleared first, so the deferred request is raised instead of being deferred
         ' again. It is raised with Me and EventArgs.Empty, not the original sender.
         _IsBeingUpdated = False
@@ -143,7 +143,7 @@ Public MustInherit Class PredicateBase
         End If
     End Sub
 
-    Public Sub NotifySomePropertiesMightHaveChanges(sender As Object, e As EventArgs) Implements IActualizador.NotifySomePropertiesMightHaveChanges
+    Public Sub NotifySomePropertiesMightHaveChanges(sender As Object, e As EventArgs)
         RaisePropertyChanged(Nothing)
         LanzarSolicitudActualizar(sender, e)
     End Sub

@@ -226,7 +226,7 @@ Partial Public Class Query
         End Get
     End Property
 
-    Public Overrides Function SydadexSql() As String
+    Public Overrides Function SydadexSql() As String Implements ISydadexSqlStringQuery.SydadexSql
         ' Unlike SydadexSqlSinGuids, this needs a non-null Catalog, because AddGuids is called on
         ' it.
         Return Catalog.AddGuids(SydadexSqlSinGuids)

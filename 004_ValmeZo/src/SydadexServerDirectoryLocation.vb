@@ -63,11 +63,11 @@ Public Class SydadexServerDirectoryLocation
   Public Sub New()
   End Sub
 
-  Public Sub Delete() Implements IDirectoryInfo.Delete
+  Public Sub Delete() Implements IDirectoryLocation.Delete
     Throw New NotImplementedException
   End Sub
 
-  Public Function Exists() As Boolean Implements IDirectoryInfo.Exists
+  Public Function Exists() As Boolean Implements IDirectoryLocation.Exists
     Throw New NotImplementedException
   End Function
 
@@ -95,7 +95,7 @@ Public Class SydadexServerDirectoryLocation
     Throw New NotImplementedException
   End Function
 
-  Public ReadOnly Property Drive As IDrive Implements IDirectoryInfo.Drive
+  Public ReadOnly Property Drive As IDrive
     Get
       ' Returns Nothing after Initialize has run with a drive set, because Initialize clears that
       ' field.

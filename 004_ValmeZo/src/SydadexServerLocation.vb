@@ -37,7 +37,7 @@ Public Class SydadexServerLocation
     Throw New NotImplementedException
   End Function
 
-  Public Sub WriteBytes(bytes() As Byte) Implements IWritableFileLocation.WriteBytes
+  Public Sub WriteBytes(bytes() As Byte) Implements IFileLocation.WriteBytes
     Throw New NotImplementedException
   End Sub
 

@@ -19,9 +19,9 @@ Public MustInherit Class SydadexServerLocationBase
             End If
         End Set
     End Property
-    Public Property Path As String Implements ILocation.Path
+    Public Property Path As String
     <NoSerialize>
-    Public Overridable ReadOnly Property Uri As Uri Implements ILocation.Uri
+    Public Overridable ReadOnly Property Uri As Uri
         Get
             Return PathUri
         End Get
@@ -42,7 +42,7 @@ Public MustInherit Class SydadexServerLocationBase
         End Get
     End Property
 
-    Public Function ParentDirectory() As IDirectoryLocation
+    Public Function ParentDirectory() As IDirectoryLocation Implements ILocation.ParentDirectory
         ' For example, Path "/a/b/c/" trims to "a/b/c", splits into a, b, c, and gives the parent
         ' "a/b/".
         Dim codes As String = Path.EmptyIfNull.TrimStartingSlash.TrimFinalSlash
@@ -57,7 +57,7 @@ Public MustInherit Class SydadexServerLocationBase
     Public MustOverride Sub Delete() Implements ILocation.Delete
     Public MustOverride Function Exists() As Boolean Implements ILocation.Exists
 
-    Protected Function GetName() As String Implements ILocation.Name
+    Protected Function GetName() As String
         Return PathUri?.GetFilename
     End Function
 

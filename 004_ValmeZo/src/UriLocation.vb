@@ -11,13 +11,13 @@ Public Class UriLocation
         ''' <summary>
         ''' Nothing when Uri is unset. Localizator has no such guard and throws instead.
         ''' </summary>
-        Public ReadOnly Property FileName() As String Implements IFileLocation.FileName, IReadableFileLocation.FileName
+        Public ReadOnly Property FileName() As String Implements IReadableFileLocation.FileName
             Get
                 Return Me.Uri?.GetFilename
             End Get
         End Property
 
-        Public ReadOnly Property Localizator() As String Implements IFileLocation.Localizator, IReadableFileLocation.Localizator
+        Public ReadOnly Property Localizator() As String Implements IReadableFileLocation.Localizator
             Get
                 Return Me.Uri.AbsoluteUri
             End Get

@@ -1,3 +1,0 @@
-Public Interface IWritableFileLocation
-    Sub WriteBytes(bytes() As Byte)
-End Interface
