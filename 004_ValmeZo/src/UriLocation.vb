@@ -48,6 +48,11 @@ Public Class UriLocation
             Return Nothing
         End Function
 
+        ' A web address is only read, so it cannot be deleted.
+        Public Sub Delete() Implements IReadableFileLocation.Delete
+            Throw New NotSupportedException(Localizator)
+        End Sub
+
         Public Function ReadAllBytes() As Byte() Implements IReadableFileLocation.ReadAllBytes
             Return Me.Uri.DownloadBytes(0)
         End Function
