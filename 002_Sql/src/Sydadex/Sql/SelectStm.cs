@@ -528,7 +528,7 @@ namespace Sydadex.Sql
 												return new SqlNode(Messages.cqf(-594353841), (ISql)sentencia);
 								}
 
-								internal override string RenderSql(QueryContext c)
+								internal override string ToSql(QueryContext c)
 								{
 												// Inside a subquery the full generated query is
 												// rendered instead of the script text.
@@ -844,7 +844,7 @@ namespace Sydadex.Sql
 								}
 
 								public IMultiPredicate Predicates {
-												get { return this.predicateSource; }
+												get { return this.predicateSource == null ? null : this.predicateSource.Filters; }
 												set { throw new NotSupportedException(); }
 								}
 
