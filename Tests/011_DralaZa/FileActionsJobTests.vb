@@ -16,7 +16,7 @@ Public Class FileActionsJobTests
             Dim mirror = New DirectoryInfo(Path.Combine(root.FullName, "mirror"))
             Dim engine As New EngineContext
 
-            engine.Execute(New DralaZa.JobAction With {.Name = "files", .Actions = {
+            engine.Execute(New JobAction With {.Name = "files", .Actions = {
                 New TelvoVio.ZipToAction With {.Source = text, .Target = zip},
                 New TelvoVio.UnzipToAction With {.Source = zip, .Target = unzipped},
                 New DralaZa.SyncDirectoryAction With {.SourceDirectory = source, .TargetDirectory = mirror}}})
