@@ -61,7 +61,7 @@ Public Class GitHubDirectoryLocation
         Return GitHub.GetDirectories(Me)
     End Function
 
-    Function GenerateAccessiblePath() As AccessiblePath
+    Function GenerateAccessiblePath() As AccessiblePath Implements IDirectoryLocation.GenerateAccessiblePath
         Return GitHub.GenerateAccessiblePath(Me)
     End Function
 
