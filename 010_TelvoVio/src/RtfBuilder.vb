@@ -189,7 +189,7 @@ Public Class RtfBuilder
     ''' Writes RTF despite its name. literalStyle counts the raw-HTML style groups still open.
     ''' </summary>
     Private Sub InlinesToHtml(writer As TextWriter, inline As Inline, settings As CommonMarkSettings, stack As Stack(Of InlineStackEntry))
-        Dim resolver As Func(Of String, String, String) = settings.UriResolver
+        Dim resolver As Func(Of String, String) = settings.UriResolver
         Dim isWithinLink As Boolean = False
         Dim childIsWithinLink As Boolean = False
         Dim recurse As Boolean = False
