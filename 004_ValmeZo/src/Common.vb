@@ -94,6 +94,11 @@ Public Enum FileExtensions
     ''' Unknown has no ExtensionDescription, so nothing can be read from it.
     ''' </summary>
     Unknown
+
+    ' Second extensions that the patterns above name: zip, html and md take them.
+    zipx
+    htm
+    markdown
 End Enum
 #End Region
 
@@ -278,6 +283,7 @@ Public Enum CommonAttributeNames
 End Enum
 #End Region
 
+#If False Then ' Other version of MessageStyleEnum; MessageStyleEnum.vb holds the one built.
 ''' <summary>
 ''' Starts at 1, so an unset field (0) matches no member.
 ''' </summary>
@@ -288,6 +294,7 @@ Public Enum MessageStyleEnum
     Warning = 4
     [Error] = 5
 End Enum
+#End If
 
 Namespace Mail
 Namespace SMTP
