@@ -1,0 +1,45 @@
+Imports System.Threading
+Imports DorsaVel.Reports
+Imports ValmeZo
+Imports Xunit
+
+Public Class DorsaVelTests
+
+    ''' <summary>WPF elements are made and used on a single-threaded apartment thread.</summary>
+    Private Shared Sub EnSta(accion As Action)
+        Dim fallo As Exception = Nothing
+        Dim hilo As New Thread(Sub()
+                                   Try
+                                       accion()
+                                   Catch ex As Exception
+                                       fallo = ex
+                                   End Try
+                               End Sub)
+        hilo.SetApartmentState(ApartmentState.STA)
+        hilo.Start()
+        hilo.Join()
+        If fallo IsNot Nothing Then Throw New Exception(fallo.Message, fallo)
+    End Sub
+
+    <Fact>
+    Public Sub NodeQuery_RebuildsItsColumnNodesWhenTheQueryColumnsChange()
+        EnSta(Sub()
+                  Dim q As New Query
+                  Dim node As New NodeQuery(q)
+                  q.Columns.AddColumna(q.NewColumn())
+                  q.Columns.AddColumna(q.NewColumn())
+                  Assert.Equal(2, node.SubNodos(Of NodeColumn).Count)
+                  q.Columns.RemoveAt(0)
+                  Assert.Same(q.Columns.Single, node.SubNodos(Of NodeColumn).Single.Column)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LicenceCheck_RefusesAKeyThatIsNotAProductKey()
+        ' The licence panel asks the licence server only for keys that pass this check.
+        Assert.False(Licence.IsValidKeyFormat("ABCD-EFGH-IJKL"))
+        Assert.False(Licence.IsValidKeyFormat("ABCD-EFGH-IJKO"))
+        Assert.False(Licence.IsValidKeyFormat("ABCD-EFGH"))
+    End Sub
+
+End Class
