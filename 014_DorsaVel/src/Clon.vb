@@ -42,6 +42,12 @@ Public Class Clon
         OnPropertyChanged(String.Empty)
     End Sub
 
+    ''' <summary>Runs an action on another thread, then refreshes the bindings.</summary>
+    Public Async Function RunTask(action As Action) As Threading.Tasks.Task
+        Await Threading.Tasks.Task.Run(action)
+        NotifySomePropertiesMightHaveChanged()
+    End Function
+
     Protected Function ViewProperty(name As String) As PropertyInfo
         Return View.GetType.GetProperty(name, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.FlattenHierarchy)
     End Function
