@@ -11,7 +11,7 @@ Namespace Paneles
             Get
                 ' Status bar visibility depends only on which product the entry assembly is, not
                 ' on the jobs or panel state.
-                Return EntryAssembly.Product = SydadexProducts.ETLbox
+                Return EntryAssembly.Product = SydadexProducts.SydadexETL
             End Get
         End Property
 

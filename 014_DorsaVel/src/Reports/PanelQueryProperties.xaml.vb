@@ -179,7 +179,7 @@ Partial Public Class PanelQueryProperties
     ''' Only the Admin product may switch catalogs.
     ''' </summary>
     Private Function ElProductoPermiteCambiarCatalogo() As Boolean
-        Return SydadexProducto = SydadexProducts.SydadexAdmin
+        Return SydadexProducto = SydadexProducts.SydadexAdministrator
     End Function
 
 
