@@ -31,7 +31,7 @@ Public Class GitDirectory
         ' Opens a separate Repository just for staging and disposes it at once. The cached
         ' Repository property is not used here.
         Using rep = New Repository(FullName)
-            rep.Stage(fi.FullName, options)
+            Commands.Stage(rep, fi.FullName, options)
         End Using
     End Sub
 
@@ -79,7 +79,7 @@ Public Class GitDirectory
     End Sub
 
     Private Function GetPull(pullOptions As PullOptions) As MergeResult
-        Return Me.Repository.Network.Pull(GitSignature(), pullOptions)
+        Return Commands.Pull(Me.Repository, GitSignature(), pullOptions)
     End Function
 
     Public Sub Pull(credentials As GitHubToken)
@@ -121,7 +121,7 @@ Public Class GitDirectory
         ' RemoteName is Nothing when there is no tracked branch, and VB treats that as different
         ' from "origin", so the reset throws. Any other remote throws too.
         If remote_name <> DefaultRemoteName Then Throw New SydadexException(Language.Literals.UnexpectedSituation)
-        repo.Fetch(remote_name, credentials.FetchOptions())
+        Commands.Fetch(repo, remote_name, repo.Network.Remotes(remote_name).FetchRefSpecs.Select(Function(r) r.Specification), credentials.FetchOptions(), Nothing)
         ' The check above ensures a tracked branch exists. Its newest commit is the target, and
         ' the hard reset discards local commits and uncommitted changes.
         Dim commitToReset As Commit = repo.Head.TrackedBranch.Commits.First
@@ -251,7 +251,7 @@ Public Class GitDirectory
 
     Public Sub Fetch(credentials As GitHubToken)
         Dim rep = Repository
-        rep.Fetch(RemoteName, credentials.FetchOptions)
+        Commands.Fetch(rep, RemoteName, rep.Network.Remotes(RemoteName).FetchRefSpecs.Select(Function(r) r.Specification), credentials.FetchOptions, Nothing)
     End Sub
 
     Private Function LastLocalCommit() As Commit
