@@ -234,7 +234,7 @@ Public Module ExtensionesDeString
 
     <Runtime.CompilerServices.Extension>
     Public Function ToCssStylesheet(css As String) As ExCSS.StyleSheet
-        Return ExtensionesDeXDocument.CssParser.Parse(css)
+        Return New ExCSS.StylesheetParser().Parse(css)
     End Function
 
     <Runtime.CompilerServices.Extension>
