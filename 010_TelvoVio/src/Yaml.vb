@@ -55,7 +55,7 @@ Public Class Yaml
     Private Shared Function Deserialize(yaml As String) As Dictionary(Of Object, Object)
         Dim TextoDeserializado As Dictionary(Of Object, Object)
         Try
-            Dim SerialBuilder = New Deserializer(Nothing, Nothing, False)
+            Dim SerialBuilder = New Deserializer()
             Dim io As System.IO.StringReader = New System.IO.StringReader(yaml)
             Dim txt = SerialBuilder.Deserialize(io)
             ' If the top level is not a mapping, the cast fails and the catch below applies.
@@ -76,7 +76,7 @@ Public Class Yaml
         ' cannot tell them apart.
         If Not Dic.IsEmpty Then
             Try
-                Dim Serializador = New Serializer(SerializationOptions.None, Nothing)
+                Dim Serializador = New Serializer()
                 Using writer As New Global.System.IO.StringWriter
                     Serializador.Serialize(writer, Dic)
                     Return writer.GetStringBuilder.ToString
