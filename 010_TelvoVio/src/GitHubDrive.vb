@@ -349,7 +349,7 @@ Public Class GitHubDrive
         ' and one per such file.
         Dim files = GetFiles(gh, dir, True)
         Dim catalogsRegistered As New List(Of CatalogDefinition)
-        Dim reportsRegistered As New List(Of QueryReportDefinition)
+        Dim reportsRegistered As New List(Of ReportDefinition)
         Dim pathList As New List(Of String)
 
         For Each f In files
@@ -357,7 +357,7 @@ Public Class GitHubDrive
             r = LoadContent(f, gh)
 
             Dim r1 = TryCast(r, CatalogDefinition)
-            Dim r2 = TryCast(r, QueryReportDefinition)
+            Dim r2 = TryCast(r, ReportDefinition)
             If r1 IsNot Nothing Then
                 catalogsRegistered.Add(r1)
             ElseIf r2 IsNot Nothing Then
@@ -383,7 +383,7 @@ Public Class GitHubDrive
             Case FileExtensions.catalog
                 result = New CatalogDefinition
             Case FileExtensions.report
-                result = New QueryReportDefinition
+                result = New ReportDefinition
         End Select
 
         If result IsNot Nothing Then
