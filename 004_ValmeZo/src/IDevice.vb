@@ -14,4 +14,12 @@ Public Interface IDevice
 
     ReadOnly Property MotherboardSerialNumber As String
 
+    ReadOnly Property MACAddress As IEnumerable(Of String)
+    ReadOnly Property ComputerName As String
+    Property Keyboard As IKeyboard
+    Property OperatingSystem As IOperatingSystem
+    ReadOnly Property RunningProcessorArchitecture As Architectures
+    ReadOnly Property DataAccessUtilities As IDataAccessUtilities
+    ReadOnly Property CurrentWebRequest As ICurrentWebRequest
+    ReadOnly Property SystemUserRepository As IUserGroup
 End Interface

@@ -36,4 +36,5 @@ Public Interface IQuery
 #End Region
 
 
+    Function NewColumn() As QueryColumn
 End Interface

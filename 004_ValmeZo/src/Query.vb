@@ -304,7 +304,7 @@ Partial Public Class Query
     Protected Overridable Function OverrideColumnsOnSelectClause() As IEnumerable(Of QueryColumn)
         Return Columns
     End Function
-    Public Overridable Function NewColumn() As QueryColumn Implements Sydadex.Sql.IQuery.NewColumn
+    Public Overridable Function NewColumn() As QueryColumn Implements IQuery.NewColumn
         Return New QueryColumn(Me, String.Empty)
     End Function
 

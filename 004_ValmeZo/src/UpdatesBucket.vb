@@ -12,7 +12,7 @@ Public MustInherit Class UpdatesBucket
     End Function
     Public Shared Function UpdatesLocation(p As SydadexProducts, arch As Architectures) As Uri
         Dim url = p.ProductAssemblyName
-        If arch = Architectures.x86 Then url &= 32
+        If arch = Architectures.x32 Then url &= 32
         Return Uri.CombineUrl($"updates/{url}/")
     End Function
     Public Shared Function ReleasesUrl(p As SydadexProducts, arch As Architectures) As Uri
