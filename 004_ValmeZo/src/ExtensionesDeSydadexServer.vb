@@ -13,4 +13,18 @@ Public Module ExtensionesDeSydadexServer
             Return {}
         End If
     End Function
+
+    ''' <summary>
+    ''' The information that the Sydadex server at this address gives of itself. With tryOnly, a
+    ''' server that does not answer gives Nothing instead of an exception.
+    ''' </summary>
+    <Extension>
+    Public Function SydadexServerDeUri(uri As Uri, Optional tryOnly As Boolean = False) As SydadexServerAnalysisInfo
+        If Not tryOnly Then Return uri.SydadexDeserialize(Of SydadexServerAnalysisInfo)
+        Try
+            Return uri.SydadexDeserialize(Of SydadexServerAnalysisInfo)
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
 End Module

@@ -332,6 +332,7 @@ Partial Public Class Query
     Public Property Name As String
 
     ''' <summary> Propiedad de uso interno para incluir un SELECT ALL en su SQL. </summary>
+    Private _IsSelectAll As Boolean
     Public Property IsSelectAll As Boolean
         Get
             Return _IsSelectAll
