@@ -21,8 +21,8 @@ namespace CommonMark.Syntax
 
     public struct HeadingData
     {
-        public HeadingData(int level) { Level = (byte)level; }
-        public byte Level { get; }
+        public HeadingData(int level) { Level = level; }
+        public int Level { get; }
     }
 
     public class Block
