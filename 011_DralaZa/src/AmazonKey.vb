@@ -16,9 +16,9 @@ Public Class AmazonKey
         ' Credentials below ignores this flag. It always builds basic credentials from the key
         ' pair.
         If UseAnonymousAccess Then
-            Return New Amazon.S3.AmazonS3Client(New Amazon.Runtime.AnonymousAWSCredentials, ExtensionesDeString.ToRegionEndpoint(bucket.Region))
+            Return New Amazon.S3.AmazonS3Client(New Amazon.Runtime.AnonymousAWSCredentials, TelvoVio.ExtensionesDeString.ToRegionEndpoint(bucket.Region))
         Else
-            Return New Amazon.S3.AmazonS3Client(AccessKey, SecretKey, ExtensionesDeString.ToRegionEndpoint(bucket.Region))
+            Return New Amazon.S3.AmazonS3Client(AccessKey, SecretKey, TelvoVio.ExtensionesDeString.ToRegionEndpoint(bucket.Region))
         End If
     End Function
 
