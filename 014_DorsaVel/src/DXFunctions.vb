@@ -65,6 +65,7 @@ Public Module DXFunctions
         Return comandos.Select(Function(c) If(c Is Nothing, New BarItemSeparator, c.CrearBarItem(hideWhenDisabled))).ToList
     End Function
 
+    <Extension>
     Public Function CrearPopUpMenu(items As IEnumerable(Of BarItem)) As PopupMenu
         Dim menu As New PopupMenu
         For Each item In items
