@@ -41,6 +41,12 @@ Public Module ExtensionesDeTreeView
         Return obj.VisualTreeDescendants(Of T)()
     End Function
 
+    ''' <summary>Takes the node's item out of its parent's model, and the node out of the tree.</summary>
+    <Extension>
+    Public Sub RemoveFromParent(Of T)(node As INodeReorganizable(Of T))
+        CType(node, Nodo).RemoveFromParent(Of T)()
+    End Sub
+
     <Extension>
     Public Function SubNodos(items As ItemsControl) As List(Of Nodo)
         Return items.Items.OfType(Of Nodo).ToList

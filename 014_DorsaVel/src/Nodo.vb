@@ -13,7 +13,7 @@ Public Class Nodo
     Implements INodeNotifyChanges
 
     Public Sub New()
-        _DragDropHelper = New DragDropHelper(Me, Function() TextoDrop IsNot Nothing)
+        _DragDropHelper = New DragDropHelper(Me, Function() CanDoDragDrop())
     End Sub
 
 #Region " Presentation "
@@ -304,6 +304,18 @@ Public Class Nodo
 
     Protected Overridable Sub NodoPreviewMouseMove(sender As Object, e As MouseEventArgs)
     End Sub
+
+    Private Sub Nodo_PreviewDragEnter(sender As Object, e As DragEventArgs) Handles Me.PreviewDragEnter
+        NodoPreviewDragEnter(sender, e)
+    End Sub
+
+    Protected Overridable Sub NodoPreviewDragEnter(sender As Object, e As DragEventArgs)
+    End Sub
+
+    ''' <summary>Whether the node can be dragged now: when it has a drop text.</summary>
+    Protected Overridable Function CanDoDragDrop() As Boolean
+        Return TextoDrop IsNot Nothing
+    End Function
 
     ''' <summary>Drags this node (with its drop text) when the mouse moves with the button down.</summary>
     Protected Sub PerformNodeDragDrop(e As MouseEventArgs)
