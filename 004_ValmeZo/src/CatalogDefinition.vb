@@ -38,7 +38,7 @@ Public Class CatalogDefinition
 
   Public Sub New(dir As IDirectoryLocation)
     MyBase.New(dir)
-    dir.BuildItems(Me)
+    Me.BuildItems(dir)
   End Sub
 
   ''' <summary>

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Runtime.CompilerServices
 
 ''' <summary>
 ''' A folder of the file system, as a location of the program's files.
@@ -27,6 +26,15 @@ Public Class DirectoryLocation
     Public ReadOnly Property Localizator As String Implements IDirectoryLocation.Localizator
         Get
             Return Directory.FullName
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The local file system is reached without a drive.
+    ''' </summary>
+    Public ReadOnly Property Drive As IDrive Implements IDirectoryLocation.Drive
+        Get
+            Return Nothing
         End Get
     End Property
 
@@ -80,10 +88,3 @@ Public Class DirectoryLocation
         Return Directory
     End Function
 End Class
-
-Public Module ExtensionesDeDirectoryLocation
-    <Extension>
-    Public Function ToLocation(directory As DirectoryInfo) As DirectoryLocation
-        Return New DirectoryLocation(directory)
-    End Function
-End Module

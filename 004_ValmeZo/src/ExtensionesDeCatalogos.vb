@@ -47,7 +47,7 @@ Public Module ExtensionesDeCatalogos
         ' Undefined, so default A with secondaries {B, A, Undefined} gives A, B.
         Return CType({cat.DefaultLanguage}, IEnumerable(Of Languages)) _
                         .Concat(cat.SecondaryLanguages.EmptyIfNull) _
-                        .Except({Languages.Undefined})
+                        .Except({Languages.SystemLanguage})
     End Function
 
 #Region " Comportamiento "

@@ -58,7 +58,7 @@ Public Module ExtensionesDeReport
     Public Function IsAffectedBy(sheet As ICommonSheet, p As PredicateBase) As Boolean
         ' AndAlso binds tighter than OrElse: all-sheets mode wins, otherwise the sheet's Guid must
         ' be listed; an empty list affects no sheet.
-        Return p.SheetFilterMode = SheetFilterMode.AllSheets OrElse
+        Return p.SheetFilterMode = SheetFilterMode.Global OrElse
             Not p.SheetsFiltered.IsNullOrEmpty AndAlso p.SheetsFiltered.Contains(sheet.Guid)
     End Function
 
@@ -69,7 +69,7 @@ Public Module ExtensionesDeReport
             Return False
         ElseIf pred.PanelFilterMode = PanelFilterMode.AllPanels OrElse panel Is panelOwner Then
             Return True
-        ElseIf pred.PanelFilterMode = PanelFilterMode.AllPreviousPanels Then
+        ElseIf pred.PanelFilterMode = PanelFilterMode.AllPanels Then
             ' The owner affects panels at or after its own index, e.g. owner at index 1 affects
             ' indexes 1, 2 and onward.
             Return panelOwner.Sheet.Panels.IndexOf(panelOwner) <= panelOwner.Sheet.Panels.IndexOf(panel)

@@ -10,5 +10,9 @@ Public Interface ICommonCatalog
     Property SecondaryLanguages As IEnumerable(Of Languages)
     Property Parameters As IEnumerable(Of Parameter)
     Property DocumentationUrl As Uri
+    Property ConnectionMode As ConnectionMode
+    Property CustomConnection As IDataSource
+    Property ServerEndpoints As ServerEndpoints
+    Property DocumentationLocation As IDirectoryLocation
     Sub OnParametersUpdated(updatedParameters As IEnumerable(Of Parameter))
 End Interface

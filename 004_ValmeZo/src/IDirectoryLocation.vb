@@ -18,4 +18,5 @@ Public Interface IDirectoryLocation
     Function GenerateAccessiblePath() As AccessiblePath
 
     ReadOnly Property DirectoryName As String
+    ReadOnly Property Drive As IDrive
 End Interface

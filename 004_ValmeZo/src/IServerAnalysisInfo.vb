@@ -2,6 +2,7 @@ Imports Sydadex.Sql
 
 <SDL("SERVER")>
 Public Interface IServerAnalysisInfo
+    Property AccessibleTreeUrl As String
     Property Name As String
     Property ServerAddress As Uri
     Property CatalogsUrl As Uri

@@ -7,6 +7,8 @@ Public Interface IParameterDependent
     ''' </summary>
     Sub OnParametersUpdated(updatedParameters As IEnumerable(Of Parameter))
 
+    Property Parameters As IEnumerable(Of Parameter)
+
 End Interface
 
 <SDL("QUERY COLUMN", SerializationModes.Default Or SerializationModes.Database)>

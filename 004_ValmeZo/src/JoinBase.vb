@@ -158,7 +158,7 @@ Public Class JoinBase
                 ' Foreign-key results carry no Duration, so repeated verifications that keep the
                 ' same outcome do not raise the event again.
                 fire = Me.VerificationResult Is Nothing OrElse Me.VerificationResult.Duration.HasValue
-                Me.VerificationResult = New JoinVerification(Language.Literals.ThisJoinHasReferentialIntegrityInTheDatabaseItsCorrectionIsAssured, ExecutionResultType.OK, Nothing)
+                Me.VerificationResult = New JoinVerification(Language.Literals.ThisJoinHasReferentialIntegrityInTheDatabaseItsCorrectionIsAssured, ExecutionResultType.Correct, Nothing)
             Else
                 fire = True
                 ' A real check runs against the effective data source of the catalog.

@@ -222,7 +222,7 @@ Public MustInherit Class MultiPredicateBase
         End Get
         Set(ByVal value As TiposUnionFiltros)
             _TipoFiltro = value
-            RaisePropertyChanged(NameOf(MultiPredicate.TipoFiltro))
+            RaisePropertyChanged(NameOf(MultiPredicate.UnionType))
         End Set
     End Property
     Private _TipoFiltro As TiposUnionFiltros

@@ -46,7 +46,7 @@ Public Class ReportDefinition
   Public Sub New(dir As IDirectoryLocation)
     MyBase.New(dir)
     ' The base constructor has already set Name from the directory before the items are built.
-    dir.BuildItems(Me)
+    Me.BuildItems(dir)
   End Sub
 
   Public Sub New(file As IReadableFileLocation)

@@ -52,6 +52,15 @@ Public MustInherit Class ServerFileDefinition
 
   Public Property Parent As ServerFileDefinition Implements ILocalChildrenable(Of ServerFileDefinition).Parent
 
+
+  ''' <summary>
+  ''' A definition made from a directory has no Location; one made from a file has.
+  ''' </summary>
+  Public ReadOnly Property IsDirectory As Boolean
+    Get
+      Return Location Is Nothing
+    End Get
+  End Property
 #Region "Constructors"
 
   Public Sub New()

@@ -19,6 +19,7 @@ Public Class SydadexServerAnalysisInfo
   Public Property SaveReportUrl As Uri Implements IServerAnalysisInfo.SaveReportUrl
   Public Property LogsUrl As String Implements IServerAnalysisInfo.LogsUrl
   Public Property InfoUrl As String Implements IServerAnalysisInfo.InfoUrl
+  Public Property AccessibleTreeUrl As String Implements IServerAnalysisInfo.AccessibleTreeUrl
   Public Property SintaxErrors As IEnumerable(Of String) Implements IServerAnalysisInfo.SintaxErrors
   ''' <summary>
   ''' Always reads Device.DeviceGuid. The setter discards the value, so assigning or deserializing

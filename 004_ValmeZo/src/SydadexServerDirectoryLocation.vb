@@ -95,7 +95,7 @@ Public Class SydadexServerDirectoryLocation
     Throw New NotImplementedException
   End Function
 
-  Public ReadOnly Property Drive As IDrive
+  Public ReadOnly Property Drive As IDrive Implements IDirectoryLocation.Drive
     Get
       ' Returns Nothing after Initialize has run with a drive set, because Initialize clears that
       ' field.

@@ -10,4 +10,15 @@ Public Class SydadexServerDrive
   Public Property Url As Uri
 
 
+
+  Public Sub New()
+  End Sub
+
+  Public Sub New(url As Uri)
+    Me.Url = url
+  End Sub
+
+  Public Function CreateDirectoryLocation(path As String) As IDirectoryLocation
+    Return New SydadexServerDirectoryLocation With {.ServerUri = Url, .Path = path}
+  End Function
 End Class

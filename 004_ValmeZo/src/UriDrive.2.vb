@@ -12,7 +12,7 @@ Partial Public Class UriDrive
 
     Public ReadOnly Property Icon32 As Images32 Implements IDrive.Icon32
         Get
-            Return Images32.Link
+            Return Images32.Server
         End Get
     End Property
 

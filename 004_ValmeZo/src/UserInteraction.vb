@@ -18,9 +18,9 @@ Public MustInherit Class UserInteraction
     Friend Shared Sub Mensaje(msg As Message)
         If MessageBox Is Nothing Then
             If msg.MessageType <> MessageType.Info Then
-                Throw New SydadexException(msg.Text, msg.Excepcion)
+                Throw New SydadexException(msg.Message, msg.Excepcion)
             ElseIf CurrentDomain.IsTesting Then
-                Trace.WriteLine(msg.Text, msg.MessageType.ToString)
+                Trace.WriteLine(msg.Message, msg.MessageType.ToString)
             End If
         Else
             MessageBox.Message(msg)
@@ -66,7 +66,7 @@ Public MustInherit Class UserInteraction
     End Sub
 
     Public Shared Sub Box(exeResult As ExecutionResult)
-        If exeResult.ResultType = ExecutionResultType.Info Then
+        If exeResult.ResultType = ExecutionResultType.Correct Then
             Box(exeResult.Message)
         ElseIf exeResult.ResultType = ExecutionResultType.Warning Then
             UserInteraction.BoxWarning(exeResult.Message)
@@ -76,13 +76,13 @@ Public MustInherit Class UserInteraction
     End Sub
     Public Shared Sub Box(exeResult As JoinVerification)
         Dim preambulo = String.Format(Literals.JoinDateAndDurationOfVerificationParameters, exeResult.Date.ToLocalDateTimeString, exeResult.Duration?.Round(2))
-        If exeResult.ResultType = ExecutionResultType.Info AndAlso exeResult.Message.IsNotNullOrEmpty Then
+        If exeResult.ResultType = ExecutionResultType.Correct AndAlso exeResult.Message.IsNotNullOrEmpty Then
             If exeResult.Duration Is Nothing Then
                 Box(exeResult.Message)
                 Return
             End If
         End If
-        If exeResult.ResultType = ExecutionResultType.Info Then
+        If exeResult.ResultType = ExecutionResultType.Correct Then
             Box(preambulo)
         ElseIf exeResult.ResultType = ExecutionResultType.Warning Then
             UserInteraction.BoxWarning(preambulo & vbCrLf & vbCrLf & exeResult.Message)
