@@ -8,4 +8,14 @@ Public Module ExtensionesDeEngineActions
     Public Sub Execute(action As EngineAction, engine As EngineContext)
         engine.Execute(action)
     End Sub
+
+    ''' <summary>
+    ''' Runs the actions in order; the first that fails stops the rest.
+    ''' </summary>
+    <Extension>
+    Public Sub Execute(actions As IEnumerable(Of EngineAction), engine As EngineContext)
+        For Each action In actions
+            engine.Execute(action)
+        Next
+    End Sub
 End Module

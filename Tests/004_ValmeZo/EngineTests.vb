@@ -1,0 +1,51 @@
+Imports Sydadex.Sql
+Imports ValmeZo
+Imports Xunit
+
+Public Class EngineTests
+
+    ''' <summary>
+    ''' Sydadex SQL read into the type an action property holds, as the job files are read.
+    ''' </summary>
+    Private Shared Function Parse(Of T)(sydadexSql As String) As T
+        Return CType(GetType(T).CreateFrom(sydadexSql, Nothing), T)
+    End Function
+
+    Private Shared Function Count(engine As EngineContext, text As String) As Integer
+        Return engine.AllLogMessages.Where(Function(m) m.Text = text).Count
+    End Function
+
+    <Fact>
+    Public Sub JobRunsLetForEachAndIfWithTheVariablesOfEachLevel()
+        Dim conditionMet As New IfAction With {
+            .Condition = Parse(Of IExpression(Of Boolean))("N < Limit"),
+            .Actions = {New LetAction With {.Data = Parse(Of ISydadexConsulta)("SELECT N * 10 AS Tenfold"), .Actions = {}}}}
+        Dim job As New JobAction With {.Name = "Test", .BackupEnabled = False, .Actions = {
+            New LetAction With {
+                .Data = Parse(Of ISydadexConsulta)("SELECT 3 AS Limit"),
+                .Actions = {New ForEachAction With {
+                    .Items = Parse(Of ISydadexConsulta)("SELECT 1 AS N UNION ALL SELECT 2 UNION ALL SELECT 3"),
+                    .Actions = {conditionMet}}}}}}
+        Dim engine As New EngineContext With {.Connection = CommonTest.LocalDbDatasource("master")}
+
+        engine.Execute(job)
+
+        Assert.Equal(ActionStatus.Correct, job.Status)
+        Assert.Equal(2, Count(engine, Language.Literals.ConditionIsMetActionsWillBeExecuted))
+        Assert.Equal(1, Count(engine, Language.Literals.ConditionNotMet))
+        Assert.False(engine.ContainsKey("N"))
+    End Sub
+
+    <Fact>
+    Public Sub JobWithAnUnknownActionFailsBeforeRunningAny()
+        Dim known As New IfAction With {.Condition = Parse(Of IExpression(Of Boolean))("1 = 1"), .Actions = {}}
+        Dim job As New JobAction With {.Name = "Test", .BackupEnabled = False, .Actions = {known, Nothing}}
+        Dim engine As New EngineContext
+
+        Dim ex = Assert.Throws(Of SydadexException)(Sub() engine.Execute(job))
+
+        Assert.Equal(Language.Literals.UnknownActionExists, ex.Message)
+        Assert.Equal(ActionStatus.Error, job.Status)
+        Assert.Equal(ActionStatus.Waiting, known.Status)
+    End Sub
+End Class
