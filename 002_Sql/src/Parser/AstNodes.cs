@@ -96,10 +96,7 @@ namespace Sydadex.Sql {
 partial class Column
 {
     internal dynamic EnumerateDimensions(params object[] args) { throw new NotSupportedException("EnumerateDimensions"); }
-    internal List<ColumnReference> GetColumnReferences(params object[] args) { throw new NotSupportedException("GetColumnReferences"); }
-    internal Sydadex.Sql.SqlDialect GetDialect(params object[] args) { throw new NotSupportedException("GetDialect"); }
     internal dynamic GetOwnerNode(params object[] args) { throw new NotSupportedException("GetOwnerNode"); }
-    internal Sydadex.Sql.SelectStm GetSelect(params object[] args) { throw new NotSupportedException("GetSelect"); }
     internal ge ddh(params object[] args) { throw new NotSupportedException("ddh"); }
 }
 }
@@ -135,20 +132,10 @@ internal class ColumnDefinitionNode : GrammarNode
 }
 partial class ColumnExpression
 {
-    internal dynamic FindNodes(params object[] args) { throw new NotSupportedException("FindNodes"); }
-    internal dynamic GetColumnReference(params object[] args) { throw new NotSupportedException("GetColumnReference"); }
-    internal List<CompositePredicate> GetPredicates(params object[] args) { throw new NotSupportedException("GetPredicates"); }
-    internal dynamic GetReference(params object[] args) { throw new NotSupportedException("GetReference"); }
-    internal List<ColumnReference2> GetReferences(params object[] args) { throw new NotSupportedException("GetReferences"); }
     internal dynamic HasAllColumns(params object[] args) { throw new NotSupportedException("HasAllColumns"); }
     internal dynamic IsAggregate(params object[] args) { throw new NotSupportedException("IsAggregate"); }
-    internal dynamic IsColumn(params object[] args) { throw new NotSupportedException("IsColumn"); }
     internal dynamic IsDynamic(params object[] args) { throw new NotSupportedException("IsDynamic"); }
     internal dynamic IsReference(params object[] args) { throw new NotSupportedException("IsReference"); }
-    internal dynamic IsSimple(params object[] args) { throw new NotSupportedException("IsSimple"); }
-    internal dynamic IsUpdatable(params object[] args) { throw new NotSupportedException("IsUpdatable"); }
-    internal dynamic SupportsEnumeration(params object[] args) { throw new NotSupportedException("SupportsEnumeration"); }
-    internal List<TableReference> TableReferences(params object[] args) { throw new NotSupportedException("TableReferences"); }
     internal dynamic __n206660364d96c45d03f238e1(params object[] args) { throw new NotSupportedException("__n206660364d96c45d03f238e1"); }
     internal List<TableReference> __n8853654503838ae36238a0d6(params object[] args) { throw new NotSupportedException("__n8853654503838ae36238a0d6"); }
     internal List<ExpressionNode2> dhb(params object[] args) { throw new NotSupportedException("dhb"); }
@@ -234,7 +221,9 @@ internal class ColumnReference2 : GrammarNode
     public ColumnReference2(params object[] parts) : base(parts) { }
     public dynamic GetColumn(params object[] args) { return Find("GetColumn", args); }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
+    public dynamic GetNameParts(params object[] args) { return Find("GetNameParts", args); }
     public List<CompositePredicate> GetPredicates(params object[] args) { return (List<CompositePredicate>)Find("GetPredicates", args) ?? new List<CompositePredicate>(); }
+    public dynamic IsPrimaryKey { get; set; }
     public dynamic Target { get; set; }
 }
 internal class ColumnSelection : ScriptNodeList<GroupEntry>
@@ -274,8 +263,11 @@ partial class CompositePredicate
 internal class CompositeStatement : GrammarNode
 {
     public CompositeStatement(params object[] parts) : base(parts) { }
-    public dynamic Add(params object[] args) { return Find("Add", args); }
-    public dynamic bxm(params object[] args) { return Find("bxm", args); }
+    public void bxm(object part) { Append(part); }
+    public string bxm(QueryContext c) { return ToSql(c); }
+    public void Add(object part) { Append(part); }
+    /// <summary>One part a line.</summary>
+    internal override string ToSql(QueryContext c) { return RenderParts(c, "\r\n"); }
     public dynamic eug(params object[] args) { return Find("eug", args); }
 }
 internal class Condition : GrammarNode
@@ -419,7 +411,6 @@ internal class ExpressionWrapper2 : GrammarNode
 }
 partial class FileTreeKey
 {
-    internal dynamic bvl { get; set; }
 }
 internal class FilterItem : GrammarNode, IPredicateBase
 {
@@ -598,10 +589,13 @@ internal class JoinClause : GrammarNode
 {
     public JoinClause(params object[] parts) : base(parts) { }
 }
-internal class JoinClause2 : GrammarNode
+internal class JoinClause2 : ValueNode
 {
     public JoinClause2(params object[] parts) : base(parts) { }
-    public dynamic cnw { get; set; }
+    /// <summary>The text of a quoted string, without its quotes.</summary>
+    public string cnw { get { return Convert.ToString(Value()); } }
+    /// <summary>A SQL string literal.</summary>
+    internal override string ToSql(QueryContext c) { return "'" + cnw.Replace("'", "''") + "'"; }
 }
 internal class JoinClause3 : GrammarNode
 {
@@ -701,6 +695,8 @@ internal class MessageBase : GrammarNode
 {
     public MessageBase(params object[] parts) : base(parts) { }
     protected readonly List<string> _items = new List<string>();
+    public MessageBase(IEnumerable<string> items) : base(new object[] { items }) { _items.AddRange(items); }
+    internal override string ToSql(QueryContext c) { return ToString(); }
 }
 internal class NameValue : GrammarNode
 {
@@ -874,10 +870,6 @@ internal class RefList : GrammarNode
     public RefList(params object[] parts) : base(parts) { }
     public dynamic coleccion { get; set; }
 }
-internal static class RelationHelper
-{
-    public static dynamic Tables(params object[] args) { return null; }
-}
 internal class RowLimit : GrammarNode
 {
     public RowLimit(params object[] parts) : base(parts) { }
@@ -917,12 +909,6 @@ internal class ScriptClause : GrammarNode
 internal class ScriptFooter : GrammarNode
 {
     public ScriptFooter(params object[] parts) : base(parts) { }
-}
-namespace Sydadex.Sql {
-partial class ScriptNode
-{
-    internal dynamic Identifier(params object[] args) { throw new NotSupportedException("Identifier"); }
-}
 }
 internal class ScriptStatementList : GrammarNode
 {
@@ -968,7 +954,6 @@ namespace Sydadex.Sql {
 partial class SelectStm
 {
     internal NamedTable emz { get; set; }
-    internal NamedTable ffe(params object[] args) { throw new NotSupportedException("ffe"); }
     internal dynamic ffr(params object[] args) { throw new NotSupportedException("ffr"); }
 }
 }
@@ -1001,17 +986,6 @@ internal class SourceKind : GrammarNode
 internal class SourceName : GrammarNode
 {
     public SourceName(params object[] parts) : base(parts) { }
-}
-internal static class SqlFormattingHelper
-{
-    public static dynamic GetCustomSource(params object[] args) { return null; }
-    public static dynamic GetSequenceLines(params object[] args) { return null; }
-    public static dynamic GetTempSchema(params object[] args) { return null; }
-    public static dynamic HasCustomSource(params object[] args) { return null; }
-    public static dynamic Posicionado(params object[] args) { return null; }
-    public static dynamic UsesTempSchema(params object[] args) { return null; }
-    public static dynamic dim(params object[] args) { return null; }
-    public static dynamic din(params object[] args) { return null; }
 }
 partial class SqlNode
 {
@@ -1051,6 +1025,8 @@ internal class StrategyWrapper : GrammarNode
 internal class StringListClause : GrammarNode
 {
     public StringListClause(params object[] parts) : base(parts) { }
+    /// <summary>One text a line.</summary>
+    internal override string ToSql(QueryContext c) { return RenderParts(c, "\r\n"); }
 }
 internal class StringValue : GrammarNode
 {
@@ -1148,7 +1124,6 @@ internal class TextNode : GrammarNode
 namespace Sydadex.Sql {
 partial class TextNotice
 {
-    internal dynamic Message { get; set; }
 }
 }
 internal class TryBlockNode : GrammarNode
@@ -1176,7 +1151,9 @@ internal class ValueListNode : GrammarNode
 internal class ValueNode : GrammarNode
 {
     public ValueNode(params object[] parts) : base(parts) { }
-    public dynamic ValueType(params object[] args) { return Find("ValueType", args); }
+    /// <summary>The value the node stands for: the first value of its rule.</summary>
+    public override object Value() { return Parts.Length > 0 ? Parts[0] : null; }
+    public virtual Type ValueType() { object value = Value(); return value == null ? typeof(object) : value.GetType(); }
 }
 internal class ValuesClause : GrammarNode
 {
@@ -1206,10 +1183,6 @@ internal class ht<T0, T1> : GrammarNode
 {
     public ht(params object[] parts) : base(parts) { }
     public Sydadex.Sql.ITabla ckv(params object[] args) { return (Sydadex.Sql.ITabla)Find("ckv", args); }
-}
-internal static class pq
-{
-    public static dynamic dmd(params object[] args) { return null; }
 }
 internal class r : GrammarNode
 {
