@@ -278,8 +278,8 @@ Public Class CmlContainerConverter
     Public Overloads Overrides Iterator Function Evaluate(engine As EngineContext) As IEnumerable(Of System.Xml.Linq.XNode)
         ' Each child is converted by the engine, and the outputs are concatenated in document
         ' order.
-        For Each items In CType(Element, IContainer(Of ICmlElement)).Items
-            For Each item In items.GetCmlConverter(engine).Evaluate(engine)
+        For Each child In CType(Element, IContainer(Of ICmlElement)).Items
+            For Each item In child.GetCmlConverter(engine).Evaluate(engine)
                 Yield item
             Next
         Next

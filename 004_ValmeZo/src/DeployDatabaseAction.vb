@@ -42,7 +42,7 @@ Public Class DeployDatabaseAction : Inherits EngineAction
     Public ReadOnly Iterator Property OrderedTypes As IEnumerable(Of Type)
         Get
             ' Works on a copy, so removing types does not alter the database type's own list.
-            Dim source As New List(Of Type)(DirectCast(Me.Database.GetType, DatabaseType).EntitiesTypes)
+            Dim source As New List(Of Type)(CType(Me.Database.GetType, DatabaseType).EntitiesTypes)
             Do While source.Count > 0
 
                 ' Takes the alphabetically first type with no property of a type still pending.
