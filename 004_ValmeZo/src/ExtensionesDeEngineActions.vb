@@ -18,4 +18,16 @@ Public Module ExtensionesDeEngineActions
             engine.Execute(action)
         Next
     End Sub
+
+    ''' <summary>
+    ''' Runs the action and leaves its failure in the action (Status, ExceptionThrown) instead of
+    ''' passing it on.
+    ''' </summary>
+    <Extension>
+    Public Sub TryExecute(action As EngineAction, engine As EngineContext)
+        Try
+            engine.Execute(action)
+        Catch ex As Exception
+        End Try
+    End Sub
 End Module
