@@ -27,4 +27,15 @@ Public Module ExtensionesDeSydadexServer
             Return Nothing
         End Try
     End Function
+
+    ''' <summary>
+    ''' The Sydadex server a data source reads through, as the server describes itself at its
+    ''' address; Nothing for a data source of any other kind.
+    ''' </summary>
+    <Extension>
+    Public Function GetSydadexServer(ds As IDataSource) As SydadexServer
+        Dim server = TryCast(ds, DatasourceSydadexServer)
+        If server?.Address Is Nothing Then Return Nothing
+        Return server.Address.SydadexDeserialize(Of SydadexServer)
+    End Function
 End Module
