@@ -181,7 +181,7 @@ Public Class DiagramNodeBase
         ' Cleared first so repeated refreshes do not duplicate icons.
         ImageCollection.Clear()
         If Table.Materialize Then
-            ImageCollection.Add(New ImageInformation(Recursos.BitmapImage("/Resources/img/16x16/tables.png"), Language.Literals.TheTableIsMaterializing))
+            ImageCollection.Add(New ImageInformation(Recursos.BitmapImage("/Resources/img/16x16/tables.png"), Common.Language.Literals.TheTableIsMaterializing))
         End If
         If Table.WhereClause IsNot Nothing Then
             ImageCollection.Add(New ImageInformation(Recursos.BitmapImage("/Resources/img/16x16/funnel.png"), Table.WhereClause.SydadexSql))

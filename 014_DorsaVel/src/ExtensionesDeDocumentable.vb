@@ -1,6 +1,7 @@
 Imports System.Runtime.CompilerServices
 Imports ValmeZo
 Imports ValmeZo.Language
+Imports DorsaVel.Reports
 
 ''' <summary>Commands that show and edit the documentation of a documentable item.</summary>
 Public Module ExtensionesDeDocumentable

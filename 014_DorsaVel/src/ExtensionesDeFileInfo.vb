@@ -76,7 +76,7 @@ Public Module ExtensionesDeFileInfo
             Return ExtensionsIcons(fileinfo.Extension)
         ElseIf fileinfo.ExistsNow Then
             Try
-                Dim icon = Drawing.Icon.ExtractAssociatedIcon(fileinfo.FullName)
+                Dim icon = System.Drawing.Icon.ExtractAssociatedIcon(fileinfo.FullName)
                 Dim bmpSrc As BitmapSource =
                     Interop.Imaging.CreateBitmapSourceFromHBitmap(icon.ToBitmap().GetHbitmap(), IntPtr.Zero, Int32Rect.Empty, BitmapSizeOptions.FromEmptyOptions())
                 ExtensionsIcons.Add(fileinfo.Extension, bmpSrc)

@@ -72,7 +72,7 @@ Public Module ExtensionesDeGridControl
             ' single String, which receives the target path.
             AddHandler printableControlLink1.CreateDocumentFinished, Sub()
                                                                          Try
-                                                                             printableControlLink1.GetType.GetMethod(methodName, {GetType(String)}).Invoke(printableControlLink1, file.FullName)
+                                                                             printableControlLink1.GetType.GetMethod(methodName, {GetType(String)}).Invoke(printableControlLink1, {file.FullName})
                                                                              file.Start
                                                                          Catch
                                                                              UserInteraction.Box(String.Format(Language.Literals.CouldNotGenerateFileParameterBetweenQuotes, file.FullName))

@@ -1,4 +1,5 @@
 Imports System.Runtime.CompilerServices
+Imports System.Windows.Controls
 Imports System.Windows.Media.Imaging
 Imports ValmeZo
 
@@ -13,6 +14,12 @@ Public Module ExtensionesWpf
             parent = LogicalTreeHelper.GetParent(parent)
         End While
         Return CType(parent, T)
+    End Function
+
+    ''' <summary>The text a text block shows, also when it is made of inlines.</summary>
+    <Extension>
+    Public Function GetText(textBlock As TextBlock) As String
+        Return New Documents.TextRange(textBlock.ContentStart, textBlock.ContentEnd).Text
     End Function
 
     ''' <summary>The application's active window, else its main window.</summary>

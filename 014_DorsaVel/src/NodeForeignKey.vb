@@ -10,7 +10,7 @@ Public Class NodeForeignKey
     ''' Shared by the context menu and double-click. The lambda reads Description when it runs, so
     ''' it shows the current value, not the one at construction.
     ''' </summary>
-    Private ReadOnly OpenDescriptionCommand As New Comando(Language.Literals.Properties,
+    Private ReadOnly OpenDescriptionCommand As New Comando(Common.Language.Literals.Properties,
                                                            Sub(a)
                                                                PanelTexto.Show(Language.Literals.ForeignKey, Description)
                                                            End Sub, Nothing)

@@ -10,7 +10,7 @@ Public Class NodeRegisteredJobs
     ''' </summary>
     Private ReadOnly Jobs As List(Of IRegisteredJob)
 
-    Private _NewJobCommand As New Comando(Language.Literals.NewJob, Sub() NewJob(), Nothing)
+    Private _NewJobCommand As New Comando(Common.Language.Literals.NewJob, Sub() NewJob(), Nothing)
     Public ReadOnly Property NewJobCommand As Comando
         Get
             Return _NewJobCommand
@@ -18,7 +18,7 @@ Public Class NodeRegisteredJobs
     End Property
 
     Private Sub NewJob()
-        Dim options As New OpenFileDialogOptions With {.Title = Language.Literals.SelectTheJob, .Extensions = {FileExtensions.job}}
+        Dim options As New OpenFileDialogOptions With {.Title = Common.Language.Literals.SelectTheJob, .Extensions = {FileExtensions.job}}
         Dim file = OpenFileDialog.SelectFile(options)
         If file IsNot Nothing Then
             ' The job name is the file name without its extension. A cancelled dialog adds

@@ -92,7 +92,7 @@ Public MustInherit Class NodoReorganizable(Of T)
         ' they keep drag order.
         If Not AllowChilds Then datas.Reverse()
 
-        For Each data In datas
+        For Each data As Object In datas
             DropItem(data)
         Next
     End Sub

@@ -32,6 +32,7 @@ namespace DevExpress.Xpf.Grid {
         public object Header { get => GetValue(HeaderProperty); set => SetValue(HeaderProperty, value); }
         public object HeaderCaption => Header ?? FieldName;
         public DataViewBase View { get; internal set; }
+        public DataViewBase Owner => View;
 
         public string FormatValue(object value) => value == null || value is DBNull ? string.Empty : Convert.ToString(value);
     }
@@ -63,7 +64,9 @@ namespace DevExpress.Xpf.Grid {
         public RowData RowData { get; set; }
     }
 
-    public class DataControlPopupMenu : PopupMenu { }
+    public class DataControlPopupMenu : PopupMenu {
+        public GridMenuInfo MenuInfo { get; set; }
+    }
 
     public class GridMenuInfo {
         public DataControlPopupMenu Menu { get; set; }

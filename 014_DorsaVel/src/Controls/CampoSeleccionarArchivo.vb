@@ -110,7 +110,7 @@ Public Class CampoSeleccionarArchivo : Inherits TextBoxConBoton
                 ' An empty or rooted RutaRelativaONada result counts as lying outside Directory.
                 ' The user is told, and the dialog opens again.
                 If rutaRelativa.SetAndReturn(Directory.RutaRelativaONada(archivo)).IsNullOrEmpty OrElse Path.IsPathRooted(rutaRelativa) Then
-                    UserInteraction.Box(String.Format(Language.Literals.TheFileMustBeInsideParameterBetweenQuotes, Directory.FullName))
+                    UserInteraction.Box(String.Format(Common.Language.Literals.TheFileMustBeInsideParameterBetweenQuotes, Directory.FullName))
                     ' Every rejected pick recurses, so the loop ends only on an accepted file or
                     ' when the dialog returns Nothing. Exit Sub stops the outer call from
                     ' assigning the rejected file.

@@ -43,6 +43,15 @@ Namespace Controls
             End Set
         End Property
 
+        ''' <summary>The business item whose values are listed.</summary>
+        Public Property Objeto As ValmeZo.ICommonBusinessItem
+
+        Public ReadOnly Property ValoresSeleccionados As IEnumerable(Of Object)
+            Get
+                Return If(SelectedValues, New List(Of Object)).Cast(Of Object).ToList
+            End Get
+        End Property
+
         Public Event ListaDobleClick As MouseButtonEventHandler
 
         Private Sincronizando As Boolean

@@ -5,7 +5,7 @@ Partial Public Class GenericDatasourceControl
     <ModelProperty> Public Property ConnectionString As String
 
     Public Sub New()
-        DataSource = New Sql.DatasourceGeneric()
+        DataSource = New DatasourceGeneric()
         InitializeComponent()
     End Sub
 
@@ -23,7 +23,7 @@ Partial Public Class GenericDatasourceControl
     End Sub
 
     Protected Overrides Function CopiaDataSource() As Sql.IDataSource
-        Return New Sql.DatasourceGeneric() With {
+        Return New DatasourceGeneric() With {
             .ConnectionString = ConnectionString
         }
     End Function

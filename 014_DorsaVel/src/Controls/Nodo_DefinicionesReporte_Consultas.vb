@@ -62,7 +62,7 @@ Public Class NodoQueryReportDefinition
     Inherits NodoServerItemBase
 
     Private ReadOnly ControlItemsServidorRegistrado As ControlRegisteredServerItems
-    Private ReadOnly AbrirCommand As New Comando(Language.Literals.Open, AddressOf Abrir)
+    Private ReadOnly AbrirCommand As New Comando(Common.Language.Literals.Open, AddressOf Abrir)
 
     Public ReadOnly Property ReportDefinition As Common.ReportDefinition
         Get

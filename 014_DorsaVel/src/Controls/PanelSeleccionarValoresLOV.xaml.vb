@@ -7,7 +7,7 @@ Partial Public Class PanelSeleccionarValoresLOV
     Public Property [Object] As ICommonBusinessItem
 
     Public Sub New(Obj As ICommonBusinessItem, selectedValues As IEnumerable(Of Object))
-        MyBase.New(Language.Literals.SelectValues)
+        MyBase.New(Common.Language.Literals.SelectValues)
         InitializeComponent()
         Me.Object = Obj
         ControlValores.ItemsSource = Obj.ListOfValues()

@@ -194,7 +194,7 @@ Namespace Controls
         End Property
 
         Private Function Tipo() As Type
-            Dim t = If(ValueType, Value?.GetType, GetType(String))
+            Dim t = If(ValueType, If(Value?.GetType, GetType(String)))
             Return If(Nullable.GetUnderlyingType(t), t)
         End Function
 

@@ -25,13 +25,13 @@ Partial Public Class SqlServerDatasourceControl
     <ModelProperty> Public Property Password As String
 
     Public Sub New()
-        DataSource = New Sql.DatasourceSqlServer
+        DataSource = New DatasourceSqlServer
         InitializeComponent()
     End Sub
 
     Protected Overrides Function CopiaDataSource() As Sql.IDataSource
         ' Builds a fresh data source from the edited fields each time it is called.
-        Return New Sql.DatasourceSqlServer() With {
+        Return New DatasourceSqlServer() With {
             .Server = Server,
             .DatabaseName = DatabaseName,
             .Username = Username,

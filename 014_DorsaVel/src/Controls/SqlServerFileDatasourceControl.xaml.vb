@@ -9,7 +9,7 @@ Partial Public Class SqlServerFileDatasourceControl
     <ModelProperty> Public Property DownloadDirectory As String
 
     Public Sub New()
-        DataSource = New Sql.DatasourceSqlServerFile
+        DataSource = New DatasourceSqlServerFile
         InitializeComponent()
     End Sub
 
@@ -18,7 +18,7 @@ Partial Public Class SqlServerFileDatasourceControl
     ''' in the constructor.
     ''' </summary>
     Protected Overrides Function CopiaDataSource() As Sql.IDataSource
-        Return New Sql.DatasourceSqlServerFile With {
+        Return New DatasourceSqlServerFile With {
             .Attach = Attach,
             .DatabaseName = DatabaseName,
             .Server = Server,

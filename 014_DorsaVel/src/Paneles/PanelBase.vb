@@ -104,7 +104,7 @@ Namespace Paneles
             If Not CancelationToken.IsCancellationRequested Then
                 CancelationToken.Cancel()
             End If
-            CancelationToken = New Threading.CancellationTokenSource
+            CancelationToken = New CancellationTokenSource
         End Sub
 
         Public Property CerrarSinPreguntar As Boolean = False

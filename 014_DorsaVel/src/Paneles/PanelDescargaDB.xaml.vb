@@ -6,7 +6,7 @@ Namespace Paneles
 Public Partial Class PanelDescargaDB : Inherits PanelBase
 
   Sub New(ds As DatasourceSqlServerFile)
-    MyBase.New(Language.Literals.DownloadingDatabase)
+    MyBase.New(Common.Language.Literals.DownloadingDatabase)
     InitializeComponent()
     IsWidthSizable = False
     IsHeightSizable = False

@@ -14,7 +14,7 @@ Partial Public Class PanelEditorSydadexSQL
     Inherits PanelBase
 
     Private Sub New(textoSydadexSql As String, ec As EngineContext, isQueryEditor As Boolean)
-        MyBase.New(If(isQueryEditor, Language.Literals.SqlQueryEditor, Language.Literals.SydadexSqlEditor))
+        MyBase.New(If(isQueryEditor, Common.Language.Literals.SqlQueryEditor, Common.Language.Literals.SydadexSqlEditor))
         InitializeComponent()
         _IsQueryEditor = isQueryEditor
         Me.SydadexSQL = textoSydadexSql
@@ -62,10 +62,10 @@ Partial Public Class PanelEditorSydadexSQL
             ' must be a query; the exceptions thrown here end up in ParsingException.
             If IsQueryEditor Then
                 If instrucciones.Count <> 1 Then
-                    Throw New SydadexException(Language.Literals.ASingleQueryMustBeUsed)
+                    Throw New SydadexException(Common.Language.Literals.ASingleQueryMustBeUsed)
                 End If
                 If Not TypeOf instrucciones.Single Is ISydadexConsulta Then
-                    Throw New SydadexException(Language.Literals.TheExpressionMustBeAQuery)
+                    Throw New SydadexException(Common.Language.Literals.TheExpressionMustBeAQuery)
                 End If
             End If
 
@@ -118,18 +118,18 @@ Partial Public Class PanelEditorSydadexSQL
         Dim codigoSql = ParseSydadexSql()
         Dim ex As Exception = Nothing
         If codigoSql Is Nothing Then
-            UserInteraction.Box(Language.Literals.ThereIsASyntaxError, ParsingException)
+            UserInteraction.Box(Common.Language.Literals.ThereIsASyntaxError, ParsingException)
             ex = ParsingException
         ElseIf Me.EngineContext?.Connection IsNot Nothing Then
             ex = Me.EngineContext.Connection.VerifyQuery(codigoSql)
             If ex IsNot Nothing Then UserInteraction.Box(ex)
         End If
-        If ex Is Nothing Then UserInteraction.Box(Language.Literals.TheSQLStatementIsCorrect)
+        If ex Is Nothing Then UserInteraction.Box(Common.Language.Literals.TheSQLStatementIsCorrect)
     End Sub
 
     Private Async Sub Execute()
         If Me.EngineContext?.Connection Is Nothing Then
-            UserInteraction.BoxWarning(Language.Literals.TheConnectionIsNotDefined)
+            UserInteraction.BoxWarning(Common.Language.Literals.TheConnectionIsNotDefined)
             Exit Sub
         End If
 

@@ -102,7 +102,7 @@ Public Class PanelGitProjectProperties
         EstablecerViewModel(gitProject, False)
 
         If action = PanelGitProjectPropertiesAction.Clone Then
-            AcceptButtonText = Language.Literals.Clone
+            AcceptButtonText = Common.Language.Literals.Clone
         End If
 
         AcceptIconVisible = False
@@ -112,8 +112,8 @@ Public Class PanelGitProjectProperties
     End Sub
 
     Private Shared Function GetPanelTitle(action As PanelGitProjectPropertiesAction)
-        If action = PanelGitProjectPropertiesAction.Clone Then Return Language.Literals.CloneRepository
-        Return Language.Literals.RepositoryProperties
+        If action = PanelGitProjectPropertiesAction.Clone Then Return Common.Language.Literals.CloneRepository
+        Return Common.Language.Literals.RepositoryProperties
     End Function
 
     ''' <summary>
@@ -130,9 +130,9 @@ Public Class PanelGitProjectProperties
         If CheckCredentials() Then
             Try
                 LibGit2Sharp.Repository.ListRemoteReferences(GitOrigin, GetNewCredentials().Handler())
-                UserInteraction.Box(Language.Literals.TheRepositoryHasBeenAccessedCorrectly)
+                UserInteraction.Box(Common.Language.Literals.TheRepositoryHasBeenAccessedCorrectly)
             Catch ex As Exception
-                UserInteraction.BoxError(Language.Literals.CouldNotGetRepositoryInformationCheckRepositoryAddressIsWellWrittenAndCredentialsAreCorrect)
+                UserInteraction.BoxError(Common.Language.Literals.CouldNotGetRepositoryInformationCheckRepositoryAddressIsWellWrittenAndCredentialsAreCorrect)
             End Try
         End If
     End Sub
@@ -140,7 +140,7 @@ Public Class PanelGitProjectProperties
     Private Function CheckCredentials() As Boolean
         ' A password needs a username. A username alone is accepted.
         If GitPassword.NotIsNullOrEmpty AndAlso GitUsername.IsNullOrEmptyOrSpaces Then
-            UserInteraction.Box(Language.Literals.IfPasswordIsSpecifiedAUserMustAlsoBeSpecified)
+            UserInteraction.Box(Common.Language.Literals.IfPasswordIsSpecifiedAUserMustAlsoBeSpecified)
             Return False
         End If
 
@@ -165,17 +165,17 @@ Public Class PanelGitProjectProperties
     ''' </summary>
     Function Clone() As Boolean
         If GitOrigin.IsNullOrEmpty Then
-            UserInteraction.Box(Language.Literals.NoSourceHasBeenSelected)
+            UserInteraction.Box(Common.Language.Literals.NoSourceHasBeenSelected)
             Return False
         End If
 
         If Directory Is Nothing Then
-            UserInteraction.Box(Language.Literals.TheDestinationDirectoryMustBeSelected)
+            UserInteraction.Box(Common.Language.Literals.TheDestinationDirectoryMustBeSelected)
             Return False
         End If
 
         If Directory.Exists AndAlso (Not Directory.IsEmpty) Then
-            UserInteraction.Box(Language.Literals.TheSelectedDirectoryIsNotEmpty)
+            UserInteraction.Box(Common.Language.Literals.TheSelectedDirectoryIsNotEmpty)
             Return False
         End If
 
@@ -183,7 +183,7 @@ Public Class PanelGitProjectProperties
             Return False
         End If
 
-        If VentanaEspera.MostrarDialogo(Language.Literals.Cloning, AddressOf StartClone, AddressOf OnCloneError) Then
+        If VentanaEspera.MostrarDialogo(Common.Language.Literals.Cloning, AddressOf StartClone, AddressOf OnCloneError) Then
             GitCredentials = GetNewCredentials()
             Return MyBase.GuardarCambios()
         Else
@@ -196,7 +196,7 @@ Public Class PanelGitProjectProperties
     End Sub
 
     Private Sub OnCloneError(ex As Exception)
-        UserInteraction.Box(Language.Literals.CouldNotCloneRepository, ex)
+        UserInteraction.Box(Common.Language.Literals.CouldNotCloneRepository, ex)
     End Sub
 
     Public Overrides Function GuardarCambios() As Boolean
@@ -206,17 +206,17 @@ Public Class PanelGitProjectProperties
         End If
 
         If Directory Is Nothing Then
-            UserInteraction.Box(Language.Literals.ADirectoryMustBeSelected)
+            UserInteraction.Box(Common.Language.Literals.ADirectoryMustBeSelected)
             Return False
         End If
 
         If Not Directory.ExistsNow Then
-            UserInteraction.Box(Language.Literals.TheSelectedDirectoryDoesNotExists)
+            UserInteraction.Box(Common.Language.Literals.TheSelectedDirectoryDoesNotExists)
             Return False
         End If
 
         If Not Directory.IsGitDirectory Then
-            UserInteraction.Box(Language.Literals.TheSelectedDirectoryIsNotAGitDirectory)
+            UserInteraction.Box(Common.Language.Literals.TheSelectedDirectoryIsNotAGitDirectory)
             Return False
         End If
 
@@ -234,7 +234,7 @@ Public Class PanelGitProjectProperties
         ' For add, the folder is chosen before the panel opens. Cancelling the folder dialog
         ' returns False and shows no panel.
         If action = PanelGitProjectPropertiesAction.Add Then
-            Dim FolderDialogOptions = New SelectFolderDialogOptions With {.Title = Language.Literals.WorkingDirectory, .CallingWindow = Window.GetWindow(SydadexApplication.Current?.Windows.LastNotNull())}
+            Dim FolderDialogOptions = New SelectFolderDialogOptions With {.Title = Common.Language.Literals.WorkingDirectory, .CallingWindow = Window.GetWindow(SydadexApplication.Current?.Windows.LastNotNull())}
             Dim newDirectory = SelectFolderDialog.SelectFolder(FolderDialogOptions)
 
             If newDirectory Is Nothing Then Return False

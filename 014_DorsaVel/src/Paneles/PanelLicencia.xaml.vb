@@ -100,7 +100,7 @@ Namespace Paneles
                 Try
                     ' This is a synchronous call on the UI thread, so the panel is unresponsive
                     ' until it returns.
-                    Dim licence As Common.ILicenceInformation = TelvoVio.LicenceServer.GetLicenceInformation(Me.txtLicencia.Text)
+                    Dim licence As Common.ILicenceInformation = DralaZa.LicenceServer.GetLicenceInformation(Me.txtLicencia.Text)
                     If licence IsNot Nothing Then
                         ' A result that is not a Common.Licence throws here and ends in the
                         ' Desconocido state.

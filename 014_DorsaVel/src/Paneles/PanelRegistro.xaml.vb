@@ -57,7 +57,7 @@ Namespace Paneles
         Try
           ' The upload comes before the local save, so a failed upload saves nothing. Any
           ' exception is shown, not rethrown.
-          TelvoVio.LicenceServer.Upload(Licence)
+          Data.LicenceServer.Upload(Licence)
           Licence.SaveLicence()
           UserInteraction.Box(RegistrationCompletedSuccessfully)
         Catch ex As Exception

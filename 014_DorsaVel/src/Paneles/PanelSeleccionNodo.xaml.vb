@@ -73,7 +73,7 @@ Public Partial Class PanelSeleccionNodo : Inherits PanelBase
     If Validation IsNot Nothing Then
       Return Validation.Invoke(SelectedNode)
     ElseIf SelectedNode Is Nothing AndAlso treeView.SelectedItems.Count = 0 Then
-      UserInteraction.Box(Language.Literals.YouMustSelectAnItem)
+      UserInteraction.Box(Common.Language.Literals.YouMustSelectAnItem)
       Return False
     End If
     Return True

@@ -59,15 +59,6 @@ Namespace Paneles
         End Function
     End Class
 
-    ''' <summary>Edits a cube item (its name and options); True when accepted.</summary>
-    Public Class PanelCubeItemProperties
-        Inherits PanelModelo
-
-        Public Sub New(item As ICubeItem)
-            MyBase.New(Literals.Properties, item)
-        End Sub
-    End Class
-
     ''' <summary>Asks for the type of a new engine action; Nothing when cancelled.</summary>
     Public NotInheritable Class PanelNewJob
         Public Shared Function SelectJobType() As Type
@@ -161,5 +152,16 @@ Namespace Paneles
             Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
         End Class
 
+    End Class
+End Namespace
+
+Namespace Reports
+    ''' <summary>Edits a cube item (its name and options); True when accepted.</summary>
+    Public Class PanelCubeItemProperties
+        Inherits Paneles.PanelModelo
+
+        Public Sub New(item As ICubeItem)
+            MyBase.New(Literals.Properties, item)
+        End Sub
     End Class
 End Namespace

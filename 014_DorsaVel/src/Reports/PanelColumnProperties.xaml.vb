@@ -65,7 +65,7 @@ Partial Public Class PanelColumnProperties
     End Sub
 
     Private Sub New(c As QueryColumn, con As Common.Query)
-        MyBase.New(Language.Literals.ColumnProperties)
+        MyBase.New(Common.Language.Literals.ColumnProperties)
         InitializeComponent()
         Modules = RegisteredModules.Values.Select(Function(fabric) fabric(c, con)).ToList
         For Each m In Modules

@@ -40,6 +40,23 @@ Namespace Reports
 
         Public ReadOnly Property RemoveTopGroupCommand As Comando
 
+        Public Sub New(q As Query)
+            MyBase.New(Common.Language.Literals.ConfigureOrderBy)
+            InitializeComponent()
+            Query = q
+            EstablecerViewModel(q, False)
+            TopOrderByColumns = New Collections.ObjectModel.ObservableCollection(Of ColumnaOrden)(
+                q.TopOrderBy.Select(Function(kv) New ColumnaOrden(kv.Key) With {.IsDescending = kv.Value = OrderMode.Descending}))
+            TopOrderByColumnsNotUsed = New Collections.ObjectModel.ObservableCollection(Of ColumnaOrden)(
+                q.Columns.Where(Function(c) Not q.TopOrderBy.ContainsKey(c)).Select(Function(c) New ColumnaOrden(c)))
+            DataTarget = New Collections.ObjectModel.ObservableCollection(Of QueryColumn)(If(q.TopGroupBy, {}))
+            _RemoveTopGroupCommand = New Comando(Sub(c) DataTarget.Remove(CType(c, QueryColumn)), Function(c) TypeOf c Is QueryColumn)
+            ControlOrdenacion.DataSource = TopOrderByColumnsNotUsed
+            ControlOrdenacion.DataTarget = TopOrderByColumns
+            listGroup.ItemsSource = DataTarget
+            AcceptIconVisible = False
+        End Sub
+
         Private Sub OnListGroupDrop(sender As Object, e As DragEventArgs) Handles listGroup.Drop
             Dim current = DragDropHelper.DraggingObject
             ' Only a dragged collection is accepted. Its first non-null element decides whether it

@@ -138,7 +138,7 @@ Namespace Reports
                 Return CInt(GetValue(VisiblePredicatesCountProperty))
             End Get
             Set(value As Integer)
-                Throw New SydadexException(String.Format(Language.Literals.ThePropertyParameterIsReadOnlyAndItsValueCannotBeSetExternally, "VisiblePredicatesCount"))
+                Throw New SydadexException(String.Format(Common.Language.Literals.ThePropertyParameterIsReadOnlyAndItsValueCannotBeSetExternally, "VisiblePredicatesCount"))
             End Set
         End Property
 #End Region
@@ -181,7 +181,7 @@ Namespace Reports
             If be IsNot Nothing Then
                 Dim myBinding = be.ParentBinding
                 If myBinding?.Mode <> BindingMode.OneWayToSource Then
-                    Throw New SydadexException(String.Format(Language.Literals.ThePropertyParameterIsReadOnlyAndCannotBeSetByBinding, "VisiblePredicatesCount"))
+                    Throw New SydadexException(String.Format(Common.Language.Literals.ThePropertyParameterIsReadOnlyAndCannotBeSetByBinding, "VisiblePredicatesCount"))
                 End If
             End If
         End Sub

@@ -86,6 +86,22 @@ Namespace Reports
             End Get
         End Property
 
+        Public ReadOnly Property Format As IFormat
+            Get
+                Return Column.Format
+            End Get
+        End Property
+
+        Public ReadOnly Property HyperlinkColumnAlias As String
+            Get
+                Return Column.HyperlinkColumnAlias
+            End Get
+        End Property
+
+        Public Function HasHyperlinkFieldDefined() As Boolean
+            Return Column.HasHyperlinkFieldDefined()
+        End Function
+
         Public ReadOnly Property ConditionalFormatting As String
             Get
                 Return Column.ConditionalFormatting

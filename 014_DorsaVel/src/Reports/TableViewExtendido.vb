@@ -195,7 +195,7 @@ Public Class TableViewExtendido
             Dim Column = c.ColumnaViewModel?.Column
             If Column IsNot Nothing AndAlso Column.IsEnabled Then
                 ' The cell value is read from the row by the column's AliasInterno.
-                Dim CellValue = DataRowView(e.MenuInfo).Item(Column.AliasInterno)
+                Dim CellValue = CType(TryCast(e.MenuInfo, GridCellMenuInfo).Row.Row, DataRowView).Item(Column.AliasInterno)
                 If Not Column.EsIndicador Then
                     AgregarComandosSeleccion(Column, CellValue, Menu)
                 Else
