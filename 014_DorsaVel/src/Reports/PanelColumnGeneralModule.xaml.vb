@@ -112,7 +112,7 @@ Namespace Reports
                 If AutomaticAlias AndAlso Expression IsNot Nothing Then
                     Try
                         With Query.NewColumn()
-                            .EsCalculoFinal = IsCalculated
+                            .IsCalculated = IsCalculated
                             .SydadexExpression.Value = CreateExpression
                             _Alias = .NombreAutomaticoParaColumna
                         End With
@@ -154,10 +154,10 @@ Namespace Reports
 
             ' IsCalculated must be settled before SQL is assigned, because the catalog used for
             ' parsing depends on it.
-            AutomaticAlias = col.AutomaticAlias
+            AutomaticAlias = col.IsAutomaticAlias
             [Alias] = col.Alias
-            IsCalculated = col.EsCalculoFinal
-            IsMeasure = col.EsIndicador
+            IsCalculated = col.IsCalculated
+            IsMeasure = col.IsMeasure
             If Not IsFinalEnabled Then IsCalculated = False
 
             ' A column with no alias starts with an empty formula.
@@ -218,9 +218,9 @@ Namespace Reports
 
             col.SydadexExpression.Value = CreateExpression()
             col.Alias = [Alias]
-            col.AutomaticAlias = AutomaticAlias
-            col.EsCalculoFinal = IsCalculated
-            col.EsIndicador = IsMeasure
+            col.IsAutomaticAlias = AutomaticAlias
+            col.IsCalculated = IsCalculated
+            col.IsMeasure = IsMeasure
 
             Try
                 ' The whole query's SQL is parsed with this column in place. Any exception message
@@ -254,9 +254,9 @@ Namespace Reports
 
         Public Overrides Sub SaveChanges()
             Column.Alias = [Alias]
-            Column.EsCalculoFinal = IsCalculated
-            Column.EsIndicador = IsMeasure
-            Column.AutomaticAlias = AutomaticAlias
+            Column.IsCalculated = IsCalculated
+            Column.IsMeasure = IsMeasure
+            Column.IsAutomaticAlias = AutomaticAlias
             ' The expression is rebuilt from SQL at save time, not taken from the cached
             ' Expression.
             Column.SydadexExpression.Value = CreateExpression

@@ -196,7 +196,7 @@ Public Class TableViewExtendido
             If Column IsNot Nothing AndAlso Column.IsEnabled Then
                 ' The cell value is read from the row by the column's AliasInterno.
                 Dim CellValue = CType(TryCast(e.MenuInfo, GridCellMenuInfo).Row.Row, DataRowView).Item(Column.AliasInterno)
-                If Not Column.EsIndicador Then
+                If Not Column.IsMeasure Then
                     AgregarComandosSeleccion(Column, CellValue, Menu)
                 Else
                     Menu.Items.Insert(0, New BarItemSeparator)
@@ -226,11 +226,11 @@ Public Class TableViewExtendido
         Dim SelectThisInQuery = New BarButtonItem With {.Content = String.Format(SelectParameterInThisQuery, v), .Command = New Comando(Sub() c.Query.Predicates.FilterColumn(c, value, OperatorType.Equal))}
         Dim Select_ = FilterInGridBarItem(_Select, menu.MenuInfo.Column, value, OperatorType.Equal, menu.MenuInfo)
         Dim Exclude_ = FilterInGridBarItem(Exclude, menu.MenuInfo.Column, value, OperatorType.Different, menu.MenuInfo)
-        If Not c.EsCalculoFinal Then
+        If Not c.IsCalculated Then
             menu.Items.Insert(0, ExcludeInQuery)
         End If
         menu.Items.Insert(0, Exclude_)
-        If Not c.EsCalculoFinal Then
+        If Not c.IsCalculated Then
             menu.Items.Insert(0, SelectThisInQuery)
         End If
         menu.Items.Insert(0, Select_)
