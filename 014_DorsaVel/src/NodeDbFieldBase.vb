@@ -7,7 +7,7 @@ Public Class NodeDbFieldBase
 
     Public Sub New(ByVal field As CampoInfo)
         Me.Field = field
-        Me.TextoDrop = field.Nombre
+        Me.TextoDrop = field.Name
         Me.Texto = field.Descripcion
         Me.ToolTip = Me.Field.LongDescription
 
