@@ -19,20 +19,22 @@ Public Module ExtensionesDeLanguages
     ''' </summary>
     <Extension>
     Public Function Lemario(language As Languages) As HashSet(Of String)
-        Return Lemarios.GetOrAdd(language, Function(l)
-                                               Dim words As New HashSet(Of String)(StringComparer.Ordinal)
-                                               Dim code = l.CodeAttribute
-                                               Using stream = GetType(ExtensionesDeLanguages).Assembly.GetManifestResourceStream($"ValmeZo.Lemario.{code}.txt")
-                                                   If stream IsNot Nothing Then
-                                                       Using reader As New StreamReader(stream)
-                                                           Do While reader.Peek >= 0
-                                                               Dim word = reader.ReadLine.Trim
-                                                               If word.Length > 0 Then words.Add(word)
-                                                           Loop
-                                                       End Using
-                                                   End If
-                                               End Using
-                                               Return words
-                                           End Function)
+        Return Lemarios.GetOrAdd(language, AddressOf ReadLemario)
+    End Function
+
+    Private Function ReadLemario(language As Languages) As HashSet(Of String)
+        Dim words As New HashSet(Of String)(StringComparer.Ordinal)
+        Dim code As String = language.CodeAttribute
+        Using stream = GetType(ExtensionesDeLanguages).Assembly.GetManifestResourceStream($"ValmeZo.Lemario.{code}.txt")
+            If stream IsNot Nothing Then
+                Using reader As New StreamReader(stream)
+                    Do While reader.Peek >= 0
+                        Dim word = reader.ReadLine.Trim
+                        If word.Length > 0 Then words.Add(word)
+                    Loop
+                End Using
+            End If
+        End Using
+        Return words
     End Function
 End Module
