@@ -280,7 +280,7 @@ Public MustInherit Class SydadexApplication
     If dllFile?.Exists Then
 
       Dim loadedTheme = New Theme(dllName)
-      Dim dll = Assembly.LoadFile(dllFile.FullName)
+      Dim dll = Reflection.Assembly.LoadFile(dllFile.FullName)
       loadedTheme.AssemblyName = dll.GetName.Name
 
       Return loadedTheme

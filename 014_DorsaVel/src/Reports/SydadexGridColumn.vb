@@ -200,7 +200,7 @@ Public Class SydadexGridColumn
 				ExtensionesDeHttpResponseMessage.ShowResult(Await uri.GetAsync)
 			End If
 		Catch ex As Exception
-			Box(String.Format(Language.Literals.CouldNotAccessToRouteParameterBetweenQuotes, path))
+			Box(String.Format(Common.Language.Literals.CouldNotAccessToRouteParameterBetweenQuotes, path))
 		End Try
 	End Function
 
