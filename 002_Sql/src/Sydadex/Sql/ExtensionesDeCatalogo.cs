@@ -39,6 +39,12 @@ namespace Sydadex.Sql {
             return catalog.ParseSingleSelect(sydadexSql, options);
         }
 
+        /// <summary>True for a SELECT over a catalogue (FROM DATABASE), false for one over plain tables.</summary>
+        public static bool IsCatalogQuery(this ISydadexConsulta query) {
+            SelectStm select = query as SelectStm;
+            return select != null && select.IsDatabaseBacked();
+        }
+
         /// <summary>Every business item of the catalogue, each before the items it holds.</summary>
         public static IEnumerable<IBusinessItem> AllItems(this ICatalog catalog) {
             return AllItems(catalog.Items);
@@ -86,7 +92,7 @@ namespace Sydadex.Sql {
 
         /// <summary>The variables (@NAME) that the Sydadex SQL uses, each once, outside texts and bracketed names.</summary>
         public static IEnumerable<string> SqlVariablesEn(this ICatalog catalog, string sydadexSql) {
-            return Regex.Matches(sydadexSql ?? string.Empty, @"'(?:[^']|'')*'|\[[^\]]*\]|(@\w+)").Cast<Match>()
+            return Regex.Matches(sydadexSql ?? string.Empty, @"'(?:[^']|'')*'|\[[^\]]*\]|(@\w+)").OfType<Match>()
                 .Where(m => m.Groups[1].Success).Select(m => m.Groups[1].Value)
                 .Distinct(StringComparer.OrdinalIgnoreCase).ToList();
         }
