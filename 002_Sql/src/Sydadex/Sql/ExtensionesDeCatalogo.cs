@@ -8,7 +8,7 @@ namespace Sydadex.Sql {
     /// Parsing over an <see cref="ICatalog"/>: the catalogue is read by the parser as the
     /// <see cref="ICatalogo"/> it joins tables through, with its tables and joins as they are.
     /// </summary>
-    public static class ExtensionesDeCatalogo {
+    public static partial class ExtensionesDeCatalogo {
         /// <summary>A context that parses over the catalogue, with the variables of the options put in place.</summary>
         public static Context ToContext(this ICatalog catalog, ParseOptions options) {
             Context context = catalog == null ? new Context() : new Context(new CatalogoDeCatalog(catalog));
@@ -37,6 +37,12 @@ namespace Sydadex.Sql {
         /// <summary>The SELECT parsed over the catalogue, or with no catalogue when none is given.</summary>
         public static SelectStm ParseSingleSelect(this string sydadexSql, ICatalog catalog = null, ParseOptions options = null) {
             return catalog.ParseSingleSelect(sydadexSql, options);
+        }
+
+        /// <summary>True for a SELECT over a catalogue (FROM DATABASE), false for one over plain tables.</summary>
+        public static bool IsCatalogQuery(this ISydadexConsulta query) {
+            SelectStm select = query as SelectStm;
+            return select != null && select.IsDatabaseBacked();
         }
 
         /// <summary>Every business item of the catalogue, each before the items it holds.</summary>
@@ -86,7 +92,7 @@ namespace Sydadex.Sql {
 
         /// <summary>The variables (@NAME) that the Sydadex SQL uses, each once, outside texts and bracketed names.</summary>
         public static IEnumerable<string> SqlVariablesEn(this ICatalog catalog, string sydadexSql) {
-            return Regex.Matches(sydadexSql ?? string.Empty, @"'(?:[^']|'')*'|\[[^\]]*\]|(@\w+)").Cast<Match>()
+            return Regex.Matches(sydadexSql ?? string.Empty, @"'(?:[^']|'')*'|\[[^\]]*\]|(@\w+)").OfType<Match>()
                 .Where(m => m.Groups[1].Success).Select(m => m.Groups[1].Value)
                 .Distinct(StringComparer.OrdinalIgnoreCase).ToList();
         }

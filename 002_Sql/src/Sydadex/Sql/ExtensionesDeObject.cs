@@ -49,8 +49,11 @@ namespace Sydadex.Sql {
                     .Select(p => p.Name + " = " + p.Value.SydadexSerialize());
                 return sdlName + " (" + string.Join(", ", properties) + ")";
             }
+            if (value is IDictionary) {
+                return SerializeDictionary((IDictionary)value);
+            }
             if (value is IEnumerable) {
-                return "(" + string.Join(", ", ((IEnumerable)value).Cast<object>().Select(SydadexSerialize)) + ")";
+                return "(" + string.Join(", ", Enumerable.Cast<object>((IEnumerable)value).Select(SydadexSerialize)) + ")";
             }
             throw new NotSupportedException(value.GetType().FullName);
         }
