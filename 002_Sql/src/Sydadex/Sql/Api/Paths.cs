@@ -24,15 +24,6 @@ namespace Sydadex.Sql {
 
         /// <summary>The file, folder, address or other value the path names, as T.</summary>
         public T ConvertTo<T>(object argument = null) {
-            if (typeof(T) == typeof(FileInfo)) {
-                return (T)(object)new FileInfo(path);
-            }
-            if (typeof(T) == typeof(DirectoryInfo)) {
-                return (T)(object)new DirectoryInfo(path);
-            }
-            if (typeof(T) == typeof(Uri)) {
-                return (T)(object)path.ToUri();
-            }
             return (T)typeof(T).CreateFrom(path, argument);
         }
 
@@ -55,6 +46,10 @@ namespace Sydadex.Sql {
 
     /// <summary>Base of the test classes of the programs that use this library.</summary>
     public abstract class SydadexSqlTest {
+        /// <summary>The git repository the tests run from.</summary>
+        public DirectoryInfo GitDirectory {
+            get { return new DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).GitDirectory(); }
+        }
     }
 
 }
