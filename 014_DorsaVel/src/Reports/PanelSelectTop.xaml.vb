@@ -49,7 +49,7 @@ Namespace Reports
                 q.TopOrderBy.Select(Function(kv) New ColumnaOrden(kv.Key) With {.IsDescending = kv.Value = OrderMode.Descending}))
             TopOrderByColumnsNotUsed = New Collections.ObjectModel.ObservableCollection(Of ColumnaOrden)(
                 q.Columns.Where(Function(c) Not q.TopOrderBy.ContainsKey(c)).Select(Function(c) New ColumnaOrden(c)))
-            DataTarget = New Collections.ObjectModel.ObservableCollection(Of QueryColumn)(If(q.TopGroupBy, {}))
+            DataTarget = New Collections.ObjectModel.ObservableCollection(Of QueryColumn)(If(q.TopGroupBy, Enumerable.Empty(Of QueryColumn)()))
             _RemoveTopGroupCommand = New Comando(Sub(c) DataTarget.Remove(CType(c, QueryColumn)), Function(c) TypeOf c Is QueryColumn)
             ControlOrdenacion.DataSource = TopOrderByColumnsNotUsed
             ControlOrdenacion.DataTarget = TopOrderByColumns
