@@ -202,8 +202,8 @@ Public Module ExtensionesDeDataSource
             ' so all rows of one key are expected to agree on them. isNullable is true only when
             ' every column of the key is nullable.
             Dim aux = From g In foreignKeys
-                      Let myColumns = (From col In g.Columns Select col("ColumnName").ToString)
-                      Let referencedColumns = (From col In g.Columns Select col("ReferencedColumnName").ToString)
+                      Let myColumns = (From col In g.Columns Select columnName = col("ColumnName").ToString)
+                      Let referencedColumns = (From col In g.Columns Select columnName = col("ReferencedColumnName").ToString)
                       Let firstRow = g.Columns.First
                       Let referencedTable = $"{firstRow("ReferencedSchemaName")}.{firstRow("ReferencedTableName")}"
                       Let isNullable = g.Columns.All(Function(col) CBool(col("IsNullable")))

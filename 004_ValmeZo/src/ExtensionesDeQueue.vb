@@ -5,7 +5,7 @@ Public Module ExtensionesDeQueue
     <Extension>
     Public Iterator Function DequeueChunk(Of T)(q As Queue(Of T), number As Integer) As IEnumerable(Of T)
 
-        For Each i In Sql.ExtensionesDeDouble.Range(number, number)
+        For Each i In Sydadex.Sql.ExtensionesDeDouble.Range(number, number)
             ' Dequeue runs before the emptiness check, so an already empty queue throws on the
             ' first item.
             Yield q.Dequeue()

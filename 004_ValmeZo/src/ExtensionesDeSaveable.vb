@@ -5,7 +5,7 @@ Public Module ExtensionesDeSaveable
     <System.Runtime.CompilerServices.Extension()>
     Public Function Save(saveable As ISaveable) As Boolean
         ' The end time is set before the result is checked, so failed saves are timed too.
-        Dim item = Sql.SessionInformation.Add("Save")
+        Dim item = Sydadex.Sql.SessionInformation.Add("Save")
         Dim result = saveable.TrySave()
         item.EndTime = DateTime.Now
         Select Case result.ResultType

@@ -81,7 +81,7 @@ Partial Public Class Query
         Me.Catalog = c
         ' A query built empty joins its filters with AND; the parsing constructor keeps whatever
         ' union the parsed predicates carry.
-        Me.Predicates.UnionType = Sql.TiposUnionFiltros.AND
+        Me.Predicates.UnionType = Sydadex.Sql.TiposUnionFiltros.AND
     End Sub
     ''' <summary> Realiza una copia exacta de esta Query. </summary>
     Public Function Clone() As Query

@@ -10,7 +10,7 @@ Public MustInherit Class SydadexDirectories
     ''' </summary>
     Public Shared ReadOnly Property Name As String
         Get
-            If Sql.CurrentDomain.IsTesting Then Return "Sydadex Test"
+            If Sydadex.Sql.CurrentDomain.IsTesting Then Return "Sydadex Test"
             If EntryAssembly.IsDevelopment Then Return "Sydadex Dev"
             Return "Sydadex"
         End Get

@@ -23,8 +23,8 @@ Partial Public Class SydadexExpression
                 ChangeCatalog(Catalog)
             End If
 
-            If Me.FilterType = Sql.FilterType.None AndAlso Me.WhereClause IsNot Nothing Then
-                Me.FilterType = If(Me.Catalog IsNot Nothing AndAlso Me.Catalog.DefaultFilterTypeForColumns <> Sql.FilterType.None, Me.Catalog.DefaultFilterTypeForColumns, Sql.FilterType.[AndAlso])
+            If Me.FilterType = Sydadex.Sql.FilterType.None AndAlso Me.WhereClause IsNot Nothing Then
+                Me.FilterType = If(Me.Catalog IsNot Nothing AndAlso Me.Catalog.DefaultFilterTypeForColumns <> Sydadex.Sql.FilterType.None, Me.Catalog.DefaultFilterTypeForColumns, Sydadex.Sql.FilterType.[AndAlso])
             End If
         End Set
     End Property
@@ -78,7 +78,7 @@ Partial Public Class SydadexExpression
             If TypeOf Me.Value Is Sydadex.Sql.IExpression Then
                 Return Me.Cast(Of IExpression).IsSelectAll
             Else
-                Return Me.Value Is Sql.SelectAll.Value
+                Return Me.Value Is Sydadex.Sql.SelectAll.Value
             End If
         End Get
     End Property
@@ -222,7 +222,7 @@ Partial Public Class SydadexExpression
         End Set
     End Property
 
-    Private _FilterType As Sql.FilterType = Sql.FilterType.None
+    Private _FilterType As Sql.FilterType = Sydadex.Sql.FilterType.None
     Public Property FilterType As Sql.FilterType Implements Sql.IExpression.FilterType
         Get
             Return _FilterType
@@ -246,7 +246,7 @@ Partial Public Class SydadexExpression
                 WhereClause.ParentExpression = Me
                 AddHandler WhereClause.SolicitudActualizarEvent, AddressOf RaiseExpressionChanged
             Else
-                FilterType = Sql.FilterType.None
+                FilterType = Sydadex.Sql.FilterType.None
             End If
         End Set
     End Property

@@ -41,10 +41,10 @@ Class ResourceList
         End If
     End Sub
     Public Iterator Function Entries() As IEnumerable(Of ResourceEntry)
-        For Each name In ResourceBuilder.ResourcesNames
-            Dim f = ResourcesDirectory.GetFilesAllDirectories("*.*").Where(Function(f2) ToResourceName(f2) = name).SingleOrDefault
-            If f Is Nothing Then Throw New SydadexException(Literals.FileNotFoundOfColon & name)
-            Yield New ResourceEntry() With {.ResourceName = name, .Path = ResourcesDirectory.RelativePath(f)}
+        For Each resourceName In ResourceBuilder.ResourcesNames
+            Dim f = ResourcesDirectory.GetFilesAllDirectories("*.*").Where(Function(f2) ToResourceName(f2) = resourceName).SingleOrDefault
+            If f Is Nothing Then Throw New SydadexException(Literals.FileNotFoundOfColon & resourceName)
+            Yield New ResourceEntry() With {.ResourceName = resourceName, .Path = ResourcesDirectory.RelativePath(f)}
         Next
     End Function
 
