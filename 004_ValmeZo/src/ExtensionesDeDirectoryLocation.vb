@@ -71,4 +71,14 @@ Public Module ExtensionesDeDirectoryLocation
         If description Is Nothing Then Return "." & extension.ToString
         Return description.Pattern.TrimStart("*"c)
     End Function
+
+    ''' <summary>
+    ''' The member named by an extension (".md" or "md"), or Unknown.
+    ''' </summary>
+    <Extension>
+    Public Function ToFileExtension(extension As String) As FileExtensions
+        Dim result As FileExtensions
+        If [Enum].TryParse(If(extension, String.Empty).TrimStart("."c), True, result) Then Return result
+        Return FileExtensions.Unknown
+    End Function
 End Module
