@@ -9,4 +9,17 @@ Public Module ExtensionesDeFileSystemInfo
     Public Function EngineContext(item As FileSystemInfo) As EngineContext
         Return ValmeZo.EngineContext.Default()
     End Function
+
+    ''' <summary>
+    ''' The folder of the site that serves the file: the location of the server's binding that
+    ''' holds it (Files.ServerConfiguration), or Nothing when none does.
+    ''' </summary>
+    <Extension>
+    Public Function WebDirectory(file As FileInfo) As DirectoryInfo
+        Dim server = Files.ServerConfiguration.TrySydadexDeserialize(Of ServerConfiguration)
+        Dim binding = server?.Bindings.EmptyIfNull.FirstOrDefault(
+            Function(b) b.Location IsNot Nothing AndAlso
+                        file.FullName.StartsWith(b.Location.Localizator.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))
+        Return If(binding Is Nothing, Nothing, New DirectoryInfo(binding.Location.Localizator))
+    End Function
 End Module
