@@ -37,6 +37,13 @@ Public MustInherit Class CmlConverter
         Next
         Return result
     End Function
+
+    ''' <summary>
+    ''' Writes the value of the expression, evaluated in the engine, as an attribute of the node.
+    ''' </summary>
+    Protected Shared Sub AddAttribute(node As XElement, name As String, value As IExpression, engine As EngineContext)
+        node.SetAttributeValue(name, value.Evaluate(engine))
+    End Sub
 End Class
 
 Public Module ExtensionesDeCmlElement
