@@ -308,6 +308,7 @@ Public Class QuanoRexManager
                     ElseIf Inspector.FileInfo IsNot Nothing Then
                         MH.SolucionLocal = Inspector.FileInfo
                     End If
+                    MH.GuardarCambios()
                 End If
             End If
         End If
@@ -640,7 +641,7 @@ Public Class QuanoRexManager
         Else
             ' Editing needs both the designer profile on the catalog and the designer flag on
             ' the repository. And is not short-circuit, so both sides are evaluated.
-            Return Catalogo.Perfil = PerfilesPredeterminados.Diseñador And Repo.SoyDisenador
+            Return Catalogo.Perfil = PerfilesPredeterminados.ControlTotal And Repo.SoyDisenador
         End If
     End Function
 

@@ -5,17 +5,17 @@ Imports Sydadex.UI.Comun
 Namespace Catalogos
 
   <AttMetaClase(TiposBase.Tabla)> Friend Class UITabla : Inherits UIBase
-    Public Function Tabla() As Catalogos.Tabla
+    Public Function Tabla() As BI.Catalogos.Tabla
       Return Base
     End Function
 
-    Public Sub New(miBase As Catalogos.Tabla)
+    Public Sub New(miBase As BI.Catalogos.Tabla)
       MyBase.New(miBase)
     End Sub
 
     Public Overrides Sub PostConstructor()
-      AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, Repositorio.Repo.IcoPropiedades16)
-      AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, Repositorio.Repo.IcoEliminar16)
+      AutoAcciones.EstablecerIcono(AddressOf AbrirPropiedades, BI.Repositorio.Repo.IcoPropiedades16)
+      AutoAcciones.EstablecerIcono(AddressOf EliminaElemento, BI.Repositorio.Repo.IcoEliminar16)
     End Sub
 
     Public Overrides Function FormPropiedades() As UserControl

@@ -2,6 +2,7 @@ using System;
 using System.Collections;
 using System.Collections.Generic;
 using System.Linq;
+using System.IO;
 using System.Reflection;
 using Microsoft.VisualBasic.CompilerServices;
 
@@ -36,7 +37,7 @@ namespace Sydadex.Sql {
         }
 
         /// <summary>A new object of the type's class, built with the argument when one is given; null when the program has no such class.</summary>
-        public static object Create(this Type type, object argument) {
+        public static object Create(this Type type, object argument = null) {
             Type concrete = type.ConcreteType();
             if (concrete == null) {
                 return null;
@@ -67,6 +68,9 @@ namespace Sydadex.Sql {
             }
             if (type == typeof(string)) {
                 return value.ToString();
+            }
+            if (value is string && (type == typeof(FileInfo) || type == typeof(DirectoryInfo) || type == typeof(Uri))) {
+                return type == typeof(FileInfo) ? new FileInfo((string)value) : type == typeof(DirectoryInfo) ? (object)new DirectoryInfo((string)value) : ((string)value).ToUri();
             }
             if (type.IsEnum) {
                 return value.ToString().ToEnum(type);
