@@ -18,7 +18,7 @@ Public Class DeviceImplementation
         Get
             Return Me.GetOnce(Function()
                                   Dim sessionItem = Sql.SessionInformation.Add(Language.Literals.DeviceIdentification)
-                                  Dim id As String = New DeviceIdBuilder().AddMachineName().AddSystemDriveSerialNumber().ToString()
+                                  Dim id As String = New DeviceIdBuilder().AddMachineName().AddComponent("SystemDriveSerialNumber", New DeviceIdComponent(Function() SystemDriveSerialNumber)).ToString()
                                   sessionItem.Stop()
                                   Return id
                               End Function, "DeviceId")
@@ -37,7 +37,7 @@ Public Class DeviceImplementation
 
     Public ReadOnly Property SystemDriveSerialNumber As String Implements IDevice.SystemDriveSerialNumber
         Get
-            Return Me.GetOnce(Function() New SystemDriveSerialNumberDeviceIdComponent().GetValue(), "SystemDriveSerialNumber")
+            Return Me.GetOnce(Function() Wmi("Win32_LogicalDisk WHERE DeviceID='" & IO.Path.GetPathRoot(Environment.SystemDirectory).TrimEnd("\"c) & "'", "VolumeSerialNumber"), "SystemDriveSerialNumber")
         End Get
     End Property
 
@@ -47,13 +47,13 @@ Public Class DeviceImplementation
     ''' <returns></returns>
     Public ReadOnly Property MACAddress As IEnumerable(Of String) Implements IDevice.MACAddress
         Get
-            Return Me.GetOnce(Function() New WmiDeviceIdComponent("MACAddress", "Win32_NetworkAdapterConfiguration", "MACAddress").GetValue().Split(","), "MACAddress")
+            Return Me.GetOnce(Function() Wmi("Win32_NetworkAdapterConfiguration WHERE MACAddress IS NOT NULL", "MACAddress").Split(","), "MACAddress")
         End Get
     End Property
 
     Public ReadOnly Property MotherboardSerialNumber As String Implements IDevice.MotherboardSerialNumber
         Get
-            Return Me.GetOnce(Function() New WmiDeviceIdComponent("MotherboardSerialNumber", "Win32_BaseBoard", "SerialNumber").GetValue(), "MotherboardSerialNumber")
+            Return Me.GetOnce(Function() Wmi("Win32_BaseBoard", "SerialNumber"), "MotherboardSerialNumber")
         End Get
     End Property
 
@@ -113,4 +113,11 @@ Public Class DeviceImplementation
             Return ActiveDirectory.RootGroup
         End Get
     End Property
+
+    ' DeviceId 6 reads no drive, board or adapter values (that moved to a Windows package); WMI gives them.
+    Private Shared Function Wmi(classAndFilter As String, propertyName As String) As String
+        Using searcher As New Management.ManagementObjectSearcher($"SELECT {propertyName} FROM {classAndFilter}")
+            Return String.Join(",", From o In searcher.Get().Cast(Of Management.ManagementObject)() Select CStr(o(propertyName)))
+        End Using
+    End Function
 End Class

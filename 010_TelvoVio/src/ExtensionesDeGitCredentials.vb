@@ -27,7 +27,7 @@ Public Module ExtensionesDeGitCredentials
     End Function
 
     <Extension()> Public Function CloneOptions(credentials As GitCredentials) As CloneOptions
-        Return New CloneOptions() With {.CredentialsProvider = credentials.Handler}
+        Return New CloneOptions(New FetchOptions() With {.CredentialsProvider = credentials.Handler})
     End Function
 
     <Extension()> Public Function PullOptions(credentials As GitCredentials) As PullOptions

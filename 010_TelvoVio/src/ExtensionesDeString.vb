@@ -206,7 +206,7 @@ Public Module ExtensionesDeString
                     Dim filename = CType(rule, IncludeRule).Filename
                     Dim file = base.Combine(filename)
                     ' A missing include file is an error; the line is never left in place.
-                    If Not file.Exists Then Throw New FileNotFoundException(String.Format(NotExistsParameter, file.FullName))
+                    If Not file.Exists Then Throw New FileNotFoundException(String.Format(Literals.NotExistsColonParameter, file.FullName))
                     linea = file.ReadAllText
                 End If
             End If

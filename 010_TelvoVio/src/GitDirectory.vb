@@ -131,7 +131,7 @@ Public Class GitDirectory
 
     Public Function RemoteName() As String
         ' Nothing when HEAD has no tracked branch or the branch has no remote.
-        Return TrackedBranch()?.Remote?.Name
+        Return TrackedBranch()?.RemoteName
     End Function
 
     Public Function HasOriginDefined() As Boolean
@@ -165,7 +165,7 @@ Public Class GitDirectory
 
 
     Public Function OriginPath() As String
-        Return TrackedBranch()?.Remote?.Url
+        Return If(RemoteName() Is Nothing, Nothing, Repository.Network.Remotes(RemoteName())?.Url)
     End Function
 
     Public Function TrackedBranch() As Branch

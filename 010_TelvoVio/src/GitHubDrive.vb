@@ -14,7 +14,7 @@ Public Class GitHubDrive
         End Get
     End Property
 
-    Public ReadOnly Property FilesUri As Uri Implements IDrive.FilesUri
+    Public ReadOnly Property FilesUri As Uri
         Get
             Return New Uri($"github://{RepositoryOwner}.{RepositoryName}.{Branch}")
         End Get
@@ -88,7 +88,7 @@ Public Class GitHubDrive
             Branch = parts.ElementAt(2)
             Return
         End If
-        Throw New SydadexException(String.Format(Language.Literals.UrlNotRecognizedAsAwsS3ValidAddressParameterBetweenParentheses, url.ToString))
+        Throw New SydadexException(String.Format(Common.Language.Literals.UrlNotRecognizedAsAwsS3ValidAddressParameterBetweenParentheses, url.ToString))
     End Sub
 
     ''' <summary>
@@ -100,7 +100,7 @@ Public Class GitHubDrive
 
 #Region "Files I/O"
 
-    Public Function CreateFileLocation(path As String) As IFileLocation Implements IGitHubDrive.CreateFileLocation, IDrive.CreateFileLocation
+    Public Function CreateFileLocation(path As String) As IFileLocation Implements IDrive.CreateFileLocation
         Return New GitHubLocation(Me, path)
     End Function
 
@@ -116,7 +116,7 @@ Public Class GitHubDrive
         Dim gh = CreateClient()
 
         Dim files = GetFiles(gh, location)
-        Dim castedFiles = files.Where(Function(c) c.Type = ContentType.File).ToList
+        Dim castedFiles = files.Where(Function(c) c.Type = Octokit.ContentType.File).ToList
 
         If castedFiles.Count = 1 Then
             Dim fi = castedFiles.Single()
@@ -135,7 +135,7 @@ Public Class GitHubDrive
     ''' message names the file.
     ''' </summary>
     Private Sub DeleteFile(client As Octokit.GitHubClient, location As IRelativePathLocation, sha As String)
-        Dim msg = String.Format(Language.Literals.DeletedFileParameterBetweenAccents, DirectCast(location, ILocation).Name)
+        Dim msg = String.Format(Common.Language.Literals.DeletedFileParameterBetweenAccents, DirectCast(location, ILocation).Name)
         Dim args As New DeleteFileRequest(msg, sha, Branch)
         Try
             client.Repository.Content.DeleteFile(RepositoryOwner, RepositoryName, location.Path, args).Wait()
@@ -186,9 +186,9 @@ Public Class GitHubDrive
         Dim base64Content = Convert.ToBase64String(content)
         Dim msg As String = Nothing
         If sha.IsNotNullOrEmpty Then
-            msg = String.Format(Language.Literals.EditedFileParameterBetweenAccents, path)
+            msg = String.Format(Common.Language.Literals.EditedFileParameterBetweenAccents, path)
         Else
-            msg = String.Format(Language.Literals.CreatedFileParameterBetweenAccents, path)
+            msg = String.Format(Common.Language.Literals.CreatedFileParameterBetweenAccents, path)
         End If
 
         'Si encoding no está explicitado, se asume 'utf-8', y esto destroza los bytes enviados, 
@@ -254,11 +254,11 @@ Public Class GitHubDrive
         ' An update must carry the current blob SHA; without one the file is created instead. The
         ' last argument True asks Octokit to Base64-encode the text before sending.
         If sha.IsNotNullOrEmpty Then
-            Dim args As New UpdateFileRequest(String.Format(Language.Literals.EditedFileParameterBetweenAccents, path),
+            Dim args As New UpdateFileRequest(String.Format(Common.Language.Literals.EditedFileParameterBetweenAccents, path),
                                                 content, sha, Branch, True)
             result = contents.UpdateFile(RepositoryOwner, RepositoryName, path, args)
         Else
-            Dim args As New CreateFileRequest(String.Format(Language.Literals.CreatedFileParameterBetweenAccents, path),
+            Dim args As New CreateFileRequest(String.Format(Common.Language.Literals.CreatedFileParameterBetweenAccents, path),
                                                 content, Branch, True)
             result = contents.CreateFile(RepositoryOwner, RepositoryName, path, args)
         End If
@@ -321,7 +321,7 @@ Public Class GitHubDrive
         ' path.
         Dim result = GetFiles(client, location.ParentDirectory, False).FirstOrDefault(Function(c) c.Path = location.Path)
         If result Is Nothing Then
-            Throw New SydadexException(String.Format(Language.Literals.FileNotFoundParameter, location.Path))
+            Throw New SydadexException(String.Format(Common.Language.Literals.FileNotFoundParameter, location.Path))
         Else
             Return result.Sha
         End If
@@ -365,7 +365,7 @@ Public Class GitHubDrive
             End If
             ' Every entry becomes an accessible path, whether or not it is a definition. Folders
             ' get a trailing slash, for example "Reports/".
-            pathList.Add(f.Path & If(f.Type = ContentType.Dir, "/", String.Empty))
+            pathList.Add(f.Path & If(f.Type = Octokit.ContentType.Dir, "/", String.Empty))
         Next
         Dim result = New RegisteredServerInfo
         result.Catalogs = catalogsRegistered
@@ -416,7 +416,7 @@ Public Class GitHubDrive
         ' Directories are marked with a trailing slash; files are not.
         Dim content = GetFiles(CreateClient(), dir, True)
         Dim files = content.Select(
-            Function(content1) If(content1.Type = ContentType.Dir,
+            Function(content1) If(content1.Type = Octokit.ContentType.Dir,
                                     content1.Path & "/", content1.Path))
 
         Return Me.CreateFileLocationsFromPaths(files)
@@ -427,19 +427,19 @@ Public Class GitHubDrive
     ''' </summary>
     Public Function GetFiles(dir As GitHubDirectoryLocation, pattern As String, mode As IO.SearchOption) As IEnumerable(Of IFileLocation)
         Return GetFiles(CreateClient(), dir, mode = IO.SearchOption.AllDirectories) _
-            .Where(Function(c) c.Type = ContentType.File AndAlso c.Path.MatchWildCards(pattern)) _
+            .Where(Function(c) c.Type = Octokit.ContentType.File AndAlso c.Path.MatchWildCards(pattern)) _
             .Select(Function(c) CreateFileLocation(c.Path)).ToList
     End Function
 
     Public Function GetDirectories(dir As GitHubDirectoryLocation) As IEnumerable(Of IDirectoryLocation)
-        Return GetFiles(CreateClient(), dir, False).Where(Function(c) c.Type = ContentType.Dir) _
+        Return GetFiles(CreateClient(), dir, False).Where(Function(c) c.Type = Octokit.ContentType.Dir) _
             .Select(Function(c) CreateDirectoryLocation(c.Path & "/")).ToList
     End Function
 
     Public Function GenerateAccessiblePath(dir As GitHubDirectoryLocation) As AccessiblePath
         ' Folders end with a slash, as in GetFiles(dir).
         Return GetFiles(CreateClient(), dir, True) _
-            .Select(Function(c) If(c.Type = ContentType.Dir, c.Path & "/", c.Path)).ToList.ToAccessiblePath(False)
+            .Select(Function(c) If(c.Type = Octokit.ContentType.Dir, c.Path & "/", c.Path)).ToList.ToAccessiblePath(False)
     End Function
 
     Private Function GetFiles(client As Octokit.GitHubClient, dir As GitHubDirectoryLocation, Optional recursive As Boolean = True) As IEnumerable(Of RepositoryContent)
@@ -467,7 +467,7 @@ Public Class GitHubDrive
         ' Depth first: each folder is followed by its own contents, with one request per folder.
         For Each c In files
             result.Add(c)
-            If c.Type = ContentType.Dir AndAlso recursive Then
+            If c.Type = Octokit.ContentType.Dir AndAlso recursive Then
                 result.AddRange(GetFiles(client, CreateDirectoryLocation(c.Path), True))
             End If
         Next

@@ -8,7 +8,7 @@ Public Class GitHubLocation
 
     Public ReadOnly Property FileName As String Implements Common.IFileLocation.FileName
         Get
-            Return Me.GetFileName
+            Return GetName()
         End Get
     End Property
     Public Property IsReadOnly As Boolean Implements Common.IFileLocation.IsReadOnly
@@ -36,14 +36,14 @@ Public Class GitHubLocation
     Public Sub New(git As GitHubDrive, path As String)
         MyBase.New(git, path)
     End Sub
-    Sub WriteBytes(ByVal bytes() As Byte) Implements IFileLocationFileWritable.WriteBytes
+    Sub WriteBytes(ByVal bytes() As Byte) Implements IFileLocation.WriteBytes
         GitHub.WriteBytes(Me, bytes)
     End Sub
     Sub WriteText(ByVal content As String) Implements IFileLocationFileWritable.WriteText
         GitHub.WriteText(Me, content)
     End Sub
 
-    Sub UpdateReadOnlyState() Implements IFileLocationFileWritable.UpdateReadOnlyState
+    Sub UpdateReadOnlyState() Implements IFileLocation.UpdateReadOnlyState
         ' A file with no SHA is missing from the repository, so it is marked read-only.
         IsReadOnly = GitHub.GetLocationSha(Me).IsNullOrEmpty
     End Sub

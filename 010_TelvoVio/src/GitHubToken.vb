@@ -5,7 +5,7 @@ Public Class GitHubToken
     Implements IGitHubToken
 
     Public Property Token As String Implements IGitHubToken.Token
-    Public Property Name As String Implements IDriveCredentials.Name
+    Public Property Name As String Implements IGitHubToken.Name
 
     Public Sub New()
 
@@ -19,7 +19,7 @@ Public Class GitHubToken
     ''' <summary>
     ''' Returns a result instead of throwing. An empty token fails here without contacting GitHub.
     ''' </summary>
-    Public Function Verify() As ExecutionResult Implements IGitHubToken.Verify
+    Public Function Verify() As ExecutionResult
         If Token.IsNullOrEmpty Then
             Return New ExecutionResult(Common.Language.Literals.TheGitHubTokenMustBeSpecified,
                                        ExecutionResultType.vbRedExclamation)

@@ -4,7 +4,7 @@ Imports Octokit
 ''' assigned.
 ''' </summary>
 Public Class GithubIssue
-    Inherits Entity
+    Inherits Common.Entity
     Implements IGithubIssue
     Public Property Repository As GitHubRepository Implements IGithubIssue.Repository
     Public Property Number As Integer Implements IGithubIssue.Number
@@ -43,13 +43,13 @@ End Class
 ''' Pairs one issue with one label. An issue with several labels needs one of these per label.
 ''' </summary>
 Public Class GithubIssueLabel
-    Inherits Entity
+    Inherits Common.Entity
     Implements IGithubIssueLabel
     Public Property Issue As GithubIssue Implements IGithubIssueLabel.Issue
     Public Property Label As GithubLabel Implements IGithubIssueLabel.Label
 End Class
 Public Class GithubLabel
-    Inherits Entity
+    Inherits Common.Entity
     Implements IGithubLabel
     Public Property Repository As GitHubRepository Implements IGithubLabel.Repository
     Public Property Label As String Implements IGithubLabel.Label

@@ -35,11 +35,11 @@ Public Class GoogleCalendar
         End Try
     End Function
 
-    Public Function GetEvent(eventId As String) As IGoogleCalendarEvent Implements IGoogleCalendar.GetEvent
+    Public Function GetEvent(eventId As String) As IGoogleCalendarEvent
         Return New GoogleCalendarEvent(Me.GetGoogleEvent(eventId))
     End Function
 
-    Public Function GetEvent(startTime As Date, title As String) As IGoogleCalendarEvent Implements IGoogleCalendar.GetEvent
+    Public Function GetEvent(startTime As Date, title As String) As IGoogleCalendarEvent
         Try
             Dim request = CreateCalendarService.Events.List(Me.CalendarID)
             request.TimeMin = startTime.AddMinutes(-10)
@@ -67,7 +67,7 @@ Public Class GoogleCalendar
         End Try
     End Function
 
-    Public Sub DeleteEvent(eventId As String) Implements IGoogleCalendar.DeleteEvent
+    Public Sub DeleteEvent(eventId As String)
         Try
             CreateCalendarService.Events.Delete(Me.CalendarID, eventId).Execute()
         Catch ex As Exception

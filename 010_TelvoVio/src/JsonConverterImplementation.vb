@@ -26,10 +26,18 @@ Public Class JsonConverterImplementation
         Return tmp
     End Function
 
-    Public Function SerializeObject(obj As Object) As String Implements IJsonConverter.SerializeObject
+    Public Function SerializeObject(obj As Object) As String Implements IJsonConverter.Serialize
         Return JsonConvert.SerializeObject(obj, Formatting.Indented)
     End Function
 
+
+    ''' <summary>
+    ''' An object comes back as Convert gives it (a dictionary); arrays and values as ToNetType.
+    ''' </summary>
+    Public Function Deserialize(json As String) As Object Implements IJsonConverter.Deserialize
+        Dim token = JToken.Parse(json)
+        Return If(token.Type = JTokenType.Object, Convert(json), ToNetType(token))
+    End Function
 
     Private Function ToNetType(token As JToken) As Object
         If token.Is(Of JValue) Then

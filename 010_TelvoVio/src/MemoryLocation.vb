@@ -20,7 +20,7 @@ Public Class MemoryLocation
         End Get
     End Property
 
-    Public ReadOnly Property Drive As IDrive Implements IFileLocation.Drive
+    Public ReadOnly Property Drive As IDrive
         Get
             Throw New NotImplementedException()
         End Get

@@ -123,7 +123,7 @@ Public MustInherit Class RegisterKey(Of T)
         ElseIf TypeOf value Is FileSystemInfo Then
             jsonValue = CType(value, FileSystemInfo).FullName
         Else
-            jsonValue = Sql.ExtensionesDeObject.SydadexSerialize(value).EmptyIfNull
+            jsonValue = Sydadex.Sql.ExtensionesDeObject.SydadexSerialize(value).EmptyIfNull
         End If
 
         Registry.SetValue(FullKey, name, jsonValue, RegistryValueKind.String)

@@ -18,7 +18,7 @@ Public NotInheritable Class SquirrelWindows
             Return TryGetOnce(Function() EntryAssembly.UpdateLocation)
         End Get
     End Property
-    Public ReadOnly Property CurrentlyInstalledVersion As Version
+    Public ReadOnly Property CurrentlyInstalledVersion As Version Implements ValmeZo.ISquirrelWindows.CurrentlyInstalledVersion
             Get
             Return TryGetOnce(Function()
                                   Using manually_check_updates = New UpdateManager(Me.ReleaseLocation)
@@ -43,7 +43,7 @@ Public NotInheritable Class SquirrelWindows
 
 #Region "Methods"
 
-    Public Sub UpdateApp()
+    Public Sub UpdateApp() Implements ValmeZo.ISquirrelWindows.UpdateApp
         Dim SerachVersionError As Exception = Nothing
         Dim AvailableVersion = EntryAssembly.TryLastVersionAvaiable(EntryAssembly.AssemblyArchitecture, SerachVersionError)
         Dim CurrentVersion = EntryAssembly.ReleaseVersion

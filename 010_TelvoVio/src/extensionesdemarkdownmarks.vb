@@ -50,7 +50,7 @@ Friend Module ExtensionesdeMarkdownMarks
             Case MarkdownMarks.H6
                 Return "H6"
             Case MarkdownMarks.Quote
-                Return Quote
+                Return "Cita"
             Case Else
                 Return String.Empty
         End Select

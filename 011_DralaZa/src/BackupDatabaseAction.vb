@@ -45,7 +45,7 @@ Inherits EngineAction
 			bak.CopyTo (dest)
 			' Also copies under the bare database name with the same extension, e.g. "Sales.zip"
 			' besides the dated name.
-			Dim bak2 = Sql.Combine(bak.Directory, DatabaseName).SetExtension(bak.FileExtension)
+			Dim bak2 = Sydadex.Sql.Combine(bak.Directory, DatabaseName).SetExtension(bak.FileExtension)
 			Dim dest2 As IFileLocation = dir.Combine(bak2.Name)
 			bak.CopyTo (dest2)
 		End If

@@ -33,8 +33,8 @@ Public Class DataAcessUtilities
                                    If Not b.IntegratedSecurity Then
                                        ' Only the decrypted password is trimmed; the user ID is
                                        ' kept exactly as decrypted.
-                                       b.Password = Sql.Encryption.Decrypt(b.Password).Trim()
-                                       b.UserID = Sql.Encryption.Decrypt(b.UserID)
+                                       b.Password = Sydadex.Sql.Encryption.Decrypt(b.Password).Trim()
+                                       b.UserID = Sydadex.Sql.Encryption.Decrypt(b.UserID)
                                    End If
                                    Return b.ConnectionString
                                Catch ex As Exception

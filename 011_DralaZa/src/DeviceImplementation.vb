@@ -15,7 +15,7 @@ Public Class DeviceImplementation
             ' changing the system drive gives a different id.
             Dim id = New Global.DeviceId.DeviceIdBuilder() _
             .AddMachineName() _
-            .AddComponent("SystemDriveSerialNumber", New Global.DeviceId.Components.DeviceIdComponent(Function() SystemDriveSerialNumber)) _
+            .AddSystemDriveSerialNumber() _
             .ToString()
             ' The session entry is closed before returning so that it covers only the id build.
             session.Stop()
@@ -31,7 +31,7 @@ Public Class DeviceImplementation
 
     ReadOnly Property SystemDriveSerialNumber As String Implements IDevice.SystemDriveSerialNumber
         Get
-            Return CStr(GetOnce(Function() Wmi("Win32_LogicalDisk WHERE DeviceID='" & IO.Path.GetPathRoot(Environment.SystemDirectory).TrimEnd("\"c) & "'", "VolumeSerialNumber"), "SystemDriveSerialNumber"))
+            Return CStr(GetOnce(Function() New Global.DeviceId.Components.SystemDriveSerialNumberDeviceIdComponent().GetValue(), "SystemDriveSerialNumber"))
         End Get
     End Property
 
@@ -39,14 +39,7 @@ Public Class DeviceImplementation
         Get
             ' The serial is read through WMI from Win32_BaseBoard.SerialNumber, so it relies on
             ' WMI being available.
-            Return CStr(GetOnce(Function() Wmi("Win32_BaseBoard", "SerialNumber"), "MotherboardSerialNumber"))
+            Return CStr(GetOnce(Function() New Global.DeviceId.Components.WmiDeviceIdComponent("MotherboardSerialNumber", "Win32_BaseBoard", "SerialNumber").GetValue(), "MotherboardSerialNumber"))
         End Get
     End Property
-
-    ' DeviceId 6 reads no drive or board serials (that moved to a Windows package); WMI gives them.
-    Private Shared Function Wmi(classAndFilter As String, propertyName As String) As String
-        Using searcher As New Management.ManagementObjectSearcher($"SELECT {propertyName} FROM {classAndFilter}")
-            Return String.Join(",", From o In searcher.Get().Cast(Of Management.ManagementObject)() Select CStr(o(propertyName)))
-        End Using
-    End Function
 End Class

@@ -12,7 +12,7 @@ Module ExtensionesDeAmazonS3Client
             ' The response holds an open ResponseStream that the caller must dispose.
             Return client.GetObjectAsync(req).Result
         Catch e As AggregateException
-            Throw Sql.RelevantException(e)
+            Throw Sydadex.Sql.RelevantException(e)
         End Try
     End Function
 
@@ -21,7 +21,7 @@ Module ExtensionesDeAmazonS3Client
         Try
             Return client.ListObjectsAsync(req).Result
         Catch e As AggregateException
-            Throw Sql.RelevantException(e)
+            Throw Sydadex.Sql.RelevantException(e)
         End Try
     End Function
 
@@ -30,7 +30,7 @@ Module ExtensionesDeAmazonS3Client
         Try
             client.PutObjectAsync(req).Wait()
         Catch e As AggregateException
-            Throw Sql.RelevantException(e)
+            Throw Sydadex.Sql.RelevantException(e)
         End Try
     End Sub
 
@@ -39,7 +39,7 @@ Module ExtensionesDeAmazonS3Client
         Try
             client.GetObjectMetadataAsync(req).Wait()
         Catch e As AggregateException
-            Throw Sql.RelevantException(e)
+            Throw Sydadex.Sql.RelevantException(e)
         End Try
     End Sub
 
@@ -48,7 +48,7 @@ Module ExtensionesDeAmazonS3Client
         Try
             client.DeleteObjectAsync(req).Wait()
         Catch e As AggregateException
-            Throw Sql.RelevantException(e)
+            Throw Sydadex.Sql.RelevantException(e)
         End Try
     End Sub
 
@@ -57,7 +57,7 @@ Module ExtensionesDeAmazonS3Client
         Try
             client.CopyObjectAsync(req).Wait()
         Catch e As AggregateException
-            Throw Sql.RelevantException(e)
+            Throw Sydadex.Sql.RelevantException(e)
         End Try
     End Sub
 

@@ -36,7 +36,7 @@ Public Class GitHubDirectoryLocation
     ''' <summary>
     ''' Removes the whole directory through the drive, not just this entry.
     ''' </summary>
-    Public Overrides Sub Delete() Implements IRelativePathLocation.Delete
+    Public Overrides Sub Delete()
         GitHub.DeleteDirectory(Me)
     End Sub
 
