@@ -106,14 +106,14 @@ Imports Sydadex.Sql
             Throw New NotImplementedException()
         End Set
     End Property
-    Public Function LastCached() As Date? Implements IUserGroup.LastCached
+    Public Function LastCached() As Date?
         Return Me._LastCached
     End Function
 
     ''' <summary>
     ''' Clears every cache, including per-user lookups. The next access queries the directory again.
     ''' </summary>
-    Public Sub ForgiveGroupsAndUsers() Implements IUserGroup.ForgiveUsers
+    Public Sub ForgiveGroupsAndUsers()
         Me._Groups = Nothing
         Me._Users = Nothing
         Me._AllEntries = Nothing
@@ -138,10 +138,10 @@ Imports Sydadex.Sql
     ''' </summary>
     Public Shared ReadOnly ActiveDirectoryScapedCharacters As Char() = {",", "\", "#", "+", "<", ">", ";", """", "="}
 
-    Public Function UserGroupsCachedCount() As Integer Implements IUserGroup.UserGroupsCachedCount
+    Public Function UserGroupsCachedCount() As Integer
         Return Me.GroupsForUsers.Count
     End Function
-    Public Function FindGroupsOf(userName As String) As IEnumerable(Of String) Implements IUserGroup.FindGroupsOf
+    Public Function FindGroupsOf(userName As String) As IEnumerable(Of String) Implements IActiveDirectoryGroup.FindGroupsOf
 
         ' Each result is cached under the name as passed, including an empty result from a failed
         ' search.

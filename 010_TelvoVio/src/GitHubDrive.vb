@@ -135,7 +135,7 @@ Public Class GitHubDrive
     ''' message names the file.
     ''' </summary>
     Private Sub DeleteFile(client As Octokit.GitHubClient, location As IRelativePathLocation, sha As String)
-        Dim msg = String.Format(Common.Language.Literals.DeletedFileParameterBetweenAccents, DirectCast(location, ILocation).Name)
+        Dim msg = String.Format(Common.Language.Literals.DeletedFileParameterBetweenAccents, IO.Path.GetFileName(location.Path))
         Dim args As New DeleteFileRequest(msg, sha, Branch)
         Try
             client.Repository.Content.DeleteFile(RepositoryOwner, RepositoryName, location.Path, args).Wait()

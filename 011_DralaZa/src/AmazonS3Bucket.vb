@@ -141,7 +141,7 @@ Public Class AmazonS3Bucket
         CreateEngine.Execute(action)
     End Sub
 
-    Public Function UploadToFolder(folderName As PathString, file As FileInfo, baseDir As DirectoryInfo) As PathString Implements IAmazonS3Bucket.UploadToFolder
+    Public Function UploadToFolder(folderName As PathString, file As FileInfo, baseDir As DirectoryInfo) As PathString
         ' Checked first, because RelativePathFrom needs the file to be inside baseDir.
         If Not baseDir.Contains(file) Then
             Throw New SydadexException(String.Format(Literals.TheFileNotWithinBaseFolderParameterBetweenParentheses, file.ToString))
@@ -155,7 +155,7 @@ Public Class AmazonS3Bucket
         Return longKey
     End Function
 
-    Public Function GetString(key As String) As String Implements IAmazonS3Bucket.GetString
+    Public Function GetString(key As String) As String
         Return GetStream(key).GetString()
     End Function
 
@@ -192,7 +192,7 @@ Public Class AmazonS3Bucket
         Return client.GetObject(requestObject).ResponseStream()
     End Function
 
-    Public Sub Delete(path As PathString) Implements IAmazonS3Bucket.Delete
+    Public Sub Delete(path As PathString)
         Dim deleteRequest As DeleteObjectRequest = New DeleteObjectRequest With {
             .BucketName = BucketName,
             .Key = path.ToWebSlashes
@@ -223,7 +223,7 @@ Public Class AmazonS3Bucket
         Return client.ListObjects(queryRequest).S3Objects.Count() = 1
     End Function
 
-    Public Function FilePermission(key As String) As AccessType Implements IDrive.FilePermission
+    Public Function FilePermission(key As String) As AccessType
         ' Always Write, whatever the key.
         Return AccessType.Write
     End Function

@@ -62,7 +62,7 @@ Public Class AmazonS3DirectoryLocation
         }
     End Function
 
-    Public Function GetFiles(Optional pattern As String = Nothing, Optional mode As SearchOption = SearchOption.AllDirectories) As IEnumerable(Of IFileLocation) Implements IDirectoryLocation.GetFiles
+    Public Function GetFiles(pattern As String, mode As SearchOption) As IEnumerable(Of IFileLocation) Implements IDirectoryLocation.GetFiles
         Return Bucket.GetFiles(Me, pattern, mode)
     End Function
 
@@ -75,13 +75,13 @@ Public Class AmazonS3DirectoryLocation
     End Function
 
     <NoSerialize>
-    Public ReadOnly Property AbsoluteUri As Uri Implements ILocation.AbsoluteUri
+    Public ReadOnly Property AbsoluteUri As Uri
         Get
             Return Bucket.Uri.CombineUrl(Path)
         End Get
     End Property
 
-    Public ReadOnly Property Drive As IDrive Implements IDrive.IDriveDirectoryLocation.Drive
+    Public ReadOnly Property Drive As IDrive Implements IDirectoryLocation.Drive
         Get
             Return Bucket
         End Get

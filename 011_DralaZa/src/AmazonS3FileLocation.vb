@@ -15,7 +15,7 @@ Public Class AmazonS3FileLocation
         End Get
     End Property
 
-    Public Property IsReadOnly As Boolean Implements ILocation.IsReadOnly
+    Public Property IsReadOnly As Boolean Implements IFileLocation.IsReadOnly
 
     ''' <summary>
     ''' Skips UpdateReadOnlyState, so IsReadOnly stays False until it is set.
@@ -35,14 +35,14 @@ Public Class AmazonS3FileLocation
         UpdateReadOnlyState()
     End Sub
 
-    Public Sub WriteBytes(bytes() As Byte, permission As S3CannedACL) Implements IFileLocation.WriteBytes
+    Public Overloads Sub WriteBytes(bytes() As Byte, permission As S3CannedACL)
         ' Size in megabytes with two decimals. Example: 3,145,728 bytes is shown as 3.00.
         Dim sessionItem = SessionInformation.Add(String.Format(Literals.FileOfParameterMbUploadedToColonParameter, "{0:N2}".ApplyFormatTo(bytes.Length / 1024 / 1024), Localizator))
         Bucket.Upload(bytes, Me.Path, permission)
         sessionItem.Stop()
     End Sub
 
-    Public Overloads Sub WriteBytes(bytes() As Byte)
+    Public Overloads Sub WriteBytes(bytes() As Byte) Implements IFileLocation.WriteBytes
         ' The default write is private.
         WriteBytes(bytes, UploadToS3Action.PrivateACL)
     End Sub
@@ -59,7 +59,7 @@ Public Class AmazonS3FileLocation
     ''' Called from the constructors. Any failure in the lookup or the credentials marks the
     ''' file read-only instead of throwing.
     ''' </summary>
-    Public Overloads Sub UpdateReadOnlyState()
+    Public Overloads Sub UpdateReadOnlyState() Implements IFileLocation.UpdateReadOnlyState
         Try
             Me.FindRegisteredServer()
             Bucket.CurrentCredentials()

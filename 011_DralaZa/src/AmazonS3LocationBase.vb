@@ -14,13 +14,13 @@ Public MustInherit Class AmazonS3LocationBase
     ''' data.
     ''' </summary>
     <Sql.NoSerialize()>
-    ReadOnly Property Name As String Implements Common.IRelativePathLocation.Name
+    ReadOnly Property Name As String
         Get
             Return GetName()
         End Get
     End Property
 
-    ReadOnly Property Localizator As String Implements Common.IPathLocation.Localizator
+    ReadOnly Property Localizator As String Implements Common.IRelativePathLocation.Localizator
         Get
             Return $"{Bucket.FilesUri.ToString()}{Path}"
         End Get

@@ -20,17 +20,17 @@ Public Class BackupAction
     'recibe *, AdventureWorks, Tienda%, (e incluso !Tienda) Etr Null/WhiteSpaces = *
     Public Property DatabasePattern As String = "*"
 
-    Public Property BakLocation As IDirectoryLocation Implements IBackableAction.BakLocation
+    Public Property BakLocation As IDirectoryLocation
 
     Public Property ZipFiles As Boolean = True
 
-    Public Property Rotation As RotationDefinition Implements IBackableAction.Rotation
+    Public Property Rotation As RotationDefinition
 
     ''' <summary>
     ''' Its own BakLocation wins over the engine's. Returns Nothing when neither is set or
     ''' engine is Nothing.
     ''' </summary>
-    Function ActualBakLocation(ByVal engine As EngineContext) As IDirectoryLocation Implements IBackableAction.ActualBakLocation
+    Function ActualBakLocation(ByVal engine As EngineContext) As IDirectoryLocation
         If BakLocation IsNot Nothing Then
             Return BakLocation
         Else
@@ -38,7 +38,7 @@ Public Class BackupAction
         End If
     End Function
 
-    Function ActualOutputDirectory(ByVal engine As EngineContext) As DirectoryInfo Implements IBackableAction.ActualOutputDirectory
+    Function ActualOutputDirectory(ByVal engine As EngineContext) As DirectoryInfo
         If OutDirectory Is Nothing Then
             ' Only the text before the first "#" is used, e.g. "SQL01#2" gives folder "SQL01".
             ' This reads Me.Connection directly, so Connection must be set even though
@@ -56,7 +56,7 @@ Public Class BackupAction
     ''' Default indexed property: action(engine) yields this action's connection or else the
     ''' engine's.
     ''' </summary>
-    Default Public ReadOnly Property ActualConnection(engine As EngineContext) As IDataSource Implements IBackableAction.ActualConnection
+    Default Public ReadOnly Property ActualConnection(engine As EngineContext) As IDataSource
         Get
             Return If(Me.Connection, engine.Connection)
         End Get
@@ -81,7 +81,7 @@ Public Class BackupAction
         Next
     End Sub
 
-    Friend Function Databases() As IEnumerable(Of String) Implements IBackableAction.Databases
+    Friend Function Databases() As IEnumerable(Of String)
         ' Uses Me.Connection, not ActualConnection.
         Return Me.Connection.Databases _
             .Where(Function(db) db.MatchWildCards(Me.DatabasePattern))
@@ -98,7 +98,7 @@ Public Class BackupAction
     ''' Overrides the computed machine/instance folder when set; it is not serialized.
     ''' </summary>
     <NoSerialize>
-    Public Property OutDirectory As DirectoryInfo Implements IBackableAction.OutDirectory
+    Public Property OutDirectory As DirectoryInfo
 
     Public Overrides Function ToString() As String
         ' ServerName access can throw, for instance with no Connection, so ToString falls back

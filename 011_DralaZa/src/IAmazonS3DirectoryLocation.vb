@@ -1,3 +1,5 @@
+Imports ValmeZo
+
 Public Interface IAmazonS3DirectoryLocation
-    ReadOnly Property DirectoryName As String
+    Inherits IDirectoryLocation
 End Interface

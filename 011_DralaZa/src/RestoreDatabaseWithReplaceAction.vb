@@ -13,7 +13,7 @@ Public Class RestoreDatabaseWithReplaceAction
     Implements IBackableAction
 
     Public Property BackupEnabled As Boolean = True Implements IBackableAction.BackupEnabled
-    Public Property Target As IDataSource Implements IBackableAction.Target
+    Public Property Target As IDataSource
     Public Property Source As RestoreSource
     Public Property SourceDatabaseName As String
     Public Property BakFile As FileInfo
