@@ -17,7 +17,7 @@ Public Class DeviceImplementation
     Public ReadOnly Property DeviceId As String Implements IDevice.DeviceId
         Get
             Return Me.GetOnce(Function()
-                                  Dim sessionItem = Sql.SessionInformation.Add(Language.Literals.DeviceIdentification)
+                                  Dim sessionItem = Sydadex.Sql.SessionInformation.Add(Language.Literals.DeviceIdentification)
                                   Dim id As String = New DeviceIdBuilder().AddMachineName().AddComponent("SystemDriveSerialNumber", New DeviceIdComponent(Function() SystemDriveSerialNumber)).ToString()
                                   sessionItem.Stop()
                                   Return id

@@ -32,19 +32,4 @@ Public MustInherit Class GitHubLocationBase
     End Function
 
     Public MustOverride Sub Delete() Implements Common.IRelativePathLocation.Delete
-
-    ''' <summary>
-    ''' The last segment of the path, without a folder's trailing slash: "docs/img/" gives "img".
-    ''' </summary>
-    Protected Function GetName() As String
-        Return Path.TrimEnd("/"c).Split("/"c).Last
-    End Function
-
-    ''' <summary>
-    ''' The folder above this location on the drive; the root for a top-level path.
-    ''' </summary>
-    Private Function GetParentDirectory(drive As IDrive) As Common.IDirectoryLocation
-        Dim trimmed = Path.TrimEnd("/"c)
-        Return drive.CreateDirectoryLocation(trimmed.Substring(0, trimmed.LastIndexOf("/"c) + 1))
-    End Function
 End Class

@@ -103,7 +103,7 @@ Public Class AmazonS3Bucket
     Public ReadOnly Property DefaultCredentials As IDriveCredentials Implements IDrive.DefaultCredentials
         Get
             ' Returns Nothing when no Environment is set.
-            Return Environment?.AmazonKey
+            Return Config.Common.Environment?.AmazonKey
         End Get
     End Property
 

@@ -9,7 +9,7 @@ Public Module ExtensionesDeEngineContext
 
     Private Function ValidAmazonKey(engine As EngineContext) As AmazonKey
         ' A missing engine key is replaced by a new AmazonKey before the cast.
-        Return engine.AmazonKey.IfIsNull(Of IAmazonKey)(New AmazonKey).Cast(Of AmazonKey)()
+        Return engine.AmazonKey.IfIsNull(New AmazonKey).Cast(Of AmazonKey)()
     End Function
 
 End Module

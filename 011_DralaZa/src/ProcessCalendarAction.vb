@@ -33,7 +33,7 @@ Public Class ProcessCalendarAction
         ' The data model must be current before the process row is written.
         UpdateIfNeeded(db)
 
-        Dim ii = New CalendarProcess With {
+        Dim ii = New CalendarProcessLog With {
             .Date = hoy}
 
         Try
@@ -86,7 +86,7 @@ Public Class ProcessCalendarAction
         Return Me.DownloadDirectory.GetFilesTopDirectory("*.txt").OrderByDescending(Function(f) f.ModificationDate)
     End Function
 
-    Sub ProcessPendingFiles(ByVal process As CalendarProcess, ByVal engine As Common.EngineContext, ByVal logger As Common.SydadexLogger)
+    Sub ProcessPendingFiles(ByVal process As CalendarProcessLog, ByVal engine As Common.EngineContext, ByVal logger As Common.SydadexLogger)
         ' A failing file is logged and flags the process as in error, but the loop goes on and
         ' the file stays for the next run.
         For Each fic In Me.Files
@@ -116,7 +116,7 @@ Public Class ProcessCalendarAction
 
         If TypeOf item Is CalendarEvent Then Return Sub() Me.ProcessEvent(DirectCast(item, CalendarEvent))
         If TypeOf item Is CalendarSession Then Return Sub() Me.ProcessSession(DirectCast(item, CalendarSession))
-        If TypeOf item Is CalendarUserDevice Then Return Sub() Me.ProcessUserDevice(DirectCast(item, CalendarUserDevice))
+        If TypeOf item Is UserDeviceEntity Then Return Sub() Me.ProcessUserDevice(DirectCast(item, UserDeviceEntity))
         If TypeOf item Is CalendarException Then Return Sub() Me.ProcessException(DirectCast(item, CalendarException))
         If TypeOf item Is History Then Return Sub() Me.ProcessHistory(DirectCast(item, History))
         If TypeOf item Is Licence Then Return Sub() Me.ProcessLicence(DirectCast(item, Licence))
@@ -151,7 +151,7 @@ Public Class ProcessCalendarAction
         item.AcceptChanges
     End Sub
 
-    Sub ProcessUserDevice(item As CalendarUserDevice)
+    Sub ProcessUserDevice(item As UserDeviceEntity)
         item = New CalendarDatabase(Me.Connection).GetOrAdd(item)
         item.AcceptChanges
     End Sub

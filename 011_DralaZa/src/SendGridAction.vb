@@ -35,7 +35,7 @@ Public Class SendGridAction
         ' mail from
         Dim fromMailDic = CreateMailDic(Me.FromAddress, Me.DisplayName)
         ' The display name is included only when DisplayName is set.
-        action.Data.Add("from", SydadexSerialize(fromMailDic).ToExpression)
+        action.Data.Add("from", fromMailDic.SydadexSerialize.ToExpression)
 
         ' mail content
         If Content IsNot Nothing Then
@@ -44,7 +44,7 @@ Public Class SendGridAction
             Dim contentDic As New Dictionary
             contentDic.Add("type", "text/plain")
             contentDic.Add("value", Content.Evaluate(engine))
-            action.Data.Add("content", ("EXPRESSION_LIST " + SydadexSerialize(New List(Of Dictionary)({contentDic}))).ToExpression)
+            action.Data.Add("content", ("EXPRESSION_LIST " + New List(Of Dictionary)({contentDic}).SydadexSerialize).ToExpression)
         End If
 
         ' mail recipients
@@ -73,7 +73,7 @@ Public Class SendGridAction
         ' Count is used as a Boolean. With no recipient list at all, the personalizations key is
         ' left out.
         If personalizations.Count Then
-            action.Data.Add("personalizations", ("EXPRESSION_LIST " + SydadexSerialize(personalizations)).ToExpression)
+            action.Data.Add("personalizations", ("EXPRESSION_LIST " + personalizations.SydadexSerialize).ToExpression)
         End If
 
         Return action

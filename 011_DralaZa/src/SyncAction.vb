@@ -82,7 +82,7 @@ Public MustInherit Class SyncAction
     Function GetTargetSnapshot(engine As EngineContext) As SnapshotDirectoryInfo
         Dim sequence As String = "DirectorySnapshot.txt"
         If Me.Exists(sequence, engine) Then
-            Return SydadexDeserialize(Of SnapshotDirectoryInfo)(ReadOnTarget(sequence, engine))
+            Return ReadOnTarget(sequence, engine).SydadexDeserialize(Of SnapshotDirectoryInfo)
         End If
         Return Nothing
     End Function
