@@ -38,8 +38,8 @@ Public Class CreateStaticWebAction
         End Sub
     End Class
     Protected Overrides Sub Invoke(engine As EngineContext, logger As SydadexLogger)
-        If OutputDirectory Is Nothing Then Throw New ArgumentNullException(String.Format(OutputFolderNotSpecifiedParameterBetweenParentheses, nameOf(OutputDirectory)))
-        If Site Is Nothing Then Throw New ArgumentNullException(String.Format(PageToGenerateNotSpecifiedParameter, nameOf(Site)))
+        If OutputDirectory Is Nothing Then Throw New ArgumentNullException(String.Format(Literals.OutputFolderNotSpecifiedParameterBetweenParentheses, nameOf(OutputDirectory)))
+        If Site Is Nothing Then Throw New ArgumentNullException(String.Format(Literals.PageToGenerateNotSpecifiedParameter, nameOf(Site)))
 
 
         RouteServer = New SiteRouter(Site)
@@ -73,7 +73,7 @@ Public Class CreateStaticWebAction
             Catch ex As Exception
                 ' The first failing page aborts the whole run. The report then keeps its last
                 ' periodic state.
-                Throw New SydadexException(String.Format(UnexpectedProblemGeneratingThePageParameter, item.Uri.ToString), ex)
+                Throw New SydadexException(String.Format(Literals.UnexpectedProblemGeneratingThePageParameter, item.Uri.ToString), ex)
             End Try
             i += 1
             ' The report is rewritten every 10 pages, and once more at the end.
@@ -89,7 +89,7 @@ Public Class CreateStaticWebAction
         ' the item.
         Dim targetFile = OutputDirectory.Combine([ConversionDictionary]([route].ToString))
         targetFile.Directory.CreateIfNotExists
-        logger.WriteLine(String.Format(GeneratingParameterBetweenQuotes, route))
+        logger.WriteLine(String.Format(Literals.GeneratingParameterBetweenQuotes, route))
 
         Dim request As New ServerRequest(route, User)
         Dim xDoc As System.Xml.Linq.XDocument = RouteServer.GetResponse(request, True).StringContent.TryToXml
@@ -120,7 +120,7 @@ Public Class CreateStaticWebAction
             targetFile.WriteText(xDoc.ToString)
         Else
             ' Content that does not parse as XML stops generation.
-            Throw New SydadexException(String.Format(NotValidXMLFileParameterBetweenParenthesesColonParameter, route, targetfile.FullName))
+            Throw New SydadexException(String.Format(Literals.NotValidXMLFileParameterBetweenParenthesesColonParameter, route, targetfile.FullName))
         End If
     End Sub
 
