@@ -88,7 +88,7 @@ Public Class GitHubDrive
             Branch = parts.ElementAt(2)
             Return
         End If
-        Throw New SydadexException(String.Format(Common.Language.Literals.UrlNotRecognizedAsAwsS3ValidAddressParameterBetweenParentheses, url.ToString))
+        Throw New SydadexException(String.Format(ValmeZo.Language.Literals.UrlNotRecognizedAsAwsS3ValidAddressParameterBetweenParentheses, url.ToString))
     End Sub
 
     ''' <summary>
@@ -135,7 +135,7 @@ Public Class GitHubDrive
     ''' message names the file.
     ''' </summary>
     Private Sub DeleteFile(client As Octokit.GitHubClient, location As IRelativePathLocation, sha As String)
-        Dim msg = String.Format(Common.Language.Literals.DeletedFileParameterBetweenAccents, IO.Path.GetFileName(location.Path))
+        Dim msg = String.Format(ValmeZo.Language.Literals.DeletedFileParameterBetweenAccents, IO.Path.GetFileName(location.Path))
         Dim args As New DeleteFileRequest(msg, sha, Branch)
         Try
             client.Repository.Content.DeleteFile(RepositoryOwner, RepositoryName, location.Path, args).Wait()
@@ -186,9 +186,9 @@ Public Class GitHubDrive
         Dim base64Content = Convert.ToBase64String(content)
         Dim msg As String = Nothing
         If sha.IsNotNullOrEmpty Then
-            msg = String.Format(Common.Language.Literals.EditedFileParameterBetweenAccents, path)
+            msg = String.Format(ValmeZo.Language.Literals.EditedFileParameterBetweenAccents, path)
         Else
-            msg = String.Format(Common.Language.Literals.CreatedFileParameterBetweenAccents, path)
+            msg = String.Format(ValmeZo.Language.Literals.CreatedFileParameterBetweenAccents, path)
         End If
 
         'Si encoding no está explicitado, se asume 'utf-8', y esto destroza los bytes enviados, 
@@ -254,11 +254,11 @@ Public Class GitHubDrive
         ' An update must carry the current blob SHA; without one the file is created instead. The
         ' last argument True asks Octokit to Base64-encode the text before sending.
         If sha.IsNotNullOrEmpty Then
-            Dim args As New UpdateFileRequest(String.Format(Common.Language.Literals.EditedFileParameterBetweenAccents, path),
+            Dim args As New UpdateFileRequest(String.Format(ValmeZo.Language.Literals.EditedFileParameterBetweenAccents, path),
                                                 content, sha, Branch, True)
             result = contents.UpdateFile(RepositoryOwner, RepositoryName, path, args)
         Else
-            Dim args As New CreateFileRequest(String.Format(Common.Language.Literals.CreatedFileParameterBetweenAccents, path),
+            Dim args As New CreateFileRequest(String.Format(ValmeZo.Language.Literals.CreatedFileParameterBetweenAccents, path),
                                                 content, Branch, True)
             result = contents.CreateFile(RepositoryOwner, RepositoryName, path, args)
         End If
@@ -321,7 +321,7 @@ Public Class GitHubDrive
         ' path.
         Dim result = GetFiles(client, location.ParentDirectory, False).FirstOrDefault(Function(c) c.Path = location.Path)
         If result Is Nothing Then
-            Throw New SydadexException(String.Format(Common.Language.Literals.FileNotFoundParameter, location.Path))
+            Throw New SydadexException(String.Format(ValmeZo.Language.Literals.FileNotFoundParameter, location.Path))
         Else
             Return result.Sha
         End If
