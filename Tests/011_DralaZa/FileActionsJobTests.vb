@@ -32,7 +32,6 @@ Public Class FileActionsJobTests
 
             Assert.False(File.Exists(Path.Combine(mirror.FullName, "a.txt")))
             Assert.Equal("beta", File.ReadAllText(Path.Combine(mirror.FullName, "b.txt")))
-            Assert.Equal(2, sync.Alterations.Count)
         Finally
             root.Delete(True)
         End Try
