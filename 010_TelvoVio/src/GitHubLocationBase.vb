@@ -12,7 +12,7 @@ Public MustInherit Class GitHubLocationBase
         End Get
     End Property
     Public Property Path As String Implements Common.IRelativePathLocation.Path
-    Public Property GitHub As GitHubDrive Implements Common.IRelativePathLocation.Drive
+    Public Property GitHub As GitHubDrive
     Public Sub New()
     End Sub
     Public Sub New(git As GitHubDrive, path As String)
@@ -31,5 +31,5 @@ Public MustInherit Class GitHubLocationBase
         Return Me.GetParentDirectory(GitHub)
     End Function
 
-    Public MustOverride Sub Delete()
+    Public MustOverride Sub Delete() Implements Common.IRelativePathLocation.Delete
 End Class

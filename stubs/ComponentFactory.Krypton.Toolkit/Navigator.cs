@@ -21,8 +21,9 @@ namespace ComponentFactory.Krypton.Navigator
     public enum BarMultiline { Singleline, Multiline, Exactline, Shrinkline, Expandline }
     public enum BarItemSizing { Individual, SameHeight, SameWidth, SameWidthAndHeight }
 
-    public class KryptonPage : TabPage
+    public class KryptonPage : TabPage, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         public KryptonPage() { }
         public KryptonPage(string text) : base(text) { }
         public string TextTitle { get; set; }
@@ -33,7 +34,11 @@ namespace ComponentFactory.Krypton.Navigator
         public Image ImageLarge { get; set; }
         public string UniqueName { get; set; }
         public int LastVisibleSet { get; set; }
-        public Size MinimumSize2 { get; set; }
+        public Size AutoHiddenSlideSize { get; set; }
+        public int Flags { get; set; }
+        public LabelStyle ToolTipStyle { get; set; }
+        public KryptonContextMenu KryptonContextMenu { get; set; }
+        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get; } = new ButtonSpecCollection<ButtonSpecAny>();
         public PaletteState StateCommon { get { return new PaletteState(this); } }
     }
 
@@ -75,8 +80,9 @@ namespace ComponentFactory.Krypton.Navigator
         public bool ShowContextMenu { get; set; }
     }
 
-    public class KryptonNavigator : TabControl
+    public class KryptonNavigator : TabControl, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { } void ISupportInitialize.EndInit() { }
         private readonly NavigatorSettings settings = new NavigatorSettings();
         public KryptonNavigator() { Pages = new KryptonPageCollection(this); StateCommon = new PaletteState(this); }
         public KryptonPageCollection Pages { get; private set; }
@@ -91,6 +97,8 @@ namespace ComponentFactory.Krypton.Navigator
         public PaletteState StateCommon { get; private set; }
         public bool AllowPageDrag { get; set; }
         public bool AllowTabFocus { get; set; }
+        public bool AllowPageReorder { get; set; }
+        public PaletteBackStyle PageBackStyle { get; set; }
         public string UniqueName { get; set; }
         public KryptonPage SelectedPage { get { return (KryptonPage)SelectedTab; } set { SelectedTab = value; } }
         public event EventHandler SelectedPageChanged;

@@ -30,7 +30,7 @@ Friend Class ucGrafico
     ''' Both map chart objects to the property objects shown in frmPropiedades; DicSeries is rebuilt
     ''' on every Actualizar.
     ''' </summary>
-    Dim DicSeries As New Dictionary(Of Series, PropiedadesSerie)
+    Dim DicSeries As New Dictionary(Of System.Windows.Forms.DataVisualization.Charting.Series, PropiedadesSerie)
     Dim DicEjes As New Dictionary(Of Axis, PropiedadesEje)
 
     Public PanelBase As Panel
@@ -43,11 +43,11 @@ Friend Class ucGrafico
 
 
     Public Event Pintando(ByVal sender As Object) Implements IControlPanelBase.Pintando
-    Public Sub App_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+    Public Sub App_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Chart1.Paint
         RaiseEvent Pintando(Me)
     End Sub
     Public Event DragOverDependencia(ByVal sender As Object, ByVal e As DragEventArgs) Implements IControlPanelBase.DragOverDependencia
-    Private Sub App_DragOver(ByVal sender As Object, ByVal e As DragEventArgs)
+    Private Sub App_DragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles Chart1.DragOver
         ' Only drags carrying a Dependencia are forwarded; other drag data is ignored.
         If e.Data.GetDataPresent(GetType(Dependencia)) Then RaiseEvent DragOverDependencia(Me, e)
     End Sub
@@ -55,7 +55,7 @@ Friend Class ucGrafico
     Public Event BeginDragDependencia(ByVal sender As Object, ByVal e As MouseEventArgs) Implements IControlPanelBase.BeginDragDependencia
 
     Public Event DropDependencia(ByVal sender As Object, ByVal e As DragEventArgs) Implements IControlPanelBase.DropDependencia
-    Private Sub App_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
+    Private Sub App_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles Chart1.DragDrop
         If e.Data.GetDataPresent(GetType(Dependencia)) Then RaiseEvent DropDependencia(Me, e)
     End Sub
 
@@ -137,7 +137,7 @@ Friend Class ucGrafico
                 Do While indicador IsNot Nothing
                     If indicador.EsIndicador And indicador.Visible Then
                         If Not PanelBase.ConsultaPrincipal.EsPivot Then
-                            Dim Serie As Series = Nothing
+                            Dim Serie As System.Windows.Forms.DataVisualization.Charting.Series = Nothing
 
                             ' Series names must be unique within the chart's collection, so two
                             ' visible indicators with the same name cannot both be added.
@@ -178,7 +178,7 @@ Friend Class ucGrafico
                             For Each rv As DataRowView In q.ColumnasPivotadas
                                 contador += 1
                                 Dim valorpivot As String = q.NombreColumnaPivotada(contador - 1)
-                                Dim Serie As Series = Chart1.Series.Add(indicador.Nombre & " " & valorpivot)
+                                Dim Serie As System.Windows.Forms.DataVisualization.Charting.Series = Chart1.Series.Add(indicador.Nombre & " " & valorpivot)
 
                                 Serie.LabelFormat = indicador.Formato
                                 Serie.Item("PieDrawingStyle") = "SoftEdge"
@@ -292,7 +292,7 @@ Friend Class ucGrafico
 
     End Sub
 
-    Private Sub Chart1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Chart1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Chart1.MouseMove
         Dim h As HitTestResult
         Try
             ' A failed hit test shows a message and leaves the tooltip unchanged.
@@ -344,7 +344,7 @@ Friend Class ucGrafico
         ElseIf HR.ChartElementType = ChartElementType.LegendItem Then
             Dim li As LegendItem = HR.Object
             ' Legend items are matched to series by name.
-            For Each serieleyenda As Series In Chart1.Series
+            For Each serieleyenda As System.Windows.Forms.DataVisualization.Charting.Series In Chart1.Series
                 If serieleyenda.Name = li.Name Then
                     If DicSeries.ContainsKey(serieleyenda) Then
                         frmPropiedades.SelectedObject = DicSeries.Item(serieleyenda)
