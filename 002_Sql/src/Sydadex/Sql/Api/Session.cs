@@ -126,11 +126,6 @@ namespace Sydadex.Sql {
             }
         }
 
-        /// <summary>The first of the values that is not null.</summary>
-        public static T FirstNotNull<T>(params T[] values) {
-            return values.FirstOrDefault(v => v != null);
-        }
-
         /// <summary>The value written as SDL (see ExtensionesDeObject.SydadexSerialize), for modules that call it as a function.</summary>
         public static string SydadexSerialize(object value) {
             return ExtensionesDeObject.SydadexSerialize(value);
@@ -144,6 +139,21 @@ namespace Sydadex.Sql {
         /// <summary>The file of that name in the folder.</summary>
         public static System.IO.FileInfo Combine(System.IO.DirectoryInfo directory, string fileName) {
             return directory.Combine(fileName);
+        }
+
+        /// <summary>The text, or an empty text for null.</summary>
+        public static string EmptyIfNull(string text) {
+            return text ?? string.Empty;
+        }
+
+        /// <summary>The file's name without its extension.</summary>
+        public static string NameWithoutExtension(System.IO.FileInfo file) {
+            return file.NameWithoutExtension();
+        }
+
+        /// <summary>Count whole numbers from start on (see ExtensionesDeDouble.Range).</summary>
+        public static IEnumerable<int> Range(int count, int start) {
+            return ExtensionesDeDouble.Range(count, start);
         }
 
         /// <summary>The value as T.</summary>
@@ -163,8 +173,8 @@ namespace Sydadex.Sql {
     }
 
     public static class ExtensionesDeDouble {
-        /// <summary>Count whole numbers from start on.</summary>
-        public static IEnumerable<int> Range(int start, int count) {
+        /// <summary>Count whole numbers from start on (Range(370, 0) gives 0 to 369, as its callers read it).</summary>
+        public static IEnumerable<int> Range(int count, int start) {
             return Enumerable.Range(start, count);
         }
     }
