@@ -1,6 +1,7 @@
 Imports Sydadex.Sql
 
 Public Interface ICommonBusinessItem
+    Inherits IBusinessItem
     Inherits IAuthorizable
     Inherits IDocumentableTreeItemContainer
     Property ConditionalFormatting As String
@@ -13,7 +14,6 @@ Public Interface ICommonBusinessItem
     Property GeographyIdFieldLinkToMapAttribute As IExpression
     Property Hyperlink As IExpression
     Property HyperlinkMode As HyperlinkMode
-    Property Name As String
     Property Format As IFormat
     Property Definition As IExpression
     Property Catalog As ICatalog
@@ -21,8 +21,6 @@ Public Interface ICommonBusinessItem
     Property GeographyType As GeographyType
     Property MapPath As String
     Property MapAttribute As String
-    Property Guid As String
-    Property Items As IEnumerable(Of IBusinessItem)
     Property AggregationFunction As AggregationTypes
     Property DataType As Type
     Property OpenModalWindowOnCellDoubleClick As Boolean
