@@ -61,23 +61,23 @@ Public Class CmlComponent
 
     Private Shared Function IfComponent() As CmlComponent
         Dim base = NewCmlComponentBaseElement()
-        base.Attributes.Add("Name", SydadexSerialize("IF").ToExpression)
-        base.Attributes.Add("Condition", SydadexSerialize(String.Empty).ToExpression)
+        base.Attributes.Add("Name", Sydadex.Sql.ExtensionesDeObject.SydadexSerialize("IF").ToExpression)
+        base.Attributes.Add("Condition", Sydadex.Sql.ExtensionesDeObject.SydadexSerialize(String.Empty).ToExpression)
         Return New CmlComponent(base)
     End Function
 
     Private Shared Function ForEachComponent() As CmlComponent
         Dim base = NewCmlComponentBaseElement()
-        base.Attributes.Add("Name", SydadexSerialize("FOR EACH").ToExpression)
-        base.Attributes.Add("Data", SydadexSerialize(String.Empty).ToExpression)
+        base.Attributes.Add("Name", Sydadex.Sql.ExtensionesDeObject.SydadexSerialize("FOR EACH").ToExpression)
+        base.Attributes.Add("Data", Sydadex.Sql.ExtensionesDeObject.SydadexSerialize(String.Empty).ToExpression)
         Return New CmlComponent(base)
 
     End Function
 
     Private Shared Function TableComponent() As CmlComponent
         Dim base = NewCmlComponentBaseElement()
-        base.Attributes.Add("Name", SydadexSerialize("TABLE").ToExpression)
-        base.Attributes.Add("Data", SydadexSerialize(String.Empty).ToExpression)
+        base.Attributes.Add("Name", Sydadex.Sql.ExtensionesDeObject.SydadexSerialize("TABLE").ToExpression)
+        base.Attributes.Add("Data", Sydadex.Sql.ExtensionesDeObject.SydadexSerialize(String.Empty).ToExpression)
         Return New CmlComponent(base)
     End Function
 
@@ -86,14 +86,14 @@ Public Class CmlComponent
         ' exists.
         Dim base = CmlElement.NewTableColumn
         base.AddItem(New CmlElement With {.Name = "component content", .Attributes = New StringDictionary(Of IExpression)})
-        base.Attributes.Add("Name", SydadexSerialize("TABLE COLUMN").ToExpression)
+        base.Attributes.Add("Name", Sydadex.Sql.ExtensionesDeObject.SydadexSerialize("TABLE COLUMN").ToExpression)
         Return New CmlComponent(base)
     End Function
 
     Private Shared Function ActionComponent() As CmlComponent
         Dim base = NewCmlComponentBaseElement()
-        base.Attributes.Add("Name", SydadexSerialize("ACTION").ToExpression)
-        base.Attributes.Add("CallBack", SydadexSerialize(String.Empty).ToExpression)
+        base.Attributes.Add("Name", Sydadex.Sql.ExtensionesDeObject.SydadexSerialize("ACTION").ToExpression)
+        base.Attributes.Add("CallBack", Sydadex.Sql.ExtensionesDeObject.SydadexSerialize(String.Empty).ToExpression)
         Return New CmlComponent(base)
     End Function
 

@@ -14,7 +14,7 @@ Public Class ExecuteNonQueryAction
         Me.Statement = sqlStm
     End Sub
     Public Sub New(sydadexSql As String, engine As EngineContext)
-        Me.New(Cast(Of SqlStm)(sydadexSql.ParseSingle(engine)))
+        Me.New(Sydadex.Sql.CoreModule.Cast(Of SqlStm)(sydadexSql.ParseSingle(engine)))
     End Sub
 
     Protected Overrides Sub Invoke(ByVal engine As EngineContext, ByVal logger As SydadexLogger)
