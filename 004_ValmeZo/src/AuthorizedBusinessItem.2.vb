@@ -74,7 +74,7 @@ Public Class AuthorizedBusinessItem
     Public Property GeographyType As GeographyType Implements ICommonBusinessItem.GeographyType
     Public Property MapPath As String Implements ICommonBusinessItem.MapPath
     Public Property MapAttribute As String Implements ICommonBusinessItem.MapAttribute
-    Public Property Guid As String Implements ICommonBusinessItem.Guid
+    Public Property Guid As String Implements ICommonBusinessItem.Guid, IBusinessItem.Guid, IDocumentableTreeItem.Guid
     ''' <summary>
     ''' The constructor always leaves this Nothing. The setter is still public, so rules
     ''' attached later would travel with the copy.

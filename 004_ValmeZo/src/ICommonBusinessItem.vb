@@ -4,6 +4,7 @@ Public Interface ICommonBusinessItem
     Inherits IBusinessItem
     Inherits IAuthorizable
     Inherits IDocumentableTreeItemContainer
+    Shadows Property Guid As String
     Property ConditionalFormatting As String
     Property BackgroundColor As NamedColor
     Property LovOrderBy As IExpression

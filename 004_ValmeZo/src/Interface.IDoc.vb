@@ -11,6 +11,7 @@ Public Interface IDocumentableTreeItem
     Inherits IDocumentable
     Function DocumentationParent() As IDocumentableTreeItemContainer
     Property UrlDocumentation As String
+    ReadOnly Property Guid As String
 End Interface
 
 ''' <summary>

@@ -117,7 +117,7 @@ Public Class TablaInfo
 				' again.
 				Using Conn = Me.Database.NuevaConexion
 					Try
-						Dim result = (From r As DataRow In Me.CamposDataTable(Conn).Rows
+						Dim result = (From r As DataRow In Me.CamposDataTable(Conn).Rows.Cast(Of DataRow)
 									  Select r, c = New CampoInfo(r, Me)).
 						 OrderBy(Function(a) a.c.OrdinalPosition).
 						 Select(Function(a) a.c).
@@ -174,7 +174,7 @@ Public Class TablaInfo
 							' If the provider omits ColumnName or IsKey, the key is an empty
 							' list, and that empty result is cached.
 							If data.Columns.Contains("ColumnName") And data.Columns.Contains("IsKey") Then
-								result = (From dr As DataRow In data.Rows).
+								result = (From dr As DataRow In data.Rows.Cast(Of DataRow)).
 								 Where(Function(dr) CBool(dr("isKey"))).
 								 Select(Function(dr) CStr(dr("ColumnName"))).
 								ToList
