@@ -61,4 +61,12 @@ Public Module ExtensionesDeCmlElement
         If converterType Is Nothing Then Throw New SydadexException(element.Name)
         Return DirectCast(Activator.CreateInstance(converterType, element), CmlConverter)
     End Function
+
+    ''' <summary>
+    ''' The nodes the element gives in the engine.
+    ''' </summary>
+    <Extension>
+    Public Function EvaluateNode(element As ICmlElement, engine As EngineContext) As IEnumerable(Of XNode)
+        Return element.GetCmlConverter(engine).Evaluate(engine)
+    End Function
 End Module
