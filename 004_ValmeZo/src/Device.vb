@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The machine the program runs on. The details come from the IDevice implementation that the
-''' program loads (found by reflection), except the user's names, which come from the system.
+''' program loads (found by reflection), except the user's names, which come from the system; a
+''' program that loads none (a test run) has no device guid and device code 0.
 ''' </summary>
 Public MustInherit Class Device
     Implements IStatic
@@ -19,7 +20,7 @@ Public MustInherit Class Device
 
     Public Shared ReadOnly Property DeviceGuid As String
         Get
-            Return Implementation.DeviceGuid
+            Return Implementation?.DeviceGuid
         End Get
     End Property
 
@@ -28,7 +29,9 @@ Public MustInherit Class Device
     ''' </summary>
     Public Shared ReadOnly Property UserDeviceCode As Integer
         Get
-            Return Convert.ToInt32(DeviceGuid.MD5.Substring(0, 7), 16)
+            Dim guid = DeviceGuid
+            If String.IsNullOrEmpty(guid) Then Return 0
+            Return Convert.ToInt32(guid.MD5.Substring(0, 7), 16)
         End Get
     End Property
 
@@ -46,19 +49,19 @@ Public MustInherit Class Device
 
     Public Shared ReadOnly Property IsControlKeyDown As Boolean
         Get
-            Return Implementation.Keyboard IsNot Nothing AndAlso Implementation.Keyboard.Control
+            Return Implementation?.Keyboard IsNot Nothing AndAlso Implementation.Keyboard.Control
         End Get
     End Property
 
     Public Shared ReadOnly Property DataAccessUtilities As IDataAccessUtilities
         Get
-            Return Implementation.DataAccessUtilities
+            Return Implementation?.DataAccessUtilities
         End Get
     End Property
 
     Public Shared ReadOnly Property OperatingSystem As IOperatingSystem
         Get
-            Return Implementation.OperatingSystem
+            Return Implementation?.OperatingSystem
         End Get
     End Property
 

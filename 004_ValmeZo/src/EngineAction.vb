@@ -315,7 +315,7 @@ Public MustInherit Class EngineAction
 	Public Function ActionDescription() As String
 		Dim builder = New System.Text.StringBuilder
 		builder.AppendLine(ToString)
-		For Each subAction In Me.SubActions
+		For Each subAction In Me.SubActions.Where(Function(a) a IsNot Nothing)
 			builder.AppendLine(subAction.ActionDescription.Tabulado)
 		Next
 		Return builder.ToString
