@@ -106,6 +106,14 @@ Public Module ExtensionesDeDirectoryInfo
 
     End Function
 
+    ''' <summary>
+    ''' True when the folder is the working folder of a git repository.
+    ''' </summary>
+    <Extension>
+    Public Function IsGitDirectory(dir As DirectoryInfo) As Boolean
+        Return Repository.IsValid(dir.FullName)
+    End Function
+
     <Extension>
     Public Function CreateGitDirectory(dir As DirectoryInfo) As GitDirectory
 
