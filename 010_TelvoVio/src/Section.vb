@@ -78,7 +78,7 @@ Public Class Section
     Public Sub Save()
         ' The folder is created first so the section file has somewhere to be written.
         Me.Directory.CreateIfNotExists
-        Me.SectionFile.WriteText(ExtensionesDeObject.SydadexSerialize(Me))
+        Me.SectionFile.WriteText(Sydadex.Sql.ExtensionesDeObject.SydadexSerialize(Me))
 
     End Sub
 

@@ -24,7 +24,7 @@ Public Class Template
     End Sub
     Public Sub Save()
 
-        Me.SydadexTemplateMarkFile.CreateOrUpdate(ExtensionesDeObject.SydadexSerialize(Me))
+        Me.SydadexTemplateMarkFile.CreateOrUpdate(Sydadex.Sql.ExtensionesDeObject.SydadexSerialize(Me))
     End Sub
 
     Public Function SydadexTemplateMarkFile() As FileInfo

@@ -123,7 +123,7 @@ Public Class Webpage
                                                ' yields an empty string.
                                                Select Case Me.DocumentType
                                                    Case FileExtensions.CommonMark, FileExtensions.MarkDown
-                                                       Return Common.ExtensionesDeString.MarkDownTransform(content, AddressOf UriResolver)
+                                                       Return Sydadex.Sql.ExtensionesDeString.MarkDownTransform(content, AddressOf UriResolver)
                                                    Case FileExtensions.TextFile, FileExtensions.LiquidFile
                                                        Return content
                                                    Case Else
@@ -145,7 +145,7 @@ Public Class Webpage
     End Property
 
     Public Function UriResolver(uri As String) As String
-        If Common.ExtensionesDeString.IsRelativePath(uri) Then
+        If Sydadex.Sql.ExtensionesDeString.IsRelativePath(uri) Then
             ' Leading slashes are trimmed, so "/img/a.png" and "img/a.png" both give
             ' "<root>/img/a.png".
             Return $"{Me.PublicationRoot}/{uri.TrimStart("/"c)}"
