@@ -38,7 +38,7 @@ Public Class AmazonQueueSQS
     End Function
 
     Public Function Enqueue(Of T)(message As T) As HttpStatusCode
-        Return EnqueueText(SydadexSerialize(message))
+        Return EnqueueText(message.SydadexSerialize)
     End Function
 
     Public Function GetMessage() As Message
