@@ -77,4 +77,12 @@ Public Module ExtensionesDeUri
         Return endpoint(context)
     End Function
 
+    ''' <summary>
+    ''' The address with the service parameters, each evaluated in the engine, added to its query.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension> Function AddServiceParameters(uri As Uri, parameters As IEnumerable(Of ISqlVariable), engine As EngineContext) As Uri
+        Dim query = parameters.Select(Function(p) p.EvaluateAssignment(engine, Nothing)).UrlEncoded
+        Return New Uri(uri.ToString & If(uri.Query.Length = 0, "?", "&") & query)
+    End Function
+
 End Module
