@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports System.Data.Odbc
 Imports System.Data.Common
 
-Module ExtensionesDeDbConnection
+Public Module ExtensionesDeDbConnection
 
     <Extension>
     Public Function CreateDbCommand(conn As DbConnection, sql As String) As DbCommand

@@ -4,8 +4,8 @@ Imports Sydadex.Sql
 Public Class GitHubToken
     Implements IGitHubToken
 
-    Public Property Token As String Implements IGitHubToken.Token
-    Public Property Name As String Implements IGitHubToken.Name
+    Public Property Token As String Implements IGitHubToken.Token, IDriveCredentials.Password
+    Public Property Name As String Implements IGitHubToken.Name, IDriveCredentials.User
 
     Public Sub New()
 

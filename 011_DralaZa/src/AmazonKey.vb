@@ -6,8 +6,8 @@ Public Class AmazonKey
 
     Public Property UseAnonymousAccess As Boolean Implements IAmazonKey.UseAnonymousAccess
     Public Property Name As String Implements IAmazonKey.Name
-    Public Property AccessKey As String Implements IAmazonKey.AccessKey
-    Public Property SecretKey As String Implements IAmazonKey.SecretKey
+    Public Property AccessKey As String Implements IAmazonKey.AccessKey, IDriveCredentials.User
+    Public Property SecretKey As String Implements IAmazonKey.SecretKey, IDriveCredentials.Password
 
     Friend Function AmazonS3(bucket As IAmazonS3Bucket) As Amazon.S3.AmazonS3Client
         ' A bucket that is Nothing, or has no Region, is rejected before any client is built.

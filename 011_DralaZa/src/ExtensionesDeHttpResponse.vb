@@ -9,7 +9,7 @@ Public Module ExtensionesDeHttpResponse
     Public Sub WriteMessage(response As HttpResponse, msg As HttpResponseMessage)
 
         response.StatusCode = CInt(msg.StatusCode)
-        response.ContentType = msg.ContentType
+        response.ContentType = msg.Content?.ContentType
 
         Dim content = msg.Content
 
@@ -42,7 +42,7 @@ Public Module ExtensionesDeHttpResponse
         Dim answer As New HttpResponseMessage
         answer.StatusCode = CType(response.StatusCode, HttpStatusCode)
         answer.Content = New StreamContent(New IO.MemoryStream(bytes))
-        answer.Content.Headers.ContentType = response.ContentType.GetMediaType
+        answer.Content.Headers.ContentType = ContentTypeString.GetMediaType(response.ContentType)
 
         answer.Headers.Location = response.Headers.Location
 
