@@ -74,7 +74,7 @@ Public Class AddMissingColumnsAction
         Else
             Throw New NotImplementedException()
         End If
-        For Each load In loads
+        For Each load As IEtlStatement In loads
             If load.CreateTable IsNot Nothing Then
                 jobEngine.Execute(New ExecuteNonQueryAction(load.CreateTable))
             End If
