@@ -131,6 +131,11 @@ namespace Sydadex.Sql {
             return ExtensionesDeObject.SydadexSerialize(value);
         }
 
+        /// <summary>Reads the SDL into the object (see ExtensionesDeString.SydadexDeserializeInto), for modules that call it as a function.</summary>
+        public static void SydadexDeserializeInto(string sdl, object target) {
+            sdl.SydadexDeserializeInto(target);
+        }
+
         /// <summary>The exception that tells what went wrong (see ExtensionesDeException.RelevantException).</summary>
         public static Exception RelevantException(Exception ex) {
             return ExtensionesDeException.RelevantException(ex);
@@ -159,6 +164,17 @@ namespace Sydadex.Sql {
         /// <summary>The value as T.</summary>
         public static T Cast<T>(object value) {
             return (T)value;
+        }
+
+        /// <summary>Sets the variable to the value and gives the value back, for use inside an expression.</summary>
+        public static T SetAndReturn<T>(ref T variable, T value) {
+            variable = value;
+            return value;
+        }
+
+        /// <summary>Runs the action in the background; a failure is ignored.</summary>
+        public static System.Threading.Tasks.Task AsyncTry(Action action) {
+            return System.Threading.Tasks.Task.Run(() => Try(action));
         }
 
         /// <summary>The seconds from the moment until now, rounded to that many decimals.</summary>
