@@ -124,7 +124,7 @@ Public Class Yaml
             ' full pass each time.
             Dim ed = New ExpressionDictionary
             For Each Key In Dic.Keys
-                ed.Add(Key, SydadexSerialize(Dic(Key)).ToExpression(Nothing))
+                ed.Add(Key, CoreModule.SydadexSerialize(Dic(Key)).ToExpression(Nothing))
             Next
             Return ed
         End Get

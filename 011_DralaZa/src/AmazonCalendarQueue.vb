@@ -18,7 +18,7 @@ Public Class AmazonCalendarQueue
     Public Sub TryEnqueue(obj As Object) Implements IAmazonCalendarQueue.TryEnqueue
         ' Serialization runs here, outside the deferred call, so its exceptions reach the caller
         ' directly.
-        Dim json = SydadexSerialize(obj)
+        Dim json = CoreModule.SydadexSerialize(obj)
         AsyncTry(Sub() EnqueueText(json))
     End Sub
 

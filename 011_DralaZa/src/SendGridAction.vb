@@ -30,7 +30,7 @@ Public Class SendGridAction
         action.Data = New ExpressionDictionary
 
         ' mail subject
-        action.Data.Add("subject", SydadexSerialize(Subject.Evaluate(engine)).ToExpression)
+        action.Data.Add("subject", CoreModule.SydadexSerialize(Subject.Evaluate(engine)).ToExpression)
 
         ' mail from
         Dim fromMailDic = CreateMailDic(Me.FromAddress, Me.DisplayName)
