@@ -22,6 +22,21 @@ namespace Sydadex.Sql {
             return path == null ? null : path.path;
         }
 
+        /// <summary>The address the path names.</summary>
+        public static implicit operator Uri(GenericPathString path) {
+            return path == null ? null : path.path.ToUri();
+        }
+
+        /// <summary>The text of the path.</summary>
+        public string Path {
+            get { return path; }
+        }
+
+        /// <summary>The host of the address the path names (a bucket's "name.s3.amazonaws.com").</summary>
+        public string Host {
+            get { return ((Uri)this).Host; }
+        }
+
         /// <summary>The file, folder, address or other value the path names, as T.</summary>
         public T ConvertTo<T>(object argument = null) {
             return (T)typeof(T).CreateFrom(path, argument);
