@@ -22,4 +22,30 @@ Partial Public Module ExtensionesDeCatalogos
         html.WriteText(markdown.ReadAllText.NiceMarkdownTransform.ToString)
         Return html
     End Function
+
+    ''' <summary>
+    ''' Whether the tables the two expressions read can be joined: every table of the first
+    ''' reaches every table of the second through the catalog's joins. An expression that reads
+    ''' no table of the catalog (a constant, a variable) goes with any other.
+    ''' </summary>
+    <Extension>
+    Public Function ExisteCamino(cat As ICatalog, from As IExpression, [to] As IExpression) As Boolean
+        Dim fromTables = TablesOf(cat, from)
+        Dim toTables = TablesOf(cat, [to])
+        Return fromTables.All(Function(a) toTables.All(Function(b) a Is b OrElse a.JoinsWithPathTo(b).Any))
+    End Function
+
+    ''' <summary>
+    ''' The tables whose alias the expression names ("[Alias].Column" or "Alias.Column"), through
+    ''' the definition of the business item it is when it is one.
+    ''' </summary>
+    Private Function TablesOf(cat As ICatalog, expression As IExpression) As List(Of ITable)
+        If cat Is Nothing OrElse expression Is Nothing Then Return New List(Of ITable)
+        Dim item = TryCast(expression.BusinessItem, ICommonBusinessItem)
+        Dim sql = If(item?.Definition, expression).SydadexSql
+        If sql Is Nothing Then Return New List(Of ITable)
+        Return cat.Tables.EmptyIfNull.Where(Function(t) t.TableAlias IsNot Nothing AndAlso
+            (sql.IndexOf("[" & t.TableAlias & "].", StringComparison.OrdinalIgnoreCase) >= 0 OrElse
+             Text.RegularExpressions.Regex.IsMatch(sql, "(^|[^\w\].])" & Text.RegularExpressions.Regex.Escape(t.TableAlias) & "\.", Text.RegularExpressions.RegexOptions.IgnoreCase))).ToList
+    End Function
 End Module
