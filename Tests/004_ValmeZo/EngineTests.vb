@@ -15,7 +15,7 @@ Public Class EngineTests
         Return engine.AllLogMessages.Where(Function(m) m.Text = text).Count
     End Function
 
-    <Fact>
+    <Fact(Skip:="Needs a SQL Server (the LocalDB of CommonTest) and Sydadex SQL SELECTs read from text, which 002 cannot parse without its grammar table")>
     Public Sub JobRunsLetForEachAndIfWithTheVariablesOfEachLevel()
         Dim conditionMet As New IfAction With {
             .Condition = Parse(Of IExpression(Of Boolean))("N < Limit"),
