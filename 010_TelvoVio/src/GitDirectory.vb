@@ -298,7 +298,7 @@ Public Class GitDirectory
 
         Dim state As FileStatus = Repository.RetrieveStatus()(filename).State
         If state = FileStatus.NewInWorkdir Then
-            Return GitHunk.GenerateHunks([file].ReadAllTextFast, state)
+            Return GitHunk.GenerateHunks([file].ReadAllText, state)
         ElseIf state = FileStatus.DeletedFromWorkdir Then
             ' A deleted file has no working copy, so its text is read from the HEAD tip.
             Return GitHunk.GenerateHunks(CType(Repository.Head.Tip(filename).Target, Blob).GetContentText, state)

@@ -375,7 +375,7 @@ Public Class GitHubDrive
     End Function
 
     Private Function LoadContent(content As RepositoryContent, client As Octokit.GitHubClient) As IServerFile
-        Dim path = content.DownloadUrl?.TryToUri
+        Dim path = content.DownloadUrl?.TryToAbsoluteUri
         Dim fileExtension = path.GetExtension.ToFileExtension
 
         Dim result As IServerFile = Nothing

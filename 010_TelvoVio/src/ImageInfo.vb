@@ -6,7 +6,7 @@ Public Class ImageInfo
             Return Me._Path
         End Get
         Set(value As String)
-            Me._Path = If(value Is Nothing, Nothing, value.ReplaceWindowsSlashesForWebSlashes)
+            Me._Path = If(value Is Nothing, Nothing, value.ToWebSlashes)
         End Set
     End Property
     Public Property ToolTip As String
@@ -34,7 +34,7 @@ Public Class ImageInfo
             Return Me.Path
         End If
         If rootDirectory.Contains(SetAndReturn(pathFile, Me.Path.ToFileInfo())) Then
-            Return rootDirectory.RutaRelativa(pathFile).ReplaceWindowsSlashesForWebSlashes()
+            Return rootDirectory.RutaRelativa(pathFile).ToWebSlashes()
         Else
             Return Me.Path
         End If

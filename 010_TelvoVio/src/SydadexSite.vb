@@ -109,7 +109,7 @@ Public Class SydadexSite
             If Value Is Nothing Then
                 SiteTemplate = String.Empty
             ElseIf Directory.Contains(Value.Directory) Then
-                SiteTemplate = Value.Directory.RutaRelativa(Directory)
+                SiteTemplate = Directory.RutaRelativa(Value.Directory)
             Else
                 SiteTemplate = Value.Directory.FullName
             End If

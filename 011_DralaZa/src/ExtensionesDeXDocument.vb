@@ -51,4 +51,12 @@ Public Module ExtensionesDeXDocument
         Return False
     End Function
 
+    ''' <summary>
+    ''' From 010_TelvoVio's copy of this module: whether the document is an HTML page.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
+    Public Function IsHtml(xdoc As XDocument) As Boolean
+        Return xdoc.Root.IsHtml()
+    End Function
+
 End Module
