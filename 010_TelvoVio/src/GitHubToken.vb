@@ -22,7 +22,7 @@ Public Class GitHubToken
     Public Function Verify() As ExecutionResult
         If Token.IsNullOrEmpty Then
             Return New ExecutionResult(Common.Language.Literals.TheGitHubTokenMustBeSpecified,
-                                       ExecutionResultType.vbRedExclamation)
+                                       ExecutionResultType.Error)
         End If
 
         Try
@@ -37,9 +37,9 @@ Public Class GitHubToken
             Return New ExecutionResult(String.Format(Common.Language.Literals.
                                        TheCredentialsAreNotCorrectColonParameter,
                                        ex.InnerException.EfectiveMessage),
-                                       ExecutionResultType.vbRedExclamation)
+                                       ExecutionResultType.Error)
         Catch ex As Exception
-            Return New ExecutionResult(ex.EfectiveMessage, ExecutionResultType.vbRedExclamation)
+            Return New ExecutionResult(ex.EfectiveMessage, ExecutionResultType.Error)
         End Try
     End Function
 

@@ -31,7 +31,7 @@ Public Class Webpage
     Public Property Section As WebSection
 
     Public Property AdditionalVariables As Dictionary
-    Public Property DocumentType As FileExtensions = FileExtensions.TextFile
+    Public Property DocumentType As FileExtensions = FileExtensions.txt
 
     Public Property Image As String
     Public Property SocialMessages As IEnumerable(Of String)
@@ -122,9 +122,9 @@ Public Class Webpage
                                                ' Liquid pass through unchanged, and any other type
                                                ' yields an empty string.
                                                Select Case Me.DocumentType
-                                                   Case FileExtensions.CommonMark, FileExtensions.MarkDown
+                                                   Case FileExtensions.CommonMark, FileExtensions.md, FileExtensions.markdown
                                                        Return Sydadex.Sql.ExtensionesDeString.MarkDownTransform(content, AddressOf UriResolver)
-                                                   Case FileExtensions.TextFile, FileExtensions.LiquidFile
+                                                   Case FileExtensions.txt, FileExtensions.LiquidFile
                                                        Return content
                                                    Case Else
                                                        Return String.Empty

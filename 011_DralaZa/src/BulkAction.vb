@@ -188,7 +188,7 @@ Public Class BulkDataTableAction
                 bc.WriteToServer(dr)
             Catch ex As Exception
                 ' The target name is logged before the exception is rethrown.
-                logger.WriteLine(String.Format(Literals.ErrorReadingWritingColonParameter, TargetTable.FullName), MessageStyleEnum.ErrorMessage)
+                logger.WriteLine(String.Format(Literals.ErrorReadingWritingColonParameter, TargetTable.FullName), MessageStyleEnum.Error)
                 Throw ex
             End Try
 

@@ -55,11 +55,11 @@ Public Class GetAction
 
         logger.WriteLine(String.Format(Language.Literals.DownloadedParameterBytesParenthesesParameterMilliseconds, bytes.Count, Date.Now.Subtract(antes).Milliseconds))
         ' Formats 0 and 1 keep the reply as raw text. Any other format parses it as JSON into XML.
-        ' Json_XDocument keeps that XML text, and the others infer a dataset and return the
+        ' Xml keeps that XML text, and the others infer a dataset and return the
         ' dataset's XML.
         If Me.TransformJsonTo.NotIn(New OutputFormats() {0, 1}) Then
             Dim doc = Me.Result.ToJson.ToXML
-            If Me.TransformJsonTo = OutputFormats.Json_XDocument Then
+            If Me.TransformJsonTo = OutputFormats.Xml Then
                 Me.Result = doc.ToString
             Else
                 Me.Result = doc.InferDataset().GetXml()

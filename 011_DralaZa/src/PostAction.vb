@@ -30,7 +30,7 @@ Public Class PostAction
             ' again below.
             logger.WriteLine(Me.Result)
             Dim doc = Me.Result.ToJson.ToXML
-            If Me.TransformJsonTo = OutputFormats.Json_XDocument Then
+            If Me.TransformJsonTo = OutputFormats.Xml Then
                 Me.Result = doc.ToString
             Else
                 Me.Result = doc.InferDataset().GetXml()

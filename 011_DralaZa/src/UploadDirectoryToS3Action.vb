@@ -28,7 +28,7 @@ Public Class UploadDirectoryToS3Action
         If Not Me.Directory.ExistsNow Then
             Throw New SydadexException(String.Format(Language.Literals.TheDirectoryDoesNotExistsParameterBetweenParentheses, Me.Directory.FullName))
         End If
-        logger.WriteLine(String.Format(Language.Literals.UploadOfParameterFilesStarts, Me.SubActions.Count), MessageStyleEnum.Normal)
+        logger.WriteLine(String.Format(Language.Literals.UploadOfParameterFilesStarts, Me.SubActions.Count), MessageStyleEnum.Informative)
         Me.SubActions.Execute(engine)
         logger.WriteLine(Language.Literals.UploadCompleted)
     End Sub
