@@ -363,7 +363,7 @@ Public Class TreeViewExtendido
 
         ' A Nothing element is typed as Object, so that position only matches a constructor
         ' declaring Object there.
-        Dim types = EmptyIfNull(parameters).Select(Function(o) If(o Is Nothing, GetType(Object), o.GetType)).ToArray
+        Dim types = If(parameters, New Object() {}).Select(Function(o) If(o Is Nothing, GetType(Object), o.GetType)).ToArray
         Dim constructor = TipoNodoDinamico.GetConstructor(types)
 
         If constructor IsNot Nothing Then

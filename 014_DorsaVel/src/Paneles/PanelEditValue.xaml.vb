@@ -72,7 +72,15 @@ Public Class PanelEditValue
             Dim newElement As ICmlElement = action.SydadexSerialize.ToSydadexXml
             element.Name = newElement.Name
             element.Attributes = newElement.Attributes
-            element.Items = newElement.Items
+            ' ICmlElement.Items is read-only; CmlElement's own Items replaces the list.
+            Dim cml = TryCast(element, CmlElement)
+            If cml IsNot Nothing Then
+                cml.Items = newElement.Items.ToList
+            Else
+                For Each item In newElement.Items
+                    element.AddItem(item)
+                Next
+            End If
             Return True
         Else
             Return False
