@@ -44,6 +44,8 @@ Namespace Catalogos
 		Correcta
 		NoExiste
 		CamposDesincronizados
+		NoVerificada
+		Errores
 	End Enum
 	''' <summary>
 	''' NoAplicable takes the implicit value 0, which makes it the default for an unset field.
@@ -110,6 +112,8 @@ Namespace Consultas
 		<Framework.Reflection.AttEnumDescripcion("Como")> Como
 		<Framework.Reflection.AttEnumDescripcion("No como")> NoComo
 		<Framework.Reflection.AttEnumDescripcion("Expresión")> Expresion
+		''' <summary>A filter on a column's total (bound to its ObjetoConsulta).</summary>
+		TotalColumna
 	End Enum
 
 	''' <summary>
@@ -337,6 +341,8 @@ Namespace Core
         Repositorio = Repo
         SeleccionCampoConsulta = ObjetoConsulta
         Seleccionador = Campo
+        SeleccionadorCatalogos = Catalogos
+        SeleccionadorPaneles = Paneles
         SincronizarTablas = Tablas
         TablaCatalogoReal = TablaReal
         TablasCatalogo = Tablas
@@ -388,6 +394,7 @@ Namespace Aplicaciones
 		Texto
 		Formulario
 		Mapa
+		QBasic
 	End Enum
 	Public Enum TiposAccionPanel
 		Accion
