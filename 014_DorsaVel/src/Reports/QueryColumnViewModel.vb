@@ -86,10 +86,14 @@ Namespace Reports
             End Get
         End Property
 
-        Public ReadOnly Property Format As IFormat
+        ''' <summary>The column's own format; setting it sets the column's.</summary>
+        Public Property Format As IFormat
             Get
                 Return Column.Format
             End Get
+            Set(value As IFormat)
+                Column.Format = value
+            End Set
         End Property
 
         Public ReadOnly Property HyperlinkColumnAlias As String
