@@ -87,7 +87,7 @@ Namespace Paneles
             ' Panel exceptions take precedence over traced binding errors.
             If Panel.BindingExceptions.Count Then
                 Throw Panel.BindingExceptions.First
-            ElseIf Not ExtensionesDeEnumerable.IsNullOrEmpty(l.ToString) Then
+            ElseIf Not Global.Sydadex.Sql.ExtensionesDeEnumerable.IsNullOrEmpty(l.ToString) Then
                 Throw New SydadexException(Literals.BindingErrorsColon & " " & l.ToString)
             End If
         End Sub
