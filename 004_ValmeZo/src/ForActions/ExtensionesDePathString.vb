@@ -1,0 +1,9 @@
+' Added for 010_TelvoVio (a web page's address read as a site path).
+Imports System.Runtime.CompilerServices
+
+Public Module ExtensionesDePathStringForActions
+    <Extension>
+    Public Function ToPathString(path As String) As PathString
+        Return New PathString(path)
+    End Function
+End Module
