@@ -311,7 +311,7 @@ Public Class AmazonS3Bucket
               .Where(Function(path) path.MatchWildCards(pattern)).ToList _
               .Select(Function(path) New With {path, .relativePath = path.Substring(dir.Path.Length)}) _
               .Where(Function(a) a.relativePath.IsNotNullOrEmpty) _
-              .Select(Function(a) a.relativePath).ToList.ToAccessiblePath(mode = SearchOption.TopDirectoryOnly).SubParts.AllFiles().Select(Function([file]) dir.Combine([file].FullPath)).ToList
+              .Select(Function(a) a.relativePath).ToList.ToAccessiblePath(mode = SearchOption.TopDirectoryOnly).Items.AllFiles().Select(Function([file]) dir.Combine([file].FullPath)).ToList
     End Function
 
     Public Function GetDirectories(dir As AmazonS3DirectoryLocation) As IEnumerable(Of IDirectoryLocation)
@@ -319,7 +319,7 @@ Public Class AmazonS3Bucket
         Return ListObjects(CreateClient, dir).ToList _
               .Select(Function(path) New With {path, .relativePath = path.Substring(dir.Path.Length)}) _
               .Where(Function(a) a.relativePath.IsNotNullOrEmpty) _
-              .Select(Function(a) a.relativePath).ToList.ToAccessiblePath(True).SubParts.AllItems _
+              .Select(Function(a) a.relativePath).ToList.ToAccessiblePath(True).Items.AllItems _
               .Where(Function(item) Not item.IsFile) _
               .Select(Function(item) dir.CombineDirectory(item.FullPath)).ToList
     End Function
