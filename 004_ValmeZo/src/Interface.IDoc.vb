@@ -10,6 +10,8 @@ End Interface
 Public Interface IDocumentableTreeItem
     Inherits IDocumentable
     Function DocumentationParent() As IDocumentableTreeItemContainer
+    Property UrlDocumentation As String
+    ReadOnly Property Guid As String
 End Interface
 
 ''' <summary>

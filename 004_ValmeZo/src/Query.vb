@@ -81,7 +81,7 @@ Partial Public Class Query
         Me.Catalog = c
         ' A query built empty joins its filters with AND; the parsing constructor keeps whatever
         ' union the parsed predicates carry.
-        Me.Predicates.UnionType = Sql.TiposUnionFiltros.AND
+        Me.Predicates.UnionType = Sydadex.Sql.TiposUnionFiltros.AND
     End Sub
     ''' <summary> Realiza una copia exacta de esta Query. </summary>
     Public Function Clone() As Query
@@ -226,14 +226,14 @@ Partial Public Class Query
         End Get
     End Property
 
-    Public Overrides Function SydadexSql() As String
+    Public Overrides Function SydadexSql() As String Implements ISydadexSqlStringQuery.SydadexSql
         ' Unlike SydadexSqlSinGuids, this needs a non-null Catalog, because AddGuids is called on
         ' it.
         Return Catalog.AddGuids(SydadexSqlSinGuids)
     End Function
 
     Public Shared Function OrderByClause(col As QueryColumn, mode As OrderMode)
-        Return If(mode = OrderMode.Desc, $"{col.AliasInterno.EncorchetaSiToca()} DESC", col.AliasInterno.EncorchetaSiToca)
+        Return If(mode = OrderMode.Descending, $"{col.AliasInterno.EncorchetaSiToca()} DESC", col.AliasInterno.EncorchetaSiToca)
     End Function
     ''' <param name="filtroAdicional">Un string con la parte del WHERE generado deseada en la SELECT generada.</param>
     ''' <param name="paramList">Lista de parámetros para añadir como cabecera en <see cref="SydadexSqlSinGuids(String, IEnumerable(Of Parameter))">
@@ -304,7 +304,7 @@ Partial Public Class Query
     Protected Overridable Function OverrideColumnsOnSelectClause() As IEnumerable(Of QueryColumn)
         Return Columns
     End Function
-    Public Overridable Function NewColumn() As QueryColumn Implements Sydadex.Sql.IQuery.NewColumn
+    Public Overridable Function NewColumn() As QueryColumn Implements IQuery.NewColumn
         Return New QueryColumn(Me, String.Empty)
     End Function
 
@@ -332,6 +332,7 @@ Partial Public Class Query
     Public Property Name As String
 
     ''' <summary> Propiedad de uso interno para incluir un SELECT ALL en su SQL. </summary>
+    Private _IsSelectAll As Boolean
     Public Property IsSelectAll As Boolean
         Get
             Return _IsSelectAll
@@ -423,7 +424,7 @@ Partial Public Class Query
     Private ReadOnly _TopOrderBy As New Dictionary(Of QueryColumn, OrderMode)
     Private _TopGroupBy As IEnumerable(Of QueryColumn)
 
-    Public Event SolicitudActualizarEvent As EventHandler Implements IActualizador.SolicitudActualizar
+    Public Event SolicitudActualizarEvent As EventHandler Implements IActualizador.SolicitudActualizarEvent
     ''' <summary>
     ''' The sender is passed on unchanged, so listeners get the predicate set, the column
     ''' collection, or this query.
