@@ -8,25 +8,25 @@ Imports Octokit
 Public Class GitHubDrive
     Implements IGitHubDrive
 
-    Public ReadOnly Property UniqueName As String Implements ICanUseUrlAsUniqueName.UniqueName
+    Public ReadOnly Property UniqueName As String Implements IDrive.UniqueName
         Get
             Return $"https://github.com/{RepositoryOwner}/{RepositoryName}"
         End Get
     End Property
 
-    Public ReadOnly Property FilesUri As Uri Implements IDrive.FilesUri
+    Public ReadOnly Property FilesUri As Uri
         Get
             Return New Uri($"github://{RepositoryOwner}.{RepositoryName}.{Branch}")
         End Get
     End Property
 
-    Public ReadOnly Property Icon16 As Images16 Implements IImageDrive.Icon16
+    Public ReadOnly Property Icon16 As Images16 Implements IDrive.Icon16
         Get
             Return Images16.GitHub
         End Get
     End Property
 
-    Public ReadOnly Property Icon32 As Images32 Implements IImageDrive.Icon32
+    Public ReadOnly Property Icon32 As Images32 Implements IDrive.Icon32
         Get
             Return Images32.Github
         End Get
@@ -88,7 +88,7 @@ Public Class GitHubDrive
             Branch = parts.ElementAt(2)
             Return
         End If
-        Throw New SydadexException(String.Format(Language.Literals.UrlNotRecognizedAsAwsS3ValidAddressParameterBetweenParentheses, url.ToString))
+        Throw New SydadexException(String.Format(ValmeZo.Language.Literals.UrlNotRecognizedAsAwsS3ValidAddressParameterBetweenParentheses, url.ToString))
     End Sub
 
     ''' <summary>
@@ -100,7 +100,7 @@ Public Class GitHubDrive
 
 #Region "Files I/O"
 
-    Public Function CreateFileLocation(path As String) As IFileLocation Implements IGitHubDrive.CreateFileLocation, IDrive.CreateFileLocation
+    Public Function CreateFileLocation(path As String) As IFileLocation Implements IDrive.CreateFileLocation
         Return New GitHubLocation(Me, path)
     End Function
 
@@ -116,7 +116,7 @@ Public Class GitHubDrive
         Dim gh = CreateClient()
 
         Dim files = GetFiles(gh, location)
-        Dim castedFiles = files.Where(Function(c) c.Type = ContentType.File).ToList
+        Dim castedFiles = files.Where(Function(c) c.Type = Octokit.ContentType.File).ToList
 
         If castedFiles.Count = 1 Then
             Dim fi = castedFiles.Single()
@@ -135,7 +135,7 @@ Public Class GitHubDrive
     ''' message names the file.
     ''' </summary>
     Private Sub DeleteFile(client As Octokit.GitHubClient, location As IRelativePathLocation, sha As String)
-        Dim msg = String.Format(Language.Literals.DeletedFileParameterBetweenAccents, DirectCast(location, ILocation).Name)
+        Dim msg = String.Format(ValmeZo.Language.Literals.DeletedFileParameterBetweenAccents, IO.Path.GetFileName(location.Path))
         Dim args As New DeleteFileRequest(msg, sha, Branch)
         Try
             client.Repository.Content.DeleteFile(RepositoryOwner, RepositoryName, location.Path, args).Wait()
@@ -151,7 +151,7 @@ Public Class GitHubDrive
     ''' <summary>
     ''' Nothing for any location that is not a GitHub file location.
     ''' </summary>
-    Public Function FilePathFromLocation(location As ILocation) As String Implements IFileFromStorage.FilePathFromLocation
+    Public Function FilePathFromLocation(location As ILocation) As String Implements IDrive.FilePathFromLocation
         Dim gitLocation = TryCast(location, GitHubLocation)
         If gitLocation IsNot Nothing Then
             Return gitLocation.Path
@@ -186,9 +186,9 @@ Public Class GitHubDrive
         Dim base64Content = Convert.ToBase64String(content)
         Dim msg As String = Nothing
         If sha.IsNotNullOrEmpty Then
-            msg = String.Format(Language.Literals.EditedFileParameterBetweenAccents, path)
+            msg = String.Format(ValmeZo.Language.Literals.EditedFileParameterBetweenAccents, path)
         Else
-            msg = String.Format(Language.Literals.CreatedFileParameterBetweenAccents, path)
+            msg = String.Format(ValmeZo.Language.Literals.CreatedFileParameterBetweenAccents, path)
         End If
 
         'Si encoding no está explicitado, se asume 'utf-8', y esto destroza los bytes enviados, 
@@ -254,11 +254,11 @@ Public Class GitHubDrive
         ' An update must carry the current blob SHA; without one the file is created instead. The
         ' last argument True asks Octokit to Base64-encode the text before sending.
         If sha.IsNotNullOrEmpty Then
-            Dim args As New UpdateFileRequest(String.Format(Language.Literals.EditedFileParameterBetweenAccents, path),
+            Dim args As New UpdateFileRequest(String.Format(ValmeZo.Language.Literals.EditedFileParameterBetweenAccents, path),
                                                 content, sha, Branch, True)
             result = contents.UpdateFile(RepositoryOwner, RepositoryName, path, args)
         Else
-            Dim args As New CreateFileRequest(String.Format(Language.Literals.CreatedFileParameterBetweenAccents, path),
+            Dim args As New CreateFileRequest(String.Format(ValmeZo.Language.Literals.CreatedFileParameterBetweenAccents, path),
                                                 content, Branch, True)
             result = contents.CreateFile(RepositoryOwner, RepositoryName, path, args)
         End If
@@ -300,7 +300,7 @@ Public Class GitHubDrive
     ''' can be read. Any other path exists when the parent's direct listing contains exactly that
     ''' path.
     ''' </summary>
-    Public Function Exists(location As IRelativePathLocation) As Boolean Implements IExists.Exists
+    Public Function Exists(location As IRelativePathLocation) As Boolean
         Dim gh = CreateClient()
         If location?.Path?.
             TrimEnd("/").IsNullOrEmpty Then
@@ -311,7 +311,7 @@ Public Class GitHubDrive
         End If
     End Function
 
-    Public Function GetLocationSha(location As IRelativePathLocation) As String Implements ISha.GetLocationSha
+    Public Function GetLocationSha(location As IRelativePathLocation) As String
         ' Returns Nothing instead of throwing when the file is missing or the lookup fails.
         Return TryGetLocationSha(location, CreateClient)
     End Function
@@ -321,7 +321,7 @@ Public Class GitHubDrive
         ' path.
         Dim result = GetFiles(client, location.ParentDirectory, False).FirstOrDefault(Function(c) c.Path = location.Path)
         If result Is Nothing Then
-            Throw New SydadexException(String.Format(Language.Literals.FileNotFoundParameter, location.Path))
+            Throw New SydadexException(String.Format(ValmeZo.Language.Literals.FileNotFoundParameter, location.Path))
         Else
             Return result.Sha
         End If
@@ -339,7 +339,7 @@ Public Class GitHubDrive
     End Function
 #End Region
 
-    Public Function GetServerInfo() As IRegisteredServerInfo Implements IHasRegisteredServerInfo.GetServerInfo
+    Public Function GetServerInfo() As IRegisteredServerInfo
         Return GetServerInfo(Nothing)
     End Function
 
@@ -349,7 +349,7 @@ Public Class GitHubDrive
         ' and one per such file.
         Dim files = GetFiles(gh, dir, True)
         Dim catalogsRegistered As New List(Of CatalogDefinition)
-        Dim reportsRegistered As New List(Of QueryReportDefinition)
+        Dim reportsRegistered As New List(Of ReportDefinition)
         Dim pathList As New List(Of String)
 
         For Each f In files
@@ -357,7 +357,7 @@ Public Class GitHubDrive
             r = LoadContent(f, gh)
 
             Dim r1 = TryCast(r, CatalogDefinition)
-            Dim r2 = TryCast(r, QueryReportDefinition)
+            Dim r2 = TryCast(r, ReportDefinition)
             If r1 IsNot Nothing Then
                 catalogsRegistered.Add(r1)
             ElseIf r2 IsNot Nothing Then
@@ -365,7 +365,7 @@ Public Class GitHubDrive
             End If
             ' Every entry becomes an accessible path, whether or not it is a definition. Folders
             ' get a trailing slash, for example "Reports/".
-            pathList.Add(f.Path & If(f.Type = ContentType.Dir, "/", String.Empty))
+            pathList.Add(f.Path & If(f.Type = Octokit.ContentType.Dir, "/", String.Empty))
         Next
         Dim result = New RegisteredServerInfo
         result.Catalogs = catalogsRegistered
@@ -383,7 +383,7 @@ Public Class GitHubDrive
             Case FileExtensions.catalog
                 result = New CatalogDefinition
             Case FileExtensions.report
-                result = New QueryReportDefinition
+                result = New ReportDefinition
         End Select
 
         If result IsNot Nothing Then
@@ -416,10 +416,30 @@ Public Class GitHubDrive
         ' Directories are marked with a trailing slash; files are not.
         Dim content = GetFiles(CreateClient(), dir, True)
         Dim files = content.Select(
-            Function(content1) If(content1.Type = ContentType.Dir,
+            Function(content1) If(content1.Type = Octokit.ContentType.Dir,
                                     content1.Path & "/", content1.Path))
 
         Return Me.CreateFileLocationsFromPaths(files)
+    End Function
+
+    ''' <summary>
+    ''' The files under dir whose path matches the pattern; subfolders too unless mode is TopDirectoryOnly.
+    ''' </summary>
+    Public Function GetFiles(dir As GitHubDirectoryLocation, pattern As String, mode As IO.SearchOption) As IEnumerable(Of IFileLocation)
+        Return GetFiles(CreateClient(), dir, mode = IO.SearchOption.AllDirectories) _
+            .Where(Function(c) c.Type = Octokit.ContentType.File AndAlso c.Path.MatchWildCards(pattern)) _
+            .Select(Function(c) CreateFileLocation(c.Path)).ToList
+    End Function
+
+    Public Function GetDirectories(dir As GitHubDirectoryLocation) As IEnumerable(Of IDirectoryLocation)
+        Return GetFiles(CreateClient(), dir, False).Where(Function(c) c.Type = Octokit.ContentType.Dir) _
+            .Select(Function(c) CreateDirectoryLocation(c.Path & "/")).ToList
+    End Function
+
+    Public Function GenerateAccessiblePath(dir As GitHubDirectoryLocation) As AccessiblePath
+        ' Folders end with a slash, as in GetFiles(dir).
+        Return GetFiles(CreateClient(), dir, True) _
+            .Select(Function(c) If(c.Type = Octokit.ContentType.Dir, c.Path & "/", c.Path)).ToList.ToAccessiblePath(False)
     End Function
 
     Private Function GetFiles(client As Octokit.GitHubClient, dir As GitHubDirectoryLocation, Optional recursive As Boolean = True) As IEnumerable(Of RepositoryContent)
@@ -447,7 +467,7 @@ Public Class GitHubDrive
         ' Depth first: each folder is followed by its own contents, with one request per folder.
         For Each c In files
             result.Add(c)
-            If c.Type = ContentType.Dir AndAlso recursive Then
+            If c.Type = Octokit.ContentType.Dir AndAlso recursive Then
                 result.AddRange(GetFiles(client, CreateDirectoryLocation(c.Path), True))
             End If
         Next

@@ -11,7 +11,7 @@ Namespace Paneles
             Get
                 ' Status bar visibility depends only on which product the entry assembly is, not
                 ' on the jobs or panel state.
-                Return EntryAssembly.Product = SydadexProducts.ETLbox
+                Return EntryAssembly.Product = SydadexProducts.SydadexETL
             End Get
         End Property
 
@@ -53,7 +53,7 @@ Namespace Paneles
 
 
         Public Shared Sub Show(ByVal showHelpButton As Boolean)
-            MostrarVentana(Create(showHelpButton))
+            VentanaBase.MostrarVentana(Create(showHelpButton))
         End Sub
 #End Region
 

@@ -1,0 +1,5 @@
+Imports ValmeZo
+
+Public Interface IAmazonS3DirectoryLocation
+    Inherits IDirectoryLocation
+End Interface
