@@ -11,13 +11,13 @@ Public Class UriLocation
         ''' <summary>
         ''' Nothing when Uri is unset. Localizator has no such guard and throws instead.
         ''' </summary>
-        Public ReadOnly Property FileName() As String Implements IFileLocation.FileName, IReadableFileLocation.FileName
+        Public ReadOnly Property FileName() As String Implements IReadableFileLocation.FileName
             Get
                 Return Me.Uri?.GetFilename
             End Get
         End Property
 
-        Public ReadOnly Property Localizator() As String Implements IFileLocation.Localizator, IReadableFileLocation.Localizator
+        Public ReadOnly Property Localizator() As String Implements IReadableFileLocation.Localizator
             Get
                 Return Me.Uri.AbsoluteUri
             End Get
@@ -47,6 +47,11 @@ Public Class UriLocation
             ' A web address has no parent directory here, so this always returns Nothing.
             Return Nothing
         End Function
+
+        ' A web address is only read, so it cannot be deleted.
+        Public Sub Delete() Implements IReadableFileLocation.Delete
+            Throw New NotSupportedException(Localizator)
+        End Sub
 
         Public Function ReadAllBytes() As Byte() Implements IReadableFileLocation.ReadAllBytes
             Return Me.Uri.DownloadBytes(0)

@@ -1,0 +1,3 @@
+Public Interface IActualizador
+    Event SolicitudActualizarEvent As EventHandler
+End Interface
