@@ -36,6 +36,8 @@ Public Class Dashboard
 
     Public Property Documentation As String
 
+    Public Property UrlDocumentation As String Implements IDocumentableTreeItem.UrlDocumentation
+
     Property DefaultChartPalete As ChartPalette = ChartPalette.Office
 
 #Region "Catalogo"
@@ -68,7 +70,7 @@ Public Class Dashboard
     End Property
 
     Private _CatalogGuid As String
-    Public Property CatalogGuid As String Implements ICommonDashboard.CatalogGuid
+    Public Property CatalogGuid As String
         Get
             ' Once a catalog is loaded the stored value is ignored and the catalog's own Guid
             ' is returned; reading Catalogo here may trigger a load.
@@ -94,7 +96,7 @@ Public Class Dashboard
     ''' The setter ignores its value; the name always comes from Location, and the Location
     ''' setter raises PropertyChanged for it.
     ''' </summary>
-    Public Property Nombre As String Implements ICommonDashboard.Name, IDashboard.Name
+    Public Property Nombre As String Implements IDashboard.Name
         Get
 
             If Location IsNot Nothing Then
@@ -109,9 +111,9 @@ Public Class Dashboard
 
 #Region "Location"
 
-    Public Event LocationChanged As EventHandler
+    Public Event LocationChanged As EventHandler Implements ISaveableAs.LocationChanged
 
-    Public Property Location As IFileLocation Implements ICommonDashboard.Location
+    Public Property Location As IFileLocation
         Get
             Return _Location
         End Get
@@ -124,9 +126,40 @@ Public Class Dashboard
 
     Private _Location As IFileLocation
 
+    Public Property SaveLocation As IFileLocation Implements ISaveableAs.SaveLocation, ISaveable.SaveLocation
+        Get
+            Return Location
+        End Get
+        Set(value As IFileLocation)
+            Location = value
+        End Set
+    End Property
+
+    Public ReadOnly Property DefaultFileName As String Implements ISaveableAs.DefaultFileName
+        Get
+            Return Nombre
+        End Get
+    End Property
+
 #End Region
 
     Property Reports As IEnumerable(Of IReportBase) Implements IContainer(Of IReportBase).Items
+
+    ''' <summary>
+    ''' The dashboard is the root of its reports and folders.
+    ''' </summary>
+    <NoSerialize> Public ReadOnly Property Parent As IReportBase Implements IContainer(Of IReportBase).Parent
+        Get
+            Return Nothing
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Every report and folder, at any depth.
+    ''' </summary>
+    Public Function AllReportsBase() As IEnumerable(Of IReportBase)
+        Return Reports.AllReportsBase
+    End Function
 
     Private Property CommonReports As IEnumerable(Of ICommonReport) Implements ICommonDashboard.CommonReports
         Get
@@ -640,7 +673,7 @@ Public Class Dashboard
         End Get
     End Property
 
-    Property Parameters As IEnumerable(Of Parameter) = New Parameter() {} Implements IParameterDependent.Parameters
+    Property Parameters As IEnumerable(Of Parameter) = New Parameter() {}
 
     Property UserBusinessItems As IEnumerable(Of UserBusinessItem)
         Get
@@ -771,7 +804,7 @@ Public Class Dashboard
     ''' <summary>
     ''' Devuelve el contenido tal cual se debe guardar en el archivo
     ''' </summary>
-    Public Function FileContent() As String Implements IDashboard.FileContent
+    Public Function FileContent() As String Implements IDashboard.FileContent, ISaveable.FileContent
 
         ' Any serialization error is surfaced as an SydadexException with a fixed message.
         Try

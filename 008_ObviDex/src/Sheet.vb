@@ -11,7 +11,7 @@ Partial Public Class Sheet
     End Sub
 
     Private _PropagationMode As PropagationMode
-    Public Property PropagationMode As PropagationMode Implements ISheet.PropagationMode, ICommonSheet.PropagationMode
+    Public Property PropagationMode As PropagationMode Implements ISheet.PropagationMode
         Get
             ' An unset value of 0 reads as LeftToRight, so assigning 0 also reads back as
             ' LeftToRight.
@@ -23,10 +23,10 @@ Partial Public Class Sheet
         End Set
     End Property
 
-    Public Property Image As IImageBytes Implements ISheet.Image, ICommonSheet.Image
+    Public Property Image As IImageBytes Implements ISheet.Image
 
     Private _Layout As Layout
-    Public Property Layout As Layout Implements ICommonSheet.Layout
+    Public Property Layout As Layout
         Get
             Return _Layout
         End Get
@@ -52,9 +52,9 @@ Partial Public Class Sheet
     End Property
     Public Event IsVisibleChanged()
 
-    Private Property IsVisible As Boolean Implements ISheet.IsVisible, ICommonSheet.IsVisible
+    Private Property IsVisible As Boolean Implements ISheet.IsVisible
 
-    Public Property Predicates As ISydadexConsulta Implements ICommonSheet.Predicates
+    Public Property Predicates As ISydadexConsulta
         Get
             ' Reads always give Nothing; the assigned filters are kept in Predicados.
             Return Nothing
