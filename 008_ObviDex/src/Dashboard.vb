@@ -339,15 +339,19 @@ Public Class Dashboard
         End Set
     End Property
 
-    Public Sub RecargarCatalogoSiDebe()
+    ''' <summary>
+    ''' True when the catalog's text changed and the catalog was reloaded.
+    ''' </summary>
+    Public Function RecargarCatalogoSiDebe() As Boolean
         Dim previousCatalog As ICommonCatalog = _FinalCatalog
         Dim previousString As String = CatalogString
+        Dim recargado As Boolean = False
         Try
             ReadCatalogString()
             ' Reloads only when the text changed. If it did not, the flag stays set and the
             ' next LoadCatalog reuses this string.
             If previousString <> CatalogString Then
-                SessionInformation.Add("Recargar catálogo", Sub() RecargarCatalogo())
+                SessionInformation.Add("Recargar catálogo", Sub() recargado = CBool(RecargarCatalogo()))
             End If
         Catch ex As Exception
             ' On a read failure the previous catalog and text are restored.
@@ -355,7 +359,8 @@ Public Class Dashboard
             CatalogString = previousString
             IsNewCatalogString = False
         End Try
-    End Sub
+        Return recargado
+    End Function
 
     Public ReadOnly Property EsCatalogoRemoto As Boolean
         Get

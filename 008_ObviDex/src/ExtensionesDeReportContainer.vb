@@ -81,7 +81,7 @@ Public Module ExtensionesDeReportContainer
     ''' Turns an error reading a catalog into the message the user sees.
     ''' </summary>
     <Extension>
-    Public Sub HandleReadCatalogErrors(ex As Exception, location As IFileLocation)
+    Public Sub HandleReadCatalogErrors(ex As Exception, location As IReadableFileLocation)
         If TypeOf ex Is IO.FileNotFoundException OrElse TypeOf ex Is IO.DirectoryNotFoundException Then
             Throw New SydadexException(Literals.NoCatalogFoundOnTheSpecifiedRoute, ex)
         ElseIf TypeOf ex Is Net.WebException Then

@@ -22,7 +22,7 @@ Public Module ExtensionesDeWorkSheet
   Public Sub ImportNewDataTable(ByVal sheet As Microsoft.Office.Interop.Excel.Worksheet, ByVal range As Microsoft.Office.Interop.Excel.Range, ByVal c As Query, ByVal cl As CatalogWithLocation)
     Dim Workbook As Microsoft.Office.Interop.Excel.Workbook = sheet.Workbook
     If cl.IsDataSourceSydadexServer Then
-      Dim url As String = cl.Catalog.GetDataUrl(c.SydadexSqlSinGuids, SchemaMode.Inline).ToString
+      Dim url As String = cl.Catalog.GetDataUrl(c.SydadexSqlSinGuids, SchemaMode.Both).ToString
       Try
         ' Import failures are shown to the user, not thrown. In the direct-query branch,
         ' ExecuteSelect errors propagate.

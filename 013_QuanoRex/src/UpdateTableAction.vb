@@ -68,18 +68,18 @@ Public Class UpdateTableAction
 
     Private Sub UpdateTableFromLocalCatalog()
         Dim dt = CatalogWithLocation.ExecuteSelect(Consulta.SydadexSqlSinGuids)
-        Dim newMap = Table.Workbook.XmlMaps.Add(dt.ToXmlString(SchemaMode.Schema))
+        Dim newMap = Table.Workbook.XmlMaps.Add(dt.ToXmlString(SchemaMode.OnlySchema))
         ' Columns must be mapped to the new map before the import, or the rows have nowhere to
         ' land.
         ActualizarEstructuraYMapeos(newMap)
         ' True overwrites the existing rows instead of appending to them.
-        newMap.ImportXml(dt.ToXmlString(SchemaMode.Table), True)
+        newMap.ImportXml(dt.ToXmlString(SchemaMode.OnlyData), True)
     End Sub
 
     Private Sub UpdateTableFromSydadexServer()
         Dim sydadexSql = Consulta.SydadexSqlSinGuids
-        Dim schemaUrl = Catalog.GetDataUrl(sydadexSql, SchemaMode.Schema).ToString
-        Dim dataUrl = Catalog.GetDataUrl(sydadexSql, SchemaMode.Table).ToString
+        Dim schemaUrl = Catalog.GetDataUrl(sydadexSql, SchemaMode.OnlySchema).ToString
+        Dim dataUrl = Catalog.GetDataUrl(sydadexSql, SchemaMode.OnlyData).ToString
         Dim wb = Table.Application.ActiveWorkbook
         Dim map = AddMap(wb, schemaUrl)
         ActualizarEstructuraYMapeos(map)
