@@ -108,7 +108,7 @@ Partial Public Class BotonExportar
     ''' BotonExportarLinkControl so the OnMouseEnter override is used for those links.
     ''' </summary>
     Shared Sub New()
-        BarItemLinkCreator.Default.RegisterObject(GetType(ColumnaDeGrafico), GetType(BotonExportarLink), Function(x) New BotonExportarLink())
+        BarItemLinkCreator.Default.RegisterObject(GetType(BotonExportar), GetType(BotonExportarLink), Function(x) New BotonExportarLink())
         BarItemLinkControlCreator.Default.RegisterObject(GetType(BotonExportarLink), GetType(BotonExportarLinkControl), Function(x) New BotonExportarLinkControl())
     End Sub
 

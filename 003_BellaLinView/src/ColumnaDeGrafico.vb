@@ -270,7 +270,7 @@ Public Class ColumnaDeGrafico
 
         Protected Overrides Sub OnPreviewDragOver(e As DragEventArgs)
             CustomItem.ColumnaDeGrafico_PreviewDragOver(Me, e)
-            MyBase.OnPreviewDrop(e)
+            MyBase.OnPreviewDragOver(e)
         End Sub
 
         ''' <summary>

@@ -53,11 +53,11 @@ Partial Public Class GaugeView
     Public Shared ReadOnly FlipColorsProperty As DependencyProperty = _
         DependencyProperty.Register("FlipColors", GetType(Boolean), GetType(GaugeView), New FrameworkPropertyMetadata(False, AddressOf FlipColors_Changed))
 
-    Public Property FlipColors As Type
+    Public Property FlipColors As Boolean
         Get
-            Return (CType(GetValue(FlipColorsProperty), Type))
+            Return (CType(GetValue(FlipColorsProperty), Boolean))
         End Get
-        Set(ByVal value As Type)
+        Set(ByVal value As Boolean)
             SetValue(FlipColorsProperty, value)
         End Set
     End Property

@@ -98,6 +98,13 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
         RaiseEvent CerrarArchivo(Me, EventArgs.Empty)
     End Sub
 
+    ''' <summary>
+    ''' The File (Archivo) menu closes once one of its panels has created or opened a document.
+    ''' </summary>
+    Private Sub OnCerrarArchivo() Handles Me.CerrarArchivo
+        ribbon.CloseApplicationMenu()
+    End Sub
+
 
 #End Region
 

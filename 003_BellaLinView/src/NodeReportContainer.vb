@@ -65,7 +65,7 @@ Public MustInherit Class NodeReportContainer
 
    Private Sub ImportReport()
       Dim options = New OpenFileDialogOptions()
-      options.Extensions = {FileExtensions.report}
+      options.Extensions = {FileExtensions.rep}
       ' Start browsing in the current dashboard's folder only when it is stored as a file;
       ' otherwise no initial directory is set.
       options.InitialDirectory = (TryCast(Dashboard?.ReportDefinition?.Location, FileLocation)) _

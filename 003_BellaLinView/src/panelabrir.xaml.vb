@@ -15,7 +15,7 @@ Partial Public Class PanelAbrir
     Private _viewModel As AppViewModel
     Public Sub EstablecerDataContext(ByVal viewModel As AppViewModel)
         _viewModel = viewModel
-        Me.RecentFileCollection = CType(AnalysisUserProperties.Singleton, UserProperties(Of AnalysisRecentFile)).ArchivosRecientes
+        Me.RecentFileCollection = CType(AnalysisUserProperties.Singleton, UserProperties(Of AnalysisRecentFile)).RecentFiles
         Me.DataContext = New Clon(Me)
         AddHandler CommonConfiguration.ConfigurationChanged, AddressOf OnCommonConfigurationChanged
         ExtensionesDePanelAbrir.RegisterLoadedEvent(Of AnalysisRecentFile)(CType(Me, IOpenPanel(Of AnalysisRecentFile)))
@@ -33,16 +33,16 @@ Partial Public Class PanelAbrir
 
     Public Sub Abrir()
         With New OpenFileDialogOptions
-            .Extensions = {FileExtensions.Presentacion, FileExtensions.Flujo}
+            .Extensions = {FileExtensions.rep, FileExtensions.job}
             Dim file = OpenFileDialog.SelectFile(.Self)
             If file IsNot Nothing Then
-                If file.FileExtension = FileExtensions.Presentacion Then
+                If file.FileExtension = FileExtensions.rep Then
                     ' The panel closes only after the load succeeds; an exception here leaves it
                     ' open.
                     Dim dash = Dashboard.Abrir(file.ToFileLocation.ToReportDefinition)
                     RaiseCerrarArchivo()
                     _viewModel.OpenDashboard(dash)
-                ElseIf file.FileExtension = FileExtensions.Flujo Then
+                ElseIf file.FileExtension = FileExtensions.job Then
                     _viewModel.OpenJob(file)
                 Else
                     Throw New NotImplementedException

@@ -10,7 +10,7 @@ Public Class Dashboard
 
 
 #Region "Properties"
-    Public Shared ReadOnly Extension As FileExtensions = FileExtensions.Dashboard
+    Public Shared ReadOnly Extension As FileExtensions = FileExtensions.rep
 
     Public ReadOnly Property FileExtension As FileExtensions Implements ISaveableAs.FileExtension
         Get
@@ -141,6 +141,53 @@ Public Class Dashboard
         End Get
     End Property
 
+    Private _ReportDefinition As ReportDefinition
+
+    ''' <summary>
+    ''' The definition of the dashboard's file, with the server it is saved to when it came from
+    ''' one; setting it moves the dashboard to its location.
+    ''' </summary>
+    <NoSerialize> Public Property ReportDefinition As ReportDefinition
+        Get
+            If _ReportDefinition Is Nothing OrElse _ReportDefinition.Location IsNot Location Then _ReportDefinition = Location?.ToReportDefinition
+            Return _ReportDefinition
+        End Get
+        Set(value As ReportDefinition)
+            _ReportDefinition = value
+            Location = TryCast(value?.Location, IFileLocation)
+        End Set
+    End Property
+
+    <NoSerialize> Public ReadOnly Property CatalogDefinition As CatalogDefinition
+        Get
+            If CatalogLocation Is Nothing Then Return Nothing
+            Return New CatalogDefinition(CatalogLocation)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' A new identity, for a copy saved as another document.
+    ''' </summary>
+    Public Sub RenewGuid()
+        Guid = Maths.CreateGuid(8)
+    End Sub
+
+    ''' <summary>
+    ''' True when the dashboard may close: unchanged, read-only, or saved (or its changes dropped)
+    ''' at the user's answer.
+    ''' </summary>
+    Public Function PermisoParaCerrar() As Boolean
+        If IsReadOnly OrElse Not Me.HasBeenModified Then Return True
+        Select Case UserInteraction.PreguntaCancelable(String.Format(Literals.AskSaveChangesOfParameterBetweenQuotes, Nombre))
+            Case QuestionResult.Yes
+                Return UserInteraction.TryHandlingErrorMessages(Function() Me.Save())
+            Case QuestionResult.No
+                Return True
+            Case Else
+                Return False
+        End Select
+    End Function
+
 #End Region
 
     Property Reports As IEnumerable(Of IReportBase) Implements IContainer(Of IReportBase).Items
@@ -228,6 +275,10 @@ Public Class Dashboard
     Public Sub New(ByVal cube As Cube)
         Me.New()
         Me.Cube = cube
+    End Sub
+
+    Public Sub New(ByVal catalog As CatalogDefinition)
+        Me.New(CType(catalog.Location, IFileLocation))
     End Sub
 
 #End Region
@@ -487,6 +538,21 @@ Public Class Dashboard
                                End Sub)
 
         Return resultado
+    End Function
+
+    ''' <summary>
+    ''' Opens the dashboard of a definition, which it keeps to be saved back to the same place.
+    ''' </summary>
+    Public Shared Function Abrir(ByVal definition As ReportDefinition) As Dashboard
+        Dim dashboard = Abrir(CType(definition.Location, IFileLocation))
+        dashboard.ReportDefinition = definition
+        Return dashboard
+    End Function
+
+    Public Shared Async Function AbrirAsync(ByVal definition As ReportDefinition, ByVal token As Threading.CancellationToken) As Task(Of Dashboard)
+        Dim dashboard = Await AbrirAsync(CType(definition.Location, IFileLocation), token)
+        dashboard.ReportDefinition = definition
+        Return dashboard
     End Function
 
     Public Shared Function Abrir(ByVal path As String) As Dashboard

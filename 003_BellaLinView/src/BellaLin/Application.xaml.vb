@@ -119,6 +119,7 @@ Partial Public Class Application : Inherits SydadexApplication
         ' Enabled last, after path, filter and notify filter are set; deleting the lock file is
         ' the signal for a new launch attempt.
         NewInstanceAttemptsFileWatcher.EnableRaisingEvents = True
+        CreateMainWindow().Show()
     End Sub
 
     Friend Shared Function AppResources() As IEnumerable(Of ResourceDictionary)
