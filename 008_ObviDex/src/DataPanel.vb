@@ -77,6 +77,7 @@ Partial Public Class DataPanel
         End Get
         Set(value As SydadexQuery)
             _Consulta = value
+            If value IsNot Nothing Then value.Panel = Me
             NotifyPropertyChanged()
             RaiseEvent QueryUpdated(Me, EventArgs.Empty)
         End Set
@@ -86,7 +87,10 @@ Partial Public Class DataPanel
 
     Friend Sub Initialize(sheet As Sheet, catalog As ICommonCatalog)
         Me.Sheet = sheet
-        If Consulta IsNot Nothing Then Consulta.Catalog = catalog
+        If Consulta IsNot Nothing Then
+            Consulta.Panel = Me
+            Consulta.Catalog = catalog
+        End If
     End Sub
 
     Friend Sub UpdateCatalog()

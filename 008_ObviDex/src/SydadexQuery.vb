@@ -18,4 +18,21 @@ Public Class SydadexQuery
         MyBase.New(catalog, sql)
     End Sub
 
+    ''' <summary>
+    ''' The panel that runs the query.
+    ''' </summary>
+    <NoSerialize> Public Property Panel As DataPanel
+
+    Protected Overrides Function NewColumnCollection() As QueryColumnCollection
+        Return New SydadexQueryColumnCollection(Me)
+    End Function
+
+    Protected Overrides Function NewColumnCollection(cols As IEnumerable(Of Sydadex.Sql.IQueryColumn)) As QueryColumnCollection
+        Return New SydadexQueryColumnCollection(Me, cols)
+    End Function
+
+    Public Overrides Function NewColumn() As QueryColumn
+        Return New SydadexQueryColumn(Me, String.Empty)
+    End Function
+
 End Class

@@ -1,0 +1,116 @@
+Imports System.Collections.Specialized
+Imports System.Runtime.CompilerServices
+Imports ValmeZo
+
+''' <summary>
+''' A column of a panel's query, with how charts draw it and how the user types its values when
+''' the dashboard takes data input.
+''' </summary>
+Public Class SydadexQueryColumn
+    Inherits QueryColumn
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub New(query As SydadexQuery, businessItem As ICommonBusinessItem)
+        MyBase.New(query, businessItem)
+    End Sub
+
+    Public Sub New(query As SydadexQuery, name As String)
+        MyBase.New(query, name)
+    End Sub
+
+    Public Sub New(query As SydadexQuery, column As QueryColumn)
+        MyBase.New(query, column)
+    End Sub
+
+    Public Shadows ReadOnly Property Query As SydadexQuery
+        Get
+            Return TryCast(MyBase.Query, SydadexQuery)
+        End Get
+    End Property
+
+    Public Function Panel() As DataPanel
+        Return Query?.Panel
+    End Function
+
+    ''' <summary>
+    ''' Whether a selection of this column's values filters the other panels.
+    ''' </summary>
+    Public Property IsFilteringWhenSelected As Boolean = True
+
+    Public Property ChartShowOnSecondaryAxis As Boolean
+
+    ''' <summary>
+    ''' The series type the column is drawn with, when it differs from the panel's chart.
+    ''' </summary>
+    Public Property ChartSerieType As PanelType
+
+    Public Property DataInputType As ColumnDataInputType
+
+    ''' <summary>
+    ''' The Sydadex SQL whose first column gives the values to choose from, for
+    ''' ResultadoDeOtraConsulta.
+    ''' </summary>
+    Public Property ValuesSql As String
+
+    Public Property EsColumnaDataInput As Boolean
+
+End Class
+
+''' <summary>
+''' The columns of a panel's query.
+''' </summary>
+Public Class SydadexQueryColumnCollection
+    Inherits QueryColumnCollection
+
+    Public Sub New(query As SydadexQuery)
+        MyBase.New(query)
+    End Sub
+
+    Public Sub New(query As SydadexQuery, cols As IEnumerable(Of Sydadex.Sql.IQueryColumn))
+        MyBase.New(query, cols)
+    End Sub
+
+    ''' <summary>
+    ''' The base collection makes plain columns; each one is taken in as a SydadexQueryColumn.
+    ''' </summary>
+    Protected Overrides Sub InsertItem(index As Integer, item As QueryColumn)
+        MyBase.InsertItem(index, AsSydadexColumn(item))
+    End Sub
+
+    Protected Overrides Sub SetItem(index As Integer, item As QueryColumn)
+        MyBase.SetItem(index, AsSydadexColumn(item))
+    End Sub
+
+    Private Function AsSydadexColumn(item As QueryColumn) As QueryColumn
+        If item Is Nothing OrElse TypeOf item Is SydadexQueryColumn Then Return item
+        Return New SydadexQueryColumn(CType(Query, SydadexQuery), item)
+    End Function
+
+    Public Function DimensionesUtiles() As IEnumerable(Of QueryColumn)
+        Return Me.Where(Function(c) c.IsEnabled AndAlso Not c.IsMeasure).ToList
+    End Function
+
+    Public Function IndicadoresUtiles() As IEnumerable(Of QueryColumn)
+        Return Me.Where(Function(c) c.IsEnabled AndAlso c.IsMeasure).ToList
+    End Function
+
+    Public Function DimensionesGeograficas() As IEnumerable(Of QueryColumn)
+        Return DimensionesUtiles.Where(Function(c) c.EsDimensionGeografica).ToList
+    End Function
+
+End Class
+
+Public Module ExtensionesDeCoordinate
+
+    ''' <summary>
+    ''' The coordinate of the place named name, compared without case; Nothing when none is.
+    ''' </summary>
+    <Extension>
+    Public Function FindCoordinateFor(coordinates As IEnumerable(Of Coordinate), name As String) As Coordinate
+        Return coordinates?.FirstOrDefault(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase))
+    End Function
+
+End Module
