@@ -113,11 +113,11 @@ Public Class DateRangeView
     Private Shared Sub RangeChartTypeChanged(obj As DependencyObject, e As DependencyPropertyChangedEventArgs)
         Dim control As DateRangeView = DirectCast(obj, DateRangeView)
         Select Case control.RangeChartType
-            Case Analysis.Models.RangeChartType.Area
+            Case Models.RangeChartType.Area
                 control.rangeclient.View = New DevExpress.Xpf.Charts.RangeControlClient.RangeControlClientAreaView
-            Case Analysis.Models.RangeChartType.Line
+            Case Models.RangeChartType.Line
                 control.rangeclient.View = New DevExpress.Xpf.Charts.RangeControlClient.RangeControlClientLineView
-            Case Analysis.Models.RangeChartType.Bar
+            Case Models.RangeChartType.Bar
                 control.rangeclient.View = New DevExpress.Xpf.Charts.RangeControlClient.RangeControlClientBarView
             Case Else
             Return

@@ -34,15 +34,15 @@ Partial Public Class PanelView
 #Region "Properties"
 
 
-    Friend WithEvents _Panel As Analysis.Models.DataPanel
+    Friend WithEvents _Panel As Models.DataPanel
 
-    Public ReadOnly Property Panel As Analysis.Models.DataPanel
+    Public ReadOnly Property Panel As Models.DataPanel
         Get
             Return _Panel
         End Get
     End Property
 
-    Public Function Columns() As Analysis.Models.SydadexQueryColumnCollection
+    Public Function Columns() As Models.SydadexQueryColumnCollection
         Return Panel.Consulta?.Columns
     End Function
 
