@@ -89,12 +89,42 @@ Public Class SydadexQueryColumnCollection
         Return New SydadexQueryColumn(CType(Query, SydadexQuery), item)
     End Function
 
+    Public Function Dimensiones() As IEnumerable(Of QueryColumn)
+        Return Me.Where(Function(c) Not c.IsMeasure).ToList
+    End Function
+
     Public Function DimensionesUtiles() As IEnumerable(Of QueryColumn)
         Return Me.Where(Function(c) c.IsEnabled AndAlso Not c.IsMeasure).ToList
     End Function
 
     Public Function IndicadoresUtiles() As IEnumerable(Of QueryColumn)
         Return Me.Where(Function(c) c.IsEnabled AndAlso c.IsMeasure).ToList
+    End Function
+
+    Public Function DimensionsOfType(Of T)() As IEnumerable(Of QueryColumn)
+        Return Dimensiones.Where(Function(c) c.BusinessItem()?.DataType Is GetType(T)).ToList
+    End Function
+
+    Public Function DimensionsOfDistinctType(Of T)() As IEnumerable(Of QueryColumn)
+        Return Dimensiones.Where(Function(c) c.BusinessItem()?.DataType IsNot GetType(T)).ToList
+    End Function
+
+    ''' <summary>
+    ''' The indicators whose values in the table are not numbers.
+    ''' </summary>
+    Public Function IndicadoresNoNumericos(table As DataTable) As IEnumerable(Of QueryColumn)
+        Return IndicadoresUtiles.Where(Function(c) table IsNot Nothing AndAlso table.Columns.Contains(c.AliasInterno) AndAlso
+                                           Not IsNumericType(table.Columns(c.AliasInterno).DataType)).ToList
+    End Function
+
+    Private Shared Function IsNumericType(type As Type) As Boolean
+        Select Case Type.GetTypeCode(type)
+            Case TypeCode.Byte, TypeCode.SByte, TypeCode.Int16, TypeCode.UInt16, TypeCode.Int32, TypeCode.UInt32,
+                 TypeCode.Int64, TypeCode.UInt64, TypeCode.Single, TypeCode.Double, TypeCode.Decimal
+                Return True
+            Case Else
+                Return False
+        End Select
     End Function
 
     Public Function DimensionesGeograficas() As IEnumerable(Of QueryColumn)
