@@ -77,7 +77,23 @@ Public Class SydadexQueryColumnCollection
     ''' The base collection makes plain columns; each one is taken in as a SydadexQueryColumn.
     ''' </summary>
     Protected Overrides Sub InsertItem(index As Integer, item As QueryColumn)
-        MyBase.InsertItem(index, AsSydadexColumn(item))
+        item = AsSydadexColumn(item)
+        If item IsNot Nothing Then AddHandler item.VisibilityChanged, AddressOf OnColumnVisibilityChanged
+        MyBase.InsertItem(index, item)
+    End Sub
+
+    Protected Overrides Sub RemoveItem(index As Integer)
+        RemoveHandler Me(index).VisibilityChanged, AddressOf OnColumnVisibilityChanged
+        MyBase.RemoveItem(index)
+    End Sub
+
+    ''' <summary>
+    ''' Raised when a column of the collection is shown or hidden.
+    ''' </summary>
+    Public Event ColumnVisibilityChanged As EventHandler
+
+    Private Sub OnColumnVisibilityChanged(sender As Object, e As EventArgs)
+        RaiseEvent ColumnVisibilityChanged(sender, e)
     End Sub
 
     Protected Overrides Sub SetItem(index As Integer, item As QueryColumn)
