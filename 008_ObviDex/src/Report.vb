@@ -136,6 +136,7 @@ Public Class Report
     ''' </summary>
     Public Sub ExecutePendingPanels()
         If Dashboard Is Nothing OrElse Not Dashboard.IsInitialized Then Exit Sub
+        Dashboard.RaisePreguntarParametrosSiDebe(Me)
         For Each p In Sheets.Where(Function(s) s.EsVisible).SelectMany(Function(s) s.Paneles).ToList
             If p.TieneQueEjecutarse Then p.Ejecutar()
         Next

@@ -1,9 +1,11 @@
 Imports ValmeZo
 
 ''' <summary>
-''' The other half of Sheet: its constructor and the names under which the program reads it.
+''' The other half of Sheet: its constructor, the names under which the program reads it and its
+''' documentation.
 ''' </summary>
 Partial Public Class Sheet
+    Implements IDocumentable
 
     Public Sub New()
         Paneles = New List(Of DataPanel)
@@ -31,5 +33,19 @@ Partial Public Class Sheet
             RaiseEvent IsVisibleChanged()
         End Set
     End Property
+
+    Public Property Documentation As String
+
+    Public Function IsDocumented() As Boolean Implements IDocumentable.IsDocumented
+        Return Documentation.IsNotNullOrEmpty
+    End Function
+
+    Public Function ReadDocumentation() As String Implements IDocumentable.ReadDocumentation
+        Return Documentation
+    End Function
+
+    Public Sub WriteDocumentation(text As String) Implements IDocumentable.WriteDocumentation
+        Documentation = text
+    End Sub
 
 End Class
