@@ -7,9 +7,13 @@ Imports ValmeZo
 Partial Public Class Sheet
     Implements IDocumentable
 
+    ''' <summary>
+    ''' A new sheet shows as a tab.
+    ''' </summary>
     Public Sub New()
         Paneles = New List(Of DataPanel)
         Predicados = New MultiPredicate
+        IsVisible = True
     End Sub
 
     <NoSerialize> Public Property Nombre As String
