@@ -19,6 +19,21 @@ End Class
 ''' </summary>
 Partial Public Class SydadexQueryColumnViewModel
 
+    Public ReadOnly Property EsIndicador As Boolean
+        Get
+            Return Column.EsIndicador
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' A measure of the catalog, not one calculated in the query.
+    ''' </summary>
+    Public ReadOnly Property IsMeasureNotCalculated As Boolean
+        Get
+            Return Column.IsMeasure AndAlso Not Column.IsCalculated
+        End Get
+    End Property
+
     ''' <summary>
     ''' The values offered for the column: those it shows in its panel's result, or the first
     ''' column of the result of its values query.

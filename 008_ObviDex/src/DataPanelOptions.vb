@@ -153,6 +153,25 @@ Partial Public Class DataPanel
         End Get
     End Property
 
+    ''' <summary>
+    ''' Why the columns and rows can't be drawn as a map of the type, or Nothing when they can.
+    ''' </summary>
+    Public Shared Function ComprobacionesMapas(columns As SydadexQueryColumnCollection, table As DataTable, type As PanelType) As String
+        If columns Is Nothing OrElse table Is Nothing Then Return Nothing
+        If type <> PanelType.TreeMap AndAlso Not columns.DimensionesGeograficas.Any Then Return Literals.MapsRequireOneGeographicDimension
+        If Not columns.IndicadoresUtiles.Any Then Return Literals.PieChartsMapsNeedAtLeastOneIndicator
+        If table.Rows.Count > 2000 Then Return Literals.CannotBeRepresentedMapsWithMoreThanTwoThousandRecords
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Why the columns can't be drawn in a scheduler, which needs a date dimension, or Nothing.
+    ''' </summary>
+    Public Shared Function ComprobacionesDeSchedule(columns As SydadexQueryColumnCollection) As String
+        If columns Is Nothing OrElse columns.DimensionsOfType(Of Date).Any Then Return Nothing
+        Return String.Format(Literals.AtLeastParameterParameterMustBeSelected, 1, GetType(Date).Name)
+    End Function
+
     Public Sub Eliminar()
         Sheet?.Paneles.Remove(Me)
     End Sub

@@ -57,6 +57,12 @@ Public Class SydadexQueryColumn
 
     Public Property EsColumnaDataInput As Boolean
 
+    <NoSerialize> Public ReadOnly Property EsIndicador As Boolean
+        Get
+            Return IsMeasure
+        End Get
+    End Property
+
 End Class
 
 ''' <summary>
