@@ -27,6 +27,12 @@ Partial Public Class DataPanel
 
     Public Property FontProperties As IFontProperties
 
+    <NoSerialize> Public ReadOnly Property Query As SydadexQuery
+        Get
+            Return Consulta
+        End Get
+    End Property
+
     Public Property MostrarFiltros As Boolean = True
     Public Property PermitirMoverColumnas As Boolean = True
 

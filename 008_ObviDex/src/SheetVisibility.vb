@@ -8,11 +8,12 @@ Partial Public Class Sheet
     Implements IDocumentable
 
     ''' <summary>
-    ''' A new sheet shows as a tab.
+    ''' A new sheet shows as a tab, with an empty layout.
     ''' </summary>
     Public Sub New()
         Paneles = New List(Of DataPanel)
         Predicados = New MultiPredicate
+        _Layout = New Layout
         IsVisible = True
     End Sub
 
