@@ -252,6 +252,25 @@ Partial Public Class DataPanel
 #Region "Copies"
 
     ''' <summary>
+    ''' What a panel is and last ran, to be read when something goes wrong with it.
+    ''' </summary>
+    Public Class PanelDebug
+        Public Sub New(panel As DataPanel)
+            Name = panel.Name
+            TipoPanel = panel.TipoPanel
+            Estado = panel.Estado
+            SydadexSql = panel.SydadexSqlAEjecutar
+            UltimoLog = panel.UltimoLog
+        End Sub
+
+        Public Property Name As String
+        Public Property TipoPanel As PanelType
+        Public Property Estado As PanelState
+        Public Property SydadexSql As String
+        Public Property UltimoLog As LogQuery
+    End Class
+
+    ''' <summary>
     ''' A copy of the panel in the same sheet, with its own Guid and name.
     ''' </summary>
     Public Function Duplicar() As DataPanel
