@@ -30,6 +30,10 @@ Public Class CubeCatalog
         SecondaryLanguages = source.SecondaryLanguages
         Parameters = source.Parameters
         DocumentationUrl = source.DocumentationUrl
+        ConnectionMode = source.ConnectionMode
+        CustomConnection = source.CustomConnection
+        ServerEndpoints = source.ServerEndpoints
+        DocumentationLocation = source.DocumentationLocation
     End Sub
 
     Public Property Guid As String Implements ICatalog.Guid
@@ -47,6 +51,10 @@ Public Class CubeCatalog
     Public Property SecondaryLanguages As IEnumerable(Of Languages) Implements ICommonCatalog.SecondaryLanguages
     Public Property Parameters As IEnumerable(Of Parameter) Implements ICommonCatalog.Parameters
     Public Property DocumentationUrl As Uri Implements ICommonCatalog.DocumentationUrl
+    Public Property ConnectionMode As ConnectionMode Implements ICommonCatalog.ConnectionMode
+    Public Property CustomConnection As IDataSource Implements ICommonCatalog.CustomConnection
+    Public Property ServerEndpoints As ServerEndpoints Implements ICommonCatalog.ServerEndpoints
+    Public Property DocumentationLocation As IDirectoryLocation Implements ICommonCatalog.DocumentationLocation
 
     Public Sub OnParametersUpdated(updatedParameters As IEnumerable(Of Parameter)) Implements ICommonCatalog.OnParametersUpdated
     End Sub

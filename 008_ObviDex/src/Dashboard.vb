@@ -559,7 +559,7 @@ Public Class Dashboard
         If path.IsUrl Then
             ' A URL matching a configured server report opens through that report's address;
             ' any other path is treated as a file location.
-            Dim report As ValmeZo.ReportDefinition = Common.Config.Common.Servers.SelectMany(Function(sr) sr.Reports).Where(Function(sr) path.EsIgualA(sr?.InvariantAddress?.Localizator)).FirstOrDefault()
+            Dim report As ValmeZo.ReportDefinition = Common.Config.Common.Servers.SelectMany(Function(sr) sr.Reports.AllReports).Where(Function(sr) path.EsIgualA(sr?.InvariantAddress?.Localizator)).FirstOrDefault()
             If report IsNot Nothing Then
                 Return Abrir(report.InvariantAddress())
             Else
@@ -744,7 +744,7 @@ Public Class Dashboard
         End Get
     End Property
 
-    Property Parameters As IEnumerable(Of Parameter) = New Parameter() {}
+    Property Parameters As IEnumerable(Of Parameter) = New Parameter() {} Implements IParameterDependent.Parameters
 
     Property UserBusinessItems As IEnumerable(Of UserBusinessItem)
         Get

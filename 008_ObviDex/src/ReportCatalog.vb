@@ -166,6 +166,45 @@ Public Class ReportCatalog
         End Set
     End Property
 
+    ''' <summary>
+    ''' The connection settings are the original catalog's, which the dashboard sets through here.
+    ''' </summary>
+    Public Property ConnectionMode As ConnectionMode Implements ICommonCatalog.ConnectionMode
+        Get
+            Return OriginalCatalog.ConnectionMode
+        End Get
+        Set(value As ConnectionMode)
+            OriginalCatalog.ConnectionMode = value
+        End Set
+    End Property
+
+    Public Property CustomConnection As IDataSource Implements ICommonCatalog.CustomConnection
+        Get
+            Return OriginalCatalog.CustomConnection
+        End Get
+        Set(value As IDataSource)
+            OriginalCatalog.CustomConnection = value
+        End Set
+    End Property
+
+    Public Property ServerEndpoints As ServerEndpoints Implements ICommonCatalog.ServerEndpoints
+        Get
+            Return OriginalCatalog.ServerEndpoints
+        End Get
+        Set(value As ServerEndpoints)
+            Throw New NotImplementedException
+        End Set
+    End Property
+
+    Public Property DocumentationLocation As IDirectoryLocation Implements ICommonCatalog.DocumentationLocation
+        Get
+            Return OriginalCatalog.DocumentationLocation
+        End Get
+        Set(value As IDirectoryLocation)
+            Throw New NotImplementedException
+        End Set
+    End Property
+
     Public Property DocumentationUrl As Uri Implements ICommonCatalog.DocumentationUrl
         Get
             Return OriginalCatalog.DocumentationUrl

@@ -27,7 +27,7 @@ Public Class SydadexQuery
         Return New SydadexQueryColumnCollection(Me)
     End Function
 
-    Protected Overrides Function NewColumnCollection(cols As IEnumerable(Of Sydadex.Sql.IQueryColumn)) As QueryColumnCollection
+    Protected Overrides Function NewColumnCollection(cols As IEnumerable(Of IQueryColumn)) As QueryColumnCollection
         Return New SydadexQueryColumnCollection(Me, cols)
     End Function
 

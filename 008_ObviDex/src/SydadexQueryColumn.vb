@@ -75,7 +75,7 @@ Public Class SydadexQueryColumnCollection
         MyBase.New(query)
     End Sub
 
-    Public Sub New(query As SydadexQuery, cols As IEnumerable(Of Sydadex.Sql.IQueryColumn))
+    Public Sub New(query As SydadexQuery, cols As IEnumerable(Of IQueryColumn))
         MyBase.New(query, cols)
     End Sub
 

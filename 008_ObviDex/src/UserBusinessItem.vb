@@ -6,7 +6,7 @@ Imports Sydadex.Sql
 ''' folder of them. ReportCatalog shows them after the catalog's own items.
 ''' </summary>
 Public Class UserBusinessItem
-    Implements IBusinessItem
+    Implements IBusinessItem, ICommonBusinessItem
 
     Public Sub New()
         Guid = Maths.CreateGuid(8)
@@ -37,7 +37,7 @@ Public Class UserBusinessItem
 
     Public Property Items As IEnumerable(Of UserBusinessItem)
 
-    Private Property IBusinessItem_Items As IEnumerable(Of IBusinessItem) Implements ICommonBusinessItem.Items
+    Private Property IBusinessItem_Items As IEnumerable(Of IBusinessItem) Implements IBusinessItem.Items, ICommonBusinessItem.Items
         Get
             Return Items
         End Get
@@ -46,8 +46,8 @@ Public Class UserBusinessItem
         End Set
     End Property
 
-    Public Property Name As String Implements ICommonBusinessItem.Name
-    Public Property Guid As String Implements ICommonBusinessItem.Guid
+    Public Property Name As String Implements IBusinessItem.Name, ICommonBusinessItem.Name
+    Public Property Guid As String Implements IBusinessItem.Guid, ICommonBusinessItem.Guid
     Public Property Definition As IExpression Implements ICommonBusinessItem.Definition
     Public Property Format As IFormat Implements ICommonBusinessItem.Format
     Public Property AggregationFunction As AggregationTypes Implements ICommonBusinessItem.AggregationFunction
