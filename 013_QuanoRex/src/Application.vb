@@ -28,7 +28,7 @@ Public Class Application
     Public Overrides Function Icono() As Windows.Media.ImageSource
         ' The pack URI resolves only if favicon.ico is built as a resource of the QuanoRex
         ' assembly.
-        Return Windows.Media.Imaging.BitmapFrame.Create(New Uri($"pack://application:,,,/QuanoRex;component/Resources/favicon.ico"))
+        Return System.Windows.Media.Imaging.BitmapFrame.Create(New Uri($"pack://application:,,,/QuanoRex;component/Resources/favicon.ico"))
     End Function
 
 

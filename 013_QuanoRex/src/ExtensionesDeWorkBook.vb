@@ -62,6 +62,7 @@ Public Module ExtensionesDeWorkBook
     Return GetSydadexXMLParts(wb, "QuanoRexConfiguration")
   End Function
 
+  <Extension>
   Public Iterator Function SydadexBindings(wb As Workbook) As IEnumerable(Of SydadexXMLPartBinding)
     For Each node In SydadexBindingsCustomXMLNodes(wb)
       Yield New SydadexXMLPartBinding(wb, node)
@@ -214,6 +215,7 @@ Public Module ExtensionesDeWorkBook
     Return ListObjects(wb).FirstOrDefault(Function(lo) lo.Name = tableName)
   End Function
 
+  <Extension>
   Public Iterator Function AllPivotTables(wb As Workbook) As IEnumerable(Of PivotTable)
     For Each ws As Worksheet In wb.Sheets
       ' PivotTables() returns Object, so it is cast before enumerating.
@@ -228,6 +230,7 @@ Public Module ExtensionesDeWorkBook
   ''' </summary>
   ''' <param name="wb"></param>
   ''' <returns></returns>
+  <Extension>
   Public Iterator Function ListObjects(wb As Workbook) As IEnumerable(Of ListObject)
     For Each ws As Worksheet In wb.Sheets
       Dim temporalName = wb.Names.FirstNotNull(Of Object)()

@@ -77,6 +77,21 @@ Public Module ExtensionesDeXml
         Return String.Join("," & Environment.NewLine, texts)
     End Function
 
+    ''' <summary>
+    ''' Puts the table's rows at the range as a table bound to a new XML map, as Excel imports
+    ''' XML data.
+    ''' </summary>
+    <Extension>
+    Public Sub ImportDataTable(sheet As Microsoft.Office.Interop.Excel.Worksheet, wb As Microsoft.Office.Interop.Excel.Workbook, dt As DataTable, range As Microsoft.Office.Interop.Excel.Range)
+        Dim file = IO.Path.GetTempFileName()
+        Try
+            IO.File.WriteAllText(file, dt.ToXmlString(SchemaMode.OnlyData))
+            wb.XmlImport(file, Nothing, True, range)
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
     <Extension>
     Public Function GetOrAdd(Of TKey, TValue)(dictionary As Dictionary(Of TKey, TValue), key As TKey, create As Func(Of TValue)) As TValue
         Dim value As TValue = Nothing
