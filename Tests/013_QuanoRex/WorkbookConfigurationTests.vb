@@ -11,7 +11,7 @@ Public Class WorkbookConfigurationTests
     ''' </summary>
     <Fact>
     Public Sub Configuration_SavedInTheWorkbook_IsReadBackAfterReopening()
-        Dim app As New Application
+        Dim app As New Microsoft.Office.Interop.Excel.Application
         Dim wb = app.Workbooks.Add()
         Dim map = wb.XmlMaps.Add("<xs:schema xmlns:xs='http://www.w3.org/2001/XMLSchema'/>")
         wb.CustomXMLParts.Add($"<SydadexBindings Datetime='2020-01-01T00:00:00.000'><Binding XmlMapName='{map.Name}' Query='zipped-query'/></SydadexBindings>")
