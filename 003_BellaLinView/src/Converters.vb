@@ -1,0 +1,68 @@
+Imports System.Globalization
+Imports System.Runtime.CompilerServices
+Imports System.Windows.Data
+
+''' <summary>
+''' Column formats as composite format patterns, as grids and schedulers show them.
+''' </summary>
+Public Module ExtensionesDeFormato
+
+    ''' <summary>
+    ''' "N2" gives "{0:N2}"; a format that already is a pattern stays as it is, and none gives "{0}".
+    ''' </summary>
+    <Extension>
+    Public Function DisplayFormatToFormatPattern(format As String) As String
+        If String.IsNullOrEmpty(format) Then Return "{0}"
+        If format.Contains("{0") Then Return format
+        Return "{0:" & format & "}"
+    End Function
+
+End Module
+
+Namespace Global.DorsaVel.Converters
+
+    ''' <summary>
+    ''' A column's format as the display pattern of a grid's total.
+    ''' </summary>
+    Public Class DisplayFormatToFormatPatternConverter
+        Implements IValueConverter
+
+        Public Function Convert(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.Convert
+            Return TryCast(value, String).DisplayFormatToFormatPattern
+        End Function
+
+        Public Function ConvertBack(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.ConvertBack
+            Throw New NotSupportedException()
+        End Function
+    End Class
+
+    Public Class InverseBooleanConverter
+        Implements IValueConverter
+
+        Public Function Convert(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.Convert
+            Return Not CBool(value)
+        End Function
+
+        Public Function ConvertBack(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.ConvertBack
+            Return Not CBool(value)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' True when the value equals the parameter; checking it gives the parameter back.
+    ''' </summary>
+    Public Class AreEqualConverter
+        Implements IValueConverter
+
+        Public Shared ReadOnly Property Singleton As New AreEqualConverter
+
+        Public Function Convert(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.Convert
+            Return Equals(value, parameter)
+        End Function
+
+        Public Function ConvertBack(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.ConvertBack
+            Return If(CBool(value), parameter, Binding.DoNothing)
+        End Function
+    End Class
+
+End Namespace
