@@ -33,7 +33,7 @@ Partial Public Class SydadexQueryColumnViewModel
     ''' </summary>
     Public Sub New(ByVal columna As SydadexQueryColumn)
         MyBase.New(columna)
-        Sql.LogTime.Log(NewSydadexQueryColumnLogName, Sub()
+        Sydadex.Sql.LogTime.Log(NewSydadexQueryColumnLogName, Sub()
                                                         If HayReferenciaAPanel() Then
                                                             AddHandler Query.Panel.QueryUpdated, AddressOf OnPanelQueryUpdated
                                                         End If

@@ -99,7 +99,7 @@ Public Class CatalogWithLocation
     Try
       ReadCatalogString()
       ' The reload is queued rather than run here, and only when the text differs.
-      If oldString <> CatalogString Then Sql.SessionInformation.Add("Recargar catálogo", Sub() ReloadCatalog())
+      If oldString <> CatalogString Then Sydadex.Sql.SessionInformation.Add("Recargar catálogo", Sub() ReloadCatalog())
     Catch ex As Exception
       'No pasa nada
       Me.Catalog = oldCatalog
