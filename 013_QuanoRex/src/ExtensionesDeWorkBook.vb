@@ -233,7 +233,7 @@ Public Module ExtensionesDeWorkBook
   <Extension>
   Public Iterator Function ListObjects(wb As Workbook) As IEnumerable(Of ListObject)
     For Each ws As Worksheet In wb.Sheets
-      Dim temporalName = wb.Names.FirstNotNull(Of Object)()
+      Dim temporalName = wb.Names.Cast(Of Object)().FirstNotNull()
       For Each lo As ListObject In ws.ListObjects
         Yield lo
       Next
