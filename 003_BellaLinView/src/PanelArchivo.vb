@@ -4,7 +4,7 @@ Imports System.Windows.Controls
 ''' A panel of the File (Archivo) menu of the main window. It asks the menu to close once it has
 ''' created or opened a document.
 ''' </summary>
-Public MustInherit Class PanelArchivo
+Public Class PanelArchivo
     Inherits UserControl
 
     Public Event CerrarArchivo As EventHandler
