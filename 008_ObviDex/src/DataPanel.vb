@@ -8,6 +8,7 @@ Imports Sydadex.Sql
 ''' A panel of a sheet: its query, the table its last run gave, the rows selected in it (which
 ''' filter the panels it propagates to) and how it is drawn.
 ''' </summary>
+<SDL("DATA PANEL")>
 Partial Public Class DataPanel
     Implements ICommonPanel, INotifyPropertyChanged
 

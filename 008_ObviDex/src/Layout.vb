@@ -1,9 +1,11 @@
 Imports ValmeZo
+Imports Sydadex.Sql
 
 ''' <summary>
 ''' The dock arrangement of a sheet: a panel, or a group of layouts side by side (Horizontal) or
 ''' one above the other, each with its share of the group's space.
 ''' </summary>
+<SDL("LAYOUT")>
 Public Class Layout
 
     Public Property Panel As DataPanel

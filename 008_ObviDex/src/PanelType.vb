@@ -173,6 +173,7 @@ Public Enum SchedulerRepresentationMode
     SingleDate
 End Enum
 
+<SDL("SCHEDULER PROPERTIES")>
 Public Class SchedulerProperties
     Public Property View As SchedulerViewType = SchedulerViewType.Month
     Public Property RepresentationMode As SchedulerRepresentationMode = SchedulerRepresentationMode.All

@@ -4,6 +4,7 @@ Imports Sydadex.Sql
 ''' <summary>
 ''' The dashboard as its reports and file see it.
 ''' </summary>
+<SDL("DASHBOARD")>
 Public Interface IDashboard
     Inherits ICommonDashboard, IDocumentableTreeItemContainer
     Property Name As String
@@ -19,16 +20,19 @@ Public Interface IReportBase
     Property Name As String
 End Interface
 
+<SDL("REPORT FOLDER")>
 Public Interface IReportContainer
     Inherits IReportBase, IContainer(Of IReportBase)
 End Interface
 
+<SDL("REPORT")>
 Public Interface IReport
     Inherits IReportBase
     Property Sheets As List(Of Sheet)
     ReadOnly Property Dashboard As Dashboard
 End Interface
 
+<SDL("SHEET")>
 Public Interface ISheet
     Inherits ICommonSheet
     Shadows Property Guid As String

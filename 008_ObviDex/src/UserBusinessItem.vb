@@ -5,6 +5,7 @@ Imports Sydadex.Sql
 ''' A business item that the user adds to a dashboard: a calculated item over the catalog, or a
 ''' folder of them. ReportCatalog shows them after the catalog's own items.
 ''' </summary>
+<SDL("USER BUSINESS ITEM")>
 Public Class UserBusinessItem
     Implements IBusinessItem, ICommonBusinessItem
 
