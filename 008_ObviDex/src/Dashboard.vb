@@ -113,7 +113,7 @@ Public Class Dashboard
 
     Public Event LocationChanged As EventHandler Implements ISaveableAs.LocationChanged
 
-    Public Property Location As IFileLocation
+    <NoSerialize> Public Property Location As IFileLocation
         Get
             Return _Location
         End Get
@@ -126,7 +126,7 @@ Public Class Dashboard
 
     Private _Location As IFileLocation
 
-    Public Property SaveLocation As IFileLocation Implements ISaveableAs.SaveLocation, ISaveable.SaveLocation
+    <NoSerialize> Public Property SaveLocation As IFileLocation Implements ISaveableAs.SaveLocation, ISaveable.SaveLocation
         Get
             Return Location
         End Get
@@ -366,7 +366,7 @@ Public Class Dashboard
         sessionItem.EndTime = DateTime.Now
     End Sub
 
-    Public Property Catalogo As ICommonCatalog
+    <NoSerialize> Public Property Catalogo As ICommonCatalog
         Get
             ' Loads lazily on first read. This returns Nothing when there is neither a cube
             ' nor a catalog location.
@@ -746,7 +746,7 @@ Public Class Dashboard
 
     Property Parameters As IEnumerable(Of Parameter) = New Parameter() {} Implements IParameterDependent.Parameters
 
-    Property UserBusinessItems As IEnumerable(Of UserBusinessItem)
+    <NoSerialize> Property UserBusinessItems As IEnumerable(Of UserBusinessItem)
         Get
             Return Me.UserBusinessItemsContainer.Items
         End Get

@@ -83,7 +83,7 @@ Partial Public Class Sheet
 #Region "Paneles"
     Friend Predicados As MultiPredicate
     Private Initialized As Boolean
-    Public Property Paneles As List(Of DataPanel)
+    <NoSerialize> Public Property Paneles As List(Of DataPanel)
 #End Region
     Public ReadOnly Property Dashboard As Dashboard
         Get
@@ -91,7 +91,7 @@ Partial Public Class Sheet
         End Get
     End Property
 
-    Public Property Report As Report Implements ISheet.Report
+    <NoSerialize> Public Property Report As Report Implements ISheet.Report
 
     Private Property ICommonSheet_Report As ICommonReport Implements ICommonSheet.Report
         Get
