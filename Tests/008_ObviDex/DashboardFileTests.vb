@@ -1,0 +1,35 @@
+Imports ObviDex
+Imports ValmeZo
+Imports Xunit
+
+Public Class DashboardFileTests
+
+    ''' <summary>
+    ''' A dashboard with a report whose sheet lays out a panel, saved with FileContent and read
+    ''' back as Dashboard.Abrir reads a file, keeps its report, sheet, panel and layout. (Abrir then
+    ''' loads the dashboard's catalog, which this dashboard has none of.)
+    ''' </summary>
+    <Fact>
+    Public Sub Dashboard_SavedWithFileContent_IsReadBackWithItsReportsSheetsAndPanels()
+        Dim dashboard As New Dashboard()
+        Dim report = dashboard.NewReport()
+        report.Name = "Ventas"
+        Dim sheet = report.Sheets.Single
+        Dim panel As New DataPanel(sheet) With {.Name = "Total", .TipoPanel = PanelType.Tarta}
+        sheet.Layout = New Layout With {.Items = New List(Of Layout) From {New Layout With {.Panel = panel}}}
+
+        Dim file = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".rep"))
+        IO.File.WriteAllText(file.FullName, dashboard.FileContent())
+        Dim read = file.ToFileLocation.SydadexDeserialize(Of Dashboard)()
+
+        Assert.Equal(dashboard.Guid, read.Guid)
+        Dim readReport = read.ActualReports.Single
+        Assert.Equal("Ventas", readReport.Name)
+        Dim readSheet = readReport.Sheets.Single
+        Assert.Equal(sheet.Name, readSheet.Name)
+        Dim readPanel = readSheet.Paneles.Single
+        Assert.Equal("Total", readPanel.Name)
+        Assert.Equal(PanelType.Tarta, readPanel.TipoPanel)
+    End Sub
+
+End Class
