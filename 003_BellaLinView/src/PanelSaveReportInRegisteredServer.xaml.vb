@@ -15,6 +15,22 @@ Partial Public Class PanelSaveReportInRegisteredServer
     ''' Rebuild the server list and then tell bindings that any property may have changed, since the
     ''' selected server can be replaced.
     ''' </summary>
+    ''' <summary>
+    ''' Starts on the server and folder the dashboard came from, and follows changes of the
+    ''' configured servers.
+    ''' </summary>
+    Public Sub New(dashboard As Dashboard)
+        MyBase.New(Common.Language.Literals.SaveToServer)
+        InitializeComponent()
+        Me.Dashboard = dashboard
+        OriginalServer = Common.Config.Common.Servers.FirstOrDefault(Function(s) dashboard.ReportDefinition IsNot Nothing AndAlso s.ContainsReport(dashboard.ReportDefinition))
+        SelectedServer = OriginalServer
+        UpdateServers()
+        SelectedReportDefinition = dashboard.ReportDefinition
+        AddHandler CommonConfiguration.ConfigurationChanged, AddressOf OnCommonConfigurationChanged
+        DataContext = New Clon(Me)
+    End Sub
+
     Private Sub OnCommonConfigurationChanged()
         UpdateServers()
         Me.NotifySomePropertiesMightHaveChanged()
