@@ -4,6 +4,7 @@ Imports Sydadex.Sql
 Imports DorsaVel
 Imports DorsaVel.Controls
 Imports DorsaVel.Paneles
+Imports ObviDex
 
 Public Class PanelVerSQL
     Inherits PanelBase
@@ -12,6 +13,19 @@ Public Class PanelVerSQL
     Public Property Catalog As ICommonCatalog
 
     Public ReadOnly Property CheckJoinsCommand As Comando
+
+    ''' <summary>
+    ''' Shows the Sydadex SQL of a query's run and the SQL it became, over the run's catalog.
+    ''' </summary>
+    Public Sub New(log As LogQuery)
+        MyBase.New(Common.Language.Literals.SeeSqlStatements)
+        InitializeComponent()
+        Catalog = log?.Catalog
+        sydadexSQL.Text = log?.SydadexSql
+        SQL.Text = log?.SQL
+        CheckJoinsCommand = New Comando(AddressOf CheckJoins)
+        DataContext = New Clon(Me)
+    End Sub
 
 #Region "CheckJoins"
 
