@@ -18,7 +18,7 @@ Public Class PanelVerSQL
     ''' Shows the Sydadex SQL of a query's run and the SQL it became, over the run's catalog.
     ''' </summary>
     Public Sub New(log As LogQuery)
-        MyBase.New(Common.Language.Literals.SeeSqlStatements)
+        MyBase.New(Common.Language.Literals.ShowSql)
         InitializeComponent()
         Catalog = log?.Catalog
         sydadexSQL.Text = log?.SydadexSql
