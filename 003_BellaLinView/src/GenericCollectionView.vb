@@ -21,7 +21,12 @@ Public Class GenericCollectionView(Of T)
     End Property
 
     Public Shadows Function GetEnumerator() As IEnumerator(Of T) Implements IEnumerable(Of T).GetEnumerator
-        Return MyBase.Cast(Of T).ToList.GetEnumerator
+        Dim items As New List(Of T)
+        Dim shown = DirectCast(Me, IEnumerable).GetEnumerator()
+        While shown.MoveNext()
+            items.Add(CType(shown.Current, T))
+        End While
+        Return items.GetEnumerator()
     End Function
 
 End Class
