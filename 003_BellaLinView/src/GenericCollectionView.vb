@@ -20,9 +20,13 @@ Public Class GenericCollectionView(Of T)
         End Set
     End Property
 
+    Private Function ShownItems() As IEnumerator Implements IEnumerable.GetEnumerator
+        Return MyBase.GetEnumerator()
+    End Function
+
     Public Shadows Function GetEnumerator() As IEnumerator(Of T) Implements IEnumerable(Of T).GetEnumerator
         Dim items As New List(Of T)
-        Dim shown = DirectCast(Me, IEnumerable).GetEnumerator()
+        Dim shown = MyBase.GetEnumerator()
         While shown.MoveNext()
             items.Add(CType(shown.Current, T))
         End While
