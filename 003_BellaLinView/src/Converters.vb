@@ -1,3 +1,4 @@
+Imports BellaLin.View
 Imports System.Globalization
 Imports System.Runtime.CompilerServices
 Imports System.Windows.Data
