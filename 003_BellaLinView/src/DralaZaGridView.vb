@@ -78,9 +78,9 @@ Namespace Global.DorsaVel.Reports
                 [RemoveHandler](FilterChangedEvent, value)
             End RemoveHandler
             RaiseEvent(sender As Object, e As RoutedEventArgs)
-                RaiseEvent(e)
+                Me.RaiseEvent(e)
             End RaiseEvent
-        End Custom Event
+        End Event
 
         Private Sub OnSelectedItemsChanged(sender As Object, e As EventArgs)
             OnDataGridSelectionChanged(Nothing)
