@@ -133,8 +133,9 @@ Public Class ChartView
         For Each indicator In indicators
             Dim seriesType = If(indicator.ChartSerieType <> PanelType.Tabla AndAlso indicator.ChartSerieType.EsGrafico AndAlso TypeOf diagram Is XYDiagram2D,
                                 ChartFactory.TipoGraficoDevExpress(indicator.ChartSerieType), ChartFactory.TipoGraficoDevExpress(PanelType))
-            Dim groups = If(seriesDimension Is Nothing, {table.Rows.Cast(Of DataRow)().GroupBy(Function(r) CObj(indicator.Alias)).Single},
-                            table.Rows.Cast(Of DataRow)().GroupBy(Function(r) r(seriesDimension.AliasInterno)))
+            Dim rows = table.Rows.Cast(Of DataRow)().ToList
+            Dim groups As IEnumerable(Of IGrouping(Of Object, DataRow)) = If(seriesDimension Is Nothing,
+                rows.GroupBy(Function(r) CObj(indicator.Alias)), rows.GroupBy(Function(r) r(seriesDimension.AliasInterno)))
             For Each group In groups
                 Dim serie = CType(Activator.CreateInstance(seriesType), Series)
                 serie.DisplayName = If(seriesDimension Is Nothing, indicator.Alias, $"{group.Key} - {indicator.Alias}")
