@@ -35,7 +35,7 @@ Public Class DataGridView
     ''' <summary>
     ''' Always False, since the field is never assigned in this class.
     ''' </summary>
-    Public Overloads ReadOnly Property UpdateOnActivateView As Boolean
+    Public Overloads ReadOnly Property UpdateOnActivateView As Boolean Implements Wpf.Reports.IPanelContentView.UpdateOnActivateView
         Get
             Return _UpdateOnActivateView
         End Get
@@ -182,12 +182,12 @@ Public Class DataGridView
         End Set
     End Property
 
-    Public Sub SaveLayout(ByVal p As DataPanel)
+    Public Sub SaveLayout(ByVal p As DataPanel) Implements Wpf.Reports.IPanelContentView.SaveLayout
         ' Overwrites the layout stored in the panel with the current one.
         p.TablaFormato = CurrentLayout()
     End Sub
 
-    Public Sub RestoreLayout(ByVal p As DataPanel)
+    Public Sub RestoreLayout(ByVal p As DataPanel) Implements Wpf.Reports.IPanelContentView.RestoreLayout
         ' With no panel, Nothing is passed to the base restore.
         MyBase.RestoreLayout(p?.TablaFormato)
     End Sub
@@ -208,7 +208,7 @@ Public Class DataGridView
         RowStateHelper.UpdateRowDataState(e.Row)
     End Sub
 
-    Public Sub Actualizar()
+    Public Sub Actualizar() Implements Wpf.Reports.IPanelContentView.Actualizar
 
         ' Nothing is done until the view is loaded and has columns, so totals appear only once
         ' a call is made after both are true.

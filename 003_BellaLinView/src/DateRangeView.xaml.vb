@@ -180,7 +180,7 @@ Public Class DateRangeView
     Sub SetSeleccion(rowViews As IEnumerable(Of DataRowView)) Implements IControlConSeleccion.SetSeleccion
     End Sub
 
-    Public Sub ClearSelection()
+    Public Sub ClearSelection() Implements IControlConSeleccion.ClearSelection
         EndDate = Nothing
         StartDate = Nothing
     End Sub

@@ -372,7 +372,7 @@ Partial Public Class MapView
     ''' layer (selection and legend look at the last layer). The legend follows the layers, and the
     ''' selection comes last. If the checks fail, the map is left with no layers and no message.
     ''' </summary>
-    Public Sub Actualizar()
+    Public Sub Actualizar() Implements IPanelContentView.Actualizar
         If Not PanelType.EsMapa() OrElse ColumnsSource Is Nothing Then Exit Sub
         Map.Layers.Clear()
         Try

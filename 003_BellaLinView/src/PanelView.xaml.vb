@@ -594,7 +594,7 @@ Partial Public Class PanelView
 
     End Sub
 
-    Public Sub Grid_PreviewDragOverUnHandled(sender As Object, e As DragEventArgs)
+    Public Sub Grid_PreviewDragOverUnHandled(sender As Object, e As DragEventArgs) Implements IDataGridViewContenedor.Grid_PreviewDragOverUnHandled
         Editor_DragOver(sender, e)
     End Sub
 
@@ -641,7 +641,7 @@ Partial Public Class PanelView
         ElementoAdornadoActual = manfElement
     End Sub
 
-    Public ReadOnly Property AdornerArea As System.Windows.Media.Visual Implements IDragabbleElement.AdornerArea
+    Public ReadOnly Property AdornerArea As System.Windows.Media.Visual Implements IDataGridViewContenedor.AdornerArea
         Get
             Return Me
         End Get
