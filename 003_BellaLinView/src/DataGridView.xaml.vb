@@ -182,12 +182,12 @@ Public Class DataGridView
         End Set
     End Property
 
-    Public Sub SaveLayout(ByVal p As DataPanel) Implements Wpf.Reports.IPanelContentView.SaveLayout
+    Public Sub SaveLayout(ByVal p As DataPanel)
         ' Overwrites the layout stored in the panel with the current one.
         p.TablaFormato = CurrentLayout()
     End Sub
 
-    Public Sub RestoreLayout(ByVal p As DataPanel) Implements Wpf.Reports.IPanelContentView.RestoreLayout
+    Public Sub RestoreLayout(ByVal p As DataPanel)
         ' With no panel, Nothing is passed to the base restore.
         MyBase.RestoreLayout(p?.TablaFormato)
     End Sub

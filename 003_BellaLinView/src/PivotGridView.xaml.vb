@@ -167,13 +167,13 @@ GetType(PivotGridView))
     ''' The layout is stored compressed in TablaDinamicaFormato. It is read back by
     ''' RestoreLayout.
     ''' </summary>
-    Public Sub SaveLayout(ByVal panel As DataPanel) Implements IPanelContentView.SaveLayout
+    Public Sub SaveLayout(ByVal panel As DataPanel)
         Dim ms As New MemoryStream
         Me.PivotGrid.SaveLayoutToStream(ms)
         panel.TablaDinamicaFormato = ms.Zip
     End Sub
 
-    Public Sub RestoreLayout(ByVal panel As DataPanel) Implements IPanelContentView.RestoreLayout
+    Public Sub RestoreLayout(ByVal panel As DataPanel)
         ' A null or empty stored layout leaves the current layout unchanged.
         If Not String.IsNullOrEmpty(panel.TablaDinamicaFormato) Then
             Dim s As Stream = panel.TablaDinamicaFormato.UnZipToStream
