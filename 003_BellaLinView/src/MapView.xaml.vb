@@ -252,7 +252,7 @@ Partial Public Class MapView
 #End Region
 
 #Region "Propiedades No Dependencia"
-    Public Event SelectionChanged As EventHandler Implements IControlConSeleccion.SelectionChanged
+    Public Event SelectionChanged As EventHandler
 
     ''' <summary>
     ''' The backing field is written only by Map_SelectionChanged.

@@ -308,7 +308,7 @@ Public Class SchedulerView : Implements IPanelContentView, IControlConSeleccion
 	End Sub
 
 
-	Public Event SelectionChanged As EventHandler Implements IControlConSeleccion.SelectionChanged
+	Public Event SelectionChanged As EventHandler
 
 	Private Sub OnSchedulerSeleccionChanged(ByVal sender As Object, ByVal e As EventArgs)
 		RaiseEvent SelectionChanged(Me, e)

@@ -74,7 +74,7 @@ Public Partial Class TreeMapView
 #End Region
 
   Private LoadedDataTable As DataTable
-  Public Sub Actualizar() Implements IControlConSeleccion.Actualizar, IPanelContentView.Actualizar
+  Public Sub Actualizar() Implements IPanelContentView.Actualizar
     ' Reconfigures only when the DataSource reference changes; new content in the same table is
     ' not picked up here.
     If LoadedDataTable IsNot Me.DataSource Then
