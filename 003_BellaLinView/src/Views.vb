@@ -7,16 +7,6 @@ Public Enum DashboardNavigatorViews
 End Enum
 
 ''' <summary>
-''' The pages of the dashboard's properties dialog.
-''' </summary>
-Public Enum PanelDashboardPropertiesViews
-    Main
-    Dashboard
-    Parameters
-    FontProperties
-End Enum
-
-''' <summary>
 ''' The pages of a panel's properties dialog.
 ''' </summary>
 Public Enum VistasPropiedadesPanel
