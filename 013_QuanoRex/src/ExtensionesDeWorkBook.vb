@@ -233,7 +233,7 @@ Public Module ExtensionesDeWorkBook
   <Extension>
   Public Iterator Function ListObjects(wb As Workbook) As IEnumerable(Of ListObject)
     For Each ws As Worksheet In wb.Sheets
-      Dim temporalName = wb.Names.Cast(Of Object)().FirstNotNull()
+      Dim temporalName = wb.Names.Cast(Of Object)().FirstOrDefault(Function(n) n IsNot Nothing)
       For Each lo As ListObject In ws.ListObjects
         Yield lo
       Next
