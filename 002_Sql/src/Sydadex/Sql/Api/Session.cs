@@ -126,9 +126,19 @@ namespace Sydadex.Sql {
             }
         }
 
-        /// <summary>The first of the values that is not null.</summary>
-        public static T FirstNotNull<T>(params T[] values) {
-            return values.FirstOrDefault(v => v != null);
+        /// <summary>The value written as SDL (see ExtensionesDeObject.SydadexSerialize), for modules that call it as a function.</summary>
+        public static string SydadexSerialize(object value) {
+            return ExtensionesDeObject.SydadexSerialize(value);
+        }
+
+        /// <summary>The exception that tells what went wrong (see ExtensionesDeException.RelevantException).</summary>
+        public static Exception RelevantException(Exception ex) {
+            return ExtensionesDeException.RelevantException(ex);
+        }
+
+        /// <summary>The file of that name in the folder.</summary>
+        public static System.IO.FileInfo Combine(System.IO.DirectoryInfo directory, string fileName) {
+            return directory.Combine(fileName);
         }
 
         /// <summary>The value as T.</summary>
