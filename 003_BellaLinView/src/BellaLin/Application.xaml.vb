@@ -11,7 +11,7 @@ Imports DorsaVel
 Imports DorsaVel.InstanceAttempt
 Imports DorsaVel.Reports
 
-Namespace Global.BellaLin
+Namespace BellaLin
 Partial Public Class Application : Inherits SydadexApplication
 
     ''' <summary>
