@@ -2,9 +2,11 @@ Imports BellaLin.View
 Imports System.Globalization
 Imports System.Runtime.CompilerServices
 Imports System.Windows.Data
+Imports System.Windows.Media
 
 ''' <summary>
-''' Column formats as composite format patterns, as grids and schedulers show them.
+''' Column formats as composite format patterns, as grids and schedulers show them, and the
+''' texts the views build.
 ''' </summary>
 Public Module ExtensionesDeFormato
 
@@ -16,6 +18,23 @@ Public Module ExtensionesDeFormato
         If String.IsNullOrEmpty(format) Then Return "{0}"
         If format.Contains("{0") Then Return format
         Return "{0:" & format & "}"
+    End Function
+
+    ''' <summary>
+    ''' A colour of its own for each text, made from the text's hash code.
+    ''' </summary>
+    <Extension>
+    Public Function ToColorFromHashCode(text As String) As Color
+        Dim hash = text.GetHashCode
+        Return Color.FromRgb(CByte((hash >> 16) And &HFF), CByte((hash >> 8) And &HFF), CByte(hash And &HFF))
+    End Function
+
+    ''' <summary>
+    ''' The text followed by count empty lines.
+    ''' </summary>
+    <Extension>
+    Public Function EmptyLine(text As String, count As Integer) As String
+        Return text & String.Concat(Enumerable.Repeat(Environment.NewLine, count))
     End Function
 
 End Module
