@@ -97,6 +97,16 @@ Namespace Global.DorsaVel.Reports
             End Get
         End Property
 
+        ''' <summary>
+        ''' The rows the grid shows, those of its table still in it.
+        ''' </summary>
+        Public ReadOnly Property CurrentRows As IEnumerable(Of DataRow)
+            Get
+                If _DataTable Is Nothing Then Return {}
+                Return _DataTable.Rows.Cast(Of DataRow).Where(Function(r) r.RowState <> DataRowState.Deleted).ToList
+            End Get
+        End Property
+
         Public Sub ClearSelection() Implements IControlConSeleccion.ClearSelection
             DataGrid?.SelectedItems.Clear()
         End Sub

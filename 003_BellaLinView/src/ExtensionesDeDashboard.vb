@@ -22,6 +22,30 @@ Public Module ExtensionesDeDashboard
     End Sub
 
     ''' <summary>
+    ''' Shows the item's documentation, as its open command does.
+    ''' </summary>
+    <Extension>
+    Public Sub OpenDocumentation(item As IDocumentable)
+        ExtensionesDeDocumentable.CreateOpenDocumentationCommand(item).Execute(Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Lets the user write the item's documentation, as its edit command does.
+    ''' </summary>
+    <Extension>
+    Public Sub EditDocumentation(item As IDocumentable)
+        ExtensionesDeDocumentable.CreateEditDocumentationCommand(item, Nothing).Execute(Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' The value of an aggregate expression over the table's rows, as T.
+    ''' </summary>
+    <Extension>
+    Public Function Compute(Of T)(table As DataTable, expression As String) As T
+        Return CType(table.Compute(expression, Nothing), T)
+    End Function
+
+    ''' <summary>
     ''' The commands that open and edit an item's documentation.
     ''' </summary>
     <Extension>

@@ -218,19 +218,29 @@ Partial Public Class DataPanel
     Public Property DataInputAccionDeNegocioAlFinal As String
 
     ''' <summary>
+    ''' The business actions run for the data input, one a line.
+    ''' </summary>
+    <NoSerialize> Public ReadOnly Property LogDataInput As New Text.StringBuilder
+
+    ''' <summary>
     ''' Runs the business actions over the rows changed in the table, then the query again.
     ''' </summary>
     Public Sub AceptarCambios()
         Dim changes = DataTable?.GetChanges
-        If Not String.IsNullOrEmpty(DataInputAccionDeNegocioAlPrincipio) Then Dashboard.ExecuteQuery(DataInputAccionDeNegocioAlPrincipio)
+        If Not String.IsNullOrEmpty(DataInputAccionDeNegocioAlPrincipio) Then EjecutarAccion(DataInputAccionDeNegocioAlPrincipio)
         If changes IsNot Nothing AndAlso Not String.IsNullOrEmpty(DataInputAccionDeNegocioParaRows) Then
             For Each row As DataRow In changes.Rows
-                Dashboard.ExecuteQuery(AccionParaRow(row))
+                EjecutarAccion(AccionParaRow(row))
             Next
         End If
-        If Not String.IsNullOrEmpty(DataInputAccionDeNegocioAlFinal) Then Dashboard.ExecuteQuery(DataInputAccionDeNegocioAlFinal)
+        If Not String.IsNullOrEmpty(DataInputAccionDeNegocioAlFinal) Then EjecutarAccion(DataInputAccionDeNegocioAlFinal)
         DataTable?.AcceptChanges()
         ReejecutarConsulta()
+    End Sub
+
+    Private Sub EjecutarAccion(sql As String)
+        LogDataInput.AppendLine(sql)
+        Dashboard.ExecuteQuery(sql)
     End Sub
 
     Private Function AccionParaRow(row As DataRow) As String

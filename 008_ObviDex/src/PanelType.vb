@@ -117,6 +117,15 @@ Public Module ExtensionesDePanelType
         Return (type >= PanelType.Columnas AndAlso type <= PanelType.StepLine)
     End Function
 
+    ''' <summary>
+    ''' Whether the chart may draw its dimensions swapped: any chart with axes, not a pie, donut
+    ''' or funnel.
+    ''' </summary>
+    <Extension>
+    Public Function PermiteIntercambiarArgumentos(type As PanelType) As Boolean
+        Return type.EsGrafico AndAlso type.SuperType <> PanelSuperType.GráficoCircular
+    End Function
+
     <Extension>
     Public Function EsTabla(type As PanelType) As Boolean
         Return type.SuperType = PanelSuperType.Tabla

@@ -39,6 +39,13 @@ Partial Public Class Sheet
         End Set
     End Property
 
+    ''' <summary>
+    ''' Shows the sheet, which selects its tab and its node.
+    ''' </summary>
+    Public Sub SetSelected()
+        EsVisible = True
+    End Sub
+
     Public Property Documentation As String
 
     Public Function IsDocumented() As Boolean Implements IDocumentable.IsDocumented

@@ -87,6 +87,11 @@ namespace DevExpress.Xpf.Core {
         public bool Cancel { get; set; }
     }
 
+    public class DXTabControl : TabControl {
+        /// <summary>The content of the selected tab.</summary>
+        public object SelectedItemContent => SelectedItem is ContentControl tab ? tab.Content : SelectedItem;
+    }
+
     public class SimpleButton : Button {
         public ImageSource Glyph { get; set; }
     }

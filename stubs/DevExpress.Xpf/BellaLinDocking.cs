@@ -61,7 +61,9 @@ namespace DevExpress.Xpf.Docking {
         public bool Remove(BaseLayoutItem item) { return Items.Remove(item); }
     }
 
-    public class FloatGroup : LayoutGroup { }
+    public class FloatGroup : LayoutGroup {
+        public Point FloatLocation { get; set; }
+    }
 
     public interface IActiveItemOwner {
         void Activate(BaseLayoutItem item);
@@ -109,9 +111,14 @@ namespace DevExpress.Xpf.Docking {
         }
         public ObservableCollection<FloatGroup> FloatGroups { get; } = new ObservableCollection<FloatGroup>();
         public ObservableCollection<object> ContextMenuCustomizations { get; } = new ObservableCollection<object>();
-        public BaseLayoutItem ActiveDockItem { get; set; }
         public event EventHandler<DockOperationCompletedEventArgs> DockOperationCompleted;
         public event EventHandler<DockOperationStartingEventArgs> DockOperationStarting;
+        public event EventHandler DockItemActivated;
+        private BaseLayoutItem activeDockItem;
+        public BaseLayoutItem ActiveDockItem {
+            get => activeDockItem;
+            set { activeDockItem = value; DockItemActivated?.Invoke(this, EventArgs.Empty); }
+        }
 
         public void Rename(BaseLayoutItem item) { }
         public void ShowContextMenu(BaseLayoutItem item) { }
