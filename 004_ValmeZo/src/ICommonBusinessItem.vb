@@ -1,8 +1,10 @@
 Imports Sydadex.Sql
 
 Public Interface ICommonBusinessItem
+    Inherits IBusinessItem
     Inherits IAuthorizable
     Inherits IDocumentableTreeItemContainer
+    Shadows Property Guid As String
     Property ConditionalFormatting As String
     Property BackgroundColor As NamedColor
     Property LovOrderBy As IExpression
@@ -13,7 +15,6 @@ Public Interface ICommonBusinessItem
     Property GeographyIdFieldLinkToMapAttribute As IExpression
     Property Hyperlink As IExpression
     Property HyperlinkMode As HyperlinkMode
-    Property Name As String
     Property Format As IFormat
     Property Definition As IExpression
     Property Catalog As ICatalog
@@ -21,8 +22,6 @@ Public Interface ICommonBusinessItem
     Property GeographyType As GeographyType
     Property MapPath As String
     Property MapAttribute As String
-    Property Guid As String
-    Property Items As IEnumerable(Of IBusinessItem)
     Property AggregationFunction As AggregationTypes
     Property DataType As Type
     Property OpenModalWindowOnCellDoubleClick As Boolean

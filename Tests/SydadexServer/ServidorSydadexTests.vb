@@ -1,0 +1,75 @@
+Imports System
+Imports System.IO
+Imports System.Linq
+Imports System.Net
+Imports System.Net.Sockets
+Imports Sydadex.BI.Catalogos
+Imports Sydadex.BI.Core
+Imports Sydadex.BI.Repositorio
+Imports Xunit
+
+Namespace Servidor
+
+    ''' <summary>The desktop client's log-on (009's ManagerServicioBingo) against the stand-in server on a free loopback port.</summary>
+    Public Class ServidorSydadexTests
+        Implements IDisposable
+
+        Private ReadOnly _Fichero As String = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
+        Private ReadOnly _Servidor As Global.SydadexServer.ServidorSydadex
+
+        Public Sub New()
+            Dim libre As New TcpListener(IPAddress.Loopback, 0)
+            libre.Start()
+            Dim puerto = CType(libre.LocalEndpoint, IPEndPoint).Port
+            libre.Stop()
+            _Servidor = New Global.SydadexServer.ServidorSydadex(puerto, _Fichero)
+            _Servidor.Iniciar()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _Servidor.Detener()
+            File.Delete(_Fichero)
+        End Sub
+
+        Private Function LogOn() As Repo
+            Return New ManagerServicioBingo(_Servidor.Direccion).DescargarRepo()
+        End Function
+
+        <Fact>
+        Public Sub UnLogOnDescargaElRepositorio()
+            Dim repo = LogOn()
+            Assert.False(repo.EsLocal)
+            Assert.True(repo.UsuarioConectado.EsAdministrador)
+            Assert.Equal({"ODBC", "SQL Server"}, repo.Tecnologias.Hijos.Select(Function(t) t.Nombre).OrderBy(Function(n) n).ToArray)
+        End Sub
+
+        <Fact>
+        Public Sub LosCambiosGuardadosLleganAlSiguienteLogOn()
+            Dim repo = LogOn()
+            Dim cat = repo.Catalogos.NuevoCatalogoRolap()
+            cat.Nombre = "Ventas"
+            cat.Tablas.NuevaTabla().NombreTabla = "CLIENTES"
+            Assert.False(repo.GuardarCambios(repo).EsCritico)
+            repo.CerrarSesion()
+
+            Dim siguiente = LogOn()
+            Dim catLeido = siguiente.Catalogos.Single
+            Assert.Equal("Ventas", catLeido.Nombre)
+            Assert.Equal("CLIENTES", catLeido.Tablas.Hijos.Cast(Of Tabla).Single.NombreTabla)
+
+            catLeido.EliminaElemento()
+            Assert.False(siguiente.GuardarCambios(siguiente).EsCritico)
+            Assert.Empty(LogOn().Catalogos.Hijos)
+        End Sub
+
+        <Fact>
+        Public Sub UnaPruebaDeConexionSeHaceEnElServidorYDevuelveSuError()
+            Dim ci As New Global.Sydadex.BI.SydadexService.ConexionInfo With {.Proveedor = "ODBC", .ConnectionString = "DSN=" & Guid.NewGuid.ToString}
+            Dim respuesta = LogOn().TestConexion(ci, False)
+            Assert.True(respuesta.TieneError)
+            Assert.NotEmpty(respuesta.TextoError)
+        End Sub
+
+    End Class
+
+End Namespace
