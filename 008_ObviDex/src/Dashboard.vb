@@ -18,7 +18,7 @@ Public Class Dashboard
         End Get
     End Property
 
-    Property [Guid] As String = Maths.CreateGuid(8) Implements ICommonDashboard.Guid
+    Property [Guid] As String = Maths.CreateGuid(8) Implements ICommonDashboard.Guid, IDocumentableTreeItem.Guid
 
     Property IsReadOnly As Boolean Implements ICommonDashboard.IsReadOnly
 

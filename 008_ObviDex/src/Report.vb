@@ -34,6 +34,8 @@ Public Class Report
 
     Public Property IsVisible As Boolean = True
 
+    Public Property Guid As String = Maths.CreateGuid(8) Implements IDocumentableTreeItem.Guid
+
     Public Property Documentation As String
 
     Public Property UrlDocumentation As String Implements IDocumentableTreeItem.UrlDocumentation

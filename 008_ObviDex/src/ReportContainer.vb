@@ -1,4 +1,5 @@
 Imports ValmeZo
+Imports Sydadex.Sql
 
 ''' <summary>
 ''' A folder of the report explorer, holding reports and other folders.
@@ -13,6 +14,8 @@ Public Class ReportContainer
     <NoSerialize> Public Property Parent As IReportBase Implements IContainer(Of IReportBase).Parent
 
     <NoSerialize> Public Property Dashboard As Dashboard
+
+    Public Property Guid As String = Maths.CreateGuid(8) Implements IDocumentableTreeItem.Guid
 
     Public Property Documentation As String
 

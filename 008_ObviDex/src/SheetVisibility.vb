@@ -1,4 +1,5 @@
 Imports ValmeZo
+Imports Sydadex.Sql
 
 ''' <summary>
 ''' The other half of Sheet: its constructor, the names under which the program reads it and its

@@ -1,4 +1,5 @@
 Imports ValmeZo
+Imports Sydadex.Sql
 
 ''' <summary>
 ''' The query of a data panel: a Sydadex SQL query over the dashboard's catalog.

@@ -1,6 +1,7 @@
 Imports System.Collections.Specialized
 Imports System.Runtime.CompilerServices
 Imports ValmeZo
+Imports Sydadex.Sql
 
 ''' <summary>
 ''' A column of a panel's query, with how charts draw it and how the user types its values when

@@ -38,7 +38,7 @@ Public Class UserBusinessItem
 
     Public Property Items As IEnumerable(Of UserBusinessItem)
 
-    Private Property IBusinessItem_Items As IEnumerable(Of IBusinessItem) Implements IBusinessItem.Items, ICommonBusinessItem.Items
+    Private Property IBusinessItem_Items As IEnumerable(Of IBusinessItem) Implements IBusinessItem.Items
         Get
             Return Items
         End Get
@@ -47,8 +47,8 @@ Public Class UserBusinessItem
         End Set
     End Property
 
-    Public Property Name As String Implements IBusinessItem.Name, ICommonBusinessItem.Name
-    Public Property Guid As String Implements IBusinessItem.Guid, ICommonBusinessItem.Guid
+    Public Property Name As String Implements IBusinessItem.Name
+    Public Property Guid As String Implements IBusinessItem.Guid, ICommonBusinessItem.Guid, IDocumentableTreeItem.Guid
     Public Property Definition As IExpression Implements ICommonBusinessItem.Definition
     Public Property Format As IFormat Implements ICommonBusinessItem.Format
     Public Property AggregationFunction As AggregationTypes Implements ICommonBusinessItem.AggregationFunction
