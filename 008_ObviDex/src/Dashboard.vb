@@ -789,7 +789,7 @@ Public Class Dashboard
     End Sub
 
     Public Function AllUserBusinessItems() As List(Of UserBusinessItem)
-        Return NotNullUserBusinessItems.AllRecursive(Of UserBusinessItem)(Function(bi As ICommonBusinessItem) CType(bi, IBusinessItem).Items).ToList()
+        Return NotNullUserBusinessItems.AllRecursive(Function(bi As ICommonBusinessItem) CType(bi, IBusinessItem).Items).ToList()
     End Function
 
     Public Sub RemoveIfExistsUserBusinessItem(userBusinessItem As UserBusinessItem)
