@@ -5,6 +5,7 @@ Imports ValmeZo.Language
 Imports Sydadex.Sql
 
 <ValmeZo.Image(Common.Images16.Pieces)>
+<SDL("DASHBOARD")>
 Public Class Dashboard
     Implements ISaveableAs, IInitialize, IDashboard, IContainer(Of IReportBase), IParameterDependent, INotifyPropertyChanged
 

@@ -7,6 +7,7 @@ Imports Sydadex.Sql
 ''' <summary>
 ''' A report of a dashboard: tabs of sheets, each with its panels, under the report's own filters.
 ''' </summary>
+<SDL("REPORT")>
 Public Class Report
     Implements IReport, ICommonReport, INotifyPropertyChanged
 
@@ -79,7 +80,19 @@ Public Class Report
     ''' <summary>
     ''' Filters of the whole report, applied to every panel of its sheets.
     ''' </summary>
-    Public Property Predicados As MultiPredicate
+    <NoSerialize> Public Property Predicados As MultiPredicate
+
+    ''' <summary>
+    ''' The report's filters as its file keeps them.
+    ''' </summary>
+    Public Property ReportPredicates As IEnumerable(Of IQueryPredicateBase)
+        Get
+            Return Predicados.SubPredicates
+        End Get
+        Set(value As IEnumerable(Of IQueryPredicateBase))
+            Predicados = New MultiPredicate(value)
+        End Set
+    End Property
 
     <NoSerialize> Public ReadOnly Property Catalog As ICommonCatalog
         Get

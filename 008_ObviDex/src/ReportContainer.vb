@@ -4,6 +4,7 @@ Imports Sydadex.Sql
 ''' <summary>
 ''' A folder of the report explorer, holding reports and other folders.
 ''' </summary>
+<SDL("REPORT FOLDER")>
 Public Class ReportContainer
     Implements IReportContainer
 

@@ -4,7 +4,6 @@ Imports Sydadex.Sql
 ''' <summary>
 ''' The dashboard as its reports and file see it.
 ''' </summary>
-<SDL("DASHBOARD")>
 Public Interface IDashboard
     Inherits ICommonDashboard, IDocumentableTreeItemContainer
     Property Name As String
@@ -20,12 +19,10 @@ Public Interface IReportBase
     Property Name As String
 End Interface
 
-<SDL("REPORT FOLDER")>
 Public Interface IReportContainer
     Inherits IReportBase, IContainer(Of IReportBase)
 End Interface
 
-<SDL("REPORT")>
 Public Interface IReport
     Inherits IReportBase
     Property Sheets As List(Of Sheet)
@@ -41,6 +38,8 @@ Public Interface ISheet
     Property Image As IImageBytes
     Property IsVisible As Boolean
     Property SheetPredicates As IEnumerable(Of IQueryPredicateBase)
+    Property Layout As Layout
+    Property Documentation As String
     <NoSerialize> Property Report As Report
 End Interface
 

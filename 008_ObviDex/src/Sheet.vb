@@ -26,7 +26,7 @@ Partial Public Class Sheet
     Public Property Image As IImageBytes Implements ISheet.Image
 
     Private _Layout As Layout
-    Public Property Layout As Layout
+    Public Property Layout As Layout Implements ISheet.Layout
         Get
             Return _Layout
         End Get

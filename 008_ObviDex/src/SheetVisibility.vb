@@ -47,7 +47,7 @@ Partial Public Class Sheet
         EsVisible = True
     End Sub
 
-    Public Property Documentation As String
+    Public Property Documentation As String Implements ISheet.Documentation
 
     Public Function IsDocumented() As Boolean Implements IDocumentable.IsDocumented
         Return Documentation.IsNotNullOrEmpty
