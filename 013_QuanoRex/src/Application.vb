@@ -1,5 +1,4 @@
 Imports ValmeZo
-Imports DorsaVel = DorsaVel
 Imports Reports = DorsaVel.Reports
 
 

@@ -1,6 +1,5 @@
 Imports ValmeZo
 Imports Sydadex.Sql
-Imports ValmeZo = ValmeZo
 Imports SydadexSql = Sydadex.Sql
 Imports ExcelInterop = Microsoft.Office.Interop.Excel
 Imports Office = Microsoft.Office.Core
