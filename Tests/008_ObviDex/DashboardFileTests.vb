@@ -7,7 +7,7 @@ Public Class DashboardFileTests
     ''' <summary>
     ''' A dashboard with a report whose sheet lays out a panel, saved with FileContent and read
     ''' back as Dashboard.Abrir reads a file, keeps its report, sheet, panel and layout. (Abrir then
-    ''' loads the dashboard's catalog, which this dashboard has none of.)
+    ''' loads the dashboard's catalog, which this dashboard has none of: see the next test.)
     ''' </summary>
     <Fact>
     Public Sub Dashboard_SavedWithFileContent_IsReadBackWithItsReportsSheetsAndPanels()
@@ -30,6 +30,32 @@ Public Class DashboardFileTests
         Dim readPanel = readSheet.Paneles.Single
         Assert.Equal("Total", readPanel.Name)
         Assert.Equal(PanelType.Tarta, readPanel.TipoPanel)
+    End Sub
+
+    ''' <summary>
+    ''' Dashboard.Abrir reads the saved file and then asks, through ImposibleAccederCatalogo, for the
+    ''' catalog the dashboard lacks; the dashboard it hands over already holds the saved report.
+    ''' Nobody supplying a catalog, Abrir ends with the no-catalog error.
+    ''' </summary>
+    <Fact>
+    Public Sub Abrir_ReadsTheSavedDashboard_AndAsksForItsMissingCatalog()
+        Dim dashboard As New Dashboard()
+        dashboard.NewReport().Name = "Ventas"
+        Dim file = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".rep"))
+        IO.File.WriteAllText(file.FullName, dashboard.FileContent())
+
+        Dim opened As Dashboard = Nothing
+        Dim handler As Dashboard.ImposibleAccederCatalogoEventHandler = Sub(d, m) opened = d
+        AddHandler Dashboard.ImposibleAccederCatalogo, handler
+        Try
+            Assert.Throws(Of Sydadex.Sql.SydadexException)(Function() Dashboard.Abrir(file.FullName))
+        Finally
+            RemoveHandler Dashboard.ImposibleAccederCatalogo, handler
+        End Try
+
+        Assert.NotNull(opened)
+        Assert.Equal(dashboard.Guid, opened.Guid)
+        Assert.Equal("Ventas", opened.ActualReports.Single.Name)
     End Sub
 
 End Class
