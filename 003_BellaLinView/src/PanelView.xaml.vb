@@ -34,15 +34,15 @@ Partial Public Class PanelView
 #Region "Properties"
 
 
-    Friend WithEvents _Panel As Analysis.Models.DataPanel
+    Friend WithEvents _Panel As Models.DataPanel
 
-    Public ReadOnly Property Panel As Analysis.Models.DataPanel
+    Public ReadOnly Property Panel As Models.DataPanel
         Get
             Return _Panel
         End Get
     End Property
 
-    Public Function Columns() As Analysis.Models.SydadexQueryColumnCollection
+    Public Function Columns() As Models.SydadexQueryColumnCollection
         Return Panel.Consulta?.Columns
     End Function
 
@@ -594,7 +594,7 @@ Partial Public Class PanelView
 
     End Sub
 
-    Public Sub Grid_PreviewDragOverUnHandled(sender As Object, e As DragEventArgs)
+    Public Sub Grid_PreviewDragOverUnHandled(sender As Object, e As DragEventArgs) Implements IDataGridViewContenedor.Grid_PreviewDragOverUnHandled
         Editor_DragOver(sender, e)
     End Sub
 
@@ -641,7 +641,7 @@ Partial Public Class PanelView
         ElementoAdornadoActual = manfElement
     End Sub
 
-    Public ReadOnly Property AdornerArea As System.Windows.Media.Visual Implements IDragabbleElement.AdornerArea
+    Public ReadOnly Property AdornerArea As System.Windows.Media.Visual Implements IDataGridViewContenedor.AdornerArea
         Get
             Return Me
         End Get

@@ -5,12 +5,13 @@ Imports ValmeZo.Language
 Imports Sydadex.Sql
 
 <ValmeZo.Image(Common.Images16.Pieces)>
+<SDL("DASHBOARD")>
 Public Class Dashboard
     Implements ISaveableAs, IInitialize, IDashboard, IContainer(Of IReportBase), IParameterDependent, INotifyPropertyChanged
 
 
 #Region "Properties"
-    Public Shared ReadOnly Extension As FileExtensions = FileExtensions.Dashboard
+    Public Shared ReadOnly Extension As FileExtensions = FileExtensions.rep
 
     Public ReadOnly Property FileExtension As FileExtensions Implements ISaveableAs.FileExtension
         Get
@@ -18,7 +19,7 @@ Public Class Dashboard
         End Get
     End Property
 
-    Property [Guid] As String = Maths.CreateGuid(8) Implements ICommonDashboard.Guid
+    Property [Guid] As String = Maths.CreateGuid(8) Implements ICommonDashboard.Guid, IDocumentableTreeItem.Guid
 
     Property IsReadOnly As Boolean Implements ICommonDashboard.IsReadOnly
 
@@ -35,6 +36,8 @@ Public Class Dashboard
     End Property
 
     Public Property Documentation As String
+
+    Public Property UrlDocumentation As String Implements IDocumentableTreeItem.UrlDocumentation
 
     Property DefaultChartPalete As ChartPalette = ChartPalette.Office
 
@@ -68,7 +71,7 @@ Public Class Dashboard
     End Property
 
     Private _CatalogGuid As String
-    Public Property CatalogGuid As String Implements ICommonDashboard.CatalogGuid
+    Public Property CatalogGuid As String
         Get
             ' Once a catalog is loaded the stored value is ignored and the catalog's own Guid
             ' is returned; reading Catalogo here may trigger a load.
@@ -94,7 +97,7 @@ Public Class Dashboard
     ''' The setter ignores its value; the name always comes from Location, and the Location
     ''' setter raises PropertyChanged for it.
     ''' </summary>
-    Public Property Nombre As String Implements ICommonDashboard.Name, IDashboard.Name
+    Public Property Nombre As String Implements IDashboard.Name
         Get
 
             If Location IsNot Nothing Then
@@ -109,9 +112,9 @@ Public Class Dashboard
 
 #Region "Location"
 
-    Public Event LocationChanged As EventHandler
+    Public Event LocationChanged As EventHandler Implements ISaveableAs.LocationChanged
 
-    Public Property Location As IFileLocation Implements ICommonDashboard.Location
+    <NoSerialize> Public Property Location As IFileLocation
         Get
             Return _Location
         End Get
@@ -124,9 +127,87 @@ Public Class Dashboard
 
     Private _Location As IFileLocation
 
+    <NoSerialize> Public Property SaveLocation As IFileLocation Implements ISaveableAs.SaveLocation, ISaveable.SaveLocation
+        Get
+            Return Location
+        End Get
+        Set(value As IFileLocation)
+            Location = value
+        End Set
+    End Property
+
+    Public ReadOnly Property DefaultFileName As String Implements ISaveableAs.DefaultFileName
+        Get
+            Return Nombre
+        End Get
+    End Property
+
+    Private _ReportDefinition As ReportDefinition
+
+    ''' <summary>
+    ''' The definition of the dashboard's file, with the server it is saved to when it came from
+    ''' one; setting it moves the dashboard to its location.
+    ''' </summary>
+    <NoSerialize> Public Property ReportDefinition As ReportDefinition
+        Get
+            If _ReportDefinition Is Nothing OrElse _ReportDefinition.Location IsNot Location Then _ReportDefinition = Location?.ToReportDefinition
+            Return _ReportDefinition
+        End Get
+        Set(value As ReportDefinition)
+            _ReportDefinition = value
+            Location = TryCast(value?.Location, IFileLocation)
+        End Set
+    End Property
+
+    <NoSerialize> Public ReadOnly Property CatalogDefinition As CatalogDefinition
+        Get
+            If CatalogLocation Is Nothing Then Return Nothing
+            Return New CatalogDefinition(CatalogLocation)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' A new identity, for a copy saved as another document.
+    ''' </summary>
+    Public Sub RenewGuid()
+        Guid = Maths.CreateGuid(8)
+    End Sub
+
+    ''' <summary>
+    ''' True when the dashboard may close: unchanged, read-only, or saved (or its changes dropped)
+    ''' at the user's answer.
+    ''' </summary>
+    Public Function PermisoParaCerrar() As Boolean
+        If IsReadOnly OrElse Not Me.HasBeenModified Then Return True
+        Select Case UserInteraction.PreguntaCancelable(String.Format(Literals.AskSaveChangesOfParameterBetweenQuotes, Nombre))
+            Case QuestionResult.Yes
+                Return UserInteraction.TryHandlingErrorMessages(Function() Me.Save())
+            Case QuestionResult.No
+                Return True
+            Case Else
+                Return False
+        End Select
+    End Function
+
 #End Region
 
     Property Reports As IEnumerable(Of IReportBase) Implements IContainer(Of IReportBase).Items
+
+    ''' <summary>
+    ''' The dashboard is the root of its reports and folders.
+    ''' </summary>
+    <NoSerialize> Public ReadOnly Property Parent As IReportBase Implements IContainer(Of IReportBase).Parent
+        Get
+            Return Nothing
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Every report and folder, at any depth.
+    ''' </summary>
+    Public Function AllReportsBase() As IEnumerable(Of IReportBase)
+        Return Reports.AllReportsBase
+    End Function
 
     Private Property CommonReports As IEnumerable(Of ICommonReport) Implements ICommonDashboard.CommonReports
         Get
@@ -195,6 +276,10 @@ Public Class Dashboard
     Public Sub New(ByVal cube As Cube)
         Me.New()
         Me.Cube = cube
+    End Sub
+
+    Public Sub New(ByVal catalog As CatalogDefinition)
+        Me.New(CType(catalog.Location, IFileLocation))
     End Sub
 
 #End Region
@@ -282,7 +367,7 @@ Public Class Dashboard
         sessionItem.EndTime = DateTime.Now
     End Sub
 
-    Public Property Catalogo As ICommonCatalog
+    <NoSerialize> Public Property Catalogo As ICommonCatalog
         Get
             ' Loads lazily on first read. This returns Nothing when there is neither a cube
             ' nor a catalog location.
@@ -306,15 +391,19 @@ Public Class Dashboard
         End Set
     End Property
 
-    Public Sub RecargarCatalogoSiDebe()
+    ''' <summary>
+    ''' True when the catalog's text changed and the catalog was reloaded.
+    ''' </summary>
+    Public Function RecargarCatalogoSiDebe() As Boolean
         Dim previousCatalog As ICommonCatalog = _FinalCatalog
         Dim previousString As String = CatalogString
+        Dim recargado As Boolean = False
         Try
             ReadCatalogString()
             ' Reloads only when the text changed. If it did not, the flag stays set and the
             ' next LoadCatalog reuses this string.
             If previousString <> CatalogString Then
-                SessionInformation.Add("Recargar catálogo", Sub() RecargarCatalogo())
+                SessionInformation.Add("Recargar catálogo", Sub() recargado = CBool(RecargarCatalogo()))
             End If
         Catch ex As Exception
             ' On a read failure the previous catalog and text are restored.
@@ -322,7 +411,8 @@ Public Class Dashboard
             CatalogString = previousString
             IsNewCatalogString = False
         End Try
-    End Sub
+        Return recargado
+    End Function
 
     Public ReadOnly Property EsCatalogoRemoto As Boolean
         Get
@@ -451,11 +541,26 @@ Public Class Dashboard
         Return resultado
     End Function
 
+    ''' <summary>
+    ''' Opens the dashboard of a definition, which it keeps to be saved back to the same place.
+    ''' </summary>
+    Public Shared Function Abrir(ByVal definition As ReportDefinition) As Dashboard
+        Dim dashboard = Abrir(CType(definition.Location, IFileLocation))
+        dashboard.ReportDefinition = definition
+        Return dashboard
+    End Function
+
+    Public Shared Async Function AbrirAsync(ByVal definition As ReportDefinition, ByVal token As Threading.CancellationToken) As Task(Of Dashboard)
+        Dim dashboard = Await AbrirAsync(CType(definition.Location, IFileLocation), token)
+        dashboard.ReportDefinition = definition
+        Return dashboard
+    End Function
+
     Public Shared Function Abrir(ByVal path As String) As Dashboard
         If path.IsUrl Then
             ' A URL matching a configured server report opens through that report's address;
             ' any other path is treated as a file location.
-            Dim report As ValmeZo.ReportDefinition = Common.Config.Common.Servers.SelectMany(Function(sr) sr.Reports).Where(Function(sr) path.EsIgualA(sr?.InvariantAddress?.Localizator)).FirstOrDefault()
+            Dim report As ValmeZo.ReportDefinition = Common.Config.Common.Servers.SelectMany(Function(sr) sr.Reports.AllReports).Where(Function(sr) path.EsIgualA(sr?.InvariantAddress?.Localizator)).FirstOrDefault()
             If report IsNot Nothing Then
                 Return Abrir(report.InvariantAddress())
             Else
@@ -642,7 +747,7 @@ Public Class Dashboard
 
     Property Parameters As IEnumerable(Of Parameter) = New Parameter() {} Implements IParameterDependent.Parameters
 
-    Property UserBusinessItems As IEnumerable(Of UserBusinessItem)
+    <NoSerialize> Property UserBusinessItems As IEnumerable(Of UserBusinessItem)
         Get
             Return Me.UserBusinessItemsContainer.Items
         End Get
@@ -685,7 +790,7 @@ Public Class Dashboard
     End Sub
 
     Public Function AllUserBusinessItems() As List(Of UserBusinessItem)
-        Return NotNullUserBusinessItems.AllRecursive(Of UserBusinessItem)(Function(bi As ICommonBusinessItem) CType(bi, IBusinessItem).Items).ToList()
+        Return NotNullUserBusinessItems.AllRecursive(Function(bi As ICommonBusinessItem) CType(bi, IBusinessItem).Items).ToList()
     End Function
 
     Public Sub RemoveIfExistsUserBusinessItem(userBusinessItem As UserBusinessItem)
@@ -771,7 +876,7 @@ Public Class Dashboard
     ''' <summary>
     ''' Devuelve el contenido tal cual se debe guardar en el archivo
     ''' </summary>
-    Public Function FileContent() As String Implements IDashboard.FileContent
+    Public Function FileContent() As String Implements IDashboard.FileContent, ISaveable.FileContent
 
         ' Any serialization error is surfaced as an SydadexException with a fixed message.
         Try
