@@ -105,6 +105,7 @@ Public Enum Images16
     Loading
     RedLoading
     Delete
+    Pieces
 End Enum
 
 Public Enum Images32
