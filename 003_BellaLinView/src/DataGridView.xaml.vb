@@ -35,7 +35,7 @@ Public Class DataGridView
     ''' <summary>
     ''' Always False, since the field is never assigned in this class.
     ''' </summary>
-    Public Overloads ReadOnly Property UpdateOnActivateView As Boolean
+    Public Overloads ReadOnly Property UpdateOnActivateView As Boolean Implements Wpf.Reports.IPanelContentView.UpdateOnActivateView
         Get
             Return _UpdateOnActivateView
         End Get
@@ -208,7 +208,7 @@ Public Class DataGridView
         RowStateHelper.UpdateRowDataState(e.Row)
     End Sub
 
-    Public Sub Actualizar()
+    Public Sub Actualizar() Implements Wpf.Reports.IPanelContentView.Actualizar
 
         ' Nothing is done until the view is loaded and has columns, so totals appear only once
         ' a call is made after both are true.

@@ -105,6 +105,7 @@ Public Enum Images16
     Loading
     RedLoading
     Delete
+    Pieces
 End Enum
 
 Public Enum Images32
@@ -266,6 +267,7 @@ Public Enum SheetFilterMode
 End Enum
 
 
+#If False Then ' Other version of OrderMode; IColumnOrder.vb holds the one built.
 ''' <summary>
 ''' The values are explicit, so reordering these members keeps 0, 1 and 2.
 ''' </summary>
@@ -279,6 +281,7 @@ Public Enum OrderMode
     <Description(GetType(Language.Literals), "Descending")>
     Desc = 2
 End Enum
+#End If
 
 ''' <summary>
 ''' None is 0, so an unset format means no output format.

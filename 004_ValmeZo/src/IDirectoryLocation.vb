@@ -17,4 +17,6 @@ Public Interface IDirectoryLocation
     Function GetDirectories() As IEnumerable(Of IDirectoryLocation)
     Function GenerateAccessiblePath() As AccessiblePath
 
+    ReadOnly Property DirectoryName As String
+    ReadOnly Property Drive As IDrive
 End Interface

@@ -9,4 +9,5 @@ Public Interface ILocation
     ''' </summary>
     Function ParentDirectory() As IDirectoryLocation
 
+    ReadOnly Property Localizator As String
 End Interface

@@ -4,8 +4,8 @@ Imports Sydadex.Sql
 Public Class GitHubToken
     Implements IGitHubToken
 
-    Public Property Token As String Implements IGitHubToken.Token
-    Public Property Name As String Implements IDriveCredentials.Name
+    Public Property Token As String Implements IGitHubToken.Token, IDriveCredentials.Password
+    Public Property Name As String Implements IGitHubToken.Name, IDriveCredentials.User
 
     Public Sub New()
 
@@ -19,10 +19,10 @@ Public Class GitHubToken
     ''' <summary>
     ''' Returns a result instead of throwing. An empty token fails here without contacting GitHub.
     ''' </summary>
-    Public Function Verify() As ExecutionResult Implements IGitHubToken.Verify
+    Public Function Verify() As ExecutionResult
         If Token.IsNullOrEmpty Then
             Return New ExecutionResult(Common.Language.Literals.TheGitHubTokenMustBeSpecified,
-                                       ExecutionResultType.vbRedExclamation)
+                                       ExecutionResultType.Error)
         End If
 
         Try
@@ -37,9 +37,9 @@ Public Class GitHubToken
             Return New ExecutionResult(String.Format(Common.Language.Literals.
                                        TheCredentialsAreNotCorrectColonParameter,
                                        ex.InnerException.EfectiveMessage),
-                                       ExecutionResultType.vbRedExclamation)
+                                       ExecutionResultType.Error)
         Catch ex As Exception
-            Return New ExecutionResult(ex.EfectiveMessage, ExecutionResultType.vbRedExclamation)
+            Return New ExecutionResult(ex.EfectiveMessage, ExecutionResultType.Error)
         End Try
     End Function
 

@@ -78,19 +78,19 @@ Public Class AmazonS3Bucket
     ''' Two instances with the same bucket and region produce the same Uri, so they share this
     ''' identity.
     ''' </summary>
-    Public ReadOnly Property UniqueName As String Implements IHierarchicalLocation.UniqueName
+    Public ReadOnly Property UniqueName As String Implements IDrive.UniqueName
         Get
             Return Uri.ToString()
         End Get
     End Property
 
-    Public ReadOnly Property Icon16 As Images16 Implements ISecureStorage.Icon16
+    Public ReadOnly Property Icon16 As Images16 Implements IDrive.Icon16
         Get
             Return Images16.AmazonS3
         End Get
     End Property
 
-    Public ReadOnly Property Icon32 As Images32 Implements ISecureStorage.Icon32
+    Public ReadOnly Property Icon32 As Images32 Implements IDrive.Icon32
         Get
             Return Images32.AmazonS3
         End Get
@@ -103,7 +103,7 @@ Public Class AmazonS3Bucket
     Public ReadOnly Property DefaultCredentials As IDriveCredentials Implements IDrive.DefaultCredentials
         Get
             ' Returns Nothing when no Environment is set.
-            Return Environment?.AmazonKey
+            Return Config.Common.Environment?.AmazonKey
         End Get
     End Property
 
@@ -141,7 +141,7 @@ Public Class AmazonS3Bucket
         CreateEngine.Execute(action)
     End Sub
 
-    Public Function UploadToFolder(folderName As PathString, file As FileInfo, baseDir As DirectoryInfo) As PathString Implements IAmazonS3Bucket.UploadToFolder
+    Public Function UploadToFolder(folderName As PathString, file As FileInfo, baseDir As DirectoryInfo) As PathString
         ' Checked first, because RelativePathFrom needs the file to be inside baseDir.
         If Not baseDir.Contains(file) Then
             Throw New SydadexException(String.Format(Literals.TheFileNotWithinBaseFolderParameterBetweenParentheses, file.ToString))
@@ -155,7 +155,7 @@ Public Class AmazonS3Bucket
         Return longKey
     End Function
 
-    Public Function GetString(key As String) As String Implements IAmazonS3Bucket.GetString
+    Public Function GetString(key As String) As String
         Return GetStream(key).GetString()
     End Function
 
@@ -192,7 +192,7 @@ Public Class AmazonS3Bucket
         Return client.GetObject(requestObject).ResponseStream()
     End Function
 
-    Public Sub Delete(path As PathString) Implements IAmazonS3Bucket.Delete
+    Public Sub Delete(path As PathString)
         Dim deleteRequest As DeleteObjectRequest = New DeleteObjectRequest With {
             .BucketName = BucketName,
             .Key = path.ToWebSlashes
@@ -223,7 +223,7 @@ Public Class AmazonS3Bucket
         Return client.ListObjects(queryRequest).S3Objects.Count() = 1
     End Function
 
-    Public Function FilePermission(key As String) As AccessType Implements IDrive.FilePermission
+    Public Function FilePermission(key As String) As AccessType
         ' Always Write, whatever the key.
         Return AccessType.Write
     End Function
@@ -311,7 +311,7 @@ Public Class AmazonS3Bucket
               .Where(Function(path) path.MatchWildCards(pattern)).ToList _
               .Select(Function(path) New With {path, .relativePath = path.Substring(dir.Path.Length)}) _
               .Where(Function(a) a.relativePath.IsNotNullOrEmpty) _
-              .Select(Function(a) a.relativePath).ToList.ToAccessiblePath(mode = SearchOption.TopDirectoryOnly).SubParts.AllFiles().Select(Function([file]) dir.Combine([file].FullPath)).ToList
+              .Select(Function(a) a.relativePath).ToList.ToAccessiblePath(mode = SearchOption.TopDirectoryOnly).Items.AllFiles().Select(Function([file]) dir.Combine([file].FullPath)).ToList
     End Function
 
     Public Function GetDirectories(dir As AmazonS3DirectoryLocation) As IEnumerable(Of IDirectoryLocation)
@@ -319,7 +319,7 @@ Public Class AmazonS3Bucket
         Return ListObjects(CreateClient, dir).ToList _
               .Select(Function(path) New With {path, .relativePath = path.Substring(dir.Path.Length)}) _
               .Where(Function(a) a.relativePath.IsNotNullOrEmpty) _
-              .Select(Function(a) a.relativePath).ToList.ToAccessiblePath(True).SubParts.AllItems _
+              .Select(Function(a) a.relativePath).ToList.ToAccessiblePath(True).Items.AllItems _
               .Where(Function(item) Not item.IsFile) _
               .Select(Function(item) dir.CombineDirectory(item.FullPath)).ToList
     End Function

@@ -36,7 +36,7 @@ Public Class GitHubDirectoryLocation
     ''' <summary>
     ''' Removes the whole directory through the drive, not just this entry.
     ''' </summary>
-    Public Overrides Sub Delete() Implements IRelativePathLocation.Delete
+    Public Overrides Sub Delete()
         GitHub.DeleteDirectory(Me)
     End Sub
 
@@ -44,7 +44,7 @@ Public Class GitHubDirectoryLocation
         ' Example: Path "docs/" with "/a.md" gives "docs/a.md"; from an empty Path, "/a.md" is
         ' trimmed to "a.md".
         Dim path = $"{Me.Path.TrimFinalSlash()}/{filePath.TrimStartingSlash()}".TrimStartingSlash
-        Return New GitHubFileLocation(GitHub, path)
+        Return New GitHubLocation(GitHub, path)
     End Function
 
     Function CombineDirectory(directoryPath As String) As IDirectoryLocation Implements IDirectoryLocation.CombineDirectory
@@ -61,7 +61,7 @@ Public Class GitHubDirectoryLocation
         Return GitHub.GetDirectories(Me)
     End Function
 
-    Function GenerateAccessiblePath() As AccessiblePath
+    Function GenerateAccessiblePath() As AccessiblePath Implements IDirectoryLocation.GenerateAccessiblePath
         Return GitHub.GenerateAccessiblePath(Me)
     End Function
 

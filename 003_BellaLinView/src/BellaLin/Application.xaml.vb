@@ -11,7 +11,7 @@ Imports DorsaVel
 Imports DorsaVel.InstanceAttempt
 Imports DorsaVel.Reports
 
-Namespace Global.BellaLin
+Namespace BellaLin
 Partial Public Class Application : Inherits SydadexApplication
 
     ''' <summary>
@@ -119,6 +119,7 @@ Partial Public Class Application : Inherits SydadexApplication
         ' Enabled last, after path, filter and notify filter are set; deleting the lock file is
         ' the signal for a new launch attempt.
         NewInstanceAttemptsFileWatcher.EnableRaisingEvents = True
+        CreateMainWindow().Show()
     End Sub
 
     Friend Shared Function AppResources() As IEnumerable(Of ResourceDictionary)

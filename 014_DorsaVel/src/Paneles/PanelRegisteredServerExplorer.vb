@@ -18,6 +18,7 @@ Namespace Paneles
             MyBase.New(Common.Language.Literals.ServerExplorer)
             InitializeComponent()
             Server = sv
+            ServerItems.Mostrar(sv.Catalogs, sv.Reports)
             DataContext = New Clon(Me)
             StartSize = New System.Windows.Size(500, 550)
             AcceptIconVisible = False
@@ -31,7 +32,7 @@ Namespace Paneles
         ''' is ignored.
         ''' </summary>
         Public Shared Sub Show(ByVal sv As RegisteredServer)
-            MostrarVentana(New PanelRegisteredServerExplorer(sv))
+            VentanaBase.MostrarVentana(New PanelRegisteredServerExplorer(sv))
         End Sub
 
 #End Region
