@@ -99,6 +99,10 @@ Public Enum FileExtensions
     zipx
     htm
     markdown
+
+    ' A registered server explorer's item kinds: listed, never read as a file pattern.
+    Database
+    OtherServer
 End Enum
 #End Region
 

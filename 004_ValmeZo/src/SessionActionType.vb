@@ -6,4 +6,5 @@ Public Enum SessionActionType
     OpenDocument
     ExecuteQuery
     CloseSession
+    CloseAppMainWindow
 End Enum

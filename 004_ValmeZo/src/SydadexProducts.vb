@@ -47,6 +47,9 @@ Public Enum SydadexProducts
 
     <Description("Sydadex Server")>
     SydadexServer
+
+    <Description("DralaZa")>
+    DralaZa
 End Enum
 
 Public Interface IProductLicense

@@ -365,7 +365,7 @@ Public Module ExtensionesDePredicate
         ' Checked only when the predicate is restricted to exactly this sheet.
         Yield New Comando(
                         Language.Literals.FilterOnlyOnThisSheet,
-                        Function() pred.SheetFilterMode = SheetFilterMode.OnlyThisSheet AndAlso
+                        Function() pred.SheetFilterMode = SheetFilterMode.NotGlobal AndAlso
                                    pred.SheetsFiltered.Contains(sheet.Guid) AndAlso
                                    pred.SheetsFiltered.Count() = 1,
                         Sub() pred.FilterInSingleSheet(sheet),
@@ -380,7 +380,7 @@ Public Module ExtensionesDePredicate
 
             ' A grayscale check marks a restriction to more than one sheet, which the single-sheet
             ' item does not show.
-            If pred.SheetFilterMode = SheetFilterMode.OnlyThisSheet AndAlso pred.SheetsFiltered.Count() > 1 Then
+            If pred.SheetFilterMode = SheetFilterMode.NotGlobal AndAlso pred.SheetsFiltered.Count() > 1 Then
                 c.Icono = Recursos.BitmapImage("/Resources/img/16x16/check_grayscale.png")
             End If
 
@@ -407,16 +407,16 @@ Public Module ExtensionesDePredicate
         Dim AplicableEnTodosLosPanelesPosteriores = New Comando _
            (
                Language.Literals.FilterOnTheFollowingPanels,
-               Function() pred.PanelFilterMode = PanelFilterMode.AllFollowingPanels,
-               Sub() pred.PanelFilterMode = PanelFilterMode.AllFollowingPanels,
+               Function() pred.PanelFilterMode = PanelFilterMode.NextPanels,
+               Sub() pred.PanelFilterMode = PanelFilterMode.NextPanels,
                Nothing
            )
 
         Dim AplicableSoloEnEstePanel = New Comando _
            (
                Language.Literals.FilterOnlyInThisPanel,
-               Function() pred.PanelFilterMode = PanelFilterMode.OnlyThisPanel,
-               Sub() pred.PanelFilterMode = PanelFilterMode.OnlyThisPanel,
+               Function() pred.PanelFilterMode = PanelFilterMode.OwnerPanel,
+               Sub() pred.PanelFilterMode = PanelFilterMode.OwnerPanel,
                Nothing
            )
 
@@ -434,7 +434,7 @@ Public Module ExtensionesDePredicate
 
             ' The submenu is marked when the panel list was set by hand. Only
             ' ChangeIsApplicableForPanel sets ListOfPanels.
-            If pred.PanelFilterMode = PanelFilterMode.ListOfPanels Then
+            If pred.PanelFilterMode = PanelFilterMode.SpecificPanels Then
                 c.Icono = Recursos.BitmapImage("/Resources/img/16x16/check_grayscale.png")
             End If
 
@@ -473,7 +473,7 @@ Public Module ExtensionesDePredicate
         Return New Comando _
             (
               Language.Literals.FilterOnAllSheets,
-              Function() pred.SheetFilterMode = SheetFilterMode.AllSheets,
+              Function() pred.SheetFilterMode = SheetFilterMode.Global,
               Sub() pred.SetGlobal(),
               Nothing
             )
@@ -745,9 +745,9 @@ Public Module ExtensionesDePredicate
                                 .ToList()
 
             pred.PanelsFiltered = followingPanels
-            pred.PanelFilterMode = PanelFilterMode.ListOfPanels
+            pred.PanelFilterMode = PanelFilterMode.SpecificPanels
 
-        ElseIf pred.PanelFilterMode = PanelFilterMode.AllFollowingPanels Then
+        ElseIf pred.PanelFilterMode = PanelFilterMode.NextPanels Then
 
             ' Starts from the panels after the origin, then toggles the clicked one. With panels
             ' P0..P3 and origin P1, clicking P0 gives {P2, P3, P0}, and clicking P2 gives {P3}.
@@ -758,13 +758,13 @@ Public Module ExtensionesDePredicate
                          .ToList()
 
             pred.PanelsFiltered = SwitchIsContainedIn(panel, followingPanels)
-            pred.PanelFilterMode = PanelFilterMode.ListOfPanels
+            pred.PanelFilterMode = PanelFilterMode.SpecificPanels
 
-        ElseIf pred.PanelFilterMode = PanelFilterMode.OnlyThisPanel Then
+        ElseIf pred.PanelFilterMode = PanelFilterMode.OwnerPanel Then
             ' The list holds only the clicked panel. The origin panel is never toggled, since it
             ' always applies.
             pred.PanelsFiltered = {panel.Guid}
-            pred.PanelFilterMode = PanelFilterMode.ListOfPanels
+            pred.PanelFilterMode = PanelFilterMode.SpecificPanels
 
         Else
             ' Already a list of panels, so only the clicked panel's membership flips.

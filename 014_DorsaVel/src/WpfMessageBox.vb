@@ -48,9 +48,9 @@ Public Class WpfMessageBox : Implements IMessageBox
 
         Mouse.OverrideCursor = CurrentOverrideCursor
 
-        ' Cancel maps to Canceled, and Yes or OK map to Yes. Every other result maps to No.
+        ' Cancel maps to Cancel, and Yes or OK map to Yes. Every other result maps to No.
         Select Case AskResult
-            Case Cancel : Return QuestionResult.Canceled
+            Case Cancel : Return QuestionResult.Cancel
             Case Yes, OK : Return QuestionResult.Yes
             Case Else : Return QuestionResult.No
         End Select

@@ -568,6 +568,12 @@ Partial Public Class Literals
         End Get
     End Property
 
+    Public Shared ReadOnly Property YouMustSpecifyConnectionName() As String
+        Get
+            Return ResourceManager.GetString("YouMustSpecifyConnectionName", resourceCulture)
+        End Get
+    End Property
+
     Public Shared ReadOnly Property YouMustSpecifyFileName() As String
         Get
             Return ResourceManager.GetString("YouMustSpecifyFileName", resourceCulture)

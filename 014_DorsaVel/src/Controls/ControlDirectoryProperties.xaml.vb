@@ -122,7 +122,7 @@ Public Class ControlDirectoryProperties : Inherits Control
     ''' </summary>
     Public Property ActualCatalogFile As IFileLocation
         Get
-            Return {CatalogFile, ParentProperties?.CatalogFile}.FirstNotNull
+            Return Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({CatalogFile, ParentProperties?.CatalogFile})
         End Get
         Set(value As IFileLocation)
             CatalogFile = value
@@ -138,7 +138,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Public Property ActualBakLocation As IDirectoryLocation
         Get
-            Return {BakLocation, ParentProperties?.BakLocation}.FirstNotNull
+            Return Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({BakLocation, ParentProperties?.BakLocation})
         End Get
         Set(value As IDirectoryLocation)
             BakLocation = value
@@ -154,7 +154,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Public Property ActualGitHubToken As GitHubToken
         Get
-            Return {GitHubToken, ParentProperties?.GitHubToken}.FirstNotNull
+            Return Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({GitHubToken, ParentProperties?.GitHubToken})
         End Get
         Set(value As GitHubToken)
             GitHubToken = value
@@ -166,7 +166,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Public Property ActualAmazonKey As IAmazonKey
         Get
-            Return {AmazonKey, ParentProperties?.AmazonKey}.FirstNotNull
+            Return Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({AmazonKey, ParentProperties?.AmazonKey})
         End Get
         Set(value As IAmazonKey)
             AmazonKey = value
@@ -178,7 +178,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Public Property ActualGoogleCalendar As IGoogleCalendar
         Get
-            Return {GoogleCalendar, ParentProperties?.GoogleCalendar}.FirstNotNull
+            Return Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({GoogleCalendar, ParentProperties?.GoogleCalendar})
         End Get
         Set(value As IGoogleCalendar)
             GoogleCalendar = value
@@ -192,7 +192,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Public Property ActualBakDirectory As IO.DirectoryInfo
         Get
-            Return {BakDirectory, ParentProperties?.BakDirectory}.FirstNotNull
+            Return Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({BakDirectory, ParentProperties?.BakDirectory})
         End Get
         Set(value As IO.DirectoryInfo)
             BakDirectory = value
@@ -210,7 +210,7 @@ Public Class ControlDirectoryProperties : Inherits Control
         Get
             ' A non-null ParentProperties must implement ISharedContext here. DirectCast throws
             ' instead of skipping the parent value.
-            Return {Connection, DirectCast(ParentProperties, ISharedContext)?.Connection}.FirstNotNull
+            Return Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({Connection, DirectCast(ParentProperties, ISharedContext)?.Connection})
         End Get
         Set(value As IDataSource)
             Connection = value
@@ -222,7 +222,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Public Property ActualMailAccount As SmtpAccount
         Get
-            Return {MailAccount, ParentProperties?.MailAccount}.FirstNotNull
+            Return Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({MailAccount, ParentProperties?.MailAccount})
         End Get
         Set(value As SmtpAccount)
             MailAccount = value
@@ -234,7 +234,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Public Property ActualDownloadsDirectory As IO.DirectoryInfo
         Get
-            Return {DownloadsDirectory, ParentProperties?.DownloadsDirectory}.FirstNotNull
+            Return Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({DownloadsDirectory, ParentProperties?.DownloadsDirectory})
         End Get
         Set(value As IO.DirectoryInfo)
             DownloadsDirectory = value
@@ -278,7 +278,7 @@ Public Class ControlDirectoryProperties : Inherits Control
         ' inherited one. The property is replaced only when the panel confirms, so a cancel leaves
         ' it untouched.
         Dim modelo As SmtpAccount =
-            {MailAccount, New SmtpAccount()}.FirstNotNull().SydadexClone()
+            Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({MailAccount, New SmtpAccount()}).SydadexClone()
 
         If PanelSmtpAccount.Show(modelo) Then
             MailAccount = modelo
@@ -290,7 +290,7 @@ Public Class ControlDirectoryProperties : Inherits Control
     Private Sub EditGitHubToken()
 
         Dim modelo As GitHubToken =
-            {GitHubToken, New GitHubToken()}.FirstNotNull().SydadexClone()
+            Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({GitHubToken, New GitHubToken()}).SydadexClone()
 
         If PanelGitHubToken.Show(modelo) Then
             GitHubToken = modelo
@@ -301,7 +301,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Private Sub EditAmazonKey()
         Dim modelo As IAmazonKey =
-            {AmazonKey, New AmazonKey()}.FirstNotNull().SydadexClone()
+            Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({AmazonKey, New AmazonKey()}).SydadexClone()
 
         If PanelAmazonKey.Show(modelo) Then
             AmazonKey = modelo
@@ -312,7 +312,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Private Sub EditGoogleCalendar()
         Dim modelo As IGoogleCalendar =
-            {GoogleCalendar, New GoogleCalendar()}.FirstNotNull().SydadexClone()
+            Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({GoogleCalendar, New GoogleCalendar()}).SydadexClone()
 
         If PanelGoogleCalendar.Show(modelo) Then
             GoogleCalendar = modelo
@@ -353,7 +353,7 @@ Public Class ControlDirectoryProperties : Inherits Control
 
     Private Sub EditProxy()
         Dim modelo As INetworkProxy =
-            {Proxy, New NetworkProxy()}.FirstNotNull().SydadexClone()
+            Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({Proxy, New NetworkProxy()}).SydadexClone()
 
         If PanelProxy.Show(modelo) Then
             Proxy = modelo

@@ -108,7 +108,7 @@ Public Class PanelNetworkCredential
                                             ' Catch.
                                             Try
                                                 url.DownloadString(0)
-                                                res = New ExecutionResult(String.Format(Common.Language.Literals.ParameterHasBeenAccessedSuccessfully, url.ToString()), ExecutionResultType.Success)
+                                                res = New ExecutionResult(String.Format(Common.Language.Literals.ParameterHasBeenAccessedSuccessfully, url.ToString()), ExecutionResultType.Correct)
                                             Catch ex As Exception
                                                 res = New ExecutionResult(ex.Message, ExecutionResultType.[Error])
                                             End Try

@@ -11,7 +11,7 @@ Public Partial Class PanelRegisteredServer : Inherits PanelBase
   Private Sub New(servidor As RegisteredServer, environment As IEngineContext)
     MyBase.New(Server)
     ' Uses the global environment when none is passed; it can still be Nothing.
-    Me.Environment = {environment, Config.Common.Environment}.FirstNotNull
+    Me.Environment = Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({environment, Config.Common.Environment})
     EstablecerViewModel(servidor, False)
     InitializeComponent()
     StartSize = New Size(450, MinHeight)
@@ -97,7 +97,7 @@ Public Partial Class PanelRegisteredServer : Inherits PanelBase
     PanelRegisteredServerExplorer.Show(New RegisteredServer With {.Name = Name, .DirectoryLocation = DirectoryLocation, .ServerUri = ServerUri, .RegisteredServerType = RegisteredServerType})
   End Sub
 
-  Public ReadOnly Property ConfigureCredentialsCommand As New Comando(AddressOf ConfigureCredentials, Function() RegisteredServerType = RegisteredServerType.SydadexServer AndAlso ServerUri.IsWellFormedAbsoluteUri)
+  Public ReadOnly Property ConfigureCredentialsCommand As New Comando(AddressOf ConfigureCredentials, Function() RegisteredServerType = RegisteredServerType.Server AndAlso ServerUri.IsWellFormedAbsoluteUri)
 
   Private Sub ConfigureCredentials()
     Dim currentCredentials = CurrentServerCredentials
@@ -118,7 +118,7 @@ Public Partial Class PanelRegisteredServer : Inherits PanelBase
     End If
   End Sub
 
-  Public ReadOnly Property DeleteCredentialsCommand As New Comando(AddressOf DeleteCredentials, Function() RegisteredServerType = RegisteredServerType.SydadexServer AndAlso ServerUri.IsWellFormedAbsoluteUri)
+  Public ReadOnly Property DeleteCredentialsCommand As New Comando(AddressOf DeleteCredentials, Function() RegisteredServerType = RegisteredServerType.Server AndAlso ServerUri.IsWellFormedAbsoluteUri)
 
   Private Sub DeleteCredentials()
     Dim currentCredentials = CurrentServerCredentials
@@ -131,7 +131,7 @@ Public Partial Class PanelRegisteredServer : Inherits PanelBase
   Public Overrides Function GuardarCambios() As Boolean
     ' Only one location kind is kept: a Sydadex server keeps its URI, and every other type keeps its
     ' directory location.
-    If RegisteredServerType = RegisteredServerType.SydadexServer Then DirectoryLocation = Nothing Else ServerUri = Nothing
+    If RegisteredServerType = RegisteredServerType.Server Then DirectoryLocation = Nothing Else ServerUri = Nothing
     Return MyBase.GuardarCambios()
   End Function
 

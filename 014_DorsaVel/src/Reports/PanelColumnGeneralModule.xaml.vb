@@ -239,7 +239,7 @@ Namespace Reports
 
             End If
 
-            Return New ExecutionResult(Literals.FormulaValidatedCorrectly, ExecutionResultType.Success)
+            Return New ExecutionResult(Literals.FormulaValidatedCorrectly, ExecutionResultType.Correct)
 
         End Function
 
@@ -273,7 +273,7 @@ Namespace Reports
                 Return False
             Else
                 Dim result = VerificarFormula()
-                If result.ResultType <> ExecutionResultType.Success Then
+                If result.ResultType <> ExecutionResultType.Correct Then
                     UserInteraction.Box(result)
                     Return False
                 Else

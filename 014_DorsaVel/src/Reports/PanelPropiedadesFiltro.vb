@@ -34,15 +34,15 @@ Partial Public Class PanelPropiedadesFiltro
     Private Sub OnLoaded() Handles Me.Loaded
         ' The view is chosen only when none is stored. Preference order: simple list for Igual,
         ' multiple list for EqualMultiple, advanced operators, then SQL.
-        If ViewModel.EditView = PredicateEditView.Sin_Vista Then
+        If ViewModel.EditView = PredicateEditView.Auto Then
             If ViewModel.Operator = OperatorType.Igual AndAlso ViewModel.IsSimpleSelectionViewEnabled Then
-                ViewModel.EditView = PredicateEditView.Seleccion_Simple
+                ViewModel.EditView = PredicateEditView.SimpleSelection
             ElseIf ViewModel.Operator = OperatorType.EqualMultiple AndAlso ViewModel.IsMultipleSelectionViewEnabled Then
-                ViewModel.EditView = PredicateEditView.Seleccion_Multiple
+                ViewModel.EditView = PredicateEditView.MultipleSelection
             ElseIf ViewModel.IsAdvancedOperatorsViewEnabled Then
-                ViewModel.EditView = PredicateEditView.Operadores_avanzados
+                ViewModel.EditView = PredicateEditView.AdvancedOperators
             Else
-                ViewModel.EditView = PredicateEditView.Vista_sql
+                ViewModel.EditView = PredicateEditView.AdvancedFormula
             End If
         End If
     End Sub
@@ -59,7 +59,7 @@ Partial Public Class PanelPropiedadesFiltro
     Public Sub RecibirObjeto(o As ICommonBusinessItem) Implements IBusinessItemReceiver.RecibirObjeto
         ' Only the SQL view takes dropped items. A duplicate name is added with its GUID, and the
         ' caret moves to the end.
-        If ViewModel.EditView <> PredicateEditView.Vista_sql Then Return
+        If ViewModel.EditView <> PredicateEditView.AdvancedFormula Then Return
         If o.IsDuplicate Then txtFormula.Text &= o.NameWithGuid Else txtFormula.Text &= o.Name.EncorchetaSiToca
         DirectCast(txtFormula.Source, Alternet.Editor.Wpf.INavigate).Position = New System.Drawing.Point(txtFormula.Text.Length, txtFormula.Text.Lineas.Count)
 
@@ -70,7 +70,7 @@ Partial Public Class PanelPropiedadesFiltro
     Public Overrides Function GuardarCambios() As Boolean
         ' Skipped in SQL view and for multi-predicates. The message uses the singular word when
         ' the minimum is 1 and the plural otherwise.
-        If Not ViewModel.IsMultiPredicate AndAlso ViewModel.EditView <> PredicateEditView.Vista_sql AndAlso ViewModel.Operator.MinimoSubInstrucciones() > 0 AndAlso ViewModel.Operator.MinimoSubInstrucciones() > ViewModel.Expresiones.Count Then
+        If Not ViewModel.IsMultiPredicate AndAlso ViewModel.EditView <> PredicateEditView.AdvancedFormula AndAlso ViewModel.Operator.MinimoSubInstrucciones() > 0 AndAlso ViewModel.Operator.MinimoSubInstrucciones() > ViewModel.Expresiones.Count Then
             UserInteraction.BoxError(String.Format(ValmeZo.Language.Literals.AtLeastParameterParameterMustBeSelected, ViewModel.Operator.MinimoSubInstrucciones(), IIf(ViewModel.Operator.MinimoSubInstrucciones() = 1, ValmeZo.Language.Literals.ValueLowercase, ValmeZo.Language.Literals.ValuesLowercase)))
             Return False
         End If
@@ -78,7 +78,7 @@ Partial Public Class PanelPropiedadesFiltro
         ' Convertimos el texto a fórmula para que se comprueben posibles errores de sintaxis
         Try
             Dim texto As String
-            If ViewModel.EditView = PredicateEditView.Vista_sql Then
+            If ViewModel.EditView = PredicateEditView.AdvancedFormula Then
                 texto = ViewModel.SQL
             Else
                 texto = DirectCast(ViewModel.CurrentPredicate, SydadexExpression).SydadexSql()
@@ -284,10 +284,10 @@ Partial Public Class PanelPropiedadesFiltro
             Set(ByVal value As PredicateEditView)
                 ' Unbind lists that are leaving view before the switch so a hidden list no longer
                 ' writes SelectedValues.
-                If BindedValueLists.Contains(Panel.ValueListSimple) AndAlso value <> PredicateEditView.Seleccion_Simple Then
+                If BindedValueLists.Contains(Panel.ValueListSimple) AndAlso value <> PredicateEditView.SimpleSelection Then
                     UnBindSelectedValues(Panel.ValueListSimple)
                 End If
-                If BindedValueLists.Contains(Panel.ValueListMultiple) AndAlso value <> PredicateEditView.Seleccion_Multiple Then
+                If BindedValueLists.Contains(Panel.ValueListMultiple) AndAlso value <> PredicateEditView.MultipleSelection Then
                     UnBindSelectedValues(Panel.ValueListMultiple)
                 End If
                 ' Before the panel is loaded, the stored view is left unchanged and no change is
@@ -296,7 +296,7 @@ Partial Public Class PanelPropiedadesFiltro
                     ' Leaving the SQL view with text that does not parse is refused: _EditView
                     ' keeps its value, and the event below makes bound controls show the old view
                     ' again.
-                    If value <> PredicateEditView.Vista_sql AndAlso CurrentPredicate Is Nothing Then
+                    If value <> PredicateEditView.AdvancedFormula AndAlso CurrentPredicate Is Nothing Then
                         UserInteraction.Box(ValmeZo.Language.Literals.TheDefinitionContainsSyntaxError)
                     Else
                         If CurrentPredicate IsNot Nothing Then
@@ -315,8 +315,8 @@ Partial Public Class PanelPropiedadesFiltro
                     RaisePropertyChanged()
                 End If
 
-                If value = PredicateEditView.Seleccion_Simple Then BindSelectedValues(Panel.ValueListSimple)
-                If value = PredicateEditView.Seleccion_Multiple Then BindSelectedValues(Panel.ValueListMultiple)
+                If value = PredicateEditView.SimpleSelection Then BindSelectedValues(Panel.ValueListSimple)
+                If value = PredicateEditView.MultipleSelection Then BindSelectedValues(Panel.ValueListMultiple)
             End Set
         End Property
         Private _EditView As PredicateEditView
@@ -336,7 +336,7 @@ Partial Public Class PanelPropiedadesFiltro
         End Sub
         Private Sub ChangeOperatorAccordingView(view As PredicateEditView)
             ' OperatorType.EqualMultiple con un solo valor se convierte a simple
-            If view = PredicateEditView.Seleccion_Simple Then
+            If view = PredicateEditView.SimpleSelection Then
                 ' Simple view keeps EqualMultiple only when it has more than one value. Every
                 ' other operator, including Diferente and Between, becomes Igual.
                 If [Operator] <> OperatorType.EqualMultiple OrElse SelectedValues.Count <= 1 Then
@@ -344,7 +344,7 @@ Partial Public Class PanelPropiedadesFiltro
                     Exit Sub
                 End If
             End If
-            If view = PredicateEditView.Seleccion_Multiple Then [Operator] = OperatorType.EqualMultiple
+            If view = PredicateEditView.MultipleSelection Then [Operator] = OperatorType.EqualMultiple
         End Sub
 #End Region
 

@@ -153,7 +153,7 @@ Partial Public Class PanelQueryProperties
         ' Only applies to server locations whose catalog uses endpoints. Five carriage returns
         ' separate the URL line from the query.
         If Not CatalogLocation.IsNullOrEmpty AndAlso TypeOf (CatalogLocation) Is SydadexServerLocation AndAlso Catalogo.UsesServerEndPoints Then
-            sydadexSQL.Text &= New String(ControlChars.Cr, 5) & String.Format(ValmeZo.Language.Literals.HyphenHyphenServiceUrlColonParameter, Catalogo.GetDataUrl(sydadexSQL.Text, SchemaMode.Full).ToString())
+            sydadexSQL.Text &= New String(ControlChars.Cr, 5) & String.Format(ValmeZo.Language.Literals.HyphenHyphenServiceUrlColonParameter, Catalogo.GetDataUrl(sydadexSQL.Text, SchemaMode.Both).ToString())
         End If
     End Sub
 

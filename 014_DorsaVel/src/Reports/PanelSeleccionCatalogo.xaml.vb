@@ -150,7 +150,7 @@ Partial Public Class PanelSeleccionCatalogo
             ' server's entry. If none matches, the given definition is kept.
             If Value IsNot Nothing Then
                 Dim catFromCatPath = Me.CatalogDefinitionFromCatalogPath(Value.Localizator)
-                Value = {catFromCatPath, Value}.FirstNotNull
+                Value = Sydadex.Sql.ExtensionesDeEnumerable.FirstNotNull({catFromCatPath, Value})
             End If
             Me._SelectedCatalogDefinition = Value
             ' Modificado is true only while a catalog is selected. The cube command is refreshed
@@ -326,7 +326,7 @@ Partial Public Class PanelSeleccionCatalogo
 
     Public Property SeleccionarLocalCommand As Comando
     Public Sub SeleccionarLocal()
-        Dim filter As New OpenFileDialogOptions With {.Extensions = {FileExtensions.CatalogoSydadex}}
+        Dim filter As New OpenFileDialogOptions With {.Extensions = {FileExtensions.metadata}}
         Dim selected = OpenFileDialog.SelectFile(filter)
         ' Cancelling the file dialog leaves the current selection untouched.
         If selected IsNot Nothing Then Me.SelectedCatalogLocation = New FileLocation(selected)

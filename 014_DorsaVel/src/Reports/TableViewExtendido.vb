@@ -178,7 +178,7 @@ Public Class TableViewExtendido
         Return New BarButtonItem With {
             .Content = String.Format(FormatParenthesesParameterColumns, sydadexGridColumns.Count),
                .Command = New Comando(Sub()
-                                          Dim p = New PanelSeleccionFormato(New BasicFormat With {.FormatType = BasicFormatTypes.Text})
+                                          Dim p = New PanelSeleccionFormato(New BasicFormat With {.FormatType = BasicFormatTypes.TextWithoutFormat})
                                           ' The format is applied to every column only when the
                                           ' window returns True.
                                           If VentanaBase.MostrarVentana(p) Then
