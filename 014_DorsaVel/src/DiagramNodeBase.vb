@@ -180,7 +180,7 @@ Public Class DiagramNodeBase
     Protected Sub RefreshImageCollection()
         ' Cleared first so repeated refreshes do not duplicate icons.
         ImageCollection.Clear()
-        If Table.Materialize Then
+        If TryCast(Table, ICommonTable)?.Materialize Then
             ImageCollection.Add(New ImageInformation(Recursos.BitmapImage("/Resources/img/16x16/tables.png"), Common.Language.Literals.TheTableIsMaterializing))
         End If
         If Table.WhereClause IsNot Nothing Then
@@ -308,9 +308,9 @@ Public Class DiagramNodeBase
             ' The triangle moves to the base, so the arrow points back to the source node.
             link.HeadShape = Nothing
             link.BaseShape = ArrowHeads.Triangle
-        ElseIf rel.JoinType = Sql.JoinType.Left Or rel.JoinType = Sql.JoinType.Right Then
+        ElseIf rel.JoinType = Sydadex.Sql.JoinType.Left Or rel.JoinType = Sydadex.Sql.JoinType.Right Then
             link.StrokeDashStyle = New System.Windows.Media.DashStyle({5.0, 0.0, 0.0, 5.0}, 0)
-        ElseIf rel.JoinType = Sql.JoinType.SelfReferenced Then
+        ElseIf rel.JoinType = Sydadex.Sql.JoinType.SelfReferenced Then
             ' Self-referenced joins are hidden by a transparent brush; the link itself still
             ' exists.
             link.SetBrush(Brushes.Transparent)

@@ -55,7 +55,7 @@ Public Class NodeServerAccessiblePaths
         If ap.IsFile Then
             Return MyBase.ShowPath(ap)
         Else
-            Return Not HideEmptyDirectories OrElse (ap.SubParts.IsNotNullOrEmpty AndAlso ap.SubParts.Any(Function(subPart) Me.ShowPath(subPart)))
+            Return Not HideEmptyDirectories OrElse (ap.Items.IsNotNullOrEmpty AndAlso ap.Items.Any(Function(subPart) Me.ShowPath(subPart)))
         End If
     End Function
 End Class
@@ -71,7 +71,7 @@ Friend Class NodeServerAccessiblePath
         If ap.IsFile Then
             Return MyBase.ShowPath(ap)
         Else
-            Return Not HideEmptyDirectories OrElse (ap.SubParts.IsNotNullOrEmpty AndAlso ap.SubParts.Any(Function(subPart) Me.ShowPath(subPart)))
+            Return Not HideEmptyDirectories OrElse (ap.Items.IsNotNullOrEmpty AndAlso ap.Items.Any(Function(subPart) Me.ShowPath(subPart)))
         End If
     End Function
 End Class

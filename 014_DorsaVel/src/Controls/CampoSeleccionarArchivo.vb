@@ -109,7 +109,7 @@ Public Class CampoSeleccionarArchivo : Inherits TextBoxConBoton
             If AllowDiferentDirectory = False AndAlso Directory IsNot Nothing Then
                 ' An empty or rooted RutaRelativaONada result counts as lying outside Directory.
                 ' The user is told, and the dialog opens again.
-                If rutaRelativa.SetAndReturn(Directory.RutaRelativaONada(archivo)).IsNullOrEmpty OrElse Path.IsPathRooted(rutaRelativa) Then
+                If Helper.SetAndReturn(rutaRelativa, Directory.RutaRelativaONada(archivo)).IsNullOrEmpty OrElse Path.IsPathRooted(rutaRelativa) Then
                     UserInteraction.Box(String.Format(Common.Language.Literals.TheFileMustBeInsideParameterBetweenQuotes, Directory.FullName))
                     ' Every rejected pick recurses, so the loop ends only on an accepted file or
                     ' when the dialog returns Nothing. Exit Sub stops the outer call from

@@ -440,7 +440,7 @@ Public Class SydadexTableView
     End Sub
 
     Private Sub CopyCreateTable()
-        SystemClipboard.Copy(TelvoVio.CreateTableBuilder.GetCreateTable(DataTable(), "XXXXX".ToIdentifier()))
+        SystemClipboard.Copy(CreateTableBuilder.GetCreateTable(DataTable(), "XXXXX".ToIdentifier()))
     End Sub
 
     Private Sub CopyColumns(separador As String)

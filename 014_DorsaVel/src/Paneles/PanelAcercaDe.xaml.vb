@@ -18,7 +18,7 @@ Namespace Paneles
       Me.DataContext = New Clon(Me)
       ' Holding Ctrl+Shift while opening throws an SydadexException on purpose, after setup has
       ' run.
-      If Device.IsControlShiftKeyDown Then
+      If Keyboard.Modifiers = (ModifierKeys.Control Or ModifierKeys.Shift) Then
         Throw New Sql.SydadexException(IntentionallyCausedError)
       End If
     End Sub

@@ -23,7 +23,7 @@ Public Class ControlCatalogo
     Public Sub New()
         ' Under testing, the template is applied at once, so TreeViewCatalog and the value-list
         ' handler exist without the control being loaded.
-        If Sql.CurrentDomain.IsTesting Then
+        If Sydadex.Sql.CurrentDomain.IsTesting Then
             ApplyTemplate()
         End If
     End Sub

@@ -614,7 +614,7 @@ Partial Public Class PanelPropiedadesFiltro
                 If CDate(SelectedValues(0)).Year = CDate(SelectedValues(1)).Year Then
                     ' Forzamos seleccionar todas las fechas intermedias entre los dos extremos (p.e. del año completo)
                     [Operator] = OperatorType.EqualMultiple
-                    Me.SelectedValues = CDate(SelectedValues.First()).DatesBetween(CDate(SelectedValues.Last())).Cast(Of Object)
+                    Me.SelectedValues = DatesBetween(CDate(SelectedValues.First()), CDate(SelectedValues.Last())).Cast(Of Object)
                 End If
             End If
         End Sub
