@@ -34,7 +34,7 @@ Public Interface IQueryColumn
     <DontSerializeDefaultValue>
     Property IsMeasure As Boolean
 
-    Property FontPropertiess As IFontProperties
+    Property FontProperties As IFontProperties
 
     <DefaultValue(True)>
     Property IsVisible As Boolean

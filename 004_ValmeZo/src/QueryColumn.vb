@@ -115,7 +115,7 @@ Public Class QueryColumn
         End Set
     End Property
     Private _FontProperties As IFontProperties
-    Public Property FontPropertiess As IFontProperties Implements IQueryColumn.FontPropertiess
+    Public Property FontProperties As IFontProperties Implements IQueryColumn.FontProperties
         Get
             If _FontProperties IsNot Nothing Then
                 Return _FontProperties

@@ -5,7 +5,7 @@ Imports System.Collections.Specialized
 ''' The columns of a query, in order. A column added here gets the collection as its parent, and
 ''' a change to the list or to any of its columns is passed on through SolicitudActualizarEvent.
 ''' </summary>
-Public Class QueryColumnCollection
+Partial Public Class QueryColumnCollection
     Inherits ObservableCollection(Of QueryColumn)
 
     Public ReadOnly Property Query As Query
@@ -72,6 +72,15 @@ Public Class QueryColumnCollection
     End Sub
 
     Protected Overrides Sub OnCollectionChanged(e As NotifyCollectionChangedEventArgs)
+        IsCollectionBeingModified = True
+        Try
+            OnColumnsChanged(e)
+        Finally
+            IsCollectionBeingModified = False
+        End Try
+    End Sub
+
+    Private Sub OnColumnsChanged(e As NotifyCollectionChangedEventArgs)
         For Each col In If(e.OldItems, New ArrayList).Cast(Of QueryColumn)
             RemoveHandler col.SolicitudActualizarEvent, AddressOf OnColumnChanged
         Next

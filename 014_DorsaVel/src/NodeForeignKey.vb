@@ -12,7 +12,7 @@ Public Class NodeForeignKey
     ''' </summary>
     Private ReadOnly OpenDescriptionCommand As New Comando(Common.Language.Literals.Properties,
                                                            Sub(a)
-                                                               PanelTexto.Show(Language.Literals.ForeignKey, Description)
+                                                               PanelTexto.Show(Common.Language.Literals.ForeignKey, Description)
                                                            End Sub, Nothing)
 
     Public Property Description As String

@@ -20,7 +20,7 @@ Public Class SplashScreen
 
         Dim MainAssembly = System.Reflection.Assembly.GetEntryAssembly
         Dim SolutionName = MainAssembly.GetName.Name
-        Dim AssemblyMainColor = MainAssembly.MainColor.ToMediaColor
+        Dim AssemblyMainColor = ValmeZo.ExtensionesDeAssembly.MainColor(MainAssembly).ToMediaColor
 
         Background = New Media.SolidColorBrush(AssemblyMainColor)
 

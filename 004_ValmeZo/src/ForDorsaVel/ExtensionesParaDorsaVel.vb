@@ -98,4 +98,35 @@ Public Module ExtensionesParaDorsaVel
     Public Sub LogException(ex As Exception)
         Trace.TraceError(ex.ToString)
     End Sub
+
+    ''' <summary>The value written with a String.Format pattern of one value ("{0:N2}").</summary>
+    <Extension>
+    Public Function ApplyFormatTo(pattern As String, value As Object) As String
+        Return String.Format(pattern, value)
+    End Function
+
+    ''' <summary>Adds the CSS declarations to the element's style attribute.</summary>
+    <Extension>
+    Public Sub AddStyle(element As XElement, style As String)
+        element.SetAttributeValue("style", element.Attribute("style")?.Value & style)
+    End Sub
+
+    <Extension>
+    Public Sub AddItem(Of T)(container As IContainer(Of T), item As T)
+        container.Items = container.Items.EmptyIfNull.Concat({item}).ToList
+    End Sub
+
+    ''' <summary>Inserts the item before the item at the given position.</summary>
+    <Extension>
+    Public Sub InsertItem(Of T)(container As IContainer(Of T), item As T, position As IContainer(Of T))
+        Dim items = container.Items.EmptyIfNull.ToList
+        Dim index = items.FindIndex(Function(i) Equals(i, position))
+        items.Insert(If(index < 0, items.Count, index), item)
+        container.Items = items
+    End Sub
+
+    <Extension>
+    Public Sub RemoveItem(Of T)(container As IContainer(Of T), item As IContainer(Of T))
+        container.Items = container.Items.EmptyIfNull.Where(Function(i) Not Equals(i, item)).ToList
+    End Sub
 End Module

@@ -77,7 +77,7 @@ Public Class SydadexSerializeConverter
     Public Function Convert(value As Object, targetType As Type, parameter As Object, culture As Globalization.CultureInfo) As Object Implements IValueConverter.Convert
         ' A Nothing value gives Nothing rather than serialising it.
         If value Is Nothing Then Return Nothing
-        Dim s = SydadexSerialize(value)
+        Dim s = Sydadex.Sql.ExtensionesDeObject.SydadexSerialize(value)
         ' OneLine as parameter flattens the serialised text with EnUnaLinea.
         If SerializationModes.OneLine.IsEqual(parameter) Then s = s.EnUnaLinea
         Return s

@@ -11,7 +11,7 @@ Public Class MultiValuesToArray
     ''' </summary>
     Public Function Convert(value() As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IMultiValueConverter.Convert
         If value Is Nothing OrElse value.All(Function(o) o Is Nothing) Then Return Nothing
-        Dim result = If(targetType Is Nothing, value.ToArray, targetType.TryCreateFrom(value.ToArray))
+        Dim result = If(targetType Is Nothing, value.ToArray, ValmeZo.ExtensionesParaDorsaVel.TryCreateFrom(targetType, value.ToArray))
         Return result
     End Function
 

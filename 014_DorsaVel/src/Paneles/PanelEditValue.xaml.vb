@@ -44,7 +44,7 @@ Public Class PanelEditValue
     Public Shared Function Show(value As Object, engine As EngineContext) As Boolean
         If TypeOf value Is ExecuteSentencesAction Then
             Dim action = CType(value, ExecuteSentencesAction)
-            Dim expression As IExpression(Of IEnumerable(Of IInstruccion)) = action.Sentences.ToExpression(Of IEnumerable(Of IInstruccion))
+            Dim expression As IExpression(Of IEnumerable(Of IInstruccion)) = Sydadex.Sql.ExtensionesDeObject.SydadexSerialize(action.Sentences).ToExpression(Of IEnumerable(Of IInstruccion))
             Dim newExpression = PanelEditorSydadexSQL.EditExpression(expression, engine)
             ' Compared by reference: getting the same expression instance back counts as no
             ' change, and the action is left alone.

@@ -91,7 +91,7 @@ Public Partial Class PanelRegisteredServer : Inherits PanelBase
     End Try
   End Sub
 
-  Public ReadOnly Property ShowContentCommand As New Comando(AddressOf ShowContent, Function() RegisteredServerType = RegisteredServerType.DatasourceSqlClient)
+  Public ReadOnly Property ShowContentCommand As New Comando(AddressOf ShowContent, Function() RegisteredServerType = RegisteredServerType.Location)
 
   Private Sub ShowContent()
     PanelRegisteredServerExplorer.Show(New RegisteredServer With {.Name = Name, .DirectoryLocation = DirectoryLocation, .ServerUri = ServerUri, .RegisteredServerType = RegisteredServerType})

@@ -203,11 +203,11 @@ Partial Public Class PanelPropiedadesFiltro
         Dim mFinal = TryCast(final, MultiPredicate)
         ' A nested multi-predicate is updated in place, so parents keep the same object.
         If mFinal IsNot Nothing AndAlso source.Padre IsNot Nothing Then
-            source.TipoFiltro = mFinal.TipoFiltro
+            source.UnionType = mFinal.UnionType
             source.Predicados.ReplacePredicates(mFinal.Predicados)
             source.IsEnabled = mFinal.IsEnabled
             source.SheetsFiltered = mFinal.SheetsFiltered
-        ElseIf mFinal IsNot Nothing AndAlso source.Padre Is Nothing AndAlso source.TipoFiltro = mFinal.TipoFiltro AndAlso mFinal.IsEnabled Then
+        ElseIf mFinal IsNot Nothing AndAlso source.Padre Is Nothing AndAlso source.UnionType = mFinal.UnionType AndAlso mFinal.IsEnabled Then
             source.Predicados.ReplacePredicates(mFinal.Predicados)
         ElseIf source.Padre IsNot Nothing Then
             source.Padre.Replace(source, final)
@@ -234,7 +234,7 @@ Partial Public Class PanelPropiedadesFiltro
                 ' Same filter type and enabled: the children are spliced into the parent in place
                 ' of source, with no extra nesting. Otherwise the whole multi-predicate replaces
                 ' source.
-                If mFinal.IsEnabled AndAlso mPadre.TipoFiltro = mFinal.TipoFiltro Then
+                If mFinal.IsEnabled AndAlso mPadre.UnionType = mFinal.UnionType Then
                     mPadre.Predicados.ReplaceForRange(source, mFinal.Predicados)
                 Else
                     mPadre.Predicados.Replace(source, mFinal)

@@ -114,7 +114,7 @@ Namespace Reports
 
         Public Overridable ReadOnly Property FontProperties As IFontProperties
             Get
-                Return Column.FontPropertiess
+                Return Column.FontProperties
             End Get
         End Property
 
