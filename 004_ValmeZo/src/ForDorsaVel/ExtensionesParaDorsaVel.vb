@@ -129,4 +129,10 @@ Public Module ExtensionesParaDorsaVel
     Public Sub RemoveItem(Of T)(container As IContainer(Of T), item As IContainer(Of T))
         container.Items = container.Items.EmptyIfNull.Where(Function(i) Not Equals(i, item)).ToList
     End Sub
+
+    ''' <summary>The engine settings the folder keeps itself (what SaveObject wrote), or Nothing.</summary>
+    <Extension>
+    Public Function OwnEngineContextHeader(folder As IO.DirectoryInfo) As IEngineContext
+        Return folder.ReadObject(Of IEngineContext)()
+    End Function
 End Module

@@ -70,7 +70,7 @@ Partial Public Class PanelEditorSydadexSQL
             End If
 
             ' The SQL of all instructions is joined into a single string.
-            Return DirectCast(instrucciones.SqlCode(d).Concatenate, String)
+            Return Me.SydadexSQL.Parse(d)
         Catch ex As Exception
             ParsingException = ex
             Return Nothing

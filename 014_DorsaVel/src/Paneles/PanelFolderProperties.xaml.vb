@@ -24,7 +24,7 @@ Partial Public Class PanelFolderProperties
     Public Overloads Shared Sub Show(folder As DirectoryInfo)
         Dim parentProperties = folder.Parent.EngineContext
         ' A folder without its own header starts from an empty EngineContext.
-        Dim ownProperties = folder.OwnEngineContextHeader.IfIsNull(Of IEngineContext)(New EngineContext)
+        Dim ownProperties = folder.OwnEngineContextHeader.IfIsNull(New EngineContext)
         Dim Vm As New PanelFolderProperties(ownProperties, parentProperties)
         If VentanaBase.MostrarVentana(Vm) Then
             ' Saved only when the dialog is confirmed.
