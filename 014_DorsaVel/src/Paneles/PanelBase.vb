@@ -17,6 +17,7 @@ Namespace Paneles
         Friend ReadOnly BindingExceptions As New List(Of Exception)
 
         Public Property StatusBar As Control
+        Public Property Ribbon As Control
         Public Property StartSize As Windows.Size
         Public Property IsWidthSizable As Boolean = True
         Public Property IsHeightSizable As Boolean = True
