@@ -1,7 +1,7 @@
 Imports System.Windows.Threading
 
 Namespace Global.ValmeZo
-    Partial Public Module EsperaWpf
+    Public Module EsperaWpf
         ''' <summary>
         ''' Waits on the UI thread until the condition holds, letting the window handle its input
         ''' (a key that ends the wait) meanwhile.
