@@ -16,11 +16,6 @@ Public Module ExtensionesParaDorsaVel
         Return definition.Items IsNot Nothing
     End Function
 
-    <Extension>
-    Public Function Name(location As IDirectoryLocation) As String
-        Return location.DirectoryName
-    End Function
-
     ''' <summary>Another item of its catalog has the same name, so only its Guid tells them apart.</summary>
     <Extension>
     Public Function IsDuplicate(item As ICommonBusinessItem) As Boolean

@@ -79,7 +79,7 @@ Namespace Paneles
 
             Public ReadOnly Property Name As String
                 Get
-                    Return SelectedLocation?.Name
+                    Return SelectedLocation?.DirectoryName
                 End Get
             End Property
 
