@@ -5,7 +5,12 @@ using System.Collections.Generic;
 using System.Linq;
 
 namespace DevExpress.Xpf.Printing {
-    public class TemplatedLink : LinkBase { }
+    /// <summary>A document made from another link's.</summary>
+    public class TemplatedLink : LinkBase {
+        public TemplatedLink() { }
+        public TemplatedLink(LinkBase link) { Link = link; }
+        public LinkBase Link { get; }
+    }
 
     public class PageBreakInfo {
         public PageBreakInfo(LinkBase link) { Link = link; }

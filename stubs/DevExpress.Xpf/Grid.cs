@@ -54,8 +54,10 @@ namespace DevExpress.Xpf.Grid {
         public GridColumn Column { get; }
     }
 
-    public class RowData {
-        public object Row { get; set; }
+    public partial class RowData : System.ComponentModel.INotifyPropertyChanged {
+        object row;
+        public object Row { get => row; set { row = value; PropertyChanged?.Invoke(this, new System.ComponentModel.PropertyChangedEventArgs(nameof(Row))); } }
+        public event System.ComponentModel.PropertyChangedEventHandler PropertyChanged;
     }
 
     public class GridCellData {
@@ -224,7 +226,7 @@ namespace DevExpress.Xpf.Grid {
         public int VisibleRowCount => Rows.Count;
     }
 
-    public class GridControl : DataControlBase {
+    public partial class GridControl : DataControlBase {
         public GridControl() { Columns.CollectionChanged += (s, e) => { foreach (var c in Columns) c.View = View; }; }
 
         public GridColumnCollection Columns { get; } = new GridColumnCollection();

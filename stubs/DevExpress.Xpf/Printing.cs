@@ -15,7 +15,7 @@ namespace DevExpress.Xpf.Printing {
         public void CreateDocument(bool buildPagesInBackground) => CreateDocumentFinished?.Invoke(this, EventArgs.Empty);
     }
 
-    public class PrintableControlLink : LinkBase {
+    public partial class PrintableControlLink : LinkBase {
         readonly DataViewBase view;
         public PrintableControlLink(DataViewBase view) { this.view = view; }
 

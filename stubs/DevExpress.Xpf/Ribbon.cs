@@ -7,7 +7,7 @@ using DevExpress.Xpf.Bars;
 
 namespace DevExpress.Xpf.Ribbon {
     [ContentProperty("Items")]
-    public class RibbonControl : Control {
+    public partial class RibbonControl : Control {
         public ObservableCollection<object> Items { get; } = new ObservableCollection<object>();
         public ObservableCollection<RibbonPage> Pages { get; } = new ObservableCollection<RibbonPage>();
         public ObservableCollection<IBarItem> PageHeaderItems { get; } = new ObservableCollection<IBarItem>();

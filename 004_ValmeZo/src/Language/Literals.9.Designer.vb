@@ -586,5 +586,95 @@ Partial Public Class Literals
         End Get
     End Property
 
+    Public Shared ReadOnly Property CriteriaDescriptor() As String
+        Get
+            Return ResourceManager.GetString("CriteriaDescriptor", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Datasource() As String
+        Get
+            Return ResourceManager.GetString("Datasource", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property FontProperties() As String
+        Get
+            Return ResourceManager.GetString("FontProperties", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Main() As String
+        Get
+            Return ResourceManager.GetString("Main", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property QueryCriteria() As String
+        Get
+            Return ResourceManager.GetString("QueryCriteria", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property SearchCriteria() As String
+        Get
+            Return ResourceManager.GetString("SearchCriteria", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property SeeSqlStatements() As String
+        Get
+            Return ResourceManager.GetString("SeeSqlStatements", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property SelectAll() As String
+        Get
+            Return ResourceManager.GetString("SelectAll", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property SelectionRequired() As String
+        Get
+            Return ResourceManager.GetString("SelectionRequired", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property DataInput() As String
+        Get
+            Return ResourceManager.GetString("DataInput", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Database() As String
+        Get
+            Return ResourceManager.GetString("Database", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Design() As String
+        Get
+            Return ResourceManager.GetString("Design", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property NewDocument() As String
+        Get
+            Return ResourceManager.GetString("NewDocument", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Open() As String
+        Get
+            Return ResourceManager.GetString("Open", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Parameters() As String
+        Get
+            Return ResourceManager.GetString("Parameters", resourceCulture)
+        End Get
+    End Property
+
 End Class
 End Namespace
