@@ -170,7 +170,7 @@ Public Class ColumnaDeGrafico
 
     Private Sub FormatoExecute()
         ' The panel runs again only when the format dialog returns True.
-        If ColumnaViewModel.OpenColumnProperties(VistasPropiedadesColumna.Formato) Then Panel.ExcuteAsync()
+        If ColumnaViewModel.OpenColumnProperties(VistasPropiedadesColumna.Format) Then Panel.ExcuteAsync()
     End Sub
 
     Private Function FormatoCanExecute() As Boolean

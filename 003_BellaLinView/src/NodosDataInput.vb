@@ -68,7 +68,7 @@ Public Class NodoDataInputColumn
     ' The type is set before the dialog, so cancelling keeps the new type but raises no change
     ' notification.
     If tipo = ColumnDataInputType.ResultadoDeOtraConsulta Then
-      If Paneles.VentanaBase.MostrarVentana(New PanelColumnProperties(ColumnaViewModel.Column, ColumnaViewModel.Query, VistasPropiedadesColumna.Dato)) Then
+      If Paneles.VentanaBase.MostrarVentana(New PanelColumnProperties(ColumnaViewModel.Column, ColumnaViewModel.Query, VistasPropiedadesColumna.DataInput)) Then
         ColumnaViewModel.RaiseDataImputPropertiesHaveChanged()
       End If
     End If

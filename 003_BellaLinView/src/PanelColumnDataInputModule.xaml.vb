@@ -18,7 +18,7 @@ Public Class PanelColumnDataInputModule : Inherits PanelColumnModuleBase
 
 	Public Shared ReadOnly SydadexSqlDataInputProperty As _
 		DependencyProperty = DependencyProperty.Register(NameOf(SydadexSqlDataInput), GetType(String), GetType(PanelColumnDataInputModule))
-	Public Overrides ReadOnly Property LinkedView As VistasPropiedadesColumna = VistasPropiedadesColumna.DataInputMode
+	Public Overrides ReadOnly Property LinkedView As VistasPropiedadesColumna = VistasPropiedadesColumna.DataInput
 	Public Property SydadexSqlDataInput As String
 		Get
 			Return GetValue(SydadexSqlDataInputProperty)

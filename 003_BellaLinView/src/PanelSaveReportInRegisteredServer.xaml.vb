@@ -114,9 +114,9 @@ Partial Public Class PanelSaveReportInRegisteredServer
     ''' the file name.
     ''' </summary>
     Public Function FullSelectedPath() As String
-        Dim file = If(FileName.MatchWildCards(FileExtensions.Exports.Patterns),
+        Dim file = If(FileName.MatchWildCards(Dashboard.Extension.Patterns),
             FileName,
-            FileName & FileExtensions.Exports.DefaultExtension)
+            FileName & Dashboard.Extension.DefaultExtension)
         If FilePath.IsNullOrEmpty Then Return file
         Return $"{FilePath}/{file}"
     End Function
@@ -181,8 +181,8 @@ Partial Public Class PanelSaveReportInRegisteredServer
         End If
         ' The extension is added to FileName itself so FullSelectedPath and FileLocation name the
         ' same file.
-        If Not FileName.MatchWildCards(FileExtensions.Exports.Patterns) Then
-            FileName &= FileExtensions.Exports.DefaultExtension
+        If Not FileName.MatchWildCards(Dashboard.Extension.Patterns) Then
+            FileName &= Dashboard.Extension.DefaultExtension
         End If
         ' Asks only when the target already exists and is not the dashboard's own current
         ' document. Re-saving in place never prompts.

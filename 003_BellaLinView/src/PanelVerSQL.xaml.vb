@@ -46,7 +46,7 @@ Public Class PanelVerSQL
     ''' Sets the model view on load, then tells bindings to read the properties again.
     ''' </summary>
     Private Sub PanelBase_Loaded(sender As Object, e As RoutedEventArgs)
-        Vista = VistasEditorSql.Modelo
+        Vista = VistasEditorSql.Diagram
         Me.NotifySomePropertiesMightHaveChanged
     End Sub
 End Class

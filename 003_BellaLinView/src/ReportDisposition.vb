@@ -289,7 +289,7 @@ Public Class ReportDisposition : Inherits Control : Implements IPrintableWithCus
         End If
     End Sub
 
-    Private Sub OnReorder() Handles _TabControl.TabItemMovidoEvent
+    Private Sub OnReorder() Handles _TabControl.TabItemMovido
         ' En este evento se acomodan las hojas para que coincidan con el orden en que aparecen en el control.
         For i As Integer = 0 To _TabControl.Items.Count - 1
             Dim sheetView As SheetView = _TabControl.Items(i)
@@ -316,10 +316,10 @@ Public Class ReportDisposition : Inherits Control : Implements IPrintableWithCus
     End Sub
 
     ''' <summary>
-    ''' Every export type except IMAGEMDI goes through CustomExport.
+    ''' Every export type except Image goes through CustomExport.
     ''' </summary>
     Private Function IsCustomPrintableForType(exportType As ExportTypes) As Boolean Implements IPrintableWithCustomExport.IsCustomPrintableForType
-        Return exportType <> ExportTypes.IMAGEMDI
+        Return exportType <> ExportTypes.Image
     End Function
 
     Private Sub CustomExport(exportType As ExportTypes, file As IO.FileInfo) Implements IPrintableWithCustomExport.CustomExport

@@ -52,7 +52,7 @@ Partial Public Class PanelAbrir
     End Sub
 
     Public Sub AdministrarServidores()
-        PanelGlobalOptions.Show(PanelGlobalOptionsViews.Servidores)
+        PanelGlobalOptions.Show(PanelGlobalOptionsViews.RegisteredServers)
     End Sub
 
     Private Sub OnCommonConfigurationChanged()

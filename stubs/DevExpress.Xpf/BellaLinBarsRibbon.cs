@@ -94,6 +94,13 @@ namespace DevExpress.Xpf.Core {
 
     public class SimpleButton : Button {
         public ImageSource Glyph { get; set; }
+        public string Text { get => Content as string; set => Content = value; }
+    }
+
+    /// <summary>An image of DevExpress's own gallery by name: the gallery is not shipped, so no image.</summary>
+    public class DXImageExtension : MarkupExtension {
+        public string Image { get; set; }
+        public override object ProvideValue(IServiceProvider serviceProvider) => null;
     }
 }
 

@@ -20,8 +20,8 @@ Partial Public Class Application : Inherits SydadexApplication
     ''' </summary>
     Shared Sub New()
         MetodosColumnas.RegisterViewModelsConstructor(Of SydadexQueryColumnCollection)(Function(cols As QueryColumnCollection) New SydadexQueryColumnViewModelCollection(DirectCast(cols, SydadexQueryColumnCollection)))
-        PanelColumnProperties.RegisterModule(VistasPropiedadesColumna.Estilo, Function(col, query) New PanelSydadexColumnStyleModule(DirectCast(col, SydadexQueryColumn)))
-        PanelColumnProperties.RegisterModule(VistasPropiedadesColumna.InputDeDatos, Function(col, query) New PanelColumnDataInputModule(DirectCast(col, SydadexQueryColumn)))
+        PanelColumnProperties.RegisterModule(VistasPropiedadesColumna.ColumnFormat, Function(col, query) New PanelSydadexColumnStyleModule(DirectCast(col, SydadexQueryColumn)))
+        PanelColumnProperties.RegisterModule(VistasPropiedadesColumna.DataInput, Function(col, query) New PanelColumnDataInputModule(DirectCast(col, SydadexQueryColumn)))
         RegisterCustomSaveAsInRegisteredServer(Of Dashboard)(AddressOf PanelSaveReportInRegisteredServer.SaveDashboardInRegisteredServer)
         DataPanel.DefaultGaugeType = VelocimetroFactory.DefaultEstyleType
 

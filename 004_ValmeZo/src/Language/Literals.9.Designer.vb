@@ -646,41 +646,5 @@ Partial Public Class Literals
         End Get
     End Property
 
-    Public Shared ReadOnly Property DataInput() As String
-        Get
-            Return ResourceManager.GetString("DataInput", resourceCulture)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Database() As String
-        Get
-            Return ResourceManager.GetString("Database", resourceCulture)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Design() As String
-        Get
-            Return ResourceManager.GetString("Design", resourceCulture)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NewDocument() As String
-        Get
-            Return ResourceManager.GetString("NewDocument", resourceCulture)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Open() As String
-        Get
-            Return ResourceManager.GetString("Open", resourceCulture)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Parameters() As String
-        Get
-            Return ResourceManager.GetString("Parameters", resourceCulture)
-        End Get
-    End Property
-
 End Class
 End Namespace

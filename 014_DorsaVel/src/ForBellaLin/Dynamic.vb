@@ -9,7 +9,7 @@ Public Class DynamicGrid
 
     Protected Overrides Sub OnInitialized(e As EventArgs)
         MyBase.OnInitialized(e)
-        For Each definition In Children.OfType(Of DynamicGridRowDefinition).ToList
+        For Each definition As DynamicGridRowDefinition In Children.OfType(Of DynamicGridRowDefinition).ToList
             Dim row As New RowDefinition With {.Height = If(Double.IsNaN(definition.Height), GridLength.Auto, New GridLength(1, GridUnitType.Star))}
             row.SetBinding(RowDefinition.MinHeightProperty, New Binding(NameOf(Visibility)) With {.Source = definition, .Converter = New DynamicGridRowDefinition.MinHeightWhenVisible(definition.MinHeight)})
             RowDefinitions.Add(row)
@@ -102,7 +102,7 @@ Namespace Controls
             fontNames.SetBinding(ComboBox.SelectedItemProperty, New Binding("Value.FontName") With {.Source = Me})
             panel.Children.Add(New Label With {.Content = Common.Language.Literals.FontColon})
             panel.Children.Add(fontNames)
-            For Each name In {NameOf(IFontProperties.IsBold), NameOf(IFontProperties.IsItalic), NameOf(IFontProperties.AllCapitals)}
+            For Each name As String In {NameOf(IFontProperties.IsBold), NameOf(IFontProperties.IsItalic), NameOf(IFontProperties.AllCapitals)}
                 Dim check As New CheckBox With {.Content = name}
                 check.SetBinding(CheckBox.IsCheckedProperty, New Binding("Value." & name) With {.Source = Me})
                 panel.Children.Add(check)
