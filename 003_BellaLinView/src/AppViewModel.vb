@@ -56,7 +56,7 @@ Public Class AppViewModel
     Public Sub OpenDashboard(dashboard As Dashboard)
         If dashboard Is Nothing Then Exit Sub
         If _Dashboard IsNot Nothing Then
-            CType(System.Windows.Application.Current, BellaLin.Application).AbrirNuevaMainWindow(dashboard)
+            CType(System.Windows.Application.Current, Application).AbrirNuevaMainWindow(dashboard)
             Exit Sub
         End If
         _Dashboard = dashboard

@@ -388,7 +388,7 @@ Partial Public Class MapView
         Catch ex As Exception
             ' Any error during the rebuild is shown to the user and leaves the map as far as it
             ' got.
-            UserInteraction.Box(Language.Literals.CouldNotGenerateTheMap, ex)
+            UserInteraction.Box(Common.Language.Literals.CouldNotGenerateTheMap, ex)
             Exit Sub
         End Try
     End Sub

@@ -72,7 +72,7 @@ Public Class NodeReportBusinessItem
 
     Private Sub NewFolder()
         Dim userbusinessitem As New UserBusinessItem
-        userbusinessitem.Name = PanelCampoTexto.PreguntarTexto(Language.Literals.FolderName, Language.Literals.Folder, String.Empty)
+        userbusinessitem.Name = PanelCampoTexto.PreguntarTexto(Common.Language.Literals.FolderName, Common.Language.Literals.Folder, String.Empty)
         If userbusinessitem.Name IsNot Nothing Then DropItem(userbusinessitem)
     End Sub
 
@@ -93,14 +93,14 @@ Public Class NodeReportBusinessItem
         ' asked about, worded as folder or business item. DeleteCommand and DeleteSelectedCommand
         ' both land here.
         If nodes.Count > 1 Then
-            If UserInteraction.Question(Language.Literals.AskWantDeleteAllSelectedBusinessItems) Then
+            If UserInteraction.Question(Common.Language.Literals.AskWantDeleteAllSelectedBusinessItems) Then
                 For Each nod In nodes
                     nod.RemoveFromParent()
                 Next
             End If
         Else
-            If UserInteraction.Question(String.Format(Language.Literals.AskWantRemoveParameterParameterBetweenQuotes,
-                                 If(Me.Item.EsCarpeta, Language.Literals.TheFolderLowerCase, Language.Literals.TheBusinessItemLowerCase), Me.Texto)) Then Me.RemoveFromParent()
+            If UserInteraction.Question(String.Format(Common.Language.Literals.AskWantRemoveParameterParameterBetweenQuotes,
+                                 If(Me.Item.EsCarpeta, Common.Language.Literals.TheFolderLowerCase, Common.Language.Literals.TheBusinessItemLowerCase), Me.Texto)) Then Me.RemoveFromParent()
         End If
     End Sub
 
@@ -127,7 +127,7 @@ Public Class NodeReportBusinessItem
     End Sub
 
     Private Sub FolderProperties()
-        Dim FolderName = PanelCampoTexto.PreguntarTexto(Language.Literals.FolderName, Language.Literals.Folder, Item.Name)
+        Dim FolderName = PanelCampoTexto.PreguntarTexto(Common.Language.Literals.FolderName, Common.Language.Literals.Folder, Item.Name)
         ' An empty or Nothing answer keeps the current folder name.
         If FolderName.IsNotNullOrEmpty Then
             Item.Name = FolderName
@@ -145,18 +145,18 @@ Public Class NodeReportBusinessItem
 #End Region
 #Region " COMANDOS "
 
-    Friend ReadOnly NewBusinessItemCommand As New Comando(Language.Literals.NewBusinessItem, AddressOf NewBusinessItem)
-    Friend ReadOnly NewFolderCommand As New Comando(Language.Literals.NewFolder, AddressOf NewFolder)
-    Private ReadOnly MoveToQueryCommand As New Comando(Language.Literals.PassToQuery, AddressOf MoveToQuery)
-    Private ReadOnly MoveAllToQueryCommand As New Comando(Language.Literals.PassAllToQuery, AddressOf MoveAllToQuery)
+    Friend ReadOnly NewBusinessItemCommand As New Comando(Common.Language.Literals.NewBusinessItem, AddressOf NewBusinessItem)
+    Friend ReadOnly NewFolderCommand As New Comando(Common.Language.Literals.NewFolder, AddressOf NewFolder)
+    Private ReadOnly MoveToQueryCommand As New Comando(Common.Language.Literals.PassToQuery, AddressOf MoveToQuery)
+    Private ReadOnly MoveAllToQueryCommand As New Comando(Common.Language.Literals.PassAllToQuery, AddressOf MoveAllToQuery)
 
-    Private ReadOnly DeleteCommand As New Comando(Language.Literals.Delete, AddressOf DeleteAsking) With {
+    Private ReadOnly DeleteCommand As New Comando(Common.Language.Literals.Delete, AddressOf DeleteAsking) With {
         .Icono = Wpf.Recursos.BitmapImage("/Resources/img/16x16/delete2.png")
     }
-    Private ReadOnly DeleteSelectedCommand As New Comando(Language.Literals.DeleteSelected, AddressOf DeleteAsking) With {
+    Private ReadOnly DeleteSelectedCommand As New Comando(Common.Language.Literals.DeleteSelected, AddressOf DeleteAsking) With {
         .Icono = Wpf.Recursos.BitmapImage("/Resources/img/16x16/delete2.png")
     }
-    Private ReadOnly PropertiesCommand As New Comando(Language.Literals.Properties, AddressOf Properties)
+    Private ReadOnly PropertiesCommand As New Comando(Common.Language.Literals.Properties, AddressOf Properties)
 
 #End Region
     ''' <summary>

@@ -17,7 +17,7 @@ Public Class NodeSheet
   Private ReadOnly ChangeSelected As Boolean
   Private WithEvents _Sheet As Models.Sheet
 
-  ReadOnly Property Item As Models.Sheet
+  ReadOnly Property Item As Models.Sheet Implements INodeReorganizable(Of Models.Sheet).Item
     Get
       Return _Sheet
     End Get

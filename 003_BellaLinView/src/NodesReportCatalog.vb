@@ -21,9 +21,9 @@ Public Class NodesReportCatalog
         Actualizar()
     End Sub
 
-    Private ReadOnly NewBusinessItemCommand As Comando = New Comando(Language.Literals.NewItem, AddressOf NewBusinessItem)
+    Private ReadOnly NewBusinessItemCommand As Comando = New Comando(Common.Language.Literals.NewItem, AddressOf NewBusinessItem)
 
-    Private ReadOnly NewFolderCommand As Comando = New Comando(Language.Literals.NewFolder, AddressOf NewFolder)
+    Private ReadOnly NewFolderCommand As Comando = New Comando(Common.Language.Literals.NewFolder, AddressOf NewFolder)
 
     Public Sub New(dashboard As Dashboard, receptor As Reports.IBusinessItemReceiver)
         MyBase.New(dashboard.Catalogo, receptor, False)
@@ -105,7 +105,7 @@ Public Class NodeReportCatalogBusinessItem
 
     Private NodesReportCatalog As NodesReportCatalog
 
-    Private ReadOnly NewCalculatedItemCommand As Comando = New Comando(Language.Literals.NewCalculatedItem, AddressOf NewCalculatedItem)
+    Private ReadOnly NewCalculatedItemCommand As Comando = New Comando(Common.Language.Literals.NewCalculatedItem, AddressOf NewCalculatedItem)
 
     Public Sub New(parentNodeReport As NodesReportCatalog, obj As ICommonBusinessItem, receptor As Reports.IBusinessItemReceiver, allowDragFolders As Boolean)
         MyBase.New(obj, receptor, allowDragFolders)
@@ -155,7 +155,7 @@ Public Class NodesReportBusinessItems
         Icono = Recursos.BitmapImage("/Resources/img/16x16/folder.png")
         Me.Dashboard = dashboard
         Dropable = False
-        Texto = Language.Literals.UserItems
+        Texto = Common.Language.Literals.UserItems
 
         ConstructorNodos = Function(bi) New NodeReportBusinessItem(DirectCast(bi, UserBusinessItem), Me.Dashboard, receptor)
         ' Children are read straight from the dashboard, so the folder always mirrors its current
@@ -165,8 +165,8 @@ Public Class NodesReportBusinessItems
 
     End Sub
 
-    Friend ReadOnly NewBusinessItemCommand As Comando = New Comando(Language.Literals.NewBusinessItem, AddressOf NewBusinessItem)
-    Friend ReadOnly NewFolderCommand As Comando = New Comando(Language.Literals.NewFolder, AddressOf NewFolder)
+    Friend ReadOnly NewBusinessItemCommand As Comando = New Comando(Common.Language.Literals.NewBusinessItem, AddressOf NewBusinessItem)
+    Friend ReadOnly NewFolderCommand As Comando = New Comando(Common.Language.Literals.NewFolder, AddressOf NewFolder)
 
     Private Sub NewBusinessItem()
         Dim newItem = New UserBusinessItem()

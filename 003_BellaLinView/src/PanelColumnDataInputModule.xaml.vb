@@ -92,7 +92,7 @@ AddressOf VerValoresPersonalizadosDataInput)
 
 		Catch ex As Exception
 
-			UserInteraction.Box(String.Format(Language.Literals.TheQueryOfDatainputValuesIsNotCorrectParameter,
+			UserInteraction.Box(String.Format(Common.Language.Literals.TheQueryOfDatainputValuesIsNotCorrectParameter,
 																				ex.Message))
 			Return False
 

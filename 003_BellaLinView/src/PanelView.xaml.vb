@@ -138,11 +138,11 @@ Partial Public Class PanelView
     Friend Sub Cerrar()
         ' The checks run only after the user confirms. If a reference is lost, this throws before
         ' the model is deleted. The model is deleted before the dock item is closed.
-        If UserInteraction.Question(Language.Literals.AskEnsureWantDeleteThisPanel) Then
+        If UserInteraction.Question(Common.Language.Literals.AskEnsureWantDeleteThisPanel) Then
 
-            If Panel Is Nothing Then Throw New SydadexException(Language.Literals.TheReferenceToThePanelHasBeenLost)
-            If Me.Manager Is Nothing Then Throw New SydadexException(Language.Literals.TheReferenceToThePanelManagerHasBeenLost)
-            If Me.Manager.DockController Is Nothing Then Throw New SydadexException(Language.Literals.TheReferenceToThePanelControllerHasBeenLost)
+            If Panel Is Nothing Then Throw New SydadexException(Common.Language.Literals.TheReferenceToThePanelHasBeenLost)
+            If Me.Manager Is Nothing Then Throw New SydadexException(Common.Language.Literals.TheReferenceToThePanelManagerHasBeenLost)
+            If Me.Manager.DockController Is Nothing Then Throw New SydadexException(Common.Language.Literals.TheReferenceToThePanelControllerHasBeenLost)
 
             Panel.Eliminar()
             Me.Manager.DockController.Close(Me)
@@ -304,7 +304,7 @@ Partial Public Class PanelView
             Return GaugeView
 
         Else
-            Throw New NotImplementedException(Language.Literals.NotImplementedPanelType)
+            Throw New NotImplementedException(Common.Language.Literals.NotImplementedPanelType)
         End If
     End Function
 

@@ -46,8 +46,8 @@ Public Class PanelViewModel
         End If
     End Sub
 
-    Private Sub OnStatusChanged(sender As Object, e As Sistema.EventArgs) Handles _Panel.EstadoCambiado
-        RaisePropertyChanged(Nameof(Estado))
+    Private Sub OnStatusChanged(sender As Object, e As Sistema.ComponentModel.PropertyChangedEventArgs) Handles _Panel.PropertyChanged
+        If e.PropertyName = NameOf(DataPanel.Estado) Then RaisePropertyChanged(Nameof(Estado))
     End Sub
 
     Private Sub OnQueryUpdated(sender As Object, e As Sistema.EventArgs) Handles _Panel.QueryUpdated

@@ -360,7 +360,7 @@ Public Class WindowContent
     ''' <summary>
     ''' Expands the catalog and switches to it, so the located item is in view.
     ''' </summary>
-    Public Sub OnLocalizeBussinesItem()
+    Public Sub OnLocalizeBussinesItem() Implements Wpf.Reports.IControlWithCatalogView.OnLocalizeBussinesItem
         IsCatalogExpanded = True
         SelectedNavigatorView = DashboardNavigatorViews.Catalog
     End Sub

@@ -21,8 +21,8 @@ Partial Public Class PanelAbrir
         ExtensionesDePanelAbrir.RegisterLoadedEvent(Of AnalysisRecentFile)(CType(Me, IOpenPanel(Of AnalysisRecentFile)))
     End Sub
 
-    Public Property RecentFileCollection As RecentFileCollection(Of AnalysisRecentFile)
-    Public Property AbrirRecienteCommand As New Comando(AddressOf AbrirReciente)
+    Public Property RecentFileCollection As RecentFileCollection(Of AnalysisRecentFile) Implements IOpenPanel(Of AnalysisRecentFile).RecentFileCollection
+    Public Property AbrirRecienteCommand As New Comando(AddressOf AbrirReciente) Implements IPanelAbrir.AbrirRecienteCommand
     Public Property AbrirCommand As New Comando(AddressOf Abrir)
     Public Property AdministrarServidoresCommand As New Comando(AddressOf AdministrarServidores)
     Public Property RegisteredServers As IEnumerable(Of RegisteredServer) = Config.Common.Servers

@@ -11,7 +11,6 @@ Imports DorsaVel
 Imports DorsaVel.InstanceAttempt
 Imports DorsaVel.Reports
 
-Namespace BellaLin
 Partial Public Class Application : Inherits SydadexApplication
 
     ''' <summary>
@@ -180,7 +179,7 @@ Partial Public Class Application : Inherits SydadexApplication
     End Sub
 
     Private Sub Application_LoadCompleted(sender As Object, e As System.Windows.Navigation.NavigationEventArgs) Handles Me.LoadCompleted
-        SessionInformation.Add(Language.Literals.ApplicationLoadCompleted)
+        SessionInformation.Add(Common.Language.Literals.ApplicationLoadCompleted)
     End Sub
 
     Friend ReadOnly Property Info As Microsoft.VisualBasic.ApplicationServices.AssemblyInfo
@@ -191,4 +190,4 @@ Partial Public Class Application : Inherits SydadexApplication
         End Get
     End Property
 End Class
-End Namespace
+

@@ -4,9 +4,9 @@ Namespace My
     ''' </summary>
     <Global.Microsoft.VisualBasic.HideModuleName()>
     Module MyWpfExtension
-        Friend ReadOnly Property Application() As Global.BellaLin.View.BellaLin.Application
+        Friend ReadOnly Property Application() As Global.BellaLin.View.Application
             Get
-                Return CType(Global.System.Windows.Application.Current, Global.BellaLin.View.BellaLin.Application)
+                Return CType(Global.System.Windows.Application.Current, Global.BellaLin.View.Application)
             End Get
         End Property
     End Module

@@ -39,6 +39,18 @@ Namespace Reports
 
     End Class
 
+    ''' <summary>Root of a catalog's items that a receiver (a query) takes.</summary>
+    Public Class NodoSydadexObjetosExtendido
+        Inherits Nodo
+
+        Public Sub New(catalog As ICommonCatalog, receptor As IBusinessItemReceiver, allowDragFolders As Boolean)
+            Texto = catalog?.Name
+            AutoLeerHijos = True
+            ObtenedorHijos = Function() If(catalog?.Items, {}).OfType(Of ICommonBusinessItem)
+            ConstructorNodos = Function(o) New NodoSydadexObjetoExtendido(CType(o, ICommonBusinessItem), receptor, allowDragFolders)
+        End Sub
+    End Class
+
 End Namespace
 
 Namespace Controls
