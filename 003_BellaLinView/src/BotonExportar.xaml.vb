@@ -64,7 +64,7 @@ Partial Public Class BotonExportar
         ExportarRTFCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Rtf, ActualDocumentName, True))
         ExportarCSVCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Csv, ActualDocumentName, True))
         ExportarHTMLCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Html, ActualDocumentName, True))
-        ExportarXLSXCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Xlsx, ActualDocumentName, True))
+        ExportarXLSXCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Excel, ActualDocumentName, True))
         ExportarImagenCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Image, ActualDocumentName, True))
         ExportarXPSCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Xps, ActualDocumentName, True))
         InitializeComponent()

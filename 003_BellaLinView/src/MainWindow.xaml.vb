@@ -49,7 +49,7 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
         If Not CurrentDomain.IsTesting Then
             ' The event is subscribed through the Dashboard type, so every open window receives
             ' it.
-            AddHandler Dashboard.ImposibleAccederCatalogo, AddressOf OnDashboardCatalogInaccessible
+            AddHandler ObviDex.Dashboard.ImposibleAccederCatalogo, AddressOf OnDashboardCatalogInaccessible
         End If
 
         PanelNuevo.EstablecerDataContext(AppViewModel)

@@ -1158,7 +1158,7 @@ Public Class PanelViewModel
     Property CopiarCommand As New Comando(Sub() CopyDefaultType())
 
     Property CopyAsImageCommand As New Comando(Sub() Copy(CopyTypes.Image))
-    Property CopyAsTableCommand As New Comando(Sub() Copy(CopyTypes.Table))
+    Property CopyAsTableCommand As New Comando(Sub() Copy(CopyTypes.Html))
     Property CopyAsTextCommand As New Comando(Sub() Copy(CopyTypes.Text))
     ''' <summary>
     ''' Enabled only when there is no active data source and the catalog uses server endpoints. It

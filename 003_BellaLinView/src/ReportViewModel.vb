@@ -51,7 +51,7 @@ Public Class ReportViewModel
 
   Public ReadOnly Property Name As String
     Get
-      If IsNullOrEmpty(Report.Name) Then
+      If String.IsNullOrEmpty(Report.Name) Then
         Return Literals.NewReport
       Else
         Return Report.Name

@@ -39,7 +39,7 @@ Partial Public Class PanelAbrir
                 If file.FileExtension = FileExtensions.rep Then
                     ' The panel closes only after the load succeeds; an exception here leaves it
                     ' open.
-                    Dim dash = Dashboard.Abrir(file.ToFileLocation.ToReportDefinition)
+                    Dim dash = ObviDex.Dashboard.Abrir(file.ToFileLocation.ToReportDefinition)
                     RaiseCerrarArchivo()
                     _viewModel.OpenDashboard(dash)
                 ElseIf file.FileExtension = FileExtensions.job Then
@@ -85,7 +85,7 @@ Partial Public Class PanelAbrir
             ' If a window already shows this location, it is activated and nothing loads; Finally
             ' still resets the cursor.
             If My.Application.ActivaWindowExistente(reportDefinition.Localizator) Then Exit Function
-            Dim dash = Await Dashboard.AbrirAsync(reportDefinition, cancelToken)
+            Dim dash = Await ObviDex.Dashboard.AbrirAsync(reportDefinition, cancelToken)
             ' A cancelled load is discarded even if it completed, so a stale dashboard never
             ' replaces a newer request.
             If cancelToken.IsCancellationRequested Then Exit Function

@@ -48,7 +48,7 @@ namespace DevExpress.Xpf.Bars {
 
     public delegate void ItemClickEventHandler(object sender, ItemClickEventArgs e);
 
-    public class ItemClickEventArgs : RoutedEventArgs {
+    public partial class ItemClickEventArgs : RoutedEventArgs {
         public ItemClickEventArgs(BarItem item) { Item = item; }
         public BarItem Item { get; }
     }

@@ -42,6 +42,8 @@ namespace DevExpress.Xpf.Docking {
         /// <summary>The group holding the item.</summary>
         public new LayoutGroup Parent { get; internal set; }
         public DockLayoutManager Manager => Parent?.Manager;
+        /// <summary>True while the item stands in a floating group.</summary>
+        public bool IsFloating => Parent is FloatGroup || Parent?.IsFloating == true;
         protected internal virtual void OnClosed() { }
     }
 
@@ -59,6 +61,7 @@ namespace DevExpress.Xpf.Docking {
         public bool DestroyOnClosingChildren { get; set; }
         public new DockLayoutManager Manager { get => manager ?? Parent?.Manager; internal set => manager = value; }
         public bool Remove(BaseLayoutItem item) { return Items.Remove(item); }
+        public void Add(BaseLayoutItem item) { Items.Add(item); }
     }
 
     public class FloatGroup : LayoutGroup {

@@ -37,7 +37,21 @@ namespace DevExpress.Xpf.Grid {
         public GridSummaryItemCollection TotalSummary { get; } = new GridSummaryItemCollection();
         /// <summary>The source's row at that handle.</summary>
         public object GetRow(int rowHandle) => rowHandle >= 0 && rowHandle < Rows.Count ? Rows[rowHandle] : null;
+        /// <summary>The first selected row, or null.</summary>
+        public object SelectedItem => SelectedItems.Count > 0 ? SelectedItems[0] : null;
     }
+}
+
+namespace DevExpress.Xpf.Bars {
+    public partial class ItemClickEventArgs {
+        /// <summary>The link of the item that was clicked (the menu entry that holds its DataContext).</summary>
+        public FrameworkElement Link { get; set; }
+    }
+}
+
+namespace DevExpress.Xpf.Docking.VisualElements {
+    /// <summary>The header of a dock pane.</summary>
+    public class DockPaneHeaderPresenter : ContentControl { }
 }
 
 namespace DevExpress.Xpf.Printing {

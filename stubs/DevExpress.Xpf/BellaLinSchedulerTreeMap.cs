@@ -40,6 +40,7 @@ namespace DevExpress.XtraScheduler {
         public DateTime Start { get; set; }
         public DateTime End { get; set; }
         public string Subject { get; set; }
+        public bool AllDay { get; set; }
         public string Description { get; set; }
         public object LabelKey { get; set; }
         public Dictionary<string, object> CustomFields { get; } = new Dictionary<string, object>();

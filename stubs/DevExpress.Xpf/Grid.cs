@@ -54,7 +54,7 @@ namespace DevExpress.Xpf.Grid {
         public GridColumn Column { get; }
     }
 
-    public partial class RowData : System.ComponentModel.INotifyPropertyChanged {
+    public partial class RowData : DependencyObject, System.ComponentModel.INotifyPropertyChanged {
         object row;
         public object Row { get => row; set { row = value; PropertyChanged?.Invoke(this, new System.ComponentModel.PropertyChangedEventArgs(nameof(Row))); } }
         public event System.ComponentModel.PropertyChangedEventHandler PropertyChanged;

@@ -20,3 +20,19 @@ Public Module ExtensionesDeVisualChildren
     End Function
 
 End Module
+
+Public Module ExtensionesDeSelf
+
+    ''' <summary>The object itself, as a With block names it.</summary>
+    <Extension>
+    Public Function Self(Of T)(obj As T) As T
+        Return obj
+    End Function
+
+    ''' <summary>The elements of type T under the element in the visual tree.</summary>
+    <Extension>
+    Public Function VisualTreeChilds(Of T As DependencyObject)(element As DependencyObject) As IEnumerable(Of T)
+        Return element.VisualChildren(True).OfType(Of T)()
+    End Function
+
+End Module
