@@ -29,10 +29,4 @@ Public Module ExtensionesDeSelf
         Return obj
     End Function
 
-    ''' <summary>The elements of type T under the element in the visual tree.</summary>
-    <Extension>
-    Public Function VisualTreeChilds(Of T As DependencyObject)(element As DependencyObject) As IEnumerable(Of T)
-        Return element.VisualChildren(True).OfType(Of T)()
-    End Function
-
 End Module
