@@ -43,7 +43,7 @@ Public Class AnalysisTableView
             Dim primerPanel = Panel.Sheet.Paneles.First
             ' The formatted text is used only in the captions. The filters themselves receive
             ' the raw value.
-            Dim folderName = ExtensionesDeGridColumn.FormatValue(menu.MenuInfo.Column, value)
+            Dim folderName = menu.MenuInfo.Column.FormatValue(value)
 
             Dim filtrarEnHojaBT As New DevExpress.Xpf.Bars.BarButtonItem()
             filtrarEnHojaBT.Content = String.Format(Common.Language.Literals.SelectParameterInThisSheet, folderName)

@@ -109,7 +109,7 @@ Public Class NodeReportBusinessItem
     End Sub
 
     Private Sub ActualizarIcono()
-        Icono = Wpf.ExtensionesDeBusinessItem.Icono(Item)
+        Icono = ExtensionesDeIconos.Icono(Item)
     End Sub
 
     Private Sub Properties()

@@ -15,6 +15,23 @@ Namespace Reports
             RaisePropertyChanged(NameOf(FontProperties))
         End Sub
 
+        ''' <summary>The column takes that business item in place of its own.</summary>
+        Public Sub SustituirObjeto(item As ICommonBusinessItem)
+            Column.SustituirObjeto(item)
+        End Sub
+
+        Public ReadOnly Property ActualAggregationFunction As AggregationTypes
+            Get
+                Return Column.AggregationFunction
+            End Get
+        End Property
+
+        Public ReadOnly Property Expression As ExpressionFilterable
+            Get
+                Return Column.SydadexExpression
+            End Get
+        End Property
+
     End Class
 
     ''' <summary>MetodosColumnas called on the columns themselves.</summary>
