@@ -15,6 +15,19 @@ Partial Public Class NodeReport
   Private WithEvents ReportViewModel As ReportViewModel
   Private ReadOnly DuplicateCommand As Comando
 
+  ''' <summary>
+  ''' A report's node: its sheets are its children, and it opens the report when selected (if
+  ''' changeSelected).
+  ''' </summary>
+  Public Sub New(report As Report, wc As WindowContent, changeSelected As Boolean)
+    MyBase.New(report, report.Dashboard, wc, changeSelected)
+    ReportViewModel = wc?.ReportsViewModels?.FirstOrDefault(Function(rvm) rvm.Report Is report)
+    DuplicateCommand = New Comando(Literals.DuplicateReport, AddressOf Duplicate)
+    Texto = report.Name
+    ObtenedorHijos = Function() report.Sheets
+    ConstructorNodos = Function(sheet) New NodeSheet(CType(sheet, Sheet), ReportViewModel, wc, changeSelected)
+  End Sub
+
 
   ''' <summary>
   ''' A Nothing PropertyName means every property changed. Such a notification only refreshes the

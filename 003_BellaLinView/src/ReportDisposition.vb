@@ -68,7 +68,7 @@ Public Class ReportDisposition : Inherits Control : Implements IPrintableWithCus
         End Set
     End Property
 
-    Private ReadOnly Property Sheets As ObservableCollection(Of Models.Sheet)
+    Private ReadOnly Property Sheets As List(Of Models.Sheet)
         Get
             Return Report?.Sheets
         End Get

@@ -99,7 +99,7 @@ namespace DevExpress.Xpf.Bars {
 
     public class BarSubItemLink : BarItemLink { }
 
-    public class BarItemLinkControl : ContentControl {
+    public partial class BarItemLinkControl : ContentControl {
         public BarItem Item { get; set; }
     }
 

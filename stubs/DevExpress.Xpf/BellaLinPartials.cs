@@ -43,6 +43,11 @@ namespace DevExpress.Xpf.Grid {
 }
 
 namespace DevExpress.Xpf.Bars {
+    public partial class BarItemLinkControl {
+        /// <summary>The link this control shows.</summary>
+        public BarItemLinkBase Link { get; set; }
+    }
+
     public partial class ItemClickEventArgs {
         /// <summary>The link of the item that was clicked (the menu entry that holds its DataContext).</summary>
         public FrameworkElement Link { get; set; }
