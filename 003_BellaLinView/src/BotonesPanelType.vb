@@ -56,7 +56,7 @@ Public MustInherit Class BotonesPanelType
         ' button's last choice and glyph.
         If boton.Seleccionado Then
             boton._PreviousPanelType = boton.PanelType
-            boton.LargeGlyph = boton.PanelType.Image
+            boton.LargeGlyph = boton.PanelType.Image32
         End If
     End Sub
 

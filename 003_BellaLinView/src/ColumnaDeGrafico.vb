@@ -152,7 +152,7 @@ Public Class ColumnaDeGrafico
     End Function
 
     Private Function ComandoCambiarTipoSerie(texto As String, tipo As PanelType)
-        Return New Wpf.Comando(texto, Sub() CambiarTipoSerie(tipo)) With {.Icono = tipo.Image()}
+        Return New Wpf.Comando(texto, Sub() CambiarTipoSerie(tipo)) With {.Icono = tipo.Image16()}
     End Function
 
     Private Sub CambiarTipoSerie(tipo As PanelType)

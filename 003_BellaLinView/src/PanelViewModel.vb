@@ -1289,7 +1289,7 @@ Public Class PanelViewModel
 
     Private Sub CopiarComoServicio()
         ' The URL is built from the query's SQL without GUIDs, using the standard schema mode.
-        Dim url As Sistema.Uri = Dashboard.Catalogo.GetDataUrl(Query.SydadexSqlSinGuids, SchemaMode.Standard)
+        Dim url As Sistema.Uri = Dashboard.Catalogo.GetDataUrl(Query.SydadexSqlSinGuids, SchemaMode.Both)
         SystemClipboard.Copy(url.ToString)
     End Sub
 
