@@ -152,7 +152,7 @@ Public Class ColumnaDeGrafico
     End Function
 
     Private Function ComandoCambiarTipoSerie(texto As String, tipo As PanelType)
-        Return New Wpf.Comando(texto, Sub() CambiarTipoSerie(tipo)) With {.Icono = tipo.Image()}
+        Return New Wpf.Comando(texto, Sub() CambiarTipoSerie(tipo)) With {.Icono = tipo.Image16()}
     End Function
 
     Private Sub CambiarTipoSerie(tipo As PanelType)
@@ -170,7 +170,7 @@ Public Class ColumnaDeGrafico
 
     Private Sub FormatoExecute()
         ' The panel runs again only when the format dialog returns True.
-        If ColumnaViewModel.OpenColumnProperties(VistasPropiedadesColumna.Formato) Then Panel.ExcuteAsync()
+        If ColumnaViewModel.OpenColumnProperties(VistasPropiedadesColumna.Format) Then Panel.ExcuteAsync()
     End Sub
 
     Private Function FormatoCanExecute() As Boolean

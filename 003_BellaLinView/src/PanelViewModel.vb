@@ -46,8 +46,8 @@ Public Class PanelViewModel
         End If
     End Sub
 
-    Private Sub OnStatusChanged(sender As Object, e As Sistema.EventArgs) Handles _Panel.EstadoCambiado
-        RaisePropertyChanged(Nameof(Estado))
+    Private Sub OnStatusChanged(sender As Object, e As Sistema.ComponentModel.PropertyChangedEventArgs) Handles _Panel.PropertyChanged
+        If e.PropertyName = NameOf(DataPanel.Estado) Then RaisePropertyChanged(Nameof(Estado))
     End Sub
 
     Private Sub OnQueryUpdated(sender As Object, e As Sistema.EventArgs) Handles _Panel.QueryUpdated
@@ -1158,7 +1158,7 @@ Public Class PanelViewModel
     Property CopiarCommand As New Comando(Sub() CopyDefaultType())
 
     Property CopyAsImageCommand As New Comando(Sub() Copy(CopyTypes.Image))
-    Property CopyAsTableCommand As New Comando(Sub() Copy(CopyTypes.Table))
+    Property CopyAsTableCommand As New Comando(Sub() Copy(CopyTypes.Html))
     Property CopyAsTextCommand As New Comando(Sub() Copy(CopyTypes.Text))
     ''' <summary>
     ''' Enabled only when there is no active data source and the catalog uses server endpoints. It
@@ -1289,7 +1289,7 @@ Public Class PanelViewModel
 
     Private Sub CopiarComoServicio()
         ' The URL is built from the query's SQL without GUIDs, using the standard schema mode.
-        Dim url As Sistema.Uri = Dashboard.Catalogo.GetDataUrl(Query.SydadexSqlSinGuids, SchemaMode.Standard)
+        Dim url As Sistema.Uri = Dashboard.Catalogo.GetDataUrl(Query.SydadexSqlSinGuids, SchemaMode.Both)
         SystemClipboard.Copy(url.ToString)
     End Sub
 

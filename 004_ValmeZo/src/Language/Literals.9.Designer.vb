@@ -592,5 +592,59 @@ Partial Public Class Literals
         End Get
     End Property
 
+    Public Shared ReadOnly Property CriteriaDescriptor() As String
+        Get
+            Return ResourceManager.GetString("CriteriaDescriptor", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Datasource() As String
+        Get
+            Return ResourceManager.GetString("Datasource", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property FontProperties() As String
+        Get
+            Return ResourceManager.GetString("FontProperties", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Main() As String
+        Get
+            Return ResourceManager.GetString("Main", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property QueryCriteria() As String
+        Get
+            Return ResourceManager.GetString("QueryCriteria", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property SearchCriteria() As String
+        Get
+            Return ResourceManager.GetString("SearchCriteria", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property SeeSqlStatements() As String
+        Get
+            Return ResourceManager.GetString("SeeSqlStatements", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property SelectAll() As String
+        Get
+            Return ResourceManager.GetString("SelectAll", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property SelectionRequired() As String
+        Get
+            Return ResourceManager.GetString("SelectionRequired", resourceCulture)
+        End Get
+    End Property
+
 End Class
 End Namespace
