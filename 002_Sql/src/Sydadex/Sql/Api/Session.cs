@@ -108,7 +108,7 @@ namespace Sydadex.Sql {
 
     /// <summary>General helpers; a module, so Visual Basic reaches its members without naming it.</summary>
     [StandardModule]
-    public static class CoreModule {
+    public static partial class CoreModule {
         /// <summary>Runs the action; a failure is ignored.</summary>
         public static void Try(Action action) {
             try {
