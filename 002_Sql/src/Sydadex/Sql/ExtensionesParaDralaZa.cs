@@ -203,9 +203,9 @@ namespace Sydadex.Sql {
     }
 
     public static partial class ExtensionesDeXml {
-        /// <summary>The attributes that hold addresses: href and src.</summary>
+        /// <summary>The attributes that hold addresses: href, src and a form's action.</summary>
         public static IEnumerable<XAttribute> UriAttributes(this XDocument document) {
-            return document.Descendants().Attributes().Where(a => a.Name.LocalName == "href" || a.Name.LocalName == "src").ToList();
+            return document.Descendants().Attributes().Where(a => new[] { "href", "src", "action" }.Contains(a.Name.LocalName)).ToList();
         }
 
         public static XmlDocument ToXmlDocument(this XDocument document) {
@@ -214,6 +214,11 @@ namespace Sydadex.Sql {
                 xml.Load(reader);
             }
             return xml;
+        }
+
+        /// <summary>True when the element is a form.</summary>
+        public static bool IsForm(this XElement element) {
+            return element != null && string.Equals(element.Name.LocalName, "form", StringComparison.OrdinalIgnoreCase);
         }
 
         /// <summary>True when the element is an html element.</summary>
