@@ -167,7 +167,7 @@ namespace Sydadex.Sql {
             var parts = text.Substring(0, text.Length - anchor.Length).Split(new[] { '?' }, 2);
             if (parts.Length == 1 || parts[1].Length == 0) return uri;
             var query = string.Concat(parts[1].Select(c => Path.GetInvalidFileNameChars().Contains(c) ? '_' : c));
-            return new Uri(parts[0] + "_" + query + anchor, UriKind.RelativeOrAbsolute);
+            return new Uri(parts[0] + "_" + query + anchor, uri.IsAbsoluteUri ? UriKind.Absolute : UriKind.Relative);
         }
 
         public static bool HasAnchor(this Uri uri) {
@@ -176,7 +176,7 @@ namespace Sydadex.Sql {
 
         /// <summary>The address without its anchor.</summary>
         public static Uri RemoveAnchor(this Uri uri) {
-            return new Uri(uri.OriginalString.Split('#')[0], UriKind.RelativeOrAbsolute);
+            return new Uri(uri.OriginalString.Split('#')[0], uri.IsAbsoluteUri ? UriKind.Absolute : UriKind.Relative);
         }
 
         /// <summary>The addresses, each once.</summary>
