@@ -30,6 +30,10 @@ Public Class CleanTableAcion : Inherits EngineAction
                 ddl = $"DROP TABLE IF EXISTS {TableName}"
             Case CleanTableMode.Truncate
                 ddl = $"TRUNCATE TABLE {TableName}"
+            Case CleanTableMode.CreateOrDeleteData, CleanTableMode.OneStepDeleteMode
+                ddl = $"IF OBJECT_ID(N'{TableName.Replace("'", "''")}', N'U') IS NOT NULL DELETE FROM {TableName}"
+            Case CleanTableMode.CreateOrTruncateData
+                ddl = $"IF OBJECT_ID(N'{TableName.Replace("'", "''")}', N'U') IS NOT NULL TRUNCATE TABLE {TableName}"
             Case CleanTableMode.None
             Case Else
                 Throw New NotImplementedException()

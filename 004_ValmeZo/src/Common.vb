@@ -44,6 +44,7 @@ Public Enum FileExtensions
     <ExtensionDescription(GetType(Language.Literals), "Action", "*." & NameOf(action) & ".sql")> action
     <ExtensionDescription("Markdown", "*." & NameOf(md) & "|*." & NameOf(markdown))> md
     <ExtensionDescription("PDF", "*." & NameOf(pdf))> pdf
+    <ExtensionDescription("Microsoft Word", "*." & NameOf(doc))> doc
 
     <ExtensionDescription(GetType(Language.Literals), "SydadexEtlProject", "*." & NameOf(etlproj))> etlproj
     <ExtensionDescription(GetType(Language.Literals), "Configuration", "*." & NameOf(config))> config
@@ -51,11 +52,15 @@ Public Enum FileExtensions
     ''' Also lists "*.csv", so csv files match both txt and csv.
     ''' </summary>
     <ExtensionDescription(GetType(Language.Literals), "TextFile", "*." & NameOf(txt) & "|*.csv")> txt
+    <ExtensionDescription(GetType(Language.Literals), "TextFile", "*." & NameOf(cdbtxt))> cdbtxt
     <ExtensionDescription(GetType(Language.Literals), "Catalog", "*." & NameOf(metadata))> metadata
     <ExtensionDescription(GetType(Language.Literals), "Report", "*." & NameOf(rep))> rep
 
     <ExtensionDescription(GetType(Language.Literals), "WebReport", "*.report")> WebReport
+    <ExtensionDescription(GetType(Language.Literals), "Catalog", "*." & NameOf(catalog))> catalog
     <ExtensionDescription("CSHTML", "*." & NameOf(cshtml))> cshtml
+    <ExtensionDescription("Liquid", "*.liquid")> LiquidFile
+    <ExtensionDescription("CommonMark", "*.commonmark")> CommonMark
     <ExtensionDescription("XML", "*." & NameOf(xml))> xml
     <ExtensionDescription("CXML", "*." & NameOf(cxml))> cxml
     <ExtensionDescription(GetType(Language.Literals), "UserData", "*." & NameOf(userdata))> userdata
@@ -95,14 +100,18 @@ Public Enum FileExtensions
     ''' </summary>
     Unknown
 
-    ' Second extensions that the patterns above name: zip, html and md take them.
+    ' Second extensions that the patterns above name: zip, html, md and WebReport take them.
     zipx
     htm
     markdown
+    report
 
     ' A registered server explorer's item kinds: listed, never read as a file pattern.
     Database
     OtherServer
+
+    ' A site's page kinds: a section's or category's index page, never read as a file pattern.
+    Category
 End Enum
 #End Region
 
@@ -188,6 +197,21 @@ Public Enum CleanTableMode
 
     <Description("DROP TABLE IF EXISTS")>
     Drop
+
+    ''' <summary>
+    ''' The Create modes clean a table that may not exist yet: the load creates it afterwards.
+    ''' </summary>
+    <Description("IF EXISTS DELETE")>
+    CreateOrDeleteData
+
+    <Description("IF EXISTS TRUNCATE")>
+    CreateOrTruncateData
+
+    ''' <summary>
+    ''' One DELETE of all the rows, as CreateOrDeleteData.
+    ''' </summary>
+    <Description("DELETE IN ONE STEP")>
+    OneStepDeleteMode
 End Enum
 
 ''' <summary>

@@ -6,7 +6,7 @@ Public Class EngineContext
 	Public Property EtlOptions As IEtlOptions Implements IEngineContext.EtlOptions
 	Public Shared Function [Default]() As EngineContext
 		Dim kk As New EngineContext
-		kk.FillWith(Config.Common.Environment)
+		If Config.Common.Environment IsNot Nothing Then kk.FillWith(Config.Common.Environment)
 		Return kk
 	End Function
 

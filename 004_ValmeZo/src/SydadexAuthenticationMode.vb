@@ -7,4 +7,8 @@ Public Enum SydadexAuthenticationMode
     None
     Windows
     Google
+    ''' <summary>
+    ''' A site's own login form: the user of a request is the one its session cookie authenticated.
+    ''' </summary>
+    Form
 End Enum

@@ -7,6 +7,7 @@ Public Enum AmazonRegions
     <Description("eu-west-1")> EUWest1
     <Description("eu-west-2")> EUWest2
     <Description("eu-west-3")> EUWest3
+    <Description("us-east-1")> UsEast1
 End Enum
 
 
