@@ -58,3 +58,13 @@ Public Class GitHubLocation
 
 
 End Class
+
+Public Module ExtensionesDeGitHubUri
+    ''' <summary>
+    ''' The drive of a "github://owner.repository.branch" address.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension>
+    Public Function ToDrive(url As Uri) As GitHubDrive
+        Return New GitHubDrive(url)
+    End Function
+End Module
