@@ -52,6 +52,18 @@ Public Class RouteFile
     Public Property Handler As FileInfo
 
     ''' <summary>
+    ''' The resources folder that answers to the route, whose files are given as they are.
+    ''' </summary>
+    <NoSerialize>
+    Public Property ResourcesDirectory As DirectoryInfo
+
+    Public ReadOnly Property IsResourcesDirectory As Boolean
+        Get
+            Return ResourcesDirectory IsNot Nothing
+        End Get
+    End Property
+
+    ''' <summary>
     ''' The route of a file without one in its header: its path below the site's folder, without
     ''' extension. For example, docs\intro.md answers to "/docs/intro".
     ''' </summary>
@@ -72,7 +84,57 @@ Public Class RouteFile
 End Class
 
 ''' <summary>
-''' The site that serves a request.
+''' The site that serves a request: the routes of the files in its folder, and each resources
+''' folder under "/" and the name its header gives, for the files below it.
 ''' </summary>
 Public Class SiteRouter
+    Public ReadOnly Property Site As DirectoryInfo
+    Public ReadOnly Property Routes As New List(Of RouteFile)
+
+    Public Sub New(site As DirectoryInfo)
+        Me.Site = site
+        Dim resources = site.GetResourcesDirectories
+        For Each d In resources
+            Routes.Add(New RouteFile With {.Route = "/" & d.ConfigFile.Route.FirstOrDefault & "/*", .ResourcesDirectory = d})
+        Next
+        For Each fi In site.GetFiles("*", SearchOption.AllDirectories)
+            If resources.Any(Function(d) fi.FullName.StartsWith(d.FullName & Path.DirectorySeparatorChar)) Then Continue For
+            Dim route = fi.GetRoute
+            If route IsNot Nothing Then Routes.Add(route)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The routes of a path with no parameters or wildcard: the pages to visit.
+    ''' </summary>
+    Public Function ParameterlessRoutes() As IEnumerable(Of PathString)
+        Return From r In Routes Where Not r.IsResourcesDirectory AndAlso Not CStr(r.Route).Contains("*") AndAlso Not CStr(r.Route).Contains("{") Select New PathString(r.Route)
+    End Function
+
+    Public Function GetRoute(path As PathString) As RouteFile
+        Return Routes.FirstOrDefault(Function(r) r.Matches(path))
+    End Function
+
+    ''' <summary>
+    ''' Whether a file answers to the path: for a resources folder, the file below it.
+    ''' </summary>
+    Public Function Exists(path As PathString) As Boolean
+        Dim route = GetRoute(path)
+        If route Is Nothing OrElse Not route.IsResourcesDirectory Then Return route IsNot Nothing
+        Dim relative = String.Join("/", CStr(path).Trim("/"c).Split("/"c).Skip(1))
+        Return File.Exists(IO.Path.Combine(route.ResourcesDirectory.FullName, relative.Replace("/"c, IO.Path.DirectorySeparatorChar)))
+    End Function
+
+    ''' <summary>
+    ''' The response of the file that answers to the request; Nothing when none does. With
+    ''' throwErrors False, a failure gives an error response.
+    ''' </summary>
+    Public Function GetResponse(request As ServerRequest, throwErrors As Boolean) As HttpResponseMessage
+        request.CurrentServer = Me
+        Try
+            Return GetRoute(request.Path)?.GetResponse(request, EngineContext.Default)
+        Catch ex As Exception When Not throwErrors
+            Return Net.HttpStatusCode.InternalServerError.ToHttpResponseMessage(ex.Message)
+        End Try
+    End Function
 End Class
