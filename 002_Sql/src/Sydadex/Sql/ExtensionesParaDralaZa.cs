@@ -167,7 +167,7 @@ namespace Sydadex.Sql {
             var parts = text.Substring(0, text.Length - anchor.Length).Split(new[] { '?' }, 2);
             if (parts.Length == 1 || parts[1].Length == 0) return uri;
             var query = string.Concat(parts[1].Select(c => Path.GetInvalidFileNameChars().Contains(c) ? '_' : c));
-            return new Uri(parts[0] + "_" + query + anchor, UriKind.RelativeOrAbsolute);
+            return new Uri(parts[0] + "_" + query + anchor, uri.IsAbsoluteUri ? UriKind.Absolute : UriKind.Relative);
         }
 
         public static bool HasAnchor(this Uri uri) {
@@ -176,7 +176,7 @@ namespace Sydadex.Sql {
 
         /// <summary>The address without its anchor.</summary>
         public static Uri RemoveAnchor(this Uri uri) {
-            return new Uri(uri.OriginalString.Split('#')[0], UriKind.RelativeOrAbsolute);
+            return new Uri(uri.OriginalString.Split('#')[0], uri.IsAbsoluteUri ? UriKind.Absolute : UriKind.Relative);
         }
 
         /// <summary>The addresses, each once.</summary>
@@ -203,9 +203,9 @@ namespace Sydadex.Sql {
     }
 
     public static partial class ExtensionesDeXml {
-        /// <summary>The attributes that hold addresses: href and src.</summary>
+        /// <summary>The attributes that hold addresses: href, src and a form's action.</summary>
         public static IEnumerable<XAttribute> UriAttributes(this XDocument document) {
-            return document.Descendants().Attributes().Where(a => a.Name.LocalName == "href" || a.Name.LocalName == "src").ToList();
+            return document.Descendants().Attributes().Where(a => new[] { "href", "src", "action" }.Contains(a.Name.LocalName)).ToList();
         }
 
         public static XmlDocument ToXmlDocument(this XDocument document) {
@@ -214,6 +214,11 @@ namespace Sydadex.Sql {
                 xml.Load(reader);
             }
             return xml;
+        }
+
+        /// <summary>True when the element is a form.</summary>
+        public static bool IsForm(this XElement element) {
+            return element != null && string.Equals(element.Name.LocalName, "form", StringComparison.OrdinalIgnoreCase);
         }
 
         /// <summary>True when the element is an html element.</summary>
