@@ -18,7 +18,8 @@ Public Class DeviceImplementation
         Get
             Return Me.GetOnce(Function()
                                   Dim sessionItem = Sydadex.Sql.SessionInformation.Add(Language.Literals.DeviceIdentification)
-                                  Dim id As String = New DeviceIdBuilder().AddMachineName().AddComponent("SystemDriveSerialNumber", New DeviceIdComponent(Function() SystemDriveSerialNumber)).ToString()
+                                  ' Without WMI (Mono), the drive's serial reads as Nothing and the machine name makes the id.
+                                  Dim id As String = New DeviceIdBuilder().AddMachineName().AddComponent("SystemDriveSerialNumber", New DeviceIdComponent(Function() [Try](Function() SystemDriveSerialNumber, Nothing))).ToString()
                                   sessionItem.Stop()
                                   Return id
                               End Function, "DeviceId")

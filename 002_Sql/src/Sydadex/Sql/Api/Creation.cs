@@ -20,7 +20,16 @@ namespace Sydadex.Sql {
                 return new[] { type };
             }
             return AppDomain.CurrentDomain.GetAssemblies().Where(a => !a.IsDynamic).SelectMany(LoadableTypes)
-                .Where(t => !t.IsAbstract && !t.IsInterface && !t.ContainsGenericParameters && type.IsAssignableFrom(t)).ToList();
+                .Where(t => !t.IsAbstract && !t.IsInterface && !t.ContainsGenericParameters && IsLoadableAs(t, type)).ToList();
+        }
+
+        /// <summary>Whether the class is of the type; false for one whose fields need an assembly that is missing (System.DirectoryServices.AccountManagement under Mono).</summary>
+        private static bool IsLoadableAs(Type t, Type type) {
+            try {
+                return type.IsAssignableFrom(t);
+            } catch (TypeLoadException) {
+                return false;
+            }
         }
 
         private static IEnumerable<Type> LoadableTypes(Assembly assembly) {
