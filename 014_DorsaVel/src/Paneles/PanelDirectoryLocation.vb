@@ -147,7 +147,7 @@ Namespace Paneles
 #Region "LocationExists"
             Private Function SelectedLocationExists() As Boolean
                 If SelectedLocation Is AmazonS3Location Then
-                    Return AmazonS3Location.Bucket.FileExistsWithException(AmazonS3Location.Key)
+                    Return AmazonS3Location.Bucket.FileExistsWithException(AmazonS3Location.Path)
 
                 ElseIf SelectedLocation Is GitHubLocation Then
                     Return GitHubLocation.GitHub.Exists(SelectedLocation)
