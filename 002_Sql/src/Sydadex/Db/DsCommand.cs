@@ -46,8 +46,10 @@ namespace Sydadex.Db {
         }
 
         private static SQLiteConnection Cargar(DataSet ds) {
-            SQLiteConnection cn = new SQLiteConnection("Data Source=:memory:");
-            cn.Open();
+            SQLiteConnection cn = new SQLiteConnection("Data Source=:memory:;Enlist=False");
+            // The in-memory database takes no part in a transaction of the caller's.
+            using (new System.Transactions.TransactionScope(System.Transactions.TransactionScopeOption.Suppress))
+                cn.Open();
             using (SQLiteTransaction tr = cn.BeginTransaction()) {
                 foreach (DataTable t in ds.Tables) {
                     List<DataColumn> columnas = t.Columns.Cast<DataColumn>().ToList();
