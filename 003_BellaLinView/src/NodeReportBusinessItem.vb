@@ -67,13 +67,13 @@ Public Class NodeReportBusinessItem
     Private Sub NewBusinessItem()
         Dim userbusinessitem As New UserBusinessItem
         ' The new item is added only when the properties panel returns True.
-        If PanelUserBusinessItemProperties.EditUserBusinessItem(userbusinessitem, Dashboard) Then DropItem(userbusinessitem)
+        If PanelUserBusinessItemProperties.EditUserBusinessItem(userbusinessitem, Dashboard) Then AddNewChild(userbusinessitem)
     End Sub
 
     Private Sub NewFolder()
         Dim userbusinessitem As New UserBusinessItem
         userbusinessitem.Name = PanelCampoTexto.PreguntarTexto(Common.Language.Literals.FolderName, Common.Language.Literals.Folder, String.Empty)
-        If userbusinessitem.Name IsNot Nothing Then DropItem(userbusinessitem)
+        If userbusinessitem.Name IsNot Nothing Then AddNewChild(userbusinessitem)
     End Sub
 
     Private Sub MoveToQuery()

@@ -171,7 +171,7 @@ Public Class NodesReportBusinessItems
     Private Sub NewBusinessItem()
         Dim newItem = New UserBusinessItem()
         If PanelUserBusinessItemProperties.EditUserBusinessItem(newItem, Dashboard) Then
-            DropItem(newItem)
+            AddNewChild(newItem)
         End If
     End Sub
 
@@ -180,7 +180,7 @@ Public Class NodesReportBusinessItems
         newItem.Name = PanelCampoTexto.PreguntarTexto(FolderName, Folder, "")
         ' Only a Nothing name skips the folder; an empty string still creates one.
         If newItem.Name IsNot Nothing Then
-            DropItem(newItem)
+            AddNewChild(newItem)
         End If
     End Sub
 

@@ -96,3 +96,34 @@ Partial Public Class Nodo
     End Property
 
 End Class
+
+Partial Public Class Nodo
+
+    ''' <summary>What the Delete key does on the node.</summary>
+    Public Property ComandoSup As Comando
+
+    ''' <summary>The commands that act on all the nodes selected together.</summary>
+    Public Property ComandosGrupoSeleccionado As IEnumerable(Of Comando)
+
+    Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+        If e.Key = Key.Delete AndAlso ComandoSup IsNot Nothing AndAlso ComandoSup.CanExecute(Nothing) Then
+            ComandoSup.Execute(Nothing)
+            e.Handled = True
+        End If
+        MyBase.OnKeyDown(e)
+    End Sub
+
+End Class
+
+Partial Public Class DragDropHelper
+
+    ''' <summary>Drags several objects, mainObj standing for them where one object of its type is read.</summary>
+    Public Sub DoMultiDragDrop(format As String, texts As IEnumerable(Of String), type As Type, mainObj As Object, objs As IEnumerable)
+        Dim data As New DataObject
+        If format IsNot Nothing Then data.SetData(format, String.Join(vbCrLf, texts))
+        data.SetData(GetType(MultiDrag), objs.Cast(Of Object).ToList)
+        data.SetData(type, mainObj)
+        Run(data, mainObj)
+    End Sub
+
+End Class
