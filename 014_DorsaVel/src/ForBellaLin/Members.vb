@@ -106,7 +106,7 @@ Partial Public Class Nodo
     Public Property ComandosGrupoSeleccionado As IEnumerable(Of Comando)
 
     Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
-        If e.Key = Key.Delete AndAlso ComandoSup IsNot Nothing AndAlso ComandoSup.CanExecute(Nothing) Then
+        If e.Key = System.Windows.Input.Key.Delete AndAlso ComandoSup IsNot Nothing AndAlso ComandoSup.CanExecute(Nothing) Then
             ComandoSup.Execute(Nothing)
             e.Handled = True
         End If
