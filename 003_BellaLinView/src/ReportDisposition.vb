@@ -188,7 +188,7 @@ Public Class ReportDisposition : Inherits Control : Implements IPrintableWithCus
     End Sub
 
     Public Sub NewSheet()
-        AddNewSheet(Report.NewSheet())
+        AddNewSheet(DirectCast(Report, Models.Report).NewSheet())
         ' NuevoPanel acts on SelectedSheetView, so the new tab is selected first.
         _TabControl.SelectedIndex = _TabControl.Items.Count - 1
         SelectedSheetView.NuevoPanel()
@@ -299,7 +299,7 @@ Public Class ReportDisposition : Inherits Control : Implements IPrintableWithCus
             End If
         Next
 
-        Report.ExecutePendingPanels()
+        DirectCast(Report, Models.Report).ExecutePendingPanels()
     End Sub
 
     Private Sub DisposeSheet(s As SheetView)

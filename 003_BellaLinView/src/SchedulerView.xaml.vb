@@ -227,7 +227,7 @@ Public Class SchedulerView : Implements IPanelContentView, IControlConSeleccion
 						Dim Description As New List(Of String)
 						Dim Subject As New List(Of String)
 						For Each Column In ColumnsSource
-							If Column.Visible Then
+							If Column.IsVisible Then
 								Dim value As Object = Row(Column.AliasInterno)
 								Dim StringFormat As String = Column.StringFormat
 								Dim displayedValue As String = String.Format(StringFormat.DisplayFormatToFormatPattern, value)
