@@ -125,7 +125,7 @@ Public Class PanelPropiedadesPanel
     End Sub
 
     Private Sub VerLogDataInput()
-        DorsaVel.Paneles.PanelSql.Abrir(_panel.LogDataInput.ToString())
+        DorsaVel.Paneles.PanelTexto.Show(Common.Language.Literals.DataInput, _panel.LogDataInput.ToString())
     End Sub
 
 #End Region

@@ -221,7 +221,7 @@ Partial Public Class PanelSaveReportInRegisteredServer
             ' Must be assigned before Save, because the save goes to this definition's SaveUrl.
             Dashboard.ReportDefinition = newRepDef
             If Dashboard.Save Then
-                SelectedServer.RefreshServerItemsAndSave(RegisteredServerItemKind.All)
+                SelectedServer.RefreshServerItemsAndSave(RegisteredServerItemKind.Report)
                 ' After a refresh, re-point to the server's own entry, matched by Guid. This is
                 ' Nothing if the server does not list it.
                 Dashboard.ReportDefinition =
