@@ -400,10 +400,10 @@ Public Class PanelViewModel
 
     Property RowsSeleccionadas As IEnumerable(Of DataRow)
         Get
-            Return _Panel.RowsSeleccionadas
+            Return _Panel.RowViewsSeleccionadas.Select(Function(view) view.Row)
         End Get
         Set(value As IEnumerable(Of DataRow))
-            _Panel.RowsSeleccionadas = value
+            _Panel.RowViewsSeleccionadas = value?.Select(Function(row) row.Table.DefaultView.Cast(Of DataRowView).First(Function(view) view.Row Is row)).ToList
             RaisePropertyChanged(Nameof(RowsSeleccionadas))
             ' Lets an enclosing PanelProvider re-evaluate ClearSelectionCommand. If there is no
             ' such ancestor, nothing happens.
@@ -412,15 +412,17 @@ Public Class PanelViewModel
     End Property
 
 
+    Private _ValoresSeleccionados As IEnumerable(Of Object)
+
     Property ValoresSeleccionados As IEnumerable(Of Object)
         Get
-            Return _Panel.ValoresSeleccionados
+            Return _ValoresSeleccionados
         End Get
         Set(value As IEnumerable(Of Object))
             'Seleccion solo permitida en estado Cargado o Actualizando
             Select Case Panel.Estado
                 Case PanelState.Cargado, PanelState.Actualizando
-                    _Panel.ValoresSeleccionados = value
+                    _ValoresSeleccionados = value
                     RaisePropertyChanged(Nameof(ValoresSeleccionados))
                     RaisePropertyChanged(Nameof(SumatorioSeleccion))
                     RaisePropertyChanged(Nameof(PromedioSeleccion))
