@@ -8,8 +8,10 @@ namespace Sydadex.Sql {
     /// <summary>
     /// Compression behind ExtensionesDeString.Zip/UnZip: GZip, carried as URL-safe Base64 text.
     /// </summary>
-    internal static class ExtensionesDeStream {
-        internal static string Zip(Stream input) {
+    public static class ExtensionesDeStream {
+        /// <summary>The stream's whole content (from its start, where it can seek) compressed as text.</summary>
+        public static string Zip(this Stream input) {
+            if (input.CanSeek) input.Position = 0;
             using (MemoryStream output = new MemoryStream()) {
                 using (GZipStream gzip = new GZipStream(output, CompressionMode.Compress, true)) {
                     input.CopyTo(gzip);
