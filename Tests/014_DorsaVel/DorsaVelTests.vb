@@ -3,6 +3,8 @@ Imports DorsaVel.Reports
 Imports ValmeZo
 Imports Xunit
 
+''' <summary>These tests make WPF elements: they run where WPF loads (Windows), not under Mono.</summary>
+<Trait("Needs", "WPF")>
 Public Class DorsaVelTests
 
     ''' <summary>WPF elements are made and used on a single-threaded apartment thread.</summary>
