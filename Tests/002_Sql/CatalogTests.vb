@@ -106,6 +106,30 @@ Public Class CatalogTests
         Assert.Equal("Body" & vbLf, text.RemoveYamlHeader())
     End Sub
 
+    Public Class HeaderObject
+        Public Property Title As String
+        Public Property Tags As List(Of String)
+    End Class
+
+    <Fact>
+    Public Sub AnObjectKeptInAHeaderIsReadBackAsItWasWritten()
+        Dim folder As New IO.DirectoryInfo(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N")))
+        Dim item As New HeaderObject With {.Title = "It's here", .Tags = New List(Of String) From {"a", "b"}}
+        Try
+            folder.SaveObject(item)
+            Dim kept = folder.ReadObject(Of HeaderObject)()
+            Assert.Equal("It's here", kept.Title)
+            Assert.Equal({"a", "b"}, kept.Tags)
+            Dim file As New ValmeZo.FileLocation(folder.Combine("page.md"))
+            ValmeZo.ExtensionesDeFileLocation.SaveObject(file, item)
+            Dim read = ValmeZo.ExtensionesDeFileLocation.ReadObject(Of HeaderObject)(file)
+            Assert.Equal("It's here", read.Title)
+            Assert.Equal({"a", "b"}, read.Tags)
+        Finally
+            folder.Delete(True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub AGenericDataSourceTakesItsConnectionStringAsText()
         Dim ds As IDataSource = New DatasourceGeneric With {.ConnectionString = "Dsn=x"}

@@ -60,8 +60,9 @@ namespace Sydadex.Sql {
 
         /// <summary>
         /// The value as the type: itself when it already is one; an expression from Sydadex SQL text
-        /// (or from a value, written as its literal); an enumeration value from its name; a type
-        /// written as text (StringWidening) from its text; else the value converted.
+        /// (or from a value, written as its literal); from an expression, the value, list or object
+        /// its text writes as SDL does; an enumeration value from its name; a type written as text
+        /// (StringWidening) from its text; else the value converted.
         /// </summary>
         public static object CreateFrom(this Type type, object value, object argument = null) {
             if (value == null || type.IsInstanceOfType(value)) {
@@ -73,7 +74,12 @@ namespace Sydadex.Sql {
                 return valueType == null ? new SqlExpression(sql) : Activator.CreateInstance(typeof(SqlExpression<>).MakeGenericType(valueType), sql);
             }
             if (value is IExpression) {
-                value = ((IExpression)value).SydadexSql();
+                string sql = ((IExpression)value).SydadexSql();
+                object read = null;
+                if (sql != null && CoreModule.Try(() => SdlText.TryRead(sql, type, out read), false)) {
+                    return read;
+                }
+                value = sql;
             }
             if (type == typeof(string)) {
                 return value.ToString();

@@ -92,7 +92,7 @@ namespace Sydadex.Sql {
         /// <summary>The object of type T that the folder keeps (see SaveObject), or T's default when it keeps none.</summary>
         public static T ReadObject<T>(this DirectoryInfo directory) {
             FileInfo file = ObjectFile(directory, typeof(T));
-            return file.Exists ? file.TrySydadexDeserialize<T>() : default(T);
+            return file.Exists ? file.TrySydadexXmlHeader<T>() : default(T);
         }
 
         /// <summary>Keeps the object in the folder, in a file named after its type.</summary>
