@@ -8,38 +8,6 @@ Imports Xunit
 ''' </summary>
 Public Class CatalogTests
 
-    Private Class Table
-        Implements ITable
-        Public Property TableName As String Implements ITable.TableName
-        Public Property TableAlias As String Implements ITable.TableAlias
-        Public Property Catalog As ICatalog Implements ITable.Catalog
-        Public Property DetailTableAlias As String Implements ITable.DetailTableAlias
-        Public Property AdditionalTables As IEnumerable(Of String) Implements ITable.AdditionalTables
-        Public Property WhereClause As IExpression Implements ITable.WhereClause
-        Public Property RowsCount As Integer Implements ITable.RowsCount
-        Public Property IsTimeTable As Boolean Implements ITable.IsTimeTable
-        Public Property YearColumn As String Implements ITable.YearColumn
-        Public Property QuarterColumn As String Implements ITable.QuarterColumn
-        Public Property MonthColumn As String Implements ITable.MonthColumn
-        Public Property OrderColumns As IEnumerable(Of String) Implements ITable.OrderColumns
-    End Class
-
-    Private Class Join
-        Implements IJoin
-        Public From, [To] As ITable
-        Public Property JoinType As JoinType Implements IJoin.JoinType
-        Public Property Catalog As ICatalog Implements IJoin.Catalog
-        Public Property Predicate As IExpression Implements IJoin.Predicate
-        Public Property UsingColumnsTable1 As IEnumerable(Of String) Implements IJoin.UsingColumnsTable1
-        Public Property UsingColumnsTable2 As IEnumerable(Of String) Implements IJoin.UsingColumnsTable2
-        Public Function Table1() As ITable Implements IJoin.Table1
-            Return From
-        End Function
-        Public Function Table2() As ITable Implements IJoin.Table2
-            Return [To]
-        End Function
-    End Class
-
     Private Class Item
         Implements IBusinessItem
         Public Property Guid As String Implements IBusinessItem.Guid
@@ -64,10 +32,10 @@ Public Class CatalogTests
         Dim cat As New Catalog With {.Name = "Sales"}
         Dim names = {"Sales", "Customers", "Countries", "Products"}
         For Each name In names
-            cat.Tables.Add(New Table With {.TableName = name, .TableAlias = name.Substring(0, 2), .Catalog = cat})
+            cat.Tables.Add(New ValmeZo.CommonTable With {.TableName = name, .TableAlias = name.Substring(0, 2), .Catalog = cat})
         Next
         For Each pair In {(0, 1), (1, 2), (0, 3)}
-            cat.Joins.Add(New Join With {.From = cat.Tables(pair.Item1), .To = cat.Tables(pair.Item2), .Catalog = cat})
+            cat.Joins.Add(New ValmeZo.JoinBase With {.TableAlias1 = cat.Tables(pair.Item1).TableAlias, .TableAlias2 = cat.Tables(pair.Item2).TableAlias, .Catalog = cat})
         Next
         Return cat
     End Function
