@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports System.Runtime.CompilerServices
 
 Public Module ExtensionesDeDirectoryLocation
@@ -73,12 +74,18 @@ Public Module ExtensionesDeDirectoryLocation
     End Function
 
     ''' <summary>
-    ''' The member named by an extension (".md" or "md"), or Unknown.
+    ''' The member named by an extension (".md" or "md"), else the narrowest member whose
+    ''' ExtensionDescription lists it (".jpg" gives jpeg, not ImageFiles), or Unknown.
     ''' </summary>
     <Extension>
     Public Function ToFileExtension(extension As String) As FileExtensions
+        Dim name = If(extension, String.Empty).TrimStart("."c)
         Dim result As FileExtensions
-        If [Enum].TryParse(If(extension, String.Empty).TrimStart("."c), True, result) Then Return result
-        Return FileExtensions.Unknown
+        If [Enum].TryParse(name, True, result) Then Return result
+        Return (From field In GetType(FileExtensions).GetFields(BindingFlags.Public Or BindingFlags.Static)
+                Let description = field.GetCustomAttribute(Of ExtensionDescriptionAttribute)
+                Where description IsNot Nothing AndAlso description.Extensiones.Contains("*." & name, StringComparer.OrdinalIgnoreCase)
+                Order By description.Extensiones.Count
+                Select CType(field.GetValue(Nothing), FileExtensions)).DefaultIfEmpty(FileExtensions.Unknown).First
     End Function
 End Module

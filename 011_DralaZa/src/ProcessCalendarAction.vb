@@ -114,21 +114,21 @@ Public Class ProcessCalendarAction
 
     Function GetProcessMethod(ByVal item As Object) As Action
 
-        If TypeOf item Is CalendarEvent Then Return Sub() Me.ProcessEvent(DirectCast(item, CalendarEvent))
-        If TypeOf item Is CalendarSession Then Return Sub() Me.ProcessSession(DirectCast(item, CalendarSession))
+        If TypeOf item Is EventEntity Then Return Sub() Me.ProcessEvent(DirectCast(item, EventEntity))
+        If TypeOf item Is SessionEntity Then Return Sub() Me.ProcessSession(DirectCast(item, SessionEntity))
         If TypeOf item Is UserDeviceEntity Then Return Sub() Me.ProcessUserDevice(DirectCast(item, UserDeviceEntity))
-        If TypeOf item Is CalendarException Then Return Sub() Me.ProcessException(DirectCast(item, CalendarException))
+        If TypeOf item Is ExceptionEntity Then Return Sub() Me.ProcessException(DirectCast(item, ExceptionEntity))
         If TypeOf item Is History Then Return Sub() Me.ProcessHistory(DirectCast(item, History))
         If TypeOf item Is Licence Then Return Sub() Me.ProcessLicence(DirectCast(item, Licence))
         'en otro caso
         Return Nothing
     End Function
 
-    Sub ProcessEvent(ByVal item As CalendarEvent)
+    Sub ProcessEvent(ByVal item As EventEntity)
         Me.Insert(item)
     End Sub
 
-    Sub ProcessException(ByVal item As CalendarException)
+    Sub ProcessException(ByVal item As ExceptionEntity)
         ' The session, with its device and licence, is stored before the exception row that
         ' carries it.
         If item.Session IsNot Nothing Then
@@ -137,7 +137,7 @@ Public Class ProcessCalendarAction
         Me.Insert(item)
     End Sub
 
-    Sub ProcessSession(ByVal item As CalendarSession)
+    Sub ProcessSession(ByVal item As SessionEntity)
 
         If item.UserDevice IsNot Nothing Then
             Me.ProcessUserDevice(item.UserDevice)

@@ -37,6 +37,8 @@ Public Class SyncDirectoryAction
 
     Public Overrides Sub UploadOnTarget(fileInfo As FileInfo, path As String, engine As EngineContext)
         Dim targetFile = TargetDirectory.Combine(path)
+        ' A file of a subfolder ("sub/a.txt") needs its folder on the target first.
+        targetFile.Directory.CreateIfNotExists()
         ' CopyTo without overwrite throws if the file exists. The base class deletes existing
         ' paths before calling this.
         fileInfo.CopyTo(targetFile.FullName)

@@ -24,14 +24,14 @@ Public Class FileActionsJobTests
             Assert.Equal("alpha", File.ReadAllText(unzipped.FullName))
             Assert.Equal("alpha", File.ReadAllText(Path.Combine(mirror.FullName, "a.txt")))
 
-            ' A second run takes only what changed since the snapshot kept on the target.
-            File.WriteAllText(Path.Combine(source.FullName, "b.txt"), "beta")
+            ' A second run takes only what changed since the snapshot kept on the target, subfolders too.
+            File.WriteAllText(Path.Combine(source.CreateSubdirectory("sub").FullName, "b.txt"), "beta")
             text.Delete()
             Dim sync As New DralaZa.SyncDirectoryAction With {.SourceDirectory = source, .TargetDirectory = mirror}
             engine.Execute(sync)
 
             Assert.False(File.Exists(Path.Combine(mirror.FullName, "a.txt")))
-            Assert.Equal("beta", File.ReadAllText(Path.Combine(mirror.FullName, "b.txt")))
+            Assert.Equal("beta", File.ReadAllText(Path.Combine(mirror.FullName, "sub", "b.txt")))
         Finally
             root.Delete(True)
         End Try
