@@ -50,6 +50,7 @@ Public MustInherit Class ServerFileDefinition
     End Get
   End Property
 
+  <NoSerialize>
   Public Property Parent As ServerFileDefinition Implements ILocalChildrenable(Of ServerFileDefinition).Parent
 
 
