@@ -15,7 +15,7 @@ Public MustInherit Class Config
     Public Shared Property Common As ICommonConfiguration
         Get
             If _Common Is Nothing Then
-                _Common = If(Files.CommonConfiguration.TrySydadexDeserialize(Of CommonConfiguration), New CommonConfiguration)
+                _Common = If(Files.CommonConfiguration.TrySydadexXmlHeader(Of CommonConfiguration), New CommonConfiguration)
                 _Common.Init()
             End If
             Return _Common
@@ -27,7 +27,7 @@ Public MustInherit Class Config
 
     Public Shared Property Machine As IMachineConfiguration
         Get
-            If _Machine Is Nothing Then _Machine = If(Files.Machine.TrySydadexDeserialize(Of MachineConfiguration), New MachineConfiguration)
+            If _Machine Is Nothing Then _Machine = If(Files.Machine.TrySydadexXmlHeader(Of MachineConfiguration), New MachineConfiguration)
             Return _Machine
         End Get
         Set(value As IMachineConfiguration)

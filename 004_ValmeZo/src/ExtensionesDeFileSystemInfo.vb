@@ -16,7 +16,7 @@ Public Module ExtensionesDeFileSystemInfo
     ''' </summary>
     <Extension>
     Public Function WebDirectory(file As FileInfo) As DirectoryInfo
-        Dim server = Files.ServerConfiguration.TrySydadexDeserialize(Of ServerConfiguration)
+        Dim server = Files.ServerConfiguration.TrySydadexXmlHeader(Of ServerConfiguration)
         Dim binding = server?.Bindings.EmptyIfNull.FirstOrDefault(
             Function(b) b.Location IsNot Nothing AndAlso
                         file.FullName.StartsWith(b.Location.Localizator.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))

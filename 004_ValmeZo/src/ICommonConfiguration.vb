@@ -30,7 +30,7 @@ Public Interface ICommonConfiguration
 
 
 
-    ReadOnly Property CultureInfo As System.Globalization.CultureInfo
+    <NoSerialize> ReadOnly Property CultureInfo As System.Globalization.CultureInfo
     Sub Save()
     Sub Init()
     Sub SetNetworkCredentials()

@@ -13,7 +13,7 @@ Public MustInherit Class LicenceConfiguration
     ''' </summary>
     Public Shared ReadOnly Property Licence As Licence
         Get
-            Return Files.Licence.TrySydadexDeserialize(Of Licence)
+            Return Files.Licence.TrySydadexXmlHeader(Of Licence)
         End Get
     End Property
 
