@@ -182,12 +182,11 @@ Public MustInherit Class Database
 	End Sub
 
 	''' <summary>
-	''' As an iterator, nothing runs until enumeration starts. type must be an EntityType
-	''' instance. Each row is keyed by its primary-key filter, so a record already loaded comes
+	''' As an iterator, nothing runs until enumeration starts. Each row is keyed by its primary-key filter, so a record already loaded comes
 	''' back as the same instance instead of a new one.
 	''' </summary>
 	Public Iterator Function GetEntitiesOf(type As Type, Optional filter As Object = Nothing) As IEnumerable(Of Entity)
-		Dim tipo = DirectCast(type, EntityType)
+		Dim tipo = type.EntityTypeOf
 		Dim sentence = DB.SelectRowsOf(type, filter)
 		Dim data = Me.ExecuteQuery(sentence)
 

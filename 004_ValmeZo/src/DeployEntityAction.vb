@@ -21,7 +21,7 @@ Public Class DeployEntityAction : Inherits EngineAction
             ddl = Me.Type.InitializeEnumerationTableOf
             Me.Database.ExecuteNonQuery(ddl, Nothing)
         Else
-            For Each fk In (DirectCast(Me.Type.ConcreteType, EntityType)).Relations
+            For Each fk In Me.Type.ConcreteType.EntityTypeOf.Relations
                 ' The referenced tables already exist when DeployDatabaseAction deploys types in
                 ' dependency order.
                 Me.Database.ExecuteNonQuery(fk.AddForeignKeySentence, Nothing)
