@@ -75,7 +75,7 @@ Public Class Document
             ' When an sydadex.section file is found, its Name replaces any Section the header
             ' set.
             If secionFi IsNot Nothing Then
-                Me.Section = secionFi.TryReadProperty(Of String)("Name")
+                Me.Section = New Section(secionFi.Directory).Name
             End If
 
             Me.DocumentType = fi.FileExtension()

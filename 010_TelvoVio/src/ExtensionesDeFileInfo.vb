@@ -33,8 +33,11 @@ Public Module ExtensionesDeFileInfo
         While d IsNot Nothing AndAlso Not (d.IsSite OrElse d.IsTemplate)
             d = d.Parent
         End While
-        ' Backslashes become "/" so the relative path can be used as a web path.
-        Return If(d Is Nothing, Nothing, d.RutaRelativa(fi).Replace("\", "/"))
+        ' Backslashes become "/" so the relative path can be used as a web path. A document is
+        ' published as its HTML page.
+        If d Is Nothing Then Return Nothing
+        Dim relative = d.RutaRelativa(fi).Replace("\", "/")
+        Return If(fi.IsDocument, IO.Path.ChangeExtension(relative, ".html"), relative)
     End Function
 
     <System.Runtime.CompilerServices.Extension()>

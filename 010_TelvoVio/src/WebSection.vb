@@ -41,7 +41,7 @@ Public Class WebSection
         Me.Title = sec.Title
         Me.Description = sec.Description
         Me.Url = sec.Url
-        Me.Image = sec.Url
+        Me.Image = sec.Image
         Me.Code = sec.Code
         Me.WebSite = site
         ' Each category keeps this section and reads its pages through it.

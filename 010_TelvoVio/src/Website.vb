@@ -77,6 +77,8 @@ Public Class Website
         Return DefaultAuthor
     End Function
     Friend Function FindSectionByName(name As String) As WebSection
+        ' An empty name means no section, as for categories.
+        If name.IsNullOrEmpty Then Return Nothing
         Return Sections.Where(Function(a) a.Name.EsEquivalente(name)).FirstOrDefault
     End Function
 #Region "Traductor de contenido"
