@@ -65,9 +65,10 @@ Public Class Website
         Return AdditionalVariables.GetValueIfExists(propertyName)
     End Function
     Friend Function FindAuthorByName(author As String) As WebAuthor
-        ' A null or empty name gives "Anonymous". An unknown name gives a new author that is
-        ' not added to Authors.
+        ' A null or empty name gives the site's DefaultAuthor, or "Anonymous" when it names none.
+        ' An unknown name gives a new author that is not added to Authors.
         Dim DefaultAuthor As WebAuthor = New WebAuthor(New Author("Anonymous"), Me)
+        If author.IsNullOrEmpty Then author = Site?.DefaultAuthor
         If Not author.IsNullOrEmpty Then
             DefaultAuthor = Authors.Where(Function(a) a.Name.EsEquivalente(author)).FirstOrDefault
             If DefaultAuthor Is Nothing Then
@@ -77,7 +78,8 @@ Public Class Website
         Return DefaultAuthor
     End Function
     Friend Function FindSectionByName(name As String) As WebSection
-        ' An empty name means no section, as for categories.
+        ' An empty name means the site's DefaultSection, or no section when it names none.
+        If name.IsNullOrEmpty Then name = Site?.DefaultSection
         If name.IsNullOrEmpty Then Return Nothing
         Return Sections.Where(Function(a) a.Name.EsEquivalente(name)).FirstOrDefault
     End Function

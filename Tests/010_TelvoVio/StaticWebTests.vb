@@ -33,15 +33,15 @@ Public Class StaticWebTests
     End Sub
 
     <Fact>
-    Public Sub GenerateSite_PublishesEachPageAsHtmlInItsSectionLayout()
+    Public Sub GenerateSite_PublishesEachPageAsHtmlInItsSectionLayoutWithTheDefaultAuthor()
         Dim root = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "telvovio-" & Guid.NewGuid.ToString("N")))
         Try
             Dim siteDir = root.CreateSubdirectory("site")
             Dim templateDir = siteDir.CreateSubdirectory("template")
-            File.WriteAllText(Path.Combine(templateDir.FullName, "page.cshtml"), "<main>" & vbCrLf & "@RenderBody()" & vbCrLf & "</main>")
+            File.WriteAllText(Path.Combine(templateDir.FullName, "page.cshtml"), "<main>@Page.Author.Name" & vbCrLf & "@RenderBody()" & vbCrLf & "</main>")
             File.WriteAllText(Path.Combine(templateDir.FullName, "post.cshtml"), "<article>@Page.Section.Image</article>" & vbCrLf & "@RenderBody()")
             Call New TelvoVio.Template(templateDir) With {.DefaultLayout = "page.cshtml"}.Save()
-            Dim site As New TelvoVio.SydadexSite(siteDir) With {.SiteTemplate = "template"}
+            Dim site As New TelvoVio.SydadexSite(siteDir) With {.SiteTemplate = "template", .DefaultAuthor = "Ann"}
             site.Save()
             site.CreateSection(New TelvoVio.Section With {.Name = "blog", .Image = "blog.png", .DefaultLayout = "post.cshtml"})
             File.WriteAllText(Path.Combine(siteDir.FullName, "index.md"), "Home")
@@ -50,7 +50,7 @@ Public Class StaticWebTests
 
             Call New EngineContext().Execute(New TelvoVio.GenerateSiteAction With {.SiteDirectory = siteDir, .OutputDirectory = output})
 
-            Assert.Contains("<main>", File.ReadAllText(Path.Combine(output.FullName, "index.html")))
+            Assert.Contains("<main>Ann", File.ReadAllText(Path.Combine(output.FullName, "index.html")))
             Dim post = File.ReadAllText(Path.Combine(output.FullName, "blog", "first.html"))
             Assert.Contains("<article>blog.png</article>", post)
             Assert.Contains("First post", post)
