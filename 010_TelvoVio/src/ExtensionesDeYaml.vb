@@ -57,13 +57,21 @@ Public Module ExtensionesDeYaml
 
     ''' <summary>
     ''' The readable properties that T declares (and the interfaces it inherits), as YAML; empty
-    ''' and unset dates are left out, as Yaml leaves them.
+    ''' and unset dates are left out, as Yaml leaves them. A dictionary holds the keys that no
+    ''' property took (see YamlDeserializeInto), so its entries go back at the top.
     ''' </summary>
     <Extension>
     Public Function YamlSerialize(Of T)(obj As Object) As String
         Dim yaml As New Yaml
         For Each p In GetType(T).GetInterfaces.Concat({GetType(T)}).SelectMany(Function(type) type.GetProperties).Where(Function(pr) pr.CanRead)
-            yaml.AddOrUpdateValue(p.Name, p.GetValue(obj))
+            Dim dictionary = TryCast(p.GetValue(obj), IDictionary)
+            If dictionary Is Nothing Then
+                yaml.AddOrUpdateValue(p.Name, p.GetValue(obj))
+            Else
+                For Each key In dictionary.Keys
+                    yaml.AddOrUpdateValue(CStr(key), dictionary(key))
+                Next
+            End If
         Next
         Return yaml.Serialize
     End Function

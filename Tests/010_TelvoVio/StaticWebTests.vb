@@ -60,6 +60,24 @@ Public Class StaticWebTests
     End Sub
 
     <Fact>
+    Public Sub DocumentSave_KeepsTheHeaderVariablesThatNoPropertyTakes()
+        Dim file = New FileInfo(Path.GetTempFileName())
+        Try
+            IO.File.WriteAllText(file.FullName, "---" & vbLf & "Title: First" & vbLf & "Price: 5" & vbLf & "---" & vbLf & "Body")
+            Dim doc As New TelvoVio.Document(file) With {.Title = "Second"}
+
+            doc.Save()
+
+            Dim read As New TelvoVio.Document(file)
+            Assert.Equal("Second", read.Title)
+            Assert.Equal("5", CStr(read.AdditionalVariables("Price")))
+            Assert.Equal("Body", read.ContentWithoutYaml.Trim)
+        Finally
+            file.Delete()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RtfBuilder_WritesMarkdownAsRtfThatMarkdownBuilderReadsBack()
         Dim rtf = TelvoVio.RtfBuilder.BuildWithImages("# Title" & vbLf & vbLf & "- one" & vbLf & "- **two**", New DirectoryInfo(Path.GetTempPath()), True)
         Assert.Contains("\b ", rtf.Text)
