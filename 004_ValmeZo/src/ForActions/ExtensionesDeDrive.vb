@@ -3,10 +3,10 @@ Imports System.Runtime.CompilerServices
 
 Public Module ExtensionesDeDriveCredentials
     ''' <summary>
-    ''' The drive's own credentials, or its default ones when it has none.
+    ''' The drive's default credentials when it is told to use them; else its own, or the default ones when it has none.
     ''' </summary>
     <Extension>
     Public Function CurrentCredentials(drive As IDrive) As IDriveCredentials
-        Return If(drive.Credentials, drive.DefaultCredentials)
+        Return If(drive.UseDefaultCredentials, drive.DefaultCredentials, If(drive.Credentials, drive.DefaultCredentials))
     End Function
 End Module

@@ -79,8 +79,10 @@ namespace Sydadex.Sql {
     }
 
     public static partial class ExtensionesDeType {
+        /// <summary>The property of that name (any case): an instance one, else a shared one.</summary>
         public static PropertyInfo GetPropertyByName(this Type type, string name) {
-            return type.GetAllProperties().FirstOrDefault(p => string.Equals(p.Name, name, StringComparison.OrdinalIgnoreCase));
+            return type.GetAllProperties().FirstOrDefault(p => string.Equals(p.Name, name, StringComparison.OrdinalIgnoreCase))
+                ?? type.GetProperty(name, BindingFlags.Public | BindingFlags.Static | BindingFlags.FlattenHierarchy | BindingFlags.IgnoreCase);
         }
 
         /// <summary>True for lists and other enumerations, not for texts.</summary>
