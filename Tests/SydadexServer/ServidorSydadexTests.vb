@@ -63,6 +63,35 @@ Namespace Servidor
         End Sub
 
         <Fact>
+        Public Sub GuardarUnElementoDejaPendientesLosCambiosDeLosDemas()
+            Dim repo = LogOn()
+            Dim ventas = repo.Catalogos.NuevoCatalogoRolap()
+            ventas.Nombre = "Ventas"
+            repo.Catalogos.NuevoCatalogoRolap().Nombre = "Compras"
+            Assert.False(repo.GuardarCambios(ventas).EsCritico)
+            Assert.False(repo.GuardarCambios(repo).EsCritico)
+            repo.CerrarSesion()
+
+            Assert.Equal({"Compras", "Ventas"}, LogOn().Catalogos.Hijos.Select(Function(c) c.Nombre).OrderBy(Function(n) n).ToArray)
+        End Sub
+
+        <Fact>
+        Public Sub UnInformeCongeladoSoloSeGuardaIncluyendoCongelados()
+            Dim repo = LogOn()
+            Dim app = repo.Aplicaciones.NuevaAplicacion()
+            Dim informe = app.Informes.NuevoInforme()
+            informe.Nombre = "Cierre"
+            informe.Congelado = True
+            informe.ActualizarCongelacion()
+            Assert.False(repo.GuardarCambios(repo).EsCritico)
+            Dim leidos = Function() LogOn().Aplicaciones.Hijos.Cast(Of Global.Sydadex.BI.Aplicaciones.Aplicacion).Single.Informes.Hijos.Select(Function(i) i.Nombre).ToArray
+            Assert.Empty(leidos())
+
+            Assert.False(repo.GuardarCambiosIncluyendoCongelados(informe).EsCritico)
+            Assert.Equal({"Cierre"}, leidos())
+        End Sub
+
+        <Fact>
         Public Sub UnaPruebaDeConexionSeHaceEnElServidorYDevuelveSuError()
             Dim ci As New Global.Sydadex.BI.SydadexService.ConexionInfo With {.Proveedor = "ODBC", .ConnectionString = "DSN=" & Guid.NewGuid.ToString}
             Dim respuesta = LogOn().TestConexion(ci, False)

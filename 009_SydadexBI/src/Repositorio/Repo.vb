@@ -477,8 +477,19 @@ Namespace Repositorio
             Ds.EnforceConstraints = True
         End Sub
 
-        ''' <summary>Saves the changes of element b: to the server, or, locally, the whole solution to its file.</summary>
+        ''' <summary>
+        ''' Saves the changes of element b and of those below it: to the server, or, locally, the whole solution to
+        ''' its file. The changes of frozen elements stay pending; GuardarCambiosIncluyendoCongelados saves them too.
+        ''' </summary>
         Public Function GuardarCambios(ByVal b As ClaseBase) As SydadexMensaje
+            Return GuardarCambios(b, False)
+        End Function
+
+        Public Function GuardarCambiosIncluyendoCongelados(ByVal b As ClaseBase) As SydadexMensaje
+            Return GuardarCambios(b, True)
+        End Function
+
+        Private Function GuardarCambios(ByVal b As ClaseBase, ByVal incluyendoCongelados As Boolean) As SydadexMensaje
             RaiseEvent IniciaEjecucion(Me, New SydadexAccionEventArgs("Guardar"))
             Try
                 If EsLocal() Then
@@ -489,17 +500,36 @@ Namespace Repositorio
                 End If
                 Dim cambios = CType(Ds.GetChanges, dsBingo)
                 If cambios Is Nothing Then Return SydadexMensaje.Info("No hay cambios que guardar.")
+                ' The server saves b's rows, the session's and BI_GUIDS; only those changes are accepted here.
+                Dim guardadas = FilasDesde(b.DataRow, incluyendoCongelados).Concat(FilasDesde(Ds.BI_LOG_SESIONES.FirstOrDefault, True)).Concat(Ds.BI_GUIDS).
+                    Where(Function(x) x.RowState <> DataRowState.Unchanged).Distinct.ToList
+                If Not incluyendoCongelados Then
+                    cambios.EnforceConstraints = False
+                    For Each c In Congeladas.Where(Function(x) x.RowState <> DataRowState.Detached).ToList.SelectMany(Function(x) FilasDesde(x, True)).Where(Function(x) x.RowState <> DataRowState.Unchanged)
+                        CopiaEn(cambios, c)?.RejectChanges()
+                    Next
+                End If
                 Dim r = Servicio.GuardarCambios(GuidSesion, cambios, b.DataRow?.Table.TableName, b.Id)
                 If r.TieneError Then Return SydadexMensaje.Critico(r.TextoError)
-                Ds.AcceptChanges()
+                guardadas.ForEach(Sub(x) x.AcceptChanges())
                 Return SydadexMensaje.Info("Los cambios se han guardado correctamente.")
             Finally
                 RaiseEvent FinalizaEjecucion(Me, New SydadexAccionEventArgs("Guardar"))
             End Try
         End Function
 
-        Public Function GuardarCambiosIncluyendoCongelados(ByVal b As ClaseBase) As SydadexMensaje
-            Return GuardarCambios(b)
+        ''' <summary>Row r and the rows below it, deleted ones too (found through their original values); frozen ones only incluyendoCongelados.</summary>
+        Private Function FilasDesde(ByVal r As DataRow, ByVal incluyendoCongelados As Boolean) As IEnumerable(Of DataRow)
+            If r Is Nothing OrElse Not incluyendoCongelados AndAlso EstaCongelada(r) Then Return New DataRow() {}
+            Dim hijas = r.Table.ChildRelations.Cast(Of DataRelation).SelectMany(Function(rel) If(r.RowState = DataRowState.Deleted, New DataRow() {}, r.GetChildRows(rel)).
+                Concat(If(r.HasVersion(DataRowVersion.Original), r.GetChildRows(rel, DataRowVersion.Original).Where(Function(h) h.RowState = DataRowState.Deleted), New DataRow() {})))
+            Return {r}.Concat(hijas.SelectMany(Function(h) FilasDesde(h, incluyendoCongelados)))
+        End Function
+
+        ''' <summary>The copy of row r (of Ds) in the changes cambios, by its key, the first column.</summary>
+        Private Shared Function CopiaEn(ByVal cambios As DataSet, ByVal r As DataRow) As DataRow
+            Dim clave = Function(x As DataRow) x(0, If(x.RowState = DataRowState.Deleted, DataRowVersion.Original, DataRowVersion.Current))
+            Return cambios.Tables(r.Table.TableName).Rows.Cast(Of DataRow).FirstOrDefault(Function(x) clave(x).Equals(clave(r)))
         End Function
 
         ''' <summary>Runs sql on the server s: on this machine for a local solution or a server that connects locally.</summary>
