@@ -92,6 +92,22 @@ Namespace Servidor
         End Sub
 
         <Fact>
+        Public Sub ElEstadoDeLasPlanificacionesDelUsuarioSeLeeDelServidor()
+            Dim repo = LogOn()
+            Dim plan = repo.UsuarioConectado.Planificaciones.NuevaPlanificacion()
+            plan.Nombre = "Cierre mensual"
+            plan.Frecuencia = TiposFrecuencia.Mensual
+            plan.Activa = True
+            Assert.False(repo.GuardarCambios(plan).EsCritico)
+
+            ' Late bound: the typed table's base (TypedTableBase) is in an assembly this project does not reference.
+            Dim estados As DataTable = CType(repo, Object).EstadoPlanificaciones()
+            Dim estado = estados.Rows.Cast(Of DataRow).Single
+            Assert.Equal(plan.Id, CInt(estado("ID_PLANIFICACION")))
+            Assert.Equal({"Cierre mensual", "Mensual", "Activa"}, {estado("NOMBRE"), estado("FRECUENCIA"), estado("ESTADO")})
+        End Sub
+
+        <Fact>
         Public Sub UnaPruebaDeConexionSeHaceEnElServidorYDevuelveSuError()
             Dim ci As New Global.Sydadex.BI.SydadexService.ConexionInfo With {.Proveedor = "ODBC", .ConnectionString = "DSN=" & Guid.NewGuid.ToString}
             Dim respuesta = LogOn().TestConexion(ci, False)

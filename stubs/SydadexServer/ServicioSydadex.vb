@@ -263,9 +263,27 @@ Public Class ServicioSydadex
         Throw New NotSupportedException("EjecutarTareasProgramadas")
     End Function
 
-    ''' <summary>The stand-in runs no scheduled refreshes.</summary>
+    ''' <summary>
+    ''' The view BIV_ESTADO_PLANIFICACIONES over the schedules of the session's user: each one's last and next
+    ''' refresh, as the repository keeps them, and its state. The stand-in runs no scheduled refreshes itself.
+    ''' </summary>
     Private Function SydadexService_ISydadexService_EstadoPlanificaciones(ByVal request As EstadoPlanificacionesRequest) As EstadoPlanificacionesResponse Implements ISydadexService.EstadoPlanificaciones
-        Throw New NotSupportedException("EstadoPlanificaciones")
+        Dim sesion = _Ds.BI_LOG_SESIONES.FindByID_LOG_SESION(request.sesion)
+        If sesion Is Nothing Then Throw New ApplicationException(String.Format("Sesión {0} desconocida", request.sesion))
+        Dim ds As New dsPlanificaciones
+        For Each p In _Ds.BI_PLANIFICACIONES.Where(Function(x) String.Equals(x.BI_USUARIOSRow?.NOMBRE, sesion.USUARIO, StringComparison.OrdinalIgnoreCase))
+            Dim r = ds.BIV_ESTADO_PLANIFICACIONES.NewBIV_ESTADO_PLANIFICACIONESRow
+            r.ID_PLANIFICACION = p.ID_PLANIFICACION
+            r.ID_USUARIO = p.ID_USUARIO
+            r.NOMBRE = p.NOMBRE
+            r("FRECUENCIA") = p("FRECUENCIA")
+            r("FECHA_ULTIMA_ACTUALIZACION") = p("FECHA_FIN_ULTIMA_ACTUALIZACION")
+            r("OK_ULTIMA_ACTUALIZACION") = p("OK_ULTIMA_ACTUALIZACION")
+            r("FECHA_PROXIMA_ACTUALIZACION") = p("FECHA_PROXIMA_ACTUALIZACION")
+            r.ESTADO = If(Not p.IsNull("ACTUALIZACION_EN_MARCHA") AndAlso p.ACTUALIZACION_EN_MARCHA, "En marcha", If(Not p.IsNull("ACTIVA") AndAlso p.ACTIVA, "Activa", "Inactiva"))
+            ds.BIV_ESTADO_PLANIFICACIONES.AddBIV_ESTADO_PLANIFICACIONESRow(r)
+        Next
+        Return New EstadoPlanificacionesResponse With {.EstadoPlanificacionesResult = ds}
     End Function
 
 End Class

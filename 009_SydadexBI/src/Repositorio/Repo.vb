@@ -559,9 +559,10 @@ Namespace Repositorio
             Return Servicio.TestConexion(ci)
         End Function
 
-        Public Function EstadoPlanificaciones() As dsPlanificaciones
-            If EsLocal() Then Return New dsPlanificaciones
-            Return Servicio.EstadoPlanificaciones(Ds.BI_LOG_SESIONES(0).ID_LOG_SESION)
+        ''' <summary>The state of the session user's schedules, as the server gives it (the grid of FrmAdminPlanificaciones binds its rows); a local solution has none.</summary>
+        Public Function EstadoPlanificaciones() As dsPlanificaciones.BIV_ESTADO_PLANIFICACIONESDataTable
+            If EsLocal() Then Return New dsPlanificaciones().BIV_ESTADO_PLANIFICACIONES
+            Return Servicio.EstadoPlanificaciones(Ds.BI_LOG_SESIONES(0).ID_LOG_SESION).BIV_ESTADO_PLANIFICACIONES
         End Function
 
         Public Sub CerrarSesion()
