@@ -208,11 +208,15 @@ Public Class ServicioSydadex
             r.ID_LOG_SESION = Sesion(request.GuidSesion).ID_LOG_SESION
             r.FECHA = Date.Now
             r.SQL = request.ci.SQL
-            respuesta.Tabla = DralaZa.ConexionManager.ExecuteQuery(request.ci)
-            r.TIEMPO = CInt(Date.Now.Subtract(r.FECHA).TotalSeconds)
-            r.REGISTROS = respuesta.Tabla.Rows.Count
-            _Ds.BI_LOG_CONSULTAS.AddBI_LOG_CONSULTASRow(r)
-            Guardar()
+            Try
+                respuesta.Tabla = DralaZa.ConexionManager.ExecuteQuery(request.ci)
+                r.TIEMPO = CInt(Date.Now.Subtract(r.FECHA).TotalSeconds)
+                r.REGISTROS = respuesta.Tabla.Rows.Count
+            Finally
+                ' A query that fails is logged too, without its time and rows.
+                _Ds.BI_LOG_CONSULTAS.AddBI_LOG_CONSULTASRow(r)
+                Guardar()
+            End Try
         Catch ex As Exception
             respuesta.TieneError = True
             respuesta.TextoError = ex.Message
