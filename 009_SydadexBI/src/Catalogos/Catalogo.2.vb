@@ -288,9 +288,27 @@ Namespace Catalogos
             TareaUltimaEjecucionCubo = _Cubo
         End Sub
 
-        ''' <summary>The query that a cube's data come from: the first query under this catalog.</summary>
+        Private _ConsultaCubo As Global.Sydadex.BI.Consultas.Consulta
+
+        ''' <summary>The object of this cube that each column of its query (ConsultaCubo) fills.</summary>
+        Friend ReadOnly ObjetosDelCubo As New Dictionary(Of Global.Sydadex.BI.Consultas.ObjetoConsulta, Objeto)
+
+        ''' <summary>
+        ''' The query that a cube's data come from: on its source catalog, one column for each object of the cube
+        ''' (folders and filters aside) that reads the object it was copied from. It is made again when the cube's
+        ''' objects change; Nothing while the cube has no source catalog.
+        ''' </summary>
         Public Function ConsultaCubo() As Global.Sydadex.BI.Consultas.Consulta
-            Return If(Consultas.FirstOrDefault(), Consultas.NuevaConsulta())
+            If CatalogoOrigen Is Nothing Then Return Nothing
+            Dim objetos = TodosObjetos().Where(Function(o) o.ObjetoOrigen IsNot Nothing AndAlso Not o.EsCarpeta AndAlso Not o.EsFiltro).ToList
+            If _ConsultaCubo Is Nothing OrElse _ConsultaCubo.Catalogo IsNot CatalogoOrigen OrElse Not ObjetosDelCubo.Values.SequenceEqual(objetos) Then
+                ObjetosDelCubo.Clear()
+                _ConsultaCubo = CatalogoOrigen.Consultas.NuevaConsulta()
+                For Each o In objetos
+                    ObjetosDelCubo.Add(_ConsultaCubo.ObjetosConsulta.NuevoObjetoConsulta(o.ObjetoOrigen), o)
+                Next
+            End If
+            Return _ConsultaCubo
         End Function
 
         Public Function ParseSingleSelect(ByVal sql As String, ByVal nombreResultado As String) As Sydadex.Sql.ISql

@@ -460,9 +460,10 @@ Namespace Consultas
             Return If(ObjetoOrdenacion() Is Nothing, CampoAlias(), "bi_orderby_oc" & Id())
         End Function
 
-        ''' <summary>In a cube, the object of the cube's catalog that this column of its query fills: the one named by its alias.</summary>
+        ''' <summary>In a cube's query (Catalogo.ConsultaCubo), the object of the cube that this column fills; Nothing in any other query.</summary>
         Public Function ObjetoCubo() As Catalogos.Objeto
-            Return Objeto
+            Dim cubo = Repo.ListaElementos.OfType(Of Catalogos.Catalogo).FirstOrDefault(Function(c) c.ObjetosDelCubo.ContainsKey(Me))
+            Return cubo?.ObjetosDelCubo(Me)
         End Function
     End Class
 End Namespace
