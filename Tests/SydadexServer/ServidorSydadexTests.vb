@@ -41,6 +41,11 @@ Namespace Servidor
             Assert.False(repo.EsLocal)
             Assert.True(repo.UsuarioConectado.EsAdministrador)
             Assert.Equal({"ODBC", "SQL Server"}, repo.Tecnologias.Hijos.Select(Function(t) t.Nombre).OrderBy(Function(n) n).ToArray)
+            ' The catalogs come later, with a download the audit records.
+            Dim descargas = LogDescargasRepo.Auditadas.Count
+            Assert.Empty(repo.Catalogos.Hijos)
+            Assert.Equal(descargas + 1, LogDescargasRepo.Auditadas.Count)
+            Assert.Equal("BI_REPOSITORIOS", LogDescargasRepo.Auditadas.Last.RegistroPadre)
         End Sub
 
         <Fact>

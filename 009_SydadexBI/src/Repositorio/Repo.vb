@@ -468,13 +468,17 @@ Namespace Repositorio
             RaiseEvent FinalizaEjecucion(Me, New SydadexAccionEventArgs(accion))
         End Sub
 
-        ''' <summary>Downloads the deferred tables below row dr and merges them into Ds.</summary>
+        ''' <summary>Downloads the deferred tables below row dr and merges them into Ds; the download is audited in LogDescargasRepo.</summary>
         Public Sub DownloadRegistros(ByVal dr As DataRow, ByVal tablas As IEnumerable(Of String))
             If EsLocal() Then Exit Sub
+            Dim log As New LogDescargasRepo(dr) With {.NumTablas = tablas.Count}
             Dim dsNuevo = Servicio.DownloadRegistros(GuidSesion, dr.Table.TableName, CInt(dr(0)), tablas.ToArray)
+            log.Registros = dsNuevo.Tables.Cast(Of DataTable).Sum(Function(t) t.Rows.Count)
+            log.DataSetSize = dsNuevo.GetXml.Length
             Ds.EnforceConstraints = False
             Ds.Merge(dsNuevo, True)
             Ds.EnforceConstraints = True
+            log.FechaFin = Now
         End Sub
 
         ''' <summary>
