@@ -41,6 +41,11 @@ Namespace Servidor
             Assert.False(repo.EsLocal)
             Assert.True(repo.UsuarioConectado.EsAdministrador)
             Assert.Equal({"ODBC", "SQL Server"}, repo.Tecnologias.Hijos.Select(Function(t) t.Nombre).OrderBy(Function(n) n).ToArray)
+            ' The catalogs come later, with a download the audit records.
+            Dim descargas = LogDescargasRepo.Auditadas.Count
+            Assert.Empty(repo.Catalogos.Hijos)
+            Assert.Equal(descargas + 1, LogDescargasRepo.Auditadas.Count)
+            Assert.Equal("BI_REPOSITORIOS", LogDescargasRepo.Auditadas.Last.RegistroPadre)
         End Sub
 
         <Fact>
@@ -60,6 +65,51 @@ Namespace Servidor
             catLeido.EliminaElemento()
             Assert.False(siguiente.GuardarCambios(siguiente).EsCritico)
             Assert.Empty(LogOn().Catalogos.Hijos)
+        End Sub
+
+        <Fact>
+        Public Sub GuardarUnElementoDejaPendientesLosCambiosDeLosDemas()
+            Dim repo = LogOn()
+            Dim ventas = repo.Catalogos.NuevoCatalogoRolap()
+            ventas.Nombre = "Ventas"
+            repo.Catalogos.NuevoCatalogoRolap().Nombre = "Compras"
+            Assert.False(repo.GuardarCambios(ventas).EsCritico)
+            Assert.False(repo.GuardarCambios(repo).EsCritico)
+            repo.CerrarSesion()
+
+            Assert.Equal({"Compras", "Ventas"}, LogOn().Catalogos.Hijos.Select(Function(c) c.Nombre).OrderBy(Function(n) n).ToArray)
+        End Sub
+
+        <Fact>
+        Public Sub UnInformeCongeladoSoloSeGuardaIncluyendoCongelados()
+            Dim repo = LogOn()
+            Dim app = repo.Aplicaciones.NuevaAplicacion()
+            Dim informe = app.Informes.NuevoInforme()
+            informe.Nombre = "Cierre"
+            informe.Congelado = True
+            informe.ActualizarCongelacion()
+            Assert.False(repo.GuardarCambios(repo).EsCritico)
+            Dim leidos = Function() LogOn().Aplicaciones.Hijos.Cast(Of Global.Sydadex.BI.Aplicaciones.Aplicacion).Single.Informes.Hijos.Select(Function(i) i.Nombre).ToArray
+            Assert.Empty(leidos())
+
+            Assert.False(repo.GuardarCambiosIncluyendoCongelados(informe).EsCritico)
+            Assert.Equal({"Cierre"}, leidos())
+        End Sub
+
+        <Fact>
+        Public Sub ElEstadoDeLasPlanificacionesDelUsuarioSeLeeDelServidor()
+            Dim repo = LogOn()
+            Dim plan = repo.UsuarioConectado.Planificaciones.NuevaPlanificacion()
+            plan.Nombre = "Cierre mensual"
+            plan.Frecuencia = TiposFrecuencia.Mensual
+            plan.Activa = True
+            Assert.False(repo.GuardarCambios(plan).EsCritico)
+
+            ' Late bound: the typed table's base (TypedTableBase) is in an assembly this project does not reference.
+            Dim estados As DataTable = CType(repo, Object).EstadoPlanificaciones()
+            Dim estado = estados.Rows.Cast(Of DataRow).Single
+            Assert.Equal(plan.Id, CInt(estado("ID_PLANIFICACION")))
+            Assert.Equal({"Cierre mensual", "Mensual", "Activa"}, {estado("NOMBRE"), estado("FRECUENCIA"), estado("ESTADO")})
         End Sub
 
         <Fact>
