@@ -105,8 +105,7 @@ Namespace Servidor
             plan.Activa = True
             Assert.False(repo.GuardarCambios(plan).EsCritico)
 
-            ' Late bound: the typed table's base (TypedTableBase) is in an assembly this project does not reference.
-            Dim estados As DataTable = CType(repo, Object).EstadoPlanificaciones()
+            Dim estados = repo.EstadoPlanificaciones()
             Dim estado = estados.Rows.Cast(Of DataRow).Single
             Assert.Equal(plan.Id, CInt(estado("ID_PLANIFICACION")))
             Assert.Equal({"Cierre mensual", "Mensual", "Activa"}, {estado("NOMBRE"), estado("FRECUENCIA"), estado("ESTADO")})
