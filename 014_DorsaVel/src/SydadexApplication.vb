@@ -71,6 +71,7 @@ Public MustInherit Class SydadexApplication
 
     Resources.Add("Theme.MainColorHover", mainHover.Color)
     Resources.Add("Theme.MainColorHoverBrush", mainHover)
+    Resources.MergedDictionaries.Add(New ResourceDictionary With {.Source = New Uri("pack://application:,,,/DorsaVel;component/Themes/DialogStyles.xaml", UriKind.Absolute)})
 
     Dim chosenTheme = LoadTheme(entry.Product)
 

@@ -130,6 +130,8 @@ namespace DevExpress.Xpf.Grid {
 
         protected DataViewBase() { Commands = new GridViewCommands(this); }
 
+        public bool AllowEditing { get => (bool)GetValue(AllowEditingProperty); set => SetValue(AllowEditingProperty, value); }
+
         public DataControlBase DataControl { get; internal set; }
         public GridViewCommands Commands { get; }
         public bool SearchPanelVisible { get; set; }
