@@ -59,15 +59,20 @@ Partial Public Class BotonExportar
     ''' set most recently before it runs.
     ''' </summary>
     Public Sub New()
-        ImprimirCommand = New Comando(Sub() Exportacion.Imprimir(ActualElement, ActualDocumentName))
-        ExportarPDFCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Pdf, ActualDocumentName, True))
-        ExportarRTFCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Rtf, ActualDocumentName, True))
-        ExportarCSVCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Csv, ActualDocumentName, True))
-        ExportarHTMLCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Html, ActualDocumentName, True))
-        ExportarXLSXCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Excel, ActualDocumentName, True))
-        ExportarImagenCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Image, ActualDocumentName, True))
-        ExportarXPSCommand = New Comando(Sub() Exportacion.Exportar(ActualElement, ExportTypes.Xps, ActualDocumentName, True))
+        ImprimirCommand = New Comando(Literals.Print, Sub() Exportacion.Imprimir(ActualElement, ActualDocumentName))
+        ExportarPDFCommand = New Comando("PDF", Sub() Exportacion.Exportar(ActualElement, ExportTypes.Pdf, ActualDocumentName, True))
+        ExportarRTFCommand = New Comando("RTF", Sub() Exportacion.Exportar(ActualElement, ExportTypes.Rtf, ActualDocumentName, True))
+        ExportarCSVCommand = New Comando("CSV", Sub() Exportacion.Exportar(ActualElement, ExportTypes.Csv, ActualDocumentName, True))
+        ExportarHTMLCommand = New Comando("HTML", Sub() Exportacion.Exportar(ActualElement, ExportTypes.Html, ActualDocumentName, True))
+        ExportarXLSXCommand = New Comando("Excel", Sub() Exportacion.Exportar(ActualElement, ExportTypes.Excel, ActualDocumentName, True))
+        ExportarImagenCommand = New Comando(Literals.Image, Sub() Exportacion.Exportar(ActualElement, ExportTypes.Image, ActualDocumentName, True))
+        ExportarXPSCommand = New Comando("XPS", Sub() Exportacion.Exportar(ActualElement, ExportTypes.Xps, ActualDocumentName, True))
         InitializeComponent()
+        Content = Literals.Export
+        ' The submenu offers the print and each export of the element.
+        For Each item In {ImprimirCommand, ExportarPDFCommand, ExportarRTFCommand, ExportarCSVCommand, ExportarHTMLCommand, ExportarXLSXCommand, ExportarImagenCommand, ExportarXPSCommand}.CreateBarItems()
+            Items.Add(item)
+        Next
     End Sub
 
     ''' <summary>

@@ -11,7 +11,7 @@ Namespace Global.DorsaVel.Reports
     ''' </summary>
     Public Class DralaZaGridView
         Inherits Control
-        Implements IControlConSeleccion
+        Implements IControlConSeleccion, IPrintable
 
         Public Shared ReadOnly ItemsSourceProperty As DependencyProperty =
             DependencyProperty.Register("ItemsSource", GetType(DataTable), GetType(DralaZaGridView), New FrameworkPropertyMetadata(AddressOf OnItemsSourceChanged))
@@ -120,6 +120,11 @@ Namespace Global.DorsaVel.Reports
         End Sub
 
 #End Region
+
+        ''' <summary>The grid's rows, to print or export.</summary>
+        Public Function PrintableLink() As DevExpress.Xpf.Printing.LinkBase Implements IPrintable.PrintableLink
+            Return New DevExpress.Xpf.Printing.PrintableControlLink(DataGrid.View)
+        End Function
 
 #Region "Layout"
 

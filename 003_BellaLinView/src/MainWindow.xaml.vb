@@ -54,6 +54,9 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
 
         PanelNuevo.EstablecerDataContext(AppViewModel)
         PanelAbrir.EstablecerDataContext(AppViewModel)
+        ' The export button prints and exports the sheet shown, named after the dashboard.
+        btnExportar.SetBinding(BotonExportar.ElementProperty, New Binding(NameOf(WindowContent.ReportDisposition)) With {.Source = WindowContent})
+        btnExportar.SetBinding(BotonExportar.DefaultDocumentNameProperty, New Binding("Dashboard.Nombre") With {.Source = WindowContent})
 
         InitializeGalleryPallete()
 

@@ -203,7 +203,7 @@ namespace DevExpress.Xpf.Grid {
     }
 
     public abstract class DataControlBase : Control {
-        public static readonly DependencyProperty ItemsSourceProperty = DependencyProperty.Register("ItemsSource", typeof(object), typeof(DataControlBase));
+        public static readonly DependencyProperty ItemsSourceProperty = DependencyProperty.Register("ItemsSource", typeof(object), typeof(DataControlBase), new PropertyMetadata(null, (d, e) => ((DataControlBase)d).OnItemsSourceChanged()));
         public static readonly DependencyProperty ViewProperty = DependencyProperty.Register("View", typeof(DataViewBase), typeof(DataControlBase), new PropertyMetadata(null, OnViewChanged));
         public static readonly DependencyProperty FilterStringProperty = DependencyProperty.Register("FilterString", typeof(string), typeof(DataControlBase));
 
@@ -212,6 +212,8 @@ namespace DevExpress.Xpf.Grid {
         public string FilterString { get => (string)GetValue(FilterStringProperty); set => SetValue(FilterStringProperty, value); }
         public IList SelectedItems { get; } = new ObservableCollection<object>();
         public MultiSelectMode SelectionMode { get; set; }
+
+        protected virtual void OnItemsSourceChanged() { }
 
         static void OnViewChanged(DependencyObject d, DependencyPropertyChangedEventArgs e) {
             if (e.NewValue is DataViewBase view) view.DataControl = (DataControlBase)d;
@@ -233,6 +235,15 @@ namespace DevExpress.Xpf.Grid {
 
         public GridColumnCollection Columns { get; } = new GridColumnCollection();
         public AutoGenerateColumnsMode AutoGenerateColumns { get; set; }
+
+        /// <summary>Columns for the fields of a DataTable source (FieldName the column's name, Header its caption), as AutoGenerateColumns says.</summary>
+        protected override void OnItemsSourceChanged() {
+            var table = ItemsSource as System.Data.DataTable ?? (ItemsSource as System.Data.DataView)?.Table;
+            if (table == null || AutoGenerateColumns == AutoGenerateColumnsMode.None || (AutoGenerateColumns == AutoGenerateColumnsMode.KeepOld && Columns.Count > 0)) return;
+            if (AutoGenerateColumns == AutoGenerateColumnsMode.RemoveOld) Columns.Clear();
+            foreach (System.Data.DataColumn column in table.Columns)
+                if (!Columns.Any(c => c.FieldName == column.ColumnName)) Columns.Add(new GridColumn { FieldName = column.ColumnName, Header = column.Caption });
+        }
 
         public object GetCellValue(int rowHandle, ColumnBase column) {
             var row = rowHandle >= 0 && rowHandle < Rows.Count ? Rows[rowHandle] : null;
