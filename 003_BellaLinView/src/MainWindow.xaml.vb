@@ -59,6 +59,9 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
         btnExportar.SetBinding(BotonExportar.DefaultDocumentNameProperty, New Binding("Dashboard.Nombre") With {.Source = WindowContent})
 
         InitializeGalleryPallete()
+        ' The legend and markers check items show and set those options of the selected panel.
+        propertyShowLegend.SetBinding(BarCheckItem.IsCheckedProperty, New Binding("SelectedReportViewModel.SelectedPanelViewModel.GraficoMostrarLeyenda") With {.Source = AppViewModel, .Mode = BindingMode.TwoWay})
+        propertyShowMarkers.SetBinding(BarCheckItem.IsCheckedProperty, New Binding("SelectedReportViewModel.SelectedPanelViewModel.GraficoMostrarMarcadores") With {.Source = AppViewModel, .Mode = BindingMode.TwoWay})
 
     End Sub
 
@@ -73,6 +76,12 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
     Private Sub InitializeGalleryPallete()
         Dim popup = DirectCast(btnColorPalette.PopupControl, GalleryDropDownPopupMenu)
         AddHandler popup.Opening, AddressOf OnColorPalletePopupOpening
+        ' One item a palette; checking one gives it to the selected panel.
+        Dim palettes As New GalleryItemGroup
+        For Each palette In ChartFactory.AvaliablePalettes
+            palettes.Items.Add(New GalleryItem With {.DataContext = palette, .Caption = palette.PaletteName})
+        Next
+        popup.Gallery.Groups.Add(palettes)
         ' Only gallery items present at this point get the binding. IsChecked is true when the
         ' selected panel's palette equals the item's DataContext, and TwoWay writes a check back
         ' through the converter.
