@@ -12,10 +12,6 @@ Partial Public Class PanelSaveReportInRegisteredServer
 
 
     ''' <summary>
-    ''' Rebuild the server list and then tell bindings that any property may have changed, since the
-    ''' selected server can be replaced.
-    ''' </summary>
-    ''' <summary>
     ''' Starts on the server and folder the dashboard came from, and follows changes of the
     ''' configured servers.
     ''' </summary>
@@ -31,6 +27,10 @@ Partial Public Class PanelSaveReportInRegisteredServer
         DataContext = New Clon(Me)
     End Sub
 
+    ''' <summary>
+    ''' Rebuild the server list and then tell bindings that any property may have changed, since the
+    ''' selected server can be replaced.
+    ''' </summary>
     Private Sub OnCommonConfigurationChanged()
         UpdateServers()
         Me.NotifySomePropertiesMightHaveChanged()

@@ -39,7 +39,15 @@ Public Class QueryColumnViewModelCollection
         e As Specialized.NotifyCollectionChangedEventArgs)
         MyBase.ActualizarViewModelsColumnas(sender, e)
         NotifyColumnViewModelsAliasInternoMightHaveChanged()
+        ' Each column's change of type (measure or dimension) is followed once.
+        If ColumnasSeguidas Is Nothing Then ColumnasSeguidas = New HashSet(Of QueryColumn)
+        For Each col In Models
+            If ColumnasSeguidas.Add(col) Then AddHandler col.CalculatedColumnIsMeasureChanged, AddressOf OnColumnTypeChanged
+        Next
     End Sub
+
+    ''' <summary>Set on first use: the base constructor already lists the columns.</summary>
+    Private ColumnasSeguidas As HashSet(Of QueryColumn)
 
     Private Sub OnColumnTypeChanged(col As QueryColumn, e As EventArgs)
         Dim vm = GetViewModel(col)
