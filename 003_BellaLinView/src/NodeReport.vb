@@ -26,6 +26,7 @@ Partial Public Class NodeReport
     Texto = report.Name
     ObtenedorHijos = Function() report.Sheets
     ConstructorNodos = Function(sheet) New NodeSheet(CType(sheet, Sheet), ReportViewModel, wc, changeSelected)
+    Comandos = Commands()
   End Sub
 
 
