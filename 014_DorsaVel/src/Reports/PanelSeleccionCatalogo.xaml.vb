@@ -289,6 +289,7 @@ Partial Public Class PanelSeleccionCatalogo
             If TypeOf loaded Is ICommonCatalog Then
 
                 Me.Catalog = DirectCast(loaded, ICommonCatalog)
+                RecordarCatalogoReciente()
 
             ElseIf TypeOf loaded Is ICube Then
 
@@ -309,6 +310,18 @@ Partial Public Class PanelSeleccionCatalogo
             Return False
         End Try
     End Function
+
+    ''' <summary>
+    ''' The chosen catalog goes first in the recent catalogs that this panel lists, keeping the
+    ''' language it was last shown in.
+    ''' </summary>
+    Private Sub RecordarCatalogoReciente()
+        Dim location = Me.SelectedCatalogLocation
+        Dim reciente = If(Me.CatalogosRecientes.FirstOrDefault(Function(r) r.Location?.Localizator = location.Localizator), New RecentCatalog With {.Location = location})
+        reciente.Date = Date.Now
+        Files.RecentCatalogs.Directory.Create()
+        Files.RecentCatalogs.WriteAllText({reciente}.Concat(Me.CatalogosRecientes.Where(Function(r) r IsNot reciente)).ToList.SydadexSerialize)
+    End Sub
 
     Public Shared Function Show() As IReadableFileLocation
         Return Show(Nothing)
