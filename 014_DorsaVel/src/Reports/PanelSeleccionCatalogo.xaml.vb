@@ -85,8 +85,16 @@ Partial Public Class PanelSeleccionCatalogo
 
             Me._SelectedServer = Value
             Me.CatalogDefinitionSeleccionado = Nothing
+            ' The server's catalogs are shown to choose from.
+            Me.ControlServidorRegistrado.Mostrar(Value?.Catalogs, Nothing)
         End Set
     End Property
+
+    ''' <summary>A catalog chosen among the server's is the selected catalog.</summary>
+    Private Sub ControlServidorRegistrado_SelectedItemChanged(sender As Object, e As RoutedPropertyChangedEventArgs(Of Object))
+        Dim nodo = TryCast(e.NewValue, Controls.NodoCatalogDefinition)
+        If nodo IsNot Nothing Then Me.CatalogDefinitionSeleccionado = nodo.CatalogDefinition
+    End Sub
 
     Public Property DisplayCatalogPath As String
         Get
