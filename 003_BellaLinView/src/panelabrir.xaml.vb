@@ -60,6 +60,11 @@ Partial Public Class PanelAbrir
         NotifySomePropertiesMightHaveChanged()
     End Sub
 
+    ''' <summary>The reports of the server chosen are shown to open one.</summary>
+    Private Sub OnRegisteredServerSelected(sender As Object, e As SelectionChangedEventArgs)
+        ControlItemsServidorRegistrado.Mostrar(Nothing, TryCast(CType(sender, ComboBox).SelectedItem, RegisteredServer)?.Reports)
+    End Sub
+
     Private Async Sub ControlItemsServidorRegistrado_Open(serverItem As IFileDefinition)
         ' Directories and non-report items are ignored.
         If TypeOf serverItem Is ReportDefinition AndAlso Not serverItem.Cast(Of ReportDefinition)().IsDirectory Then
