@@ -37,6 +37,12 @@ Public MustInherit Class BotonesPanelType
         ' Clicking the main part brings back the last type in this family; the dropdown uses
         ' CambiarPanelTypeCommand.
         Command = New Comando(Sub() SetPreviousPanelType)
+        ' The drop-down offers each type of the family.
+        Dim menu As New PopupMenu
+        For Each tipo In [Enum].GetValues(GetType(PanelType)).Cast(Of PanelType).Where(Function(t) SuperTypes.Contains(t.SuperType))
+            menu.Items.Add(New BarButtonItem With {.Content = tipo.ToString, .Command = CambiarPanelTypeCommand, .CommandParameter = tipo})
+        Next
+        PopupControl = menu
     End Sub
 
 

@@ -61,6 +61,11 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
         InitializeGalleryPallete()
         ' The legend and markers check items show and set those options of the selected panel.
         propertyShowLegend.SetBinding(BarCheckItem.IsCheckedProperty, New Binding("SelectedReportViewModel.SelectedPanelViewModel.GraficoMostrarLeyenda") With {.Source = AppViewModel, .Mode = BindingMode.TwoWay})
+        ' The report group runs the window content's commands; the panel type group shows and sets the selected panel's type.
+        For Each item In {WindowContent.NewReportCommand, WindowContent.ReexecuteQueriesCommand, WindowContent.GoToDashboardHomeCommand}.CreateBarItems()
+            grupoInforme.Items.Add(item)
+        Next
+        tiposPanel.SetBinding(RibbonPageGroupPanelTypeSelector.PanelTypeProperty, New Binding("SelectedReportViewModel.SelectedPanelViewModel.TipoPanel") With {.Source = AppViewModel, .Mode = BindingMode.TwoWay})
         propertyShowMarkers.SetBinding(BarCheckItem.IsCheckedProperty, New Binding("SelectedReportViewModel.SelectedPanelViewModel.GraficoMostrarMarcadores") With {.Source = AppViewModel, .Mode = BindingMode.TwoWay})
 
     End Sub

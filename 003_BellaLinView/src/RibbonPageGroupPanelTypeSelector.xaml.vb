@@ -6,6 +6,18 @@ Public Class RibbonPageGroupPanelTypeSelector
     Inherits RibbonPageGroup
 
     ''' <summary>
+    ''' Each family's button placed in the group shows the group's type and sets it.
+    ''' </summary>
+    Public Sub New()
+        AddHandler Items.CollectionChanged, Sub(sender, e)
+                                                For Each boton In If(e.NewItems, New ArrayList).OfType(Of BotonesPanelType)()
+                                                    boton.SetBinding(BotonesPanelType.PanelTypeProperty, New Binding(NameOf(PanelType)) With {.Source = Me, .Mode = BindingMode.TwoWay})
+                                                Next
+                                            End Sub
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
     ''' Registered with no metadata, so it has no change callback and its default is the type's
     ''' default.
     ''' </summary>

@@ -284,7 +284,7 @@ Public Class WindowContent
         End If
     End Sub
 
-    Public ReadOnly Property ReexecuteQueriesCommand As New Wpf.Comando(Sub() ExecuteAll(), Function() SelectedReportViewModel IsNot Nothing)
+    Public ReadOnly Property ReexecuteQueriesCommand As New Wpf.Comando(Common.Language.Literals.UpdateReport, Sub() ExecuteAll(), Function() SelectedReportViewModel IsNot Nothing)
     ''' <summary>
     ''' The catalog is reloaded and parameters are asked for before the queries run. The
     ''' parameter panel is considered only when the report's panels use variables. Needs a
@@ -298,7 +298,7 @@ Public Class WindowContent
         End If
         SelectedReportViewModel.ExecuteAll()
     End Sub
-    Public ReadOnly Property GoToDashboardHomeCommand As New Wpf.Comando(Sub() GoToDashboardHome(), Function() Dashboard IsNot Nothing)
+    Public ReadOnly Property GoToDashboardHomeCommand As New Wpf.Comando(Common.Language.Literals.Start, Sub() GoToDashboardHome(), Function() Dashboard IsNot Nothing)
     Public ReadOnly Property NewReportCommand As New Wpf.Comando(Common.Language.Literals.NewReport, Sub() NewReport())
 
     Private Sub NewReport()
