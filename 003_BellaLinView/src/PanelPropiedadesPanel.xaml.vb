@@ -14,6 +14,10 @@ Public Class PanelPropiedadesPanel
     <PanelBase.EvitarModificado>
     Public Property VistaSeleccionada As VistasPropiedadesPanel
 
+    ''' <summary>The view the panel shows now; the selection-required option is for charts.</summary>
+    <PanelBase.EvitarModificado>
+    Public Property ActualView As FrameworkElement
+
 #Region "Propiedades"
 
     <ModelProperty>

@@ -1219,7 +1219,7 @@ Public Class PanelViewModel
 
         ' A Nothing property name notifies every property at once. The data-input notifications
         ' below run whether or not the dialog was accepted.
-        If VentanaBase.MostrarVentana(New PanelPropiedadesPanel(Panel)) Then
+        If VentanaBase.MostrarVentana(New PanelPropiedadesPanel(Panel) With {.ActualView = Vista.ActualView}) Then
             RaisePropertyChanged(Nothing)
             NotifyReportFontPropertiesMightHaveChanged()
         End If
