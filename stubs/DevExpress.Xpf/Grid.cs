@@ -236,13 +236,19 @@ namespace DevExpress.Xpf.Grid {
         public GridColumnCollection Columns { get; } = new GridColumnCollection();
         public AutoGenerateColumnsMode AutoGenerateColumns { get; set; }
 
-        /// <summary>Columns for the fields of a DataTable source (FieldName the column's name, Header its caption), as AutoGenerateColumns says.</summary>
+        /// <summary>
+        /// Columns for the fields of the source, as AutoGenerateColumns says: a DataTable's columns (FieldName the
+        /// column's name, Header its caption), or the public properties of a list's items.
+        /// </summary>
         protected override void OnItemsSourceChanged() {
             var table = ItemsSource as System.Data.DataTable ?? (ItemsSource as System.Data.DataView)?.Table;
-            if (table == null || AutoGenerateColumns == AutoGenerateColumnsMode.None || (AutoGenerateColumns == AutoGenerateColumnsMode.KeepOld && Columns.Count > 0)) return;
+            var itemType = ItemsSource?.GetType().GetInterfaces().FirstOrDefault(i => i.IsGenericType && i.GetGenericTypeDefinition() == typeof(IEnumerable<>))?.GetGenericArguments()[0];
+            var fields = table != null ? table.Columns.Cast<System.Data.DataColumn>().Select(c => new { Name = c.ColumnName, Caption = c.Caption })
+                : itemType?.GetProperties().Select(p => new { Name = p.Name, Caption = p.Name });
+            if (fields == null || AutoGenerateColumns == AutoGenerateColumnsMode.None || (AutoGenerateColumns == AutoGenerateColumnsMode.KeepOld && Columns.Count > 0)) return;
             if (AutoGenerateColumns == AutoGenerateColumnsMode.RemoveOld) Columns.Clear();
-            foreach (System.Data.DataColumn column in table.Columns)
-                if (!Columns.Any(c => c.FieldName == column.ColumnName)) Columns.Add(new GridColumn { FieldName = column.ColumnName, Header = column.Caption });
+            foreach (var field in fields.ToList())
+                if (!Columns.Any(c => c.FieldName == field.Name)) Columns.Add(new GridColumn { FieldName = field.Name, Header = field.Caption });
         }
 
         public object GetCellValue(int rowHandle, ColumnBase column) {
