@@ -43,8 +43,16 @@ Partial Public Class PanelSaveReportInRegisteredServer
         End Get
         Set(value As RegisteredServer)
             _SelectedServer = value
+            ' The server's folders and reports are shown to choose where to save.
+            Carpetas.Mostrar(Nothing, value?.Reports)
         End Set
     End Property
+
+    ''' <summary>A folder or report picked on the server is where the dashboard is saved.</summary>
+    Private Sub OnServerItemSelected(sender As Object, e As RoutedPropertyChangedEventArgs(Of Object))
+        SelectedReportDefinition = If(TryCast(e.NewValue, Wpf.Controls.NodosQueryReportDefinitions)?.ReportDefinition, TryCast(TryCast(e.NewValue, Wpf.Controls.NodoServerItemBase)?.ServerItem, ReportDefinition))
+        Me.NotifySomePropertiesMightHaveChanged()
+    End Sub
 
     Private _SelectedReportDefinition As ReportDefinition
 
