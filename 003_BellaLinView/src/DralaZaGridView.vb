@@ -61,6 +61,8 @@ Namespace Global.DorsaVel.Reports
             If _DataGrid IsNot Nothing Then RemoveHandler CType(_DataGrid.SelectedItems, Specialized.INotifyCollectionChanged).CollectionChanged, AddressOf OnSelectedItemsChanged
             _DataGrid = TryCast(GetTemplateChild("DataGrid"), GridControl)
             If _DataGrid IsNot Nothing Then AddHandler CType(_DataGrid.SelectedItems, Specialized.INotifyCollectionChanged).CollectionChanged, AddressOf OnSelectedItemsChanged
+            ' A change of the grid's filter is told as FilterChanged.
+            If _DataGrid IsNot Nothing Then ComponentModel.DependencyPropertyDescriptor.FromProperty(DataControlBase.FilterStringProperty, GetType(GridControl)).AddValueChanged(_DataGrid, Sub() RaiseEvent FilterChanged(Me, New RoutedEventArgs(FilterChangedEvent)))
         End Sub
 
 #Region "Selection"
