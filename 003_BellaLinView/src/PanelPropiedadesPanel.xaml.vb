@@ -95,6 +95,8 @@ Public Class PanelPropiedadesPanel
         ConsultaIsSelectAll = _panel.Consulta.IsSelectAll
 
         EstablecerViewModel(panel, False)
+        ' The query's columns, whose value a business action takes with a double-click.
+        columnasDataInput.NodoPadre = New NodosDataInput(_panel.Consulta, Me)
         ' The width starts at 550, and the height starts at the panel's minimum.
         StartSize = New Size(550, MinHeight)
         Modificado = True
