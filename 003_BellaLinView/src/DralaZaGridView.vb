@@ -11,7 +11,7 @@ Namespace Global.DorsaVel.Reports
     ''' </summary>
     Public Class DralaZaGridView
         Inherits Control
-        Implements IControlConSeleccion
+        Implements IControlConSeleccion, IPrintable
 
         Public Shared ReadOnly ItemsSourceProperty As DependencyProperty =
             DependencyProperty.Register("ItemsSource", GetType(DataTable), GetType(DralaZaGridView), New FrameworkPropertyMetadata(AddressOf OnItemsSourceChanged))
@@ -61,6 +61,8 @@ Namespace Global.DorsaVel.Reports
             If _DataGrid IsNot Nothing Then RemoveHandler CType(_DataGrid.SelectedItems, Specialized.INotifyCollectionChanged).CollectionChanged, AddressOf OnSelectedItemsChanged
             _DataGrid = TryCast(GetTemplateChild("DataGrid"), GridControl)
             If _DataGrid IsNot Nothing Then AddHandler CType(_DataGrid.SelectedItems, Specialized.INotifyCollectionChanged).CollectionChanged, AddressOf OnSelectedItemsChanged
+            ' A change of the grid's filter is told as FilterChanged.
+            If _DataGrid IsNot Nothing Then ComponentModel.DependencyPropertyDescriptor.FromProperty(DataControlBase.FilterStringProperty, GetType(GridControl)).AddValueChanged(_DataGrid, Sub() RaiseEvent FilterChanged(Me, New RoutedEventArgs(FilterChangedEvent)))
         End Sub
 
 #Region "Selection"
@@ -120,6 +122,11 @@ Namespace Global.DorsaVel.Reports
         End Sub
 
 #End Region
+
+        ''' <summary>The grid's rows, to print or export.</summary>
+        Public Function PrintableLink() As DevExpress.Xpf.Printing.LinkBase Implements IPrintable.PrintableLink
+            Return New DevExpress.Xpf.Printing.PrintableControlLink(DataGrid.View)
+        End Function
 
 #Region "Layout"
 

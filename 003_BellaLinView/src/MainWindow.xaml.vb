@@ -54,8 +54,19 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
 
         PanelNuevo.EstablecerDataContext(AppViewModel)
         PanelAbrir.EstablecerDataContext(AppViewModel)
+        ' The export button prints and exports the sheet shown, named after the dashboard.
+        btnExportar.SetBinding(BotonExportar.ElementProperty, New Binding(NameOf(WindowContent.ReportDisposition)) With {.Source = WindowContent})
+        btnExportar.SetBinding(BotonExportar.DefaultDocumentNameProperty, New Binding("Dashboard.Nombre") With {.Source = WindowContent})
 
         InitializeGalleryPallete()
+        ' The legend and markers check items show and set those options of the selected panel.
+        propertyShowLegend.SetBinding(BarCheckItem.IsCheckedProperty, New Binding("SelectedReportViewModel.SelectedPanelViewModel.GraficoMostrarLeyenda") With {.Source = AppViewModel, .Mode = BindingMode.TwoWay})
+        ' The report group runs the window content's commands; the panel type group shows and sets the selected panel's type.
+        For Each item In {WindowContent.NewReportCommand, WindowContent.ReexecuteQueriesCommand, WindowContent.GoToDashboardHomeCommand}.CreateBarItems()
+            grupoInforme.Items.Add(item)
+        Next
+        tiposPanel.SetBinding(RibbonPageGroupPanelTypeSelector.PanelTypeProperty, New Binding("SelectedReportViewModel.SelectedPanelViewModel.TipoPanel") With {.Source = AppViewModel, .Mode = BindingMode.TwoWay})
+        propertyShowMarkers.SetBinding(BarCheckItem.IsCheckedProperty, New Binding("SelectedReportViewModel.SelectedPanelViewModel.GraficoMostrarMarcadores") With {.Source = AppViewModel, .Mode = BindingMode.TwoWay})
 
     End Sub
 
@@ -70,6 +81,12 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
     Private Sub InitializeGalleryPallete()
         Dim popup = DirectCast(btnColorPalette.PopupControl, GalleryDropDownPopupMenu)
         AddHandler popup.Opening, AddressOf OnColorPalletePopupOpening
+        ' One item a palette; checking one gives it to the selected panel.
+        Dim palettes As New GalleryItemGroup
+        For Each palette In ChartFactory.AvaliablePalettes
+            palettes.Items.Add(New GalleryItem With {.DataContext = palette, .Caption = palette.PaletteName})
+        Next
+        popup.Gallery.Groups.Add(palettes)
         ' Only gallery items present at this point get the binding. IsChecked is true when the
         ' selected panel's palette equals the item's DataContext, and TwoWay writes a check back
         ' through the converter.

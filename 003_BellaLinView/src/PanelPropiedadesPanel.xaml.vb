@@ -14,6 +14,10 @@ Public Class PanelPropiedadesPanel
     <PanelBase.EvitarModificado>
     Public Property VistaSeleccionada As VistasPropiedadesPanel
 
+    ''' <summary>The view the panel shows now; the selection-required option is for charts.</summary>
+    <PanelBase.EvitarModificado>
+    Public Property ActualView As FrameworkElement
+
 #Region "Propiedades"
 
     <ModelProperty>
@@ -91,6 +95,8 @@ Public Class PanelPropiedadesPanel
         ConsultaIsSelectAll = _panel.Consulta.IsSelectAll
 
         EstablecerViewModel(panel, False)
+        ' The query's columns, whose value a business action takes with a double-click.
+        columnasDataInput.NodoPadre = New NodosDataInput(_panel.Consulta, Me)
         ' The width starts at 550, and the height starts at the panel's minimum.
         StartSize = New Size(550, MinHeight)
         Modificado = True

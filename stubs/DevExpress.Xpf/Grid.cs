@@ -130,6 +130,8 @@ namespace DevExpress.Xpf.Grid {
 
         protected DataViewBase() { Commands = new GridViewCommands(this); }
 
+        public bool AllowEditing { get => (bool)GetValue(AllowEditingProperty); set => SetValue(AllowEditingProperty, value); }
+
         public DataControlBase DataControl { get; internal set; }
         public GridViewCommands Commands { get; }
         public bool SearchPanelVisible { get; set; }
@@ -201,7 +203,7 @@ namespace DevExpress.Xpf.Grid {
     }
 
     public abstract class DataControlBase : Control {
-        public static readonly DependencyProperty ItemsSourceProperty = DependencyProperty.Register("ItemsSource", typeof(object), typeof(DataControlBase));
+        public static readonly DependencyProperty ItemsSourceProperty = DependencyProperty.Register("ItemsSource", typeof(object), typeof(DataControlBase), new PropertyMetadata(null, (d, e) => ((DataControlBase)d).OnItemsSourceChanged()));
         public static readonly DependencyProperty ViewProperty = DependencyProperty.Register("View", typeof(DataViewBase), typeof(DataControlBase), new PropertyMetadata(null, OnViewChanged));
         public static readonly DependencyProperty FilterStringProperty = DependencyProperty.Register("FilterString", typeof(string), typeof(DataControlBase));
 
@@ -210,6 +212,8 @@ namespace DevExpress.Xpf.Grid {
         public string FilterString { get => (string)GetValue(FilterStringProperty); set => SetValue(FilterStringProperty, value); }
         public IList SelectedItems { get; } = new ObservableCollection<object>();
         public MultiSelectMode SelectionMode { get; set; }
+
+        protected virtual void OnItemsSourceChanged() { }
 
         static void OnViewChanged(DependencyObject d, DependencyPropertyChangedEventArgs e) {
             if (e.NewValue is DataViewBase view) view.DataControl = (DataControlBase)d;
@@ -231,6 +235,21 @@ namespace DevExpress.Xpf.Grid {
 
         public GridColumnCollection Columns { get; } = new GridColumnCollection();
         public AutoGenerateColumnsMode AutoGenerateColumns { get; set; }
+
+        /// <summary>
+        /// Columns for the fields of the source, as AutoGenerateColumns says: a DataTable's columns (FieldName the
+        /// column's name, Header its caption), or the public properties of a list's items.
+        /// </summary>
+        protected override void OnItemsSourceChanged() {
+            var table = ItemsSource as System.Data.DataTable ?? (ItemsSource as System.Data.DataView)?.Table;
+            var itemType = ItemsSource?.GetType().GetInterfaces().FirstOrDefault(i => i.IsGenericType && i.GetGenericTypeDefinition() == typeof(IEnumerable<>))?.GetGenericArguments()[0];
+            var fields = table != null ? table.Columns.Cast<System.Data.DataColumn>().Select(c => new { Name = c.ColumnName, Caption = c.Caption })
+                : itemType?.GetProperties().Select(p => new { Name = p.Name, Caption = p.Name });
+            if (fields == null || AutoGenerateColumns == AutoGenerateColumnsMode.None || (AutoGenerateColumns == AutoGenerateColumnsMode.KeepOld && Columns.Count > 0)) return;
+            if (AutoGenerateColumns == AutoGenerateColumnsMode.RemoveOld) Columns.Clear();
+            foreach (var field in fields.ToList())
+                if (!Columns.Any(c => c.FieldName == field.Name)) Columns.Add(new GridColumn { FieldName = field.Name, Header = field.Caption });
+        }
 
         public object GetCellValue(int rowHandle, ColumnBase column) {
             var row = rowHandle >= 0 && rowHandle < Rows.Count ? Rows[rowHandle] : null;
