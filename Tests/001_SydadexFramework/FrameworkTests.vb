@@ -37,4 +37,16 @@ Public Class FrameworkTests
         Assert.Null(Criptografia.TryDesencripta("no es base64"))
     End Sub
 
+    <Fact>
+    Public Sub Log_ProcesoAgrupaSusLineasHastaSuFin()
+        Dim log As New Sydadex.Framework.Reflection.Log
+        Dim proceso = log.IniciaProceso("Conectar")
+        log.AgregarLog("Descarga")
+        proceso.Fin()
+        log.AgregarLog("Después")
+        Dim lineas = log.TodasLasLineas.ToList
+        Assert.Equal({"Conectar", "Descarga", "Fin", "Después"}, lineas.Select(Function(l) l.Texto).ToArray)
+        Assert.Equal({0, proceso.ID, proceso.ID, 0}, lineas.Select(Function(l) l.IdPadre).ToArray)
+    End Sub
+
 End Class

@@ -61,6 +61,25 @@ Namespace SydadexUI
                 Assert.DoesNotContain("Administración de usuarios", todas)
             End Using
         End Sub
+
+        <Fact>
+        Public Sub ElMenuVerLlevaAlDisenadorDeCatalogosConSusAccionesDeAdministracion()
+            Using frm As New frmDesktop
+                Dim cat As Catalogo = Nothing
+                Dim r = SolucionConCatalogo(cat)
+                r.Aplicaciones.NuevaAplicacion().Catalogo = cat
+                frm.AbrirSolucion(r)
+                Dim menu = Function(texto As String) frm.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(m) m.Text = texto)
+                ' The application opens first: the catalog actions of File wait for the catalog view.
+                Assert.DoesNotContain("Abrir catálogo", Textos(menu("Archivo").DropDown))
+
+                menu("Ver").DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Catálogos").PerformClick()
+                Assert.Contains("Abrir catálogo", Textos(menu("Archivo").DropDown))
+                ' The catalog opened there (as Abrir catálogo does): its designer-only actions are checked against the open solution.
+                frm.VisionCatalogo.Catalogo = cat
+                Assert.Contains("Administración de librerías", Textos(menu("Administración").DropDown))
+            End Using
+        End Sub
     End Class
 
     ''' <summary>The desktop's own File commands: a new solution saved as .bi and opened again.</summary>

@@ -64,8 +64,9 @@ Public Class Log
     ''' </summary>
     ''' <param name="s">Descripción</param>
     Public Function IniciaProceso(s As String) As LineaLog
-
-        Return Nothing
+        ' The new line stays current until its Fin makes its parent current again.
+        LineaActual = New LineaLog(Me, LineaActual, s)
+        Return LineaActual
     End Function
 
 

@@ -85,11 +85,12 @@ Namespace Comun
         End Function
 
         ''' <summary>
-        ''' El usuario conectado puede ver la acción según los atributos del miembro y el estado de la solución.
+        ''' El usuario conectado puede ver la acción según los atributos del miembro y el estado de la solución:
+        ''' la del elemento de las acciones o, si no tienen elemento (las de una visión), la que abre el escritorio.
         ''' Sin solución abierta (trabajo local, sin servidor) quedan las que no piden nada de ella.
         ''' </summary>
-        Public Function ConPermiso() As Boolean
-            Dim r As Sydadex.BI.Repositorio.Repo = Acciones.Repo
+        Public Function ConPermiso(Optional ByVal solucion As Sydadex.BI.Repositorio.Repo = Nothing) As Boolean
+            Dim r As Sydadex.BI.Repositorio.Repo = If(Acciones.Repo, solucion)
             If r Is Nothing Then
                 Return Not (Tiene(GetType(SoloModoConectado)) Or Tiene(GetType(SoloServidorAttribute)) Or Tiene(GetType(SoloAdministradoresAttribute)) _
                     Or Tiene(GetType(SoloDisenadoresAttribute)) Or Tiene(GetType(SoloPropietarioAttribute)) _

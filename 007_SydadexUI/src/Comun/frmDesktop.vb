@@ -21,7 +21,7 @@ Namespace Comun
         Private _VisionAbierta As Vision
         Private ReadOnly Menu As New MenuStrip With {.Dock = DockStyle.Top}
         Private ReadOnly Estado As New StatusStrip
-        Private ReadOnly Split As New SplitContainer With {.Dock = DockStyle.Fill, .SplitterDistance = 260}
+        Private ReadOnly Split As New SplitContainer With {.Dock = DockStyle.Fill, .FixedPanel = FixedPanel.Panel1}
         Private ReadOnly Archivo As AccionesArchivo
         Private AccionesRepositorio As AccionesRepo
 
@@ -33,6 +33,7 @@ Namespace Comun
             Controls.Add(Split)
             Controls.Add(Estado)
             Controls.Add(Menu)
+            Split.SplitterDistance = 260
             MainMenuStrip = Menu
             AddHandler _VisionCatalogo.TituloCambiado, AddressOf VisionCambiada
             AddHandler _VisionInformes.TituloCambiado, AddressOf VisionCambiada
@@ -148,6 +149,8 @@ Namespace Comun
             If _Repo IsNot Nothing AndAlso Not _Repo.EsLocal Then _Repo.CerrarSesion()
             _Repo = Nothing
             AccionesRepositorio = Nothing
+            _VisionCatalogo.Catalogo = Nothing
+            _VisionInformes.Aplicacion = Nothing
             Estado.Items.Clear()
             AbrirBienvenida()
         End Sub
@@ -176,13 +179,19 @@ Namespace Comun
             Dim acciones As New List(Of AutoAccion)(Archivo.Items)
             If AccionesRepositorio IsNot Nothing Then acciones.AddRange(AccionesRepositorio.Items)
             If _VisionAbierta IsNot Nothing Then acciones.AddRange(_VisionAbierta.Items)
-            For Each grupo In acciones.Where(Function(a) a.ConPermiso AndAlso Not a.SiempreOculto AndAlso Not a.EsMenuVacio).GroupBy(Function(a) If(String.IsNullOrEmpty(a.GrupoMenu), "Acciones", a.GrupoMenu))
+            For Each grupo In acciones.Where(Function(a) a.ConPermiso(_Repo) AndAlso Not a.SiempreOculto AndAlso Not a.EsMenuVacio).GroupBy(Function(a) If(String.IsNullOrEmpty(a.GrupoMenu), "Acciones", a.GrupoMenu))
                 Dim menuGrupo As New ToolStripMenuItem(grupo.Key)
                 For Each a In grupo.OrderBy(Function(x) x, New ComparerAcciones)
                     menuGrupo.DropDownItems.Add(a.NuevoMenuItem)
                 Next
                 Menu.Items.Add(menuGrupo)
             Next
+            If _Repo Is Nothing Then Return
+            ' Las dos visiones: sus acciones de Archivo (abrir o crear catálogos, aplicaciones) sólo están con la visión abierta.
+            Dim ver As New ToolStripMenuItem("Ver")
+            ver.DropDownItems.Add(New ToolStripMenuItem("Catálogos", Nothing, Sub() VisionCatalogo()) With {.Checked = _VisionAbierta Is _VisionCatalogo})
+            ver.DropDownItems.Add(New ToolStripMenuItem("Aplicaciones", Nothing, Sub() VisionInformes()) With {.Checked = _VisionAbierta Is _VisionInformes})
+            Menu.Items.Add(ver)
         End Sub
 
         ''' <summary>La visión ha cambiado de aplicación, informe o catálogo: sus acciones y su título también.</summary>

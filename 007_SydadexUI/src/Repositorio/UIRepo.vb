@@ -47,7 +47,6 @@ Namespace Repositorio
             CargarInfoTipos()
 
 
-            ' IniciaProceso may return Nothing, so the log is closed only when one was started.
             If Not log Is Nothing Then log.Fin()
 
         End Sub
