@@ -21,6 +21,7 @@ Namespace Comun
         Private _VisionAbierta As Vision
         Private ReadOnly Menu As New MenuStrip With {.Dock = DockStyle.Top}
         Private ReadOnly Estado As New StatusStrip
+        Private ReadOnly lblServidor As New ToolStripStatusLabel
         Private ReadOnly Split As New SplitContainer With {.Dock = DockStyle.Fill, .FixedPanel = FixedPanel.Panel1}
         Private ReadOnly Archivo As AccionesArchivo
         Private AccionesRepositorio As AccionesRepo
@@ -37,6 +38,8 @@ Namespace Comun
             MainMenuStrip = Menu
             AddHandler _VisionCatalogo.TituloCambiado, AddressOf VisionCambiada
             AddHandler _VisionInformes.TituloCambiado, AddressOf VisionCambiada
+            AddHandler _VisionCatalogo.ServidorCambiado, AddressOf ActualizarServidor
+            AddHandler _VisionInformes.ServidorCambiado, AddressOf ActualizarServidor
             KeyPreview = True
             AbrirBienvenida()
         End Sub
@@ -88,6 +91,7 @@ Namespace Comun
             AccionesRepositorio = New AccionesRepo(r, Me)
             Estado.Items.Clear()
             Estado.Items.Add(AccionesRepositorio.tssTareas)
+            Estado.Items.Add(lblServidor)
             Dim ap = r.Aplicaciones.Hijos.OfType(Of BI.Aplicaciones.Aplicacion).FirstOrDefault(Function(a) Not a.EsCarpeta)
             Dim cat = r.Catalogos.Hijos.OfType(Of BI.Catalogos.Catalogo).FirstOrDefault
             If ap IsNot Nothing Then
@@ -171,6 +175,14 @@ Namespace Comun
             Split.Panel2.Controls.Add(c)
             ConstruirMenus()
             ActualizarTitulo(Me, SydadexEmptyEventArgs.Empty)
+            ActualizarServidor(v, SydadexEmptyEventArgs.Empty)
+        End Sub
+
+        ''' <summary>La barra de estado muestra el servidor de datos de la visión abierta.</summary>
+        Private Sub ActualizarServidor(ByVal sender As Object, ByVal e As SydadexEmptyEventArgs)
+            If sender IsNot _VisionAbierta Then Return
+            Dim s = _VisionAbierta.Servidor
+            lblServidor.Text = If(s Is Nothing, String.Empty, s.Nombre)
         End Sub
 
         ''' <summary>Un menú por grupo (Archivo, Administración...) con las acciones permitidas de Archivo, del repositorio y de la visión abierta.</summary>
