@@ -198,12 +198,23 @@ Namespace Comun
                 Next
                 Menu.Items.Add(menuGrupo)
             Next
-            If _Repo Is Nothing Then Return
-            ' Las dos visiones: sus acciones de Archivo (abrir o crear catálogos, aplicaciones) sólo están con la visión abierta.
-            Dim ver As New ToolStripMenuItem("Ver")
-            ver.DropDownItems.Add(New ToolStripMenuItem("Catálogos", Nothing, Sub() VisionCatalogo()) With {.Checked = _VisionAbierta Is _VisionCatalogo})
-            ver.DropDownItems.Add(New ToolStripMenuItem("Aplicaciones", Nothing, Sub() VisionInformes()) With {.Checked = _VisionAbierta Is _VisionInformes})
-            Menu.Items.Add(ver)
+            If _Repo IsNot Nothing Then
+                ' Las dos visiones: sus acciones de Archivo (abrir o crear catálogos, aplicaciones) sólo están con la visión abierta.
+                Dim ver As New ToolStripMenuItem("Ver")
+                ver.DropDownItems.Add(New ToolStripMenuItem("Catálogos", Nothing, Sub() VisionCatalogo()) With {.Checked = _VisionAbierta Is _VisionCatalogo})
+                ver.DropDownItems.Add(New ToolStripMenuItem("Aplicaciones", Nothing, Sub() VisionInformes()) With {.Checked = _VisionAbierta Is _VisionInformes})
+                Menu.Items.Add(ver)
+            End If
+            Dim ayuda As New ToolStripMenuItem("Ayuda")
+            ayuda.DropDownItems.Add("Acerca de", My.Resources.About24, AddressOf AcercaDe)
+            Menu.Items.Add(ayuda)
+        End Sub
+
+        ''' <summary>La ventana Acerca de con la versión instalada del escritorio.</summary>
+        Private Sub AcercaDe(ByVal sender As Object, ByVal e As EventArgs)
+            Using frm As New FrmAcercaDe(_Repo, GetType(frmDesktop).Assembly) With {.VersionDeployment = Deployment.ApplicationVersion.ToString}
+                frm.ShowDialog(Me)
+            End Using
         End Sub
 
         ''' <summary>La visión ha cambiado de aplicación, informe o catálogo: sus acciones y su título también.</summary>
