@@ -87,6 +87,31 @@ Namespace SydadexUI
     Public Class EscritorioTests
 
         <Fact>
+        Public Sub UnaSolucionDelServidorAbreLaAplicacionPredeterminadaDelUsuario()
+            Dim fichero = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
+            Dim libre As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            libre.Start()
+            Dim servidor As New Global.SydadexServer.ServidorSydadex(CType(libre.LocalEndpoint, Net.IPEndPoint).Port, fichero)
+            libre.Stop()
+            servidor.Iniciar()
+            Try
+                Dim r = New Sydadex.BI.Core.ManagerServicioBingo(servidor.Direccion).DescargarRepo()
+                Dim cat = r.Catalogos.NuevoCatalogoRolap()
+                r.Aplicaciones.NuevaAplicacion().Catalogo = cat
+                Dim segunda = r.Aplicaciones.NuevaAplicacion()
+                segunda.Catalogo = cat
+                r.UsuarioConectado.AplicacionPredeterminada = segunda
+                Using frm As New frmDesktop
+                    frm.AbrirSolucion(r)
+                    Assert.Same(segunda, frm.VisionInformes.Aplicacion)
+                End Using
+            Finally
+                servidor.Detener()
+                IO.File.Delete(fichero)
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub UnaSolucionNuevaSeGuardaDesdeElMenuYSeVuelveAAbrir()
             Dim fichero = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
             Try

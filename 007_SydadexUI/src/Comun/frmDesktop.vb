@@ -92,7 +92,9 @@ Namespace Comun
             Estado.Items.Clear()
             Estado.Items.Add(AccionesRepositorio.tssTareas)
             Estado.Items.Add(lblServidor)
-            Dim ap = r.Aplicaciones.Hijos.OfType(Of BI.Aplicaciones.Aplicacion).FirstOrDefault(Function(a) Not a.EsCarpeta)
+            ' La aplicación predeterminada del usuario conectado o, si no tiene, la primera.
+            Dim ap = If(r.UsuarioConectado Is Nothing, Nothing, r.UsuarioConectado.AplicacionPredeterminada)
+            If ap Is Nothing Then ap = r.Aplicaciones.Hijos.OfType(Of BI.Aplicaciones.Aplicacion).FirstOrDefault(Function(a) Not a.EsCarpeta)
             Dim cat = r.Catalogos.Hijos.OfType(Of BI.Catalogos.Catalogo).FirstOrDefault
             If ap IsNot Nothing Then
                 VisionInformes.Aplicacion = ap
