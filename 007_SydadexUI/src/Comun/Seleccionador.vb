@@ -121,7 +121,7 @@ Public Class Seleccionador
     End Sub
 
     Public Shared Sub VerTareasAccion(ByVal tareas As IEnumerable(Of TareaAccion))
-        Using frm As New Consultas.ucTareasAccion(tareas)
+        Using frm As New Consultas.ucTareasAccion(tareas.ToList)
             FrmBasico.Abrir(frm)
         End Using
     End Sub

@@ -27,7 +27,7 @@ Friend Class ucTareasAccion
     End Sub
 
     Public Function Aceptar() As Boolean Implements IBingoForm.Aceptar
-
+        Return True
     End Function
 
     Public Sub Cancelar() Implements IBingoForm.Cancelar
