@@ -63,6 +63,21 @@ Namespace SydadexUI
         End Sub
 
         <Fact>
+        Public Sub UnObjetoSueltoEnElArbolDeFiltrosDeUnaConsultaCreaSuFiltro()
+            Dim cat As Catalogo = Nothing
+            SolucionConCatalogo(cat)
+            Dim objeto = cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoFiltro)
+            Dim consulta = cat.Consultas.NuevaConsulta
+            ' The filters tree of the query dialog (FrmConsulta): the drop goes to the element under the pointer, here the tree's parent.
+            Using tv As New Sydadex.UI.Controles.BingoTreeView(Sydadex.BI.Core.TiposBase.Filtro_consulta) With {.AllowDrop = True}
+                tv.ElementoPadre = consulta.FiltrosConsulta
+                Dim soltar As New DragEventArgs(New DataObject(objeto), 0, -1000, -1000, DragDropEffects.All, DragDropEffects.Move)
+                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tv, {soltar})
+            End Using
+            Assert.Equal("[" & objeto.Nombre & "]", consulta.FiltrosConsulta.Hijos.Single.Nombre)
+        End Sub
+
+        <Fact>
         Public Sub ElMenuVerLlevaAlDisenadorDeCatalogosConSusAccionesDeAdministracion()
             Using frm As New frmDesktop
                 Dim cat As Catalogo = Nothing

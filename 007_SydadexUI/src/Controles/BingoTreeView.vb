@@ -153,6 +153,34 @@ Friend Class BingoTreeView
         If e.KeyCode = Keys.Delete AndAlso el IsNot Nothing AndAlso TypeOf el.UI Is Comun.UIBase Then CType(el.UI, Comun.UIBase).DeletePulsado()
     End Sub
 
+    ''' <summary>Arrastrar un nodo lleva su elemento, si éste admite que se arrastre (y el formulario no ha hecho ya su propio arrastre).</summary>
+    Protected Overrides Sub OnItemDrag(ByVal e As ItemDragEventArgs)
+        MyBase.OnItemDrag(e)
+        If Control.MouseButtons = MouseButtons.None Then Return
+        Dim el = If(TypeOf e.Item Is BingoTreeNode, CType(e.Item, BingoTreeNode).Elemento, Nothing)
+        If el IsNot Nothing AndAlso el.AdmiteDrag Then DoDragDrop(el, DragDropEffects.Copy Or DragDropEffects.Move)
+    End Sub
+
+    ''' <summary>Lo que se suelta sobre el árbol lo recibe el elemento del nodo bajo el puntero (o, fuera de los nodos, el padre del árbol), si admite drops.</summary>
+    Private Function DestinoDrop(ByVal e As DragEventArgs) As ClaseBase
+        Dim n = TryCast(GetNodeAt(PointToClient(New Point(e.X, e.Y))), BingoTreeNode)
+        Dim el = If(n Is Nothing, _ElementoPadre, n.Elemento)
+        If el IsNot Nothing AndAlso el.AdmiteDrop Then Return el
+        Return Nothing
+    End Function
+
+    Protected Overrides Sub OnDragOver(ByVal e As DragEventArgs)
+        Dim el = DestinoDrop(e)
+        If el IsNot Nothing Then el.Elemento_DragOver(Me, e)
+        MyBase.OnDragOver(e)
+    End Sub
+
+    Protected Overrides Sub OnDragDrop(ByVal e As DragEventArgs)
+        Dim el = DestinoDrop(e)
+        If el IsNot Nothing Then el.Elemento_DragDrop(Me, e)
+        MyBase.OnDragDrop(e)
+    End Sub
+
     Protected Overrides Sub OnNodeMouseDoubleClick(ByVal e As TreeNodeMouseClickEventArgs)
         MyBase.OnNodeMouseDoubleClick(e)
         If TypeOf e.Node Is BingoTreeNode Then

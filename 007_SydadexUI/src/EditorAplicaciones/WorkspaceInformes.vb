@@ -54,7 +54,6 @@ Friend Class WorkspaceInformes
             PageCatalogo.Controls.Clear()
             If value IsNot Nothing Then
                 tvCatalogo = New BingoTreeView(value.Objetos, TiposBase.Objeto) With {.Dock = DockStyle.Fill}
-                AddHandler tvCatalogo.ItemDrag, Sub(s, e) tvCatalogo.DoDragDrop(CType(e.Item, BingoTreeNode).Elemento, DragDropEffects.Copy)
                 PageCatalogo.Controls.Add(tvCatalogo)
             End If
         End Set
