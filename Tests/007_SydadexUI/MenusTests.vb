@@ -127,6 +127,24 @@ Namespace SydadexUI
         End Sub
 
         <Fact>
+        Public Sub UnPanelQueTomaElFormatoDeUnaPlantillaCambiaDeControl()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = cat
+            ap.Informes.NuevoInforme()
+            Using frm As New frmDesktop
+                frm.AbrirSolucion(r)
+                ' The new report's first panel, a table.
+                Dim uc = frm.VisionInformes.ucInforme.WorkSpace.ucPanelesBase.First
+                Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucDataGrid)(uc.ControlPanelBase)
+
+                CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.NuevaPlantilla(Sydadex.BI.Aplicaciones.TiposPresentacion.Arbol))
+                Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucArbol)(uc.ControlPanelBase)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub UnaSolucionNuevaSeGuardaDesdeElMenuYSeVuelveAAbrir()
             Dim fichero = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
             Try

@@ -33,15 +33,9 @@ Friend Class ucPanelBase
         _Workspace = miWorkspace
         _ucInforme = miWorkspace.ucInforme
         _PanelBase = miPanel
-        _PropiedadesPanelBase = VinculadorPropiedades.CreaPropiedadesPanelBase(miPanel.TipoPresentacion, miPanel.Propiedades)
         _Acciones = New AutoAcciones(Me, miPanel)
         Dock = DockStyle.Fill
-        ControlPanel = CrearControl()
-        If ControlPanelBase IsNot Nothing Then
-            ControlPanelBase.Dock = DockStyle.Fill
-            Controls.Add(ControlPanelBase)
-            If PropiedadesPanelBase IsNot Nothing Then PropiedadesPanelBase.VincularA(ControlPanel.ControlVinculable)
-        End If
+        MontarControl()
         ' The panel shows its data (or why it has none) from the start.
         ActualizarQuery()
         ToolStripFiltros = New ucToolStripFiltros(Me)
@@ -49,6 +43,43 @@ Friend Class ucPanelBase
         DataInputStrip = New ucDataInputStrip(Me)
         Controls.Add(DataInputStrip)
         CrearToolStripAdhoc()
+        AddHandler miPanel.ConsultaCambiada, AddressOf PanelBase_ConsultaCambiada
+        AddHandler miPanel.PlantillaCambiada, AddressOf PanelBase_PlantillaCambiada
+    End Sub
+
+    ''' <summary>El control del tipo de presentación del panel, con el formato del panel.</summary>
+    Private Sub MontarControl()
+        _PropiedadesPanelBase = VinculadorPropiedades.CreaPropiedadesPanelBase(PanelBase.TipoPresentacion, PanelBase.Propiedades)
+        ControlPanel = CrearControl()
+        If ControlPanelBase IsNot Nothing Then
+            ControlPanelBase.Dock = DockStyle.Fill
+            Controls.Add(ControlPanelBase)
+            ControlPanelBase.BringToFront()
+            If PropiedadesPanelBase IsNot Nothing Then PropiedadesPanelBase.VincularA(ControlPanel.ControlVinculable)
+        End If
+    End Sub
+
+    ''' <summary>Los filtros de la consulta del panel han cambiado: sus datos y los de los paneles que dependen de él se vuelven a leer.</summary>
+    Private Sub PanelBase_ConsultaCambiada(ByVal sender As Object, ByVal e As EventArgs)
+        EstructuraCambiada(Me)
+    End Sub
+
+    ''' <summary>El panel ha tomado el formato (y el tipo de presentación) de una plantilla: su control se vuelve a montar con los mismos datos.</summary>
+    Private Sub PanelBase_PlantillaCambiada(ByVal sender As Object, ByVal e As EventArgs)
+        If ControlPanelBase IsNot Nothing Then
+            Controls.Remove(ControlPanelBase)
+            ControlPanelBase.Dispose()
+        End If
+        MontarControl()
+        If ControlPanel IsNot Nothing AndAlso Query IsNot Nothing Then ControlPanel.Actualizar(Query)
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            RemoveHandler PanelBase.ConsultaCambiada, AddressOf PanelBase_ConsultaCambiada
+            RemoveHandler PanelBase.PlantillaCambiada, AddressOf PanelBase_PlantillaCambiada
+        End If
+        MyBase.Dispose(disposing)
     End Sub
 
     Private Function CrearControl() As IControlPanelBase
