@@ -145,6 +145,26 @@ Namespace SydadexUI
         End Sub
 
         <Fact>
+        Public Sub UnObjetoOcultadoSaleDelArbolDelCatalogoDeLaAplicacion()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            Dim objeto = cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoDimension)
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = cat
+            ap.Informes.NuevoInforme()
+            Using frm As New frmDesktop
+                frm.AbrirSolucion(r)
+                Dim lateral = frm.VisionInformes.PanelLateral
+                Dim arbol = CType(lateral.GetType.GetField("tvCatalogo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(lateral), TreeView)
+                Assert.Equal(1, arbol.Nodes.Count)
+                ' As the object's dialog does when its visibility changes.
+                objeto.Ocultado = True
+                cat.OcultosCambiados()
+                Assert.Equal(0, arbol.Nodes.Count)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub UnaSolucionNuevaSeGuardaDesdeElMenuYSeVuelveAAbrir()
             Dim fichero = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
             Try

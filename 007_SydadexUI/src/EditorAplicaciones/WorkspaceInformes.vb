@@ -20,7 +20,7 @@ Friend Class WorkspaceInformes
     Private ReadOnly PageCatalogo As New KryptonPage("Catálogo")
     Public ReadOnly Property PageFormatos As New KryptonPage("Formato")
     Private _Aplicacion As Aplicacion
-    Private _Catalogo As Catalogo
+    Private WithEvents _Catalogo As Catalogo
 
     Public Sub New()
         Dock = DockStyle.Fill
@@ -58,6 +58,11 @@ Friend Class WorkspaceInformes
             End If
         End Set
     End Property
+
+    ''' <summary>Un objeto del catálogo se ha ocultado o vuelto a mostrar: el árbol se vuelve a leer.</summary>
+    Private Sub _Catalogo_OcultosCambiadosEvent(ByVal sender As Object, ByVal e As EventArgs) Handles _Catalogo.OcultosCambiadosEvent
+        If tvCatalogo IsNot Nothing Then tvCatalogo.ElementoPadre = _Catalogo.Objetos
+    End Sub
 
     ''' <summary>Un informe recién creado en la aplicación pasa a ser el activo.</summary>
     Private Sub NuevoInformeCreado(ByVal sender As Object, ByVal e As SydadexBaseEventArgs)

@@ -57,6 +57,11 @@ Friend Class ucInforme
     Private WithEvents Dependencias As Sydadex.BI.Aplicaciones.Dependencias
     Private WithEvents t As New Timer
 
+    ''' <summary>Una dependencia se ha creado, cambiado o eliminado: sus flechas se vuelven a dibujar.</summary>
+    Private Sub Dependencias_DependenciasCambiadas(ByVal sender As Object, ByVal e As EventArgs) Handles Dependencias.DependenciasCambiadas
+        Me.PendienteDibujarDependencias = True
+    End Sub
+
     Public Sub Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles t.Tick
         ' Once the control is off any form, the timer stops and no more arrows are drawn.
         If Me.ParentForm Is Nothing Then
