@@ -138,8 +138,7 @@ Namespace Comun
 
         ''' <summary>Se puede cerrar la solución si no tiene cambios, o si el usuario los guarda o los descarta.</summary>
         Public Function Cerrarable() As Boolean Implements IFrmBingo.Cerrarable
-            If _Repo Is Nothing OrElse _Repo.EsLocal AndAlso Not _Repo.TieneAlgunCambio Then Return True
-            If Not _Repo.EsLocal Then Return True
+            If _Repo Is Nothing OrElse Not _Repo.TieneAlgunCambio Then Return True
             Select Case Box.TriQuestion("¿Desea guardar los cambios de la solución " & _Repo.Nombre & "?")
                 Case DialogResult.Yes
                     CType(_Repo.UI, UIRepo).GuardarCambios(_Repo)
