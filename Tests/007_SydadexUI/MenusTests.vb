@@ -61,11 +61,108 @@ Namespace SydadexUI
                 Assert.DoesNotContain("Administración de usuarios", todas)
             End Using
         End Sub
+
+        <Fact>
+        Public Sub UnObjetoSueltoEnElArbolDeFiltrosDeUnaConsultaCreaSuFiltro()
+            Dim cat As Catalogo = Nothing
+            SolucionConCatalogo(cat)
+            Dim objeto = cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoFiltro)
+            Dim consulta = cat.Consultas.NuevaConsulta
+            ' The filters tree of the query dialog (FrmConsulta): the drop goes to the element under the pointer, here the tree's parent.
+            Using tv As New Sydadex.UI.Controles.BingoTreeView(Sydadex.BI.Core.TiposBase.Filtro_consulta) With {.AllowDrop = True}
+                tv.ElementoPadre = consulta.FiltrosConsulta
+                Dim soltar As New DragEventArgs(New DataObject(objeto), 0, -1000, -1000, DragDropEffects.All, DragDropEffects.Move)
+                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tv, {soltar})
+            End Using
+            Assert.Equal("[" & objeto.Nombre & "]", consulta.FiltrosConsulta.Hijos.Single.Nombre)
+        End Sub
+
+        <Fact>
+        Public Sub ElMenuVerLlevaAlDisenadorDeCatalogosConSusAccionesDeAdministracion()
+            Using frm As New frmDesktop
+                Dim cat As Catalogo = Nothing
+                Dim r = SolucionConCatalogo(cat)
+                r.Aplicaciones.NuevaAplicacion().Catalogo = cat
+                frm.AbrirSolucion(r)
+                Dim menu = Function(texto As String) frm.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(m) m.Text = texto)
+                ' The application opens first: the catalog actions of File wait for the catalog view.
+                Assert.DoesNotContain("Abrir catálogo", Textos(menu("Archivo").DropDown))
+
+                menu("Ver").DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Catálogos").PerformClick()
+                Assert.Contains("Abrir catálogo", Textos(menu("Archivo").DropDown))
+                ' The catalog opened there (as Abrir catálogo does): its designer-only actions are checked against the open solution.
+                frm.VisionCatalogo.Catalogo = cat
+                Assert.Contains("Administración de librerías", Textos(menu("Administración").DropDown))
+            End Using
+        End Sub
     End Class
 
     ''' <summary>The desktop's own File commands: a new solution saved as .bi and opened again.</summary>
     <Collection("Escritorio")>
     Public Class EscritorioTests
+
+        <Fact>
+        Public Sub UnaSolucionDelServidorAbreLaAplicacionPredeterminadaDelUsuario()
+            Dim fichero = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
+            Dim libre As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            libre.Start()
+            Dim servidor As New Global.SydadexServer.ServidorSydadex(CType(libre.LocalEndpoint, Net.IPEndPoint).Port, fichero)
+            libre.Stop()
+            servidor.Iniciar()
+            Try
+                Dim r = New Sydadex.BI.Core.ManagerServicioBingo(servidor.Direccion).DescargarRepo()
+                Dim cat = r.Catalogos.NuevoCatalogoRolap()
+                r.Aplicaciones.NuevaAplicacion().Catalogo = cat
+                Dim segunda = r.Aplicaciones.NuevaAplicacion()
+                segunda.Catalogo = cat
+                r.UsuarioConectado.AplicacionPredeterminada = segunda
+                Using frm As New frmDesktop
+                    frm.AbrirSolucion(r)
+                    Assert.Same(segunda, frm.VisionInformes.Aplicacion)
+                End Using
+            Finally
+                servidor.Detener()
+                IO.File.Delete(fichero)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub UnPanelQueTomaElFormatoDeUnaPlantillaCambiaDeControl()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = cat
+            ap.Informes.NuevoInforme()
+            Using frm As New frmDesktop
+                frm.AbrirSolucion(r)
+                ' The new report's first panel, a table.
+                Dim uc = frm.VisionInformes.ucInforme.WorkSpace.ucPanelesBase.First
+                Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucDataGrid)(uc.ControlPanelBase)
+
+                CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.NuevaPlantilla(Sydadex.BI.Aplicaciones.TiposPresentacion.Arbol))
+                Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucArbol)(uc.ControlPanelBase)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub UnObjetoOcultadoSaleDelArbolDelCatalogoDeLaAplicacion()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            Dim objeto = cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoDimension)
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = cat
+            ap.Informes.NuevoInforme()
+            Using frm As New frmDesktop
+                frm.AbrirSolucion(r)
+                Dim lateral = frm.VisionInformes.PanelLateral
+                Dim arbol = CType(lateral.GetType.GetField("tvCatalogo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(lateral), TreeView)
+                Assert.Equal(1, arbol.Nodes.Count)
+                ' As the object's dialog does when its visibility changes.
+                objeto.Ocultado = True
+                cat.OcultosCambiados()
+                Assert.Equal(0, arbol.Nodes.Count)
+            End Using
+        End Sub
 
         <Fact>
         Public Sub UnaSolucionNuevaSeGuardaDesdeElMenuYSeVuelveAAbrir()

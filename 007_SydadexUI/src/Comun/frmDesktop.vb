@@ -21,7 +21,8 @@ Namespace Comun
         Private _VisionAbierta As Vision
         Private ReadOnly Menu As New MenuStrip With {.Dock = DockStyle.Top}
         Private ReadOnly Estado As New StatusStrip
-        Private ReadOnly Split As New SplitContainer With {.Dock = DockStyle.Fill, .SplitterDistance = 260}
+        Private ReadOnly lblServidor As New ToolStripStatusLabel
+        Private ReadOnly Split As New SplitContainer With {.Dock = DockStyle.Fill, .FixedPanel = FixedPanel.Panel1}
         Private ReadOnly Archivo As AccionesArchivo
         Private AccionesRepositorio As AccionesRepo
 
@@ -33,9 +34,12 @@ Namespace Comun
             Controls.Add(Split)
             Controls.Add(Estado)
             Controls.Add(Menu)
+            Split.SplitterDistance = 260
             MainMenuStrip = Menu
             AddHandler _VisionCatalogo.TituloCambiado, AddressOf VisionCambiada
             AddHandler _VisionInformes.TituloCambiado, AddressOf VisionCambiada
+            AddHandler _VisionCatalogo.ServidorCambiado, AddressOf ActualizarServidor
+            AddHandler _VisionInformes.ServidorCambiado, AddressOf ActualizarServidor
             KeyPreview = True
             AbrirBienvenida()
         End Sub
@@ -87,7 +91,10 @@ Namespace Comun
             AccionesRepositorio = New AccionesRepo(r, Me)
             Estado.Items.Clear()
             Estado.Items.Add(AccionesRepositorio.tssTareas)
-            Dim ap = r.Aplicaciones.Hijos.OfType(Of BI.Aplicaciones.Aplicacion).FirstOrDefault(Function(a) Not a.EsCarpeta)
+            Estado.Items.Add(lblServidor)
+            ' La aplicación predeterminada del usuario conectado o, si no tiene, la primera.
+            Dim ap = If(r.UsuarioConectado Is Nothing, Nothing, r.UsuarioConectado.AplicacionPredeterminada)
+            If ap Is Nothing Then ap = r.Aplicaciones.Hijos.OfType(Of BI.Aplicaciones.Aplicacion).FirstOrDefault(Function(a) Not a.EsCarpeta)
             Dim cat = r.Catalogos.Hijos.OfType(Of BI.Catalogos.Catalogo).FirstOrDefault
             If ap IsNot Nothing Then
                 VisionInformes.Aplicacion = ap
@@ -131,8 +138,7 @@ Namespace Comun
 
         ''' <summary>Se puede cerrar la solución si no tiene cambios, o si el usuario los guarda o los descarta.</summary>
         Public Function Cerrarable() As Boolean Implements IFrmBingo.Cerrarable
-            If _Repo Is Nothing OrElse _Repo.EsLocal AndAlso Not _Repo.TieneAlgunCambio Then Return True
-            If Not _Repo.EsLocal Then Return True
+            If _Repo Is Nothing OrElse Not _Repo.TieneAlgunCambio Then Return True
             Select Case Box.TriQuestion("¿Desea guardar los cambios de la solución " & _Repo.Nombre & "?")
                 Case DialogResult.Yes
                     CType(_Repo.UI, UIRepo).GuardarCambios(_Repo)
@@ -148,6 +154,8 @@ Namespace Comun
             If _Repo IsNot Nothing AndAlso Not _Repo.EsLocal Then _Repo.CerrarSesion()
             _Repo = Nothing
             AccionesRepositorio = Nothing
+            _VisionCatalogo.Catalogo = Nothing
+            _VisionInformes.Aplicacion = Nothing
             Estado.Items.Clear()
             AbrirBienvenida()
         End Sub
@@ -168,6 +176,14 @@ Namespace Comun
             Split.Panel2.Controls.Add(c)
             ConstruirMenus()
             ActualizarTitulo(Me, SydadexEmptyEventArgs.Empty)
+            ActualizarServidor(v, SydadexEmptyEventArgs.Empty)
+        End Sub
+
+        ''' <summary>La barra de estado muestra el servidor de datos de la visión abierta.</summary>
+        Private Sub ActualizarServidor(ByVal sender As Object, ByVal e As SydadexEmptyEventArgs)
+            If sender IsNot _VisionAbierta Then Return
+            Dim s = _VisionAbierta.Servidor
+            lblServidor.Text = If(s Is Nothing, String.Empty, s.Nombre)
         End Sub
 
         ''' <summary>Un menú por grupo (Archivo, Administración...) con las acciones permitidas de Archivo, del repositorio y de la visión abierta.</summary>
@@ -176,13 +192,30 @@ Namespace Comun
             Dim acciones As New List(Of AutoAccion)(Archivo.Items)
             If AccionesRepositorio IsNot Nothing Then acciones.AddRange(AccionesRepositorio.Items)
             If _VisionAbierta IsNot Nothing Then acciones.AddRange(_VisionAbierta.Items)
-            For Each grupo In acciones.Where(Function(a) a.ConPermiso AndAlso Not a.SiempreOculto AndAlso Not a.EsMenuVacio).GroupBy(Function(a) If(String.IsNullOrEmpty(a.GrupoMenu), "Acciones", a.GrupoMenu))
+            For Each grupo In acciones.Where(Function(a) a.ConPermiso(_Repo) AndAlso Not a.SiempreOculto AndAlso Not a.EsMenuVacio).GroupBy(Function(a) If(String.IsNullOrEmpty(a.GrupoMenu), "Acciones", a.GrupoMenu))
                 Dim menuGrupo As New ToolStripMenuItem(grupo.Key)
                 For Each a In grupo.OrderBy(Function(x) x, New ComparerAcciones)
                     menuGrupo.DropDownItems.Add(a.NuevoMenuItem)
                 Next
                 Menu.Items.Add(menuGrupo)
             Next
+            If _Repo IsNot Nothing Then
+                ' Las dos visiones: sus acciones de Archivo (abrir o crear catálogos, aplicaciones) sólo están con la visión abierta.
+                Dim ver As New ToolStripMenuItem("Ver")
+                ver.DropDownItems.Add(New ToolStripMenuItem("Catálogos", Nothing, Sub() VisionCatalogo()) With {.Checked = _VisionAbierta Is _VisionCatalogo})
+                ver.DropDownItems.Add(New ToolStripMenuItem("Aplicaciones", Nothing, Sub() VisionInformes()) With {.Checked = _VisionAbierta Is _VisionInformes})
+                Menu.Items.Add(ver)
+            End If
+            Dim ayuda As New ToolStripMenuItem("Ayuda")
+            ayuda.DropDownItems.Add("Acerca de", My.Resources.About24, AddressOf AcercaDe)
+            Menu.Items.Add(ayuda)
+        End Sub
+
+        ''' <summary>La ventana Acerca de con la versión instalada del escritorio.</summary>
+        Private Sub AcercaDe(ByVal sender As Object, ByVal e As EventArgs)
+            Using frm As New FrmAcercaDe(_Repo, GetType(frmDesktop).Assembly) With {.VersionDeployment = Deployment.ApplicationVersion.ToString}
+                frm.ShowDialog(Me)
+            End Using
         End Sub
 
         ''' <summary>La visión ha cambiado de aplicación, informe o catálogo: sus acciones y su título también.</summary>
