@@ -39,7 +39,7 @@ namespace Sydadex.Sql {
             if (value is ICustomSerialize) {
                 return ((ICustomSerialize)value).SerializeAs().SydadexSerialize();
             }
-            if (value is Enum || value is Uri || value is FileSystemInfo || value is Guid || value is TimeSpan || value is char || value.GetType().IsDefined(typeof(StringWideningAttribute), true)) {
+            if (value is Enum || value is Uri || value is FileSystemInfo || value is Guid || value is TimeSpan || value is Version || value is char || value.GetType().IsDefined(typeof(StringWideningAttribute), true)) {
                 return (value is FileSystemInfo ? ((FileSystemInfo)value).FullName : value.ToString()).SydadexSerialize();
             }
             string sdlName = value.GetType().NombreSdl();

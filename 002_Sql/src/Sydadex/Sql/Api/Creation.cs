@@ -61,8 +61,9 @@ namespace Sydadex.Sql {
         /// <summary>
         /// The value as the type: itself when it already is one; an expression from Sydadex SQL text
         /// (or from a value, written as its literal); from an expression, the value, list or object
-        /// its text writes as SDL does; an enumeration value from its name; a type written as text
-        /// (StringWidening) from its text; else the value converted.
+        /// its text writes as SDL does; a version or an enumeration value from its text; a type written
+        /// as text (StringWidening) from its text; an interface from its path, as the class of it that
+        /// is written as its path (ICustomSerialize: a file or folder location); else the value converted.
         /// </summary>
         public static object CreateFrom(this Type type, object value, object argument = null) {
             if (value == null || type.IsInstanceOfType(value)) {
@@ -87,6 +88,9 @@ namespace Sydadex.Sql {
             if (value is string && (type == typeof(FileInfo) || type == typeof(DirectoryInfo) || type == typeof(Uri))) {
                 return type == typeof(FileInfo) ? new FileInfo((string)value) : type == typeof(DirectoryInfo) ? (object)new DirectoryInfo((string)value) : ((string)value).ToUri();
             }
+            if (value is string && type == typeof(Version)) {
+                return Version.Parse((string)value);
+            }
             if (type.IsEnum) {
                 return value.ToString().ToEnum(type, null);
             }
@@ -94,6 +98,11 @@ namespace Sydadex.Sql {
                 .FirstOrDefault(m => m.Name == "op_Implicit" && m.ReturnType == type && m.GetParameters().Single().ParameterType == typeof(string)) : null;
             if (widening != null) {
                 return widening.Invoke(null, new[] { value });
+            }
+            Type written = value is string && (type.IsInterface || type.IsAbstract) ? type.ConcreteTypes()
+                .FirstOrDefault(t => typeof(ICustomSerialize).IsAssignableFrom(t) && t.HasConstructorOf(typeof(GenericPathString))) : null;
+            if (written != null) {
+                return Activator.CreateInstance(written, new GenericPathString((string)value));
             }
             return Conversions.ChangeType(value, Nullable.GetUnderlyingType(type) ?? type);
         }
