@@ -17,10 +17,6 @@ Public Class DirectoryLocation
         Me.Directory = directory
     End Sub
 
-    Public Sub New(path As GenericPathString)
-        Directory = path.ConvertTo(Of DirectoryInfo)(Nothing)
-    End Sub
-
     Public ReadOnly Property DirectoryName As String Implements IDirectoryLocation.DirectoryName
         Get
             Return Directory?.Name

@@ -62,8 +62,8 @@ namespace Sydadex.Sql {
         /// The value as the type: itself when it already is one; an expression from Sydadex SQL text
         /// (or from a value, written as its literal); from an expression, the value, list or object
         /// its text writes as SDL does; a version or an enumeration value from its text; a type written
-        /// as text (StringWidening) from its text; an interface from its path, as the class of it that
-        /// is written as its path (ICustomSerialize: a file or folder location); else the value converted.
+        /// as text (StringWidening) from its text; an interface from the text of the file, folder or
+        /// address that its class is written as (ICustomSerialize: a location); else the value converted.
         /// </summary>
         public static object CreateFrom(this Type type, object value, object argument = null) {
             if (value == null || type.IsInstanceOfType(value)) {
@@ -99,10 +99,14 @@ namespace Sydadex.Sql {
             if (widening != null) {
                 return widening.Invoke(null, new[] { value });
             }
-            Type written = value is string && (type.IsInterface || type.IsAbstract) ? type.ConcreteTypes()
-                .FirstOrDefault(t => typeof(ICustomSerialize).IsAssignableFrom(t) && t.HasConstructorOf(typeof(GenericPathString))) : null;
-            if (written != null) {
-                return Activator.CreateInstance(written, new GenericPathString((string)value));
+            if (value is string && (type.IsInterface || type.IsAbstract)) {
+                Uri uri;
+                Type written = Uri.TryCreate((string)value, UriKind.Absolute, out uri) && !uri.IsFile ? typeof(Uri) : typeof(FileSystemInfo);
+                ConstructorInfo constructor = type.ConcreteTypes().Where(t => typeof(ICustomSerialize).IsAssignableFrom(t)).SelectMany(t => t.GetConstructors())
+                    .FirstOrDefault(c => c.GetParameters().Length == 1 && written.IsAssignableFrom(c.GetParameters()[0].ParameterType));
+                if (constructor != null) {
+                    return constructor.Invoke(new[] { constructor.GetParameters()[0].ParameterType.CreateFrom(value) });
+                }
             }
             return Conversions.ChangeType(value, Nullable.GetUnderlyingType(type) ?? type);
         }

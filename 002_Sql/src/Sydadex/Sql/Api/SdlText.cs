@@ -261,6 +261,7 @@ namespace Sydadex.Sql {
                 }
             } else {
                 Fill(result, properties);
+                (result as IInitialize)?.Initialize();
             }
             return result;
         }
