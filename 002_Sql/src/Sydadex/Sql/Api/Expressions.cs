@@ -174,12 +174,14 @@ namespace Sydadex.Sql {
             dictionary.Remove(name);
         }
 
-        /// <summary>A new T with each property of an entry's name set to the entry's value.</summary>
+        /// <summary>A new T with each property of an entry's name (or of an earlier name, ObsoleteName, that T or its interface gives it) set to the entry's value.</summary>
         public static T ConvertTo<T>(this ExpressionDictionary dictionary) {
             object result = typeof(T).Create(null);
             foreach (PropertyInfo property in typeof(T).GetProperties(BindingFlags.Public | BindingFlags.Instance).Where(p => p.CanWrite)) {
-                IExpression expression;
-                if (dictionary.TryGetValue(property.Name, out expression) && expression != null) {
+                IExpression expression = null;
+                IEnumerable<string> obsoleteNames = new[] { property }.Concat(typeof(T).GetInterfaces().Select(i => i.GetProperty(property.Name))).Where(p => p != null)
+                    .SelectMany(p => p.GetCustomAttributes(typeof(ObsoleteName), true).OfType<ObsoleteName>()).Select(o => o.Name);
+                if ((dictionary.TryGetValue(property.Name, out expression) || obsoleteNames.Any(n => dictionary.TryGetValue(n, out expression))) && expression != null) {
                     object value = expression.GetExpressionValue();
                     property.SetValue(result, value is DBNull ? null : property.PropertyType.CreateFrom(value));
                 }
