@@ -46,10 +46,31 @@ Public MustInherit Class CmlConverter
     End Sub
 End Class
 
+''' <summary>
+''' An element that no converter names, such as an HTML tag: the same element, with its attributes
+''' evaluated, its Text as its text and the nodes of the elements it holds.
+''' </summary>
+Public Class CmlMarkupConverter
+    Inherits CmlConverter
+
+    Public Sub New(element As ICmlElement)
+        MyBase.New(element)
+    End Sub
+
+    Public Overrides Function Evaluate(engine As EngineContext) As IEnumerable(Of XNode)
+        Dim node As New XElement(Element.Name)
+        For Each attribute In Element.Attributes.EmptyIfNull
+            If attribute.Key = CommonAttributeNames.Text.ToString Then node.Add(attribute.Value.Evaluate(engine)) Else AddAttribute(node, attribute.Key, attribute.Value, engine)
+        Next
+        node.Add(Evaluate(Items, engine))
+        Return {node}
+    End Function
+End Class
+
 Public Module ExtensionesDeCmlElement
     ''' <summary>
     ''' A component the engine knows by the element's name is referenced; any other element goes to
-    ''' the converter whose Description is its name.
+    ''' the converter whose Description is its name, or else stays as markup.
     ''' </summary>
     <Extension>
     Public Function GetCmlConverter(element As ICmlElement, engine As EngineContext) As CmlConverter
@@ -58,7 +79,7 @@ Public Module ExtensionesDeCmlElement
         Dim converterType = GetType(CmlConverter).Assembly.GetTypes.
             Where(Function(t) t.IsSubclassOf(GetType(CmlConverter)) AndAlso Not t.IsAbstract).
             FirstOrDefault(Function(t) t.GetCustomAttributes(GetType(DescriptionAttribute), False).Cast(Of DescriptionAttribute).Any(Function(d) d.Description.EsEquivalente(element.Name)))
-        If converterType Is Nothing Then Throw New SydadexException(element.Name)
+        If converterType Is Nothing Then Return New CmlMarkupConverter(element)
         Return DirectCast(Activator.CreateInstance(converterType, element), CmlConverter)
     End Function
 

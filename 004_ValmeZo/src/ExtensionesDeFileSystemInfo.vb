@@ -3,16 +3,25 @@ Imports System.Runtime.CompilerServices
 
 Public Module ExtensionesDeFileSystemInfo
     ''' <summary>
-    ''' The engine to run the scripts of a file or folder: one filled from the settings in use.
+    ''' The engine to run the scripts of a file or folder: the settings its folder keeps
+    ''' (OwnEngineContextHeader), filled from those of the folders above it and, above the top
+    ''' one, from the settings in use.
     ''' </summary>
     <Extension>
     Public Function EngineContext(item As FileSystemInfo) As EngineContext
-        Return ValmeZo.EngineContext.Default()
+        Dim folder = If(TryCast(item, DirectoryInfo), TryCast(item, FileInfo)?.Directory)
+        If folder Is Nothing Then Return ValmeZo.EngineContext.Default()
+        Dim engine As New ValmeZo.EngineContext
+        Dim own = folder.OwnEngineContextHeader
+        If own IsNot Nothing Then engine.FillWith(own)
+        engine.FillWith(folder.Parent.EngineContext)
+        Return engine
     End Function
 
     ''' <summary>
     ''' The folder of the site that serves the file: the location of the server's binding that
-    ''' holds it (Files.ServerConfiguration), or Nothing when none does.
+    ''' holds it (Files.ServerConfiguration), else the nearest folder above it whose header marks it
+    ''' as one (IsWebDirectory), or Nothing.
     ''' </summary>
     <Extension>
     Public Function WebDirectory(file As FileInfo) As DirectoryInfo
@@ -20,6 +29,11 @@ Public Module ExtensionesDeFileSystemInfo
         Dim binding = server?.Bindings.EmptyIfNull.FirstOrDefault(
             Function(b) b.Location IsNot Nothing AndAlso
                         file.FullName.StartsWith(b.Location.Localizator.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))
-        Return If(binding Is Nothing, Nothing, New DirectoryInfo(binding.Location.Localizator))
+        If binding IsNot Nothing Then Return New DirectoryInfo(binding.Location.Localizator)
+        Dim folder = file.Directory
+        Do Until folder Is Nothing OrElse If(folder.ConfigFile?.IsWebDirectory, False)
+            folder = folder.Parent
+        Loop
+        Return folder
     End Function
 End Module

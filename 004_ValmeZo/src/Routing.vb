@@ -78,8 +78,16 @@ Public Class RouteFile
         Return Route IsNot Nothing AndAlso Route.Matches(path)
     End Function
 
+    ''' <summary>
+    ''' A Markdown page as an HTML page; a Sydadex XML page as the nodes its elements give in the
+    ''' engine (the file's own when none is given); any other file as it is.
+    ''' </summary>
     Public Function GetResponse(req As ServerRequest, engine As EngineContext) As HttpResponseMessage
-        Return Handler.ToHttpResponse
+        If Handler.IsMarkdown Then Return Handler.NiceMarkdownTransform.ToString.ToHtmlResponseMessage(Net.HttpStatusCode.OK)
+        If Not Handler.IsSydadexXml Then Return Handler.ToHttpResponse
+        engine = If(engine, Handler.EngineContext)
+        engine.CurrentRequest = req
+        Return String.Concat(engine.StartResponse(Handler.ReadSydadexXml.GetCmlConverter(engine))).ToHtmlResponseMessage(Net.HttpStatusCode.OK)
     End Function
 End Class
 
@@ -132,7 +140,7 @@ Public Class SiteRouter
     Public Function GetResponse(request As ServerRequest, throwErrors As Boolean) As HttpResponseMessage
         request.CurrentServer = Me
         Try
-            Return GetRoute(request.Path)?.GetResponse(request, EngineContext.Default)
+            Return GetRoute(request.Path)?.GetResponse(request, Nothing)
         Catch ex As Exception When Not throwErrors
             Return Net.HttpStatusCode.InternalServerError.ToHttpResponseMessage(ex.Message)
         End Try
