@@ -20,8 +20,8 @@ Public Module ExtensionesDeFileSystemInfo
 
     ''' <summary>
     ''' The folder of the site that serves the file: the location of the server's binding that
-    ''' holds it (Files.ServerConfiguration), else the nearest folder above it whose header marks it
-    ''' as one (IsWebDirectory), or Nothing.
+    ''' holds it (Files.ServerConfiguration), else the nearest folder above it whose header (that of
+    ''' its first file, as for a resources folder) marks it as one (IsWebDirectory), or Nothing.
     ''' </summary>
     <Extension>
     Public Function WebDirectory(file As FileInfo) As DirectoryInfo
@@ -31,7 +31,7 @@ Public Module ExtensionesDeFileSystemInfo
                         file.FullName.StartsWith(b.Location.Localizator.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))
         If binding IsNot Nothing Then Return New DirectoryInfo(binding.Location.Localizator)
         Dim folder = file.Directory
-        Do Until folder Is Nothing OrElse If(folder.ConfigFile?.IsWebDirectory, False)
+        Do Until folder Is Nothing OrElse If(folder.GetFiles.OrderBy(Function(f) f.Name).FirstOrDefault?.TryReadHeaderProperty(Of Boolean)("IsWebDirectory"), False)
             folder = folder.Parent
         Loop
         Return folder

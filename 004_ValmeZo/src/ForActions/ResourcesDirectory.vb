@@ -4,11 +4,10 @@ Imports System.Runtime.CompilerServices
 Imports Sydadex.Sql
 
 ''' <summary>
-''' The header of the first file of a site's folder: a site's own folder says so, a resources
-''' folder says so and names the folder it is served under as its first Route.
+''' The header of the first file of a site's folder: a resources folder says so, and names the
+''' folder it is served under as its first Route.
 ''' </summary>
 Public Class DirectoryConfigFile
-    Public Property IsWebDirectory As Boolean
     Public Property IsResourcesDirectory As Boolean
     Public Property Route As New List(Of String)
     <NoSerialize>
