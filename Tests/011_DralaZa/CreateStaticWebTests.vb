@@ -5,9 +5,7 @@ Imports Xunit
 
 Public Class CreateStaticWebTests
 
-    ' Skipped until 002's address helpers take the relative addresses the action uses ("/index"):
-    ' ToUri, AbsolutePathString, CombineUrl and DirectoryInfo.Combine (see the report of branch a7).
-    <Fact(Skip:="needs 002's relative-address helpers")>
+    <Fact>
     Public Sub CreateStaticWeb_WritesEachPageItReachesWithItsLinksRelative()
         Dim root = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "dralaza-" & Guid.NewGuid.ToString("N")))
         Try

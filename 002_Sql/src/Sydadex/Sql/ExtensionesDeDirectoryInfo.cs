@@ -9,7 +9,7 @@ namespace Sydadex.Sql {
 
         /// <summary>The file with that name in the folder (it need not exist).</summary>
         public static FileInfo Combine(this DirectoryInfo directory, string fileName) {
-            return new FileInfo(Path.Combine(directory.FullName, fileName));
+            return new FileInfo(Path.Combine(directory.FullName, fileName.TrimStart('/', '\\')));
         }
 
         /// <summary>Creates the folder, and the folders above it, when it does not exist.</summary>

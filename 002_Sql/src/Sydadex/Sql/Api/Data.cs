@@ -213,7 +213,7 @@ namespace Sydadex.Sql {
 
     public static partial class ExtensionesDeUri {
         public static string AbsolutePathString(this Uri uri) {
-            return Uri.UnescapeDataString(uri.AbsolutePath);
+            return uri.IsAbsoluteUri ? Uri.UnescapeDataString(uri.AbsolutePath) : uri.GetAbsolutePath();
         }
 
         public static string AbsolutePathWithoutQueryString(this Uri uri) {

@@ -278,6 +278,7 @@ namespace Sydadex.Sql {
 
         /// <summary>The address of the relative path below this one.</summary>
         public static Uri CombineUrl(this Uri uri, string relative) {
+            if (!uri.IsAbsoluteUri) return new Uri(new Uri(new Uri(new Uri("http://localhost"), uri.ToString().TrimEnd('/') + "/"), relative).AbsolutePath, UriKind.Relative);
             return new Uri(uri.ToString().TrimEnd('/') + "/" + relative.TrimStart('/'));
         }
 

@@ -11,7 +11,7 @@ namespace Sydadex.Sql {
     public static partial class ExtensionesDeString {
         /// <summary>The address the text holds, absolute or relative; null for no text.</summary>
         public static Uri ToUri(this string text) {
-            return string.IsNullOrEmpty(text) ? null : new Uri(text, UriKind.RelativeOrAbsolute);
+            return string.IsNullOrEmpty(text) ? null : new Uri(text, text.StartsWith("/") && !text.StartsWith("//") ? UriKind.Relative : UriKind.RelativeOrAbsolute);
         }
 
         /// <summary>The Sydadex SQL text as an expression, read in the catalogue when one is given.</summary>
