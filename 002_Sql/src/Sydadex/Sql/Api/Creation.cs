@@ -61,8 +61,9 @@ namespace Sydadex.Sql {
         /// <summary>
         /// The value as the type: itself when it already is one; an expression from Sydadex SQL text
         /// (or from a value, written as its literal); from an expression, the value, list or object
-        /// its text writes as SDL does; an enumeration value from its name; a type written as text
-        /// (StringWidening) from its text; else the value converted.
+        /// its text writes as SDL does; a version or an enumeration value from its text; a type written
+        /// as text (StringWidening) from its text; an interface from the text of the file, folder or
+        /// address that its class is written as (ICustomSerialize: a location); else the value converted.
         /// </summary>
         public static object CreateFrom(this Type type, object value, object argument = null) {
             if (value == null || type.IsInstanceOfType(value)) {
@@ -87,6 +88,9 @@ namespace Sydadex.Sql {
             if (value is string && (type == typeof(FileInfo) || type == typeof(DirectoryInfo) || type == typeof(Uri))) {
                 return type == typeof(FileInfo) ? new FileInfo((string)value) : type == typeof(DirectoryInfo) ? (object)new DirectoryInfo((string)value) : ((string)value).ToUri();
             }
+            if (value is string && type == typeof(Version)) {
+                return Version.Parse((string)value);
+            }
             if (type.IsEnum) {
                 return value.ToString().ToEnum(type, null);
             }
@@ -94,6 +98,15 @@ namespace Sydadex.Sql {
                 .FirstOrDefault(m => m.Name == "op_Implicit" && m.ReturnType == type && m.GetParameters().Single().ParameterType == typeof(string)) : null;
             if (widening != null) {
                 return widening.Invoke(null, new[] { value });
+            }
+            if (value is string && (type.IsInterface || type.IsAbstract)) {
+                Uri uri;
+                Type written = Uri.TryCreate((string)value, UriKind.Absolute, out uri) && !uri.IsFile ? typeof(Uri) : typeof(FileSystemInfo);
+                ConstructorInfo constructor = type.ConcreteTypes().Where(t => typeof(ICustomSerialize).IsAssignableFrom(t)).SelectMany(t => t.GetConstructors())
+                    .FirstOrDefault(c => c.GetParameters().Length == 1 && written.IsAssignableFrom(c.GetParameters()[0].ParameterType));
+                if (constructor != null) {
+                    return constructor.Invoke(new[] { constructor.GetParameters()[0].ParameterType.CreateFrom(value) });
+                }
             }
             return Conversions.ChangeType(value, Nullable.GetUnderlyingType(type) ?? type);
         }
