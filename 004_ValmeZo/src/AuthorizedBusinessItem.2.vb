@@ -8,6 +8,12 @@ Public Class AuthorizedBusinessItem
     Implements ICommonBusinessItem
 
     ''' <summary>
+    ''' An empty item, as a catalog's file is read into.
+    ''' </summary>
+    Public Sub New()
+    End Sub
+
+    ''' <summary>
     ''' Constructor 
     ''' </summary>
     Public Sub New(obj As ICommonBusinessItem, user As AuthenticatedUser)
@@ -69,7 +75,7 @@ Public Class AuthorizedBusinessItem
     Public Property Name As String Implements ICommonBusinessItem.Name
     Public Property Format As IFormat Implements ICommonBusinessItem.Format
     Public Property Definition As IExpression Implements ICommonBusinessItem.Definition
-    Public Property Catalog As ICatalog Implements ICommonBusinessItem.Catalog
+    <NoSerialize> Public Property Catalog As ICatalog Implements ICommonBusinessItem.Catalog
     Public Property IsGeographyDimension As Boolean Implements ICommonBusinessItem.IsGeographyDimension
     Public Property GeographyType As GeographyType Implements ICommonBusinessItem.GeographyType
     Public Property MapPath As String Implements ICommonBusinessItem.MapPath

@@ -60,7 +60,7 @@ Public Class CommonTable
 
   Public Overridable Property TableColumns As IEnumerable(Of ITableColumn) Implements ICommonTable.TableColumns
 
-  Public Overridable Property Catalog As ICatalog Implements ICommonTable.Catalog
+  <NoSerialize> Public Overridable Property Catalog As ICatalog Implements ICommonTable.Catalog
 
   Public Property Diagram As IDiagram Implements ICommonTable.Diagram
 

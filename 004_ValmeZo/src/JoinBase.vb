@@ -72,7 +72,7 @@ Public Class JoinBase
 
     Property TableAlias2 As String Implements IJoinVerifiable.TableAlias2
 
-    Property Catalog As ICatalog Implements IJoinVerifiable.Catalog
+    <NoSerialize> Property Catalog As ICatalog Implements IJoinVerifiable.Catalog
 
     Property VerificationResult As JoinVerification Implements IJoinVerifiable.VerificationResult
 

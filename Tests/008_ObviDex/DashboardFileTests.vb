@@ -1,4 +1,5 @@
 Imports ObviDex
+Imports Sydadex.Sql
 Imports ValmeZo
 Imports Xunit
 
@@ -48,7 +49,7 @@ Public Class DashboardFileTests
         Dim handler As Dashboard.ImposibleAccederCatalogoEventHandler = Sub(d, m) opened = d
         AddHandler Dashboard.ImposibleAccederCatalogo, handler
         Try
-            Assert.Throws(Of Sydadex.Sql.SydadexException)(Function() Dashboard.Abrir(file.FullName))
+            Assert.Throws(Of SydadexException)(Function() Dashboard.Abrir(file.FullName))
         Finally
             RemoveHandler Dashboard.ImposibleAccederCatalogo, handler
         End Try
@@ -56,6 +57,35 @@ Public Class DashboardFileTests
         Assert.NotNull(opened)
         Assert.Equal(dashboard.Guid, opened.Guid)
         Assert.Equal("Ventas", opened.ActualReports.Single.Name)
+    End Sub
+
+    ''' <summary>
+    ''' Dashboard.Abrir of a dashboard saved with its catalog's file (tables, a join, a folder of
+    ''' business items) and a user business item loads the catalog: the catalog's items, then the
+    ''' folder of the user's items, and a join that reaches its tables.
+    ''' </summary>
+    <Fact>
+    Public Sub Abrir_LoadsTheDashboardsCatalog_WithTheUserItemsFolder()
+        Dim catalog As New CommonCatalog With {
+            .Name = "Ventas",
+            .Tables = New List(Of ITable) From {New CommonTable With {.TableName = "Sales"}, New CommonTable With {.TableName = "Products"}},
+            .Joins = New List(Of IJoin) From {New JoinBase With {.TableAlias1 = "Sales", .TableAlias2 = "Products", .Predicate = "Sales.ProductId = Products.Id".ToExpression}},
+            .Items = {New AuthorizedBusinessItem With {.Name = "Importes", .Items = {New AuthorizedBusinessItem With {.Name = "Total", .Definition = "SUM(Sales.Amount)".ToExpression}}}}}
+        Dim catalogFile = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".cat"))
+        IO.File.WriteAllText(catalogFile.FullName, catalog.SydadexSerialize())
+        Dim dashboard As New Dashboard(catalogFile)
+        dashboard.NewReport()
+        dashboard.AddUserBusinessItem(New UserBusinessItem With {.Name = "Margen"})
+        Dim file = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".rep"))
+        IO.File.WriteAllText(file.FullName, dashboard.FileContent())
+
+        Dim opened = Dashboard.Abrir(file.FullName)
+
+        Dim items = opened.Catalogo.Items.Cast(Of ValmeZo.ICommonBusinessItem).ToList
+        Assert.Equal({"Importes", ValmeZo.Language.Literals.UserItems}, items.Select(Function(item) item.Name))
+        Assert.Equal("Total", items(0).Items.Single.Name)
+        Assert.Equal("Margen", items(1).Items.Single.Name)
+        Assert.Equal("Products", opened.Catalogo.Joins.Single.Table2().TableName)
     End Sub
 
 End Class
