@@ -49,7 +49,7 @@ Public Class DashboardFileTests
         Dim handler As Dashboard.ImposibleAccederCatalogoEventHandler = Sub(d, m) opened = d
         AddHandler Dashboard.ImposibleAccederCatalogo, handler
         Try
-            Assert.Throws(Of SydadexException)(Function() Dashboard.Abrir(file.FullName))
+            Assert.Throws(Of Sydadex.Sql.SydadexException)(Function() Dashboard.Abrir(file.FullName))
         Finally
             RemoveHandler Dashboard.ImposibleAccederCatalogo, handler
         End Try
