@@ -2,49 +2,17 @@ Imports Sydadex.Sql
 
 ''' <summary>
 ''' A catalog as its file holds it, and as a dashboard's catalog is read back: its tables, joins
-''' and business items, each pointed at this catalog when they are set.
+''' and business items, pointed at this catalog once it is read.
 ''' </summary>
 Public Class CommonCatalog
-    Implements ICommonCatalog
-
-    Private _Items As IEnumerable(Of IBusinessItem)
-    Private _Tables As List(Of ITable)
-    Private _Joins As List(Of IJoin)
+    Implements ICommonCatalog, IInitialize
 
     Public Property Guid As String Implements ICatalog.Guid
     Public Property Name As String Implements ICatalog.Name
     Public Property DataSource As IDataSource Implements ICatalog.DataSource
-
     Public Property Items As IEnumerable(Of IBusinessItem) Implements ICatalog.Items
-        Get
-            Return _Items
-        End Get
-        Set(value As IEnumerable(Of IBusinessItem))
-            _Items = value
-            Me.AllBusinessItems.ForEach(Sub(item) item.Catalog = Me)
-        End Set
-    End Property
-
     Public Property Tables As List(Of ITable) Implements ICatalog.Tables
-        Get
-            Return _Tables
-        End Get
-        Set(value As List(Of ITable))
-            _Tables = value
-            value?.ForEach(Sub(table) table.Catalog = Me)
-        End Set
-    End Property
-
     Public Property Joins As List(Of IJoin) Implements ICatalog.Joins
-        Get
-            Return _Joins
-        End Get
-        Set(value As List(Of IJoin))
-            _Joins = value
-            value?.ForEach(Sub(join) join.Catalog = Me)
-        End Set
-    End Property
-
     Public Property Snowflakes As IEnumerable(Of ISnowflake) Implements ICatalog.Snowflakes
     Public Property Authorizations As IEnumerable(Of IAuthorization) Implements ICatalog.Authorizations
     Public Property Dialect As SqlDialect Implements ICommonCatalog.Dialect
@@ -60,6 +28,15 @@ Public Class CommonCatalog
     Public Property DocumentationLocation As IDirectoryLocation Implements ICommonCatalog.DocumentationLocation
 
     Public Sub OnParametersUpdated(updatedParameters As IEnumerable(Of Parameter)) Implements ICommonCatalog.OnParametersUpdated
+    End Sub
+
+    ''' <summary>
+    ''' Points its tables, joins and business items, which are read without their catalog, at it.
+    ''' </summary>
+    Public Sub Initialize() Implements IInitialize.Initialize
+        Tables?.ForEach(Sub(table) table.Catalog = Me)
+        Joins?.ForEach(Sub(join) join.Catalog = Me)
+        Me.AllBusinessItems.ForEach(Sub(item) item.Catalog = Me)
     End Sub
 
 End Class

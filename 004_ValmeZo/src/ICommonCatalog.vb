@@ -1,7 +1,6 @@
 ''' <summary>
 ''' A catalog of the product: the Sydadex.Sql catalog with its dialect, languages and parameters.
 ''' </summary>
-<SDL("CATALOG")>
 Public Interface ICommonCatalog
     Inherits ICatalog
     Property Dialect As SqlDialect

@@ -4,7 +4,7 @@ Imports Sydadex.Sql
 
 <SerializationPriority(SerializationPriorities.CustomParameters)>
 Public Class ReportCatalog
-    Implements ICommonCatalog
+    Implements ICommonCatalog, ICustomSerialize
     Public ReadOnly Property Dashboard As Dashboard
     ''' <summary>
     ''' Dashboard must not be Nothing, since its business items are read here. Every
@@ -51,6 +51,18 @@ Public Class ReportCatalog
     Public Sub OnParametersUpdated(updatedParameters As IEnumerable(Of Parameter)) Implements ICommonCatalog.OnParametersUpdated
 
     End Sub
+
+    ''' <summary>
+    ''' Written as the plain catalog it shows, which its text is read back as.
+    ''' </summary>
+    Public Function SerializeAs() As Object Implements ICustomSerialize.SerializeAs
+        Return New CommonCatalog With {.Guid = Guid, .Name = Name, .DataSource = DataSource, .Items = Items, .Tables = Tables,
+            .Joins = Joins, .Snowflakes = Snowflakes, .Authorizations = Authorizations, .Dialect = Dialect,
+            .DefaultFilterTypeForColumns = DefaultFilterTypeForColumns, .TableFilter = TableFilter, .DefaultLanguage = DefaultLanguage,
+            .SecondaryLanguages = SecondaryLanguages, .Parameters = Parameters, .DocumentationUrl = DocumentationUrl,
+            .ConnectionMode = ConnectionMode, .CustomConnection = CustomConnection, .ServerEndpoints = ServerEndpoints,
+            .DocumentationLocation = DocumentationLocation}
+    End Function
 
     ''' <summary>
     ''' The getters below read the original catalog on each call, so changes to it show through

@@ -370,13 +370,11 @@ namespace Sydadex.Sql {
             }
         }
 
-        /// <summary>The class read for the type: itself, else the first of its classes that can be made empty and filled.</summary>
         private static Type ConcreteType(Type type) {
             lock (gate) {
                 Type concrete;
                 if (!concreteTypes.TryGetValue(type, out concrete)) {
-                    concrete = type.IsInterface || type.IsAbstract ? type.ConcreteTypes().FirstOrDefault(t => t.IsValueType
-                        || t.GetConstructor(BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic, null, Type.EmptyTypes, null) != null) : type;
+                    concrete = type.IsInterface || type.IsAbstract ? type.ConcreteType() : type;
                     concreteTypes[type] = concrete;
                 }
                 return concrete;
