@@ -1,5 +1,6 @@
 // Stand-in for ComponentFactory.Krypton.Navigator (Krypton Navigator, not served): KryptonNavigator is a plain
-// TabControl whose pages are KryptonPage (TabPage); the bar/button/header settings are kept and not drawn.
+// TabControl whose pages are KryptonPage (TabPage); the bar/button/header settings are kept and not drawn; a page's
+// ButtonSpecs are small Buttons on the page.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -38,7 +39,8 @@ namespace ComponentFactory.Krypton.Navigator
         public int Flags { get; set; }
         public LabelStyle ToolTipStyle { get; set; }
         public KryptonContextMenu KryptonContextMenu { get; set; }
-        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get; } = new ButtonSpecCollection<ButtonSpecAny>();
+        private ButtonSpecCollection<ButtonSpecAny> buttonSpecs;
+        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get { return buttonSpecs ?? (buttonSpecs = new ButtonSpecCollection<ButtonSpecAny>(this)); } }
         public PaletteState StateCommon { get { return new PaletteState(this); } }
     }
 

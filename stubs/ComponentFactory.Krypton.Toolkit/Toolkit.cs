@@ -1,6 +1,7 @@
 // Stand-in for ComponentFactory.Krypton.Toolkit (Krypton Toolkit, not served): each Krypton control is a plain
 // subclass of the nearest WinForms control; the palette/values objects keep what the designers set and hand the
-// text, image and colour on to the WinForms control. No rendering of its own.
+// text, image and colour on to the WinForms control; a ButtonSpec is a small Button on its control. No rendering
+// of its own.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -75,7 +76,7 @@ namespace ComponentFactory.Krypton.Toolkit
         public HeaderStyle HeaderStyle { get; set; }
         public bool UseDropShadow { get; set; }
         private ButtonSpecCollection<ButtonSpecAny> buttonSpecs;
-        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get { return buttonSpecs ?? (buttonSpecs = new ButtonSpecCollection<ButtonSpecAny>()); } }
+        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get { return buttonSpecs ?? (buttonSpecs = new ButtonSpecCollection<ButtonSpecAny>(this)); } }
         private PaletteState stateCommon;
         public PaletteState StateCommon { get { return stateCommon ?? (stateCommon = new PaletteState()); } }
     }
@@ -119,7 +120,7 @@ namespace ComponentFactory.Krypton.Toolkit
         public PaletteMode PaletteMode { get; set; }
         public string Hint { get; set; }
         private ButtonSpecCollection<ButtonSpecAny> buttonSpecs;
-        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get { return buttonSpecs ?? (buttonSpecs = new ButtonSpecCollection<ButtonSpecAny>()); } }
+        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get { return buttonSpecs ?? (buttonSpecs = new ButtonSpecCollection<ButtonSpecAny>(this)); } }
     }
 
     public class KryptonCheckBox : CheckBox, ISupportInitialize
@@ -216,7 +217,7 @@ namespace ComponentFactory.Krypton.Toolkit
             ValuesSecondary = new ContentValues(secondary);
             StateCommon = new PaletteState(this);
             StateNormal = new PaletteState(this);
-            ButtonSpecs = new ButtonSpecCollection<ButtonSpecHeaderGroup>();
+            ButtonSpecs = new ButtonSpecCollection<ButtonSpecHeaderGroup>(heading);
         }
         public KryptonGroupPanel Panel { get; private set; }
         public ContentValues ValuesPrimary { get; private set; }
@@ -243,7 +244,7 @@ namespace ComponentFactory.Krypton.Toolkit
         {
             AutoSize = false; Dock = DockStyle.Top; Height = 30; TextAlign = ContentAlignment.MiddleLeft;
             Values = new ContentValues(this); StateCommon = new PaletteState(this);
-            ButtonSpecs = new ButtonSpecCollection<ButtonSpecAny>();
+            ButtonSpecs = new ButtonSpecCollection<ButtonSpecAny>(this);
         }
         public ContentValues Values { get; private set; }
         public PaletteState StateCommon { get; private set; }
@@ -303,7 +304,7 @@ namespace ComponentFactory.Krypton.Toolkit
         public PaletteState StateCommon { get; private set; }
         public PaletteMode PaletteMode { get; set; }
         private ButtonSpecCollection<ButtonSpecAny> buttonSpecs;
-        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get { return buttonSpecs ?? (buttonSpecs = new ButtonSpecCollection<ButtonSpecAny>()); } }
+        public ButtonSpecCollection<ButtonSpecAny> ButtonSpecs { get { return buttonSpecs ?? (buttonSpecs = new ButtonSpecCollection<ButtonSpecAny>(this)); } }
     }
 
     public class KryptonNumericUpDown : NumericUpDown
@@ -400,12 +401,23 @@ namespace ComponentFactory.Krypton.Toolkit
         public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) { return MessageBox.Show(owner, text, caption, buttons, icon); }
     }
 
-    /// <summary>A button shown in a Krypton header or box; here a component that keeps its settings and raises Click.</summary>
+    /// <summary>A button shown in a Krypton header or box: a Button docked at the right of its control, that raises Click.</summary>
     public class ButtonSpec : Component
     {
-        public string Text { get; set; }
+        internal readonly Button Button = new Button { Dock = DockStyle.Right, AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, MinimumSize = new Size(22, 0), BackColor = SystemColors.Control };
+        private ButtonEnabled enabled = ButtonEnabled.True;
+        private bool visible = true;
+        public ButtonSpec()
+        {
+            Button.Click += (s, e) =>
+            {
+                if (Checked != ButtonCheckState.NotCheckButton) Checked = Checked == ButtonCheckState.Checked ? ButtonCheckState.Unchecked : ButtonCheckState.Checked;
+                PerformClick();
+            };
+        }
+        public string Text { get { return Button.Text; } set { Button.Text = value; } }
         public string ExtraText { get; set; }
-        public Image Image { get; set; }
+        public Image Image { get { return Button.Image; } set { Button.Image = value; } }
         public Color ImageTransparentColor { get; set; }
         public string ToolTipTitle { get; set; }
         public string ToolTipBody { get; set; }
@@ -413,9 +425,11 @@ namespace ComponentFactory.Krypton.Toolkit
         public PaletteButtonSpecStyle Style { get; set; }
         public PaletteRelativeEdgeAlign Edge { get; set; }
         public ButtonOrientation Orientation { get; set; }
-        public ButtonEnabled Enabled { get; set; } = ButtonEnabled.True;
+        /// <summary>False disables the button; True and Container (the control's own state) leave it enabled.</summary>
+        public ButtonEnabled Enabled { get { return enabled; } set { enabled = value; Button.Enabled = value != ButtonEnabled.False; } }
+        /// <summary>A check button (Checked or Unchecked) changes its state on each click, before Click.</summary>
         public ButtonCheckState Checked { get; set; }
-        public bool Visible { get; set; } = true;
+        public bool Visible { get { return visible; } set { visible = Button.Visible = value; } }
         public string UniqueName { get; set; }
         public object Tag { get; set; }
         public ContextMenuStrip ContextMenuStrip { get; set; }
@@ -427,7 +441,15 @@ namespace ComponentFactory.Krypton.Toolkit
     public class ButtonSpecHeaderGroup : ButtonSpec { public HeaderLocation HeaderLocation { get; set; } }
     public enum HeaderLocation { PrimaryHeader, SecondaryHeader }
 
+    /// <summary>The ButtonSpecs of a control: each one added shows its button on the control (host).</summary>
     public class ButtonSpecCollection<T> : List<T> where T : ButtonSpec
     {
+        private readonly Control host;
+        public ButtonSpecCollection(Control host) { this.host = host; }
+        public new void AddRange(IEnumerable<T> specs)
+        {
+            base.AddRange(specs);
+            foreach (var spec in specs) { host.Controls.Add(spec.Button); spec.Button.SendToBack(); }
+        }
     }
 }

@@ -1,0 +1,37 @@
+Imports System.Linq
+Imports System.Windows.Forms
+Imports Sydadex.BI.Repositorio
+Imports Sydadex.UI.Comun
+Imports Xunit
+
+Namespace SydadexUI
+
+    ''' <summary>The properties of a new application, filled in by hand.</summary>
+    <Collection("Escritorio")>
+    Public Class AplicacionTests
+
+        <Fact>
+        Public Sub ElBotonDelCatalogoDaSuCatalogoAUnaAplicacionNueva()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            frmDesktop.InicializarUI(r)
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            Using tab As New Sydadex.UI.Aplicaciones.FrmTabAplicacion(ap)
+                ' The picker is modal: once it shows, the user picks the listed catalog and accepts.
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       t.Stop()
+                                       Dim dlg = CType(Application.OpenForms.Cast(Of Form).Last, FrmBasico)
+                                       CType(dlg.Controls.Find("KryptonListBox2", True).Single, ListBox).SelectedIndex = 0
+                                       dlg.btnAceptar.PerformClick()
+                                   End Sub
+                t.Start()
+                ' The catalog text box's ButtonSpec, shown as a button on the box.
+                tab.txtCatalogo.Controls.OfType(Of Button).Single.PerformClick()
+
+                Assert.True(tab.Aceptar())
+                Assert.Same(cat, ap.Catalogo)
+            End Using
+        End Sub
+    End Class
+End Namespace
