@@ -300,11 +300,6 @@ namespace Sydadex.Sql.DataSources {
         } }
     }
     public partial class DatasourceSqlServerFile : DatasourceBase {
-        private string server;
-        private string databaseName;
-        private string attach;
-        private string download;
-        private string downloadDirectory;
         public DatasourceSqlServerFile() : base(DataSourceType.SqlServerFile) {
         }
         /// <summary>
@@ -317,48 +312,13 @@ namespace Sydadex.Sql.DataSources {
             Download = Conversions.ToString(definition.bub("Download", null));
             DownloadDirectory = Conversions.ToString(definition.bub("DownloadDirectory", null));
         }
-        public string Server {
-            get {
-                return server;
-            }
-            set {
-                server = value;
-            }
-        }
-        public string DatabaseName {
-            get {
-                return databaseName;
-            }
-            set {
-                databaseName = value;
-            }
-        }
+        public string Server { get; set; }
+        public string DatabaseName { get; set; }
         /// <summary>The database file that the server attaches.</summary>
-        public string Attach {
-            get {
-                return attach;
-            }
-            set {
-                attach = value;
-            }
-        }
+        public string Attach { get; set; }
         /// <summary>The address the database file is downloaded from.</summary>
-        public string Download {
-            get {
-                return download;
-            }
-            set {
-                download = value;
-            }
-        }
-        public string DownloadDirectory {
-            get {
-                return downloadDirectory;
-            }
-            set {
-                downloadDirectory = value;
-            }
-        }
+        public string Download { get; set; }
+        public string DownloadDirectory { get; set; }
         public event DownloadProgressChangedEventHandler DownloadProgressChanged;
         public event DownloadDataCompletedEventHandler DownloadDataCompleted;
         /// <summary>
