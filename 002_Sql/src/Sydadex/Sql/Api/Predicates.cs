@@ -15,13 +15,15 @@ namespace Sydadex.Sql {
     public static partial class ExtensionesDeIExpression {
         private static readonly Regex aggregate = new Regex(@"^\s*(SUM|COUNT|COUNT_BIG|AVG|MIN|MAX|STDEV|STDEVP|VAR|VARP)\s*\(", RegexOptions.IgnoreCase);
 
-        /// <summary>The positions of the text at its top level: outside quotes, brackets and parentheses.</summary>
-        private static bool[] TopLevel(string text) {
-            bool[] top = new bool[text.Length];
+        /// <summary>
+        /// Each character of the text with the depth in parentheses it leaves, and whether it belongs to a quoted
+        /// text or a bracketed name.
+        /// </summary>
+        private static IEnumerable<(char C, int Depth, bool Literal)> Scan(string text) {
             int depth = 0;
             bool quoted = false, bracketed = false;
-            for (int i = 0; i < text.Length; i++) {
-                char c = text[i];
+            foreach (char c in text) {
+                bool literal = quoted || bracketed || c == '\'' || c == '[';
                 if (quoted) {
                     quoted = c != '\'';
                 } else if (bracketed) {
@@ -34,11 +36,14 @@ namespace Sydadex.Sql {
                     depth++;
                 } else if (c == ')') {
                     depth--;
-                } else {
-                    top[i] = depth == 0;
                 }
+                yield return (c, depth, literal);
             }
-            return top;
+        }
+
+        /// <summary>The positions of the text at its top level: outside quotes, brackets and parentheses.</summary>
+        private static bool[] TopLevel(string text) {
+            return Scan(text).Select(s => !s.Literal && s.C != '(' && s.C != ')' && s.Depth == 0).ToArray();
         }
 
         /// <summary>The text without parentheses that enclose all of it.</summary>
@@ -51,24 +56,8 @@ namespace Sydadex.Sql {
         }
 
         private static bool Balanced(string text) {
-            int depth = 0;
-            bool quoted = false, bracketed = false;
-            foreach (char c in text) {
-                if (quoted) {
-                    quoted = c != '\'';
-                } else if (bracketed) {
-                    bracketed = c != ']';
-                } else if (c == '\'') {
-                    quoted = true;
-                } else if (c == '[') {
-                    bracketed = true;
-                } else if (c == '(') {
-                    depth++;
-                } else if (c == ')' && --depth < 0) {
-                    return false;
-                }
-            }
-            return depth == 0;
+            List<(char C, int Depth, bool Literal)> scan = Scan(text).ToList();
+            return scan.All(s => s.Depth >= 0) && scan.LastOrDefault().Depth == 0;
         }
 
         /// <summary>The matches of the pattern that start and end at the top level of the text.</summary>
