@@ -38,8 +38,9 @@ Public Class EngineTests
 
     <Fact>
     Public Sub JobWithAnUnknownActionFailsBeforeRunningAny()
-        Dim known As New IfAction With {.Condition = Parse(Of IExpression(Of Boolean))("1 = 1"), .Actions = {}}
-        Dim job As New JobAction With {.Name = "Test", .BackupEnabled = False, .Actions = {known, Nothing}}
+        Dim job = ExtensionesDeString.SydadexDeserialize(Of JobAction)(
+            "JOB (Name = 'Test', BackupEnabled = False, Actions = (IF (Condition = 1 = 1, Actions = ()), NO SUCH ACTION (Name = 'x')))")
+        Dim known = job.Actions.First
         Dim engine As New EngineContext
 
         Dim ex = Assert.Throws(Of SydadexException)(Sub() engine.Execute(job))

@@ -246,7 +246,12 @@ namespace Sydadex.Sql {
             }
             // "()" read as an empty dictionary.
             List<KeyValuePair<string, Node>> properties = node.Properties ?? new List<KeyValuePair<string, Node>>();
-            Type concrete = TypeNamed(node.Name, type) ?? type;
+            Type concrete = TypeNamed(node.Name, type);
+            if (concrete == null && node.Name != null) {
+                // A name that no loaded class of the type carries (an unknown action of a job) is read as null, for its owner to tell.
+                return null;
+            }
+            concrete = concrete ?? type;
             if (concrete.IsInterface || concrete.IsAbstract || concrete == typeof(object)) {
                 concrete = ConcreteType(concrete);
             }
