@@ -70,7 +70,13 @@ Public Class AppViewModel
     ''' </summary>
     Public Sub OpenJob(file As IO.FileInfo)
         AddRecentFile(file.ToFileLocation)
-        Task.Run(Sub() UserInteraction.TryHandlingErrorMessages(Sub() Call New EngineContext().Execute(New ExecuteJobAction With {.File = file})))
+        ' The actions of the parts that nothing loaded yet (TelvoVio, DralaZa.Actions) are loaded
+        ' before the job is read, and the job runs on its folder's engine.
+        Task.Run(Sub() UserInteraction.TryHandlingErrorMessages(
+                     Sub()
+                         Call New Sydadex.Framework.Reflection.Espejo().CargarTodosLosEnsamblados()
+                         file.EngineContext.Execute(New ExecuteJobAction With {.File = file})
+                     End Sub))
     End Sub
 
     ''' <summary>

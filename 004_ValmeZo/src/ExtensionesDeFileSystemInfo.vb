@@ -5,7 +5,7 @@ Public Module ExtensionesDeFileSystemInfo
     ''' <summary>
     ''' The engine to run the scripts of a file or folder: the settings its folder keeps
     ''' (OwnEngineContextHeader), filled from those of the folders above it and, above the top
-    ''' one, from the settings in use.
+    ''' one, from the settings in use; its replacements followed by theirs.
     ''' </summary>
     <Extension>
     Public Function EngineContext(item As FileSystemInfo) As EngineContext
@@ -14,7 +14,10 @@ Public Module ExtensionesDeFileSystemInfo
         Dim engine As New ValmeZo.EngineContext
         Dim own = folder.OwnEngineContextHeader
         If own IsNot Nothing Then engine.FillWith(own)
-        engine.FillWith(folder.Parent.EngineContext)
+        Dim above = folder.Parent.EngineContext
+        engine.FillWith(above)
+        ' FillWith passes no lists: the folder's own replacements come first, then those above it.
+        engine.Replacements = If(own?.Replacements, New List(Of Replacement)).Concat(above.Replacements.EmptyIfNull).ToList
         Return engine
     End Function
 

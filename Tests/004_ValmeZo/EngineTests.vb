@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Sydadex.Sql
 Imports ValmeZo
 Imports Xunit
@@ -48,5 +49,26 @@ Public Class EngineTests
         Assert.Equal(Language.Literals.UnknownActionExists, ex.Message)
         Assert.Equal(ActionStatus.Error, job.Status)
         Assert.Equal(ActionStatus.Waiting, known.Status)
+    End Sub
+
+    <Fact>
+    Public Sub JobFileRunsOnItsFolderEngineWithItsMailAccountAndReplacements()
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "jobs-" & Guid.NewGuid.ToString("N")))
+        Try
+            folder.SaveObject(Of IEngineContext)(New EngineContext With {
+                .MailAccount = New SmtpAccount With {.Host = "127.0.0.1", .Port = 25, .Username = "jobs", .FromAddress = "jobs@localhost"},
+                .Replacements = New List(Of Replacement) From {New Replacement("@@WHO", "World")}})
+            Dim file As New FileInfo(Path.Combine(folder.FullName, "mail.job"))
+            IO.File.WriteAllText(file.FullName, "JOB (Name = '@@WHO', Actions = (SEND MAIL (Subject = 'Hello', ToAddresses = ('someone@localhost'))))")
+            Dim engine = file.EngineContext
+
+            ' As BellaLin opens a job.
+            engine.Execute(New ExecuteJobAction With {.File = file})
+
+            Assert.Equal(1, Count(engine, "Job name: World"))
+            Assert.Equal(1, Count(engine, Language.Literals.EmailNotSendedParenthesesBecauseIsTesting))
+        Finally
+            folder.Delete(True)
+        End Try
     End Sub
 End Class
