@@ -85,6 +85,11 @@ namespace Sydadex.Sql {
             if (type == typeof(string)) {
                 return value.ToString();
             }
+            if (value is string && type == typeof(FileSystemInfo)) {
+                // A folder where one is, or where the text ends with a separator; else a file.
+                string path = (string)value;
+                type = Directory.Exists(path) || path.EndsWith("/") || path.EndsWith("\\") ? typeof(DirectoryInfo) : typeof(FileInfo);
+            }
             if (value is string && (type == typeof(FileInfo) || type == typeof(DirectoryInfo) || type == typeof(Uri))) {
                 return type == typeof(FileInfo) ? new FileInfo((string)value) : type == typeof(DirectoryInfo) ? (object)new DirectoryInfo((string)value) : ((string)value).ToUri();
             }
