@@ -159,8 +159,8 @@ Public Class ucAplicacion
                     .Controls.Add(Me.ucInforme.frmPropiedades)
                 End With
 
-                ' Writing False and then the saved value means the setter sees a change whenever
-                ' the saved value is True.
+                ' Writing False and then the saved value leaves the value as it was, which is no
+                ' change to save (Repo.TieneCambios).
                 Dim act = Me.InformeActivo.ActualizarAutomaticamente
                 Me.ucInforme.Informe.ActualizarAutomaticamente = False
                 Me.ucInforme.Informe.ActualizarAutomaticamente = act

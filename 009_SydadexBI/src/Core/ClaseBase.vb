@@ -1500,7 +1500,7 @@ Namespace Core
             Dim dr As List(Of DataRow) = CType(Repo.RowsConCambios(Me.DataRow()), List(Of DataRow))
             ' The element has changes when its own row changed or the repository reports related
             ' changed rows.
-            Return Me.DataRow.RowState <> DataRowState.Unchanged Or dr.Count <> 0
+            Return Repositorio.Repo.TieneCambios(Me.DataRow) Or dr.Count <> 0
         End Function
 
 #Region " Icono base64 "

@@ -216,11 +216,17 @@ Namespace Repositorio
             If r Is Nothing Then Return l
             For Each rel As DataRelation In r.Table.ChildRelations
                 For Each h As DataRow In r.GetChildRows(rel)
-                    If h.RowState <> DataRowState.Unchanged Then l.Add(h)
+                    If TieneCambios(h) Then l.Add(h)
                     l.AddRange(RowsConCambios(h))
                 Next
             Next
             Return l
+        End Function
+
+        ''' <summary>Row r is added or deleted, or a value differs from the original one: a value written back as it was is no change.</summary>
+        Public Shared Function TieneCambios(ByVal r As DataRow) As Boolean
+            If r.RowState <> DataRowState.Modified Then Return r.RowState <> DataRowState.Unchanged
+            Return r.Table.Columns.Cast(Of DataColumn).Any(Function(c) Not Equals(r(c, DataRowVersion.Original), r(c)))
         End Function
 
 #End Region
