@@ -332,7 +332,8 @@ Namespace Repositorio
         ''' <remarks>Indicándole un objeto distinto del repositotio se estaría guardando sólo ese objeto
         ''' (además de los elementos congelados).</remarks>
         Private Function Guardar(ByVal b As Core.ClaseBase) As Framework.General.SydadexMensaje
-            If Me.Repo.SolucionSinNombre Then
+            Dim primera = Me.Repo.SolucionSinNombre
+            If primera Then
                 Using dlg = UIHelpers.SaveFileDialog
                     dlg.FileName = Repo.Nombre
                     Try
@@ -355,7 +356,10 @@ Namespace Repositorio
             If Me.Repo.SolucionSinNombre Then
                 Return Framework.General.SydadexMensaje.Critico("Operación cancelada.")
             Else
-                Return Repo.GuardarCambios(b)
+                Dim msg = Repo.GuardarCambios(b)
+                ' Saved for the first time, the solution enters the recent list as an opened file does.
+                If primera AndAlso msg.EsInfo Then Comun.dsSolucionesRecientes.Registrar(Repo.FileNameLocal, True)
+                Return msg
             End If
         End Function
 
