@@ -147,6 +147,13 @@ Friend Class BingoTreeView
         End If
     End Sub
 
+    ''' <summary>El botón derecho fuera de los nodos muestra las acciones del padre del árbol (p. ej. Nuevo objeto en un catálogo vacío).</summary>
+    Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+        MyBase.OnMouseUp(e)
+        If e.Button <> MouseButtons.Right OrElse GetNodeAt(e.Location) IsNot Nothing Then Return
+        If _ElementoPadre IsNot Nothing AndAlso TypeOf _ElementoPadre.UI Is Comun.UIBase Then CType(_ElementoPadre.UI, Comun.UIBase).AutoAcciones.ShowContextMenu(Me)
+    End Sub
+
     Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
         MyBase.OnKeyDown(e)
         Dim el = ElementoSeleccionado
