@@ -9,7 +9,7 @@ Namespace Controles
 Friend Class BingoTreeView
     Inherits ComponentFactory.Krypton.Toolkit.KryptonTreeView
 
-    Private _ElementoPadre As ClaseBase
+    Private WithEvents _ElementoPadre As ClaseBase
     Private _ElementosPermitidos As New List(Of TiposBase)
 
     Public Property MostrarOcultos As Boolean = False
@@ -62,8 +62,11 @@ Friend Class BingoTreeView
         If ImageList Is Nothing AndAlso TypeOf _ElementoPadre.Repo.UI Is Repositorio.UIRepo Then
             ImageList = CType(_ElementoPadre.Repo.UI, Repositorio.UIRepo).ImageList16
         End If
+        ' Leer los hijos lanza NuevoHijo por cada uno: se quitan las raíces que éste ha añadido y los hijos entran en su orden.
+        Dim hijos = _ElementoPadre.Hijos()
+        LimpiarNodos()
         BeginUpdate()
-        For Each h As ClaseBase In _ElementoPadre.Hijos()
+        For Each h As ClaseBase In hijos
             AgregarRaiz(h, True)
         Next
         EndUpdate()
@@ -74,6 +77,11 @@ Friend Class BingoTreeView
             If TypeOf n Is BingoTreeNode Then CType(n, BingoTreeNode).EliminaHandlers()
         Next
         Nodes.Clear()
+    End Sub
+
+    ''' <summary>Un hijo nuevo del padre del árbol entra como raíz, como el de un nodo en su rama.</summary>
+    Private Sub _ElementoPadre_NuevoHijo(ByVal sender As Object, ByVal e As SydadexNuevoHijoEventArgs) Handles _ElementoPadre.NuevoHijo
+        AgregarRaiz(e.NuevoHijo, True)
     End Sub
 
     ''' <summary>Añade el elemento como raíz del árbol (sin filtrar su tipo).</summary>
