@@ -9,7 +9,7 @@ Namespace Controles
 Friend Class BingoTreeView
     Inherits ComponentFactory.Krypton.Toolkit.KryptonTreeView
 
-    Private _ElementoPadre As ClaseBase
+    Private WithEvents _ElementoPadre As ClaseBase
     Private _ElementosPermitidos As New List(Of TiposBase)
 
     Public Property MostrarOcultos As Boolean = False
@@ -62,8 +62,11 @@ Friend Class BingoTreeView
         If ImageList Is Nothing AndAlso TypeOf _ElementoPadre.Repo.UI Is Repositorio.UIRepo Then
             ImageList = CType(_ElementoPadre.Repo.UI, Repositorio.UIRepo).ImageList16
         End If
+        ' Leer los hijos lanza NuevoHijo por cada uno: se quitan las raíces que éste ha añadido y los hijos entran en su orden.
+        Dim hijos = _ElementoPadre.Hijos()
+        LimpiarNodos()
         BeginUpdate()
-        For Each h As ClaseBase In _ElementoPadre.Hijos()
+        For Each h As ClaseBase In hijos
             AgregarRaiz(h, True)
         Next
         EndUpdate()
@@ -74,6 +77,11 @@ Friend Class BingoTreeView
             If TypeOf n Is BingoTreeNode Then CType(n, BingoTreeNode).EliminaHandlers()
         Next
         Nodes.Clear()
+    End Sub
+
+    ''' <summary>Un hijo nuevo del padre del árbol entra como raíz, como el de un nodo en su rama.</summary>
+    Private Sub _ElementoPadre_NuevoHijo(ByVal sender As Object, ByVal e As SydadexNuevoHijoEventArgs) Handles _ElementoPadre.NuevoHijo
+        AgregarRaiz(e.NuevoHijo, True)
     End Sub
 
     ''' <summary>Añade el elemento como raíz del árbol (sin filtrar su tipo).</summary>
@@ -145,6 +153,13 @@ Friend Class BingoTreeView
             Dim el = CType(e.Node, BingoTreeNode).Elemento
             If el IsNot Nothing AndAlso TypeOf el.UI Is Comun.UIBase Then CType(el.UI, Comun.UIBase).AutoAcciones.ShowContextMenu(Me)
         End If
+    End Sub
+
+    ''' <summary>El botón derecho fuera de los nodos muestra las acciones del padre del árbol (p. ej. Nuevo objeto en un catálogo vacío).</summary>
+    Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+        MyBase.OnMouseUp(e)
+        If e.Button <> MouseButtons.Right OrElse GetNodeAt(e.Location) IsNot Nothing Then Return
+        If _ElementoPadre IsNot Nothing AndAlso TypeOf _ElementoPadre.UI Is Comun.UIBase Then CType(_ElementoPadre.UI, Comun.UIBase).AutoAcciones.ShowContextMenu(Me)
     End Sub
 
     Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
