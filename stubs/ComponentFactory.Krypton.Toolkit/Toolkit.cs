@@ -176,6 +176,8 @@ namespace ComponentFactory.Krypton.Toolkit
             StateNormal = new PaletteState(this);
         }
         public KryptonGroupPanel Panel { get; private set; }
+        /// <summary>The client panel follows the size at once, also while the designer has the layout suspended.</summary>
+        protected override void OnSizeChanged(EventArgs e) { base.OnSizeChanged(e); OnLayout(new LayoutEventArgs(this, "Bounds")); }
         public PaletteState StateCommon { get; private set; }
         public PaletteState StateNormal { get; private set; }
         public PaletteBackStyle GroupBackStyle { get; set; }
@@ -194,6 +196,8 @@ namespace ComponentFactory.Krypton.Toolkit
             StateCommon = new PaletteState(this);
         }
         public KryptonGroupPanel Panel { get; private set; }
+        /// <summary>The client panel follows the size at once, also while the designer has the layout suspended.</summary>
+        protected override void OnSizeChanged(EventArgs e) { base.OnSizeChanged(e); OnLayout(new LayoutEventArgs(this, "Bounds")); }
         public ContentValues Values { get; private set; }
         public PaletteState StateCommon { get; private set; }
         public LabelStyle CaptionStyle { get; set; }
@@ -220,6 +224,8 @@ namespace ComponentFactory.Krypton.Toolkit
             ButtonSpecs = new ButtonSpecCollection<ButtonSpecHeaderGroup>(heading);
         }
         public KryptonGroupPanel Panel { get; private set; }
+        /// <summary>The client panel follows the size at once, also while the designer has the layout suspended.</summary>
+        protected override void OnSizeChanged(EventArgs e) { base.OnSizeChanged(e); OnLayout(new LayoutEventArgs(this, "Bounds")); }
         public ContentValues ValuesPrimary { get; private set; }
         public ContentValues ValuesSecondary { get; private set; }
         public PaletteState StateCommon { get; private set; }
