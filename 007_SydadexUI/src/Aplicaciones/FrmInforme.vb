@@ -29,6 +29,7 @@ Namespace Aplicaciones
 
         tvPaneles = New BingoTreeView(Informe.Paneles, TiposBase.Panel)
         GrupoPaneles.Panel.Controls.Add(tvPaneles)
+        tvPaneles.Dock = DockStyle.Fill
 
         tvPaneles.ExpandAll()
 

@@ -67,6 +67,8 @@ Friend Class FrmConsulta
 
         Me.panelFiltros.Panel.Controls.Add(tvFiltros)
         Me.panelCatalogo.Panel.Controls.Add(tvObjetos)
+        tvFiltros.Dock = DockStyle.Fill
+        tvObjetos.Dock = DockStyle.Fill
 
         SeleccionarCatalogo(Me.Consulta.Catalogo)
 

@@ -52,6 +52,7 @@ Friend Class FrmFormula
         Next
         tvObjetosConsulta.ExpandAll()
 		PanelConsulta.Controls.Add(tvObjetosConsulta)
+		tvObjetosConsulta.Dock = DockStyle.Fill
 
 		tvFunciones = New ComponentFactory.Krypton.Toolkit.KryptonTreeView
 		' The Krypton tree wraps a standard TreeView. Its DoubleClick and ItemDrag events are

@@ -87,6 +87,9 @@ Friend Class FrmObjetoConsulta
         tvCatalogoJerarquia.ElementoPadre = Me.ObjetoConsulta.Catalogo().Objetos
         panelCatalogoJerarquia.Panel.Controls.Add(tvCatalogoJerarquia)
         panelCatalogoFiltros.Panel.Controls.Add(tvCatalogoFiltro)
+        tvFiltrosColumna.Dock = DockStyle.Fill
+        tvCatalogoJerarquia.Dock = DockStyle.Fill
+        tvCatalogoFiltro.Dock = DockStyle.Fill
         FormatoNumero.Formato = Me.ObjetoConsulta.Formato
         TabFormatoNumero.Controls.Add(FormatoNumero)
         FormatoNumero.Dock = System.Windows.Forms.DockStyle.Fill

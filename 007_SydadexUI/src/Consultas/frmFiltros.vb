@@ -19,6 +19,7 @@ Friend Class FrmFiltros
         tv.AllowDrop = True
 
         panelFiltros.Panel.Controls.Add(tv)
+        tv.Dock = DockStyle.Fill
 
         tv.ExpandAll()
 
