@@ -199,6 +199,8 @@ namespace ComponentFactory.Krypton.Toolkit
         public LabelStyle CaptionStyle { get; set; }
         public PaletteBackStyle GroupBackStyle { get; set; }
         public PaletteBorderStyle GroupBorderStyle { get; set; }
+        /// <summary>A size set while the designer held the layout leaves the client panel at its first size: fill it now.</summary>
+        protected override void OnCreateControl() { base.OnCreateControl(); PerformLayout(); }
     }
 
     /// <summary>A header group: a heading label above an inner client panel (Panel) that takes the child controls.</summary>
