@@ -27,7 +27,7 @@ Namespace Aplicaciones
 
         TabGeneral.Controls.Add(ucTabInforme)
 
-        tvPaneles = New BingoTreeView(Informe.Paneles, TiposBase.Panel)
+        tvPaneles = New BingoTreeView(Informe.Paneles, TiposBase.Panel) With {.Dock = DockStyle.Fill}
         GrupoPaneles.Panel.Controls.Add(tvPaneles)
 
         tvPaneles.ExpandAll()
