@@ -97,8 +97,9 @@ Public Class MetaHoja
     End Function
 
     Public Function NuevaConsultaExcel(ByVal Q As Consulta, ByVal Celda As Microsoft.Office.Interop.Excel.Range) As ConsultaExcel
-        Dim ce As New ConsultaExcel(Me, Q, Celda)
+        ' Read before the query adds its name, which would list it a second time.
         ConsultasExcel()
+        Dim ce As New ConsultaExcel(Me, Q, Celda)
         _ConsultasExcel.Add(ce)
         Return ce
     End Function

@@ -47,6 +47,11 @@ Public Class DesktopExcelTests
     End Sub
 
     <Fact>
+    Public Sub NewQuery_IsListedOnceAmongTheWorkbookQueries()
+        Assert.Same(Consulta, Manager.MetaHoja.ConsultasExcel.Single)
+    End Sub
+
+    <Fact>
     Public Sub QueryResultBoundToRange_IsReadBackFromTheWorkbookPart()
         Refrescar(10, 20, 30)
 
