@@ -59,6 +59,9 @@ Public Class FrmEjecutarAcciones
 #Region "Eventos"
     Private Sub btnEjecutar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEjecutar.Click
 
+        ' The actions are running: another click would find no waiting task.
+        btnEjecutar.Enabled = False
+
         'Start progress bar
         ProgressBar1.Visible = True
         lblUltimaEjecucion.Visible = True
