@@ -2,7 +2,7 @@ Imports Microsoft.Office.Interop.Excel
 
 ''' <summary>
 ''' The add-in that the Excel host loads: it keeps the host's application, and reads the QuanoRex
-''' configuration of each workbook as it is activated.
+''' configuration of each workbook as it is activated; its ribbon's buttons run its jobs.
 ''' </summary>
 Public Class ThisAddIn
 
@@ -14,5 +14,12 @@ Public Class ThisAddIn
         Dim addInApplication = QuanoRex.Application.Singleton
         AddHandler Excel.WorkbookActivate, Sub(wb) wb.CargarSydadexBindings()
     End Sub
+
+    ''' <summary>
+    ''' Office asks the connected add-in for its ribbon.
+    ''' </summary>
+    Public Function CreateRibbonExtensibilityObject() As Microsoft.Office.Core.IRibbonExtensibility
+        Return New Ribbon()
+    End Function
 
 End Class
