@@ -582,8 +582,9 @@ Public Class ConsultaExcel
         Next
         Dim Res As New List(Of Registro)
         If Me.Tabla IsNot Nothing Then
-            ' Records are numbered from 1, and record r maps to Tabla row r - 1.
-            For r = 1 To Me.NumFilas
+            ' Records are numbered from 1, and record r maps to Tabla row r - 1. The range keeps
+            ' two rows at least, more than a result of one row or none has.
+            For r = 1 To Math.Min(Me.NumFilas, Me.Tabla.Rows.Count)
                 Res.Add(New Registro(Me, r))
             Next
         End If

@@ -86,4 +86,14 @@ Public Class DesktopExcelTests
         Assert.Equal(20.0, Hoja.Range("B7").Value)
         Assert.False(Consulta.Registros.Any(Function(r) r.HaCambiado))
     End Sub
+
+    <Fact>
+    Public Sub ResultOfOneRow_IsOneRecordInItsTwoRowRange()
+        Consulta.Columnas.Single.EsDataInput = True
+        Refrescar(10)
+        Hoja.Range("B6").Value = 99
+
+        Assert.Equal("$B$6:$B$7", Consulta.Rango.Address)
+        Assert.Equal({True}, Consulta.Registros.Select(Function(r) r.HaCambiado).ToArray)
+    End Sub
 End Class
