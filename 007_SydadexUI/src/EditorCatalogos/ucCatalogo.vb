@@ -258,11 +258,11 @@ Namespace EditorCatalogos
         End Sub
 
         ''' <summary>
-        ''' The sheet menu opens only on editor sheet tabs.
+        ''' The sheet menu opens only on catalog sheet tabs.
         ''' </summary>
         Private Sub mnuHojas_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles mnuHojas.Opening
             e.Cancel = ucHojaSeleccionada() Is Nothing OrElse
-                ucHojaSeleccionada().TipoHoja <> TipoHojaCatalogo.Editor
+                ucHojaSeleccionada().TipoHoja <> TipoHojaCatalogo.Hoja
 
         End Sub
 
