@@ -24,6 +24,7 @@ Friend Class ucHojaJerarquia
         ' Requires the repository UI to be a UIRepo; any other type throws here.
         Me.tvTablasRelacionadas.ImageList = CType(c.Repo.UI, Sydadex.UI.Repositorio.UIRepo).ImageList16
         Me.tvObjetos.ImageList = CType(c.Repo.UI, Sydadex.UI.Repositorio.UIRepo).ImageList16
+        Me.tvCampos.Dock = System.Windows.Forms.DockStyle.Fill
         Me.hCampos.Panel.Controls.Add(Me.tvCampos)
         Me.tvObjetos.Dock = System.Windows.Forms.DockStyle.Fill
         Me.hObjetos.Panel.Controls.Add(Me.tvObjetos)
