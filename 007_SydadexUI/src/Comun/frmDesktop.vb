@@ -95,13 +95,12 @@ Namespace Comun
             ' La aplicación predeterminada del usuario conectado o, si no tiene, la primera.
             Dim ap = If(r.UsuarioConectado Is Nothing, Nothing, r.UsuarioConectado.AplicacionPredeterminada)
             If ap Is Nothing Then ap = r.Aplicaciones.Hijos.OfType(Of BI.Aplicaciones.Aplicacion).FirstOrDefault(Function(a) Not a.EsCarpeta)
-            Dim cat = r.Catalogos.Hijos.OfType(Of BI.Catalogos.Catalogo).FirstOrDefault
+            ' La visión de catálogos tiene siempre el primero: en modo simplificado Ver > Catálogos es el camino al diseñador.
+            _VisionCatalogo.Catalogo = r.Catalogos.Hijos.OfType(Of BI.Catalogos.Catalogo).FirstOrDefault
             If ap IsNot Nothing Then
                 VisionInformes.Aplicacion = ap
-            ElseIf cat IsNot Nothing Then
-                VisionCatalogo.Catalogo = cat
             Else
-                ConstruirMenus()
+                VisionCatalogo()
             End If
         End Sub
 
