@@ -104,7 +104,6 @@ Partial Class FrmAsistenteNuevaSolucion
         'btnAceptar
         '
         resources.ApplyResources(Me.btnAceptar, "btnAceptar")
-        Me.btnAceptar.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnAceptar.Name = "btnAceptar"
         Me.btnAceptar.Values.Text = resources.GetString("btnAceptar.Values.Text")
         '
