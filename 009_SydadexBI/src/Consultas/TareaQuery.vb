@@ -129,7 +129,7 @@ Public Class TareaQuery
 
         Try
 
-            Excepcion = Nothing
+            Excepcion = ConsultaPreparada.ExcepcionInicializacion
             Dim dt As DataTable = ConsultaPreparada.Execute
 
             If Consulta.EsConsultaPivotada Then
@@ -156,7 +156,8 @@ Public Class TareaQuery
 
         Catch ex As Exception
             ConsultaPreparada.ImageStatus = Graficos.IcoError16
-            Excepcion = ex
+            ' An error made while preparing the query is its cause, not Execute's "Consulta mal definida.".
+            Excepcion = If(Excepcion, ex)
             ' On failure the table is dropped. The DataTable getter will then hand out a new empty
             ' table rather than Nothing.
             If _DataTable IsNot Nothing Then
