@@ -182,13 +182,10 @@ Class PropiedadesMedidor
     <ComponentModel.Category("Borde")> _
     Public Property BorderWidth() As Integer
         Get
-            Return CInt(Propiedades("BorderWidth").Valor)
+            Return Propiedades("BorderWidth").Entero
         End Get
         Set(ByVal value As Integer)
-            ' The border width is kept as text rather than through Entero. The setter writes the
-            ' decimal string, so 3 becomes "3", and the getter parses it back with CInt. Any text
-            ' in this entry that is not a number makes the getter throw InvalidCastException.
-            Propiedades("BorderWidth").Valor = CStr(value)
+            Propiedades("BorderWidth").Entero = value
         End Set
     End Property
 
