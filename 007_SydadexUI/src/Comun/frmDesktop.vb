@@ -95,12 +95,11 @@ Namespace Comun
             ' La aplicación predeterminada del usuario conectado o, si no tiene, la primera.
             Dim ap = If(r.UsuarioConectado Is Nothing, Nothing, r.UsuarioConectado.AplicacionPredeterminada)
             If ap Is Nothing Then ap = r.Aplicaciones.Hijos.OfType(Of BI.Aplicaciones.Aplicacion).FirstOrDefault(Function(a) Not a.EsCarpeta)
-            ' La visión de catálogos tiene siempre el primero: en modo simplificado Ver > Catálogos es el camino al diseñador.
-            _VisionCatalogo.Catalogo = r.Catalogos.Hijos.OfType(Of BI.Catalogos.Catalogo).FirstOrDefault
+            Dim cat = r.Catalogos.Hijos.OfType(Of BI.Catalogos.Catalogo).FirstOrDefault
             If ap IsNot Nothing Then
                 VisionInformes.Aplicacion = ap
             Else
-                VisionCatalogo()
+                VisionCatalogo.Catalogo = cat
             End If
         End Sub
 
@@ -201,13 +200,19 @@ Namespace Comun
             If _Repo IsNot Nothing Then
                 ' Las dos visiones: sus acciones de Archivo (abrir o crear catálogos, aplicaciones) sólo están con la visión abierta.
                 Dim ver As New ToolStripMenuItem("Ver")
-                ver.DropDownItems.Add(New ToolStripMenuItem("Catálogos", Nothing, Sub() VisionCatalogo()) With {.Checked = _VisionAbierta Is _VisionCatalogo})
+                ver.DropDownItems.Add(New ToolStripMenuItem("Catálogos", Nothing, AddressOf VerCatalogos) With {.Checked = _VisionAbierta Is _VisionCatalogo})
                 ver.DropDownItems.Add(New ToolStripMenuItem("Aplicaciones", Nothing, Sub() VisionInformes()) With {.Checked = _VisionAbierta Is _VisionInformes})
                 Menu.Items.Add(ver)
             End If
             Dim ayuda As New ToolStripMenuItem("Ayuda")
             ayuda.DropDownItems.Add("Acerca de", My.Resources.About24, AddressOf AcercaDe)
             Menu.Items.Add(ayuda)
+        End Sub
+
+        ''' <summary>La visión de catálogos; sin catálogo abierto, con el primero de la solución (en modo simplificado ningún menú abre otro).</summary>
+        Private Sub VerCatalogos(ByVal sender As Object, ByVal e As EventArgs)
+            If _VisionCatalogo.Catalogo Is Nothing Then _VisionCatalogo.Catalogo = _Repo.Catalogos.Hijos.OfType(Of BI.Catalogos.Catalogo).FirstOrDefault
+            VisionCatalogo()
         End Sub
 
         ''' <summary>La ventana Acerca de con la versión instalada del escritorio.</summary>
