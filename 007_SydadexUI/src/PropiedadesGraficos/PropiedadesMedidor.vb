@@ -60,8 +60,8 @@ Class PropiedadesMedidor
 
     ''' <summary>
     ''' Frame enum settings go through TipoDato with a cast. The gradient and hatch styles for the
-    ''' scale, pointer, cap, ranges and indicator go through Valor as text instead, so the two
-    ''' groups are not interchangeable.
+    ''' scale, pointer, cap, ranges and indicator go through Entero instead, so the two groups are
+    ''' not interchangeable.
     ''' </summary>
     <ComponentModel.Category("Fondo")> _
     Public Property BackFrameShape() As BackFrameShape
@@ -304,29 +304,23 @@ Class PropiedadesMedidor
         End Set
     End Property
 
-    ''' <summary>
-    ''' CStr of an enum gives its underlying number, not its name, so this entry holds text such as
-    ''' "2". The getter converts that text back through a numeric conversion, so the entry must hold
-    ''' a number; an enum name stored here fails the cast. Every gradient and hatch setting below
-    ''' that uses Valor follows the same rule.
-    ''' </summary>
     <ComponentModel.Category("Escala")> _
     Public Property ScaleGradientType() As GradientType
         Get
-            Return CType(Propiedades("ScaleGradientType").Valor, GradientType)
+            Return CType(Propiedades("ScaleGradientType").Entero, GradientType)
         End Get
         Set(ByVal value As GradientType)
-            Propiedades("ScaleGradientType").Valor = CStr(value)
+            Propiedades("ScaleGradientType").Entero = value
         End Set
     End Property
 
     <ComponentModel.Category("Escala")> _
     Public Property ScaleHatchStyle() As GaugeHatchStyle
         Get
-            Return CType(Propiedades("ScaleHatchStyle").Valor, GaugeHatchStyle)
+            Return CType(Propiedades("ScaleHatchStyle").Entero, GaugeHatchStyle)
         End Get
         Set(ByVal value As GaugeHatchStyle)
-            Propiedades("ScaleHatchStyle").Valor = CStr(value)
+            Propiedades("ScaleHatchStyle").Entero = value
         End Set
     End Property
 
@@ -457,20 +451,20 @@ Class PropiedadesMedidor
     <ComponentModel.Category("Marcador")> _
     Public Property PointerGradientType() As GradientType
         Get
-            Return CType(Propiedades("PointerGradientType").Valor, GradientType)
+            Return CType(Propiedades("PointerGradientType").Entero, GradientType)
         End Get
         Set(ByVal value As GradientType)
-            Propiedades("PointerGradientType").Valor = CStr(value)
+            Propiedades("PointerGradientType").Entero = value
         End Set
     End Property
 
     <ComponentModel.Category("Marcador")> _
     Public Property PointerHatchStyle() As GaugeHatchStyle
         Get
-            Return CType(Propiedades("PointerHatchStyle").Valor, GaugeHatchStyle)
+            Return CType(Propiedades("PointerHatchStyle").Entero, GaugeHatchStyle)
         End Get
         Set(ByVal value As GaugeHatchStyle)
-            Propiedades("PointerHatchStyle").Valor = CStr(value)
+            Propiedades("PointerHatchStyle").Entero = value
         End Set
     End Property
 
@@ -512,20 +506,20 @@ Class PropiedadesMedidor
     <ComponentModel.Category("Centro")> _
     Public Property PointerCapGradientType() As GradientType
         Get
-            Return CType(Propiedades("PointerCapGradientType").Valor, GradientType)
+            Return CType(Propiedades("PointerCapGradientType").Entero, GradientType)
         End Get
         Set(ByVal value As GradientType)
-            Propiedades("PointerCapGradientType").Valor = CStr(value)
+            Propiedades("PointerCapGradientType").Entero = value
         End Set
     End Property
 
     <ComponentModel.Category("Centro")> _
     Public Property PointerCapHatchStyle() As GaugeHatchStyle
         Get
-            Return CType(Propiedades("PointerCapHatchStyle").Valor, GaugeHatchStyle)
+            Return CType(Propiedades("PointerCapHatchStyle").Entero, GaugeHatchStyle)
         End Get
         Set(ByVal value As GaugeHatchStyle)
-            Propiedades("PointerCapHatchStyle").Valor = CStr(value)
+            Propiedades("PointerCapHatchStyle").Entero = value
         End Set
     End Property
 
@@ -651,20 +645,20 @@ Class PropiedadesMedidor
     <ComponentModel.Category("Rango 1")> _
     Public Property Range1GradientType() As RangeGradientType
         Get
-            Return CType(Propiedades("Range1GradientType").Valor, RangeGradientType)
+            Return CType(Propiedades("Range1GradientType").Entero, RangeGradientType)
         End Get
         Set(ByVal value As RangeGradientType)
-            Propiedades("Range1GradientType").Valor = CStr(value)
+            Propiedades("Range1GradientType").Entero = value
         End Set
     End Property
 
     <ComponentModel.Category("Rango 1")> _
     Public Property Range1HatchStyle() As GaugeHatchStyle
         Get
-            Return CType(Propiedades("Range1HatchStyle").Valor, GaugeHatchStyle)
+            Return CType(Propiedades("Range1HatchStyle").Entero, GaugeHatchStyle)
         End Get
         Set(ByVal value As GaugeHatchStyle)
-            Propiedades("Range1HatchStyle").Valor = CStr(value)
+            Propiedades("Range1HatchStyle").Entero = value
         End Set
     End Property
 
@@ -774,20 +768,20 @@ Class PropiedadesMedidor
     <ComponentModel.Category("Rango 2")> _
     Public Property Range2GradientType() As RangeGradientType
         Get
-            Return CType(Propiedades("Range2GradientType").Valor, RangeGradientType)
+            Return CType(Propiedades("Range2GradientType").Entero, RangeGradientType)
         End Get
         Set(ByVal value As RangeGradientType)
-            Propiedades("Range2GradientType").Valor = CStr(value)
+            Propiedades("Range2GradientType").Entero = value
         End Set
     End Property
 
     <ComponentModel.Category("Rango 2")> _
     Public Property Range2HatchStyle() As GaugeHatchStyle
         Get
-            Return CType(Propiedades("Range2HatchStyle").Valor, GaugeHatchStyle)
+            Return CType(Propiedades("Range2HatchStyle").Entero, GaugeHatchStyle)
         End Get
         Set(ByVal value As GaugeHatchStyle)
-            Propiedades("Range2HatchStyle").Valor = CStr(value)
+            Propiedades("Range2HatchStyle").Entero = value
         End Set
     End Property
 
@@ -894,20 +888,20 @@ Class PropiedadesMedidor
     <ComponentModel.Category("Rango 3")> _
     Public Property Range3GradientType() As RangeGradientType
         Get
-            Return CType(Propiedades("Range3GradientType").Valor, RangeGradientType)
+            Return CType(Propiedades("Range3GradientType").Entero, RangeGradientType)
         End Get
         Set(ByVal value As RangeGradientType)
-            Propiedades("Range3GradientType").Valor = CStr(value)
+            Propiedades("Range3GradientType").Entero = value
         End Set
     End Property
 
     <ComponentModel.Category("Rango 3")> _
     Public Property Range3HatchStyle() As GaugeHatchStyle
         Get
-            Return CType(Propiedades("Range3HatchStyle").Valor, GaugeHatchStyle)
+            Return CType(Propiedades("Range3HatchStyle").Entero, GaugeHatchStyle)
         End Get
         Set(ByVal value As GaugeHatchStyle)
-            Propiedades("Range3HatchStyle").Valor = CStr(value)
+            Propiedades("Range3HatchStyle").Entero = value
         End Set
     End Property
 
@@ -1030,20 +1024,20 @@ Class PropiedadesMedidor
         Get
             ' Same numeric-text storage as the other gradient types; a stored name instead of a
             ' number makes this getter throw.
-            Return CType(Propiedades("IndicatorGradientType").Valor, GradientType)
+            Return CType(Propiedades("IndicatorGradientType").Entero, GradientType)
         End Get
         Set(ByVal value As GradientType)
-            Propiedades("IndicatorGradientType").Valor = CStr(value)
+            Propiedades("IndicatorGradientType").Entero = value
         End Set
     End Property
 
     <ComponentModel.Category("Indicador numérico")> _
     Public Property IndicatorHatchStyle() As GaugeHatchStyle
         Get
-            Return CType(Propiedades("IndicatorHatchStyle").Valor, GaugeHatchStyle)
+            Return CType(Propiedades("IndicatorHatchStyle").Entero, GaugeHatchStyle)
         End Get
         Set(ByVal value As GaugeHatchStyle)
-            Propiedades("IndicatorHatchStyle").Valor = CStr(value)
+            Propiedades("IndicatorHatchStyle").Entero = value
         End Set
     End Property
 
