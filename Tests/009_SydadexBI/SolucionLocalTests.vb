@@ -67,6 +67,14 @@ Namespace SydadexBI
             Assert.Equal(0, repo.Ds.Tables("BI_RELACIONES").Select().Length)
         End Sub
 
+        <Fact>
+        Public Sub UnCampoClaveImportadoTomaElIconoDeClave()
+            Dim rel As Relacion = Nothing
+            Dim campo = NuevaSolucionConCatalogo(rel).Catalogos.Single.Tablas.Hijos.Cast(Of Tabla).First.Campos.Hijos.Cast(Of Campo).First
+            ' As importing a table does (Tabla.AgregaCampoSiFalta) for a primary key column.
+            campo.EsPK = True
+            Assert.Equal(New Drawing.Size(16, 16), Campo.IcoCampoPK16().Size)
+        End Sub
     End Class
 
 End Namespace
