@@ -95,6 +95,19 @@ Namespace SydadexUI
                 Assert.Contains("Administración de librerías", Textos(menu("Administración").DropDown))
             End Using
         End Sub
+
+        <Fact>
+        Public Sub ElMenuDeLasPestanyasSeAbreSobreUnaHojaDelCatalogo()
+            Dim cat As Catalogo = Nothing
+            SolucionConCatalogo(cat)
+            Using uc As New Sydadex.UI.EditorCatalogos.ucCatalogo With {.Catalogo = cat}
+                Dim nav = CType(uc.GetType.GetProperty("KryptonNavigator1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uc), ComponentFactory.Krypton.Navigator.KryptonNavigator)
+                nav.SelectedPage = nav.Pages.Single(Function(p) TypeOf p.Controls(0) Is Sydadex.UI.EditorCatalogos.ucHojaCatalogo)
+                Dim abrir As New ComponentModel.CancelEventArgs
+                GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(uc.mnuHojas, {abrir})
+                Assert.False(abrir.Cancel)
+            End Using
+        End Sub
     End Class
 
     ''' <summary>The desktop's own File commands: a new solution saved as .bi and opened again.</summary>
@@ -142,6 +155,83 @@ Namespace SydadexUI
                 CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.NuevaPlantilla(Sydadex.BI.Aplicaciones.TiposPresentacion.Arbol))
                 Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucArbol)(uc.ControlPanelBase)
             End Using
+        End Sub
+
+        <Fact>
+        Public Sub UnPanelNuevoSeHaceMedidorConUnaPlantilla()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = r.Catalogos.NuevoCatalogoRolap()
+            ap.Informes.NuevoInforme()
+            Using frm As New frmDesktop
+                frm.AbrirSolucion(r)
+                frm.Show()
+                Dim uc = frm.VisionInformes.ucInforme.WorkSpace.ucPanelesBase.First
+                CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.NuevaPlantilla(Sydadex.BI.Aplicaciones.TiposPresentacion.Medidor))
+                Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucMedidor)(uc.ControlPanelBase)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub UnPanelSeInsertaALaDerechaYSeElimina()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = r.Catalogos.NuevoCatalogoRolap()
+            Dim inf = ap.Informes.NuevoInforme()
+            Using frm As New frmDesktop
+                frm.AbrirSolucion(r)
+                Dim workspace = frm.VisionInformes.ucInforme.WorkSpace
+                Dim primero = workspace.ucPanelesBase.Single.PanelBase
+                ' The report's group splits in rows: a new group in columns takes the panel's place and holds both.
+                CType(primero.UI, Sydadex.UI.Aplicaciones.UIPanel).InsertarPanelDch()
+                Dim grupo = CType(primero.Padre, Sydadex.BI.Aplicaciones.Panel)
+                Assert.Equal("DivisionVertical", grupo.DataRow()("TIPO_DIVISION").ToString)
+                Assert.Same(primero, grupo.Hijos.OfType(Of Sydadex.BI.Aplicaciones.Panel).First)
+                Assert.Equal(2, workspace.ucPanelesBase.Count)
+
+                Dim nuevo = grupo.Hijos.OfType(Of Sydadex.BI.Aplicaciones.Panel).Last
+                ' The user confirms the deletion.
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       t.Stop()
+                                       Application.OpenForms.Cast(Of Form).Last.DialogResult = DialogResult.Yes
+                                   End Sub
+                t.Start()
+                CType(nuevo.UI, Sydadex.UI.Aplicaciones.UIPanel).EliminarPanel()
+                Assert.Same(primero, workspace.ucPanelesBase.Single.PanelBase)
+                Assert.Equal(1, inf.Paneles.TodosLosPaneles.Count(Function(p) p.EsBase))
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub ElAsistenteDeSolucionNuevaSigueAbiertoSiFaltaElNombre()
+            Dim seguiaAbierto As Boolean
+            Dim asistente As Sydadex.UI.Repositorio.FrmAsistenteNuevaSolucion = Nothing
+            ' Accept with no name: the wizard tells why in a message box, which the second timer closes; then the wizard is cancelled.
+            Dim aceptar As New Timer With {.Interval = 100}
+            Dim cerrar As New Timer With {.Interval = 300}
+            AddHandler aceptar.Tick, Sub()
+                                         aceptar.Stop()
+                                         asistente = Application.OpenForms.Cast(Of Form).Last.Controls.OfType(Of Sydadex.UI.Repositorio.FrmAsistenteNuevaSolucion).Single
+                                         cerrar.Start()
+                                         asistente.btnAceptar.PerformClick()
+                                     End Sub
+            AddHandler cerrar.Tick, Sub()
+                                        If Not seguiaAbierto AndAlso Application.OpenForms.Cast(Of Form).Last.Controls.OfType(Of Sydadex.UI.Repositorio.FrmAsistenteNuevaSolucion).Count = 0 Then
+                                            Application.OpenForms.Cast(Of Form).Last.Close()
+                                        Else
+                                            cerrar.Stop()
+                                            seguiaAbierto = asistente.ParentForm IsNot Nothing AndAlso asistente.ParentForm.Visible
+                                            asistente.btnCancelar.PerformClick()
+                                        End If
+                                    End Sub
+            aceptar.Start()
+            Try
+                Assert.Null(Sydadex.UI.Repositorio.UIRepo.AsistenteNuevaSolucion())
+                Assert.True(seguiaAbierto)
+            Finally
+                cerrar.Stop()
+            End Try
         End Sub
 
         <Fact>

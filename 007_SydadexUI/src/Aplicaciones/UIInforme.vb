@@ -16,6 +16,12 @@ Friend Class UIInforme
    Public Sub New(ByVal miBase As Informe)
       MyBase.New(miBase)
    End Sub
+
+   ''' <summary>A panel of the report was inserted or deleted: the report's view lays its panels out again.</summary>
+   Public Event PanelesCambiados As EventHandler
+   Public Sub RaisePanelesCambiados()
+      RaiseEvent PanelesCambiados(Me, EventArgs.Empty)
+   End Sub
    ''' <summary>
    ''' New folder, new report and paste only apply to folders, so a plain report hides them.
    ''' </summary>

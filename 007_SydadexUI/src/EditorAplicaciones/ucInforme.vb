@@ -27,6 +27,7 @@ Friend Class ucInforme
 
         WorkSpace.BringToFront()
         WorkSpace.RecienCreado = False
+        If TypeOf Informe.UI Is Sydadex.UI.Aplicaciones.UIInforme Then AddHandler CType(Informe.UI, Sydadex.UI.Aplicaciones.UIInforme).PanelesCambiados, AddressOf PanelesCambiados
     End Sub
 
     Public Sub MostrarPanelFormato()
@@ -255,6 +256,12 @@ Friend Class ucInforme
     End Function
     Public Sub CerrarInforme()
         Me.Dependencias = Nothing
+        If TypeOf Informe.UI Is Sydadex.UI.Aplicaciones.UIInforme Then RemoveHandler CType(Informe.UI, Sydadex.UI.Aplicaciones.UIInforme).PanelesCambiados, AddressOf PanelesCambiados
+    End Sub
+
+    ''' <summary>A panel was inserted or deleted in the report: the workspace lays its panels out again.</summary>
+    Private Sub PanelesCambiados(ByVal sender As Object, ByVal e As EventArgs)
+        WorkSpace.RecrearPaneles()
     End Sub
 
     ''' <summary>
