@@ -32,7 +32,7 @@ Friend Class UIPanel
    End Sub
 
    Public Overrides Function FormPropiedades() As UserControl
-      If Panel.EsCarpeta Then
+      If Not Panel.EsBase() Then
          Return New FrmPanelGrupo(Panel)
       Else
          Return New FrmPanelBase(Panel)
