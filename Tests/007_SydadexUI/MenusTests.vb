@@ -204,5 +204,15 @@ Namespace SydadexUI
             Assert.IsType(Of Sydadex.UI.Catalogos.UICatalogo)(despues.UI)
             Assert.IsType(Of Sydadex.UI.Catalogos.UICatalogos)(r.Catalogos.UI)
         End Sub
+
+        <Fact>
+        Public Sub UnaLibreriaNuevaRecibeElPresentadorDeLibreria()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            frmDesktop.InicializarUI(r)
+
+            Assert.IsType(Of Sydadex.UI.Catalogos.UILibrerias)(cat.Librerias.UI)
+            Assert.IsType(Of Sydadex.UI.Catalogos.UILibreria)(cat.Librerias.NuevaLibreria().UI)
+        End Sub
     End Class
 End Namespace

@@ -246,7 +246,7 @@ Namespace Repositorio
                                 b.UI = New Recursos.UIPropiedad(CType(b, BI.Recursos.Propiedad))
                             Case Core.TiposBase.Informe
                                 b.UI = New Aplicaciones.UIInforme(CType(b, BI.Aplicaciones.Informe))
-                            Case Core.TiposBase.Libreria
+                            Case Core.TiposBase.Librerias
                                 b.UI = New Catalogos.UILibrerias(CType(b, BI.Catalogos.Librerias))
                             Case Core.TiposBase.Libreria_Clase
                                 b.UI = New Catalogos.UILibreria(CType(b, BI.Catalogos.Libreria))
