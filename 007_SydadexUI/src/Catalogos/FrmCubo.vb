@@ -28,6 +28,8 @@ Friend Class FrmCubo : Inherits UserControl : Implements Comun.IBingoForm
         Me.InitializeComponent()
         Me.KryptonHeaderGroup1.Panel.Controls.Add(tvOrigen)
         Me.KryptonHeaderGroup2.Panel.Controls.Add(tvCatalogo)
+        tvOrigen.Dock = DockStyle.Fill
+        tvCatalogo.Dock = DockStyle.Fill
 
         ' Must come before the property setters below. CatalogoOrigen compares against and writes
         ' to Catalogo, and UbicacionCubo reads Catalogo.Repo.
