@@ -5,7 +5,7 @@ Friend Class BingoListAdmin
 
     Public Event NuevoElemento As EventHandler(Of SydadexEmptyEventArgs)
 
-    Private BingoListBox As BingoListBox
+    Private WithEvents BingoListBox As BingoListBox
     Public Sub New(ByVal padre As ClaseBase)
         InitializeComponent()
         BingoListBox = New BingoListBox(Me.KryptonListBox1, padre)
@@ -19,6 +19,10 @@ Friend Class BingoListAdmin
 
     Private Sub btnOpcionesDiagrama_Click(sender As Object, e As EventArgs) Handles btnNuevo.Click
         RaiseEvent NuevoElemento(Me, SydadexEmptyEventArgs.Empty)
+    End Sub
+
+    Private Sub BingoListBox_DoubleClick(ByVal sender As Object, ByVal e As SydadexBaseEventArgs) Handles BingoListBox.DoubleClick
+        e.Elemento.UI.AbrirPropiedades()
     End Sub
 
     Public Property TextoBoton() As String
