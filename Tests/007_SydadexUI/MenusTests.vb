@@ -54,11 +54,14 @@ Namespace SydadexUI
                 Assert.DoesNotContain("Guardar", frm.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).SelectMany(Function(m) Textos(m.DropDown)))
 
                 Dim cat As Catalogo = Nothing
-                frm.AbrirSolucion(SolucionConCatalogo(cat))
+                Dim r = SolucionConCatalogo(cat)
+                r.ActivarBeta = True
+                frm.AbrirSolucion(r)
                 Dim todas = frm.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).SelectMany(Function(m) Textos(m.DropDown)).ToArray
-                ' A solution is open: Save appears; user administration needs a server.
+                ' A solution is open: Save appears; user administration and the users' schedules need a server.
                 Assert.Contains("Guardar", todas)
                 Assert.DoesNotContain("Administración de usuarios", todas)
+                Assert.DoesNotContain("Planificaciones", todas)
             End Using
         End Sub
 

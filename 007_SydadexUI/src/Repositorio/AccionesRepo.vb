@@ -128,6 +128,7 @@ Namespace Repositorio
         <Accion("Planificaciones", 16)> _
         <GrupoAdministracion()> _
         <Beta()> _
+        <SoloServidor()> _
         Public Sub AdministrarPlanificaciones()
             ' Schedules come from the connected user, not from the repository.
             DirectCast(Repo.UsuarioConectado.Planificaciones.UI, UIPlanificaciones).AdministrarPlanificaciones()
