@@ -78,6 +78,20 @@ Namespace SydadexUI
         End Sub
 
         <Fact>
+        Public Sub UnObjetoSueltoEnLaListaDeColumnasDeUnaConsultaCreaSuColumna()
+            Dim cat As Catalogo = Nothing
+            SolucionConCatalogo(cat)
+            Dim objeto = cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoDimension)
+            Dim consulta = cat.Consultas.NuevaConsulta
+            ' The columns list of the query dialog (a BingoListBox) hands the drop to the list's parent.
+            Dim soltar As New DragEventArgs(New DataObject(objeto), 0, 0, 0, DragDropEffects.All, DragDropEffects.Move)
+            consulta.ObjetosConsulta.Elemento_DragOver(Nothing, soltar)
+            Assert.Equal(DragDropEffects.Move, soltar.Effect)
+            consulta.ObjetosConsulta.Elemento_DragDrop(Nothing, soltar)
+            Assert.Same(objeto, consulta.ObjetosConsulta.Single.Objeto)
+        End Sub
+
+        <Fact>
         Public Sub ElMenuVerLlevaAlDisenadorDeCatalogosConSusAccionesDeAdministracion()
             Using frm As New frmDesktop
                 Dim cat As Catalogo = Nothing

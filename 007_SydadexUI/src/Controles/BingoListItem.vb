@@ -18,6 +18,13 @@ Friend Class BingoListItem
         ShortText = miElemento.Nombre
         LongText = miElemento.Descripcion
         Image = miElemento.Ico16ConFondoTransparente()
+        AddHandler miElemento.NombreCambiado, AddressOf NombreCambiado
+    End Sub
+
+    ''' <summary>The list shows the element's name as it changes (a new query column is named by its object once that is set).</summary>
+    Private Sub NombreCambiado(ByVal sender As Object, ByVal e As SydadexEmptyEventArgs)
+        ShortText = Elemento.Nombre
+        Lista.Invalidate()
     End Sub
 
     Public Property Checked As Boolean

@@ -39,6 +39,18 @@ Namespace Consultas
             Return oc
         End Function
 
+        ''' <summary>An object of the query's catalog, not a folder nor a filter, dropped on the columns becomes one.</summary>
+        Public Overrides ReadOnly Property AdmiteElDrop(ByVal h As ClaseBase) As Boolean
+            Get
+                Dim o = TryCast(h, Catalogos.Objeto)
+                Return o IsNot Nothing AndAlso Not o.EsCarpeta AndAlso Not o.EsFiltro AndAlso o.Catalogo Is Consulta().Catalogo
+            End Get
+        End Property
+
+        Public Overrides Sub ElementoDrop(ByVal o As ClaseBase)
+            NuevoObjetoConsulta(DirectCast(o, Catalogos.Objeto))
+        End Sub
+
         ''' <summary>The column at a position (from 0), in the query's order.</summary>
         Default Public Overloads ReadOnly Property Item(ByVal indice As Integer) As ObjetoConsulta
             Get
