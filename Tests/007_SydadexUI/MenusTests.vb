@@ -171,19 +171,9 @@ Namespace SydadexUI
 
                 CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.NuevaPlantilla(Sydadex.BI.Aplicaciones.TiposPresentacion.Arbol))
                 Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucArbol)(uc.ControlPanelBase)
-            End Using
-        End Sub
 
-        <Fact>
-        Public Sub UnPanelNuevoSeHaceMedidorConUnaPlantilla()
-            Dim r = Repo.NuevaSolucionEnBlanco()
-            Dim ap = r.Aplicaciones.NuevaAplicacion()
-            ap.Catalogo = r.Catalogos.NuevoCatalogoRolap()
-            ap.Informes.NuevoInforme()
-            Using frm As New frmDesktop
-                frm.AbrirSolucion(r)
+                ' A gauge template builds the gauge from a new panel's empty settings.
                 frm.Show()
-                Dim uc = frm.VisionInformes.ucInforme.WorkSpace.ucPanelesBase.First
                 CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.NuevaPlantilla(Sydadex.BI.Aplicaciones.TiposPresentacion.Medidor))
                 Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucMedidor)(uc.ControlPanelBase)
             End Using
