@@ -86,7 +86,7 @@ Friend Class UIPanel
 
    ''' <summary>Deletes the panel, and its group when no panel is left in it.</summary>
    <Accion("Eliminar", 7)> Public Sub EliminarPanel()
-      If Not Box.Question(String.Format("¿Desea eliminar el panel ''{0}''?", Panel.Nombre)) Then Return
+      If Not Box.Question(String.Format("¿Desea eliminar el panel '{0}'?", Panel.Nombre)) Then Return
       Dim informe = Panel.Informe
       Dim grupo = TryCast(Panel.Padre, Panel)
       Panel.EliminaElemento()

@@ -16,8 +16,8 @@ Friend Class FrmCubo : Inherits UserControl : Implements Comun.IBingoForm
 
 #Region "Controles de usuario"
     Private Catalogo As BI.Catalogos.Catalogo
-    Private tvOrigen As New BingoTreeView(BI.Core.TiposBase.Tabla)
-    Private tvCatalogo As New BingoTreeView(BI.Core.TiposBase.Tabla)
+    Private tvOrigen As New BingoTreeView(BI.Core.TiposBase.Objeto)
+    Private tvCatalogo As New BingoTreeView(BI.Core.TiposBase.Objeto)
 #End Region
 
 #Region "Constructor"

@@ -196,6 +196,7 @@ Friend Class FrmRepositorio
             If clics = 3 Then
                 Me.chkBeta.Visible = True
                 btnExplorar.Visible = True
+                If Not TabControl1.Pages.Contains(TabMasAvanzado) Then TabControl1.Pages.Add(TabMasAvanzado)
             End If
         End If
     End Sub
