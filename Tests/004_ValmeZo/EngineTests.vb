@@ -71,4 +71,53 @@ Public Class EngineTests
             folder.Delete(True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub JobFileWhoseMailFailsEndsWithTheSmtpError()
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "jobs-" & Guid.NewGuid.ToString("N")))
+        ' A port of this machine that nothing listens on.
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+        listener.Stop()
+        ' SEND MAIL sends nothing while a test runner's assemblies are loaded (CurrentDomain.IsTesting): the job
+        ' runs in a domain of its own, on a copy of the assemblies without xunit's.
+        Dim bin = folder.CreateSubdirectory("bin")
+        For Each dll In New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).GetFiles("*.dll").Where(Function(f) Not f.Name.StartsWith("xunit"))
+            dll.CopyTo(Path.Combine(bin.FullName, dll.Name))
+        Next
+        Dim domain = AppDomain.CreateDomain("mail", Nothing, New AppDomainSetup With {.ApplicationBase = bin.FullName})
+        Try
+            folder.SaveObject(Of IEngineContext)(New EngineContext With {
+                .MailAccount = New SmtpAccount With {.Host = "127.0.0.1", .Port = port, .Username = "jobs", .FromAddress = "jobs@localhost"}})
+            Dim file As New FileInfo(Path.Combine(folder.FullName, "mail.job"))
+            IO.File.WriteAllText(file.FullName, "JOB (Name = 'Test', Actions = (SEND MAIL (Subject = 'Hello', ToAddresses = ('someone@localhost'))))")
+            Dim run = CType(domain.CreateInstanceAndUnwrap(GetType(JobRun).Assembly.FullName, GetType(JobRun).FullName), JobRun)
+
+            Dim errors = run.Errors(file.FullName)
+
+            Assert.Equal($"Error while sending email ({errors(1)}).", errors(0))
+        Finally
+            AppDomain.Unload(domain)
+            folder.Delete(True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs a job file as BellaLin opens one, in the domain it is made in.
+    ''' </summary>
+    Public Class JobRun
+        Inherits MarshalByRefObject
+
+        ''' <summary>The message of the job's error and that of its cause.</summary>
+        Public Function Errors(path As String) As String()
+            Dim file As New FileInfo(path)
+            Try
+                file.EngineContext.Execute(New ExecuteJobAction With {.File = file})
+                Return {Nothing, Nothing}
+            Catch ex As Exception
+                Return {ex.Message, ex.InnerException?.Message}
+            End Try
+        End Function
+    End Class
 End Class
