@@ -51,6 +51,24 @@ Namespace SydadexBI
         End Sub
 
         <Fact>
+        Public Sub ElTipoDeDatoDeUnCampoSeLeeAlReabrirLaSolucion()
+            Dim rel As Relacion = Nothing
+            Dim repo = NuevaSolucionConCatalogo(rel)
+            repo.Catalogos.Single.Tablas.Hijos.Cast(Of Tabla).Single(Function(t) t.NombreTabla = "CLIENTES").Campos.Hijos.Cast(Of Campo).First.TipoDato = repo.Tecnologias.Buscar("ODBC").TiposDatos.NuevoTipo("int4")
+            Dim fichero = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
+            Try
+                repo.FileNameLocal = fichero
+                repo.GuardarCambios(repo)
+
+                Dim campo = Repo.AbrirRepoLocal(fichero).Catalogos.Single.Tablas.Hijos.Cast(Of Tabla).Single(Function(t) t.NombreTabla = "CLIENTES").Campos.Hijos.Cast(Of Campo).First
+                Assert.Equal("int4", campo.TipoDato.Nombre)
+                Assert.Equal("ODBC", campo.TipoDato.Tecnologia.Nombre)
+            Finally
+                File.Delete(fichero)
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub EliminarLaRelacionAvisaALasVistasYLaQuita()
             Dim rel As Relacion = Nothing
             Dim repo = NuevaSolucionConCatalogo(rel)

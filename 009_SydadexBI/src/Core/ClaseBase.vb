@@ -189,8 +189,8 @@ Namespace Core
 
             '' 2. Busco por el lado de la generación paterna
             Dim m As ClaseBase = Me
-            ' The walk climbs until it reaches an ancestor whose table, or child table, is a
-            ' parent table of t, and which is not itself a row of t. Such an ancestor must exist,
+            ' The walk climbs until it reaches an ancestor whose table, or child table, is t or
+            ' a table above it, and which is not itself a row of t. Such an ancestor must exist,
             ' because the root's Padre is Nothing.
             Do While Not m.PuedeSerDescendienteMio(t) Or (Not m.DataRow Is Nothing AndAlso m.DataRow.Table Is t)
                 m = m.Padre

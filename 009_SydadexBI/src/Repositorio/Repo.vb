@@ -160,8 +160,16 @@ Namespace Repositorio
             Return Servicio.NuevoID(GuidSesion, 1)
         End Function
 
+        ''' <summary>t and every table above it through the DataSet's relations; the set keeps the self-relations from looping.</summary>
         Public Function TablasPadreDe(ByVal t As DataTable) As IEnumerable(Of DataTable)
-            Return t.ParentRelations.Cast(Of DataRelation).Select(Function(r) r.ParentTable).ToList
+            Dim tablas As New HashSet(Of DataTable) From {t}
+            Dim pendientes As New Queue(Of DataTable)(tablas)
+            Do While pendientes.Count > 0
+                For Each r As DataRelation In pendientes.Dequeue.ParentRelations
+                    If tablas.Add(r.ParentTable) Then pendientes.Enqueue(r.ParentTable)
+                Next
+            Loop
+            Return tablas
         End Function
 
         Public Function BingoBaseSorter() As BingoBaseSorter
