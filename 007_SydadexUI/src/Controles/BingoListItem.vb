@@ -19,6 +19,12 @@ Friend Class BingoListItem
         LongText = miElemento.Descripcion
         Image = miElemento.Ico16ConFondoTransparente()
         AddHandler miElemento.NombreCambiado, AddressOf NombreCambiado
+        AddHandler miElemento.ElementoEliminado, AddressOf ElementoEliminado
+    End Sub
+
+    ''' <summary>A deleted element leaves the list, as its node leaves a tree (BingoTreeNode).</summary>
+    Private Sub ElementoEliminado(ByVal sender As Object, ByVal e As SydadexEmptyEventArgs)
+        CType(Lista, ListBox).Items.Remove(Me)
     End Sub
 
     ''' <summary>The list shows the element's name as it changes (a new query column is named by its object once that is set).</summary>
