@@ -34,6 +34,23 @@ Public Class DashboardFileTests
     End Sub
 
     ''' <summary>
+    ''' A new panel gets a query with no columns yet, as BellaLin's PanelView gives it; the dashboard
+    ''' still saves (FileContent writes the query as NULL) and reads back with the panel.
+    ''' </summary>
+    <Fact>
+    Public Sub Dashboard_WithAPanelWhoseQueryHasNoColumns_SavesAndReadsBackThePanel()
+        Dim dashboard As New Dashboard()
+        Dim sheet = dashboard.NewReport().Sheets.Single
+        Dim panel = sheet.NuevoPanel()
+        panel.Consulta = New SydadexQuery(panel.Dashboard.Catalogo)
+        sheet.Layout = New Layout With {.Items = New List(Of Layout) From {New Layout With {.Panel = panel}}}
+
+        Dim read = dashboard.FileContent().SydadexDeserialize(Of Dashboard)()
+
+        Assert.Equal(panel.Name, read.ActualReports.Single.Sheets.Single.Paneles.Single.Name)
+    End Sub
+
+    ''' <summary>
     ''' Dashboard.Abrir reads the saved file and then asks, through ImposibleAccederCatalogo, for the
     ''' catalog the dashboard lacks; the dashboard it hands over already holds the saved report.
     ''' Nobody supplying a catalog, Abrir ends with the no-catalog error.

@@ -10,7 +10,7 @@ namespace Sydadex.Sql {
         /// <summary>
         /// The value written as a Sydadex SQL literal: NULL for nothing, text in single quotes
         /// (quotes doubled), numbers and dates in the invariant culture, a node or expression as
-        /// its Sydadex SQL; objects as "NAME (Property = value, ...)", lists as "(a, b)". Objects
+        /// its Sydadex SQL (NULL when it has none); objects as "NAME (Property = value, ...)", lists as "(a, b)". Objects
         /// of the framework with none of these forms throw NotSupportedException.
         /// </summary>
         public static string SydadexSerialize(this object value) {
@@ -24,7 +24,7 @@ namespace Sydadex.Sql {
                 return ((ScriptNode)value).SQL();
             }
             if (value is IExpression) {
-                return ((IExpression)value).SydadexSql();
+                return ((IExpression)value).SydadexSql() ?? "NULL";
             }
             if (value is bool) {
                 return ((bool)value).ToString(CultureInfo.InvariantCulture);

@@ -140,8 +140,8 @@ namespace Sydadex.Sql {
         }
 
         private static string ReplaceItems(IExpression expression, Func<IBusinessItem, string> name) {
-            string text = expression.SydadexSql();
-            if (expression.Catalog == null || text == null) {
+            string text = expression?.SydadexSql();
+            if (text == null || expression.Catalog == null) {
                 return text;
             }
             return bracketedName.Replace(text, m => {
