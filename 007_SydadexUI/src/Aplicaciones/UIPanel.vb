@@ -84,6 +84,11 @@ Friend Class UIPanel
       End Using
    End Sub
 
+   ''' <summary>A new template of the panel's application with the panel's presentation and format, kept if its properties are accepted.</summary>
+   <Accion("Guardar como plantilla", 6)> Public Sub GuardarComoPlantilla()
+      Recursos.UIPlantillas.AbrirNuevaPlantilla(Panel.AplicacionEfectiva.Plantillas.NuevaPlantillaDe(Panel))
+   End Sub
+
    ''' <summary>Deletes the panel, and its group when no panel is left in it.</summary>
    <Accion("Eliminar", 7)> Public Sub EliminarPanel()
       If Not Box.Question(String.Format("¿Desea eliminar el panel ''{0}''?", Panel.Nombre)) Then Return

@@ -95,9 +95,11 @@ Friend Class FrmPlantilla
             Case Else
                 Box.MensajeInfo("Formulario no preparado para este tipo de plantilla")
         End Select
-        MiControl.Dock = DockStyle.Fill
-
-        propiedades.VincularA(Me.MiControl)
+        ' The other kinds have no sample control: only their properties are shown.
+        If MiControl IsNot Nothing Then
+            MiControl.Dock = DockStyle.Fill
+            propiedades.VincularA(Me.MiControl)
+        End If
 
         ' The property grid fills Panel1 and the sample control fills Panel2.
         Me.SplitContainer1.Panel1.Controls.Add(frmPropiedades)

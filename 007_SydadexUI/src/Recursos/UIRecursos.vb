@@ -129,6 +129,52 @@ Namespace Recursos
         Public Sub New(ByVal miBase As Plantillas)
             MyBase.New(miBase)
         End Sub
+
+        Public Function Plantillas() As Plantillas
+            Return CType(Base(), Plantillas)
+        End Function
+
+        Public Overrides Sub PostConstructor()
+            IconosNuevaPlantilla(AutoAcciones, AddressOf NuevaPlantillaTabla, AddressOf NuevaPlantillaGrafico, AddressOf NuevaPlantillaMedidor, AddressOf NuevaPlantillaArbol, AddressOf NuevaPlantillaFormulario)
+        End Sub
+
+        ''' <summary>Los iconos "Transformar" de los tipos de panel que tienen uno (tabla, gráfico, medidor, árbol, formulario).</summary>
+        Friend Shared Sub IconosNuevaPlantilla(ByVal acciones As AutoAcciones, ByVal ParamArray nuevas() As AddressOfAccion)
+            Dim iconos = {Analysis.recAplicacion.TransformarTabla16, Analysis.recAplicacion.TransformarColumnas16, Analysis.recAplicacion.TransformarVelocimetro16, Analysis.recAplicacion.TransformarArbol16, Analysis.recAplicacion.TransformarFormulario16}
+            For i = 0 To nuevas.Length - 1
+                acciones.EstablecerIcono(nuevas(i), iconos(i))
+            Next
+        End Sub
+
+        ''' <summary>La plantilla nueva se elimina si no se aceptan sus propiedades.</summary>
+        Friend Shared Sub AbrirNuevaPlantilla(ByVal p As Plantilla)
+            If Not p.UI.AbrirPropiedades Then p.EliminaElemento()
+        End Sub
+
+        <Accion("Nueva carpeta", 2)> Public Sub NuevaCarpeta()
+            PreguntaNombreNuevaCarpeta(Plantillas.NuevaCarpeta)
+        End Sub
+        <Accion("Nueva plantilla de tabla", "Nueva plantilla", 2)> Public Sub NuevaPlantillaTabla()
+            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Tabla))
+        End Sub
+        <Accion("Nueva plantilla de gráfico", "Nueva plantilla", 2)> Public Sub NuevaPlantillaGrafico()
+            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Grafico))
+        End Sub
+        <Accion("Nueva plantilla de medidor", "Nueva plantilla", 2)> Public Sub NuevaPlantillaMedidor()
+            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Medidor))
+        End Sub
+        <Accion("Nueva plantilla de imagen", "Nueva plantilla", 2)> Public Sub NuevaPlantillaImagen()
+            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Imagen))
+        End Sub
+        <Accion("Nueva plantilla de árbol", "Nueva plantilla", 2)> Public Sub NuevaPlantillaArbol()
+            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Arbol))
+        End Sub
+        <Accion("Nueva plantilla de formulario", "Nueva plantilla", 2)> Public Sub NuevaPlantillaFormulario()
+            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Formulario))
+        End Sub
+        <Accion("Nueva plantilla web", "Nueva plantilla", 2)> Public Sub NuevaPlantillaWeb()
+            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Web))
+        End Sub
     End Class
 
     <AttMetaClase(TiposBase.Plantilla)> _
@@ -142,6 +188,17 @@ Namespace Recursos
         Public Function Plantilla() As Plantilla
             Return CType(Base(), Plantilla)
         End Function
+
+        ''' <summary>Sólo una carpeta recibe carpetas y plantillas nuevas.</summary>
+        Public Overrides Sub PostConstructor()
+            If Plantilla.EsCarpeta Then
+                UIPlantillas.IconosNuevaPlantilla(AutoAcciones, AddressOf NuevaPlantillaTabla, AddressOf NuevaPlantillaGrafico, AddressOf NuevaPlantillaMedidor, AddressOf NuevaPlantillaArbol, AddressOf NuevaPlantillaFormulario)
+            Else
+                For Each a In New AddressOfAccion() {AddressOf NuevaCarpeta, AddressOf NuevaPlantillaTabla, AddressOf NuevaPlantillaGrafico, AddressOf NuevaPlantillaMedidor, AddressOf NuevaPlantillaImagen, AddressOf NuevaPlantillaArbol, AddressOf NuevaPlantillaFormulario, AddressOf NuevaPlantillaWeb}
+                    AutoAcciones.OcultarAccion(a)
+                Next
+            End If
+        End Sub
 
         ''' <summary>El formato de la plantilla según su tipo de presentación (Object: FrmPlantilla llama a los miembros del tipo concreto).</summary>
         Public Function PropiedadesPanelBase() As Object
@@ -160,6 +217,31 @@ Namespace Recursos
         <Accion("Eliminar", 3)> _
         Public Sub EliminaElemento()
             Plantilla.EliminaElemento()
+        End Sub
+
+        <Accion("Nueva carpeta", 2)> Public Sub NuevaCarpeta()
+            PreguntaNombreNuevaCarpeta(Plantilla.NuevaCarpeta)
+        End Sub
+        <Accion("Nueva plantilla de tabla", "Nueva plantilla", 2)> Public Sub NuevaPlantillaTabla()
+            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Tabla))
+        End Sub
+        <Accion("Nueva plantilla de gráfico", "Nueva plantilla", 2)> Public Sub NuevaPlantillaGrafico()
+            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Grafico))
+        End Sub
+        <Accion("Nueva plantilla de medidor", "Nueva plantilla", 2)> Public Sub NuevaPlantillaMedidor()
+            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Medidor))
+        End Sub
+        <Accion("Nueva plantilla de imagen", "Nueva plantilla", 2)> Public Sub NuevaPlantillaImagen()
+            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Imagen))
+        End Sub
+        <Accion("Nueva plantilla de árbol", "Nueva plantilla", 2)> Public Sub NuevaPlantillaArbol()
+            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Arbol))
+        End Sub
+        <Accion("Nueva plantilla de formulario", "Nueva plantilla", 2)> Public Sub NuevaPlantillaFormulario()
+            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Formulario))
+        End Sub
+        <Accion("Nueva plantilla web", "Nueva plantilla", 2)> Public Sub NuevaPlantillaWeb()
+            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Web))
         End Sub
     End Class
 
