@@ -105,4 +105,24 @@ Public Class DashboardFileTests
         Assert.Equal("Products", opened.Catalogo.Joins.Single.Table2().TableName)
     End Sub
 
+    ''' <summary>
+    ''' BellaLin's panel copy command (SheetView.CopiarPanel, through DataPanel.Duplicar) on a panel
+    ''' whose query, made as PanelView makes it, has a business item's column: the copy gets its own
+    ''' query with that column.
+    ''' </summary>
+    <Fact>
+    Public Sub Duplicar_APanelWithAQuery_GivesTheCopyItsOwnQueryWithTheSameColumns()
+        Dim sheet = New Dashboard().NewReport().Sheets.Single
+        Dim panel = sheet.NuevoPanel()
+        panel.Consulta = New SydadexQuery(panel.Dashboard.Catalogo)
+        panel.Consulta.Columns.AddColumna(New AuthorizedBusinessItem With {.Name = "Total", .Guid = "g1"})
+
+        Dim copy = panel.Duplicar()
+
+        Assert.NotSame(panel.Consulta, copy.Consulta)
+        Dim column = copy.Consulta.Columns.Single
+        Assert.Same(copy.Consulta, column.Query)
+        Assert.Equal("[g1]", column.SydadexExpression.SydadexSql)
+    End Sub
+
 End Class

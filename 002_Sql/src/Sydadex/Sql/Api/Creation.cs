@@ -120,9 +120,10 @@ namespace Sydadex.Sql {
     public static partial class ExtensionesDeObject {
         /// <summary>
         /// A copy of the object as SDL would write and read it back: a new object of its class with
-        /// each property that is written copied, objects and lists of them copied the same way.
+        /// each property that is written copied, objects and lists of them copied the same way; a list
+        /// whose class is built from its owner (a query's columns) is built from the owner's copy.
         /// </summary>
-        public static object SydadexClone(this object value) {
+        public static object SydadexClone(this object value, object owner = null) {
             if (value == null || value is string || value.GetType().IsValueType || value is Type) {
                 return value;
             }
@@ -135,7 +136,7 @@ namespace Sydadex.Sql {
                 return copy;
             }
             if (value is IList) {
-                IList list = (IList)Activator.CreateInstance(value.GetType());
+                IList list = (IList)(owner != null && value.GetType().HasConstructorOf(owner.GetType()) ? value.GetType().Create(owner) : Activator.CreateInstance(value.GetType()));
                 foreach (object item in (IList)value) {
                     list.Add(item.SydadexClone());
                 }
@@ -146,15 +147,16 @@ namespace Sydadex.Sql {
             }
             object result = Activator.CreateInstance(value.GetType(), true);
             foreach (PropertyInfo property in SerializedProperties(value.GetType())) {
-                property.SetValue(result, property.GetValue(value).SydadexClone());
+                property.SetValue(result, property.GetValue(value).SydadexClone(result));
             }
             return result;
         }
 
-        /// <summary>The properties SDL writes: public, readable and writable, not marked NoSerialize.</summary>
+        /// <summary>The properties SDL writes: public, readable and writable (as the class that declares them sees them: a setter private to a base class counts), not marked NoSerialize.</summary>
         internal static IEnumerable<PropertyInfo> SerializedProperties(Type type) {
-            return type.GetProperties(BindingFlags.Public | BindingFlags.Instance)
-                .Where(p => p.CanRead && p.CanWrite && p.GetIndexParameters().Length == 0 && !p.IsDefined(typeof(NoSerialize), true));
+            return type.GetProperties(BindingFlags.Public | BindingFlags.Instance).Where(p => p.GetIndexParameters().Length == 0)
+                .Select(p => p.DeclaringType.GetProperty(p.Name, BindingFlags.Public | BindingFlags.Instance | BindingFlags.DeclaredOnly))
+                .Where(p => p.CanRead && p.CanWrite && !p.IsDefined(typeof(NoSerialize), true));
         }
     }
 }
