@@ -10,7 +10,7 @@ Imports Sydadex.Sql
 ''' </summary>
 <SDL("DATA PANEL")>
 Partial Public Class DataPanel
-    Implements ICommonPanel, INotifyPropertyChanged
+    Implements ICommonPanel, INotifyPropertyChanged, ISydadexSqlStringQuery
 
     Public Sub New()
     End Sub
@@ -198,6 +198,13 @@ Partial Public Class DataPanel
             Return Dashboard?.Logs.LastOrDefault(Function(l) l.NombrePanel = Name AndAlso l.NombreHoja = Sheet.Name)
         End Get
     End Property
+
+    ''' <summary>
+    ''' The Sydadex SQL of the panel's query, where the dashboard reads the variables it uses.
+    ''' </summary>
+    Public Function SydadexSql() As String Implements ISydadexSqlStringQuery.SydadexSql
+        Return Consulta?.SydadexSql
+    End Function
 
     ''' <summary>
     ''' The Sydadex SQL to run: the query under the filters of its report, its sheet and the

@@ -125,4 +125,28 @@ Public Class DashboardFileTests
         Assert.Equal("[g1]", column.SydadexExpression.SydadexSql)
     End Sub
 
+    ''' <summary>
+    ''' Updating an opened dashboard's report (BellaLin's ReexecuteQueriesCommand, Report.ExecuteAll)
+    ''' whose sheet has a panel with a query reads the variables its panels use
+    ''' (Dashboard.VariablesQueUsa) and runs the panel, which logs the query it ran.
+    ''' </summary>
+    <Fact>
+    Public Sub ExecuteAll_OnAReportWithAQueryPanel_RunsThePanel()
+        Dim catalogFile = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".cat"))
+        IO.File.WriteAllText(catalogFile.FullName, New CommonCatalog With {.Name = "Ventas"}.SydadexSerialize())
+        Dim saved As New Dashboard(catalogFile)
+        saved.NewReport()
+        Dim file = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".rep"))
+        IO.File.WriteAllText(file.FullName, saved.FileContent())
+        Dim opened = Dashboard.Abrir(file.FullName)
+        Dim report = opened.ActualReports.Single
+        Dim panel = report.Sheets.Single.NuevoPanel()
+        panel.Consulta = New SydadexQuery(opened.Catalogo)
+        panel.Consulta.Columns.AddColumna(New AuthorizedBusinessItem With {.Name = "Total", .Guid = "g1"})
+
+        report.ExecuteAll()
+
+        Assert.Equal(panel.SydadexSqlAEjecutar, panel.UltimoLog.SydadexSql)
+    End Sub
+
 End Class
