@@ -86,7 +86,7 @@ Friend Class UIPanel
 
    ''' <summary>A new template of the panel's application with the panel's presentation and format, kept if its properties are accepted.</summary>
    <Accion("Guardar como plantilla", 6)> Public Sub GuardarComoPlantilla()
-      Recursos.UIPlantillas.AbrirNuevaPlantilla(Panel.AplicacionEfectiva.Plantillas.NuevaPlantillaDe(Panel))
+      Recursos.UIContenedorPlantillas.AbrirNuevaPlantilla(Panel.AplicacionEfectiva.Plantillas.NuevaPlantillaDe(Panel))
    End Sub
 
    ''' <summary>Deletes the panel, and its group when no panel is left in it.</summary>

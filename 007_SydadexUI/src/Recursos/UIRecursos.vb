@@ -123,9 +123,60 @@ Namespace Recursos
         End Sub
     End Class
 
+    ''' <summary>Las carpetas y plantillas nuevas de la colección de plantillas y de cada carpeta.</summary>
+    Friend MustInherit Class UIContenedorPlantillas
+        Inherits UIBase
+
+        Protected Sub New(ByVal miBase As ClaseBase)
+            MyBase.New(miBase)
+        End Sub
+
+        Protected MustOverride Function NuevaCarpetaEn() As Plantilla
+        Protected MustOverride Function NuevaPlantillaEn(ByVal tipo As BI.Aplicaciones.TiposPresentacion) As Plantilla
+
+        ''' <summary>Los iconos "Transformar" de los tipos de panel que tienen uno (tabla, gráfico, medidor, árbol, formulario).</summary>
+        Protected Sub EstablecerIconos()
+            AutoAcciones.EstablecerIcono(AddressOf NuevaPlantillaTabla, Analysis.recAplicacion.TransformarTabla16)
+            AutoAcciones.EstablecerIcono(AddressOf NuevaPlantillaGrafico, Analysis.recAplicacion.TransformarColumnas16)
+            AutoAcciones.EstablecerIcono(AddressOf NuevaPlantillaMedidor, Analysis.recAplicacion.TransformarVelocimetro16)
+            AutoAcciones.EstablecerIcono(AddressOf NuevaPlantillaArbol, Analysis.recAplicacion.TransformarArbol16)
+            AutoAcciones.EstablecerIcono(AddressOf NuevaPlantillaFormulario, Analysis.recAplicacion.TransformarFormulario16)
+        End Sub
+
+        ''' <summary>La plantilla nueva se elimina si no se aceptan sus propiedades.</summary>
+        Friend Shared Sub AbrirNuevaPlantilla(ByVal p As Plantilla)
+            If Not p.UI.AbrirPropiedades Then p.EliminaElemento()
+        End Sub
+
+        <Accion("Nueva carpeta", 2)> Public Sub NuevaCarpeta()
+            PreguntaNombreNuevaCarpeta(NuevaCarpetaEn)
+        End Sub
+        <Accion("Nueva plantilla de tabla", "Nueva plantilla", 2)> Public Sub NuevaPlantillaTabla()
+            AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Tabla))
+        End Sub
+        <Accion("Nueva plantilla de gráfico", "Nueva plantilla", 2)> Public Sub NuevaPlantillaGrafico()
+            AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Grafico))
+        End Sub
+        <Accion("Nueva plantilla de medidor", "Nueva plantilla", 2)> Public Sub NuevaPlantillaMedidor()
+            AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Medidor))
+        End Sub
+        <Accion("Nueva plantilla de imagen", "Nueva plantilla", 2)> Public Sub NuevaPlantillaImagen()
+            AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Imagen))
+        End Sub
+        <Accion("Nueva plantilla de árbol", "Nueva plantilla", 2)> Public Sub NuevaPlantillaArbol()
+            AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Arbol))
+        End Sub
+        <Accion("Nueva plantilla de formulario", "Nueva plantilla", 2)> Public Sub NuevaPlantillaFormulario()
+            AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Formulario))
+        End Sub
+        <Accion("Nueva plantilla web", "Nueva plantilla", 2)> Public Sub NuevaPlantillaWeb()
+            AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Web))
+        End Sub
+    End Class
+
     <AttMetaClase(TiposBase.Plantillas)> _
     Friend Class UIPlantillas
-        Inherits UIBase
+        Inherits UIContenedorPlantillas
         Public Sub New(ByVal miBase As Plantillas)
             MyBase.New(miBase)
         End Sub
@@ -135,51 +186,21 @@ Namespace Recursos
         End Function
 
         Public Overrides Sub PostConstructor()
-            IconosNuevaPlantilla(AutoAcciones, AddressOf NuevaPlantillaTabla, AddressOf NuevaPlantillaGrafico, AddressOf NuevaPlantillaMedidor, AddressOf NuevaPlantillaArbol, AddressOf NuevaPlantillaFormulario)
+            EstablecerIconos()
         End Sub
 
-        ''' <summary>Los iconos "Transformar" de los tipos de panel que tienen uno (tabla, gráfico, medidor, árbol, formulario).</summary>
-        Friend Shared Sub IconosNuevaPlantilla(ByVal acciones As AutoAcciones, ByVal ParamArray nuevas() As AddressOfAccion)
-            Dim iconos = {Analysis.recAplicacion.TransformarTabla16, Analysis.recAplicacion.TransformarColumnas16, Analysis.recAplicacion.TransformarVelocimetro16, Analysis.recAplicacion.TransformarArbol16, Analysis.recAplicacion.TransformarFormulario16}
-            For i = 0 To nuevas.Length - 1
-                acciones.EstablecerIcono(nuevas(i), iconos(i))
-            Next
-        End Sub
+        Protected Overrides Function NuevaCarpetaEn() As Plantilla
+            Return Plantillas.NuevaCarpeta
+        End Function
 
-        ''' <summary>La plantilla nueva se elimina si no se aceptan sus propiedades.</summary>
-        Friend Shared Sub AbrirNuevaPlantilla(ByVal p As Plantilla)
-            If Not p.UI.AbrirPropiedades Then p.EliminaElemento()
-        End Sub
-
-        <Accion("Nueva carpeta", 2)> Public Sub NuevaCarpeta()
-            PreguntaNombreNuevaCarpeta(Plantillas.NuevaCarpeta)
-        End Sub
-        <Accion("Nueva plantilla de tabla", "Nueva plantilla", 2)> Public Sub NuevaPlantillaTabla()
-            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Tabla))
-        End Sub
-        <Accion("Nueva plantilla de gráfico", "Nueva plantilla", 2)> Public Sub NuevaPlantillaGrafico()
-            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Grafico))
-        End Sub
-        <Accion("Nueva plantilla de medidor", "Nueva plantilla", 2)> Public Sub NuevaPlantillaMedidor()
-            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Medidor))
-        End Sub
-        <Accion("Nueva plantilla de imagen", "Nueva plantilla", 2)> Public Sub NuevaPlantillaImagen()
-            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Imagen))
-        End Sub
-        <Accion("Nueva plantilla de árbol", "Nueva plantilla", 2)> Public Sub NuevaPlantillaArbol()
-            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Arbol))
-        End Sub
-        <Accion("Nueva plantilla de formulario", "Nueva plantilla", 2)> Public Sub NuevaPlantillaFormulario()
-            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Formulario))
-        End Sub
-        <Accion("Nueva plantilla web", "Nueva plantilla", 2)> Public Sub NuevaPlantillaWeb()
-            AbrirNuevaPlantilla(Plantillas.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Web))
-        End Sub
+        Protected Overrides Function NuevaPlantillaEn(ByVal tipo As BI.Aplicaciones.TiposPresentacion) As Plantilla
+            Return Plantillas.NuevaPlantilla(tipo)
+        End Function
     End Class
 
     <AttMetaClase(TiposBase.Plantilla)> _
     Friend Class UIPlantilla
-        Inherits UIBase
+        Inherits UIContenedorPlantillas
 
         Public Sub New(ByVal miBase As Plantilla)
             MyBase.New(miBase)
@@ -192,7 +213,7 @@ Namespace Recursos
         ''' <summary>Sólo una carpeta recibe carpetas y plantillas nuevas.</summary>
         Public Overrides Sub PostConstructor()
             If Plantilla.EsCarpeta Then
-                UIPlantillas.IconosNuevaPlantilla(AutoAcciones, AddressOf NuevaPlantillaTabla, AddressOf NuevaPlantillaGrafico, AddressOf NuevaPlantillaMedidor, AddressOf NuevaPlantillaArbol, AddressOf NuevaPlantillaFormulario)
+                EstablecerIconos()
             Else
                 For Each a In New AddressOfAccion() {AddressOf NuevaCarpeta, AddressOf NuevaPlantillaTabla, AddressOf NuevaPlantillaGrafico, AddressOf NuevaPlantillaMedidor, AddressOf NuevaPlantillaImagen, AddressOf NuevaPlantillaArbol, AddressOf NuevaPlantillaFormulario, AddressOf NuevaPlantillaWeb}
                     AutoAcciones.OcultarAccion(a)
@@ -219,30 +240,13 @@ Namespace Recursos
             Plantilla.EliminaElemento()
         End Sub
 
-        <Accion("Nueva carpeta", 2)> Public Sub NuevaCarpeta()
-            PreguntaNombreNuevaCarpeta(Plantilla.NuevaCarpeta)
-        End Sub
-        <Accion("Nueva plantilla de tabla", "Nueva plantilla", 2)> Public Sub NuevaPlantillaTabla()
-            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Tabla))
-        End Sub
-        <Accion("Nueva plantilla de gráfico", "Nueva plantilla", 2)> Public Sub NuevaPlantillaGrafico()
-            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Grafico))
-        End Sub
-        <Accion("Nueva plantilla de medidor", "Nueva plantilla", 2)> Public Sub NuevaPlantillaMedidor()
-            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Medidor))
-        End Sub
-        <Accion("Nueva plantilla de imagen", "Nueva plantilla", 2)> Public Sub NuevaPlantillaImagen()
-            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Imagen))
-        End Sub
-        <Accion("Nueva plantilla de árbol", "Nueva plantilla", 2)> Public Sub NuevaPlantillaArbol()
-            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Arbol))
-        End Sub
-        <Accion("Nueva plantilla de formulario", "Nueva plantilla", 2)> Public Sub NuevaPlantillaFormulario()
-            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Formulario))
-        End Sub
-        <Accion("Nueva plantilla web", "Nueva plantilla", 2)> Public Sub NuevaPlantillaWeb()
-            UIPlantillas.AbrirNuevaPlantilla(Plantilla.NuevaPlantilla(BI.Aplicaciones.TiposPresentacion.Web))
-        End Sub
+        Protected Overrides Function NuevaCarpetaEn() As Plantilla
+            Return Plantilla.NuevaCarpeta
+        End Function
+
+        Protected Overrides Function NuevaPlantillaEn(ByVal tipo As BI.Aplicaciones.TiposPresentacion) As Plantilla
+            Return Plantilla.NuevaPlantilla(tipo)
+        End Function
     End Class
 
     <AttMetaClase(TiposBase.Propiedad)> _
