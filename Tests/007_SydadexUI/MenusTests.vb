@@ -172,35 +172,17 @@ Namespace SydadexUI
                 CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.NuevaPlantilla(Sydadex.BI.Aplicaciones.TiposPresentacion.Arbol))
                 Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucArbol)(uc.ControlPanelBase)
 
-                ' A gauge template builds the gauge from a new panel's empty settings.
+                ' A gauge template, made from the menu of "Plantillas globales" (a right-click on it in the template
+                ' choosers), builds the gauge from a new panel's empty settings. Its properties open: the user accepts them.
                 frm.Show()
-                CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.NuevaPlantilla(Sydadex.BI.Aplicaciones.TiposPresentacion.Medidor))
-                Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucMedidor)(uc.ControlPanelBase)
-            End Using
-        End Sub
-
-        <Fact>
-        Public Sub UnaPlantillaHechaDesdeElMenuDePlantillasSeAplicaAUnPanel()
-            Dim r = Repo.NuevaSolucionEnBlanco()
-            Dim ap = r.Aplicaciones.NuevaAplicacion()
-            ap.Catalogo = r.Catalogos.NuevoCatalogoRolap()
-            ap.Informes.NuevoInforme()
-            Using frm As New frmDesktop
-                frm.AbrirSolucion(r)
-                frm.Show()
-                ' The new template's properties open: the user accepts them.
                 Dim t As New Timer With {.Interval = 100}
                 AddHandler t.Tick, Sub()
                                        t.Stop()
                                        CType(Application.OpenForms.Cast(Of Form).Last, FrmBasico).btnAceptar.PerformClick()
                                    End Sub
                 t.Start()
-                ' The menu of "Plantillas globales" (a right-click on it in the template choosers).
                 CType(r.Plantillas.UI, UIBase).AutoAcciones.ContextMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Nueva plantilla de medidor").PerformClick()
-                Dim plantilla = r.Plantillas.SubPlantillas.Single
-
-                Dim uc = frm.VisionInformes.ucInforme.WorkSpace.ucPanelesBase.First
-                CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(plantilla)
+                CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.SubPlantillas.Last)
                 Assert.IsType(Of Sydadex.UI.EditorAplicaciones.ucMedidor)(uc.ControlPanelBase)
             End Using
         End Sub
