@@ -20,7 +20,7 @@ Public Class CommonCatalog
     Public Property TableFilter As String Implements ICommonCatalog.TableFilter
     Public Property DefaultLanguage As Languages Implements ICommonCatalog.DefaultLanguage
     Public Property SecondaryLanguages As IEnumerable(Of Languages) Implements ICommonCatalog.SecondaryLanguages
-    Public Property Parameters As IEnumerable(Of Parameter) Implements ICommonCatalog.Parameters
+    Public Property Parameters As IEnumerable(Of Parameter) = New Parameter() {} Implements ICommonCatalog.Parameters
     Public Property DocumentationUrl As Uri Implements ICommonCatalog.DocumentationUrl
     Public Property ConnectionMode As ConnectionMode Implements ICommonCatalog.ConnectionMode
     Public Property CustomConnection As IDataSource Implements ICommonCatalog.CustomConnection

@@ -149,4 +149,36 @@ Public Class DashboardFileTests
         Assert.Equal(panel.SydadexSqlAEjecutar, panel.UltimoLog.SydadexSql)
     End Sub
 
+    ''' <summary>
+    ''' BellaLin's New (panelnuevo: New Dashboard(catalog)) on a catalog with no parameters: the new
+    ''' dashboard gives its catalog, and a panel takes a query on it, as PanelView makes one.
+    ''' </summary>
+    <Fact>
+    Public Sub NewDashboard_OnACatalogWithoutParameters_GivesItsCatalogToANewPanel()
+        Dim catalogFile = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".cat"))
+        IO.File.WriteAllText(catalogFile.FullName, New CommonCatalog With {.Name = "Ventas"}.SydadexSerialize())
+        Dim dashboard As New Dashboard(catalogFile)
+        Dim panel = dashboard.NewReport().Sheets.Single.NuevoPanel()
+
+        panel.Consulta = New SydadexQuery(panel.Dashboard.Catalogo)
+
+        Assert.Equal("Ventas", panel.Consulta.Catalog.Name)
+    End Sub
+
+    ''' <summary>
+    ''' A new calculated column (MetodosColumnas.NuevaColumnaCalculada) is edited and, on Cancel,
+    ''' removed as the column its query's collection holds (taken back as its last).
+    ''' </summary>
+    <Fact>
+    Public Sub NewCalculatedColumn_TakenBackFromTheCollection_IsTheOneInTheQuery()
+        Dim query As New SydadexQuery()
+        query.Columns.Add(New QueryColumn With {.IsCalculated = True})
+        Dim col = query.Columns.Last()
+
+        Assert.Same(query, col.Query)
+        Assert.True(col.IsCalculated)
+        col.Eliminar()
+        Assert.Empty(query.Columns)
+    End Sub
+
 End Class

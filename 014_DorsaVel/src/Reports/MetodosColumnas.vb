@@ -37,6 +37,7 @@ Namespace Reports
         Public Sub NuevaColumnaCalculada(columns As QueryColumnCollection)
             Dim col As New QueryColumn With {.IsCalculated = True}
             columns.Add(col)
+            col = columns.Last
             If Not Paneles.VentanaBase.MostrarVentana(New PanelColumnProperties(col, col.Query, VistasPropiedadesColumna.General)) Then col.Eliminar()
         End Sub
 
