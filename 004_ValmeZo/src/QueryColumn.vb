@@ -312,6 +312,9 @@ Public Class QueryColumn
             If (Not _SydadexExpression Is Nothing) Then
                 Throw New Exception(Literals.ExpressionAlreadyBeenSetted)
             End If
+            ' One that already belongs to a query (another column's, as SydadexClone hands it over) is
+            ' taken as a copy of its own, read from its text as the copy constructor reads it.
+            If value.ParentExpression IsNot Nothing Then value = New ExpressionFilterable(New SqlExpression(value.SydadexSql))
             _SydadexExpression = value
             ' Calculated columns keep their own catalog, so their expression must not follow
             ' catalog changes of the parent query.

@@ -126,6 +126,23 @@ Public Class DashboardFileTests
     End Sub
 
     ''' <summary>
+    ''' The query editor (PanelQueryProperties, PanelColumnGeneralModule.VerificarFormula) edits a
+    ''' copy of the panel's query (Query.Clone): a formula set on the copy's column, then cancelled,
+    ''' leaves the panel's query as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub Clone_OfAPanelsQuery_EditingTheCopysColumn_LeavesTheQueryUnchanged()
+        Dim panel = New Dashboard().NewReport().Sheets.Single.NuevoPanel()
+        panel.Consulta = New SydadexQuery(panel.Dashboard.Catalogo)
+        panel.Consulta.Columns.AddColumna("1 + 1".ToExpression)
+        Dim sql = panel.Consulta.SydadexSql
+
+        panel.Consulta.Clone().Columns.Single.SydadexExpression.Value = "3 + 3".ToExpression
+
+        Assert.Equal(sql, panel.Consulta.SydadexSql)
+    End Sub
+
+    ''' <summary>
     ''' Updating an opened dashboard's report (BellaLin's ReexecuteQueriesCommand, Report.ExecuteAll)
     ''' whose sheet has a panel with a query reads the variables its panels use
     ''' (Dashboard.VariablesQueUsa) and runs the panel, which logs the query it ran.
