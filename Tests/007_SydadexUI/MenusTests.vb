@@ -188,6 +188,35 @@ Namespace SydadexUI
         End Sub
 
         <Fact>
+        Public Sub UnaPlantillaDeImagenNuevaDaAlPanelUnFondoBlanco()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = r.Catalogos.NuevoCatalogoRolap()
+            ap.Informes.NuevoInforme()
+            Using frm As New frmDesktop
+                frm.AbrirSolucion(r)
+                frm.Show()
+                ' A new image template takes its kind's defaults before its properties open (its colours read red when unset).
+                ' The properties tell first that they have no sample for this kind: the user closes that, then accepts them.
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       Dim f = Application.OpenForms.Cast(Of Form).Last
+                                       If TypeOf f Is FrmBasico Then
+                                           t.Stop()
+                                           CType(f, FrmBasico).btnAceptar.PerformClick()
+                                       ElseIf f IsNot frm Then
+                                           f.DialogResult = DialogResult.OK
+                                       End If
+                                   End Sub
+                t.Start()
+                CType(r.Plantillas.UI, UIBase).AutoAcciones.ContextMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Nueva plantilla de imagen").PerformClick()
+                Dim uc = frm.VisionInformes.ucInforme.WorkSpace.ucPanelesBase.First
+                CType(uc.PanelBase.UI, Sydadex.UI.Aplicaciones.UIPanel).CopiarFormatoPlantilla(r.Plantillas.SubPlantillas.Last)
+                Assert.Equal(Drawing.Color.White.ToArgb, CType(uc.ControlPanelBase, Sydadex.UI.EditorAplicaciones.ucImagen).ControlVinculable.BackColor.ToArgb)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub UnPanelSeInsertaALaDerechaYSeElimina()
             Dim r = Repo.NuevaSolucionEnBlanco()
             Dim ap = r.Aplicaciones.NuevaAplicacion()

@@ -158,10 +158,14 @@ Namespace Recursos
             AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Grafico))
         End Sub
         <Accion("Nueva plantilla de medidor", "Nueva plantilla", 2)> Public Sub NuevaPlantillaMedidor()
-            AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Medidor))
+            Dim p = NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Medidor)
+            CType(CType(p.UI, UIPlantilla).PropiedadesPanelBase, PropiedadesGraficos.PropiedadesMedidor).AplicarPredeterminado()
+            AbrirNuevaPlantilla(p)
         End Sub
         <Accion("Nueva plantilla de imagen", "Nueva plantilla", 2)> Public Sub NuevaPlantillaImagen()
-            AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Imagen))
+            Dim p = NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Imagen)
+            CType(CType(p.UI, UIPlantilla).PropiedadesPanelBase, PropiedadesGraficos.PropiedadesImagen).AplicarPredeterminado()
+            AbrirNuevaPlantilla(p)
         End Sub
         <Accion("Nueva plantilla de árbol", "Nueva plantilla", 2)> Public Sub NuevaPlantillaArbol()
             AbrirNuevaPlantilla(NuevaPlantillaEn(BI.Aplicaciones.TiposPresentacion.Arbol))
@@ -237,7 +241,7 @@ Namespace Recursos
 
         <Accion("Eliminar", 3)> _
         Public Sub EliminaElemento()
-            Plantilla.EliminaElemento()
+            If Box.Question("¿Eliminar la plantilla " & Plantilla.Nombre & "?") Then Plantilla.EliminaElemento()
         End Sub
 
         Protected Overrides Function NuevaCarpetaEn() As Plantilla
