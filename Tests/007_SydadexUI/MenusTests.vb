@@ -217,6 +217,20 @@ Namespace SydadexUI
         End Sub
 
         <Fact>
+        Public Sub UnaPlantillaSeEliminaDespuesDeCerrarseUnArbolQueLaMostraba()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim carpeta = r.Plantillas.NuevaCarpeta
+            ' A chooser's tree, opened on the templates and closed, no longer follows their deletion (it threw ObjectDisposedException).
+            Using tv As New Sydadex.UI.Controles.BingoTreeView(Sydadex.BI.Core.TiposBase.Plantilla)
+                tv.CreateControl()
+                tv.NuevoHijo(r.Plantillas)
+                tv.Nodes(0).Expand()
+            End Using
+            carpeta.EliminaElemento()
+            Assert.DoesNotContain(carpeta, r.Plantillas.SubPlantillas)
+        End Sub
+
+        <Fact>
         Public Sub UnPanelSeInsertaALaDerechaYSeElimina()
             Dim r = Repo.NuevaSolucionEnBlanco()
             Dim ap = r.Aplicaciones.NuevaAplicacion()

@@ -72,6 +72,15 @@ Friend Class BingoTreeView
         EndUpdate()
     End Sub
 
+    ''' <summary>Al cerrarse el árbol (un selector cerrado), ni él ni sus nodos siguen a los elementos.</summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            _ElementoPadre = Nothing
+            LimpiarNodos()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
     Private Sub LimpiarNodos()
         For Each n As TreeNode In Nodes
             If TypeOf n Is BingoTreeNode Then CType(n, BingoTreeNode).EliminaHandlers()
