@@ -323,12 +323,11 @@ Friend Class ucFiltro
         Get
             Dim ListaSeleccionada As New List(Of Object)
             If PanelVisible = EnumPanelesFiltro.Lista Then
-                ' Split receives a String where a Char is expected, so it splits on the carriage
-                ' return alone. Each following piece keeps a leading line feed, which Trim(vbLf)
-                ' removes. Text ending in a newline, as the setter writes it, yields a final empty
+                ' One value per line, whatever ends it (CR LF, or LF alone as Mono's box writes
+                ' it). Text ending in a newline, as the setter writes it, yields a final empty
                 ' entry.
-                For Each AddingStr In ListaSeleccion2.Text.Split(vbCrLf)
-                    ListaSeleccionada.Add(AddingStr.Trim(vbLf))
+                For Each AddingStr In ListaSeleccion2.Lines
+                    ListaSeleccionada.Add(AddingStr)
                 Next
             ElseIf PanelVisible = EnumPanelesFiltro.ListaLov Then
                 'El panel de los LOV tiene usuarios
