@@ -1,14 +1,14 @@
 Namespace Consultas
 Partial Class FrmFormula
     ''' <summary>
-    ''' Comprueba la fórmula escrita: paréntesis y corchetes equilibrados, y cada [nombre] es una columna de
-    ''' la consulta. Muestra el primer fallo y devuelve False.
+    ''' Comprueba la fórmula escrita fuera del texto entre comillas: paréntesis y corchetes equilibrados, y cada
+    ''' [nombre] es una columna de la consulta. Muestra el primer fallo y devuelve False.
     ''' </summary>
     Public Function Test() As Boolean
         Dim consulta As BI.Consultas.Consulta = ConsultaPostFiltro()
         If ObjetoConsulta() IsNot Nothing Then consulta = ObjetoConsulta.Consulta
         If FormatoCondicional() IsNot Nothing Then consulta = FormatoCondicional.Consulta
-        Dim formula As String = consulta.DeshumanizarFormula(txtFormula.Text)
+        Dim formula As String = System.Text.RegularExpressions.Regex.Replace(consulta.DeshumanizarFormula(txtFormula.Text), "'[^']*'", "''")
         Dim nivel As Integer = 0
         For Each c As Char In formula
             If c = "("c Then nivel += 1

@@ -1,0 +1,47 @@
+Imports System
+Imports System.Linq
+Imports System.Windows.Forms
+Imports Sydadex.BI.Catalogos
+Imports Sydadex.BI.Repositorio
+Imports Sydadex.UI.Comun
+Imports Xunit
+
+Namespace SydadexUI
+
+    ''' <summary>The query dialogs: a filter's values, a formula's check.</summary>
+    <Collection("Escritorio")>
+    Public Class ConsultasTests
+
+        <Fact>
+        Public Sub UnFiltroGuardaUnValorPorCadaLineaEscrita()
+            Using uc As New Sydadex.UI.Consultas.ucFiltro With {.PanelVisible = Sydadex.UI.Consultas.ucFiltro.EnumPanelesFiltro.Lista}
+                ' Each line as the box ends it on this platform (LF alone under Mono).
+                uc.ListaSeleccion2.Text = "Madrid" & Environment.NewLine & "Sevilla"
+                Assert.Equal("Madrid|Sevilla", uc.ValoresSeleccionados)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub LosParentesisEntreComillasNoCuentanAlComprobarLaFormula()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            frmDesktop.InicializarUI(r)
+            Dim consulta = cat.Consultas.NuevaConsulta
+            Dim nombre = consulta.ObjetosConsulta.NuevoObjetoConsulta(cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoDimension))
+            Using frm As New Sydadex.UI.Consultas.FrmFormula(consulta)
+                ' The user closes the warning of a refused formula.
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       t.Stop()
+                                       Application.OpenForms.Cast(Of Form).Last.DialogResult = DialogResult.OK
+                                   End Sub
+                t.Start()
+                frm.txtFormula.Text = "[" & nombre.Nombre & "] + ' (' + [" & nombre.Nombre & "]"
+                Assert.True(frm.Test())
+                ' Outside the quotes an open parenthesis is still refused.
+                frm.txtFormula.Text = "([" & nombre.Nombre & "] + ' )'"
+                Assert.False(frm.Test())
+            End Using
+        End Sub
+    End Class
+End Namespace
