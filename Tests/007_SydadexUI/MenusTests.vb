@@ -262,6 +262,28 @@ Namespace SydadexUI
         End Sub
 
         <Fact>
+        Public Sub UnFiltroSueltoEnUnPanelSaleEnSuBarraDeFiltros()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = r.Catalogos.NuevoCatalogoRolap()
+            ap.Informes.NuevoInforme()
+            Dim objeto = ap.Catalogo.Objetos.NuevoObjeto(TiposObjetos.ObjetoFiltro)
+            Using frm As New frmDesktop
+                frm.AbrirSolucion(r)
+                frm.Show()
+                Dim uc = frm.VisionInformes.ucInforme.WorkSpace.ucPanelesBase.Single
+                ' With no filter the panel's filter strip is hidden from the start.
+                Assert.False(uc.ToolStripFiltros.Visible)
+                ' A catalog filter object dropped on the table becomes a filter of the panel's query: the strip shows its button.
+                Dim soltar As New DragEventArgs(New DataObject(objeto), 0, -1000, -1000, DragDropEffects.All, DragDropEffects.Move)
+                Dim grid = CType(uc.ControlPanelBase, Sydadex.UI.EditorAplicaciones.ucDataGrid).DataGridView1
+                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {soltar})
+                Assert.True(uc.ToolStripFiltros.Visible)
+                Assert.True(uc.ToolStripFiltros.Items(0).Visible)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub ElAsistenteDeSolucionNuevaSigueAbiertoSiFaltaElNombre()
             Dim seguiaAbierto As Boolean
             Dim asistente As Sydadex.UI.Repositorio.FrmAsistenteNuevaSolucion = Nothing

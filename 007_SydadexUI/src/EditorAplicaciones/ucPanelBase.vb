@@ -40,6 +40,7 @@ Friend Class ucPanelBase
         ActualizarQuery()
         ToolStripFiltros = New ucToolStripFiltros(Me)
         Controls.Add(ToolStripFiltros)
+        ToolStripFiltros.Actualizar()
         DataInputStrip = New ucDataInputStrip(Me)
         Controls.Add(DataInputStrip)
         CrearToolStripAdhoc()
@@ -217,6 +218,7 @@ Friend Class ucPanelBase
     Public Sub EstructuraCambiada(ByVal sender As Object) Handles ControlPanel.EstructuraCambiada
         DesactualizarQuery()
         DesactualizarHijos()
+        ToolStripFiltros.Actualizar()
         If PanelBase.Informe.ActualizarAutomaticamente Then ucInforme.ActualizarQueriesPendientes()
     End Sub
 
