@@ -18,6 +18,9 @@ Namespace SydadexUI
                 ' Each line as the box ends it on this platform (LF alone under Mono).
                 uc.ListaSeleccion2.Text = "Madrid" & Environment.NewLine & "Sevilla"
                 Assert.Equal("Madrid|Sevilla", uc.ValoresSeleccionados)
+                ' Reopened and accepted unchanged, it keeps exactly its values.
+                uc.ValoresSeleccionados = uc.ValoresSeleccionados
+                Assert.Equal("Madrid|Sevilla", uc.ValoresSeleccionados)
             End Using
         End Sub
 

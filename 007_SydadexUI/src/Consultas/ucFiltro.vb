@@ -324,10 +324,9 @@ Friend Class ucFiltro
             Dim ListaSeleccionada As New List(Of Object)
             If PanelVisible = EnumPanelesFiltro.Lista Then
                 ' One value per line, whatever ends it (CR LF, or LF alone as Mono's box writes
-                ' it). Text ending in a newline, as the setter writes it, yields a final empty
-                ' entry.
+                ' it). An empty line, such as the one after the setter's last newline, is no value.
                 For Each AddingStr In ListaSeleccion2.Lines
-                    ListaSeleccionada.Add(AddingStr)
+                    If AddingStr <> "" Then ListaSeleccionada.Add(AddingStr)
                 Next
             ElseIf PanelVisible = EnumPanelesFiltro.ListaLov Then
                 'El panel de los LOV tiene usuarios
