@@ -182,20 +182,4 @@ Public Class DashboardFileTests
         Assert.Equal("Ventas", panel.Consulta.Catalog.Name)
     End Sub
 
-    ''' <summary>
-    ''' A new calculated column (MetodosColumnas.NuevaColumnaCalculada) is edited and, on Cancel,
-    ''' removed as the column its query's collection holds (taken back as its last).
-    ''' </summary>
-    <Fact>
-    Public Sub NewCalculatedColumn_TakenBackFromTheCollection_IsTheOneInTheQuery()
-        Dim query As New SydadexQuery()
-        query.Columns.Add(New QueryColumn With {.IsCalculated = True})
-        Dim col = query.Columns.Last()
-
-        Assert.Same(query, col.Query)
-        Assert.True(col.IsCalculated)
-        col.Eliminar()
-        Assert.Empty(query.Columns)
-    End Sub
-
 End Class

@@ -33,12 +33,10 @@ Namespace Reports
             End If
         End Sub
 
-        ''' <summary>Adds a calculated column and opens its properties; cancelling takes it out again.</summary>
+        ''' <summary>Opens the properties of a new calculated column of the query; accepted, it is added to the columns.</summary>
         Public Sub NuevaColumnaCalculada(columns As QueryColumnCollection)
-            Dim col As New QueryColumn With {.IsCalculated = True}
-            columns.Add(col)
-            col = columns.Last
-            If Not Paneles.VentanaBase.MostrarVentana(New PanelColumnProperties(col, col.Query, VistasPropiedadesColumna.General)) Then col.Eliminar()
+            Dim col = columns.Query.NewColumn()
+            If Paneles.VentanaBase.MostrarVentana(New PanelColumnProperties(col, columns.Query, VistasPropiedadesColumna.General)) Then columns.Add(col)
         End Sub
 
         Private Class QueryColumnViewModelCollectionBasica
