@@ -59,6 +59,7 @@ Public Class AppViewModel
             CType(System.Windows.Application.Current, Application).AbrirNuevaMainWindow(dashboard)
             Exit Sub
         End If
+        CType(dashboard, IInitialize).Initialize()
         _Dashboard = dashboard
         SydadexApplication.SetCurrentDocument(dashboard)
         If dashboard.Location IsNot Nothing Then AddRecentFile(dashboard.Location)

@@ -167,6 +167,26 @@ Public Class DashboardFileTests
     End Sub
 
     ''' <summary>
+    ''' A new dashboard (BellaLin's New: New Dashboard(catalog)), initialized as AppViewModel.OpenDashboard
+    ''' does (IInitialize, WPF-bound there), runs its new report's panel on Update report (Report.ExecuteAll).
+    ''' </summary>
+    <Fact>
+    Public Sub NewDashboard_InitializedAsOpenDashboardDoes_ItsReportRunsItsPanel()
+        Dim catalogFile = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".cat"))
+        IO.File.WriteAllText(catalogFile.FullName, New CommonCatalog With {.Name = "Ventas"}.SydadexSerialize())
+        Dim dashboard As New Dashboard(catalogFile)
+        CType(dashboard, IInitialize).Initialize()
+        Dim report = dashboard.NewReport()
+        Dim panel = report.Sheets.Single.NuevoPanel()
+        panel.Consulta = New SydadexQuery(dashboard.Catalogo)
+        panel.Consulta.Columns.AddColumna(New AuthorizedBusinessItem With {.Name = "Total", .Guid = "g1"})
+
+        report.ExecuteAll()
+
+        Assert.Equal(panel.SydadexSqlAEjecutar, panel.UltimoLog?.SydadexSql)
+    End Sub
+
+    ''' <summary>
     ''' BellaLin's New (panelnuevo: New Dashboard(catalog)) on a catalog with no parameters: the new
     ''' dashboard gives its catalog, and a panel takes a query on it, as PanelView makes one.
     ''' </summary>
