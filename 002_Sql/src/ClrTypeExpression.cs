@@ -19,7 +19,7 @@ internal sealed class ClrTypeExpression : vp
 
     internal override string ToSql(QueryContext context)
     {
-        return string.Concat("clr.type(", typeName.vu(context));
+        return string.Concat("clr.type(", typeName.vu(context), ")");
     }
 
     internal override IEnumerable<ScriptNode> GetChildNodes()
