@@ -67,8 +67,11 @@ internal sealed class DmlStatementNode : ScriptNode
             foreach (SourceNode campo in logger.GetEntries())
             {
                 // Pairs each log entry with the group-clause expression at the same position. A
-                // missing position gives null, and groupClause is dereferenced here even if it is
-                // null.
+                // missing position gives null; without a group clause no pairs are written.
+                if (groupClause == null)
+                {
+                    continue;
+                }
                 ColumnExpression expression = groupClause.boo().ElementAtOrDefault(logger.GetEntries().ToList<SourceNode>().IndexOf(campo));
                 stringBuilder.AppendLine(string.Format(Messages.cqf(-594350714), campo.ToSql(s), ((ExpressionNode2)expression).ToSql(s)).Tabulado());
             }
