@@ -53,7 +53,7 @@ internal sealed partial class ItemSpec : ScriptNode
     {
         // Only the direction matching that message yields "DESC". Any other value yields an empty
         // suffix. The direction must not be null.
-        return direction.ToUpperInvariant() == Messages.cqf(-594350310) ? "DESC" : String.Empty;
+        return direction.ToUpperInvariant() == Messages.cqf(-594350310) ? " DESC" : String.Empty;
     }
 
     public string GetColumnName()
