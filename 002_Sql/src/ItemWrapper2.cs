@@ -13,12 +13,12 @@ internal sealed partial class ItemWrapper2 : ScriptNodeList<ItemSpec> {
     }
 
     /// <summary>
-    /// Outside a subquery this renders a GROUP BY list with each item's direction. Subquery mode is
+    /// Outside a subquery this renders an ORDER BY list with each item's direction. Subquery mode is
     /// not supported and throws.
     /// </summary>
     internal override string ToSql(QueryContext context) {
         if (!context.IsSubquery()) {
-            return string.Format("GROUP BY {0}", string.Join(", ", from t in emr
+            return string.Format("ORDER BY {0}", string.Join(", ", from t in emr
                                                                    select t.RenderWithDirection(context)));
         }
         throw new NotImplementedException();
