@@ -62,8 +62,8 @@ internal sealed class RelationTokenList : ScriptNodeList<RelationToken>
         {
             return ((LogicalOperatorToken)list.Single()).Operator;
         }
-        // With no logical token the default is AndNot, not And.
-        return ra.AndNot;
+        // With no logical token the default is And.
+        return ra.And;
     }
 
     internal override string ToSql(QueryContext context)
