@@ -16,6 +16,7 @@ namespace Sydadex.Sql
         private ColumnKind kind;
         internal ColumnExpression expression;
         private ColumnName name;
+        private bool settingParent;
 
         /// <summary>
         /// Always a normal column with no name and no metadata; only the table prefix differs from
@@ -499,11 +500,14 @@ namespace Sydadex.Sql
         {
             // Reaching this column again through its references means a cycle, which throws with
             // the column's alias.
-            if (c == this)
+            if (c == this || this.settingParent)
             {
                 throw new QueryException(Messages.Get(-594370189) + this.GetAliasName());
             }
 
+            this.settingParent = true;
+            try
+            {
             var new_byPks = this.GetColumnReferences().Where(expr => expr.GetColumn() != null)
                 .Select(baseExpr => baseExpr.GetColumn()).ToList();
 
@@ -524,6 +528,11 @@ namespace Sydadex.Sql
                 }
                 t.SetParent(parent);
             });
+            }
+            finally
+            {
+                this.settingParent = false;
+            }
         }
 
         internal string BuildValueSql(QueryContext c)
