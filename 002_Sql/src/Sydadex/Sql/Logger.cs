@@ -101,7 +101,7 @@ namespace Sydadex.Sql
             }
             else
             {
-                stringBuilder.AppendLine(string.Format("declare logger {0} {1} with {2}", m_Key.Render(c), m_Parametros.Render(c), forDebug));
+                stringBuilder.AppendLine(string.Format("declare logger {0} {1} with {2}", m_Key.Render(c), forDebug, m_Parametros.Render(c)));
             }
 
             if ((this.prologue) != null)
