@@ -778,9 +778,10 @@ namespace Sydadex.Sql
 												// are applied only on the root select.
 												if (isRoot && GetPostProcessor() != null) {
 																a.eur().eug().SetLabel(GetPostProcessor().SQL());
-																// This reads orderByClause without checking it for
-																// null whenever a post-processor is present.
-																a.eur().bxm(new MessageSummary(orderByClause.emr.Select(c => c.dse())));
+																// The final ordering is added only when an ORDER BY
+																// clause is present.
+																if (orderByClause != null)
+																				a.eur().bxm(new MessageSummary(orderByClause.emr.Select(c => c.dse())));
 												}
 
 												return a;
