@@ -95,7 +95,7 @@ namespace Sydadex.Sql
             List<ExecutionScope> _Columnas = GetBatch().GetScopes().Where(C => C.GetTableReference() != this && C.GetTableName().ToUpperInvariant() == GetTable().NombreCompleto.ToUpperInvariant()).ToList();
             // Names are compared upper-cased invariantly, this reference is skipped so it does not
             // read itself, and Distinct removes columns shared by several references.
-            return _Columnas.SelectMany(F => F.GetTableReference().GetColumns()).Distinct().ToList();
+            return _Columnas.Select(F => F.GetTableReference()).Where(R => R.selectStatement != null || R.insertColumns != null || R.GetDeclaredTable() != null).SelectMany(R => R.GetColumns()).Distinct().ToList();
         }
         /// <summary>
         /// Devuelve una referencia a las cláusulas de columna que se enuncian en el SELECT
