@@ -56,7 +56,7 @@ namespace Sydadex.Sql
         {
             // Names are checked case-insensitively; a name already declared raises QueryException
             // instead of replacing the earlier one.
-            if (Context.GetDeclaredTables().ContainsKey(GetTableName().ToUpperInvariant()))
+            if (Context.GetTableDeclarations().ContainsKey(GetTableName().ToUpperInvariant()))
             {
                 throw new QueryException(StringUtils.Format(Strings.OBJECT_X_HAS_ALREADY_BEEN_DECLARED, GetTableName()));
             }
