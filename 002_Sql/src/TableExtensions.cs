@@ -19,9 +19,9 @@ internal static class TableExtensions
             .Select(relacion => relacion.ckv())
             .ToList();
         List<ITabla> list = new List<ITabla>(new ITabla[] { tabla });
-        // The recursion keeps no visited set, so a cycle of relations leads back to the start and
-        // never ends.
-        return list.Union(destinos.SelectMany(destino => destino.GetReachableTables(relaciones))).Distinct().ToList();
+        // The recursion keeps a visited set, so a cycle of relations does not lead back to the start.
+        HashSet<ITabla> visitadas = new HashSet<ITabla>(new ITabla[] { tabla });
+        return list.Union(destinos.SelectMany(destino => ReachableTables(destino, relaciones, visitadas))).Distinct().ToList();
     }
 
     /// <summary>
@@ -38,8 +38,9 @@ internal static class TableExtensions
         {
             return true;
         }
-        // Nothing records which tables were already visited, so a cycle of relations that never
-        // reaches destino recurses without end.
+        // Tables already visited are recorded, so a cycle of relations that never reaches destino
+        // ends.
+        HashSet<ITabla> visitadas = new HashSet<ITabla>(new ITabla[] { tabla });
         List<IRelacion> list = catalogo.Relaciones.Where(relacion => relacion.Tabla1() == tabla).ToList();
         List<ITabla> siguientes = list
             .Select(relacion => new ht<IRelacion, ITabla>(relacion, relacion.Tabla2()))
@@ -48,7 +49,7 @@ internal static class TableExtensions
             .ToList();
         foreach (ITabla current in siguientes)
         {
-            if (current.Reaches(catalogo, destino))
+            if (AlcanzaDesde(current, catalogo, destino, visitadas))
             {
                 return true;
             }
@@ -67,6 +68,45 @@ internal static class TableExtensions
             throw new ArgumentNullException("origenes");
         }
         return origenes.ToList().TrueForAll(origen => tabla.Reaches(catalogo, origen));
+    }
+
+    private static IEnumerable<ITabla> ReachableTables(ITabla tabla, IEnumerable<IRelacion> relaciones, HashSet<ITabla> visitadas)
+    {
+        if (!visitadas.Add(tabla))
+        {
+            return Enumerable.Empty<ITabla>();
+        }
+        List<ITabla> resultado = new List<ITabla> { tabla };
+        foreach (IRelacion relacion in relaciones.Where(r => r.Tabla1() == tabla).ToList())
+        {
+            ITabla destino = relacion.Tabla2();
+            if (destino != null)
+            {
+                resultado.AddRange(ReachableTables(destino, relaciones, visitadas));
+            }
+        }
+        return resultado;
+    }
+
+    private static bool AlcanzaDesde(ITabla tabla, ICatalogo catalogo, ITabla destino, HashSet<ITabla> visitadas)
+    {
+        if (destino == tabla)
+        {
+            return true;
+        }
+        if (!visitadas.Add(tabla))
+        {
+            return false;
+        }
+        foreach (IRelacion relacion in catalogo.Relaciones.Where(r => r.Tabla1() == tabla).ToList())
+        {
+            ITabla siguiente = relacion.Tabla2();
+            if (siguiente != null && AlcanzaDesde(siguiente, catalogo, destino, visitadas))
+            {
+                return true;
+            }
+        }
+        return false;
     }
 
     /// <summary>
