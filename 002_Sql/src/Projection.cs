@@ -13,7 +13,7 @@ internal sealed class Projection : ScriptNode {
     }
 
     /// <summary>
-    /// Present parts are joined by spaces in the order head, GROUP BY, trailer, then wrapped in
+    /// Present parts are joined by spaces in the order head, ORDER BY, trailer, then wrapped in
     /// parentheses. If all three are null the result is "()".
     /// </summary>
     internal override string ToSql(QueryContext context) {
@@ -23,7 +23,7 @@ internal sealed class Projection : ScriptNode {
         }
 
         if (orders != null) {
-            parts.Add("GROUP BY " + string.Join(", ", from t1 in orders.emr
+            parts.Add("ORDER BY " + string.Join(", ", from t1 in orders.emr
                                                        select t1.RenderWithDirection(context)));
         }
 
