@@ -11,29 +11,29 @@ internal sealed class Couple<T0,T1> : IEquatable<Couple<T0,T1>> {
         if (other == null) {
             return false;
         }
-        // Null on both sides counts as equal; null on one side only is unequal. Value types box
-        // here and are never null.
-        if (((object)left) == null) {
-            if (((object)other.left) != null) {
+        // Null on both sides counts as equal; null on one side only is unequal. Value types are
+        // never null.
+        if (left == null) {
+            if (other.left != null) {
                 return false;
             }
         } else {
-            if (((object)other.left) == null) {
+            if (other.left == null) {
                 return false;
             }
-            if (!(((object)left).Equals(((object)other.left)))) {
+            if (!(left.Equals(other.left))) {
                 return false;
             }
         }
-        if (((object)right) == null) {
-            if (((object)other.right) != null) {
+        if (right == null) {
+            if (other.right != null) {
                 return false;
             }
         } else {
-            if (((object)other.right) == null) {
+            if (other.right == null) {
                 return false;
             }
-            if (!(((object)right).Equals(((object)other.right)))) {
+            if (!(right.Equals(other.right))) {
                 return false;
             }
         }
@@ -48,11 +48,11 @@ internal sealed class Couple<T0,T1> : IEquatable<Couple<T0,T1>> {
         // Multiplication wraps on overflow. A null field adds nothing, so it hashes like a value
         // whose hash is 0.
         hash = hash * -1521134295;
-        if (((object)left) != null) {
+        if (left != null) {
             hash = hash + left.GetHashCode();
         }
         hash = hash * -1521134295;
-        if (((object)right) != null) {
+        if (right != null) {
             hash = hash + right.GetHashCode();
         }
         return hash;

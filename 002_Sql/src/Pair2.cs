@@ -18,29 +18,29 @@ internal sealed class Pair2<T0,T1> : IEquatable<Pair2<T0,T1>> {
         if (other == null) {
             return false;
         }
-        // The object cast lets an unconstrained type parameter be null-checked; value types box
-        // and never test null. Two nulls match; one null does not.
-        if (((object)first) == null) {
-            if (((object)other.first) != null) {
+        // An unconstrained type parameter is null-checked as it is; value types never test
+        // null. Two nulls match; one null does not.
+        if (first == null) {
+            if (other.first != null) {
                 return false;
             }
         } else {
-            if (((object)other.first) == null) {
+            if (other.first == null) {
                 return false;
             }
-            if (!(((object)first).Equals(((object)other.first)))) {
+            if (!(first.Equals(other.first))) {
                 return false;
             }
         }
-        if (((object)second) == null) {
-            if (((object)other.second) != null) {
+        if (second == null) {
+            if (other.second != null) {
                 return false;
             }
         } else {
-            if (((object)other.second) == null) {
+            if (other.second == null) {
                 return false;
             }
-            if (!(((object)second).Equals(((object)other.second)))) {
+            if (!(second.Equals(other.second))) {
                 return false;
             }
         }
@@ -50,11 +50,11 @@ internal sealed class Pair2<T0,T1> : IEquatable<Pair2<T0,T1>> {
         int hash = 1519974425;
         // Overflow wraps in the default unchecked context. A null field adds nothing.
         hash = hash * -1521134295;
-        if (((object)first) != null) {
+        if (first != null) {
             hash = hash + first.GetHashCode();
         }
         hash = hash * -1521134295;
-        if (((object)second) != null) {
+        if (second != null) {
             hash = hash + second.GetHashCode();
         }
         return hash;
