@@ -31,12 +31,12 @@ sealed class ColumnSortItem : ScriptNode
 
     internal override string ToSql(QueryContext context)
     {
-        string result = string.Format(Messages.GetString(-594366932), ((ExpressionNode)column).Render(context), clause.Render(context));
+        string result = string.Format(Messages.GetString(-594366932), column.Render(context), clause.Render(context));
         // The expression is null with the two-argument constructor. In that case only the column
         // and the clause are rendered.
         if (expression != null)
         {
-            result = result + Messages.GetString(-594367430) + ((ExpressionNode2)expression).Render(context);
+            result = result + Messages.GetString(-594367430) + expression.Render(context);
         }
 
         return result;

@@ -13,7 +13,7 @@ internal sealed partial class ComparisonStatement : SqlStm, IDmlSequence
     private readonly FilterNode filter;
     private TableReference2 source;
     private TextNotice annotation;
-    public ComparisonStatement(TableIdentifier targetTable, FilterNode filterNode, TableReference2 sourceTable) : base(InstructionType.Compare, (CommentTarget)targetTable)
+    public ComparisonStatement(TableIdentifier targetTable, FilterNode filterNode, TableReference2 sourceTable) : base(InstructionType.Compare, targetTable)
     {
         target = targetTable;
         filter = filterNode;
@@ -50,7 +50,7 @@ internal sealed partial class ComparisonStatement : SqlStm, IDmlSequence
             lines.AddRange(GetDmlSequences().SelectMany(ExpandSequence));
             CompositeStatement statement = new CompositeStatement();
             statement.Add(new NamedMessage(GenerateLines()));
-            statement.Add((IClause)BuildCompareQuery());
+            statement.Add(BuildCompareQuery());
             // BuildWhereClause returns null when every source column is a key, so null can be
             // added here.
             statement.Add(BuildWhereClause());

@@ -55,7 +55,7 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
     {
         string[] array = (from FilterItem x in this
                           where x.bux()
-                          select ((ScriptNode)x).ToSql(c)).ToArray();
+                          select x.ToSql(c)).ToArray();
         List<string> result;
         // An empty result is returned as an empty list, never as one wrapped empty group.
         if (this.UnionOperator() == TiposUnionFiltros.AND || array.Count() == 0)
@@ -79,7 +79,7 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
     {
         string[] array = (from FilterItem x in this
                           where x.buw()
-                          select ((ScriptNode)x).ToSql(c)).ToArray();
+                          select x.ToSql(c)).ToArray();
         List<string> result;
         if (this.UnionOperator() == TiposUnionFiltros.AND || array.Count() == 0)
         {
@@ -100,7 +100,7 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
         // Unlike GetClauses, this joins every item, with no filtering and no wrapping.
         string value = Conversions.ToString(Interaction.IIf(this.UnionOperator() == TiposUnionFiltros.OR, RuntimeHelpers.GetObjectValue(Messages.cqf(-594367129)), RuntimeHelpers.GetObjectValue(Messages.cqf(-594366992))));
         return string.Join(value, (from FilterItem x in this
-                                   select ((ScriptNode)x).ToSql(c)).ToList<string>());
+                                   select x.ToSql(c)).ToList<string>());
     }
 
     public IEnumerable<ColumnExpression> GetNestedItems()
@@ -118,7 +118,7 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
     {
         IEnumerable<string> predicates = from FilterItem x in this
                                          where !x.buy() || !c.IsSubquery()
-                                         select ((ScriptNode)x).ToSql(c);
+                                         select x.ToSql(c);
         return new StringListClause(predicates, this.UnionOperator());
     }
 

@@ -73,7 +73,7 @@ internal sealed class DmlStatementNode : ScriptNode
                     continue;
                 }
                 ColumnExpression expression = groupClause.boo().ElementAtOrDefault(logger.GetEntries().ToList<SourceNode>().IndexOf(campo));
-                stringBuilder.AppendLine(string.Format(Messages.cqf(-594350714), campo.ToSql(s), ((ExpressionNode2)expression).ToSql(s)).Tabulado());
+                stringBuilder.AppendLine(string.Format(Messages.cqf(-594350714), campo.ToSql(s), expression.ToSql(s)).Tabulado());
             }
             if (logger.prologue != null)
             {

@@ -148,7 +148,7 @@ internal sealed partial class NodeBuilder : NodeVisitor {
         // The explicit null ExpressionList cast selects the three-argument Clause constructor.
         // Without an alias, the notice comes from position 4 and every later child shifts by two
         // compared with the aliased form.
-        Clause clause = new Clause((TableIdentifier)subvalues.ElementAtOrDefault(2).GetValue(), (ExpressionList)null, (TextNotice)subvalues.ElementAtOrDefault(4).GetValue());
+        Clause clause = new Clause((TableIdentifier)subvalues.ElementAtOrDefault(2).GetValue(), null, (TextNotice)subvalues.ElementAtOrDefault(4).GetValue());
         FromItemNode item = new FromItemNode(clause, (JoinTypeNode)subvalues.ElementAtOrDefault(6).GetValue(), (CompositePredicate)subvalues.ElementAtOrDefault(8).GetValue(), (ColumnDefNode)subvalues.ElementAtOrDefault(9).GetValue(), (ConstraintNode)subvalues.ElementAtOrDefault(10).GetValue(), (CheckNode)subvalues.ElementAtOrDefault(11).GetValue());
         item.SetSelection((ColumnSelection)subvalues.ElementAtOrDefault(0).GetValue());
         return item;
@@ -487,7 +487,7 @@ internal sealed partial class NodeBuilder : NodeVisitor {
     {
         // The typed null IndexNode selects the four-argument constructor, so this form and the
         // full index form share one shape.
-        return new TableDescriptorNode((ColumnProjection)subvalues.ElementAtOrDefault(0).GetValue(), (LimitClause)subvalues.ElementAtOrDefault(1).GetValue(), (Alias2)subvalues.ElementAtOrDefault(2).GetValue(), (IndexNode)null);
+        return new TableDescriptorNode((ColumnProjection)subvalues.ElementAtOrDefault(0).GetValue(), (LimitClause)subvalues.ElementAtOrDefault(1).GetValue(), (Alias2)subvalues.ElementAtOrDefault(2).GetValue(), null);
     }
     protected override object BuildIndexDefFull(global::System.Collections.Generic.IEnumerable<ParseItem> subvalues)
     {
@@ -497,7 +497,7 @@ internal sealed partial class NodeBuilder : NodeVisitor {
     {
         // Without an alias the composite is the first child; the aliased form below reads the
         // alias at 1 and the composite at 2.
-        return new AliasedExpression((CompositeNode)subvalues.ElementAtOrDefault(0).GetValue(), (AltNode)null);
+        return new AliasedExpression((CompositeNode)subvalues.ElementAtOrDefault(0).GetValue(), null);
     }
     protected override object BuildCreateNodeAlias(global::System.Collections.Generic.IEnumerable<ParseItem> subvalues)
     {

@@ -254,7 +254,7 @@ internal sealed partial class NodeBuilder : NodeVisitor
 	/// </summary>
 	protected override object CreateTermFromColumnUnqualified(IEnumerable<ParseItem> children)
 	{
-		return new ExpressionAlias((ExpressionAlias)null, string.Empty, (ColumnReference2)children.ElementAtOrDefault(0).GetValue());
+		return new ExpressionAlias(null, string.Empty, (ColumnReference2)children.ElementAtOrDefault(0).GetValue());
 	}
 
 	/// <summary>
@@ -577,7 +577,7 @@ internal sealed partial class NodeBuilder : NodeVisitor
 	protected override object CreateGroupingSingle(IEnumerable<ParseItem> children)
 	{
 		ColumnExpression Expr_Defn = (ColumnExpression)children.ElementAtOrDefault(3).GetValue();
-		return new Grouping2(new GroupBody(new GroupPair((CompositePredicate)children.ElementAtOrDefault(1).GetValue(), Expr_Defn)), (ColumnExpression)null);
+		return new Grouping2(new GroupBody(new GroupPair((CompositePredicate)children.ElementAtOrDefault(1).GetValue(), Expr_Defn)), null);
 	}
 
 	/// <summary>
@@ -604,12 +604,12 @@ internal sealed partial class NodeBuilder : NodeVisitor
 			// The key is nested as IntegerValue, then ColumnReference2, then ExpressionAlias, then
 			// ColumnExpression, so it has the same shape as a parsed column term. Reordering these
 			// wrappers changes the tree the later stages receive.
-			body.Add(new GroupPair(new ColumnExpression((ScriptNode)new ExpressionAlias(new ColumnReference2((ValueNode)new IntegerValue(checked(body.GetCount() + 1))))), item, false));
+			body.Add(new GroupPair(new ColumnExpression(new ExpressionAlias(new ColumnReference2(new IntegerValue(checked(body.GetCount() + 1))))), item, false));
 		}
 		// Complete runs only after every pair has been added. Adding pairs after this call is
 		// outside what this builder does.
 		body.Complete();
-		return new Grouping2((ColumnExpression)children.ElementAtOrDefault(1).GetValue(), body, (ColumnExpression)null);
+		return new Grouping2((ColumnExpression)children.ElementAtOrDefault(1).GetValue(), body, null);
 	}
 
 	/// <summary>
@@ -622,10 +622,10 @@ internal sealed partial class NodeBuilder : NodeVisitor
 		GroupBody body = new GroupBody();
 		foreach (ColumnExpression item in ((ExpressionList)children.ElementAtOrDefault(3).GetValue()).Items)
 		{
-			body.Add(new GroupPair(item, new ColumnExpression((ScriptNode)new ExpressionAlias(new ColumnReference2((ValueNode)new IntegerValue(checked(body.GetCount() + 1))))), false));
+			body.Add(new GroupPair(item, new ColumnExpression(new ExpressionAlias(new ColumnReference2(new IntegerValue(checked(body.GetCount() + 1))))), false));
 		}
 		body.Complete();
-		return new Grouping2((ColumnExpression)children.ElementAtOrDefault(1).GetValue(), body, (ColumnExpression)null);
+		return new Grouping2((ColumnExpression)children.ElementAtOrDefault(1).GetValue(), body, null);
 	}
 
 	/// <summary>

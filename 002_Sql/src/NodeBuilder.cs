@@ -53,7 +53,7 @@ sealed partial class NodeBuilder : NodeVisitor
         // list. That keeps it the same shape as BuildStatement.
         ExecuteAction objExecute = new ExecuteAction((PropertyValueMapper)Enumerable.ElementAtOrDefault(tokens, 0).Value);
         objExecute.OmitirKeyWordExecute = true;
-        return new SqlStatementList((SqlStm)objExecute);
+        return new SqlStatementList(objExecute);
     }
 
     protected override object BuildScriptList(IEnumerable<ParseItem> tokens)
@@ -234,7 +234,7 @@ sealed partial class NodeBuilder : NodeVisitor
     {
         TableColumnsStatement objJoin = (TableColumnsStatement)Enumerable.ElementAtOrDefault(tokens, 1).Value;
 
-        return new SelectStm((ColumnSelection)Enumerable.ElementAtOrDefault(tokens, 0).Value, (IScriptLines)objJoin);
+        return new SelectStm((ColumnSelection)Enumerable.ElementAtOrDefault(tokens, 0).Value, objJoin);
     }
 
     protected override object BuildMappedSource(IEnumerable<ParseItem> tokens)
@@ -416,9 +416,9 @@ sealed partial class NodeBuilder : NodeVisitor
         ExpressionAlias objAlias;
         ColumnReference2 objReferencia;
         ColumnReference objColumna = new ColumnReference(objProyeccion.ColumnName);
-        objReferencia = new ColumnReference2((ValueNode)objColumna);
+        objReferencia = new ColumnReference2(objColumna);
         objAlias = new ExpressionAlias(objReferencia);
-        objExpresion = new ColumnExpression((ScriptNode)objAlias);
+        objExpresion = new ColumnExpression(objAlias);
         // The alias comes from a message resource rather than from the token list. Only the
         // projection's ColumnName is carried into the new reference chain.
         return new ItemWrapper2(new ItemSpec(objExpresion, Messages.GetString(-594365204)));

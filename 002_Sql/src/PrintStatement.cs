@@ -14,7 +14,7 @@ internal sealed class PrintStatement : SqlStm
 
     internal override string ToSql(QueryContext c)
     {
-        return string.Format(Messages.cqf(-594351030), ((ExpressionNode2)this.expression).ToSql(c));
+        return string.Format(Messages.cqf(-594351030), this.expression.ToSql(c));
     }
 
     /// <summary>
@@ -25,7 +25,7 @@ internal sealed class PrintStatement : SqlStm
     {
         ScriptNode[] array = new ScriptNode[]
         {
-            (ScriptNode)this.expression
+            this.expression
         };
         return array;
     }

@@ -15,7 +15,7 @@ sealed class VariableAssignment : ScriptNode, global::Sydadex.Sql.IVariableAssig
 
     internal override string ToSql(QueryContext context)
     {
-        return string.Format(Messages.GetString(-594366544), ((ExpressionNode)variable).Render(context), ((ExpressionNode2)assignedValue).Render(context));
+        return string.Format(Messages.GetString(-594366544), variable.Render(context), assignedValue.Render(context));
     }
 
     internal override global::System.Collections.Generic.IEnumerable<ScriptNode> GetChildNodes()

@@ -43,7 +43,7 @@ namespace Sydadex.Sql
         {
             if (this.expression != null)
             {
-                return ((ExpressionNode2)this.expression).ToSql(c).EnUnaLinea();
+                return this.expression.ToSql(c).EnUnaLinea();
             }
             if (this.HasPredicate())
             {
@@ -84,7 +84,7 @@ namespace Sydadex.Sql
             string result;
             if (this.expression != null)
             {
-                result = ((ExpressionNode2)this.expression).ToSql(c).EnUnaLinea();
+                result = this.expression.ToSql(c).EnUnaLinea();
             }
             else
             {

@@ -35,7 +35,7 @@ namespace Sydadex.Sql
         }
 
         internal Column(ColumnName c)
-            : this((ColumnExpression)null, c)
+            : this(null, c)
         {
 
         }
@@ -138,7 +138,7 @@ namespace Sydadex.Sql
             string s;
             // The expression is cast to ExpressionNode2 without a check. A null expression, as
             // left by the name-only constructors, fails here.
-            var t = ((ExpressionNode2)this.expression).ToSql(c);
+            var t = this.expression.ToSql(c);
             var @as = t;
             s = this.BuildColumnSql(c);
             // Inside a subquery the expression text is used as is. Outside one, it is formatted
@@ -157,7 +157,7 @@ namespace Sydadex.Sql
             // text differs from the expression text and is neither empty nor the reserved text.
             if (this.tablePrefix != null)
             {
-                @as = string.Format(Messages.Get(-594366544), ((ExpressionNode)this.tablePrefix).ToSql(c), @as);
+                @as = string.Format(Messages.Get(-594366544), this.tablePrefix.ToSql(c), @as);
             }
             else if (!(Operators.CompareString(t, s, false) == 0 
                 | Operators.CompareString(s, Messages.Get(-594368160), false) == 0 
@@ -299,11 +299,11 @@ namespace Sydadex.Sql
 
         internal string BuildSelectExpression(QueryContext c)
         {
-            var s = ((ExpressionNode2)this.expression).ToSql(c);
+            var s = this.expression.ToSql(c);
             var t = string.Empty;
             if (this.tablePrefix != null)
             {
-                t = ((ExpressionNode)this.tablePrefix).ToSql(c) + Messages.Get(-594367430);
+                t = this.tablePrefix.ToSql(c) + Messages.Get(-594367430);
             }
 
             // Without a name the expression is emitted bare, with no alias.
@@ -325,7 +325,7 @@ namespace Sydadex.Sql
 
             if (this.GetIdentifierExpression() != null)
             {
-                return ((ColumnReference)this.GetIdentifierExpression()).ToSql(c);
+                return this.GetIdentifierExpression().ToSql(c);
             }
 
             return ExtensionesDeString.EncorchetaSiToca(this.GetAliasName(), SqlDialect.SQLServer);
@@ -487,7 +487,7 @@ namespace Sydadex.Sql
             // query-specific mode.
             var c = new QueryContext();
             c.SetMode(SqlOptions.None);
-            return ((ExpressionNode2)s).ToSql(c);
+            return s.ToSql(c);
         }
 
         internal bool IsOnlyFromTable(ITabla c)
@@ -541,7 +541,7 @@ namespace Sydadex.Sql
             // grouping is validated first, then the dimension form is built.
             if (!this.GetSelect().YaCalculada)
             {
-                return ((ExpressionNode2)this.expression).ToSql(c);
+                return this.expression.ToSql(c);
             }
 
             this.ValidateCalculatedGrouping();

@@ -33,7 +33,7 @@ namespace Sydadex.Sql
             // An explicit expression list always takes priority over derived keys.
             if (expressions != null)
             {
-                return new KeyColumnSet(from O in expressions.GetNodes() select ((ColumnExpression)O).SQL());
+                return new KeyColumnSet(from O in expressions.GetNodes() select O.SQL());
             }
 
             if (c.IsSubquery())

@@ -54,7 +54,7 @@ namespace Sydadex.Sql
         {
             // Assumes the parameters node is a ScriptNodeList<SourceNode>, otherwise the cast
             // throws.
-            return (IEnumerable<SourceNode>)((ScriptNodeList<SourceNode>)m_Parametros).GetChildNodes();
+            return (IEnumerable<SourceNode>)m_Parametros.GetChildNodes();
         }
 
         /// <summary>

@@ -89,17 +89,17 @@ namespace Sydadex.Sql
         {
             // Every column node must be an OptionItem or the cast throws; returns the first
             // primary column, or null when there is none.
-            return (from N in columns.GetNodes().Select(P => (OptionItem)P) where N.IsPrimary() select N.GetName()).FirstOrDefault();
+            return (from N in columns.GetNodes() where N.IsPrimary() select N.GetName()).FirstOrDefault();
         }
 
         public string GetRequiredName()
         {
-            return (from N in columns.GetNodes().Select(P => (OptionItem)P) where N.IsRequired() select N.GetName()).FirstOrDefault();
+            return (from N in columns.GetNodes() where N.IsRequired() select N.GetName()).FirstOrDefault();
         }
 
         public string GetFlaggedName()
         {
-            return (from N in columns.GetNodes().Select(P => (OptionItem)P) where N.IsFlagged() select N.GetName()).FirstOrDefault();
+            return (from N in columns.GetNodes() where N.IsFlagged() select N.GetName()).FirstOrDefault();
         }
 
         public IEnumerable<string> GetOptionNames()

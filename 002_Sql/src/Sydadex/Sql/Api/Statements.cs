@@ -45,7 +45,7 @@ namespace Sydadex.Sql {
         /// <summary>The object a declaration instruction stands for; the instruction itself for others.</summary>
         private static object DeclaredValue(IInstruccion instruction) {
             ScriptNode node = instruction as ScriptNode;
-            return node == null ? instruction : CoreModule.Try(() => node.Value(), (object)instruction);
+            return node == null ? instruction : CoreModule.Try(() => node.Value(), instruction);
         }
     }
 
