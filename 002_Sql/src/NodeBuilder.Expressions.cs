@@ -358,10 +358,8 @@ internal sealed partial class NodeBuilder : NodeVisitor
 		}
 		else
 		{
-			ValueNode ret;
 			string sqlName=val.ToLowerInvariant();
-			ret = new Predicate2(sqlName, fnc, ol);
-			return ret;
+			return new Predicate2(sqlName, fnc, ol);
 		}
 	}
 

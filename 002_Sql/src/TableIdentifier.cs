@@ -16,7 +16,6 @@ internal sealed class TableIdentifier : CommentTarget
 	/// </summary>
 	private bool IsDeclaredAlias()
 	{
-		bool result;
 		if (this.IsSimpleName())
 		{
 			ScriptNode scriptNode = this;
@@ -26,28 +25,24 @@ internal sealed class TableIdentifier : CommentTarget
 				bool flag = schemaInfo != null;
 				if (flag)
 				{
-					result = (Operators.CompareString(this.GetSimpleName(), schemaInfo.GetTableName(), false) == 0);
-					return result;
+					return Operators.CompareString(this.GetSimpleName(), schemaInfo.GetTableName(), false) == 0;
 				}
 				ColumnStatement columnStatement = scriptNode as ColumnStatement;
 				bool flag2 = columnStatement != null;
 				if (flag2)
 				{
-					result = (Operators.CompareString(this.GetSimpleName(), columnStatement.GetTableName(), false) == 0);
-					return result;
+					return Operators.CompareString(this.GetSimpleName(), columnStatement.GetTableName(), false) == 0;
 				}
 				TableInfoStatement tableInfo = scriptNode as TableInfoStatement;
 				bool flag3 = tableInfo != null;
 				if (flag3)
 				{
-					result = (Operators.CompareString(this.GetSimpleName(), tableInfo.GetTableName(), false) == 0);
-					return result;
+					return Operators.CompareString(this.GetSimpleName(), tableInfo.GetTableName(), false) == 0;
 				}
 				scriptNode = scriptNode.GetParent();
 			}
 		}
-		result = false;
-		return result;
+		return false;
 	}
 
 	internal override string ToSql(QueryContext context)

@@ -81,8 +81,7 @@ namespace Sydadex.Sql
 
         internal override IEnumerable<ScriptNode> GetChildNodes()
         {
-            ScriptNode[] c = { this._superseed };
-            return c;
+            return new ScriptNode[] { this._superseed };
         }
     }
 }
