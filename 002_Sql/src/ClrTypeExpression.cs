@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.Reflection;
 using Sydadex.Sql;
 
-internal sealed class ClrTypeExpression : vp
+internal sealed class ClrTypeExpression : FunctionExpression
 {
     private readonly JoinClause2 typeName;
 
@@ -12,14 +12,14 @@ internal sealed class ClrTypeExpression : vp
         typeName = s;
     }
 
-    internal override IEnumerable<ColumnExpression> wg()
+    internal override IEnumerable<ColumnExpression> GetSubExpressions()
     {
         return new ColumnExpression[0];
     }
 
     internal override string ToSql(QueryContext context)
     {
-        return string.Concat("clr.type(", typeName.vu(context), ")");
+        return string.Concat("clr.type(", typeName.ToSql(context), ")");
     }
 
     internal override IEnumerable<ScriptNode> GetChildNodes()
@@ -39,7 +39,7 @@ internal sealed class ClrTypeExpression : vp
         {
             Assembly assembly = array[i];
             // Passing false makes a missing type return null instead of throwing.
-            Type type = assembly.GetType(typeName.cnw, false);
+            Type type = assembly.GetType(typeName.Text, false);
             if (type != null)
             {
                 return type;

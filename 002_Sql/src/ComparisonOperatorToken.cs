@@ -2,9 +2,9 @@ using System;
 
 internal sealed class ComparisonOperatorToken : RelationToken
 {
-    internal readonly rb Operator;
+    internal readonly ComparisonOperatorKind Operator;
 
-    public ComparisonOperatorToken(rb operador)
+    public ComparisonOperatorToken(ComparisonOperatorKind operador)
     {
         Operator = operador;
     }
@@ -14,13 +14,13 @@ internal sealed class ComparisonOperatorToken : RelationToken
         // Only these four operators render; any other throws NotSupportedException.
         switch (Operator)
         {
-            case rb.Equal:
+            case ComparisonOperatorKind.Equal:
                 return "=";
-            case rb.Like:
+            case ComparisonOperatorKind.Like:
                 return "like";
-            case rb.NotEqual:
+            case ComparisonOperatorKind.NotEqual:
                 return "<>";
-            case rb.GreaterOrEqual:
+            case ComparisonOperatorKind.GreaterOrEqual:
                 return ">=";
             default:
                 throw new NotSupportedException();

@@ -106,7 +106,7 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
     public IEnumerable<ColumnExpression> GetNestedItems()
     {
         return from FilterItem x in this
-               from prede in x.buv()
+               from prede in x.GetNestedExpressions()
                select prede;
     }
 
@@ -125,7 +125,7 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
     public IEnumerable<TableReference> GetSources()
     {
         return from FilterItem x in this
-               from columna in x.ets()
+               from columna in x.GetTableReferences()
                select columna;
     }
 

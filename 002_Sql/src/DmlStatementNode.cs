@@ -30,9 +30,9 @@ internal sealed class DmlStatementNode : ScriptNode
     {
         if (this.groupClause != null)
         {
-            return this.groupClause.esr();
+            return this.groupClause.GetLogger();
         }
-        return Context.fdz();
+        return Context.FindDefaultLogger();
     }
 
     internal override IEnumerable<ScriptNode> GetChildNodes()
@@ -72,22 +72,22 @@ internal sealed class DmlStatementNode : ScriptNode
                 {
                     continue;
                 }
-                ColumnExpression expression = groupClause.boo().ElementAtOrDefault(logger.GetEntries().ToList<SourceNode>().IndexOf(campo));
+                ColumnExpression expression = groupClause.GetExpressions().ElementAtOrDefault(logger.GetEntries().ToList<SourceNode>().IndexOf(campo));
                 stringBuilder.AppendLine(string.Format(Messages.cqf(-594350714), campo.ToSql(s), expression.ToSql(s)).Tabulado());
             }
             if (logger.prologue != null)
             {
-                stringBuilder.AppendLine(logger.prologue.dfh.ToSql(s).Tabulado().AgregarCrLf());
+                stringBuilder.AppendLine(logger.prologue.Body.ToSql(s).Tabulado().AgregarCrLf());
             }
         }
         else if (groupClause != null && !groupClause.bon)
         {
-            throw new QueryException(string.Format(Messages.cqf(-594350680), groupClause.esq()));
+            throw new QueryException(string.Format(Messages.cqf(-594350680), groupClause.GetName()));
         }
-        stringBuilder.AppendLine(c.statement.ehb(s, logger).TrimCrLf().TabuladoTalCual());
+        stringBuilder.AppendLine(c.statement.BuildScript(s, logger).TrimCrLf().TabuladoTalCual());
         if (logger != null && logger.epilogue != null)
         {
-            stringBuilder.AppendLine(logger.epilogue.dfh.ToSql(s).Tabulado().AgregarCrLf().AgregarCrLfAlInicio());
+            stringBuilder.AppendLine(logger.epilogue.Body.ToSql(s).Tabulado().AgregarCrLf().AgregarCrLfAlInicio());
         }
         stringBuilder.AppendLine();
         stringBuilder.AppendLine(Messages.cqf(-594366719));
@@ -116,7 +116,7 @@ internal sealed class DmlStatementNode : ScriptNode
         stringBuilder.AppendLine(Messages.cqf(-594350981));
         stringBuilder.AppendLine(Messages.cqf(-594366699));
         stringBuilder.AppendLine();
-        stringBuilder.AppendLine(this.statement.ehb(c, this.GetLogger()).TrimCrLf().TabuladoTalCual());
+        stringBuilder.AppendLine(this.statement.BuildScript(c, this.GetLogger()).TrimCrLf().TabuladoTalCual());
         stringBuilder.AppendLine();
         stringBuilder.AppendLine(Messages.cqf(-594366719));
         return stringBuilder.ToString();

@@ -32,8 +32,8 @@ internal sealed partial class FromSelectNode : ScriptNodeList<SourceNode>, IEnum
         // then ")".
         var builder = new StringBuilder("(");
         builder.AppendLine();
-        builder.AppendLine(string.Join(Messages.cqf(-594366558), from j in emr
-                                                                 select j.vu(context)).Tabulado());
+        builder.AppendLine(string.Join(Messages.cqf(-594366558), from j in items
+                                                                 select j.ToSql(context)).Tabulado());
         builder.Append(')');
         return builder.ToString();
     }
@@ -42,11 +42,11 @@ internal sealed partial class FromSelectNode : ScriptNodeList<SourceNode>, IEnum
     {
         // This cast relies on IEnumerable<T> covariance, which holds because SourceNode implements
         // IParameter.
-        return ((IEnumerable<IParameter>)emr).GetEnumerator();
+        return ((IEnumerable<IParameter>)items).GetEnumerator();
     }
 
     IEnumerator IEnumerable.GetEnumerator()
     {
-        return ((IEnumerable)emr).GetEnumerator();
+        return ((IEnumerable)items).GetEnumerator();
     }
 }

@@ -25,15 +25,15 @@ internal sealed partial class ItemSpec : ScriptNode
     /// </summary>
     private Column ResolveColumn()
     {
-        var columns = fer().ffe().dma();
+        var columns = GetParentSelect().GetQueryDefinition().dma();
         Column column = null;
-        if (operand.dih())
+        if (operand.IsIdentifier())
         {
             column = (from j in columns
-                      where j.GetAliasName().ToUpperInvariant() == operand.fbj().dla().ToUpperInvariant()
+                      where j.GetAliasName().ToUpperInvariant() == operand.GetIdentifier().dla().ToUpperInvariant()
                       select j).SingleOrDefault();
         }
-        else if (operand.__n206660364d96c45d03f238e1())
+        else if (operand.IsInteger())
         {
             var index = Conversions.ToInteger(operand.SQL()) - 1;
             if (index >= 0 && index <= columns.Count() - 1)
@@ -58,17 +58,17 @@ internal sealed partial class ItemSpec : ScriptNode
 
     public string GetColumnName()
     {
-        return ResolveColumn().GetIdentifierExpression().dlo + DirectionSuffix();
+        return ResolveColumn().GetIdentifierExpression().Text + DirectionSuffix();
     }
 
     internal override string ToSql(QueryContext context)
     {
         string result;
-        // The operand is rendered as written unless ffr holds; in that case the resolved column's
+        // The operand is rendered as written unless OrdersByAlias holds; in that case the resolved column's
         // alias is used instead.
-        if (!fer().ffr())
+        if (!GetParentSelect().OrdersByAlias())
         {
-            result = StringUtils.Format("{0}{1}", ((ExpressionNode2)operand).vu(context), DirectionSuffix());
+            result = StringUtils.Format("{0}{1}", ((ExpressionNode2)operand).ToSql(context), DirectionSuffix());
             return result;
         }
 
@@ -83,6 +83,6 @@ internal sealed partial class ItemSpec : ScriptNode
 
     public string RenderWithDirection(QueryContext context)
     {
-        return ((ExpressionNode2)operand).vu(context) + DirectionSuffix();
+        return ((ExpressionNode2)operand).ToSql(context) + DirectionSuffix();
     }
 }

@@ -9,7 +9,7 @@ internal sealed partial class ItemWrapper2 : ScriptNodeList<ItemSpec> {
     public ItemWrapper2(ItemSpec item) : base(item) {
     }
     public MessageSummary BuildOrderBy(QueryContext context) {
-        return new MessageSummary(from t in emr select t.vu(context));
+        return new MessageSummary(from t in items select t.ToSql(context));
     }
 
     /// <summary>
@@ -18,7 +18,7 @@ internal sealed partial class ItemWrapper2 : ScriptNodeList<ItemSpec> {
     /// </summary>
     internal override string ToSql(QueryContext context) {
         if (!context.IsSubquery()) {
-            return string.Format("ORDER BY {0}", string.Join(", ", from t in emr
+            return string.Format("ORDER BY {0}", string.Join(", ", from t in items
                                                                    select t.RenderWithDirection(context)));
         }
         throw new NotImplementedException();
@@ -29,8 +29,8 @@ internal sealed partial class ItemWrapper2 : ScriptNodeList<ItemSpec> {
     /// </summary>
     public IEnumerable<TableReference> GetOrderedColumns()
     {
-        return from t in emr
-               from t1 in t.operand.__n8853654503838ae36238a0d6()
+        return from t in items
+               from t1 in t.operand.GetTableReferences()
                select t1;
     }
 

@@ -33,7 +33,7 @@ internal sealed class KeywordClause : ScriptNode
         // Trim removes padding left by the format when the alias is empty.
         string text = string.Format(Messages.cqf(-594366932), this.keyword, this.alias).Trim();
         // An empty body adds nothing, so the clause is just the keyword and alias.
-        if (this.body.elm().Count() == 0)
+        if (this.body.GetStatements().Count() == 0)
         {
             return text;
         }

@@ -2,9 +2,9 @@ using System;
 
 internal sealed class LogicalOperatorToken : RelationToken
 {
-    internal readonly ra Operator;
+    internal readonly LogicalOperatorKind Operator;
 
-    public LogicalOperatorToken(ra operadorCondicional)
+    public LogicalOperatorToken(LogicalOperatorKind operadorCondicional)
     {
         Operator = operadorCondicional;
     }
@@ -14,9 +14,9 @@ internal sealed class LogicalOperatorToken : RelationToken
         // Only And and AndNot have text; any other value throws.
         switch (Operator)
         {
-            case ra.And:
+            case LogicalOperatorKind.And:
                 return "AND";
-            case ra.AndNot:
+            case LogicalOperatorKind.AndNot:
                 return "ANDNOT";
             default:
                 throw new NotSupportedException();

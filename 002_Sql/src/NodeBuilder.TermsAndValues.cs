@@ -72,11 +72,11 @@ sealed partial class NodeBuilder : NodeVisitor
 
     /// <summary>
     /// Wraps the single root node, the first item, in a view list; a missing item gives null from
-    /// ElementAtOrDefault and then a NullReferenceException on ewc().
+    /// ElementAtOrDefault and then a NullReferenceException on Value.
     /// </summary>
     protected override object ReduceScriptNode(IEnumerable<ParseItem> c)
     {
-        return new ScriptNodeViewList((ScriptNode)c.ElementAtOrDefault(0).ewc());
+        return new ScriptNodeViewList((ScriptNode)c.ElementAtOrDefault(0).Value);
     }
 
     /// <summary>
@@ -85,59 +85,59 @@ sealed partial class NodeBuilder : NodeVisitor
     /// </summary>
     protected override object ReduceNodeList(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<ScriptNode>.ems(c);
+        return ScriptNodeList<ScriptNode>.Consolidate(c);
     }
 
     protected override object ReducePassFirst(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstB(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstC(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstD(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceComment(IEnumerable<ParseItem> c)
     {
         // The commented node is at index 1 and the comment text is the raw token value at index 3,
-        // read through cfc and not reduced through ewc.
-        return new CommentStatement((ScriptNode)c.ElementAtOrDefault(1).ewc(), Conversions.ToString(c.ElementAtOrDefault(3).cfc));
+        // read through Raw and not reduced through Value.
+        return new CommentStatement((ScriptNode)c.ElementAtOrDefault(1).Value, Conversions.ToString(c.ElementAtOrDefault(3).Raw));
     }
 
     protected override object ReducePassSecond(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(1).ewc();
+        return c.ElementAtOrDefault(1).Value;
     }
 
     protected override object ReducePassSecondB(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(1).ewc();
+        return c.ElementAtOrDefault(1).Value;
     }
 
     protected override object ReducePassSecondC(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(1).ewc();
+        return c.ElementAtOrDefault(1).Value;
     }
 
     protected override object ReducePassSecondD(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(1).ewc();
+        return c.ElementAtOrDefault(1).Value;
     }
 
     protected override object ReduceTriple(IEnumerable<ParseItem> c)
     {
-        return new InValues((CompositePredicate)c.ElementAtOrDefault(0).ewc(), (TableOptions)c.ElementAtOrDefault(1).ewc(), (ItemWrapper2)c.ElementAtOrDefault(2).ewc());
+        return new InValues((CompositePredicate)c.ElementAtOrDefault(0).Value, (TableOptions)c.ElementAtOrDefault(1).Value, (ItemWrapper2)c.ElementAtOrDefault(2).Value);
     }
 
     /// <summary>
@@ -146,7 +146,7 @@ sealed partial class NodeBuilder : NodeVisitor
     /// </summary>
     protected override object ReducePairNullable(IEnumerable<ParseItem> c)
     {
-        return new InValues(null, (TableOptions)c.ElementAtOrDefault(0).ewc(), (ItemWrapper2)c.ElementAtOrDefault(1).ewc());
+        return new InValues(null, (TableOptions)c.ElementAtOrDefault(0).Value, (ItemWrapper2)c.ElementAtOrDefault(1).Value);
     }
 
     /// <summary>
@@ -155,47 +155,47 @@ sealed partial class NodeBuilder : NodeVisitor
     /// </summary>
     protected override object ReduceRange(IEnumerable<ParseItem> c)
     {
-        return new RangeNode(Conversions.ToInteger(c.ElementAtOrDefault(2).ewc()), Conversions.ToInteger(c.ElementAtOrDefault(4).ewc()));
+        return new RangeNode(Conversions.ToInteger(c.ElementAtOrDefault(2).Value), Conversions.ToInteger(c.ElementAtOrDefault(4).Value));
     }
 
     protected override object ReduceItemList(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<StatementBlock>.ems(c);
+        return ScriptNodeList<StatementBlock>.Consolidate(c);
     }
 
     protected override object ReduceItemWrap(IEnumerable<ParseItem> c)
     {
-        return new ItemWrapper((StatementBlock)c.ElementAtOrDefault(0).ewc());
+        return new ItemWrapper((StatementBlock)c.ElementAtOrDefault(0).Value);
     }
 
     protected override object ReduceStatementCastA(IEnumerable<ParseItem> c)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).ewc();
+        return (IScriptLines)c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceStatementCastB(IEnumerable<ParseItem> c)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).ewc();
+        return (IScriptLines)c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceStatementCastC(IEnumerable<ParseItem> c)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).ewc();
+        return (IScriptLines)c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceStatementCastD(IEnumerable<ParseItem> c)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).ewc();
+        return (IScriptLines)c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceStatementCastE(IEnumerable<ParseItem> c)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).ewc();
+        return (IScriptLines)c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceStatementCastF(IEnumerable<ParseItem> c)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).ewc();
+        return (IScriptLines)c.ElementAtOrDefault(0).Value;
     }
 
     /// <summary>
@@ -209,14 +209,14 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassFirstE(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceCondition(IEnumerable<ParseItem> c)
     {
         // The boolean flag is item 1 but is passed as the second argument, between the operands at
         // items 2 and 3.
-        return new ValueListNode((JoinClause2)c.ElementAtOrDefault(2).ewc(), Conversions.ToBoolean(c.ElementAtOrDefault(1).ewc()), (JoinClause2)c.ElementAtOrDefault(3).ewc());
+        return new ValueListNode((JoinClause2)c.ElementAtOrDefault(2).Value, Conversions.ToBoolean(c.ElementAtOrDefault(1).Value), (JoinClause2)c.ElementAtOrDefault(3).Value);
     }
 
     protected override object ReduceNullB(IEnumerable<ParseItem> c)
@@ -226,7 +226,7 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassSecondE(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(1).ewc();
+        return c.ElementAtOrDefault(1).Value;
     }
 
     protected override object ReduceFalseB(IEnumerable<ParseItem> c)
@@ -241,70 +241,70 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassFirstF(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstG(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstH(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassSecondF(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(1).ewc();
+        return c.ElementAtOrDefault(1).Value;
     }
 
     protected override object ReduceDeclareDatabase(IEnumerable<ParseItem> c)
     {
         // Item 0 is the keyword; items 1 to 5 fill the declaration in order, and each cast throws
         // InvalidCastException if the grammar yields another node type at that position.
-        return new DeclareDatabase((DatabaseName)c.ElementAtOrDefault(1).ewc(), (IDataSource)c.ElementAtOrDefault(2).ewc(), (TableDefinition)c.ElementAtOrDefault(3).ewc(), (ValuesClause)c.ElementAtOrDefault(4).ewc(), (ColumnBinding)c.ElementAtOrDefault(5).ewc());
+        return new DeclareDatabase((DatabaseName)c.ElementAtOrDefault(1).Value, (IDataSource)c.ElementAtOrDefault(2).Value, (TableDefinition)c.ElementAtOrDefault(3).Value, (ValuesClause)c.ElementAtOrDefault(4).Value, (ColumnBinding)c.ElementAtOrDefault(5).Value);
     }
 
     protected override object ReduceInsertClause(IEnumerable<ParseItem> c)
     {
-        return new InsertClause((InsertSource)c.ElementAtOrDefault(2).ewc());
+        return new InsertClause((InsertSource)c.ElementAtOrDefault(2).Value);
     }
 
     protected override object ReduceIdentifier(IEnumerable<ParseItem> c)
     {
-        return new Identifier(Conversions.ToString(c.ElementAtOrDefault(0).cfc));
+        return new Identifier(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
     }
 
     protected override object ReduceInsertSource(IEnumerable<ParseItem> c)
     {
-        return new InsertSource((Identifier)c.ElementAtOrDefault(0).ewc(), (SelectStm)c.ElementAtOrDefault(2).ewc());
+        return new InsertSource((Identifier)c.ElementAtOrDefault(0).Value, (SelectStm)c.ElementAtOrDefault(2).Value);
     }
 
     protected override object ReduceInsertList(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<InsertSource>.ems(c);
+        return ScriptNodeList<InsertSource>.Consolidate(c);
     }
 
     protected override object ReduceValuesClause(IEnumerable<ParseItem> c)
     {
-        return new ValuesClause((InsertSource)c.ElementAtOrDefault(1).ewc());
+        return new ValuesClause((InsertSource)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceColumnBinding(IEnumerable<ParseItem> c)
     {
         // Items 2 and 5 carry the values; the items between them are fixed tokens of the rule.
-        return new ColumnBinding((TextLiteral)c.ElementAtOrDefault(2).ewc(), (ItemReference)c.ElementAtOrDefault(5).ewc());
+        return new ColumnBinding((TextLiteral)c.ElementAtOrDefault(2).Value, (ItemReference)c.ElementAtOrDefault(5).Value);
     }
 
     protected override object ReduceColumnList(IEnumerable<ParseItem> c)
     {
-        return new ColumnList((ColumnBinding)c.ElementAtOrDefault(1).ewc());
+        return new ColumnList((ColumnBinding)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceOptionListFilled(IEnumerable<ParseItem> c)
     {
-        return new OptionList((ItemReference)c.ElementAtOrDefault(2).ewc());
+        return new OptionList((ItemReference)c.ElementAtOrDefault(2).Value);
     }
 
     /// <summary>
@@ -320,12 +320,12 @@ sealed partial class NodeBuilder : NodeVisitor
     {
         // Item 2 is skipped; the definition is item 3, and items 4 and 5 may be null where their
         // optional rules reduce to null.
-        return new BusinessItem((ItemName)c.ElementAtOrDefault(0).ewc(), (JoinClause2)c.ElementAtOrDefault(1).ewc(), (BusinessItemDefinition)c.ElementAtOrDefault(3).ewc(), (HavingClause)c.ElementAtOrDefault(4).ewc(), (OptionList)c.ElementAtOrDefault(5).ewc());
+        return new BusinessItem((ItemName)c.ElementAtOrDefault(0).Value, (JoinClause2)c.ElementAtOrDefault(1).Value, (BusinessItemDefinition)c.ElementAtOrDefault(3).Value, (HavingClause)c.ElementAtOrDefault(4).Value, (OptionList)c.ElementAtOrDefault(5).Value);
     }
 
     protected override object ReducePassFirstI(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceNullC(IEnumerable<ParseItem> c)
@@ -335,7 +335,7 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReduceBusinessItemA(IEnumerable<ParseItem> c)
     {
-        return new BusinessItemDefinition((ScriptNode)c.ElementAtOrDefault(0).ewc());
+        return new BusinessItemDefinition((ScriptNode)c.ElementAtOrDefault(0).Value);
     }
 
     /// <summary>
@@ -344,37 +344,37 @@ sealed partial class NodeBuilder : NodeVisitor
     /// </summary>
     protected override object ReduceBusinessItemB(IEnumerable<ParseItem> c)
     {
-        return new BusinessItemDefinition((ScriptNode)c.ElementAtOrDefault(1).ewc());
+        return new BusinessItemDefinition((ScriptNode)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceBusinessItemC(IEnumerable<ParseItem> c)
     {
-        return new BusinessItemDefinition((ScriptNode)c.ElementAtOrDefault(0).ewc());
+        return new BusinessItemDefinition((ScriptNode)c.ElementAtOrDefault(0).Value);
     }
 
     protected override object ReduceItemName(IEnumerable<ParseItem> c)
     {
-        return new ItemName(Conversions.ToString(c.ElementAtOrDefault(0).cfc));
+        return new ItemName(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
     }
 
     protected override object ReduceBusinessItemList(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<BusinessItem>.ems(c);
+        return ScriptNodeList<BusinessItem>.Consolidate(c);
     }
 
     protected override object ReduceItemReference(IEnumerable<ParseItem> c)
     {
-        return new ItemReference((BusinessItem)c.ElementAtOrDefault(0).ewc());
+        return new ItemReference((BusinessItem)c.ElementAtOrDefault(0).Value);
     }
 
     protected override object ReduceTextLiteral(IEnumerable<ParseItem> c)
     {
-        return new TextLiteral(Conversions.ToString(c.ElementAtOrDefault(0).cfc));
+        return new TextLiteral(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
     }
 
     protected override object ReducePassFirstJ(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceNullD(IEnumerable<ParseItem> c)
@@ -384,7 +384,7 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassFirstK(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceNullE(IEnumerable<ParseItem> c)
@@ -394,7 +394,7 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassFirstL(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceNullF(IEnumerable<ParseItem> c)
@@ -404,7 +404,7 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReduceExpressionPair(IEnumerable<ParseItem> c)
     {
-        return new ProcedureCallNode((IdentifierNode)c.ElementAtOrDefault(0).ewc(), (ProcedureNodeList)c.ElementAtOrDefault(1).ewc());
+        return new ProcedureCallNode((IdentifierNode)c.ElementAtOrDefault(0).Value, (ProcedureNodeList)c.ElementAtOrDefault(1).Value);
     }
 
     /// <summary>
@@ -412,7 +412,7 @@ sealed partial class NodeBuilder : NodeVisitor
     /// </summary>
     protected override object ReduceExpressionSingle(IEnumerable<ParseItem> c)
     {
-        return new ProcedureCallNode((ProcedureNode)c.ElementAtOrDefault(1).ewc());
+        return new ProcedureCallNode((ProcedureNode)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceNullG(IEnumerable<ParseItem> c)
@@ -422,7 +422,7 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReduceFromClause(IEnumerable<ParseItem> c)
     {
-        return new FromClause((FromSelectNode)c.ElementAtOrDefault(1).ewc(), (ProcedureNodeList)c.ElementAtOrDefault(3).ewc());
+        return new FromClause((FromSelectNode)c.ElementAtOrDefault(1).Value, (ProcedureNodeList)c.ElementAtOrDefault(3).Value);
     }
 
     protected override object ReduceNullH(IEnumerable<ParseItem> c)
@@ -432,47 +432,47 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassSecondG(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(1).ewc();
+        return c.ElementAtOrDefault(1).Value;
     }
 
     protected override object ReduceTableRef(IEnumerable<ParseItem> c)
     {
-        return new ScriptStatementList((ProcedureCallNode)c.ElementAtOrDefault(0).ewc());
+        return new ScriptStatementList((ProcedureCallNode)c.ElementAtOrDefault(0).Value);
     }
 
     protected override object ReduceExpressionListAll(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<ProcedureCallNode>.ems(c);
+        return ScriptNodeList<ProcedureCallNode>.Consolidate(c);
     }
 
     protected override object ReduceExpressionListAgain(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<ProcedureCallNode>.ems(c);
+        return ScriptNodeList<ProcedureCallNode>.Consolidate(c);
     }
 
     protected override object ReduceSelectExpression(IEnumerable<ParseItem> c)
     {
         // Items 3 and 4 are skipped; the statement list is item 5.
-        return new ProcedureNode((IdentifierNode)c.ElementAtOrDefault(0).ewc(), (FromClause)c.ElementAtOrDefault(1).ewc(), (GroupClause)c.ElementAtOrDefault(2).ewc(), (ScriptStatementList)c.ElementAtOrDefault(5).ewc());
+        return new ProcedureNode((IdentifierNode)c.ElementAtOrDefault(0).Value, (FromClause)c.ElementAtOrDefault(1).Value, (GroupClause)c.ElementAtOrDefault(2).Value, (ScriptStatementList)c.ElementAtOrDefault(5).Value);
     }
 
     protected override object ReduceOrderedExpression(IEnumerable<ParseItem> c)
     {
         // The procedure is at index 4 and the flag at index 1, so the tokens between them belong
         // to the rule, not the node.
-        return new OrderedExpression((ProcedureNode)c.ElementAtOrDefault(4).ewc(), Conversions.ToBoolean(c.ElementAtOrDefault(1).ewc()));
+        return new OrderedExpression((ProcedureNode)c.ElementAtOrDefault(4).Value, Conversions.ToBoolean(c.ElementAtOrDefault(1).Value));
     }
 
     protected override object ReduceDataSourceRef(IEnumerable<ParseItem> c)
     {
         // The data source object comes from the configuration definition at index 4, not from a
         // node built here.
-        return DatasourceBase.FromConfiguration((DataSourceDefinition)c.ElementAtOrDefault(4).ewc());
+        return DatasourceBase.FromConfiguration((DataSourceDefinition)c.ElementAtOrDefault(4).Value);
     }
 
     protected override object ReducePassFirstM(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceNullI(IEnumerable<ParseItem> c)
@@ -482,48 +482,48 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReduceParameterItem(IEnumerable<ParseItem> c)
     {
-        return new ParameterItem((ParameterType)c.ElementAtOrDefault(1).ewc());
+        return new ParameterItem((ParameterType)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceTermExpression(IEnumerable<ParseItem> c)
     {
-        return new TermExpression((JoinClause2)c.ElementAtOrDefault(0).ewc());
+        return new TermExpression((JoinClause2)c.ElementAtOrDefault(0).Value);
     }
 
     protected override object ReduceTermWrapper(IEnumerable<ParseItem> c)
     {
-        return new TermWrapper((TermExpression)c.ElementAtOrDefault(0).ewc());
+        return new TermWrapper((TermExpression)c.ElementAtOrDefault(0).Value);
     }
 
     protected override object ReduceTermList(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<TermExpression>.ems(c);
+        return ScriptNodeList<TermExpression>.Consolidate(c);
     }
 
     protected override object ReduceTermListAgain(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<TermExpression>.ems(c);
+        return ScriptNodeList<TermExpression>.Consolidate(c);
     }
 
     protected override object ReducePassFirstN(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstO(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceBinaryTerm(IEnumerable<ParseItem> c)
     {
         // Items 2 and 3 are fixed tokens; the right-hand wrapper comes from index 4.
-        return new TermExpression((FileTreeKey)c.ElementAtOrDefault(0).ewc(), (TermExpression)c.ElementAtOrDefault(1).ewc(), (TermWrapper)c.ElementAtOrDefault(4).ewc());
+        return new TermExpression((FileTreeKey)c.ElementAtOrDefault(0).Value, (TermExpression)c.ElementAtOrDefault(1).Value, (TermWrapper)c.ElementAtOrDefault(4).Value);
     }
 
     protected override object ReduceNameLiteral(IEnumerable<ParseItem> c)
     {
-        return new FileTreeKey(Conversions.ToString(c.ElementAtOrDefault(0).cfc));
+        return new FileTreeKey(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
     }
 
     protected override object ReduceNullJ(IEnumerable<ParseItem> c)
@@ -533,38 +533,38 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassSecondH(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(1).ewc();
+        return c.ElementAtOrDefault(1).Value;
     }
 
     protected override object ReduceExpressionWrapper(IEnumerable<ParseItem> c)
     {
-        return new ExpressionWrapper2((ValueExpression2)c.ElementAtOrDefault(1).ewc());
+        return new ExpressionWrapper2((ValueExpression2)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceValueExpressionA(IEnumerable<ParseItem> c)
     {
-        return new ValueExpression2((ScriptNode)c.ElementAtOrDefault(1).ewc());
+        return new ValueExpression2((ScriptNode)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceValueExpressionB(IEnumerable<ParseItem> c)
     {
-        return new ValueExpression2((ScriptNode)c.ElementAtOrDefault(1).ewc());
+        return new ValueExpression2((ScriptNode)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceBinaryExpression(IEnumerable<ParseItem> c)
     {
         // Both operands sit after a token, at indices 1 and 3.
-        return new BinaryExpression((ValueExpression2)c.ElementAtOrDefault(1).ewc(), (TermExpression)c.ElementAtOrDefault(3).ewc());
+        return new BinaryExpression((ValueExpression2)c.ElementAtOrDefault(1).Value, (TermExpression)c.ElementAtOrDefault(3).Value);
     }
 
     protected override object ReduceJoinClause(IEnumerable<ParseItem> c)
     {
-        return new JoinClause((TextNotice)c.ElementAtOrDefault(2).ewc());
+        return new JoinClause((TextNotice)c.ElementAtOrDefault(2).Value);
     }
 
     protected override object ReducePassFirstP(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceNullK(IEnumerable<ParseItem> c)
@@ -574,27 +574,27 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassThirdA(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(2).ewc();
+        return c.ElementAtOrDefault(2).Value;
     }
 
     protected override object ReduceSelectList(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<SelectStatement>.ems(c);
+        return ScriptNodeList<SelectStatement>.Consolidate(c);
     }
 
     protected override object ReduceTableDefinition(IEnumerable<ParseItem> c)
     {
-        return new TableDefinition((SelectStatement)c.ElementAtOrDefault(0).ewc());
+        return new TableDefinition((SelectStatement)c.ElementAtOrDefault(0).Value);
     }
 
     protected override object ReduceColumnDefinitionSingle(IEnumerable<ParseItem> c)
     {
-        return new ColumnDefinition((ColumnItem)c.ElementAtOrDefault(0).ewc());
+        return new ColumnDefinition((ColumnItem)c.ElementAtOrDefault(0).Value);
     }
 
     protected override object ReduceColumnItemList(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<ColumnItem>.ems(c);
+        return ScriptNodeList<ColumnItem>.Consolidate(c);
     }
 
     protected override object ReduceNullL(IEnumerable<ParseItem> c)
@@ -605,7 +605,7 @@ sealed partial class NodeBuilder : NodeVisitor
     protected override object ReduceSelectStatement(IEnumerable<ParseItem> c)
     {
         // Item 1 is a fixed token between the notice at 0 and the table identifier at 2.
-        return new SelectStatement((TextNotice)c.ElementAtOrDefault(0).ewc(), (TableIdentifier)c.ElementAtOrDefault(2).ewc(), (ColumnConstraint)c.ElementAtOrDefault(3).ewc(), (ColumnDefinition)c.ElementAtOrDefault(4).ewc());
+        return new SelectStatement((TextNotice)c.ElementAtOrDefault(0).Value, (TableIdentifier)c.ElementAtOrDefault(2).Value, (ColumnConstraint)c.ElementAtOrDefault(3).Value, (ColumnDefinition)c.ElementAtOrDefault(4).Value);
     }
 
     protected override object ReduceNullM(IEnumerable<ParseItem> c)
@@ -615,52 +615,52 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassSecondI(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(1).ewc();
+        return c.ElementAtOrDefault(1).Value;
     }
 
     protected override object ReducePassFirstQ(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstR(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstS(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstT(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstU(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstV(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstW(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstX(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassThirdB(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(2).ewc();
+        return c.ElementAtOrDefault(2).Value;
     }
 
     /// <summary>
@@ -677,47 +677,47 @@ sealed partial class NodeBuilder : NodeVisitor
     /// </summary>
     protected override object ReducePeriodYearToDate(IEnumerable<ParseItem> c)
     {
-        return new PeriodFilter(PeriodKind.YTD, (ColumnProjection)c.ElementAtOrDefault(1).ewc());
+        return new PeriodFilter(PeriodKind.YTD, (ColumnProjection)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReducePeriodQuarterToDate(IEnumerable<ParseItem> c)
     {
-        return new PeriodFilter(PeriodKind.QTD, (ColumnProjection)c.ElementAtOrDefault(1).ewc());
+        return new PeriodFilter(PeriodKind.QTD, (ColumnProjection)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReducePeriodMonthToDate(IEnumerable<ParseItem> c)
     {
-        return new PeriodFilter(PeriodKind.MTD, (ColumnProjection)c.ElementAtOrDefault(1).ewc());
+        return new PeriodFilter(PeriodKind.MTD, (ColumnProjection)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceAggregateItem(IEnumerable<ParseItem> c)
     {
-        return new AggregateItem((ColumnConstraint)c.ElementAtOrDefault(2).ewc());
+        return new AggregateItem((ColumnConstraint)c.ElementAtOrDefault(2).Value);
     }
 
     protected override object ReduceGroupItem(IEnumerable<ParseItem> c)
     {
-        return new GroupItem((TextNotice)c.ElementAtOrDefault(2).ewc());
+        return new GroupItem((TextNotice)c.ElementAtOrDefault(2).Value);
     }
 
     protected override object ReducePassFirstY(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReducePassFirstZ(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceHavingClause(IEnumerable<ParseItem> c)
     {
-        return new HavingClause((HavingTerm)c.ElementAtOrDefault(0).ewc());
+        return new HavingClause((HavingTerm)c.ElementAtOrDefault(0).Value);
     }
 
     protected override object ReduceHavingTermList(IEnumerable<ParseItem> c)
     {
-        return ScriptNodeList<HavingTerm>.ems(c);
+        return ScriptNodeList<HavingTerm>.Consolidate(c);
     }
 
     protected override object ReduceNullN(IEnumerable<ParseItem> c)
@@ -727,13 +727,13 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassThirdC(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(2).ewc();
+        return c.ElementAtOrDefault(2).Value;
     }
 
     protected override object ReduceSubqueryExpression(IEnumerable<ParseItem> c)
     {
         // The nested select is at index 2, inside the surrounding tokens.
-        return new SubqueryExpression((SelectStm)c.ElementAtOrDefault(2).ewc());
+        return new SubqueryExpression((SelectStm)c.ElementAtOrDefault(2).Value);
     }
 
     protected override object ReduceEmptyExpression(IEnumerable<ParseItem> c)
@@ -743,12 +743,12 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReduceFunctionCall(IEnumerable<ParseItem> c)
     {
-        return new FunctionCall((CompositePredicate)c.ElementAtOrDefault(1).ewc());
+        return new FunctionCall((CompositePredicate)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceStringValue(IEnumerable<ParseItem> c)
     {
-        return new StringValue(Conversions.ToString(c.ElementAtOrDefault(0).cfc));
+        return new StringValue(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
     }
 
     /// <summary>
@@ -756,7 +756,7 @@ sealed partial class NodeBuilder : NodeVisitor
     /// </summary>
     protected override object ReduceCleanedStringValue(IEnumerable<ParseItem> c)
     {
-        return new CleanedStringValue(Conversions.ToString(c.ElementAtOrDefault(0).cfc).Replace(Messages.cqf(-594375777), string.Empty));
+        return new CleanedStringValue(Conversions.ToString(c.ElementAtOrDefault(0).Raw).Replace(Messages.cqf(-594375777), string.Empty));
     }
 
     /// <summary>
@@ -766,14 +766,14 @@ sealed partial class NodeBuilder : NodeVisitor
     /// </summary>
     protected override object ReduceIntegerValue(IEnumerable<ParseItem> c)
     {
-        decimal value = Convert.ToDecimal(RuntimeHelpers.GetObjectValue(c.ElementAtOrDefault(0).cfc));
+        decimal value = Convert.ToDecimal(RuntimeHelpers.GetObjectValue(c.ElementAtOrDefault(0).Raw));
         return new IntegerValue(Convert.ToInt32(value));
     }
 
     protected override object ReduceNegativeIntegerValue(IEnumerable<ParseItem> c)
     {
         // The sign is a separate item at index 0, so the number is read from index 1.
-        decimal value = Convert.ToDecimal(RuntimeHelpers.GetObjectValue(c.ElementAtOrDefault(1).cfc));
+        decimal value = Convert.ToDecimal(RuntimeHelpers.GetObjectValue(c.ElementAtOrDefault(1).Raw));
         // Negating before the conversion lets the decimal for 2147483648 become int.MinValue; the
         // same number without the sign overflows in ReduceIntegerValue.
         return new IntegerValue(Convert.ToInt32(decimal.Negate(value)));
@@ -785,7 +785,7 @@ sealed partial class NodeBuilder : NodeVisitor
     protected override object ReduceNegativeDoubleValue(IEnumerable<ParseItem> c)
     {
         double result;
-        string str = Conversions.ToString(c.ElementAtOrDefault(1).cfc);
+        string str = Conversions.ToString(c.ElementAtOrDefault(1).Raw);
         // The invariant culture keeps '.' as the decimal separator whatever culture the process
         // runs under; a token double.Parse rejects throws FormatException here.
         result = double.Parse(str, System.Globalization.CultureInfo.InvariantCulture);
@@ -806,7 +806,7 @@ sealed partial class NodeBuilder : NodeVisitor
     protected override object ReduceDoubleValue(IEnumerable<ParseItem> c)
     {
         double result;
-        string str = Conversions.ToString(c.ElementAtOrDefault(0).cfc);
+        string str = Conversions.ToString(c.ElementAtOrDefault(0).Raw);
         result = double.Parse(str, System.Globalization.CultureInfo.InvariantCulture);
         // The original token text is kept next to the parsed double, so later output can show the
         // literal as written, not as the double's own formatting.
@@ -815,12 +815,12 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassFirstAa(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceNameValue(IEnumerable<ParseItem> c)
     {
-        return new NameValue(Conversions.ToString(c.ElementAtOrDefault(0).cfc));
+        return new NameValue(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
     }
 
     /// <summary>
@@ -829,7 +829,7 @@ sealed partial class NodeBuilder : NodeVisitor
     /// </summary>
     protected override object ReduceSmtpAddress(IEnumerable<ParseItem> c)
     {
-        string str = Conversions.ToString(c.ElementAtOrDefault(0).cfc);
+        string str = Conversions.ToString(c.ElementAtOrDefault(0).Raw);
         // Each end is checked separately, so a token with a delimiter only at the start or only at
         // the end still has that one character removed.
         if (str.StartsWith(Messages.cqf(-594375796)))
@@ -853,14 +853,14 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReduceSmtpAddressItem(IEnumerable<ParseItem> c)
     {
-        return new SmtpAddress(Conversions.ToString(c.ElementAtOrDefault(0).cfc));
+        return new SmtpAddress(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
     }
 
     protected override object ReduceSmptAccount(IEnumerable<ParseItem> c)
     {
         // The address is at index 2 and the server definition at index 5; the other positions hold
         // fixed tokens of the rule.
-        return new SmptAccount((SmtpAddress)c.ElementAtOrDefault(2).ewc(), (DataSourceDefinition)c.ElementAtOrDefault(5).ewc());
+        return new SmptAccount((SmtpAddress)c.ElementAtOrDefault(2).Value, (DataSourceDefinition)c.ElementAtOrDefault(5).Value);
     }
 
     protected override object ReduceNullO(IEnumerable<ParseItem> c)
@@ -870,21 +870,21 @@ sealed partial class NodeBuilder : NodeVisitor
 
     protected override object ReducePassFirstAb(IEnumerable<ParseItem> c)
     {
-        return c.ElementAtOrDefault(0).ewc();
+        return c.ElementAtOrDefault(0).Value;
     }
 
     protected override object ReduceParenExpression(IEnumerable<ParseItem> c)
     {
-        return new ParenExpression((JoinClause2)c.ElementAtOrDefault(1).ewc());
+        return new ParenExpression((JoinClause2)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceUnaryExpression(IEnumerable<ParseItem> c)
     {
-        return new UnaryExpression((JoinClause2)c.ElementAtOrDefault(1).ewc());
+        return new UnaryExpression((JoinClause2)c.ElementAtOrDefault(1).Value);
     }
 
     protected override object ReduceQuotedValue(IEnumerable<ParseItem> c)
     {
-        return new TextNode2(Conversions.ToString(c.ElementAtOrDefault(0).cfc));
+        return new TextNode2(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
     }
 }

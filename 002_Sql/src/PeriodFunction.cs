@@ -1,7 +1,7 @@
 using System.Collections.Generic;
 using Sydadex.Sql;
 
-internal sealed class PeriodFunction : vp
+internal sealed class PeriodFunction : FunctionExpression
 {
     private ColumnExpression value;
     internal PeriodKind Period;
@@ -17,10 +17,10 @@ internal sealed class PeriodFunction : vp
         // Inside a subquery the period wrapper is dropped and only the inner column is written.
         if (context.IsSubquery())
         {
-            return value.vu(context);
+            return value.ToSql(context);
         }
         // The function name is the enum member name in upper case, e.g. Year gives "YEAR(x)".
-        return string.Format("{0}({1})", Period.ToString().ToUpperInvariant(), value.vu(context));
+        return string.Format("{0}({1})", Period.ToString().ToUpperInvariant(), value.ToSql(context));
     }
 
     internal override IEnumerable<ScriptNode> GetChildNodes()
@@ -28,7 +28,7 @@ internal sealed class PeriodFunction : vp
         return new ScriptNode[] { value };
     }
 
-    internal override IEnumerable<ColumnExpression> wg()
+    internal override IEnumerable<ColumnExpression> GetSubExpressions()
     {
         return new ColumnExpression[] { value };
     }

@@ -23,12 +23,12 @@ internal sealed class Projection : ScriptNode {
         }
 
         if (orders != null) {
-            parts.Add("ORDER BY " + string.Join(", ", from t1 in orders.emr
+            parts.Add("ORDER BY " + string.Join(", ", from t1 in orders.items
                                                        select t1.RenderWithDirection(context)));
         }
 
         if (trailer != null) {
-            parts.Add(trailer.bor());
+            parts.Add(trailer.GetText());
         }
         return "(" + string.Join(" ", parts) + ")";
     }

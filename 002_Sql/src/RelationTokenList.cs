@@ -18,15 +18,15 @@ internal sealed class RelationTokenList : ScriptNodeList<RelationToken>
     /// </summary>
     public string OperatorText()
     {
-        if (ComparisonOperator() == rb.Equal)
+        if (ComparisonOperator() == ComparisonOperatorKind.Equal)
         {
             return "=";
         }
-        if (ComparisonOperator() == rb.NotEqual)
+        if (ComparisonOperator() == ComparisonOperatorKind.NotEqual)
         {
             return "<>";
         }
-        if (ComparisonOperator() == rb.GreaterOrEqual)
+        if (ComparisonOperator() == ComparisonOperatorKind.GreaterOrEqual)
         {
             return ">=";
         }
@@ -37,9 +37,9 @@ internal sealed class RelationTokenList : ScriptNodeList<RelationToken>
     /// At most one comparison token may appear, since more means a missing parenthesis. None means
     /// Equal.
     /// </summary>
-    public rb ComparisonOperator()
+    public ComparisonOperatorKind ComparisonOperator()
     {
-        List<RelationToken> list = emr.Where(rel => rel is ComparisonOperatorToken).ToList();
+        List<RelationToken> list = items.Where(rel => rel is ComparisonOperatorToken).ToList();
         if (list.Count > 1)
         {
             throw new SydadexException("Existen relaciones sin paréntesis.");
@@ -48,12 +48,12 @@ internal sealed class RelationTokenList : ScriptNodeList<RelationToken>
         {
             return ((ComparisonOperatorToken)list.Single()).Operator;
         }
-        return rb.Equal;
+        return ComparisonOperatorKind.Equal;
     }
 
-    public ra LogicalOperator()
+    public LogicalOperatorKind LogicalOperator()
     {
-        List<RelationToken> list = emr.Where(op => op is LogicalOperatorToken).ToList();
+        List<RelationToken> list = items.Where(op => op is LogicalOperatorToken).ToList();
         if (list.Count > 1)
         {
             throw new SydadexException("Existen relaciones sin paréntesis.");
@@ -63,12 +63,12 @@ internal sealed class RelationTokenList : ScriptNodeList<RelationToken>
             return ((LogicalOperatorToken)list.Single()).Operator;
         }
         // With no logical token the default is And.
-        return ra.And;
+        return LogicalOperatorKind.And;
     }
 
     internal override string ToSql(QueryContext context)
     {
-        if (emr.Count == 0)
+        if (items.Count == 0)
         {
             return string.Empty;
         }

@@ -26,10 +26,10 @@ internal sealed class SourceNode : ScriptNode, IParameter {
     internal override string ToSql(QueryContext context)
     {
         if (limit == null) {
-            return ((ExpressionNode)owner).vu(context);
+            return ((ExpressionNode)owner).ToSql(context);
         }
 
-        var text = string.Format("{0} = {1}", ((ExpressionNode)owner).vu(context), limit.vu(context));
+        var text = string.Format("{0} = {1}", ((ExpressionNode)owner).ToSql(context), limit.ToSql(context));
         if (defaultValue != null) {
             text = text + " THEN " + defaultValue.RenderSql(context);
         }
@@ -53,11 +53,11 @@ internal sealed class SourceNode : ScriptNode, IParameter {
             // rendering mode.
             var context = new QueryContext();
             context.Mode(SqlOptions.None);
-            return "OR " + vu(context);
+            return "OR " + ToSql(context);
         }
     }
 
-    public string Name => owner.bvl;
+    public string Name => owner.Name;
 
 
 }

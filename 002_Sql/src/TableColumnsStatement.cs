@@ -13,17 +13,17 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
         this.selection = selection;
         this.target = target;
         this.scope = scope;
-        xt(new NamedTable(EnumeratePrimaryKeyColumns()));
+        SetQueryDefinition(new NamedTable(EnumeratePrimaryKeyColumns()));
     }
 
     /// <summary>
-    /// These hide the base xt members. Calls made through the base type do not reach this field.
+    /// These hide the base GetQueryDefinition members. Calls made through the base type do not reach this field.
     /// </summary>
-    public new NamedTable xt() {
+    public new NamedTable GetQueryDefinition() {
         return namedTable;
     }
 
-    public new void xt(NamedTable table) {
+    public new void SetQueryDefinition(NamedTable table) {
         namedTable = table;
     }
 
@@ -45,7 +45,7 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
         statement.bxm(BuildKeyedClause());
         if (scope != null)
         {
-            List<FilterItem> list = scope.ccs.emr;
+            List<FilterItem> list = scope.filters.items;
             statement.bxm(new StringListClause((from t1 in list select t1.SQL()).ToList()));
         }
         return statement;
@@ -59,31 +59,31 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
             return BuildStatements().SQL();
         }
         // TrimEnd with an empty array trims trailing whitespace.
-        builder.AppendLine(("SELECT " + target.vu(context)).TrimEnd(new char[0]));
-        builder.AppendLine(selection.cgf(context));
+        builder.AppendLine(("SELECT " + target.ToSql(context)).TrimEnd(new char[0]));
+        builder.AppendLine(selection.RenderFrom(context));
         if (scope != null)
         {
-            builder.AppendLine(scope.vu(context));
+            builder.AppendLine(scope.ToSql(context));
         }
         return builder.ToString();
     }
 
     public IEnumerable<string> GetSourceNames()
     {
-        return from t in selection.emr
-               select t.evw();
+        return from t in selection.items
+               select t.GetAlias();
     }
 
     private bool IsDistinct()
     {
-        return target.fcb() == InsertMode.Distinct;
+        return target.GetInsertMode() == InsertMode.Distinct;
     }
 
     public IEnumerable<Column> GetKeyColumns()
     {
         // Key columns come from the first selection entry only, and every later source is joined
         // on those same names. The selection must not be empty.
-        return selection.emr.First().evx().Where(t => t.TieneMarcaPK()).ToList();
+        return selection.items.First().GetColumns().Where(t => t.TieneMarcaPK()).ToList();
     }
 
     public TableReference3 BuildValuesClause()
@@ -103,37 +103,37 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
     /// </summary>
     public TableReference3 BuildKeyedClause()
     {
-        var first = selection.emr.First();
-        var header = SqlFormattingHelper.dim(first) ? string.Format(SqlFormattingHelper.din(first), new object[0]) : string.Format("SELECT {0}\nFROM ", first.cer.SQL().TrimCrLf());
-        var clause = new TableReference3(header, first.evw());
-        var aliases = new List<string> { first.evw().EncorchetaSiToca() };
-        foreach (var current in selection.emr.Skip(1))
+        var first = selection.items.First();
+        var header = SqlFormattingHelper.HasCustomHeader(first) ? string.Format(SqlFormattingHelper.GetCustomHeader(first), new object[0]) : string.Format("SELECT {0}\nFROM ", first.Query.SQL().TrimCrLf());
+        var clause = new TableReference3(header, first.GetAlias());
+        var aliases = new List<string> { first.GetAlias().EncorchetaSiToca() };
+        foreach (var current in selection.items.Skip(1))
         {
             IEnumerable<string> conditions;
-            if (target.fcb() == InsertMode.All)
+            if (target.GetInsertMode() == InsertMode.All)
             {
                 conditions = from t in GetKeyColumns()
-                             select string.Format("LEFT JOIN {0} ON {1} = {2}", BuildCoalesceExpression(aliases, t), current.evw().EncorchetaSiToca(), t.GetAliasName().EncorchetaSiToca());
+                             select string.Format("LEFT JOIN {0} ON {1} = {2}", BuildCoalesceExpression(aliases, t), current.GetAlias().EncorchetaSiToca(), t.GetAliasName().EncorchetaSiToca());
             }
             else
             {
                 conditions = from t in GetKeyColumns()
-                             select string.Format("INNER JOIN {0} ON {1} = {2}", first.evw().EncorchetaSiToca(), current.evw().EncorchetaSiToca(), t.GetAliasName().EncorchetaSiToca());
+                             select string.Format("INNER JOIN {0} ON {1} = {2}", first.GetAlias().EncorchetaSiToca(), current.GetAlias().EncorchetaSiToca(), t.GetAliasName().EncorchetaSiToca());
             }
             var joined = string.Join(", ", conditions);
-            if (SqlFormattingHelper.dim(current))
+            if (SqlFormattingHelper.HasCustomHeader(current))
             {
-                header = SqlFormattingHelper.din(current) + " ON " + current.evw().EncorchetaSiToca();
+                header = SqlFormattingHelper.GetCustomHeader(current) + " ON " + current.GetAlias().EncorchetaSiToca();
             }
             else
             {
-                header = (Messages.cqf(-594366533) + Messages.cqf(-594366581) + current.cer.SQL().TrimCrLf() + Messages.cqf(-594369087) + current.evw().EncorchetaSiToca()).Tabulado();
+                header = (Messages.cqf(-594366533) + Messages.cqf(-594366581) + current.Query.SQL().TrimCrLf() + Messages.cqf(-594369087) + current.GetAlias().EncorchetaSiToca()).Tabulado();
             }
-            var assignment = new ExpressionAssignment(target.doy(), header, joined);
+            var assignment = new ExpressionAssignment(target.GetJoinModifier(), header, joined);
             clause.cqx.Add(assignment);
             // Added after its joins are built, so a source's COALESCE covers only the sources
             // before it. For a third source C with key ID, this is COALESCE of A.ID and B.ID.
-            aliases.Add(current.evw().ToUpperInvariant());
+            aliases.Add(current.GetAlias().ToUpperInvariant());
         }
         return clause;
     }
@@ -144,7 +144,7 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
         var parts = (from r in aliases
                      select string.Format("{0}.{1}", r.EncorchetaSiToca(), columnKey.EncorchetaSiToca())).ToList();
         // Reversing puts the most recently added source first, so its key value takes priority.
-        if (target.fcc() == SortOrder.Bottom1u100pc)
+        if (target.GetSortOrder() == SortOrder.Bottom1u100pc)
         {
             parts.Reverse();
         }
@@ -166,6 +166,6 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
 
     internal override IEnumerable<ScriptNode> GetChildNodes()
     {
-        return TrimNodesList(selection, xt(), scope);
+        return TrimNodesList(selection, GetQueryDefinition(), scope);
     }
 }

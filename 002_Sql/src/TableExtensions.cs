@@ -14,9 +14,9 @@ internal static class TableExtensions
     public static IEnumerable<ITabla> GetReachableTables(this ITabla tabla, IEnumerable<IRelacion> relaciones)
     {
         List<ITabla> destinos = relaciones.Where(relacion => relacion.Tabla1() == tabla).ToList()
-            .Select(relacion => new ht<IRelacion, ITabla>(relacion, relacion.Tabla2()))
-            .Where(relacion => relacion.ckv() != null)
-            .Select(relacion => relacion.ckv())
+            .Select(relacion => new RelationTarget<IRelacion, ITabla>(relacion, relacion.Tabla2()))
+            .Where(relacion => relacion.Target() != null)
+            .Select(relacion => relacion.Target())
             .ToList();
         List<ITabla> list = new List<ITabla>(new ITabla[] { tabla });
         // The recursion keeps a visited set, so a cycle of relations does not lead back to the start.
@@ -43,9 +43,9 @@ internal static class TableExtensions
         HashSet<ITabla> visitadas = new HashSet<ITabla>(new ITabla[] { tabla });
         List<IRelacion> list = catalogo.Relaciones.Where(relacion => relacion.Tabla1() == tabla).ToList();
         List<ITabla> siguientes = list
-            .Select(relacion => new ht<IRelacion, ITabla>(relacion, relacion.Tabla2()))
-            .Where(relacion => relacion.ckv() != null)
-            .Select(relacion => relacion.ckv())
+            .Select(relacion => new RelationTarget<IRelacion, ITabla>(relacion, relacion.Tabla2()))
+            .Where(relacion => relacion.Target() != null)
+            .Select(relacion => relacion.Target())
             .ToList();
         foreach (ITabla current in siguientes)
         {

@@ -30,7 +30,7 @@ internal sealed partial class TableOptions : ScriptNode
         {
             return string.Empty;
         }
-        return string.Format("If TABLE_COUNT({0}) {1} Then", TableCount, Condicion.vu(context));
+        return string.Format("If TABLE_COUNT({0}) {1} Then", TableCount, Condicion.ToSql(context));
     }
 
     internal override IEnumerable<ScriptNode> GetChildNodes()

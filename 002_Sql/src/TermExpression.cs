@@ -18,7 +18,7 @@ internal sealed partial class TermExpression : ScriptNode, IFilesTree
 
     public TermExpression(JoinClause2 source)
     {
-        FilePattern = source.cnw;
+        FilePattern = source.Text;
     }
 
     public TermExpression(FileTreeKey r, TermExpression padre, TermWrapper lcol)
@@ -35,7 +35,7 @@ internal sealed partial class TermExpression : ScriptNode, IFilesTree
 
     internal bool IsParameterValue()
     {
-        if (fel() == null || !(fel().fel() is ParameterItem))
+        if (GetParent() == null || !(GetParent().GetParent() is ParameterItem))
         {
             return false;
         }
@@ -44,7 +44,7 @@ internal sealed partial class TermExpression : ScriptNode, IFilesTree
 
     protected internal override void Inicializar()
     {
-        Context.eda(this);
+        Context.FileTree(this);
     }
 
     string IFilesTree.Name
@@ -55,7 +55,7 @@ internal sealed partial class TermExpression : ScriptNode, IFilesTree
             {
                 return FilePattern;
             }
-            return key.bvl;
+            return key.Name;
         }
     }
 
@@ -73,14 +73,14 @@ internal sealed partial class TermExpression : ScriptNode, IFilesTree
         StringBuilder stringBuilder = new StringBuilder();
         if (parentPath == null)
         {
-            stringBuilder.AppendLine(string.Format("CREATE BOX.FILE({0}", key.vu(context)));
+            stringBuilder.AppendLine(string.Format("CREATE BOX.FILE({0}", key.ToSql(context)));
         }
         else
         {
-            stringBuilder.AppendLine(string.Format("CREATE BOX.FILE({0} IN {1}", key.vu(context), parentPath));
+            stringBuilder.AppendLine(string.Format("CREATE BOX.FILE({0} IN {1}", key.ToSql(context), parentPath));
         }
         // The children are indented between the opening line and the closing parenthesis.
-        stringBuilder.AppendLine(ExtensionesDeString.TabuladoTalCual(children.vu(context)));
+        stringBuilder.AppendLine(ExtensionesDeString.TabuladoTalCual(children.ToSql(context)));
         stringBuilder.AppendLine(")");
         return ExtensionesDeString.TrimCrLf(stringBuilder.ToString());
     }
@@ -98,7 +98,7 @@ internal sealed partial class TermExpression : ScriptNode, IFilesTree
             {
                 return new IFilesTree[0];
             }
-            return children.emr.ToList();
+            return children.items.ToList();
         }
     }
 
@@ -112,7 +112,7 @@ internal sealed partial class TermExpression : ScriptNode, IFilesTree
         {
             return new DirectoryInfo(parentPath);
         }
-        TermExpression parent = (TermExpression)ffa(typeof(TermExpression));
+        TermExpression parent = (TermExpression)FindAncestor(typeof(TermExpression));
         if (parent != null)
         {
             return parent.GetBaseDirectory();

@@ -12,6 +12,6 @@ internal sealed class TermWrapper : ScriptNodeList<TermExpression>
     /// </summary>
     internal override string ToSql(QueryContext context)
     {
-        return string.Join(",", emr.Select(item => item.vu(context)));
+        return string.Join(",", items.Select(item => item.ToSql(context)));
     }
 }

@@ -13,7 +13,7 @@ internal sealed class TruncateStatement : DMLStm
     internal override string ToSql(QueryContext context)
     {
         // The table identifier is written as it renders, with no added quoting.
-        return string.Format("TRUNCATE TABLE {0}", table.vu(context));
+        return string.Format("TRUNCATE TABLE {0}", table.ToSql(context));
     }
 
     internal override IEnumerable<ScriptNode> GetChildNodes()

@@ -3,7 +3,7 @@ using System.IO;
 using Sydadex.Sql;
 using Microsoft.VisualBasic.CompilerServices;
 
-internal sealed class UnaryExpression : vp
+internal sealed class UnaryExpression : FunctionExpression
 {
     private readonly JoinClause2 node;
 
@@ -12,7 +12,7 @@ internal sealed class UnaryExpression : vp
         this.node = node;
     }
 
-    internal override IEnumerable<ColumnExpression> wg()
+    internal override IEnumerable<ColumnExpression> GetSubExpressions()
     {
         return new ColumnExpression[0];
     }
@@ -20,7 +20,7 @@ internal sealed class UnaryExpression : vp
     internal override string ToSql(QueryContext context)
     {
         // The opening parenthesis is not closed here.
-        return string.Concat("System.IO.FileInfo(", node.vu(context));
+        return string.Concat("System.IO.FileInfo(", node.ToSql(context));
     }
 
     internal override IEnumerable<ScriptNode> GetChildNodes()

@@ -32,9 +32,9 @@ internal sealed class ValueExpression2 : ScriptNode
     {
         if (term != null)
         {
-            return string.Concat("System.IO.FileInfo(", term.vu(context));
+            return string.Concat("System.IO.FileInfo(", term.ToSql(context));
         }
-        return string.Concat("FILE.FILE(", key.bvl);
+        return string.Concat("FILE.FILE(", key.Name);
     }
 
     /// <summary>
@@ -45,10 +45,10 @@ internal sealed class ValueExpression2 : ScriptNode
     {
         if (key != null)
         {
-            TermExpression found = Context.eda(key);
+            TermExpression found = Context.FileTree(key);
             if (found == null)
             {
-                throw new QueryException(string.Concat("No se encuentra la frt ", key.bvl));
+                throw new QueryException(string.Concat("No se encuentra la frt ", key.Name));
             }
             return found.Files;
         }

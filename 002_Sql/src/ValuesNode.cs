@@ -29,7 +29,7 @@ internal sealed class ValuesNode : Sydadex.Sql.ScriptNode {
         // name, aliased AS the source name.
         if (context.IsSubquery()) {
             return string.Join(", ", from t in SourceNames()
-                                     select string.Format("{0}.{1} AS {2}", GetAliasSettings().NombreAlias.EncorchetaSiToca(fey()), GetDistinctNames().First().EncorchetaSiToca(fey()), t.EncorchetaSiToca(fey())));
+                                     select string.Format("{0}.{1} AS {2}", GetAliasSettings().NombreAlias.EncorchetaSiToca(GetSqlDialect()), GetDistinctNames().First().EncorchetaSiToca(GetSqlDialect()), t.EncorchetaSiToca(GetSqlDialect())));
         }
 
         return string.Join(", ", SourceNames().Select(t => string.Format("{0}.{1}", GetDistinctNames().First().EncorchetaSiToca(), t.EncorchetaSiToca())));
@@ -39,7 +39,7 @@ internal sealed class ValuesNode : Sydadex.Sql.ScriptNode {
     {
         if (constraint != null)
         {
-            return from t in constraint.emr select t.dlq();
+            return from t in constraint.items select t.GetSourceName();
         }
         // Empty rather than null, so callers can enumerate without a check.
         return new string[0];
@@ -49,7 +49,7 @@ internal sealed class ValuesNode : Sydadex.Sql.ScriptNode {
     {
         if (constraint != null)
         {
-            return from t in constraint.emr select t.dlq();
+            return from t in constraint.items select t.GetSourceName();
         }
         // Null rather than empty, so callers can tell a missing constraint apart from one with no
         // columns.
@@ -59,24 +59,24 @@ internal sealed class ValuesNode : Sydadex.Sql.ScriptNode {
     public JoinTypeNode GetAliasSettings()
     {
         // The cast assumes the node returned for Merge is a Merge.
-        var merge = (Merge)ffa(typeof(Merge));
-        return merge.daz;
+        var merge = (Merge)FindAncestor(typeof(Merge));
+        return merge.Join;
     }
 
     public IEnumerable<string> GetDistinctNames()
     {
         if (predicate != null)
         {
-            var iterator = from t in predicate.feo()
-                           where t.fbp()
-                           select t.fbn().First();
+            var iterator = from t in predicate.GetColumnMappings()
+                           where t.HasTableName()
+                           select t.GetTableNames().First();
             return iterator.ToList();
         }
 
         // Table names come from the constraint's columns, with nulls dropped and duplicates
         // removed.
-        var list = (from t in constraint.emr
-                    select new EquatablePair<ColumnProjection, string>(t, t.dlr()) into pair
+        var list = (from t in constraint.items
+                    select new EquatablePair<ColumnProjection, string>(t, t.GetTableName()) into pair
                     where pair.GetSecond() != null
                     select pair.GetSecond()).Distinct().ToList();
         if (list.Count == 0)
@@ -84,7 +84,7 @@ internal sealed class ValuesNode : Sydadex.Sql.ScriptNode {
             // No column names a table, so the first alias of the enclosing source is used.
             return new[]
                        {
-                           fer().emz.bpl().First().NombreAlias
+                           GetParentSelect().emz.Tables().First().NombreAlias
                        };
         }
 

@@ -34,8 +34,8 @@ internal class AliasedSelect : GrammarNode
     public AliasedSelect(params object[] parts) : base(parts) { }
     public dynamic Ejecutar(params object[] args) { return Find("Ejecutar", args); }
     public dynamic GetNodes(params object[] args) { return Find("GetNodes", args); }
-    public dynamic dpo { get; set; }
-    public dynamic elm(params object[] args) { return Find("elm", args); }
+    public dynamic TagList { get; set; }
+    public dynamic GetSelects(params object[] args) { return Find("GetSelects", args); }
 }
 internal class AltNode : GrammarNode
 {
@@ -97,7 +97,7 @@ partial class Column
 {
     internal dynamic EnumerateDimensions(params object[] args) { throw new NotSupportedException("EnumerateDimensions"); }
     internal dynamic GetOwnerNode(params object[] args) { throw new NotSupportedException("GetOwnerNode"); }
-    internal ge ddh(params object[] args) { throw new NotSupportedException("ddh"); }
+    internal SourceEntry GetSourceEntry(params object[] args) { throw new NotSupportedException("GetSourceEntry"); }
 }
 }
 internal class ColumnBinding : GrammarNode
@@ -136,11 +136,11 @@ partial class ColumnExpression
     internal dynamic IsAggregate(params object[] args) { throw new NotSupportedException("IsAggregate"); }
     internal dynamic IsDynamic(params object[] args) { throw new NotSupportedException("IsDynamic"); }
     internal dynamic IsReference(params object[] args) { throw new NotSupportedException("IsReference"); }
-    internal dynamic __n206660364d96c45d03f238e1(params object[] args) { throw new NotSupportedException("__n206660364d96c45d03f238e1"); }
-    internal List<TableReference> __n8853654503838ae36238a0d6(params object[] args) { throw new NotSupportedException("__n8853654503838ae36238a0d6"); }
-    internal List<ExpressionNode2> dhb(params object[] args) { throw new NotSupportedException("dhb"); }
-    internal dynamic dih(params object[] args) { throw new NotSupportedException("dih"); }
-    internal dynamic fbj(params object[] args) { throw new NotSupportedException("fbj"); }
+    internal dynamic IsInteger(params object[] args) { throw new NotSupportedException("IsInteger"); }
+    internal List<TableReference> GetTableReferences(params object[] args) { throw new NotSupportedException("GetTableReferences"); }
+    internal List<ExpressionNode2> GetColumnEntries(params object[] args) { throw new NotSupportedException("GetColumnEntries"); }
+    internal dynamic IsIdentifier(params object[] args) { throw new NotSupportedException("IsIdentifier"); }
+    internal dynamic GetIdentifier(params object[] args) { throw new NotSupportedException("GetIdentifier"); }
 }
 internal class ColumnItem : GrammarNode
 {
@@ -167,8 +167,8 @@ internal class ColumnMapping : GrammarNode
     public ColumnMapping(params object[] parts) : base(parts) { }
     public string GetAlias(params object[] args) { return (string)Find("GetAlias", args); }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
-    public List<string> fbn(params object[] args) { return (List<string>)Find("fbn", args) ?? new List<string>(); }
-    public dynamic fbp(params object[] args) { return Find("fbp", args); }
+    public List<string> GetTableNames(params object[] args) { return (List<string>)Find("GetTableNames", args) ?? new List<string>(); }
+    public dynamic HasTableName(params object[] args) { return Find("HasTableName", args); }
 }
 internal class ColumnMappingList : GrammarNode
 {
@@ -196,9 +196,9 @@ internal class ColumnProjection : ColumnReference
 {
     public ColumnProjection(params object[] parts) : base(parts) { }
     public dynamic ColumnName { get; set; }
-    public dynamic dlo { get; set; }
-    public string dlq(params object[] args) { return (string)Find("dlq", args); }
-    public dynamic dlr(params object[] args) { return Find("dlr", args); }
+    public dynamic Text { get; set; }
+    public string GetSourceName(params object[] args) { return (string)Find("GetSourceName", args); }
+    public dynamic GetTableName(params object[] args) { return Find("GetTableName", args); }
 }
 internal class ColumnRef : GrammarNode
 {
@@ -233,7 +233,7 @@ internal class ColumnSelection : ScriptNodeList<GroupEntry>
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public ColumnSelection(params object[] parts) { Parts = parts; foreach (object part in parts) { if (part is GroupEntry) Add((GroupEntry)part); } }
     public dynamic GetItems(params object[] args) { return Find("GetItems", args); }
-    public dynamic cgf(params object[] args) { return Find("cgf", args); }
+    public dynamic RenderFrom(params object[] args) { return Find("RenderFrom", args); }
 }
 internal class ColumnSet : GrammarNode
 {
@@ -258,7 +258,7 @@ internal class CompareNode : GrammarNode
 }
 partial class CompositePredicate
 {
-    internal List<ColumnMapping> feo(params object[] args) { throw new NotSupportedException("feo"); }
+    internal List<ColumnMapping> GetColumnMappings(params object[] args) { throw new NotSupportedException("GetColumnMappings"); }
 }
 internal class CompositeStatement : GrammarNode
 {
@@ -268,7 +268,7 @@ internal class CompositeStatement : GrammarNode
     public void Add(object part) { Append(part); }
     /// <summary>One part a line.</summary>
     internal override string ToSql(QueryContext c) { return RenderParts(c, "\r\n"); }
-    public dynamic eug(params object[] args) { return Find("eug", args); }
+    public dynamic GetSelectList(params object[] args) { return Find("GetSelectList", args); }
 }
 internal class Condition : GrammarNode
 {
@@ -306,7 +306,7 @@ internal class DeclareQuery : Sydadex.Sql.DeclarationStm
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public DeclareQuery(params object[] parts) : base(default(InstructionType)) { Parts = parts; }
-    public dynamic cif(params object[] args) { return Find("cif", args); }
+    public dynamic GetValue(params object[] args) { return Find("GetValue", args); }
 }
 namespace Sydadex.Sql {
 public class DeclareTableStm : GrammarNode
@@ -348,7 +348,7 @@ internal class EmptyStatementNode : GrammarNode
 {
     public EmptyStatementNode(params object[] parts) : base(parts) { }
     public dynamic SetArgument(params object[] args) { return Find("SetArgument", args); }
-    public dynamic elm(params object[] args) { return Find("elm", args); }
+    public dynamic GetStatements(params object[] args) { return Find("GetStatements", args); }
 }
 internal class EncabezadoResultado : GrammarNode
 {
@@ -403,7 +403,7 @@ internal class ExpressionNode : GrammarNode
 internal class ExpressionNode2 : GrammarNode
 {
     public ExpressionNode2(params object[] parts) : base(parts) { }
-    public dynamic dgz(params object[] args) { return Find("dgz", args); }
+    public dynamic SetGroup(params object[] args) { return Find("SetGroup", args); }
 }
 internal class ExpressionWrapper2 : GrammarNode
 {
@@ -420,12 +420,12 @@ internal class FilterItem : GrammarNode, IPredicateBase
     protected bool Negated;
     protected bool IsReference() { return Left is ColumnExpression && Right == null; }
     public dynamic IsColumn(params object[] args) { return Find("IsColumn", args); }
-    public List<ColumnExpression> buv(params object[] args) { return (List<ColumnExpression>)Find("buv", args) ?? new List<ColumnExpression>(); }
+    public List<ColumnExpression> GetNestedExpressions(params object[] args) { return (List<ColumnExpression>)Find("GetNestedExpressions", args) ?? new List<ColumnExpression>(); }
     public dynamic buw(params object[] args) { return Find("buw", args); }
     public dynamic bux(params object[] args) { return Find("bux", args); }
     public dynamic buy(params object[] args) { return Find("buy", args); }
-    public List<ExpressionNode2> etq(params object[] args) { return (List<ExpressionNode2>)Find("etq", args) ?? new List<ExpressionNode2>(); }
-    public List<TableReference> ets(params object[] args) { return (List<TableReference>)Find("ets", args) ?? new List<TableReference>(); }
+    public List<ExpressionNode2> GetColumnEntries(params object[] args) { return (List<ExpressionNode2>)Find("GetColumnEntries", args) ?? new List<ExpressionNode2>(); }
+    public List<TableReference> GetTableReferences(params object[] args) { return (List<TableReference>)Find("GetTableReferences", args) ?? new List<TableReference>(); }
     public virtual TiposOperador Operator { get; set; }
 }
 internal class FormattedNode : GrammarNode
@@ -472,16 +472,16 @@ internal class GroupClause : GrammarNode
 {
     public GroupClause(params object[] parts) : base(parts) { }
     public dynamic bon { get; set; }
-    public dynamic boo(params object[] args) { return Find("boo", args); }
-    public dynamic esq(params object[] args) { return Find("esq", args); }
-    public dynamic esr(params object[] args) { return Find("esr", args); }
+    public dynamic GetExpressions(params object[] args) { return Find("GetExpressions", args); }
+    public dynamic GetName(params object[] args) { return Find("GetName", args); }
+    public dynamic GetLogger(params object[] args) { return Find("GetLogger", args); }
 }
-internal class GroupEntry : ge
+internal class GroupEntry : SourceEntry
 {
     public GroupEntry(params object[] parts) : base(parts) { }
-    public dynamic cer { get; set; }
-    public string evw(params object[] args) { return (string)Find("evw", args); }
-    public List<Sydadex.Sql.Column> evx(params object[] args) { return (List<Sydadex.Sql.Column>)Find("evx", args) ?? new List<Sydadex.Sql.Column>(); }
+    public dynamic Query { get; set; }
+    public string GetAlias(params object[] args) { return (string)Find("GetAlias", args); }
+    public List<Sydadex.Sql.Column> GetColumns(params object[] args) { return (List<Sydadex.Sql.Column>)Find("GetColumns", args) ?? new List<Sydadex.Sql.Column>(); }
 }
 internal class GroupItem : GrammarNode
 {
@@ -491,7 +491,7 @@ internal class GroupNode : GrammarNode
 {
     public GroupNode(params object[] parts) : base(parts) { }
     public dynamic Predicate { get; set; }
-    public List<dynamic> clp(params object[] args) { return (List<dynamic>)Find("clp", args) ?? new List<dynamic>(); }
+    public List<dynamic> GetClauses(params object[] args) { return (List<dynamic>)Find("GetClauses", args) ?? new List<dynamic>(); }
 }
 internal class GroupPair : GrammarNode
 {
@@ -529,7 +529,7 @@ internal class Identifier : GrammarNode
 internal class Identifier2 : GrammarNode
 {
     public Identifier2(params object[] parts) : base(parts) { }
-    public dynamic bvm(params object[] args) { return Find("bvm", args); }
+    public dynamic GetName(params object[] args) { return Find("GetName", args); }
 }
 internal class InNode : GrammarNode
 {
@@ -583,7 +583,7 @@ internal class Join : Sydadex.Sql.DMLStm
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
     public Join(params object[] parts) : base(default(InstructionType)) { Parts = parts; }
-    public dynamic wk { get; set; }
+    public dynamic FirstTable { get; set; }
 }
 internal class JoinClause : GrammarNode
 {
@@ -593,9 +593,9 @@ internal class JoinClause2 : ValueNode
 {
     public JoinClause2(params object[] parts) : base(parts) { }
     /// <summary>The text of a quoted string, without its quotes.</summary>
-    public string cnw { get { return Convert.ToString(Value()); } }
+    public string Text { get { return Convert.ToString(Value()); } }
     /// <summary>A SQL string literal.</summary>
-    internal override string ToSql(QueryContext c) { return "'" + cnw.Replace("'", "''") + "'"; }
+    internal override string ToSql(QueryContext c) { return "'" + Text.Replace("'", "''") + "'"; }
 }
 internal class JoinClause3 : GrammarNode
 {
@@ -710,10 +710,10 @@ internal class NamedTable : GrammarNode
 {
     public NamedTable(params object[] parts) : base(parts) { }
     public List<Sydadex.Sql.Column> GetColumns(params object[] args) { return (List<Sydadex.Sql.Column>)Find("GetColumns", args) ?? new List<Sydadex.Sql.Column>(); }
-    public List<Sydadex.Sql.ITabla> bpl(params object[] args) { return (List<Sydadex.Sql.ITabla>)Find("bpl", args) ?? new List<Sydadex.Sql.ITabla>(); }
+    public List<Sydadex.Sql.ITabla> Tables(params object[] args) { return (List<Sydadex.Sql.ITabla>)Find("Tables", args) ?? new List<Sydadex.Sql.ITabla>(); }
     public dynamic dlw { get; set; }
-    public dynamic dlx { get; set; }
-    public dynamic dlz { get; set; }
+    public dynamic PostProcessor { get; set; }
+    public dynamic IsSelectAll { get; set; }
     public List<Sydadex.Sql.Column> dma(params object[] args) { return (List<Sydadex.Sql.Column>)Find("dma", args) ?? new List<Sydadex.Sql.Column>(); }
 }
 internal class NegatableFlag : GrammarNode
@@ -782,7 +782,7 @@ internal class OrderingNode : GrammarNode
 internal class Owner : ExpressionNode
 {
     public Owner(params object[] parts) : base(parts) { }
-    public dynamic bvl { get; set; }
+    public dynamic Name { get; set; }
 }
 internal class Pair : GrammarNode
 {
@@ -873,7 +873,7 @@ internal class RefList : GrammarNode
 internal class RowLimit : GrammarNode
 {
     public RowLimit(params object[] parts) : base(parts) { }
-    public dynamic bor(params object[] args) { return Find("bor", args); }
+    public dynamic GetText(params object[] args) { return Find("GetText", args); }
 }
 internal enum RowScope { AllRows, PreviousRows, Range, Rows }
 internal class ScalarOptionNode : GrammarNode
@@ -904,7 +904,7 @@ internal class ScopedTable : GrammarNode
 internal class ScriptClause : GrammarNode
 {
     public ScriptClause(params object[] parts) : base(parts) { }
-    public dynamic dfh { get; set; }
+    public dynamic Body { get; set; }
 }
 internal class ScriptFooter : GrammarNode
 {
@@ -926,20 +926,20 @@ internal class SelectItem : GrammarNode
     public static dynamic DistinctTables(params object[] args) { return null; }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
     public List<dynamic> csa { get; set; } = new List<dynamic>();
-    public dynamic csm(params object[] args) { return Find("csm", args); }
+    public dynamic Matches(params object[] args) { return Find("Matches", args); }
     public static dynamic csn(params object[] args) { return null; }
     public dynamic exx(params object[] args) { return Find("exx", args); }
-    public SqlNode exz(params object[] args) { return (SqlNode)Find("exz", args); }
-    public dynamic eyf(params object[] args) { return Find("eyf", args); }
+    public SqlNode BuildSubquery(params object[] args) { return (SqlNode)Find("BuildSubquery", args); }
+    public dynamic AddEntry(params object[] args) { return Find("AddEntry", args); }
 }
 internal class SelectJoins : GrammarNode
 {
     public SelectJoins(params object[] parts) : base(parts) { }
-    public dynamic bpb { get; set; }
-    public dynamic bpk(params object[] args) { return Find("bpk", args); }
-    public dynamic esu(params object[] args) { return Find("esu", args); }
-    public dynamic esv(params object[] args) { return Find("esv", args); }
-    public dynamic esw(params object[] args) { return Find("esw", args); }
+    public dynamic Database { get; set; }
+    public dynamic BuildFromClause(params object[] args) { return Find("BuildFromClause", args); }
+    public dynamic GetSourceEntries(params object[] args) { return Find("GetSourceEntries", args); }
+    public dynamic IsDatabaseBacked(params object[] args) { return Find("IsDatabaseBacked", args); }
+    public dynamic GetSnowFlake(params object[] args) { return Find("GetSnowFlake", args); }
 }
 internal class SelectList : GrammarNode
 {
@@ -954,7 +954,7 @@ namespace Sydadex.Sql {
 partial class SelectStm
 {
     internal NamedTable emz { get; set; }
-    internal dynamic ffr(params object[] args) { throw new NotSupportedException("ffr"); }
+    internal dynamic OrdersByAlias(params object[] args) { throw new NotSupportedException("OrdersByAlias"); }
 }
 }
 internal class SelectTargetNode : GrammarNode
@@ -989,14 +989,14 @@ internal class SourceName : GrammarNode
 }
 partial class SqlNode
 {
-    internal dynamic byt(params object[] args) { throw new NotSupportedException("byt"); }
-    internal dynamic eur(params object[] args) { throw new NotSupportedException("eur"); }
+    internal dynamic Body(params object[] args) { throw new NotSupportedException("Body"); }
+    internal dynamic GetStatement(params object[] args) { throw new NotSupportedException("GetStatement"); }
     internal dynamic eva(params object[] args) { throw new NotSupportedException("eva"); }
 }
 namespace Sydadex.Sql {
 partial class SqlStm
 {
-    internal dynamic erk(params object[] args) { throw new NotSupportedException("erk"); }
+    internal dynamic GetTags(params object[] args) { throw new NotSupportedException("GetTags"); }
 }
 }
 internal class SqlText : GrammarNode
@@ -1010,9 +1010,9 @@ internal class StatementBlock : GrammarNode
 internal class StatementTarget : GrammarNode
 {
     public StatementTarget(params object[] parts) : base(parts) { }
-    public dynamic doy(params object[] args) { return Find("doy", args); }
-    public dynamic fcb(params object[] args) { return Find("fcb", args); }
-    public dynamic fcc(params object[] args) { return Find("fcc", args); }
+    public dynamic GetJoinModifier(params object[] args) { return Find("GetJoinModifier", args); }
+    public dynamic GetInsertMode(params object[] args) { return Find("GetInsertMode", args); }
+    public dynamic GetSortOrder(params object[] args) { return Find("GetSortOrder", args); }
 }
 internal class StatementWrapperNode : GrammarNode
 {
@@ -1167,35 +1167,35 @@ internal class Wrapper : GrammarNode
 {
     public Wrapper(params object[] parts) : base(parts) { }
 }
-internal class af : GrammarNode
+internal class ParentScope : GrammarNode
 {
-    public af(params object[] parts) : base(parts) { }
-    public dynamic yt { get; set; }
+    public ParentScope(params object[] parts) : base(parts) { }
+    public dynamic Where { get; set; }
 }
-internal class ge : GrammarNode
+internal class SourceEntry : GrammarNode
 {
-    public ge(params object[] parts) : base(parts) { }
-    public dynamic cer { get; set; }
+    public SourceEntry(params object[] parts) : base(parts) { }
+    public dynamic Query { get; set; }
     public dynamic ces { get; set; }
-    public dynamic ceu(params object[] args) { return Find("ceu", args); }
+    public dynamic GetBody(params object[] args) { return Find("GetBody", args); }
 }
-internal class ht<T0, T1> : GrammarNode
+internal class RelationTarget<T0, T1> : GrammarNode
 {
-    public ht(params object[] parts) : base(parts) { }
-    public Sydadex.Sql.ITabla ckv(params object[] args) { return (Sydadex.Sql.ITabla)Find("ckv", args); }
+    public RelationTarget(params object[] parts) : base(parts) { }
+    public Sydadex.Sql.ITabla Target(params object[] args) { return (Sydadex.Sql.ITabla)Find("Target", args); }
 }
-internal class r : GrammarNode
+internal class RawSql : GrammarNode
 {
-    public r(params object[] parts) : base(parts) { }
+    public RawSql(params object[] parts) : base(parts) { }
 }
-internal class rk : GrammarNode
+internal class UriValue : GrammarNode
 {
-    public rk(params object[] parts) : base(parts) { }
+    public UriValue(params object[] parts) : base(parts) { }
 }
-internal class vp : ColumnExpression
+internal class FunctionExpression : ColumnExpression
 {
     internal readonly object[] Parts;
     private readonly Dictionary<string, object> values = new Dictionary<string, object>();
     private object Find(string name, object[] args) { if (args.Length == 0) { object v; values.TryGetValue(name, out v); return v; } values[name] = args[0]; return null; }
-    public vp(params object[] parts) { Parts = parts; }
+    public FunctionExpression(params object[] parts) { Parts = parts; }
 }

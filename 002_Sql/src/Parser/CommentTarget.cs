@@ -23,7 +23,7 @@ internal abstract class CommentTarget : ScriptNode, IIdentifier
     public string FullName { get { return NombreCompleto; } }
     public string Nombre { get { return NombreCompleto; } }
     internal string GetText() { return NombreCompleto; }
-    internal SqlDialect GetDialect() { return fey(); }
+    internal SqlDialect GetDialect() { return GetSqlDialect(); }
 
     /// <summary>Whether the name carries its schema.</summary>
     public virtual bool IsQualified() { return NombreCompleto.Contains("."); }

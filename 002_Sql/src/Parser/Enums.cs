@@ -5,6 +5,6 @@ internal enum SqlOptions { None, Normal, Filtrado }
 internal enum OffsetKind { None, All, Count, Rows, Unbounded }
 internal enum PeriodKind { TD, YTD, QTD, MTD }
 /// <summary>Logical operators between relations.</summary>
-internal enum ra { And, AndNot }
+internal enum LogicalOperatorKind { And, AndNot }
 /// <summary>Comparison operators of a relation.</summary>
-internal enum rb { Equal, NotEqual, GreaterOrEqual, Like }
+internal enum ComparisonOperatorKind { Equal, NotEqual, GreaterOrEqual, Like }

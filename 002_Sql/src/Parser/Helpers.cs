@@ -23,8 +23,8 @@ internal static class SqlFormattingHelper
     public static string GetCustomSource(ComparisonStatement statement) { return null; }
 
     /// <summary>A selection entry has no header text of its own; the SELECT of its query is written.</summary>
-    public static bool dim(GroupEntry entry) { return false; }
-    public static string din(GroupEntry entry) { return null; }
+    public static bool HasCustomHeader(GroupEntry entry) { return false; }
+    public static string GetCustomHeader(GroupEntry entry) { return null; }
 }
 
 internal static class RelationHelper
@@ -33,10 +33,10 @@ internal static class RelationHelper
     public static IEnumerable<ITabla> Tables(IRelacion relation) { return new[] { relation.Tabla1(), relation.Tabla2() }; }
 }
 
-internal static class pq
+internal static class RelationPathHelper
 {
     /// <summary>Whether the catalogue's relations lead from one table to the other.</summary>
-    public static bool dmd(ITabla source, ICatalogo catalog, ITabla destination)
+    public static bool Connects(ITabla source, ICatalogo catalog, ITabla destination)
     {
         if (catalog == null) return false;
         var reached = new HashSet<ITabla> { source };

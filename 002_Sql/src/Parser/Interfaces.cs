@@ -40,5 +40,5 @@ internal interface IParameter
 /// <summary>What a SELECT reads from when it has no table of its own.</summary>
 internal interface IScriptLines
 {
-    NamedTable xt();
+    NamedTable GetQueryDefinition();
 }

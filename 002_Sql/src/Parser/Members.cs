@@ -22,7 +22,6 @@ namespace Sydadex.Sql
 
     public abstract partial class DMLStm
     {
-        internal string ehb(QueryContext c, Logger logger) { return BuildScript(c, logger); }
     }
 
     public abstract partial class ScriptNode
@@ -70,7 +69,7 @@ namespace Sydadex.Sql
         }
 
         /// <summary>The join settings of the merge.</summary>
-        internal JoinTypeNode daz { get { return join; } }
+        internal JoinTypeNode Join { get { return join; } }
 
         internal override IEnumerable<ScriptNode> GetChildNodes() { return TrimNodesList(join, values); }
     }
@@ -79,7 +78,6 @@ namespace Sydadex.Sql
 internal sealed partial class QueryContext
 {
     public void SetMode(SqlOptions value) { Mode(value); }
-    public void due(SqlOptions value) { Mode(value); }
 }
 
 internal sealed partial class NodeBuilder
@@ -113,7 +111,7 @@ namespace Sydadex.Sql
         }
 
         /// <summary>The columns of the catalogue query the SELECT reads.</summary>
-        private IEnumerable<Column> fep() { return GetQueryDefinition().dma(); }
+        private IEnumerable<Column> GetQueryColumns() { return GetQueryDefinition().dma(); }
     }
 
     internal sealed partial class TableReference2
@@ -146,10 +144,10 @@ internal sealed partial class TableColumnsStatement
 
 internal sealed partial class TermExpression
 {
-    internal string dmu() { return ((IFilesTree)this).Name; }
+    internal string TreeName() { return ((IFilesTree)this).Name; }
 
     /// <summary>Whether the node declares a file rather than a box of files.</summary>
-    internal bool dmt() { return IsFile(); }
+    internal bool DeclaresFile() { return IsFile(); }
 }
 
 internal partial class ColumnExpression
@@ -176,14 +174,13 @@ namespace Sydadex.Sql
 {
     public partial class Column
     {
-        internal SelectStm GetSelect() { return fer(); }
-        internal SqlDialect GetDialect() { return fey(); }
+        internal SelectStm GetSelect() { return GetParentSelect(); }
+        internal SqlDialect GetDialect() { return GetSqlDialect(); }
         internal List<ColumnReference> GetColumnReferences() { return expression == null ? new List<ColumnReference>() : expression.Descendants().OfType<ColumnReference>().ToList(); }
     }
 
     public partial class SelectStm
     {
-        internal NamedTable ffe() { return GetQueryDefinition(); }
     }
 
     internal sealed partial class TextNotice
@@ -195,5 +192,5 @@ namespace Sydadex.Sql
 internal sealed partial class FileTreeKey
 {
     /// <summary>The name of the file tree.</summary>
-    internal string bvl { get { return System.Convert.ToString(Parts[0]); } }
+    internal string Name { get { return System.Convert.ToString(Parts[0]); } }
 }

@@ -26,11 +26,11 @@ internal enum ParseState
 /// <summary>Names of the special symbols of the grammar tables.</summary>
 internal static class TokenName
 {
-    public const string IDENTIFIER = "EOF";
-    public const string DOT = "Error";
-    public const string COMMA = "Whitespace";
-    public const string LITERAL_STRING = "Comment Start";
-    public const string NUMBER = "Comment Line";
+    public const string EOF = "EOF";
+    public const string ERROR = "Error";
+    public const string WHITESPACE = "Whitespace";
+    public const string COMMENT_START = "Comment Start";
+    public const string COMMENT_LINE = "Comment Line";
 }
 
 /// <summary>
@@ -71,9 +71,6 @@ internal sealed class ParseItem
     public object GetNode() { return Value; }
     /// <summary>The text read for the token.</summary>
     public object Raw { get { return Text; } }
-    public object cfc { get { return Text; } }
-    public object ewc() { return Value; }
-    public object eth() { return Value; }
 
     public override string ToString() { return Text; }
 }
@@ -209,7 +206,6 @@ internal abstract class ValueSourceBase
     public LexerInput Reader { get; }
     /// <summary>The messages of the last parse.</summary>
     public StringBuilder Sb { get; protected set; }
-    public StringBuilder yv { get { return Sb; } }
     /// <summary>The token read last.</summary>
     public ParseItem StateRow { get; private set; }
     /// <summary>The token reported in a syntax error.</summary>
@@ -218,7 +214,7 @@ internal abstract class ValueSourceBase
     public ValueDescriptor Current { get; private set; }
 
     /// <summary>The head token of the last reduction: after Accept, the whole script.</summary>
-    public ParseItem esa() { return Current == null ? null : Current.Token; }
+    public ParseItem LastReducedToken() { return Current == null ? null : Current.Token; }
 
     /// <summary>Starts a parse from the beginning of the tables; trim skips rules of one non-terminal.</summary>
     protected void GetNextToken(bool trim)

@@ -39,7 +39,7 @@ internal partial class ColumnExpression : ExpressionNode2, IExpression
     internal override IEnumerable<ScriptNode> GetChildNodes() { return TrimNodesList(node, aliasNode); }
 
     /// <summary>The column expressions this one is made of.</summary>
-    internal virtual IEnumerable<ColumnExpression> wg()
+    internal virtual IEnumerable<ColumnExpression> GetSubExpressions()
     {
         return GetChildNodes().OfType<ColumnExpression>();
     }
@@ -52,18 +52,18 @@ internal partial class ColumnExpression : ExpressionNode2, IExpression
 /// <summary>The WHERE part of a query: the filters its rows must meet.</summary>
 internal partial class SubqueryScope : ScriptNode
 {
-    internal readonly CompositePredicate ccs;
+    internal readonly CompositePredicate filters;
 
     public SubqueryScope(CompositePredicate filters)
     {
-        ccs = filters;
+        this.filters = filters;
     }
 
-    internal CompositePredicate Filters { get { return ccs; } }
+    internal CompositePredicate Filters { get { return filters; } }
 
-    internal override string ToSql(QueryContext c) { return ccs.ToSql(c); }
+    internal override string ToSql(QueryContext c) { return filters.ToSql(c); }
 
-    internal override IEnumerable<ScriptNode> GetChildNodes() { return TrimNodesList(ccs); }
+    internal override IEnumerable<ScriptNode> GetChildNodes() { return TrimNodesList(filters); }
 }
 
 /// <summary>

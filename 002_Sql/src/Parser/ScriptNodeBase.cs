@@ -1,5 +1,5 @@
 // The base of the statement tree: what every node renders and which nodes it holds. The node
-// classes name these two slots in several ways (vu, Render, RenderSql, ChildNodes, ...); the
+// classes name these two slots in several ways (Render, RenderSql, ChildNodes, ...); the
 // overrides use ToSql and GetChildNodes, and the other names call them.
 using System;
 using System.Collections.Generic;
@@ -15,7 +15,6 @@ namespace Sydadex.Sql
             throw new NotSupportedException(GetType().Name);
         }
 
-        internal string vu(QueryContext c) { return ToSql(c); }
         internal string Render(QueryContext c) { return ToSql(c); }
         internal string RenderSql(QueryContext c) { return ToSql(c); }
 
@@ -25,7 +24,6 @@ namespace Sydadex.Sql
             return Enumerable.Empty<ScriptNode>();
         }
 
-        internal IEnumerable<ScriptNode> vu() { return GetChildNodes(); }
         internal IEnumerable<ScriptNode> ChildNodes() { return GetChildNodes(); }
         internal IEnumerable<ScriptNode> GetScriptNodes() { return GetChildNodes(); }
         internal IEnumerable<ScriptNode> Children { get { return GetChildNodes(); } }
@@ -113,12 +111,8 @@ namespace Sydadex.Sql
             }
         }
 
-        /// <summary>The parent node.</summary>
-        internal ScriptNode fel() { return GetParent(); }
-        internal ScriptNode few() { return GetParent(); }
-
         /// <summary>The nearest node above this one of the given type.</summary>
-        internal ScriptNode ffa(Type type)
+        internal ScriptNode FindAncestor(Type type)
         {
             ScriptNode node = GetParent();
             while (node != null && !type.IsInstanceOfType(node)) node = node.GetParent();
@@ -126,11 +120,10 @@ namespace Sydadex.Sql
         }
 
         /// <summary>The SELECT this node is part of.</summary>
-        internal SelectStm fer() { return (SelectStm)ffa(typeof(SelectStm)); }
-        internal SelectStm GetParentSelect() { return fer(); }
+        internal SelectStm GetParentSelect() { return (SelectStm)FindAncestor(typeof(SelectStm)); }
 
         /// <summary>The SQL dialect of the script's context.</summary>
-        internal SqlDialect fey() { return Context == null ? SqlDialect.SQLServer : Context.SqlDialect; }
+        internal SqlDialect GetSqlDialect() { return Context == null ? SqlDialect.SQLServer : Context.SqlDialect; }
 
         /// <summary>The value the node stands for.</summary>
         public virtual object Value() { throw new NotSupportedException(GetType().Name); }
@@ -171,29 +164,28 @@ namespace Sydadex.Sql
 
     internal abstract partial class ScriptNodeList<T> : ScriptNode, INodeList, IEnumerable<T> where T : ScriptNode
     {
-        internal readonly List<T> emr = new List<T>();
+        internal readonly List<T> items = new List<T>();
 
         protected ScriptNodeList() { }
 
         protected ScriptNodeList(T node)
         {
-            emr.Add(node);
+            items.Add(node);
         }
 
-        public List<T> Items { get { return emr; } }
-        public int Count { get { return emr.Count; } }
-        internal int ems() { return emr.Count; }
-        public void Add(T node) { emr.Add(node); }
-        public IEnumerable<T> GetNodes() { return emr; }
-        void INodeList.InsertNode(int index, object node) { emr.Insert(index, (T)node); }
-        IEnumerator<T> IEnumerable<T>.GetEnumerator() { return emr.GetEnumerator(); }
-        System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return emr.GetEnumerator(); }
+        public List<T> Items { get { return items; } }
+        public int Count { get { return items.Count; } }
+        public void Add(T node) { items.Add(node); }
+        public IEnumerable<T> GetNodes() { return items; }
+        void INodeList.InsertNode(int index, object node) { items.Insert(index, (T)node); }
+        IEnumerator<T> IEnumerable<T>.GetEnumerator() { return items.GetEnumerator(); }
+        System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return items.GetEnumerator(); }
 
-        internal override IEnumerable<ScriptNode> GetChildNodes() { return emr; }
+        internal override IEnumerable<ScriptNode> GetChildNodes() { return items; }
 
         internal override string ToSql(QueryContext context)
         {
-            return string.Join(", ", emr.Select(n => n.ToSql(context)));
+            return string.Join(", ", items.Select(n => n.ToSql(context)));
         }
 
         /// <summary>
@@ -209,13 +201,12 @@ namespace Sydadex.Sql
             for (int i = 0; i < items.Length; i++)
             {
                 if (i == listIndex || !(items[i].Value is T)) continue;
-                if (i < listIndex) list.emr.Insert(position++, (T)items[i].Value);
-                else list.emr.Add((T)items[i].Value);
+                if (i < listIndex) list.items.Insert(position++, (T)items[i].Value);
+                else list.items.Add((T)items[i].Value);
             }
             return list;
         }
 
-        public static ScriptNodeList<T> ems(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
         public static ScriptNodeList<T> Make(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
         public static ScriptNodeList<T> FromTokens(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }
         public static ScriptNodeList<T> CreateInstance(IEnumerable<ParseItem> tokens) { return Consolidate(tokens); }

@@ -77,12 +77,12 @@ namespace Sydadex.Sql
             // through its own node, with no call syntax.
             if (this.arguments == null)
             {
-                return this.Reference.vu(context);
+                return this.Reference.ToSql(context);
             }
 
             // An empty list renders the full name plus a fixed suffix and skips the reference's
             // own rendering.
-            if (this.arguments.ems() == 0)
+            if (this.arguments.Count == 0)
             {
                 return this.Reference.NombreCompleto + Messages.cqf(-594348018);
             }
@@ -98,15 +98,15 @@ namespace Sydadex.Sql
                 return this.RenderInvocation(context);
             }
 
-            // The format string depends on whether fel() returns a FromItemNode. Both formats take
+            // The format string depends on whether GetParent() returns a FromItemNode. Both formats take
             // the invocation first and the receiver second.
-            if (fel() is FromItemNode)
+            if (GetParent() is FromItemNode)
             {
                 // The cast throws InvalidCastException if the receiver is not an ExpressionNode.
-                return string.Format(Messages.cqf(-594367097), this.RenderInvocation(context), ((ExpressionNode)this.GetReceiver()).vu(context));
+                return string.Format(Messages.cqf(-594367097), this.RenderInvocation(context), ((ExpressionNode)this.GetReceiver()).ToSql(context));
             }
 
-            return string.Format(Messages.cqf(-594366932), this.RenderInvocation(context), ((ExpressionNode)this.GetReceiver()).vu(context));
+            return string.Format(Messages.cqf(-594366932), this.RenderInvocation(context), ((ExpressionNode)this.GetReceiver()).ToSql(context));
         }
 
         /// <summary>Obtiene los operandos</summary>

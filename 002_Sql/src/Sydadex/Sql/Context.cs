@@ -36,7 +36,7 @@ namespace Sydadex.Sql {
                 GetLoggers().Add(DefaultLogger.Key(), DefaultLogger);
             }
             if (strategies != null) {
-                foreach (Strategy strategy in strategies.emr) {
+                foreach (Strategy strategy in strategies.strategies) {
                     GetStrategies().Add(strategy.Key, strategy);
                 }
             }
@@ -227,10 +227,10 @@ namespace Sydadex.Sql {
         /// <summary>
         /// Same matching rule as GetCatalogo. Two trees with equivalent names make this throw.
         /// </summary>
-        internal TermExpression eda(FileTreeKey key) {
-            return fileTrees.Where(tree => Operators.CompareString(ExtensionesDeString.ToIdentifierInvariant(((IFilesTree)tree).Name), ExtensionesDeString.ToIdentifierInvariant(key.bvl), false) == 0).SingleOrDefault();
+        internal TermExpression FileTree(FileTreeKey key) {
+            return fileTrees.Where(tree => Operators.CompareString(ExtensionesDeString.ToIdentifierInvariant(((IFilesTree)tree).Name), ExtensionesDeString.ToIdentifierInvariant(key.Name), false) == 0).SingleOrDefault();
         }
-        internal void eda(TermExpression tree) {
+        internal void FileTree(TermExpression tree) {
             fileTrees.Add(tree);
         }
         /// <summary>
@@ -238,9 +238,6 @@ namespace Sydadex.Sql {
         /// </summary>
         internal Logger FindDefaultLogger() {
             return GetLoggers().Values.Where(new Func<Logger, bool>(IsDefaultLogger)).SingleOrDefault();
-        }
-        internal Logger fdz() {
-            return FindDefaultLogger();
         }
         public string Parse(string sydadexSQl) {
             Programa c = (Programa)ParseScript(sydadexSQl);
@@ -303,7 +300,7 @@ namespace Sydadex.Sql {
         /// The false argument overwrites the destination file instead of appending to it.
         /// </summary>
         public void ParseAndSave(IEnumerable<FileInfo> files, FileInfo destination) {
-            FileSystemHost.dny().FileSystem.WriteAllText(destination.FullName, ParseAndConcatenate(files), false);
+            FileSystemHost.Computer().FileSystem.WriteAllText(destination.FullName, ParseAndConcatenate(files), false);
         }
         public IInstruccion ParseScript(IEnumerable<FileInfo> files) {
             return ParseFromSource(new NodeBuilder(files));
@@ -321,12 +318,12 @@ namespace Sydadex.Sql {
             case ParseState.Empty:
                 return new Programa(this, new SqlStatementList());
             case ParseState.Accept:
-                return new Programa(this, (SqlStatementList)builder.esa().eth());
+                return new Programa(this, (SqlStatementList)builder.LastReducedToken().Value);
             }
             if (state == ParseState.SyntaxError || state == ParseState.LexicalError) {
-                throw new SyntaxErrorException(builder.yv.ToString());
+                throw new SyntaxErrorException(builder.Sb.ToString());
             }
-            throw new QueryException(builder.yv.ToString());
+            throw new QueryException(builder.Sb.ToString());
         }
         public IInstruccion ParseScript(FileInfo fi) {
             return ParseScript(new FileInfo[] { fi });

@@ -19,9 +19,9 @@ namespace Sydadex.Sql {
 			Join ab;
 			if (this is Join) {
 				ab = (Join)this;
-				if (ab.wk.cin != null) // si la primera tabla fue unida con otras
-					return ab.wk.cin.elm();
-				return new ScriptNode[] { ab.wk };
+				if (ab.FirstTable.cin != null) // si la primera tabla fue unida con otras
+					return ab.FirstTable.cin.elm();
+				return new ScriptNode[] { ab.FirstTable };
 			}
 			return new ScriptNode[] { this };
 		}
@@ -63,10 +63,10 @@ namespace Sydadex.Sql {
 						c.AppendLine(String.Format("--=| Resultado:      {0,28} |=", "#1".Left(8)));
 						c.AppendLine(String.Format("--=| Resultado:      {0,28} |=", g));
 						if (h.onEnter != null)
-							c.AppendLine(h.onEnter.dfh.Render(e));
+							c.AppendLine(h.onEnter.Body.Render(e));
 						c.AppendLine(d);
 						if (h.onExit != null) 
-							c.AppendLine(h.onExit.dfh.Render(e));
+							c.AppendLine(h.onExit.Body.Render(e));
 					}
 				}
 				else {

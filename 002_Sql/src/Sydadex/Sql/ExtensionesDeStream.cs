@@ -22,13 +22,13 @@ namespace Sydadex.Sql {
 
         /// <summary>The text (UTF-8) that the compressed stream holds.</summary>
         internal static string UnZip(Stream compressed) {
-            using (Stream plain = ejd(compressed)) {
+            using (Stream plain = Decompress(compressed)) {
                 return ExtensionesDeBytes.GetString(((MemoryStream)plain).ToArray());
             }
         }
 
         /// <summary>Decompresses the whole stream into a new memory stream, positioned at its start.</summary>
-        internal static Stream ejd(Stream compressed) {
+        internal static Stream Decompress(Stream compressed) {
             MemoryStream plain = new MemoryStream();
             using (GZipStream gzip = new GZipStream(compressed, CompressionMode.Decompress, true)) {
                 gzip.CopyTo(plain);

@@ -42,7 +42,7 @@ namespace Sydadex.Sql
         /// <summary>
         /// A line break is prepended before parsing. Exactly one declaration is accepted, and zero
         /// or several throw QueryException. A DeclareDatabase is returned as is and a DeclareQuery
-        /// is replaced by the result of its cif(). Anything else throws.
+        /// is replaced by the result of its GetValue(). Anything else throws.
         /// </summary>
         public static object SydadexDeserialize(this string sdl, Context context)
         {
@@ -56,7 +56,7 @@ namespace Sydadex.Sql
             if (!(p is DeclareQuery))
                 throw new QueryException("La instrucciĂłn no es valida, esperaba 'GO' o comando valido.");
             var statement = (DeclareQuery)p;
-            return statement.cif();
+            return statement.GetValue();
         }
 
         /// <summary>
@@ -316,7 +316,7 @@ namespace Sydadex.Sql
             Stream result;
             using (MemoryStream memoryStream = new MemoryStream(rawBytes))
             {
-                result = ExtensionesDeStream.ejd(memoryStream);
+                result = ExtensionesDeStream.Decompress(memoryStream);
             }
             return result;
         }

@@ -58,7 +58,7 @@ namespace Sydadex.Sql
             if (tipo != null)
             {   
                 SDL s = (SDL)tipo.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
-                return s.emy;
+                return s.name;
             }
             return String.Empty;
         }

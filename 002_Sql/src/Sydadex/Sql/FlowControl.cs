@@ -35,22 +35,22 @@ namespace Sydadex.Sql
             states = m.GetStates();
             initialState = m.GetInitialState();
 
-            // The IDENTIFIER state is used to mark end of input and the DOT state as the error
+            // The EOF state is used to mark end of input and the ERROR state as the error
             // state; if a name repeats, the last state wins.
             foreach (StateNode E in states)
             {
                 switch (E.Name)
                 {
-                    case TokenName.IDENTIFIER:
+                    case TokenName.EOF:
                         endState = E;
                         break;
-                    case TokenName.COMMA:
+                    case TokenName.WHITESPACE:
                         break;
-                    case TokenName.LITERAL_STRING:
+                    case TokenName.COMMENT_START:
                         break;
-                    case TokenName.NUMBER:
+                    case TokenName.COMMENT_LINE:
                         break;
-                    case TokenName.DOT:
+                    case TokenName.ERROR:
                         errorState = E;
                         break;
                 }

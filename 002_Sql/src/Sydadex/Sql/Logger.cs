@@ -47,7 +47,7 @@ namespace Sydadex.Sql
 
         public string Key()
         {
-            return m_Key.bvm();
+            return m_Key.GetName();
         }
 
         internal IEnumerable<SourceNode> GetEntries()
@@ -95,7 +95,7 @@ namespace Sydadex.Sql
             }
             string forDebug = text;
             System.Text.StringBuilder stringBuilder = new System.Text.StringBuilder();
-            if ((this.m_Parametros).ems() == 0)
+            if ((this.m_Parametros).Count == 0)
             {
                 stringBuilder.AppendLine(string.Format("declare logger {0} {1}",this.m_Key.Render(c),forDebug));
             }

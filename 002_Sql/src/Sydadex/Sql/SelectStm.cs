@@ -18,12 +18,12 @@ namespace Sydadex.Sql
 								internal NamedTable queryDefinition;
 
 								public string DatabaseName {
-												get { return fromClause == null || fromClause.bpb == null ? null : fromClause.bpb.bvl; }
+												get { return fromClause == null || fromClause.Database == null ? null : fromClause.Database.Name; }
 								}
 
 								public ISnowflakeTable SnowFlake()
 								{
-												return fromClause.esw();
+												return fromClause.GetSnowFlake();
 								}
 
 								private Dictionary<ITabla, List<ITabla>> joinedTables = new Dictionary<ITabla, List<ITabla>>();
@@ -57,7 +57,7 @@ namespace Sydadex.Sql
 												// whether the pair was found valid or not.
 												if (!joinedTables[tablaSource].Contains(tablaDest)) {
 																joinedTables[tablaSource].Add(tablaDest);
-																var ret = pq.dmd(tablaSource, Catalogo(), tablaDest);
+																var ret = RelationPathHelper.Connects(tablaSource, Catalogo(), tablaDest);
 
 																if (ret)
 																				validatedJoins[tablaSource].Add(tablaDest);
@@ -94,13 +94,13 @@ namespace Sydadex.Sql
 								public string PrefijoWithEfectivo()
 								{
 												string prWth = GetPrefix();
-												if ((fer().fel() is AliasedSelect)) {
-																var sr = (AliasedSelect)fer().fel();
-																if (sr.elm().Count() > 1) {
+												if ((GetParentSelect().GetParent() is AliasedSelect)) {
+																var sr = (AliasedSelect)GetParentSelect().GetParent();
+																if (sr.GetSelects().Count() > 1) {
 																				// When the parent holds more than one select, the
 																				// prefix starts with the one-based position of this
 																				// select, for example 2 for the second one.
-																				prWth = string.Format(Messages.cqf(-594353881), (sr.elm().ToList().IndexOf(fer()) + 1)) + prWth;
+																				prWth = string.Format(Messages.cqf(-594353881), (sr.GetSelects().ToList().IndexOf(GetParentSelect()) + 1)) + prWth;
 																}
 
 												}
@@ -112,7 +112,7 @@ namespace Sydadex.Sql
 								{
 												// Absences are shown only for a database-backed FROM
 												// whose query definition has the expected dlw value.
-												return fromClause.esv() && GetQueryDefinition().dlw == Messages.cqf(-594365315) ? true : false;
+												return fromClause.IsDatabaseBacked() && GetQueryDefinition().dlw == Messages.cqf(-594365315) ? true : false;
 								}
 
 								internal IEnumerable<ColumnProjection> GetColumnKeys()
@@ -120,12 +120,12 @@ namespace Sydadex.Sql
 												return ColumnSources().Where(c => c.GetIdentifierExpression() != null).Select(c => c.GetIdentifierExpression()).ToList();
 								}
 
-								internal af GetScope()
+								internal ParentScope GetScope()
 								{
 												return scope;
 								}
 
-								internal void SetScope(af value)
+								internal void SetScope(ParentScope value)
 								{
 												scope = value;
 												groupCache = null;
@@ -133,20 +133,20 @@ namespace Sydadex.Sql
 
 								internal CompositePredicate GetParentSource()
 								{
-												if (GetScope() == null || GetScope().yt == null)
+												if (GetScope() == null || GetScope().Where == null)
 																return null;
 
-												return GetScope().yt.ccs;
+												return GetScope().Where.filters;
 								}
 
 								internal CompositePredicate GetPredicateSource()
 								{
-												return predicateSource == null ? null : predicateSource.ccs;
+												return predicateSource == null ? null : predicateSource.filters;
 								}
 
 								public bool EsSelectAsterisco()
 								{
-												if (GetQueryDefinition() == null || !GetQueryDefinition().dlz) {
+												if (GetQueryDefinition() == null || !GetQueryDefinition().IsSelectAll) {
 																return false;
 												}
 
@@ -155,7 +155,7 @@ namespace Sydadex.Sql
 
 								public bool EstaEnSubquery()
 								{
-												if (fel() == null || (!(fel().fel() is JoinNode)))
+												if (GetParent() == null || (!(GetParent().GetParent() is JoinNode)))
 																return false;
 
 												return true;
@@ -177,7 +177,7 @@ namespace Sydadex.Sql
 																return queryDefinition;
 
 												if (wrappedQuery != null)
-																return wrappedQuery.xt();
+																return wrappedQuery.GetQueryDefinition();
 
 												return null;
 								}
@@ -209,7 +209,7 @@ namespace Sydadex.Sql
 												if (havingClause != null) {
 																// Only the HAVING clauses that pass etr and fail buy
 																// are kept as join conditions on the outer level.
-																var clausulasJoin = havingClause.clp().Where(c => c.etr() && !c.buy()).ToList();
+																var clausulasJoin = havingClause.GetClauses().Where(c => c.etr() && !c.buy()).ToList();
 																conAd.bxm(new StringListClause(clausulasJoin.ConvertAll<string>(c => c.SQL())));
 												}
 
@@ -225,12 +225,12 @@ namespace Sydadex.Sql
 												// columns or predicates made after the first call
 												// are not seen here.
 												if (cachedColumnEntries == null) {
-																var listRet = GetPlainColumns().SelectMany(c => c.expression.dhb()).ToList();
+																var listRet = GetPlainColumns().SelectMany(c => c.expression.GetColumnEntries()).ToList();
 																if (GetPredicateSource() != null) {
 																				// Union keeps only the first occurrence of an entry,
 																				// so a predicate entry that equals a column entry
 																				// does not create a duplicate group.
-																				listRet = listRet.Union(GetPredicateSource().emr.SelectMany(c => c.etq()).ToList()).ToList();
+																				listRet = listRet.Union(GetPredicateSource().items.SelectMany(c => c.GetColumnEntries()).ToList()).ToList();
 																}
 
 																cachedColumnEntries = listRet;
@@ -251,12 +251,12 @@ namespace Sydadex.Sql
 												if (groupCache == null) {
 																groupCache = new List<SelectItem>();
 
-																// Entries that match an existing group by csm are
+																// Entries that match an existing group by Matches are
 																// merged into it rather than creating a second
 																// group, so the number of groups can be smaller than
 																// the number of entries.
 																foreach (ExpressionNode2 os in GetColumnEntries()) {
-																				var itSip = groupCache.Where(c => c.csm(os)).FirstOrDefault();
+																				var itSip = groupCache.Where(c => c.Matches(os)).FirstOrDefault();
 
 																				//si no esta la agrupacion, la agregamos
 																				if (itSip == null) {
@@ -264,11 +264,11 @@ namespace Sydadex.Sql
 																								groupCache.Add(itSip);
 																				} else {
 																								//si ya existe esta agrupacion, solo agregamos la referencia de parcial de grupo
-																								itSip.eyf(os);
+																								itSip.AddEntry(os);
 																				}
 
 																				//Nuevamente agregamos grupo al nuevo elemento 
-																				os.dgz(itSip);
+																				os.SetGroup(itSip);
 																}
 												}
 
@@ -286,11 +286,11 @@ namespace Sydadex.Sql
 								{
 												// YaCalculada stays false while the group subqueries
 												// are being built and becomes true only after all of
-												// them are done; if exz throws, it stays false.
+												// them are done; if BuildSubquery throws, it stays false.
 												YaCalculada = false;
 												// ToList forces every group to build its subquery
 												// here, before YaCalculada is set to true.
-												var subconsultas = GetGroups().Select(c => c.exz()).ToList();
+												var subconsultas = GetGroups().Select(c => c.BuildSubquery()).ToList();
 												YaCalculada = true;
 												return subconsultas;
 								}
@@ -383,7 +383,7 @@ namespace Sydadex.Sql
 												// The prefix of the absence set is built from the
 												// effective prefix of the parent, so it differs
 												// between sibling selects.
-												string pref = fer().PrefijoWithEfectivo() + Messages.cqf(-594353837);
+												string pref = GetParentSelect().PrefijoWithEfectivo() + Messages.cqf(-594353837);
 
 												var sqlIsNull = new SqlNode(consultasAgrupadas, (ISql)BuildDimensionQuery())
 												{
@@ -393,7 +393,7 @@ namespace Sydadex.Sql
 												// Passing null to bxm with a MessageSummary type
 												// removes the ordering from the inner dimension
 												// query.
-												sqlIsNull.eur().bxm((MessageSummary)null);
+												sqlIsNull.GetStatement().bxm((MessageSummary)null);
 
 												var sqlNombradoConjunto = new CompositeStatement();
 
@@ -519,11 +519,11 @@ namespace Sydadex.Sql
 												if (raices.Count == 1) {
 																sentencia.bxm(new KeyColumnSet(GetDimensionColumns().ToList().ConvertAll<string>(c => c.expression.SQL())));
 												} else {
-																sentencia.eug().SetLabel(Messages.cqf(-594365333));
+																sentencia.GetSelectList().SetLabel(Messages.cqf(-594365333));
 												}
 
 												if (orderByClause != null)
-																sentencia.bxm(new MessageSummary(orderByClause.emr.Select(c => c.dsf())));
+																sentencia.bxm(new MessageSummary(orderByClause.items.Select(c => c.dsf())));
 
 												return new SqlNode(Messages.cqf(-594353841), (ISql)sentencia);
 								}
@@ -546,18 +546,18 @@ namespace Sydadex.Sql
 												return s.ToString();
 								}
 
-								internal IEnumerable<ge> GetSourceEntries()
+								internal IEnumerable<SourceEntry> GetSourceEntries()
 								{
 												if (IsDatabaseBacked()) {
-																var entradas = fep().Select(c => c.ddh()).ToList();
+																var entradas = GetQueryColumns().Select(c => c.GetSourceEntry()).ToList();
 																if (selectList != null)
-																				entradas.AddRange(selectList.emr);
+																				entradas.AddRange(selectList.items);
 
 																return entradas;
 												}
 
-												var lsRt = selectList.emr.ToList<ge>();
-												lsRt.AddRange(fromClause.esu());
+												var lsRt = selectList.items.ToList<SourceEntry>();
+												lsRt.AddRange(fromClause.GetSourceEntries());
 												return lsRt;
 								}
 
@@ -569,16 +569,16 @@ namespace Sydadex.Sql
 																// FROM names an unknown database, so this fails
 																// early and names it.
 																if (Catalogo() == null)
-																				throw new QueryException(StringUtils.Format(Messages.cqf(-594353793), fromClause.bpb.bvl));
+																				throw new QueryException(StringUtils.Format(Messages.cqf(-594353793), fromClause.Database.Name));
 
-																var partes = GetSourceEntries().Select(e => new SqlNode(e.ces.Nombre, e.cer.fch())).ToList();
+																var partes = GetSourceEntries().Select(e => new SqlNode(e.ces.Nombre, e.Query.fch())).ToList();
 																s = new SqlNode(partes, (ISql)BuildFromQuery(c));
 												} else if (wrappedQuery is TableColumnsStatement) {
 																s = new SqlNode((ISql)((TableColumnsStatement)wrappedQuery).dta());
 												} else if (wrappedQuery != null) {
-																s = new SqlNode((ISql)new r(((ScriptNode)wrappedQuery).RenderSql(c)));
+																s = new SqlNode((ISql)new RawSql(((ScriptNode)wrappedQuery).RenderSql(c)));
 												} else {
-																var partes = GetSourceEntries().Select(e => new SqlNode(e.ces.Nombre, e.ceu()));
+																var partes = GetSourceEntries().Select(e => new SqlNode(e.ces.Nombre, e.GetBody()));
 																s = new SqlNode(partes, (ISql)BuildBodyClauses(c));
 												}
 
@@ -594,10 +594,10 @@ namespace Sydadex.Sql
 												CompositeStatement t;
 												// The statement may be nested one SqlNode deep; any
 												// other shape cannot take the extra text and throws.
-												if (s.byt() is CompositeStatement) {
-																t = (CompositeStatement)s.byt();
-												} else if (s.byt() is SqlNode) {
-																t = (CompositeStatement)((SqlNode)s.byt()).byt();
+												if (s.Body() is CompositeStatement) {
+																t = (CompositeStatement)s.Body();
+												} else if (s.Body() is SqlNode) {
+																t = (CompositeStatement)((SqlNode)s.Body()).Body();
 												} else {
 																throw new NotSupportedException();
 												}
@@ -610,15 +610,15 @@ namespace Sydadex.Sql
 								{
 												// The ORDER BY is added only when the outer node
 												// already has a statement to hold it.
-												if (orderByClause != null && c.eur() != null)
-																c.eur().bxm(new MessageSummary(orderByClause.emr.Select(o => o.SQL())));
+												if (orderByClause != null && c.GetStatement() != null)
+																c.GetStatement().bxm(new MessageSummary(orderByClause.items.Select(o => o.SQL())));
 
 												return c;
 								}
 
 								private TableOptions GetPostProcessor()
 								{
-												return queryDefinition != null ? queryDefinition.dlx : null;
+												return queryDefinition != null ? queryDefinition.PostProcessor : null;
 								}
 
 								private Projection GetPostFilter()
@@ -649,7 +649,7 @@ namespace Sydadex.Sql
 												var stmInterior = new CompositeStatement();
 												stmInterior.bxm(new NamedMessage(seleccion));
 												stmInterior.bxm((IClause)new TableReference3(c.Nombre));
-												interior.byt((ISql)stmInterior);
+												interior.Body((ISql)stmInterior);
 
 												var stmExterior = new CompositeStatement();
 												// The outer level selects only the original columns,
@@ -658,7 +658,7 @@ namespace Sydadex.Sql
 												stmExterior.bxm(new NamedMessage(columnas));
 												stmExterior.bxm((IClause)new TableReference3(interior.Nombre));
 												stmExterior.bxm(new StringListClause(new string[] { string.Format(Messages.cqf(-594352411), alias) }));
-												resultado.byt((ISql)stmExterior);
+												resultado.Body((ISql)stmExterior);
 
 												return resultado;
 								}
@@ -671,7 +671,7 @@ namespace Sydadex.Sql
 												// A post-processor without a filter only sets a
 												// label, and adds no wrapping level.
 												if (GetPostFilter() == null) {
-																c.eur().eug().SetLabel(GetPostProcessor().SQL());
+																c.GetStatement().GetSelectList().SetLabel(GetPostProcessor().SQL());
 																return c;
 												}
 
@@ -687,15 +687,15 @@ namespace Sydadex.Sql
 												var stmInterior = new CompositeStatement();
 												stmInterior.bxm(new NamedMessage(seleccion));
 												stmInterior.bxm((IClause)new TableReference3(c.Nombre));
-												interior.byt((ISql)stmInterior);
+												interior.Body((ISql)stmInterior);
 
 												var stmExterior = new CompositeStatement();
 												stmExterior.bxm(new NamedMessage(columnas));
 												stmExterior.bxm((IClause)new TableReference3(interior.Nombre));
 												// The outer condition compares the computed filter
 												// column against dmn of the post-processor.
-												stmExterior.bxm(new StringListClause(new string[] { string.Format(Messages.cqf(-594352572), alias, queryDefinition.dlx.dmn) }));
-												resultado.byt((ISql)stmExterior);
+												stmExterior.bxm(new StringListClause(new string[] { string.Format(Messages.cqf(-594352572), alias, queryDefinition.PostProcessor.dmn) }));
+												resultado.Body((ISql)stmExterior);
 
 												return resultado;
 								}
@@ -704,7 +704,7 @@ namespace Sydadex.Sql
 								{
 												var s = new CompositeStatement();
 												s.bxm(GetQueryDefinition().dma(c));
-												s.bxm(fromClause.bpk(c));
+												s.bxm(fromClause.BuildFromClause(c));
 												if (GetPredicateSource() != null) {
 																s.bxm(GetPredicateSource().BuildPredicate(c));
 												}
@@ -712,7 +712,7 @@ namespace Sydadex.Sql
 																s.bxm(groupByClause.GetKeyColumns(c));
 												}
 												if (havingClause != null) {
-																s.bxm(havingClause.clp(c));
+																s.bxm(havingClause.GetClauses(c));
 												}
 												// Ordering is left out inside subqueries.
 												if (orderByClause != null & !c.IsSubquery()) {
@@ -750,7 +750,7 @@ namespace Sydadex.Sql
 												isRoot = true;
 								}
 
-								private af scope;
+								private ParentScope scope;
 								private string prefix;
 
 								public override string SQL()
@@ -777,11 +777,11 @@ namespace Sydadex.Sql
 												// The post-processor label and the final ordering
 												// are applied only on the root select.
 												if (isRoot && GetPostProcessor() != null) {
-																a.eur().eug().SetLabel(GetPostProcessor().SQL());
+																a.GetStatement().GetSelectList().SetLabel(GetPostProcessor().SQL());
 																// The final ordering is added only when an ORDER BY
 																// clause is present.
 																if (orderByClause != null)
-																				a.eur().bxm(new MessageSummary(orderByClause.emr.Select(c => c.dse())));
+																				a.GetStatement().bxm(new MessageSummary(orderByClause.items.Select(c => c.dse())));
 												}
 
 												return a;
@@ -792,29 +792,29 @@ namespace Sydadex.Sql
 												if (IsDatabaseBacked()) {
 																return BuildSelectQuery(c, Messages.cqf(-594353841));
 												}
-												r s = new r(SQL());
+												RawSql s = new RawSql(SQL());
 												return new SqlNode((ISql)s);
 								}
 
 								internal SelectStm GetRootSelect()
 								{
-												if (few() == null) {
+												if (GetParent() == null) {
 																return this;
 												}
 
-												ScriptNode c = few();
+												ScriptNode c = GetParent();
 												// The search walks up through parents until it
 												// reaches a SelectStm; it returns null if none is
 												// found.
 												while (c != null && !(c is SelectStm)) {
-																c = c.fel();
+																c = c.GetParent();
 												}
 												return (SelectStm)c;
 								}
 
 								internal bool IsDatabaseBacked()
 								{
-					return fromClause == null || !fromClause.esv() ? false : true;
+					return fromClause == null || !fromClause.IsDatabaseBacked() ? false : true;
 								}
 
 				#region ICronosqlQuery
@@ -826,7 +826,7 @@ namespace Sydadex.Sql
 
 								public string SydadexSql() {
 												QueryContext c = new QueryContext();
-												c.due(default(SqlOptions));
+												c.Mode(default(SqlOptions));
 												return RenderSql(c);
 								}
 
@@ -838,9 +838,9 @@ namespace Sydadex.Sql
 								public Dictionary<string, object> Tags
 								{
 												get {
-																var r = (AliasedSelect)ffa(typeof(AliasedSelect));
+																var r = (AliasedSelect)FindAncestor(typeof(AliasedSelect));
 
-																return r!=null && r.dpo !=null ? r.dpo.dqn() : new Dictionary<string, object>();
+																return r!=null && r.TagList !=null ? r.TagList.Values() : new Dictionary<string, object>();
 												}
 								}
 
@@ -876,9 +876,9 @@ namespace Sydadex.Sql
 
 								public string Name {
 												get {
-																SqlStm sq = (SqlStm) ffa(typeof(SqlStm));
-																if (sq.erk() != null)
-																				return Microsoft.VisualBasic.CompilerServices.Conversions.ToString(sq.erk().dqn(Messages.cqf(-594352544)));
+																SqlStm sq = (SqlStm) FindAncestor(typeof(SqlStm));
+																if (sq.GetTags() != null)
+																				return Microsoft.VisualBasic.CompilerServices.Conversions.ToString(sq.GetTags().Values(Messages.cqf(-594352544)));
 
 																return null;
 												}

@@ -21,18 +21,18 @@ namespace Sydadex.Sql {
     /// <summary>Gives a type or member its name in SDL, the Sydadex serialisation language.</summary>
     [AttributeUsage(AttributeTargets.All, Inherited = true)]
     public sealed class SDL : Attribute {
-        internal readonly string emy;
+        internal readonly string name;
 
         public SDL(string name) : this(name, SerializationModes.Default) {
         }
 
         public SDL(string name, SerializationModes modes) {
-            emy = name;
+            this.name = name;
             Modes = modes;
         }
 
         public string Name {
-            get { return emy; }
+            get { return name; }
         }
 
         public SerializationModes Modes { get; }

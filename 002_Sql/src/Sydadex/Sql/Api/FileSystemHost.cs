@@ -5,7 +5,7 @@ namespace Sydadex.Sql {
     internal static class FileSystemHost {
         private static readonly ServerComputer computer = new ServerComputer();
 
-        internal static ServerComputer dny() {
+        internal static ServerComputer Computer() {
             return computer;
         }
     }

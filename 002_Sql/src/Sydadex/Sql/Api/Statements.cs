@@ -13,8 +13,8 @@ namespace Sydadex.Sql {
         public static StringDictionary<object> Tags(this IInstruccion instruction) {
             SelectStm select = instruction as SelectStm;
             ScriptNode node = instruction as ScriptNode;
-            AliasedSelect tagged = select != null || node == null ? null : (AliasedSelect)node.ffa(typeof(AliasedSelect));
-            Dictionary<string, object> tags = select != null ? select.Tags : tagged != null && tagged.dpo != null ? (Dictionary<string, object>)tagged.dpo.dqn() : null;
+            AliasedSelect tagged = select != null || node == null ? null : (AliasedSelect)node.FindAncestor(typeof(AliasedSelect));
+            Dictionary<string, object> tags = select != null ? select.Tags : tagged != null && tagged.TagList != null ? (Dictionary<string, object>)tagged.TagList.Values() : null;
             StringDictionary<object> result = new StringDictionary<object>();
             foreach (KeyValuePair<string, object> tag in tags ?? new Dictionary<string, object>()) {
                 result[tag.Key] = tag.Value;
@@ -29,7 +29,7 @@ namespace Sydadex.Sql {
                 return select.SydadexSql();
             }
             QueryContext c = new QueryContext();
-            c.due(default(SqlOptions));
+            c.Mode(default(SqlOptions));
             return ((ScriptNode)instruction).RenderSql(c);
         }
 

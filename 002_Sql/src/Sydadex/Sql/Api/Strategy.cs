@@ -28,10 +28,10 @@ namespace Sydadex.Sql {
 
     /// <summary>The strategies a context starts with.</summary>
     public sealed class StrategyList {
-        internal readonly List<Strategy> emr = new List<Strategy>();
+        internal readonly List<Strategy> strategies = new List<Strategy>();
 
         public void Add(Strategy strategy) {
-            emr.Add(strategy);
+            strategies.Add(strategy);
         }
     }
 }

@@ -20,7 +20,7 @@ public sealed class SqlElement : ScriptNode {
     }
 
     /// <summary>Gives the element the parse context of the node it belongs to.</summary>
-    internal void eln(Context context) {
+    internal void SetContext(Context context) {
         Context = context;
     }
 
@@ -59,17 +59,17 @@ internal sealed class DataSourceDefinition : ScriptNodeList<SqlElement> {
     }
 
     /// <summary>The value of the entry with that name, or the fallback when there is none.</summary>
-    internal object bub(string name, object fallback) {
+    internal object GetValue(string name, object fallback) {
         SqlElement element = Items.LastOrDefault(e => string.Equals(e.Name, name, StringComparison.OrdinalIgnoreCase));
         return element == null ? fallback : element.Value();
     }
 
-    internal object dqn(string name) {
-        return bub(name, null);
+    internal object Values(string name) {
+        return GetValue(name, null);
     }
 
     /// <summary>Every entry by name; a later entry with the same name wins.</summary>
-    internal Dictionary<string, object> dqn() {
+    internal Dictionary<string, object> Values() {
         Dictionary<string, object> values = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
         foreach (SqlElement element in Items) {
             values[element.Name] = element.Value();
@@ -78,11 +78,3 @@ internal sealed class DataSourceDefinition : ScriptNodeList<SqlElement> {
     }
 }
 
-namespace Sydadex.Sql.DataSources {
-    public abstract partial class DatasourceBase {
-        /// <summary>The parse context that the entries of Parameters() get.</summary>
-        internal Context fem() {
-            return Context;
-        }
-    }
-}

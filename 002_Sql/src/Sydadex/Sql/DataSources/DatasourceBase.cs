@@ -58,7 +58,7 @@ namespace Sydadex.Sql.DataSources {
         /// </summary>
         internal static IDataSource FromConfiguration(DataSourceDefinition definition) {
             DatasourceBase source;
-            object typeValue = definition.bub(Messages.cqf(-594375917), null);
+            object typeValue = definition.GetValue(Messages.cqf(-594375917), null);
             DataSourceType type;
             if (typeValue != null) {
                 type = (DataSourceType)Enum.Parse(typeof(DataSourceType), Conversions.ToString(typeValue));
@@ -88,11 +88,11 @@ namespace Sydadex.Sql.DataSources {
             // Name is assigned after construction, so on a DatasourceNamed a configured name
             // reaches the setter and throws.
             source.configSource = definition;
-            source.Name = Conversions.ToString(definition.bub(Messages.cqf(-594375922), null));
+            source.Name = Conversions.ToString(definition.GetValue(Messages.cqf(-594375922), null));
             // An unrecognised dialect value becomes SqlDialect.Other instead of throwing. With no
             // entry, the dialect set by the constructor stays.
-            if (definition.bub(Messages.cqf(-594375931), null) != null) {
-                source.Dialect = (SqlDialect)Conversions.ToInteger(ExtensionesDeString.ToEnum(definition.bub(Messages.cqf(-594375931), null).ToString(), typeof(SqlDialect), SqlDialect.Other));
+            if (definition.GetValue(Messages.cqf(-594375931), null) != null) {
+                source.Dialect = (SqlDialect)Conversions.ToInteger(ExtensionesDeString.ToEnum(definition.GetValue(Messages.cqf(-594375931), null).ToString(), typeof(SqlDialect), SqlDialect.Other));
             }
             return source;
         }
@@ -121,7 +121,7 @@ namespace Sydadex.Sql.DataSources {
         public virtual string ConnectionString { get {
             return null;
         } set { throw new NotSupportedException(); } }
-        internal IEnumerable<ColumnExpression> wg() {
+        internal IEnumerable<ColumnExpression> GetSubExpressions() {
             return new ColumnExpression[0];
         }
         public override object Value() {
@@ -140,9 +140,9 @@ namespace Sydadex.Sql.DataSources {
         /// throws InvalidCastException.
         /// </summary>
         internal DatasourceSydadexServer(DataSourceDefinition definition) : this() {
-            Address = (Uri)definition.bub(Messages.cqf(-594376550), null);
+            Address = (Uri)definition.GetValue(Messages.cqf(-594376550), null);
             if (Address == null) {
-                Address = (Uri)definition.bub(Messages.cqf(-594376556), null);
+                Address = (Uri)definition.GetValue(Messages.cqf(-594376556), null);
             }
         }
         public Uri Address {
@@ -164,8 +164,8 @@ namespace Sydadex.Sql.DataSources {
         /// parameterless constructor does nothing more.
         /// </summary>
         internal DatasourceGeneric(DataSourceDefinition definition) : base(DataSourceType.Generic) {
-            ProviderName = Conversions.ToString(definition.bub(Messages.cqf(-594376531), null));
-            connectionString = Conversions.ToString(definition.bub(Messages.cqf(-594376518), null));
+            ProviderName = Conversions.ToString(definition.GetValue(Messages.cqf(-594376531), null));
+            connectionString = Conversions.ToString(definition.GetValue(Messages.cqf(-594376518), null));
         }
         public string ProviderName {
             get {
@@ -198,7 +198,7 @@ namespace Sydadex.Sql.DataSources {
         public DatasourceNamed() : base(DataSourceType.NamedDatasource) {
         }
         internal DatasourceNamed(DataSourceDefinition definition) : this() {
-            DatasourceName = Conversions.ToString(definition.bub(Messages.cqf(-594376496), null));
+            DatasourceName = Conversions.ToString(definition.GetValue(Messages.cqf(-594376496), null));
         }
         public string DatasourceName {
             get {
@@ -224,11 +224,11 @@ namespace Sydadex.Sql.DataSources {
         /// </summary>
         internal DatasourceSqlServer(DataSourceDefinition definition) : base(DataSourceType.SqlServer) {
             IntegratedSecurity = true;
-            Server = Conversions.ToString(definition.bub(Messages.cqf(-594376507), null));
-            DatabaseName = Conversions.ToString(definition.bub(Messages.cqf(-594376458), null));
-            IntegratedSecurity = Conversions.ToBoolean(definition.bub(Messages.cqf(-594376475), true));
-            Username = Conversions.ToString(definition.bub(Messages.cqf(-594376702), null));
-            Password = Conversions.ToString(definition.bub(Messages.cqf(-594376643), null));
+            Server = Conversions.ToString(definition.GetValue(Messages.cqf(-594376507), null));
+            DatabaseName = Conversions.ToString(definition.GetValue(Messages.cqf(-594376458), null));
+            IntegratedSecurity = Conversions.ToBoolean(definition.GetValue(Messages.cqf(-594376475), true));
+            Username = Conversions.ToString(definition.GetValue(Messages.cqf(-594376702), null));
+            Password = Conversions.ToString(definition.GetValue(Messages.cqf(-594376643), null));
             // Forces the SQL Server dialect here, but FromConfiguration can still replace it
             // afterwards from a dialect entry.
             Dialect = SqlDialect.SQLServer;
@@ -306,11 +306,11 @@ namespace Sydadex.Sql.DataSources {
         /// Reads the entries under the names that Parameters() writes them with.
         /// </summary>
         internal DatasourceSqlServerFile(DataSourceDefinition definition) : this() {
-            Server = Conversions.ToString(definition.bub("Server", null));
-            DatabaseName = Conversions.ToString(definition.bub("DatabaseName", null));
-            Attach = Conversions.ToString(definition.bub("Attach", null));
-            Download = Conversions.ToString(definition.bub("Download", null));
-            DownloadDirectory = Conversions.ToString(definition.bub("DownloadDirectory", null));
+            Server = Conversions.ToString(definition.GetValue("Server", null));
+            DatabaseName = Conversions.ToString(definition.GetValue("DatabaseName", null));
+            Attach = Conversions.ToString(definition.GetValue("Attach", null));
+            Download = Conversions.ToString(definition.GetValue("Download", null));
+            DownloadDirectory = Conversions.ToString(definition.GetValue("DownloadDirectory", null));
         }
         public string Server { get; set; }
         public string DatabaseName { get; set; }

@@ -13,10 +13,10 @@ namespace Sydadex.Sql.DataSources
         public override IEnumerable<SqlElement> Parameters()
         {
             var connectionString = new SqlElement("ConnectionString", new JoinClause2(ConnectionString));
-            connectionString.eln(this.fem());
+            connectionString.SetContext(this.Context);
             yield return connectionString;
             var dialect = new SqlElement("Dialect", new JoinClause2(Dialect.ToString()));
-			dialect.eln(this.fem());
+			dialect.SetContext(this.Context);
 			yield return dialect;
         }
     }

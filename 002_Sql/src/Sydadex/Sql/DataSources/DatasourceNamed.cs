@@ -12,7 +12,7 @@ namespace Sydadex.Sql.DataSources
         {
 			// The datasource name is the only parameter, and it is emitted even when null.
 			var datasourceName = new SqlElement("DatasourceName", new JoinClause2(DatasourceName));
-			datasourceName.eln(this.fem());
+			datasourceName.SetContext(this.Context);
 			yield return datasourceName;
 		}
 	}

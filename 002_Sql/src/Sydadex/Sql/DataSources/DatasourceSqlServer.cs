@@ -13,13 +13,13 @@ namespace Sydadex.Sql.DataSources
         public override IEnumerable<SqlElement> Parameters()
         {
             var server = new SqlElement("Server", new JoinClause2(Server));
-			server.eln(this.fem());
+			server.SetContext(this.Context);
 			yield return server;
 			var databaseName = new SqlElement("DatabaseName", new JoinClause2(DatabaseName));
-            databaseName.eln(this.fem());
+            databaseName.SetContext(this.Context);
 			yield return databaseName;
 			var integratedSecurity = new SqlElement("IntegratedSecurity", new StringValue(IntegratedSecurity));
-			integratedSecurity.eln(this.fem());
+			integratedSecurity.SetContext(this.Context);
 			yield return integratedSecurity;
 			// With integrated security, Username and Password are never emitted, even if they hold
 			// values.
@@ -28,13 +28,13 @@ namespace Sydadex.Sql.DataSources
 				if (Username != null)
 				{
 					var username = new SqlElement("Username", new JoinClause2(Username));
-					username.eln(this.fem());
+					username.SetContext(this.Context);
 					yield return username;
 				}
 				if (Password != null)
 				{
 					var password = new SqlElement("Password", new JoinClause2(Password));
-					password.eln(this.fem());
+					password.SetContext(this.Context);
 					yield return password;
 				}
 			}
@@ -43,7 +43,7 @@ namespace Sydadex.Sql.DataSources
 			if (Dialect != SqlDialect.SQLServer)
 			{
 				var dialect = new SqlElement("Dialect", new JoinClause2(Dialect.ToString()));
-				dialect.eln(this.fem());
+				dialect.SetContext(this.Context);
 				yield return dialect;
 			}
 		}

@@ -14,27 +14,27 @@ namespace Sydadex.Sql.DataSources
         public override IEnumerable<SqlElement> Parameters()
         {
 			var server = new SqlElement("Server", new JoinClause2(Server));
-			server.eln(this.fem());
+			server.SetContext(this.Context);
 			yield return server;
 			var databaseName = new SqlElement("DatabaseName", new JoinClause2(DatabaseName));
-			databaseName.eln(this.fem());
+			databaseName.SetContext(this.Context);
 			yield return databaseName;
 			if (Attach != null)
 			{
 				var attach = new SqlElement("Attach", new JoinClause2(Attach));
-				attach.eln(this.fem());
+				attach.SetContext(this.Context);
 				yield return attach;
 			}
 			if (Download != null)
 			{
 				var download = new SqlElement("Download", new JoinClause2(Download));
-				download.eln(this.fem());
+				download.SetContext(this.Context);
                 yield return download;
 			}
 			if (DownloadDirectory != null)
 			{
 				var downloadDirectory = new SqlElement("DownloadDirectory", new JoinClause2(DownloadDirectory));
-				downloadDirectory.eln(this.fem());
+				downloadDirectory.SetContext(this.Context);
                 yield return downloadDirectory;
 			}
 		}

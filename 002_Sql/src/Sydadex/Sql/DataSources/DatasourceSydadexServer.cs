@@ -14,12 +14,12 @@ namespace Sydadex.Sql.DataSources
         {
             if (Address != null)
             {
-				var address = new SqlElement("Address", new rk(Address));
-				address.eln(this.fem());
+				var address = new SqlElement("Address", new UriValue(Address));
+				address.SetContext(this.Context);
 				yield return address;
 			}
             var dialect = new SqlElement("Dialect", new JoinClause2(Dialect.ToString()));
-            dialect.eln(this.fem());
+            dialect.SetContext(this.Context);
 			yield return dialect;
 		}
 	}
