@@ -250,7 +250,7 @@ GetType(PivotGridView))
                     Dim fa As FieldArea
                     ' Measures go to the data area wherever they appear in ColumnsSource. Only
                     ' non-measure columns take part in the row/column split.
-                    If CType(columnaDeQuery, SydadexQueryColumn).EsIndicador Then
+                    If columnaDeQuery.EsIndicador Then
                         fa = FieldArea.DataArea
                     Else
                         If Not filterfieldUsed Then
@@ -265,16 +265,16 @@ GetType(PivotGridView))
                     ' field.
                     Dim columnaTabla As DataColumn = (From c As Object In Me.DataTable.Columns
                                                     Select CType(c, DataColumn)).Where _
-                        (Function(c) c.ColumnName.Equals(CType(columnaDeQuery, SydadexQueryColumn).AliasInterno)).FirstOrDefault()
+                        (Function(c) c.ColumnName.Equals(columnaDeQuery.AliasInterno)).FirstOrDefault()
                     ' Binary columns are left out of the grid.
                     If columnaTabla IsNot Nothing AndAlso Not columnaTabla.DataType Is GetType(Byte()) Then
                         PivotGrid.Fields.Add(New PivotGridField _
-                                                 (CType(columnaDeQuery, SydadexQueryColumn).AliasInterno, fa) With _
+                                                 (columnaDeQuery.AliasInterno, fa) With _
                                                      {
-                                                         .Caption = CType(columnaDeQuery, SydadexQueryColumn).Alias,
-                                                         .CellFormat = CType(columnaDeQuery, SydadexQueryColumn).StringFormat,
+                                                         .Caption = columnaDeQuery.Alias,
+                                                         .CellFormat = columnaDeQuery.StringFormat,
                                                          .DataContext = columnaDeQuery,
-                                                         .Name = CType(columnaDeQuery, SydadexQueryColumn).AliasInterno.Zip().Replace("-", "0"),
+                                                         .Name = columnaDeQuery.AliasInterno.Zip().Replace("-", "0"),
                                                          .SortMode = FieldSortMode.Custom
                                                         })
                     End If

@@ -92,7 +92,7 @@ Public Class WindowContent
         If e.OldValue IsNot Nothing Then RemoveHandler CType(e.OldValue, Models.Dashboard).NecesitaEstablecerParametros, AddressOf wc.OnDashboardReportNeedRequestParameters
         If e.NewValue IsNot Nothing Then
             AddHandler CType(e.NewValue, Models.Dashboard).NecesitaEstablecerParametros, AddressOf wc.OnDashboardReportNeedRequestParameters
-            wc.ReportsViewModels = New List(Of ReportViewModel)(From rep In wc.Dashboard.ActualReports Select New ReportViewModel(CType(rep, Models.Report), wc))
+            wc.ReportsViewModels = New List(Of ReportViewModel)(From rep In wc.Dashboard.ActualReports Select New ReportViewModel(rep, wc))
             Dim mw = wc.LogicalTreeAncestor(Of MainWindow)()
             ' The default report opens only once the main window has loaded. Otherwise opening
             ' waits for its Loaded event. Under testing it opens at once.

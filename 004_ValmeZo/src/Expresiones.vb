@@ -45,7 +45,7 @@ Public Class Expresiones
               sydadexExpr.IsNull Then
                 Add(New SydadexExpression(sydadexExpr.GetExpressionValue()))
             Else
-                Add(New SydadexExpression(DirectCast(sydadexExpr, Sydadex.Sql.IExpression)))
+                Add(New SydadexExpression(sydadexExpr))
             End If
         End If
     End Sub

@@ -50,7 +50,7 @@ Public Module ExtensionesDeCultureInfo
     <Extension>
     Public Function Language(culture As CultureInfo) As Languages
         ' Two-letter codes with no matching Languages value fall back to Spanish.
-        Return CType(culture.TwoLetterISOLanguageName.ToEnum(Of Languages)(Languages.Spanish), Languages)
+        Return culture.TwoLetterISOLanguageName.ToEnum(Of Languages)(Languages.Spanish)
     End Function
     ''' <summary>
     ''' En función del lenguaje del sistema, devuelve el diccionario de palabras correcto

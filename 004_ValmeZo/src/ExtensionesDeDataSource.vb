@@ -479,7 +479,7 @@ Public Module ExtensionesDeDataSource
         If TypeOf dataSource Is DatasourceSqlServer And Device.DataAccessUtilities IsNot Nothing Then
             connectionString = Device.DataAccessUtilities.DecryptConnectionString(connectionString)
         End If
-        Return CStr(connectionString.Replace(ArchitectureVariable))
+        Return connectionString.Replace(ArchitectureVariable)
     End Function
 
     <Extension> Function DatabaseName(ds As IDataSource) As String

@@ -101,7 +101,7 @@ Public module ExtensionesDeDate
         Else
             ' For example, 1.5 seconds between init and final gives "1500 ms". The value is
             ' negative when final is earlier than init.
-            Dim ms As Double = CDbl(final.Subtract(init).TotalMilliseconds.Round(0))
+            Dim ms As Double = final.Subtract(init).TotalMilliseconds.Round(0)
             TimeSpanElapsed = String.Format("{0} ms", ms)
         End If
         Return TimeSpanElapsed

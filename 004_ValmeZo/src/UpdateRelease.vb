@@ -22,7 +22,7 @@ Public Class UpdateRelease
             Hash = parts(0)
             Name = parts(1)
             Length = parts(2).ToInt
-            UpdateType = CType(Name.Split("-").Last.Split(".").First.ToEnum(Of UpdatesType)(Nothing), UpdatesType)
+            UpdateType = Name.Split("-").Last.Split(".").First.ToEnum(Of UpdatesType)(Nothing)
             Version = New Version(Name.Split("-").ElementAt(1))
             Uri = UpdatesUri.CombineUrl(Name)
         Else

@@ -41,7 +41,7 @@ End Property
 Public ReadOnly Property DuracionSegundos As Double
 Get
 ' For example, 1500 ms gives 1.5.
-Return CDbl(FechaFin.Subtract(FechaInicio).TotalMilliseconds) / 1000
+Return FechaFin.Subtract(FechaInicio).TotalMilliseconds / 1000
 End Get
 End Property
 

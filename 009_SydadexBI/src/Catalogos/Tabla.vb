@@ -212,7 +212,7 @@ Namespace Catalogos
                 If TablaRow.IsFECHA_CREACIONNull Then
                     Return Nothing
                 Else
-                    Return CDate(TablaRow.FECHA_CREACION)
+                    Return TablaRow.FECHA_CREACION
                 End If
             End Get
             Set(value As DateTime)
@@ -225,7 +225,7 @@ Namespace Catalogos
                 If TablaRow.IsFECHA_MODIFICACIONNull Then
                     Return Nothing
                 Else
-                    Return CDate(TablaRow.FECHA_MODIFICACION)
+                    Return TablaRow.FECHA_MODIFICACION
                 End If
             End Get
             Set(value As DateTime)
@@ -293,7 +293,7 @@ Namespace Catalogos
                 If TablaRow.IsFECHA_COMPROBACIONNull Then
                     Return Nothing
                 Else
-                    Return CDate(TablaRow.FECHA_COMPROBACION)
+                    Return TablaRow.FECHA_COMPROBACION
                 End If
             End Get
             Set(value As DateTime)

@@ -457,7 +457,7 @@ Public Class TareaQuery
                 End If
 
                 For Each f As ObjetoConsulta In filtros
-                    Dim filtro As FiltroConsulta = fs.NuevoFiltroConsulta(CType(u, ClaseBase))
+                    Dim filtro As FiltroConsulta = fs.NuevoFiltroConsulta(u)
                     filtro.ObjetoFiltrado = f.Objeto
                     filtro.TipoOperador = TiposOperador.Igual
                     filtro.SetOperando(dr(f.CampoAlias))

@@ -1320,7 +1320,7 @@ Namespace Core
             End Get
             Set(ByVal value As System.Drawing.Bitmap)
                 ' Only a different bitmap instance raises IconoCambiado.
-                If Not (CType(Me._Ico16, System.Drawing.Bitmap) Is CType(value, System.Drawing.Bitmap)) Then
+                If Not (Me._Ico16 Is value) Then
                     Me._Ico16 = value
                     RaiseEvent IconoCambiado(Me, SydadexEmptyEventArgs.Empty)
                 End If
@@ -1497,7 +1497,7 @@ Namespace Core
 
 
         Public Function TieneAlgunCambio() As Boolean
-            Dim dr As List(Of DataRow) = CType(Repo.RowsConCambios(Me.DataRow()), List(Of DataRow))
+            Dim dr As List(Of DataRow) = Repo.RowsConCambios(Me.DataRow())
             ' The element has changes when its own row changed or the repository reports related
             ' changed rows.
             Return Repositorio.Repo.TieneCambios(Me.DataRow) Or dr.Count <> 0
