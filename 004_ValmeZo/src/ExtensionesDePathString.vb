@@ -1,7 +1,7 @@
 ' Added for 010_TelvoVio (a web page's address read as a site path).
 Imports System.Runtime.CompilerServices
 
-Public Module ExtensionesDePathStringForActions
+Public Module ExtensionesDePathString
     <Extension>
     Public Function ToPathString(path As String) As PathString
         Return New PathString(path)
