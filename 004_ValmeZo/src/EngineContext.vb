@@ -5,9 +5,9 @@ Public Class EngineContext
 	Public Property Algorythm As String Implements IEngineContext.Algorythm
 	Public Property EtlOptions As IEtlOptions Implements IEngineContext.EtlOptions
 	Public Shared Function [Default]() As EngineContext
-		Dim kk As New EngineContext
-		If Config.Common.Environment IsNot Nothing Then kk.FillWith(Config.Common.Environment)
-		Return kk
+		Dim engine As New EngineContext
+		If Config.Common.Environment IsNot Nothing Then engine.FillWith(Config.Common.Environment)
+		Return engine
 	End Function
 
 	Public Property Replacements As List(Of Replacement) Implements IEngineContext.Replacements
@@ -213,9 +213,9 @@ Public Class EngineContext
 
 
 	Public Sub AddVariables(key As String, expr As IExpression) Implements IEngineContext.AddVariables
-		Dim propu As New ExpressionDictionary
-		propu.Add(key, expr)
-		AddVariables(propu)
+		Dim dic As New ExpressionDictionary
+		dic.Add(key, expr)
+		AddVariables(dic)
 	End Sub
 
 	Public Sub AddVariables(source As StringDictionary(Of String)) Implements IEngineContext.AddVariables

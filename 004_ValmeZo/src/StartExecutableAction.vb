@@ -24,10 +24,10 @@ Public Class StartExecutableAction
         ' Existence is checked on the unmodified path.
         If Executable.ExistsNow = False Then Throw New IO.FileNotFoundException(Executable.FullName)
         ' This line is only logged and traced. FileName and Arguments are set separately below.
-        Dim eee = String.Format("{0} {1}", exeComillas.EntrecomillaDoble, argumentComillas)
-        logger.WriteLine(eee)
+        Dim commandLine = String.Format("{0} {1}", exeComillas.EntrecomillaDoble, argumentComillas)
+        logger.WriteLine(commandLine)
 
-        Trace.WriteLine(eee)
+        Trace.WriteLine(commandLine)
         Dim proceso = New Process()
         proceso.StartInfo.UseShellExecute = False
         proceso.StartInfo.RedirectStandardOutput = True

@@ -37,16 +37,16 @@ Public Module Recursos
     Private Function BitmapImageRotated(file As String, rotation As Rotation) As BitmapImage
         Try
             'Imagen
-            Dim boxart As New BitmapImage()
+            Dim imagen As New BitmapImage()
             ' Properties count only between BeginInit and EndInit; the image loads at EndInit, and
             ' any failure is rethrown with just the file name.
-            boxart.BeginInit()
+            imagen.BeginInit()
             'Folder + rul
-            boxart.UriSource = CreateResourceUri(file)
+            imagen.UriSource = CreateResourceUri(file)
             'Rotacion
-            boxart.Rotation = rotation
-            boxart.EndInit()
-            Return boxart
+            imagen.Rotation = rotation
+            imagen.EndInit()
+            Return imagen
         Catch ex As Exception
             Throw New Exception(ResourcesLiterals.ResourceNotFoundColon & file)
         End Try
