@@ -36,17 +36,17 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
         var statement = new CompositeStatement();
         if (IsDistinct())
         {
-            statement.bxm(new NamedMessage(EnumerateHeader()));
-            statement.bxm(BuildValuesClause());
+            statement.Add(new NamedMessage(EnumerateHeader()));
+            statement.Add(BuildValuesClause());
             return statement;
         }
 
-        statement.bxm(new NamedMessage(EnumerateHeader()));
-        statement.bxm(BuildKeyedClause());
+        statement.Add(new NamedMessage(EnumerateHeader()));
+        statement.Add(BuildKeyedClause());
         if (scope != null)
         {
             List<FilterItem> list = scope.filters.items;
-            statement.bxm(new StringListClause((from t1 in list select t1.SQL()).ToList()));
+            statement.Add(new StringListClause((from t1 in list select t1.SQL()).ToList()));
         }
         return statement;
     }

@@ -263,8 +263,6 @@ partial class CompositePredicate
 internal class CompositeStatement : GrammarNode
 {
     public CompositeStatement(params object[] parts) : base(parts) { }
-    public void bxm(object part) { Append(part); }
-    public string bxm(QueryContext c) { return ToSql(c); }
     public void Add(object part) { Append(part); }
     /// <summary>One part a line.</summary>
     internal override string ToSql(QueryContext c) { return RenderParts(c, "\r\n"); }

@@ -202,15 +202,15 @@ namespace Sydadex.Sql
 
 												sinAd.Nombre = alias;
 												var conAd = new CompositeStatement();
-												conAd.bxm(new NamedMessage(GetQueryDefinition().dma().Select(c => c.GetReferenceSql())));
-												conAd.bxm((IClause)new TableReference3(Messages.cqf(-594372229) + sinAd.Nombre + Messages.cqf(-594372237)));
+												conAd.Add(new NamedMessage(GetQueryDefinition().dma().Select(c => c.GetReferenceSql())));
+												conAd.Add((IClause)new TableReference3(Messages.cqf(-594372229) + sinAd.Nombre + Messages.cqf(-594372237)));
 
 												//Joins con columnas de otro select.
 												if (havingClause != null) {
 																// Only the HAVING clauses that pass etr and fail buy
 																// are kept as join conditions on the outer level.
 																var clausulasJoin = havingClause.GetClauses().Where(c => c.etr() && !c.buy()).ToList();
-																conAd.bxm(new StringListClause(clausulasJoin.ConvertAll<string>(c => c.SQL())));
+																conAd.Add(new StringListClause(clausulasJoin.ConvertAll<string>(c => c.SQL())));
 												}
 
 												var resultado = new SqlNode(new SqlNode[] { sinAd }, (ISql)conAd);
@@ -334,7 +334,7 @@ namespace Sydadex.Sql
 												//la primera sentencia es la que se utiliza como base para mapear el resto de las consultas 
 												//la base es la agrupación que tenga más columnas
 
-												from.bxm(new NamedMessage(GetPlainColumns().Select(c => string.Format(Messages.cqf(-594367097), c.BuildDimensionSql(), c.AliasEncorchetado()))));
+												from.Add(new NamedMessage(GetPlainColumns().Select(c => string.Format(Messages.cqf(-594367097), c.BuildDimensionSql(), c.AliasEncorchetado()))));
 
 												var crossApplys = new List<ExpressionAssignment>();
 
@@ -368,12 +368,12 @@ namespace Sydadex.Sql
 
 												// The largest group is the source table, and all the
 												// other groups are attached to it.
-												from.bxm((IClause)new TableReference3(grupos.First().exx(), crossApplys));
+												from.Add((IClause)new TableReference3(grupos.First().exx(), crossApplys));
 
 												//claúsulas Where comunes a todas las subconsultas
 												var whereComun = ClausulasWhereEnComun().ToList();
 												if (whereComun.Count() > 0)
-																from.bxm(new StringListClause(whereComun));
+																from.Add(new StringListClause(whereComun));
 
 												return new SqlNode(subconsultas, (ISql)from);
 								}
@@ -390,21 +390,21 @@ namespace Sydadex.Sql
 																Nombre = pref
 												};
 
-												// Passing null to bxm with a MessageSummary type
+												// Passing null to Add with a MessageSummary type
 												// removes the ordering from the inner dimension
 												// query.
-												sqlIsNull.GetStatement().bxm((MessageSummary)null);
+												sqlIsNull.GetStatement().Add((MessageSummary)null);
 
 												var sqlNombradoConjunto = new CompositeStatement();
 
-												sqlNombradoConjunto.bxm(new NamedMessage(GetPlainColumns().Select(c => c.BuildAliasedSql(pref))));
+												sqlNombradoConjunto.Add(new NamedMessage(GetPlainColumns().Select(c => c.BuildAliasedSql(pref))));
 
-												sqlNombradoConjunto.bxm((IClause)BuildExistenceClause(pref));
+												sqlNombradoConjunto.Add((IClause)BuildExistenceClause(pref));
 
 												//claúsulas Where comunes a todas las subconsultas
 												var whereComun = ClausulasWhereEnComun().ToList();
 												if (whereComun.Count() > 0)
-																sqlNombradoConjunto.bxm(new StringListClause(whereComun));
+																sqlNombradoConjunto.Add(new StringListClause(whereComun));
 
 												var ejsl = new SqlNode(new SqlNode[] { sqlIsNull }, (ISql)sqlNombradoConjunto);
 												return ejsl;
@@ -477,7 +477,7 @@ namespace Sydadex.Sql
 												var raices = tablas.Except(caminos.SelectMany(c => c.ReachableTables())).ToList();
 
 												var sentencia = new CompositeStatement();
-												sentencia.bxm(new NamedMessage(dims.ToList().ConvertAll<string>(c => c.SQL())));
+												sentencia.Add(new NamedMessage(dims.ToList().ConvertAll<string>(c => c.SQL())));
 
 												// First throws when there are no roots, for example
 												// when there are no tables at all.
@@ -491,7 +491,7 @@ namespace Sydadex.Sql
 																origen.cqx.AddRange(caminosPorTabla[tabla].Relations.Select(c => new ExpressionAssignment(c)));
 												}
 
-												sentencia.bxm((IClause)origen);
+												sentencia.Add((IClause)origen);
 
 												var contexto = new QueryContext();
 												var condiciones = dims.Select(c => new
@@ -511,19 +511,19 @@ namespace Sydadex.Sql
 												if (GetParentSource() != null)
 																condiciones.AddRange(GetParentSource().GetClauses(contexto));
 
-												sentencia.bxm(new StringListClause(condiciones));
+												sentencia.Add(new StringListClause(condiciones));
 
 												// The dimension columns are grouped only when there
 												// is a single root; with several roots a label is
 												// set on the statement.
 												if (raices.Count == 1) {
-																sentencia.bxm(new KeyColumnSet(GetDimensionColumns().ToList().ConvertAll<string>(c => c.expression.SQL())));
+																sentencia.Add(new KeyColumnSet(GetDimensionColumns().ToList().ConvertAll<string>(c => c.expression.SQL())));
 												} else {
 																sentencia.GetSelectList().SetLabel(Messages.cqf(-594365333));
 												}
 
 												if (orderByClause != null)
-																sentencia.bxm(new MessageSummary(orderByClause.items.Select(c => c.dsf())));
+																sentencia.Add(new MessageSummary(orderByClause.items.Select(c => c.dsf())));
 
 												return new SqlNode(Messages.cqf(-594353841), (ISql)sentencia);
 								}
@@ -540,7 +540,7 @@ namespace Sydadex.Sql
 												if (wrappedQuery != null) {
 																s.Append(((ScriptNode)wrappedQuery).RenderSql(c));
 												} else {
-																s.Append(BuildBodyClauses(c).bxm(c));
+																s.Append(BuildBodyClauses(c).ToSql(c));
 												}
 
 												return s.ToString();
@@ -602,7 +602,7 @@ namespace Sydadex.Sql
 																throw new NotSupportedException();
 												}
 
-												t.bxm(texto);
+												t.Add(texto);
 												return s.SQL();
 								}
 
@@ -611,7 +611,7 @@ namespace Sydadex.Sql
 												// The ORDER BY is added only when the outer node
 												// already has a statement to hold it.
 												if (orderByClause != null && c.GetStatement() != null)
-																c.GetStatement().bxm(new MessageSummary(orderByClause.items.Select(o => o.SQL())));
+																c.GetStatement().Add(new MessageSummary(orderByClause.items.Select(o => o.SQL())));
 
 												return c;
 								}
@@ -647,17 +647,17 @@ namespace Sydadex.Sql
 												seleccion.Add(string.Format(Messages.cqf(-594352446), claves, alias));
 
 												var stmInterior = new CompositeStatement();
-												stmInterior.bxm(new NamedMessage(seleccion));
-												stmInterior.bxm((IClause)new TableReference3(c.Nombre));
+												stmInterior.Add(new NamedMessage(seleccion));
+												stmInterior.Add((IClause)new TableReference3(c.Nombre));
 												interior.Body((ISql)stmInterior);
 
 												var stmExterior = new CompositeStatement();
 												// The outer level selects only the original columns,
 												// so the helper column does not show up in the
 												// result.
-												stmExterior.bxm(new NamedMessage(columnas));
-												stmExterior.bxm((IClause)new TableReference3(interior.Nombre));
-												stmExterior.bxm(new StringListClause(new string[] { string.Format(Messages.cqf(-594352411), alias) }));
+												stmExterior.Add(new NamedMessage(columnas));
+												stmExterior.Add((IClause)new TableReference3(interior.Nombre));
+												stmExterior.Add(new StringListClause(new string[] { string.Format(Messages.cqf(-594352411), alias) }));
 												resultado.Body((ISql)stmExterior);
 
 												return resultado;
@@ -685,16 +685,16 @@ namespace Sydadex.Sql
 												seleccion.Add(string.Format(Messages.cqf(-594352551), GetPostFilter().SQL(), alias));
 
 												var stmInterior = new CompositeStatement();
-												stmInterior.bxm(new NamedMessage(seleccion));
-												stmInterior.bxm((IClause)new TableReference3(c.Nombre));
+												stmInterior.Add(new NamedMessage(seleccion));
+												stmInterior.Add((IClause)new TableReference3(c.Nombre));
 												interior.Body((ISql)stmInterior);
 
 												var stmExterior = new CompositeStatement();
-												stmExterior.bxm(new NamedMessage(columnas));
-												stmExterior.bxm((IClause)new TableReference3(interior.Nombre));
+												stmExterior.Add(new NamedMessage(columnas));
+												stmExterior.Add((IClause)new TableReference3(interior.Nombre));
 												// The outer condition compares the computed filter
 												// column against dmn of the post-processor.
-												stmExterior.bxm(new StringListClause(new string[] { string.Format(Messages.cqf(-594352572), alias, queryDefinition.PostProcessor.dmn) }));
+												stmExterior.Add(new StringListClause(new string[] { string.Format(Messages.cqf(-594352572), alias, queryDefinition.PostProcessor.dmn) }));
 												resultado.Body((ISql)stmExterior);
 
 												return resultado;
@@ -703,20 +703,20 @@ namespace Sydadex.Sql
 								internal CompositeStatement BuildBodyClauses(QueryContext c)
 								{
 												var s = new CompositeStatement();
-												s.bxm(GetQueryDefinition().dma(c));
-												s.bxm(fromClause.BuildFromClause(c));
+												s.Add(GetQueryDefinition().dma(c));
+												s.Add(fromClause.BuildFromClause(c));
 												if (GetPredicateSource() != null) {
-																s.bxm(GetPredicateSource().BuildPredicate(c));
+																s.Add(GetPredicateSource().BuildPredicate(c));
 												}
 												if (groupByClause != null) {
-																s.bxm(groupByClause.GetKeyColumns(c));
+																s.Add(groupByClause.GetKeyColumns(c));
 												}
 												if (havingClause != null) {
-																s.bxm(havingClause.GetClauses(c));
+																s.Add(havingClause.GetClauses(c));
 												}
 												// Ordering is left out inside subqueries.
 												if (orderByClause != null & !c.IsSubquery()) {
-																s.bxm(orderByClause.drw(c));
+																s.Add(orderByClause.drw(c));
 												}
 												return s;
 								}
@@ -781,7 +781,7 @@ namespace Sydadex.Sql
 																// The final ordering is added only when an ORDER BY
 																// clause is present.
 																if (orderByClause != null)
-																				a.GetStatement().bxm(new MessageSummary(orderByClause.items.Select(c => c.dse())));
+																				a.GetStatement().Add(new MessageSummary(orderByClause.items.Select(c => c.dse())));
 												}
 
 												return a;
