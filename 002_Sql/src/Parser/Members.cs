@@ -142,14 +142,6 @@ internal sealed partial class TableColumnsStatement
     private IEnumerable<string> EnumerateFooter() { return GetSourceNames().Select(s => s.EncorchetaSiToca()); }
 }
 
-internal sealed partial class TermExpression
-{
-    internal string TreeName() { return ((IFilesTree)this).Name; }
-
-    /// <summary>Whether the node declares a file rather than a box of files.</summary>
-    internal bool DeclaresFile() { return IsFile(); }
-}
-
 internal partial class ColumnExpression
 {
     /// <summary>The nodes of the expression of the given type.</summary>
