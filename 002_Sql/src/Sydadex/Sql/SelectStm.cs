@@ -77,8 +77,8 @@ namespace Sydadex.Sql
 								/// <returns></returns>
 								internal static IEnumerable<IRelacion> FindRelations(ICatalogo catalogo, ITabla tabla, IEnumerable<TableReference> entrantes)
 								{
-												var grs = new JoinPathFinder(catalogo, tabla, entrantes);
-												return grs.Relations;
+												var buscador = new JoinPathFinder(catalogo, tabla, entrantes);
+												return buscador.Relations;
 								}
 
 								internal string GetPrefix()
@@ -93,19 +93,19 @@ namespace Sydadex.Sql
 
 								public string PrefijoWithEfectivo()
 								{
-												string prWth = GetPrefix();
+												string prefijo = GetPrefix();
 												if ((GetParentSelect().GetParent() is AliasedSelect)) {
-																var sr = (AliasedSelect)GetParentSelect().GetParent();
-																if (sr.GetSelects().Count() > 1) {
+																var padre = (AliasedSelect)GetParentSelect().GetParent();
+																if (padre.GetSelects().Count() > 1) {
 																				// When the parent holds more than one select, the
 																				// prefix starts with the one-based position of this
 																				// select, for example 2 for the second one.
-																				prWth = string.Format(Messages.cqf(-594353881), (sr.GetSelects().ToList().IndexOf(GetParentSelect()) + 1)) + prWth;
+																				prefijo = string.Format(Messages.cqf(-594353881), (padre.GetSelects().ToList().IndexOf(GetParentSelect()) + 1)) + prefijo;
 																}
 
 												}
 
-												return prWth;
+												return prefijo;
 								}
 
 								public bool MostrarAusencias()
@@ -194,26 +194,26 @@ namespace Sydadex.Sql
 												return dims;
 								}
 
-								internal SqlNode WrapWithAlias(SqlNode sinAd, string alias)
+								internal SqlNode WrapWithAlias(SqlNode consulta, string alias)
 								{
 												//ho hay ads
 												if (!HasCalculatedColumns())
-																return sinAd;
+																return consulta;
 
-												sinAd.Nombre = alias;
-												var conAd = new CompositeStatement();
-												conAd.Add(new NamedMessage(GetQueryDefinition().dma().Select(c => c.GetReferenceSql())));
-												conAd.Add((IClause)new TableReference3(Messages.cqf(-594372229) + sinAd.Nombre + Messages.cqf(-594372237)));
+												consulta.Nombre = alias;
+												var sentencia = new CompositeStatement();
+												sentencia.Add(new NamedMessage(GetQueryDefinition().dma().Select(c => c.GetReferenceSql())));
+												sentencia.Add((IClause)new TableReference3(Messages.cqf(-594372229) + consulta.Nombre + Messages.cqf(-594372237)));
 
 												//Joins con columnas de otro select.
 												if (havingClause != null) {
 																// Only the HAVING clauses that pass etr and fail buy
 																// are kept as join conditions on the outer level.
 																var clausulasJoin = havingClause.GetClauses().Where(c => c.etr() && !c.buy()).ToList();
-																conAd.Add(new StringListClause(clausulasJoin.ConvertAll<string>(c => c.SQL())));
+																sentencia.Add(new StringListClause(clausulasJoin.ConvertAll<string>(c => c.SQL())));
 												}
 
-												var resultado = new SqlNode(new SqlNode[] { sinAd }, (ISql)conAd);
+												var resultado = new SqlNode(new SqlNode[] { consulta }, (ISql)sentencia);
 												resultado.eva(true);
 												return resultado;
 								}
@@ -255,20 +255,20 @@ namespace Sydadex.Sql
 																// merged into it rather than creating a second
 																// group, so the number of groups can be smaller than
 																// the number of entries.
-																foreach (ExpressionNode2 os in GetColumnEntries()) {
-																				var itSip = groupCache.Where(c => c.Matches(os)).FirstOrDefault();
+																foreach (ExpressionNode2 entrada in GetColumnEntries()) {
+																				var grupo = groupCache.Where(c => c.Matches(entrada)).FirstOrDefault();
 
 																				//si no esta la agrupacion, la agregamos
-																				if (itSip == null) {
-																								itSip = new SelectItem(os, this);
-																								groupCache.Add(itSip);
+																				if (grupo == null) {
+																								grupo = new SelectItem(entrada, this);
+																								groupCache.Add(grupo);
 																				} else {
 																								//si ya existe esta agrupacion, solo agregamos la referencia de parcial de grupo
-																								itSip.AddEntry(os);
+																								grupo.AddEntry(entrada);
 																				}
 
 																				//Nuevamente agregamos grupo al nuevo elemento 
-																				os.SetGroup(itSip);
+																				entrada.SetGroup(grupo);
 																}
 												}
 
@@ -351,19 +351,19 @@ namespace Sydadex.Sql
 																// TakeWhile yields the groups ahead of the current
 																// one, for example the first two when the current
 																// group is third.
-																var gxs = grupos.TakeWhile(c => c != sentencia).ToList();
-																var subSlt = sentencia.csa.Select(c => new
+																var gruposAnteriores = grupos.TakeWhile(c => c != sentencia).ToList();
+																var clavesSql = sentencia.csa.Select(c => new
 																{
 																				clave = c,
-																				sql = c.BuildAggregateSql(sentencia, gxs)
+																				sql = c.BuildAggregateSql(sentencia, gruposAnteriores)
 																}).Where(c => c.sql != null).Select(c => c.sql).ToList();
 
 																// A group with no matching key SQL gets a different
 																// modifier than one that shares keys with the
 																// earlier groups.
-																string modif = subSlt.Count != 0 ? Messages.cqf(-594369997) : Messages.cqf(-594369905);
+																string modificador = clavesSql.Count != 0 ? Messages.cqf(-594369997) : Messages.cqf(-594369905);
 
-																crossApplys.Add(new ExpressionAssignment(modif, sentencia.exx(), String.Join(Messages.cqf(-594366992), subSlt)));
+																crossApplys.Add(new ExpressionAssignment(modificador, sentencia.exx(), String.Join(Messages.cqf(-594366992), clavesSql)));
 												}
 
 												// The largest group is the source table, and all the
@@ -406,16 +406,16 @@ namespace Sydadex.Sql
 												if (whereComun.Count() > 0)
 																sqlNombradoConjunto.Add(new StringListClause(whereComun));
 
-												var ejsl = new SqlNode(new SqlNode[] { sqlIsNull }, (ISql)sqlNombradoConjunto);
-												return ejsl;
+												var resultado = new SqlNode(new SqlNode[] { sqlIsNull }, (ISql)sqlNombradoConjunto);
+												return resultado;
 								}
 
 								private TableReference3 BuildExistenceClause(string tbKey)
 								{
 												var dimensiones = GetDimensionColumns().Select(c => c.GetAliasName()).ToList();
 
-												var lstAN = new List<string>();
-												lstAN.Add(tbKey);
+												var fuentes = new List<string>();
+												fuentes.Add(tbKey);
 
 												foreach (SelectItem subQry in GetGroups()) {
 																// The absence set itself is skipped because it is
@@ -433,13 +433,13 @@ namespace Sydadex.Sql
 																// A group that shares no dimension with the absence
 																// set gets the format without a join condition.
 																if (cols.Count() == 0) {
-																				lstAN.Add(StringUtils.Format(Messages.cqf(-594367072), grupo));
+																				fuentes.Add(StringUtils.Format(Messages.cqf(-594367072), grupo));
 																} else {
-																				lstAN.Add(StringUtils.Format(Messages.cqf(-594367019), grupo, String.Join(Messages.cqf(-594366992), cols)));
+																				fuentes.Add(StringUtils.Format(Messages.cqf(-594367019), grupo, String.Join(Messages.cqf(-594366992), cols)));
 																}
 												}
 
-												return new TableReference3(String.Join(Messages.cqf(-594366533), lstAN));
+												return new TableReference3(String.Join(Messages.cqf(-594366533), fuentes));
 								}
 
 								public override ICatalogo Catalogo()
@@ -535,15 +535,15 @@ namespace Sydadex.Sql
 												if (c.IsSubquery())
 																return BuildQuery(c).SQL();
 
-												var s = new StringBuilder();
-												s.Append(selectList.RenderSql(c));
+												var sb = new StringBuilder();
+												sb.Append(selectList.RenderSql(c));
 												if (wrappedQuery != null) {
-																s.Append(((ScriptNode)wrappedQuery).RenderSql(c));
+																sb.Append(((ScriptNode)wrappedQuery).RenderSql(c));
 												} else {
-																s.Append(BuildBodyClauses(c).ToSql(c));
+																sb.Append(BuildBodyClauses(c).ToSql(c));
 												}
 
-												return s.ToString();
+												return sb.ToString();
 								}
 
 								internal IEnumerable<SourceEntry> GetSourceEntries()
@@ -556,14 +556,14 @@ namespace Sydadex.Sql
 																return entradas;
 												}
 
-												var lsRt = selectList.items.ToList<SourceEntry>();
-												lsRt.AddRange(fromClause.GetSourceEntries());
-												return lsRt;
+												var resultado = selectList.items.ToList<SourceEntry>();
+												resultado.AddRange(fromClause.GetSourceEntries());
+												return resultado;
 								}
 
 								internal SqlNode BuildQuery(QueryContext c)
 								{
-												SqlNode s;
+												SqlNode consulta;
 												if (IsDatabaseBacked()) {
 																// A database-backed select has no catalog if the
 																// FROM names an unknown database, so this fails
@@ -572,48 +572,48 @@ namespace Sydadex.Sql
 																				throw new QueryException(StringUtils.Format(Messages.cqf(-594353793), fromClause.Database.Name));
 
 																var partes = GetSourceEntries().Select(e => new SqlNode(e.ces.Nombre, e.Query.fch())).ToList();
-																s = new SqlNode(partes, (ISql)BuildFromQuery(c));
+																consulta = new SqlNode(partes, (ISql)BuildFromQuery(c));
 												} else if (wrappedQuery is TableColumnsStatement) {
-																s = new SqlNode((ISql)((TableColumnsStatement)wrappedQuery).dta());
+																consulta = new SqlNode((ISql)((TableColumnsStatement)wrappedQuery).dta());
 												} else if (wrappedQuery != null) {
-																s = new SqlNode((ISql)new RawSql(((ScriptNode)wrappedQuery).RenderSql(c)));
+																consulta = new SqlNode((ISql)new RawSql(((ScriptNode)wrappedQuery).RenderSql(c)));
 												} else {
 																var partes = GetSourceEntries().Select(e => new SqlNode(e.ces.Nombre, e.GetBody()));
-																s = new SqlNode(partes, (ISql)BuildBodyClauses(c));
+																consulta = new SqlNode(partes, (ISql)BuildBodyClauses(c));
 												}
 
 												// The wrappers are applied from the inside out:
 												// aggregate first, then the post-filter, and the
 												// ORDER BY last on the outermost level.
-												return AddOrderBy(WrapWithFilter(WrapWithAggregate(s)));
+												return AddOrderBy(WrapWithFilter(WrapWithAggregate(consulta)));
 								}
 
 								internal string GetPrefixedSql(string texto)
 								{
-												var s = BuildQuery(new QueryContext());
-												CompositeStatement t;
+												var consulta = BuildQuery(new QueryContext());
+												CompositeStatement sentencia;
 												// The statement may be nested one SqlNode deep; any
 												// other shape cannot take the extra text and throws.
-												if (s.Body() is CompositeStatement) {
-																t = (CompositeStatement)s.Body();
-												} else if (s.Body() is SqlNode) {
-																t = (CompositeStatement)((SqlNode)s.Body()).Body();
+												if (consulta.Body() is CompositeStatement) {
+																sentencia = (CompositeStatement)consulta.Body();
+												} else if (consulta.Body() is SqlNode) {
+																sentencia = (CompositeStatement)((SqlNode)consulta.Body()).Body();
 												} else {
 																throw new NotSupportedException();
 												}
 
-												t.Add(texto);
-												return s.SQL();
+												sentencia.Add(texto);
+												return consulta.SQL();
 								}
 
-								private SqlNode AddOrderBy(SqlNode c)
+								private SqlNode AddOrderBy(SqlNode consulta)
 								{
 												// The ORDER BY is added only when the outer node
 												// already has a statement to hold it.
-												if (orderByClause != null && c.GetStatement() != null)
-																c.GetStatement().Add(new MessageSummary(orderByClause.items.Select(o => o.SQL())));
+												if (orderByClause != null && consulta.GetStatement() != null)
+																consulta.GetStatement().Add(new MessageSummary(orderByClause.items.Select(o => o.SQL())));
 
-												return c;
+												return consulta;
 								}
 
 								private TableOptions GetPostProcessor()
@@ -626,16 +626,16 @@ namespace Sydadex.Sql
 												return GetPostProcessor() != null ? GetPostProcessor().dmm : null;
 								}
 
-								private SqlNode WrapWithAggregate(SqlNode c)
+								private SqlNode WrapWithAggregate(SqlNode consulta)
 								{
 												// Without group keys the query is returned as is,
 												// with no extra levels.
 												if (GetGroupKeys().Count() == 0)
-																return c;
+																return consulta;
 
-												c.Nombre = Messages.cqf(-594352505);
+												consulta.Nombre = Messages.cqf(-594352505);
 												var interior = new SqlNode(Messages.cqf(-594352469));
-												var resultado = new SqlNode(new SqlNode[] { c, interior });
+												var resultado = new SqlNode(new SqlNode[] { consulta, interior });
 												string alias = Messages.cqf(-594352430);
 
 												var columnas = queryDefinition.dma().Select(col => col.AliasEncorchetado()).ToList();
@@ -648,7 +648,7 @@ namespace Sydadex.Sql
 
 												var stmInterior = new CompositeStatement();
 												stmInterior.Add(new NamedMessage(seleccion));
-												stmInterior.Add((IClause)new TableReference3(c.Nombre));
+												stmInterior.Add((IClause)new TableReference3(consulta.Nombre));
 												interior.Body((ISql)stmInterior);
 
 												var stmExterior = new CompositeStatement();
@@ -663,21 +663,21 @@ namespace Sydadex.Sql
 												return resultado;
 								}
 
-								private SqlNode WrapWithFilter(SqlNode c)
+								private SqlNode WrapWithFilter(SqlNode consulta)
 								{
 												if (GetPostProcessor() == null)
-																return c;
+																return consulta;
 
 												// A post-processor without a filter only sets a
 												// label, and adds no wrapping level.
 												if (GetPostFilter() == null) {
-																c.GetStatement().GetSelectList().SetLabel(GetPostProcessor().SQL());
-																return c;
+																consulta.GetStatement().GetSelectList().SetLabel(GetPostProcessor().SQL());
+																return consulta;
 												}
 
-												c.Nombre = Messages.cqf(-594352619);
+												consulta.Nombre = Messages.cqf(-594352619);
 												var interior = new SqlNode(Messages.cqf(-594352633));
-												var resultado = new SqlNode(new SqlNode[] { c, interior });
+												var resultado = new SqlNode(new SqlNode[] { consulta, interior });
 												string alias = Messages.cqf(-594352599);
 
 												var columnas = queryDefinition.dma().Select(col => col.AliasEncorchetado()).ToList();
@@ -686,7 +686,7 @@ namespace Sydadex.Sql
 
 												var stmInterior = new CompositeStatement();
 												stmInterior.Add(new NamedMessage(seleccion));
-												stmInterior.Add((IClause)new TableReference3(c.Nombre));
+												stmInterior.Add((IClause)new TableReference3(consulta.Nombre));
 												interior.Body((ISql)stmInterior);
 
 												var stmExterior = new CompositeStatement();
@@ -702,46 +702,46 @@ namespace Sydadex.Sql
 
 								internal CompositeStatement BuildBodyClauses(QueryContext c)
 								{
-												var s = new CompositeStatement();
-												s.Add(GetQueryDefinition().dma(c));
-												s.Add(fromClause.BuildFromClause(c));
+												var sentencia = new CompositeStatement();
+												sentencia.Add(GetQueryDefinition().dma(c));
+												sentencia.Add(fromClause.BuildFromClause(c));
 												if (GetPredicateSource() != null) {
-																s.Add(GetPredicateSource().BuildPredicate(c));
+																sentencia.Add(GetPredicateSource().BuildPredicate(c));
 												}
 												if (groupByClause != null) {
-																s.Add(groupByClause.GetKeyColumns(c));
+																sentencia.Add(groupByClause.GetKeyColumns(c));
 												}
 												if (havingClause != null) {
-																s.Add(havingClause.GetClauses(c));
+																sentencia.Add(havingClause.GetClauses(c));
 												}
 												// Ordering is left out inside subqueries.
 												if (orderByClause != null & !c.IsSubquery()) {
-																s.Add(orderByClause.drw(c));
+																sentencia.Add(orderByClause.drw(c));
 												}
-												return s;
+												return sentencia;
 								}
 
 								private bool isRoot;
 								private IEnumerable<ExpressionNode2> cachedColumnEntries;
 								private List<SelectItem> groupCache;
 
-								internal SelectStm(ColumnSelection c, IScriptLines s)
+								internal SelectStm(ColumnSelection select, IScriptLines query)
 								{
 												prefix = string.Empty;
-												wrappedQuery = s;
-												selectList = c;
+												wrappedQuery = query;
+												selectList = select;
 								}
 
-								internal SelectStm(ColumnSelection c, NamedTable s, SelectJoins t, SubqueryScope a, KeyColumnList by, GroupNode di, ItemWrapper2 @do)
+								internal SelectStm(ColumnSelection select, NamedTable definition, SelectJoins from, SubqueryScope where, KeyColumnList groupBy, GroupNode having, ItemWrapper2 orderBy)
 								{
 												prefix = string.Empty;
-												selectList = c;
-												queryDefinition = s;
-												fromClause = t;
-												predicateSource = a;
-												groupByClause = by;
-												havingClause = di;
-												orderByClause = @do;
+												selectList = select;
+												queryDefinition = definition;
+												fromClause = from;
+												predicateSource = where;
+												groupByClause = groupBy;
+												havingClause = having;
+												orderByClause = orderBy;
 								}
 
 								internal SelectStm()
@@ -772,19 +772,19 @@ namespace Sydadex.Sql
 												return ApplyFinalClauses(WrapWithAlias(ChooseQuery(BuildGroupedQueries()), customMask));
 								}
 
-								private SqlNode ApplyFinalClauses(SqlNode a)
+								private SqlNode ApplyFinalClauses(SqlNode consulta)
 								{
 												// The post-processor label and the final ordering
 												// are applied only on the root select.
 												if (isRoot && GetPostProcessor() != null) {
-																a.GetStatement().GetSelectList().SetLabel(GetPostProcessor().SQL());
+																consulta.GetStatement().GetSelectList().SetLabel(GetPostProcessor().SQL());
 																// The final ordering is added only when an ORDER BY
 																// clause is present.
 																if (orderByClause != null)
-																				a.GetStatement().Add(new MessageSummary(orderByClause.items.Select(c => c.dse())));
+																				consulta.GetStatement().Add(new MessageSummary(orderByClause.items.Select(c => c.dse())));
 												}
 
-												return a;
+												return consulta;
 								}
 
 								internal SqlNode BuildFromQuery(QueryContext c)
@@ -792,8 +792,8 @@ namespace Sydadex.Sql
 												if (IsDatabaseBacked()) {
 																return BuildSelectQuery(c, Messages.cqf(-594353841));
 												}
-												RawSql s = new RawSql(SQL());
-												return new SqlNode((ISql)s);
+												RawSql sql = new RawSql(SQL());
+												return new SqlNode((ISql)sql);
 								}
 
 								internal SelectStm GetRootSelect()
@@ -802,14 +802,14 @@ namespace Sydadex.Sql
 																return this;
 												}
 
-												ScriptNode c = GetParent();
+												ScriptNode nodo = GetParent();
 												// The search walks up through parents until it
 												// reaches a SelectStm; it returns null if none is
 												// found.
-												while (c != null && !(c is SelectStm)) {
-																c = c.GetParent();
+												while (nodo != null && !(nodo is SelectStm)) {
+																nodo = nodo.GetParent();
 												}
-												return (SelectStm)c;
+												return (SelectStm)nodo;
 								}
 
 								internal bool IsDatabaseBacked()
@@ -838,9 +838,9 @@ namespace Sydadex.Sql
 								public Dictionary<string, object> Tags
 								{
 												get {
-																var r = (AliasedSelect)FindAncestor(typeof(AliasedSelect));
+																var padre = (AliasedSelect)FindAncestor(typeof(AliasedSelect));
 
-																return r!=null && r.TagList !=null ? r.TagList.Values() : new Dictionary<string, object>();
+																return padre!=null && padre.TagList !=null ? padre.TagList.Values() : new Dictionary<string, object>();
 												}
 								}
 
