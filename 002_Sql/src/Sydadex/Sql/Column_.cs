@@ -22,50 +22,50 @@ namespace Sydadex.Sql
         /// Always a normal column with no name and no metadata; only the table prefix differs from
         /// the general constructor.
         /// </summary>
-        internal Column(Owner c, ColumnExpression s)
-            : this(s, null, ColumnKind.Normal, null)
+        internal Column(Owner owner, ColumnExpression columnExpression)
+            : this(columnExpression, null, ColumnKind.Normal, null)
         {
-            this.tablePrefix = c;
+            this.tablePrefix = owner;
         }
 
-        internal Column(string c)
-            : this(new ColumnName(c))
-        {
-
-        }
-
-        internal Column(ColumnName c)
-            : this(null, c)
+        internal Column(string columnName)
+            : this(new ColumnName(columnName))
         {
 
         }
 
-        internal Column(ColumnExpression c, ColumnName s)
-            : this(c, s, ColumnKind.Normal, null)
+        internal Column(ColumnName columnName)
+            : this(null, columnName)
         {
 
         }
 
-        internal Column(ColumnExpression c, ColumnName s, ColumnKind t, ColumnMetadata @as)
+        internal Column(ColumnExpression columnExpression, ColumnName columnName)
+            : this(columnExpression, columnName, ColumnKind.Normal, null)
+        {
+
+        }
+
+        internal Column(ColumnExpression columnExpression, ColumnName columnName, ColumnKind columnKind, ColumnMetadata metadata)
             : base()
         {
             this.DeshumanizaBingoSql = false;
             this.HumanizaBingoSql = false;
-            this.name = s;
-            this.kind = t;
-            this.expression = c;
-            this.columnInfo = @as;
+            this.name = columnName;
+            this.kind = columnKind;
+            this.expression = columnExpression;
+            this.columnInfo = metadata;
             // When the expression is a single reference to a primary-key column, the column keeps
             // the primary-key mark on its projection. If no name was given, one is built from the
             // referenced column's name so that the mark has a projection to sit on.
             if (this.expression != null)
             {
-                var by = this.expression.GetColumnReference();
-                if (by != null && by.IsPrimaryKey)
+                var reference = this.expression.GetColumnReference();
+                if (reference != null && reference.IsPrimaryKey)
                 {
-                    if (s == null)
+                    if (columnName == null)
                     {
-                        this.name = new ColumnName(new ColumnProjection(by.GetName()));
+                        this.name = new ColumnName(new ColumnProjection(reference.GetName()));
                     }
 
                     this.name.GetProjection().PrimaryKeyMark = true;
@@ -135,21 +135,21 @@ namespace Sydadex.Sql
 
         internal override string ToSql(QueryContext c)
         {
-            string s;
+            string columnSql;
             // The expression is cast to ExpressionNode2 without a check. A null expression, as
             // left by the name-only constructors, fails here.
-            var t = this.expression.ToSql(c);
-            var @as = t;
-            s = this.BuildColumnSql(c);
+            var expressionSql = this.expression.ToSql(c);
+            var result = expressionSql;
+            columnSql = this.BuildColumnSql(c);
             // Inside a subquery the expression text is used as is. Outside one, it is formatted
             // with a calculated-column marker, and the primary-key prefix is added to the column
             // text.
             if (!c.IsSubquery())
             {
-                @as = StringUtils.Format(Messages.Get(-594370322), t, Conversions.ToString(Interaction.IIf(this.IsCalculated, Messages.Get(-594370533), string.Empty)));
+                result = StringUtils.Format(Messages.Get(-594370322), expressionSql, Conversions.ToString(Interaction.IIf(this.IsCalculated, Messages.Get(-594370533), string.Empty)));
                 if (this.TieneMarcaPK())
                 {
-                    s = Messages.Get(-594370552) + s;
+                    columnSql = Messages.Get(-594370552) + columnSql;
                 }
             }
 
@@ -157,26 +157,26 @@ namespace Sydadex.Sql
             // text differs from the expression text and is neither empty nor the reserved text.
             if (this.tablePrefix != null)
             {
-                @as = string.Format(Messages.Get(-594366544), this.tablePrefix.ToSql(c), @as);
+                result = string.Format(Messages.Get(-594366544), this.tablePrefix.ToSql(c), result);
             }
-            else if (!(Operators.CompareString(t, s, false) == 0 
-                | Operators.CompareString(s, Messages.Get(-594368160), false) == 0 
-                | Operators.CompareString(s, string.Empty, false) == 0))
+            else if (!(Operators.CompareString(expressionSql, columnSql, false) == 0 
+                | Operators.CompareString(columnSql, Messages.Get(-594368160), false) == 0 
+                | Operators.CompareString(columnSql, string.Empty, false) == 0))
             {
-                @as = @as + Messages.Get(-594370560) + s;
+                result = result + Messages.Get(-594370560) + columnSql;
             }
 
             // Metadata SQL is appended last, and only when it renders non-empty.
             if (this.columnInfo != null)
             {
-                string by = this.columnInfo.ToSql(c);
-                if (!string.IsNullOrEmpty(by))
+                string metadataSql = this.columnInfo.ToSql(c);
+                if (!string.IsNullOrEmpty(metadataSql))
                 {
-                    @as = @as + Messages.Get(-594367989) + by;
+                    result = result + Messages.Get(-594367989) + metadataSql;
                 }
             }
 
-            return @as;
+            return result;
         }
 
         internal bool HasSource()
@@ -199,15 +199,15 @@ namespace Sydadex.Sql
             // Walks the reference chain first, so a column that reaches itself throws before the
             // calculated-column check runs.
             this.SetParent(null);
-            ColumnReference c;
+            ColumnReference reference;
             // A non-calculated column may not reference a calculated one. Only calculated columns
             // can build on other calculated columns.
             if (!this.IsCalculated)
             {
-                foreach (var currentC in this.GetColumnReferences())
+                foreach (var currentReference in this.GetColumnReferences())
                 {
-                    c = currentC;
-                    if (c.GetColumn() != null && c.GetColumn().IsCalculated)
+                    reference = currentReference;
+                    if (reference.GetColumn() != null && reference.GetColumn().IsCalculated)
                     {
                         throw new QueryException(Messages.Get(-594370497));
                     }
@@ -235,12 +235,12 @@ namespace Sydadex.Sql
         internal override IEnumerable<ScriptNode> GetChildNodes()
         {
             var s = this;
-            var c = new object[4];
-            c[0] = this.name;
-            c[1] = this.expression;
-            c[2] = this.columnInfo;
-            c[3] = this.tablePrefix;
-            return s.TrimNodesList(c);
+            var nodes = new object[4];
+            nodes[0] = this.name;
+            nodes[1] = this.expression;
+            nodes[2] = this.columnInfo;
+            nodes[3] = this.tablePrefix;
+            return s.TrimNodesList(nodes);
         }
 
         internal void ValidateCalculatedGrouping()
@@ -249,24 +249,24 @@ namespace Sydadex.Sql
             // compared case-insensitively. No match and two or more matches both throw.
             if (this.IsCalculated)
             {
-                var dt = this.GetSelect();
-                var @do = dt.GetQueryDefinition().GetColumns();
-                var dr = this.GetColumnReferences();
-                foreach (var currentC in dr)
+                var select = this.GetSelect();
+                var queryColumns = select.GetQueryDefinition().GetColumns();
+                var references = this.GetColumnReferences();
+                foreach (var currentReference in references)
                 {
-                    var by = currentC;
+                    var reference = currentReference;
 
                     // Both sides use ToUpperInvariant, so the match does not depend on the current
                     // culture.
-                    var di = @do.Where(col => Operators.CompareString(col.GetAliasName().ToUpperInvariant(), by.GetName().ToUpperInvariant(), false) == 0).ToList();
-                    if (di.Count == 0)
+                    var matches = queryColumns.Where(col => Operators.CompareString(col.GetAliasName().ToUpperInvariant(), reference.GetName().ToUpperInvariant(), false) == 0).ToList();
+                    if (matches.Count == 0)
                     {
                         throw new QueryException(Messages.Get(-594370456));
                     }
 
-                    if (di.Count > 1)
+                    if (matches.Count > 1)
                     {
-                        throw new QueryException(Messages.Get(-594370110) + by.GetName());
+                        throw new QueryException(Messages.Get(-594370110) + reference.GetName());
                     }
                 }
 
@@ -278,41 +278,41 @@ namespace Sydadex.Sql
             var fields = this.GetColumnReferences();
             foreach (var currentReference in fields)
             {
-                var @as = currentReference;
-                if (@as.GetColumn() != null && @as.GetColumn().IsCalculated)
+                var reference = currentReference;
+                if (reference.GetColumn() != null && reference.GetColumn().IsCalculated)
                 {
                     throw new QueryException(StringUtils.Format(Messages.Get(-594370075), 
-                        this.GetAliasName(), @as.GetColumn().GetAliasName()));
+                        this.GetAliasName(), reference.GetColumn().GetAliasName()));
                 }
             }
         }
 
         internal string JoinDependencies(QueryContext c)
         {
-            var enumerable = this.expression.GetReferences()
+            var clauses = this.expression.GetReferences()
                 .SelectMany(v => v.GetPredicates())
                 .SelectMany(tf => tf.GetClauses(c));
             // Distinct removes repeated join clauses before joining, so a predicate reached
             // through two references is written once.
-            return string.Join(Messages.Get(-594366992), enumerable.Distinct());
+            return string.Join(Messages.Get(-594366992), clauses.Distinct());
         }
 
         internal string BuildSelectExpression(QueryContext c)
         {
-            var s = this.expression.ToSql(c);
-            var t = string.Empty;
+            var expressionSql = this.expression.ToSql(c);
+            var prefix = string.Empty;
             if (this.tablePrefix != null)
             {
-                t = this.tablePrefix.ToSql(c) + Messages.Get(-594367430);
+                prefix = this.tablePrefix.ToSql(c) + Messages.Get(-594367430);
             }
 
             // Without a name the expression is emitted bare, with no alias.
             if (this.name == null)
             {
-                return t + s;
+                return prefix + expressionSql;
             }
 
-            return t + string.Format(Messages.Get(-594367097), s, AliasEncorchetado());
+            return prefix + string.Format(Messages.Get(-594367097), expressionSql, AliasEncorchetado());
         }
 
         internal string BuildColumnSql(QueryContext c)
@@ -338,16 +338,16 @@ namespace Sydadex.Sql
                 return this.GetIdentifierExpression().SQL();
             }
 
-            var c = this.GetAliasName();
+            var alias = this.GetAliasName();
             // On Postgres, an alias that is not all lowercase is wrapped in the quote format so
             // its case is kept. Other aliases are quoted only where needed.
             if (this.GetDialect() == SqlDialect.Postgres 
-                && Operators.CompareString(c.ToLowerInvariant(), c, false) != 0)
+                && Operators.CompareString(alias.ToLowerInvariant(), alias, false) != 0)
             {
-                return string.Format(Messages.Get(-594370232), c);
+                return string.Format(Messages.Get(-594370232), alias);
             }
 
-            return ExtensionesDeString.EncorchetaSiToca(c, this.GetDialect());
+            return ExtensionesDeString.EncorchetaSiToca(alias, this.GetDialect());
         }
 
         /// <summary>
@@ -380,10 +380,10 @@ namespace Sydadex.Sql
             // example, the third column gets the prefix followed by "3". A column not found there
             // gets index -1, which gives the prefix followed by "0".
             var table = (NamedTable)this.GetOwnerNode().GetParentNode().GetParentNode();
-            var @as = Messages.Get(-594370236);
-            int c = Enumerable.ToList<Column>(table.GetColumns()).IndexOf(this);
-            var s = Conversions.ToDouble(c.ToString().Trim()) + 1d;
-            return @as + s.ToString(CultureInfo.InvariantCulture);
+            var prefix = Messages.Get(-594370236);
+            int index = Enumerable.ToList<Column>(table.GetColumns()).IndexOf(this);
+            var position = Conversions.ToDouble(index.ToString().Trim()) + 1d;
+            return prefix + position.ToString(CultureInfo.InvariantCulture);
         }
 
         internal int GetOrdinal()
@@ -402,9 +402,9 @@ namespace Sydadex.Sql
                 return false;
             }
 
-            foreach (var currentS in this.EnumerateDimensions())
+            foreach (var dimension in this.EnumerateDimensions())
             {
-                if (!currentS.EsDimension())
+                if (!dimension.EsDimension())
                 {
                     return false;
                 }
@@ -462,45 +462,45 @@ namespace Sydadex.Sql
         {
             // Predicate sources are added after the direct references without removing duplicates,
             // so a table can appear twice in the list.
-            var c = Enumerable.ToList<TableReference>(this.expression.TableReferences());
-            c.AddRange(this.expression.GetPredicates()
+            var references = Enumerable.ToList<TableReference>(this.expression.TableReferences());
+            references.AddRange(this.expression.GetPredicates()
                 .SelectMany(tf => tf.GetSources()));
 
-            return c;
+            return references;
         }
 
         public IEnumerable<ITabla> Tablas()
         {
-            var c = Enumerable.ToList<ITabla>(this.GetTableReferences()
+            var tables = Enumerable.ToList<ITabla>(this.GetTableReferences()
                 .Select(t => t.Tabla).Distinct());
-            c.AddRange(this.expression.GetPredicates()
+            tables.AddRange(this.expression.GetPredicates()
                 .SelectMany(tf => tf.GetDistinctTables()));
             // Duplicates remain after both lists are combined, so SelectItem.DistinctTables does
             // the final merge.
-            return SelectItem.DistinctTables(c);
+            return SelectItem.DistinctTables(tables);
         }
 
         public string CodigoBingoSql()
         {
-            var s = this.expression;
+            var columnExpression = this.expression;
             // A fresh context in SqlOptions.None renders the bare expression, outside any
             // query-specific mode.
             var c = new QueryContext();
             c.SetMode(SqlOptions.None);
-            return s.ToSql(c);
+            return columnExpression.ToSql(c);
         }
 
-        internal bool IsOnlyFromTable(ITabla c)
+        internal bool IsOnlyFromTable(ITabla table)
         {
             return Enumerable.ToList(this.expression.TableReferences())
-                .TrueForAll(s => this.GetSelect().AddJoinPair(c, s.Tabla));
+                .TrueForAll(s => this.GetSelect().AddJoinPair(table, s.Tabla));
         }
 
-        private void SetParent(Column c)
+        private void SetParent(Column root)
         {
             // Reaching this column again through its references means a cycle, which throws with
             // the column's alias.
-            if (c == this || this.settingParent)
+            if (root == this || this.settingParent)
             {
                 throw new QueryException(Messages.Get(-594370189) + this.GetAliasName());
             }
@@ -508,25 +508,25 @@ namespace Sydadex.Sql
             this.settingParent = true;
             try
             {
-            var new_byPks = this.GetColumnReferences().Where(expr => expr.GetColumn() != null)
+            var referencedColumns = this.GetColumnReferences().Where(expr => expr.GetColumn() != null)
                 .Select(baseExpr => baseExpr.GetColumn()).ToList();
 
-            new_byPks.ForEach(s => 
+            referencedColumns.ForEach(s => 
             {
-                Column t = s;
+                Column column = s;
                 Column parent;
                 // The top-level call passes null, and this column becomes the parent of its direct
                 // references. Deeper calls pass the original root down, so any path back to the
                 // root is detected.
-                if (c == null)
+                if (root == null)
                 {
                     parent = this;
                 }
                 else
                 {
-                    parent = c;
+                    parent = root;
                 }
-                t.SetParent(parent);
+                column.SetParent(parent);
             });
             }
             finally
@@ -555,13 +555,13 @@ namespace Sydadex.Sql
             var quotedAlias = ExtensionesDeString.EncorchetaSiToca(
                 ExtensionesDeString.Desencorcheta(this.AliasEncorchetado(), this.GetDialect()), this.GetDialect());
 
-            IEnumerable<SelectItem> @bw = this.GetSelect().GetGroups();
+            IEnumerable<SelectItem> groups = this.GetSelect().GetGroups();
             if (!this.EsDimension())
             {
                 return this.expression.SQL();
             }
 
-            var comparedDetails = Enumerable.ToList(Enumerable.Select(Enumerable.Where(@bw, d => d.Columns.Contains(this))
+            var comparedDetails = Enumerable.ToList(Enumerable.Select(Enumerable.Where(groups, d => d.Columns.Contains(this))
                 , d => string.Format(Messages.Get(-594367396), d.GetName(), quotedAlias)));
 
             // One matching group returns its entry alone. Zero or several matches are joined and
@@ -571,45 +571,45 @@ namespace Sydadex.Sql
                 return Enumerable.Single(comparedDetails);
             }
 
-            var @by = string.Join(Messages.Get(-594367089), comparedDetails);
-            return string.Format(Messages.Get(-594368837), @by);
+            var joined = string.Join(Messages.Get(-594367089), comparedDetails);
+            return string.Format(Messages.Get(-594368837), joined);
         }
 
-        internal string BuildAggregateSql(SelectItem c, IEnumerable<SelectItem> s)
+        internal string BuildAggregateSql(SelectItem group, IEnumerable<SelectItem> previousGroups)
         {
             var quotedName = ExtensionesDeString.EncorchetaSiToca(
                 ExtensionesDeString.Desencorcheta(this.AliasEncorchetado(), this.GetDialect()), this.GetDialect());
-            IEnumerable<string> @as = Enumerable.Select(Enumerable.Where(s
+            IEnumerable<string> details = Enumerable.Select(Enumerable.Where(previousGroups
                 , detail => detail.Columns.Contains(this))
                 , detail => string.Format(Messages.Get(-594367396), detail.GetName(), quotedName));
             // Null means no detail contains this column. Callers must handle null, not an empty
             // string.
-            if (Enumerable.Count(@as) == 0)
+            if (Enumerable.Count(details) == 0)
             {
                 return null;
             }
 
-            if (Enumerable.Count(@as) == 1)
+            if (Enumerable.Count(details) == 1)
             {
                 return string.Format(Messages.Get(-594368849)
-                    , c.GetName(), quotedName, Enumerable.Single(@as));
+                    , group.GetName(), quotedName, Enumerable.Single(details));
             }
 
-            var by = string.Join(Messages.Get(-594367089), @as);
+            var joined = string.Join(Messages.Get(-594367089), details);
             return string.Format(Messages.Get(-594368803)
-                , c.GetName(), quotedName, by);
+                , group.GetName(), quotedName, joined);
         }
 
-        internal string BuildAliasedSql(string c)
+        internal string BuildAliasedSql(string prefix)
         {
             // The value SQL is built with a fresh default context, not the caller's.
-            var s = new QueryContext();
+            var context = new QueryContext();
             if (this.EsDimension())
             {
-                return StringUtils.Format(Messages.Get(-594367396), c, this.AliasEncorchetado());
+                return StringUtils.Format(Messages.Get(-594367396), prefix, this.AliasEncorchetado());
             }
 
-            return StringUtils.Format(Messages.Get(-594367097), this.BuildValueSql(s), 
+            return StringUtils.Format(Messages.Get(-594367097), this.BuildValueSql(context), 
                 this.AliasEncorchetado());
         }
 
