@@ -6,8 +6,8 @@ using System.Text;
 namespace Sydadex.Sql {
 	public abstract partial class DMLStm : SqlStm {
 		#region Constructores (2)
-		internal DMLStm(InstructionType c) : base(c) { }
-		internal DMLStm(InstructionType c, CommentTarget s) : base(c, s) { }
+		internal DMLStm(InstructionType tipo) : base(tipo) { }
+		internal DMLStm(InstructionType tipo, CommentTarget identificador) : base(tipo, identificador) { }
 		#endregion Constructores
 		#region Métodos Privados (1)
 
@@ -16,65 +16,65 @@ namespace Sydadex.Sql {
 		/// supplies the nodes.
 		/// </summary>
 		private IEnumerable<ScriptNode> GetStatementNodes() {
-			Join ab;
+			Join join;
 			if (this is Join) {
-				ab = (Join)this;
-				if (ab.FirstTable.cin != null) // si la primera tabla fue unida con otras
-					return ab.FirstTable.cin.elm();
-				return new ScriptNode[] { ab.FirstTable };
+				join = (Join)this;
+				if (join.FirstTable.cin != null) // si la primera tabla fue unida con otras
+					return join.FirstTable.cin.elm();
+				return new ScriptNode[] { join.FirstTable };
 			}
 			return new ScriptNode[] { this };
 		}
 
 		#endregion Métodos Privados
 
-		internal string BuildScript (QueryContext e, Logger h) {
-			StringBuilder c = new StringBuilder();
+		internal string BuildScript (QueryContext context, Logger logger) {
+			StringBuilder sb = new StringBuilder();
 			int k = 0;
 			// Logging is on only for a subquery context with a logger that allows instruction
-			// logs, so h is non-null wherever n is true.
-			int b = (!e.IsSubquery() || h == null || !h.IncluirLogInstruciones()) ? 0 : 1;
-			bool n = (b == 1);
-			if (n) {
-				c.AppendLine("--=======================================================");
-				c.AppendLine("--=|                     Resultados                      |=");
-				c.AppendLine("--=======================================================");
-				c.AppendLine("--=|                Parámetro              |   Valor   |=");
-				c.AppendLine("--=======================================================");
+			// logs, so logger is non-null wherever logging is true.
+			int logFlag = (!context.IsSubquery() || logger == null || !logger.IncluirLogInstruciones()) ? 0 : 1;
+			bool logging = (logFlag == 1);
+			if (logging) {
+				sb.AppendLine("--=======================================================");
+				sb.AppendLine("--=|                     Resultados                      |=");
+				sb.AppendLine("--=======================================================");
+				sb.AppendLine("--=|                Parámetro              |   Valor   |=");
+				sb.AppendLine("--=======================================================");
 
-				c.AppendLine();
+				sb.AppendLine();
 			}
 			int g;
-			foreach (ScriptNode a in GetStatementNodes()) {
-				if (n && a is DMLStm) {
+			foreach (ScriptNode node in GetStatementNodes()) {
+				if (logging && node is DMLStm) {
 					g = 0;
 					// Left(50) keeps names inside the 50-wide column of the header box.
-					c.AppendLine(string.Format("--=| Stm:            {0,50} |=", ((DMLStm)a).Nombre().Left(50)));
-					c.AppendLine(string.Format("--=| Main Identifier {0,50} |=", ((DMLStm)a).IdentificadorPrincipal().Left(50)));
-					var j = ((DMLStm)a).RenderStatements(e);
-					foreach (string d in j) {
+					sb.AppendLine(string.Format("--=| Stm:            {0,50} |=", ((DMLStm)node).Nombre().Left(50)));
+					sb.AppendLine(string.Format("--=| Main Identifier {0,50} |=", ((DMLStm)node).IdentificadorPrincipal().Left(50)));
+					var results = ((DMLStm)node).RenderStatements(context);
+					foreach (string result in results) {
 						// k counts results across all statements and g within one: statements with
 						// 2 and 1 results give k 1,2,3 and g 1,2,1.
 						k++;
 						g++;
-						if (j.Count() > 1)
-							c.AppendLine();
-						c.AppendLine(String.Format("--=| Resultado:      {0,28} |=", k));
-						c.AppendLine(String.Format("--=| Resultado:      {0,28} |=", "#1".Left(8)));
-						c.AppendLine(String.Format("--=| Resultado:      {0,28} |=", g));
-						if (h.onEnter != null)
-							c.AppendLine(h.onEnter.Body.Render(e));
-						c.AppendLine(d);
-						if (h.onExit != null) 
-							c.AppendLine(h.onExit.Body.Render(e));
+						if (results.Count() > 1)
+							sb.AppendLine();
+						sb.AppendLine(String.Format("--=| Resultado:      {0,28} |=", k));
+						sb.AppendLine(String.Format("--=| Resultado:      {0,28} |=", "#1".Left(8)));
+						sb.AppendLine(String.Format("--=| Resultado:      {0,28} |=", g));
+						if (logger.onEnter != null)
+							sb.AppendLine(logger.onEnter.Body.Render(context));
+						sb.AppendLine(result);
+						if (logger.onExit != null) 
+							sb.AppendLine(logger.onExit.Body.Render(context));
 					}
 				}
 				else {
-					c.AppendLine(a.Render(e));
+					sb.AppendLine(node.Render(context));
 				}
 			}
 			
-			return c.ToString().TrimCrLf();
+			return sb.ToString().TrimCrLf();
 		}
 
 		public string IdentificadorPrincipal() {

@@ -35,7 +35,7 @@ namespace Sydadex.Sql
         /// <summary>
         /// Constructor para instanciar columnas a partir de una subconsulta
         /// </summary>
-        public TableReference2(bool distinct, TableIdentifier tbl, ColumnRef2 cols, SubqueryScope seltop)
+        public TableReference2(bool distinct, TableIdentifier tbl, ColumnRef2 cols, SubqueryScope scope)
         {
             SetTable(null);
             insertColumns = null;
@@ -43,7 +43,7 @@ namespace Sydadex.Sql
             this.distinct = distinct;
             SetTable(tbl);
             insertColumns = cols;
-            subqueryScope = seltop;
+            subqueryScope = scope;
         }
 
         /// <summary>
@@ -92,10 +92,10 @@ namespace Sydadex.Sql
                 return GetDeclaredTable().Source.GetColumns();
             }
             //Obtenemos las columnas que se usan de esta tabla en las otras referencias
-            List<ExecutionScope> _Columnas = GetBatch().GetScopes().Where(C => C.GetTableReference() != this && C.GetTableName().ToUpperInvariant() == GetTable().NombreCompleto.ToUpperInvariant()).ToList();
+            List<ExecutionScope> otherScopes = GetBatch().GetScopes().Where(C => C.GetTableReference() != this && C.GetTableName().ToUpperInvariant() == GetTable().NombreCompleto.ToUpperInvariant()).ToList();
             // Names are compared upper-cased invariantly, this reference is skipped so it does not
             // read itself, and Distinct removes columns shared by several references.
-            return _Columnas.Select(F => F.GetTableReference()).Where(R => R.selectStatement != null || R.insertColumns != null || R.GetDeclaredTable() != null).SelectMany(R => R.GetColumns()).Distinct().ToList();
+            return otherScopes.Select(F => F.GetTableReference()).Where(R => R.selectStatement != null || R.insertColumns != null || R.GetDeclaredTable() != null).SelectMany(R => R.GetColumns()).Distinct().ToList();
         }
         /// <summary>
         /// Devuelve una referencia a las cláusulas de columna que se enuncian en el SELECT
@@ -181,10 +181,10 @@ namespace Sydadex.Sql
         }
         internal string GetShortName()
         {
-            string sTbl = GetFullName();
+            string fullName = GetFullName();
             // Keeps the part after the last dot, so "db.dbo.T" gives "T"; an empty full name gives
             // an empty string.
-            return sTbl.Split('.').Last();
+            return fullName.Split('.').Last();
 
         }
         public string GetOwnerName()
@@ -202,8 +202,8 @@ namespace Sydadex.Sql
         internal override IEnumerable<ScriptNode> GetChildNodes()
         {
             // Unset parts are dropped so callers never walk a null child.
-            var L = new ScriptNode[] { GetTable(), selectStatement, insertColumns, subqueryScope };
-            return L.Where(C => C != null).ToList();
+            var nodes = new ScriptNode[] { GetTable(), selectStatement, insertColumns, subqueryScope };
+            return nodes.Where(C => C != null).ToList();
         }
 
         public override ICatalogo Catalogo()
