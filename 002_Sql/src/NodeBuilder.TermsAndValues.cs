@@ -7,7 +7,7 @@ using Sydadex.Sql.DataSources;
 using Microsoft.VisualBasic.CompilerServices;
 
 /// <summary>
-/// Each override turns one grammar rule into a value; c holds that rule's parsed items in source
+/// Each override turns one grammar rule into a value; tokens hold that rule's parsed items in source
 /// order, so every index here is a position in the rule and must follow any change to the grammar.
 /// </summary>
 sealed partial class NodeBuilder : NodeVisitor
@@ -16,7 +16,7 @@ sealed partial class NodeBuilder : NodeVisitor
     /// Keyword rules return fixed strings from the message table, so the reduced value does not
     /// depend on the token text.
     /// </summary>
-    protected override object ReduceKeywordFirst(IEnumerable<ParseItem> c)
+    protected override object ReduceKeywordFirst(IEnumerable<ParseItem> tokens)
     {
         return Messages.cqf(-594376177);
     }
@@ -25,47 +25,47 @@ sealed partial class NodeBuilder : NodeVisitor
     /// Reduces to a real empty string, not null, so callers can use the result without a null
     /// check.
     /// </summary>
-    protected override object ReduceEmptyString(IEnumerable<ParseItem> c)
+    protected override object ReduceEmptyString(IEnumerable<ParseItem> tokens)
     {
         return string.Empty;
     }
 
-    protected override object ReduceKeywordSecond(IEnumerable<ParseItem> c)
+    protected override object ReduceKeywordSecond(IEnumerable<ParseItem> tokens)
     {
         return Messages.cqf(-594376104);
     }
 
-    protected override object ReduceKeywordThird(IEnumerable<ParseItem> c)
+    protected override object ReduceKeywordThird(IEnumerable<ParseItem> tokens)
     {
         return Messages.cqf(-594376114);
     }
 
-    protected override object ReduceKeywordFourth(IEnumerable<ParseItem> c)
+    protected override object ReduceKeywordFourth(IEnumerable<ParseItem> tokens)
     {
         return Messages.cqf(-594376124);
     }
 
-    protected override object ReduceKeywordFifth(IEnumerable<ParseItem> c)
+    protected override object ReduceKeywordFifth(IEnumerable<ParseItem> tokens)
     {
         return Messages.cqf(-594376080);
     }
 
-    protected override object ReduceKeywordSixth(IEnumerable<ParseItem> c)
+    protected override object ReduceKeywordSixth(IEnumerable<ParseItem> tokens)
     {
         return Messages.cqf(-594376081);
     }
 
-    protected override object ReduceFalse(IEnumerable<ParseItem> c)
+    protected override object ReduceFalse(IEnumerable<ParseItem> tokens)
     {
         return false;
     }
 
-    protected override object ReduceTrue(IEnumerable<ParseItem> c)
+    protected override object ReduceTrue(IEnumerable<ParseItem> tokens)
     {
         return true;
     }
 
-    protected override object ReduceTrueAlternate(IEnumerable<ParseItem> c)
+    protected override object ReduceTrueAlternate(IEnumerable<ParseItem> tokens)
     {
         return true;
     }
@@ -74,599 +74,599 @@ sealed partial class NodeBuilder : NodeVisitor
     /// Wraps the single root node, the first item, in a view list; a missing item gives null from
     /// ElementAtOrDefault and then a NullReferenceException on Value.
     /// </summary>
-    protected override object ReduceScriptNode(IEnumerable<ParseItem> c)
+    protected override object ReduceScriptNode(IEnumerable<ParseItem> tokens)
     {
-        return new ScriptNodeViewList((ScriptNode)c.ElementAtOrDefault(0).Value);
+        return new ScriptNodeViewList((ScriptNode)tokens.ElementAtOrDefault(0).Value);
     }
 
     /// <summary>
     /// The list helper takes all items of the rule, not one position, so separators and repeated
     /// elements are handled in that helper.
     /// </summary>
-    protected override object ReduceNodeList(IEnumerable<ParseItem> c)
+    protected override object ReduceNodeList(IEnumerable<ParseItem> tokens)
     {
-        return ScriptNodeList<ScriptNode>.Consolidate(c);
+        return ScriptNodeList<ScriptNode>.Consolidate(tokens);
     }
 
-    protected override object ReducePassFirst(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirst(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstB(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstB(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstC(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstC(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstD(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstD(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceComment(IEnumerable<ParseItem> c)
+    protected override object ReduceComment(IEnumerable<ParseItem> tokens)
     {
         // The commented node is at index 1 and the comment text is the raw token value at index 3,
         // read through Raw and not reduced through Value.
-        return new CommentStatement((ScriptNode)c.ElementAtOrDefault(1).Value, Conversions.ToString(c.ElementAtOrDefault(3).Raw));
+        return new CommentStatement((ScriptNode)tokens.ElementAtOrDefault(1).Value, Conversions.ToString(tokens.ElementAtOrDefault(3).Raw));
     }
 
-    protected override object ReducePassSecond(IEnumerable<ParseItem> c)
+    protected override object ReducePassSecond(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(1).Value;
+        return tokens.ElementAtOrDefault(1).Value;
     }
 
-    protected override object ReducePassSecondB(IEnumerable<ParseItem> c)
+    protected override object ReducePassSecondB(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(1).Value;
+        return tokens.ElementAtOrDefault(1).Value;
     }
 
-    protected override object ReducePassSecondC(IEnumerable<ParseItem> c)
+    protected override object ReducePassSecondC(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(1).Value;
+        return tokens.ElementAtOrDefault(1).Value;
     }
 
-    protected override object ReducePassSecondD(IEnumerable<ParseItem> c)
+    protected override object ReducePassSecondD(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(1).Value;
+        return tokens.ElementAtOrDefault(1).Value;
     }
 
-    protected override object ReduceTriple(IEnumerable<ParseItem> c)
+    protected override object ReduceTriple(IEnumerable<ParseItem> tokens)
     {
-        return new InValues((CompositePredicate)c.ElementAtOrDefault(0).Value, (TableOptions)c.ElementAtOrDefault(1).Value, (ItemWrapper2)c.ElementAtOrDefault(2).Value);
+        return new InValues((CompositePredicate)tokens.ElementAtOrDefault(0).Value, (TableOptions)tokens.ElementAtOrDefault(1).Value, (ItemWrapper2)tokens.ElementAtOrDefault(2).Value);
     }
 
     /// <summary>
     /// Same node as ReduceTriple but the rule has no leading predicate, so null is passed and the
     /// other items move down one position.
     /// </summary>
-    protected override object ReducePairNullable(IEnumerable<ParseItem> c)
+    protected override object ReducePairNullable(IEnumerable<ParseItem> tokens)
     {
-        return new InValues(null, (TableOptions)c.ElementAtOrDefault(0).Value, (ItemWrapper2)c.ElementAtOrDefault(1).Value);
+        return new InValues(null, (TableOptions)tokens.ElementAtOrDefault(0).Value, (ItemWrapper2)tokens.ElementAtOrDefault(1).Value);
     }
 
     /// <summary>
     /// Both bounds go through Conversions.ToInteger, which throws when a reduced value is not
     /// numeric; no ordering between the two bounds is enforced here.
     /// </summary>
-    protected override object ReduceRange(IEnumerable<ParseItem> c)
+    protected override object ReduceRange(IEnumerable<ParseItem> tokens)
     {
-        return new RangeNode(Conversions.ToInteger(c.ElementAtOrDefault(2).Value), Conversions.ToInteger(c.ElementAtOrDefault(4).Value));
+        return new RangeNode(Conversions.ToInteger(tokens.ElementAtOrDefault(2).Value), Conversions.ToInteger(tokens.ElementAtOrDefault(4).Value));
     }
 
-    protected override object ReduceItemList(IEnumerable<ParseItem> c)
+    protected override object ReduceItemList(IEnumerable<ParseItem> tokens)
     {
-        return ScriptNodeList<StatementBlock>.Consolidate(c);
+        return ScriptNodeList<StatementBlock>.Consolidate(tokens);
     }
 
-    protected override object ReduceItemWrap(IEnumerable<ParseItem> c)
+    protected override object ReduceItemWrap(IEnumerable<ParseItem> tokens)
     {
-        return new ItemWrapper((StatementBlock)c.ElementAtOrDefault(0).Value);
+        return new ItemWrapper((StatementBlock)tokens.ElementAtOrDefault(0).Value);
     }
 
-    protected override object ReduceStatementCastA(IEnumerable<ParseItem> c)
+    protected override object ReduceStatementCastA(IEnumerable<ParseItem> tokens)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).Value;
+        return (IScriptLines)tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceStatementCastB(IEnumerable<ParseItem> c)
+    protected override object ReduceStatementCastB(IEnumerable<ParseItem> tokens)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).Value;
+        return (IScriptLines)tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceStatementCastC(IEnumerable<ParseItem> c)
+    protected override object ReduceStatementCastC(IEnumerable<ParseItem> tokens)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).Value;
+        return (IScriptLines)tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceStatementCastD(IEnumerable<ParseItem> c)
+    protected override object ReduceStatementCastD(IEnumerable<ParseItem> tokens)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).Value;
+        return (IScriptLines)tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceStatementCastE(IEnumerable<ParseItem> c)
+    protected override object ReduceStatementCastE(IEnumerable<ParseItem> tokens)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).Value;
+        return (IScriptLines)tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceStatementCastF(IEnumerable<ParseItem> c)
+    protected override object ReduceStatementCastF(IEnumerable<ParseItem> tokens)
     {
-        return (IScriptLines)c.ElementAtOrDefault(0).Value;
+        return (IScriptLines)tokens.ElementAtOrDefault(0).Value;
     }
 
     /// <summary>
     /// Optional parts of the grammar that are absent reduce to null; constructors receiving them
     /// must accept null.
     /// </summary>
-    protected override object ReduceNull(IEnumerable<ParseItem> c)
+    protected override object ReduceNull(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReducePassFirstE(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstE(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceCondition(IEnumerable<ParseItem> c)
+    protected override object ReduceCondition(IEnumerable<ParseItem> tokens)
     {
         // The boolean flag is item 1 but is passed as the second argument, between the operands at
         // items 2 and 3.
-        return new ValueListNode((JoinClause2)c.ElementAtOrDefault(2).Value, Conversions.ToBoolean(c.ElementAtOrDefault(1).Value), (JoinClause2)c.ElementAtOrDefault(3).Value);
+        return new ValueListNode((JoinClause2)tokens.ElementAtOrDefault(2).Value, Conversions.ToBoolean(tokens.ElementAtOrDefault(1).Value), (JoinClause2)tokens.ElementAtOrDefault(3).Value);
     }
 
-    protected override object ReduceNullB(IEnumerable<ParseItem> c)
+    protected override object ReduceNullB(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReducePassSecondE(IEnumerable<ParseItem> c)
+    protected override object ReducePassSecondE(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(1).Value;
+        return tokens.ElementAtOrDefault(1).Value;
     }
 
-    protected override object ReduceFalseB(IEnumerable<ParseItem> c)
+    protected override object ReduceFalseB(IEnumerable<ParseItem> tokens)
     {
         return false;
     }
 
-    protected override object ReduceTrueB(IEnumerable<ParseItem> c)
+    protected override object ReduceTrueB(IEnumerable<ParseItem> tokens)
     {
         return true;
     }
 
-    protected override object ReducePassFirstF(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstF(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstG(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstG(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstH(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstH(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassSecondF(IEnumerable<ParseItem> c)
+    protected override object ReducePassSecondF(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(1).Value;
+        return tokens.ElementAtOrDefault(1).Value;
     }
 
-    protected override object ReduceDeclareDatabase(IEnumerable<ParseItem> c)
+    protected override object ReduceDeclareDatabase(IEnumerable<ParseItem> tokens)
     {
         // Item 0 is the keyword; items 1 to 5 fill the declaration in order, and each cast throws
         // InvalidCastException if the grammar yields another node type at that position.
-        return new DeclareDatabase((DatabaseName)c.ElementAtOrDefault(1).Value, (IDataSource)c.ElementAtOrDefault(2).Value, (TableDefinition)c.ElementAtOrDefault(3).Value, (ValuesClause)c.ElementAtOrDefault(4).Value, (ColumnBinding)c.ElementAtOrDefault(5).Value);
+        return new DeclareDatabase((DatabaseName)tokens.ElementAtOrDefault(1).Value, (IDataSource)tokens.ElementAtOrDefault(2).Value, (TableDefinition)tokens.ElementAtOrDefault(3).Value, (ValuesClause)tokens.ElementAtOrDefault(4).Value, (ColumnBinding)tokens.ElementAtOrDefault(5).Value);
     }
 
-    protected override object ReduceInsertClause(IEnumerable<ParseItem> c)
+    protected override object ReduceInsertClause(IEnumerable<ParseItem> tokens)
     {
-        return new InsertClause((InsertSource)c.ElementAtOrDefault(2).Value);
+        return new InsertClause((InsertSource)tokens.ElementAtOrDefault(2).Value);
     }
 
-    protected override object ReduceIdentifier(IEnumerable<ParseItem> c)
+    protected override object ReduceIdentifier(IEnumerable<ParseItem> tokens)
     {
-        return new Identifier(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
+        return new Identifier(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw));
     }
 
-    protected override object ReduceInsertSource(IEnumerable<ParseItem> c)
+    protected override object ReduceInsertSource(IEnumerable<ParseItem> tokens)
     {
-        return new InsertSource((Identifier)c.ElementAtOrDefault(0).Value, (SelectStm)c.ElementAtOrDefault(2).Value);
+        return new InsertSource((Identifier)tokens.ElementAtOrDefault(0).Value, (SelectStm)tokens.ElementAtOrDefault(2).Value);
     }
 
-    protected override object ReduceInsertList(IEnumerable<ParseItem> c)
+    protected override object ReduceInsertList(IEnumerable<ParseItem> tokens)
     {
-        return ScriptNodeList<InsertSource>.Consolidate(c);
+        return ScriptNodeList<InsertSource>.Consolidate(tokens);
     }
 
-    protected override object ReduceValuesClause(IEnumerable<ParseItem> c)
+    protected override object ReduceValuesClause(IEnumerable<ParseItem> tokens)
     {
-        return new ValuesClause((InsertSource)c.ElementAtOrDefault(1).Value);
+        return new ValuesClause((InsertSource)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceColumnBinding(IEnumerable<ParseItem> c)
+    protected override object ReduceColumnBinding(IEnumerable<ParseItem> tokens)
     {
         // Items 2 and 5 carry the values; the items between them are fixed tokens of the rule.
-        return new ColumnBinding((TextLiteral)c.ElementAtOrDefault(2).Value, (ItemReference)c.ElementAtOrDefault(5).Value);
+        return new ColumnBinding((TextLiteral)tokens.ElementAtOrDefault(2).Value, (ItemReference)tokens.ElementAtOrDefault(5).Value);
     }
 
-    protected override object ReduceColumnList(IEnumerable<ParseItem> c)
+    protected override object ReduceColumnList(IEnumerable<ParseItem> tokens)
     {
-        return new ColumnList((ColumnBinding)c.ElementAtOrDefault(1).Value);
+        return new ColumnList((ColumnBinding)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceOptionListFilled(IEnumerable<ParseItem> c)
+    protected override object ReduceOptionListFilled(IEnumerable<ParseItem> tokens)
     {
-        return new OptionList((ItemReference)c.ElementAtOrDefault(2).Value);
+        return new OptionList((ItemReference)tokens.ElementAtOrDefault(2).Value);
     }
 
     /// <summary>
     /// The filled and empty rules both yield an OptionList object, not null, so consumers get the
     /// same type either way.
     /// </summary>
-    protected override object ReduceOptionListEmpty(IEnumerable<ParseItem> c)
+    protected override object ReduceOptionListEmpty(IEnumerable<ParseItem> tokens)
     {
         return new OptionList();
     }
 
-    protected override object ReduceBusinessItem(IEnumerable<ParseItem> c)
+    protected override object ReduceBusinessItem(IEnumerable<ParseItem> tokens)
     {
         // Item 2 is skipped; the definition is item 3, and items 4 and 5 may be null where their
         // optional rules reduce to null.
-        return new BusinessItem((ItemName)c.ElementAtOrDefault(0).Value, (JoinClause2)c.ElementAtOrDefault(1).Value, (BusinessItemDefinition)c.ElementAtOrDefault(3).Value, (HavingClause)c.ElementAtOrDefault(4).Value, (OptionList)c.ElementAtOrDefault(5).Value);
+        return new BusinessItem((ItemName)tokens.ElementAtOrDefault(0).Value, (JoinClause2)tokens.ElementAtOrDefault(1).Value, (BusinessItemDefinition)tokens.ElementAtOrDefault(3).Value, (HavingClause)tokens.ElementAtOrDefault(4).Value, (OptionList)tokens.ElementAtOrDefault(5).Value);
     }
 
-    protected override object ReducePassFirstI(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstI(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceNullC(IEnumerable<ParseItem> c)
+    protected override object ReduceNullC(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReduceBusinessItemA(IEnumerable<ParseItem> c)
+    protected override object ReduceBusinessItemA(IEnumerable<ParseItem> tokens)
     {
-        return new BusinessItemDefinition((ScriptNode)c.ElementAtOrDefault(0).Value);
+        return new BusinessItemDefinition((ScriptNode)tokens.ElementAtOrDefault(0).Value);
     }
 
     /// <summary>
     /// This rule has a leading token, so the definition body is item 1 instead of item 0 as in the
     /// A and C variants.
     /// </summary>
-    protected override object ReduceBusinessItemB(IEnumerable<ParseItem> c)
+    protected override object ReduceBusinessItemB(IEnumerable<ParseItem> tokens)
     {
-        return new BusinessItemDefinition((ScriptNode)c.ElementAtOrDefault(1).Value);
+        return new BusinessItemDefinition((ScriptNode)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceBusinessItemC(IEnumerable<ParseItem> c)
+    protected override object ReduceBusinessItemC(IEnumerable<ParseItem> tokens)
     {
-        return new BusinessItemDefinition((ScriptNode)c.ElementAtOrDefault(0).Value);
+        return new BusinessItemDefinition((ScriptNode)tokens.ElementAtOrDefault(0).Value);
     }
 
-    protected override object ReduceItemName(IEnumerable<ParseItem> c)
+    protected override object ReduceItemName(IEnumerable<ParseItem> tokens)
     {
-        return new ItemName(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
+        return new ItemName(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw));
     }
 
-    protected override object ReduceBusinessItemList(IEnumerable<ParseItem> c)
+    protected override object ReduceBusinessItemList(IEnumerable<ParseItem> tokens)
     {
-        return ScriptNodeList<BusinessItem>.Consolidate(c);
+        return ScriptNodeList<BusinessItem>.Consolidate(tokens);
     }
 
-    protected override object ReduceItemReference(IEnumerable<ParseItem> c)
+    protected override object ReduceItemReference(IEnumerable<ParseItem> tokens)
     {
-        return new ItemReference((BusinessItem)c.ElementAtOrDefault(0).Value);
+        return new ItemReference((BusinessItem)tokens.ElementAtOrDefault(0).Value);
     }
 
-    protected override object ReduceTextLiteral(IEnumerable<ParseItem> c)
+    protected override object ReduceTextLiteral(IEnumerable<ParseItem> tokens)
     {
-        return new TextLiteral(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
+        return new TextLiteral(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw));
     }
 
-    protected override object ReducePassFirstJ(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstJ(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceNullD(IEnumerable<ParseItem> c)
+    protected override object ReduceNullD(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReducePassFirstK(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstK(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceNullE(IEnumerable<ParseItem> c)
+    protected override object ReduceNullE(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReducePassFirstL(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstL(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceNullF(IEnumerable<ParseItem> c)
+    protected override object ReduceNullF(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReduceExpressionPair(IEnumerable<ParseItem> c)
+    protected override object ReduceExpressionPair(IEnumerable<ParseItem> tokens)
     {
-        return new ProcedureCallNode((IdentifierNode)c.ElementAtOrDefault(0).Value, (ProcedureNodeList)c.ElementAtOrDefault(1).Value);
+        return new ProcedureCallNode((IdentifierNode)tokens.ElementAtOrDefault(0).Value, (ProcedureNodeList)tokens.ElementAtOrDefault(1).Value);
     }
 
     /// <summary>
     /// Single-argument form: the procedure is at index 1, after a leading token.
     /// </summary>
-    protected override object ReduceExpressionSingle(IEnumerable<ParseItem> c)
+    protected override object ReduceExpressionSingle(IEnumerable<ParseItem> tokens)
     {
-        return new ProcedureCallNode((ProcedureNode)c.ElementAtOrDefault(1).Value);
+        return new ProcedureCallNode((ProcedureNode)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceNullG(IEnumerable<ParseItem> c)
-    {
-        return null;
-    }
-
-    protected override object ReduceFromClause(IEnumerable<ParseItem> c)
-    {
-        return new FromClause((FromSelectNode)c.ElementAtOrDefault(1).Value, (ProcedureNodeList)c.ElementAtOrDefault(3).Value);
-    }
-
-    protected override object ReduceNullH(IEnumerable<ParseItem> c)
+    protected override object ReduceNullG(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReducePassSecondG(IEnumerable<ParseItem> c)
+    protected override object ReduceFromClause(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(1).Value;
+        return new FromClause((FromSelectNode)tokens.ElementAtOrDefault(1).Value, (ProcedureNodeList)tokens.ElementAtOrDefault(3).Value);
     }
 
-    protected override object ReduceTableRef(IEnumerable<ParseItem> c)
+    protected override object ReduceNullH(IEnumerable<ParseItem> tokens)
     {
-        return new ScriptStatementList((ProcedureCallNode)c.ElementAtOrDefault(0).Value);
+        return null;
     }
 
-    protected override object ReduceExpressionListAll(IEnumerable<ParseItem> c)
+    protected override object ReducePassSecondG(IEnumerable<ParseItem> tokens)
     {
-        return ScriptNodeList<ProcedureCallNode>.Consolidate(c);
+        return tokens.ElementAtOrDefault(1).Value;
     }
 
-    protected override object ReduceExpressionListAgain(IEnumerable<ParseItem> c)
+    protected override object ReduceTableRef(IEnumerable<ParseItem> tokens)
     {
-        return ScriptNodeList<ProcedureCallNode>.Consolidate(c);
+        return new ScriptStatementList((ProcedureCallNode)tokens.ElementAtOrDefault(0).Value);
     }
 
-    protected override object ReduceSelectExpression(IEnumerable<ParseItem> c)
+    protected override object ReduceExpressionListAll(IEnumerable<ParseItem> tokens)
+    {
+        return ScriptNodeList<ProcedureCallNode>.Consolidate(tokens);
+    }
+
+    protected override object ReduceExpressionListAgain(IEnumerable<ParseItem> tokens)
+    {
+        return ScriptNodeList<ProcedureCallNode>.Consolidate(tokens);
+    }
+
+    protected override object ReduceSelectExpression(IEnumerable<ParseItem> tokens)
     {
         // Items 3 and 4 are skipped; the statement list is item 5.
-        return new ProcedureNode((IdentifierNode)c.ElementAtOrDefault(0).Value, (FromClause)c.ElementAtOrDefault(1).Value, (GroupClause)c.ElementAtOrDefault(2).Value, (ScriptStatementList)c.ElementAtOrDefault(5).Value);
+        return new ProcedureNode((IdentifierNode)tokens.ElementAtOrDefault(0).Value, (FromClause)tokens.ElementAtOrDefault(1).Value, (GroupClause)tokens.ElementAtOrDefault(2).Value, (ScriptStatementList)tokens.ElementAtOrDefault(5).Value);
     }
 
-    protected override object ReduceOrderedExpression(IEnumerable<ParseItem> c)
+    protected override object ReduceOrderedExpression(IEnumerable<ParseItem> tokens)
     {
         // The procedure is at index 4 and the flag at index 1, so the tokens between them belong
         // to the rule, not the node.
-        return new OrderedExpression((ProcedureNode)c.ElementAtOrDefault(4).Value, Conversions.ToBoolean(c.ElementAtOrDefault(1).Value));
+        return new OrderedExpression((ProcedureNode)tokens.ElementAtOrDefault(4).Value, Conversions.ToBoolean(tokens.ElementAtOrDefault(1).Value));
     }
 
-    protected override object ReduceDataSourceRef(IEnumerable<ParseItem> c)
+    protected override object ReduceDataSourceRef(IEnumerable<ParseItem> tokens)
     {
         // The data source object comes from the configuration definition at index 4, not from a
         // node built here.
-        return DatasourceBase.FromConfiguration((DataSourceDefinition)c.ElementAtOrDefault(4).Value);
+        return DatasourceBase.FromConfiguration((DataSourceDefinition)tokens.ElementAtOrDefault(4).Value);
     }
 
-    protected override object ReducePassFirstM(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstM(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceNullI(IEnumerable<ParseItem> c)
+    protected override object ReduceNullI(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReduceParameterItem(IEnumerable<ParseItem> c)
+    protected override object ReduceParameterItem(IEnumerable<ParseItem> tokens)
     {
-        return new ParameterItem((ParameterType)c.ElementAtOrDefault(1).Value);
+        return new ParameterItem((ParameterType)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceTermExpression(IEnumerable<ParseItem> c)
+    protected override object ReduceTermExpression(IEnumerable<ParseItem> tokens)
     {
-        return new TermExpression((JoinClause2)c.ElementAtOrDefault(0).Value);
+        return new TermExpression((JoinClause2)tokens.ElementAtOrDefault(0).Value);
     }
 
-    protected override object ReduceTermWrapper(IEnumerable<ParseItem> c)
+    protected override object ReduceTermWrapper(IEnumerable<ParseItem> tokens)
     {
-        return new TermWrapper((TermExpression)c.ElementAtOrDefault(0).Value);
+        return new TermWrapper((TermExpression)tokens.ElementAtOrDefault(0).Value);
     }
 
-    protected override object ReduceTermList(IEnumerable<ParseItem> c)
+    protected override object ReduceTermList(IEnumerable<ParseItem> tokens)
     {
-        return ScriptNodeList<TermExpression>.Consolidate(c);
+        return ScriptNodeList<TermExpression>.Consolidate(tokens);
     }
 
-    protected override object ReduceTermListAgain(IEnumerable<ParseItem> c)
+    protected override object ReduceTermListAgain(IEnumerable<ParseItem> tokens)
     {
-        return ScriptNodeList<TermExpression>.Consolidate(c);
+        return ScriptNodeList<TermExpression>.Consolidate(tokens);
     }
 
-    protected override object ReducePassFirstN(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstN(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstO(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstO(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceBinaryTerm(IEnumerable<ParseItem> c)
+    protected override object ReduceBinaryTerm(IEnumerable<ParseItem> tokens)
     {
         // Items 2 and 3 are fixed tokens; the right-hand wrapper comes from index 4.
-        return new TermExpression((FileTreeKey)c.ElementAtOrDefault(0).Value, (TermExpression)c.ElementAtOrDefault(1).Value, (TermWrapper)c.ElementAtOrDefault(4).Value);
+        return new TermExpression((FileTreeKey)tokens.ElementAtOrDefault(0).Value, (TermExpression)tokens.ElementAtOrDefault(1).Value, (TermWrapper)tokens.ElementAtOrDefault(4).Value);
     }
 
-    protected override object ReduceNameLiteral(IEnumerable<ParseItem> c)
+    protected override object ReduceNameLiteral(IEnumerable<ParseItem> tokens)
     {
-        return new FileTreeKey(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
+        return new FileTreeKey(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw));
     }
 
-    protected override object ReduceNullJ(IEnumerable<ParseItem> c)
+    protected override object ReduceNullJ(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReducePassSecondH(IEnumerable<ParseItem> c)
+    protected override object ReducePassSecondH(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(1).Value;
+        return tokens.ElementAtOrDefault(1).Value;
     }
 
-    protected override object ReduceExpressionWrapper(IEnumerable<ParseItem> c)
+    protected override object ReduceExpressionWrapper(IEnumerable<ParseItem> tokens)
     {
-        return new ExpressionWrapper2((ValueExpression2)c.ElementAtOrDefault(1).Value);
+        return new ExpressionWrapper2((ValueExpression2)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceValueExpressionA(IEnumerable<ParseItem> c)
+    protected override object ReduceValueExpressionA(IEnumerable<ParseItem> tokens)
     {
-        return new ValueExpression2((ScriptNode)c.ElementAtOrDefault(1).Value);
+        return new ValueExpression2((ScriptNode)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceValueExpressionB(IEnumerable<ParseItem> c)
+    protected override object ReduceValueExpressionB(IEnumerable<ParseItem> tokens)
     {
-        return new ValueExpression2((ScriptNode)c.ElementAtOrDefault(1).Value);
+        return new ValueExpression2((ScriptNode)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceBinaryExpression(IEnumerable<ParseItem> c)
+    protected override object ReduceBinaryExpression(IEnumerable<ParseItem> tokens)
     {
         // Both operands sit after a token, at indices 1 and 3.
-        return new BinaryExpression((ValueExpression2)c.ElementAtOrDefault(1).Value, (TermExpression)c.ElementAtOrDefault(3).Value);
+        return new BinaryExpression((ValueExpression2)tokens.ElementAtOrDefault(1).Value, (TermExpression)tokens.ElementAtOrDefault(3).Value);
     }
 
-    protected override object ReduceJoinClause(IEnumerable<ParseItem> c)
+    protected override object ReduceJoinClause(IEnumerable<ParseItem> tokens)
     {
-        return new JoinClause((TextNotice)c.ElementAtOrDefault(2).Value);
+        return new JoinClause((TextNotice)tokens.ElementAtOrDefault(2).Value);
     }
 
-    protected override object ReducePassFirstP(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstP(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceNullK(IEnumerable<ParseItem> c)
-    {
-        return null;
-    }
-
-    protected override object ReducePassThirdA(IEnumerable<ParseItem> c)
-    {
-        return c.ElementAtOrDefault(2).Value;
-    }
-
-    protected override object ReduceSelectList(IEnumerable<ParseItem> c)
-    {
-        return ScriptNodeList<SelectStatement>.Consolidate(c);
-    }
-
-    protected override object ReduceTableDefinition(IEnumerable<ParseItem> c)
-    {
-        return new TableDefinition((SelectStatement)c.ElementAtOrDefault(0).Value);
-    }
-
-    protected override object ReduceColumnDefinitionSingle(IEnumerable<ParseItem> c)
-    {
-        return new ColumnDefinition((ColumnItem)c.ElementAtOrDefault(0).Value);
-    }
-
-    protected override object ReduceColumnItemList(IEnumerable<ParseItem> c)
-    {
-        return ScriptNodeList<ColumnItem>.Consolidate(c);
-    }
-
-    protected override object ReduceNullL(IEnumerable<ParseItem> c)
+    protected override object ReduceNullK(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReduceSelectStatement(IEnumerable<ParseItem> c)
+    protected override object ReducePassThirdA(IEnumerable<ParseItem> tokens)
+    {
+        return tokens.ElementAtOrDefault(2).Value;
+    }
+
+    protected override object ReduceSelectList(IEnumerable<ParseItem> tokens)
+    {
+        return ScriptNodeList<SelectStatement>.Consolidate(tokens);
+    }
+
+    protected override object ReduceTableDefinition(IEnumerable<ParseItem> tokens)
+    {
+        return new TableDefinition((SelectStatement)tokens.ElementAtOrDefault(0).Value);
+    }
+
+    protected override object ReduceColumnDefinitionSingle(IEnumerable<ParseItem> tokens)
+    {
+        return new ColumnDefinition((ColumnItem)tokens.ElementAtOrDefault(0).Value);
+    }
+
+    protected override object ReduceColumnItemList(IEnumerable<ParseItem> tokens)
+    {
+        return ScriptNodeList<ColumnItem>.Consolidate(tokens);
+    }
+
+    protected override object ReduceNullL(IEnumerable<ParseItem> tokens)
+    {
+        return null;
+    }
+
+    protected override object ReduceSelectStatement(IEnumerable<ParseItem> tokens)
     {
         // Item 1 is a fixed token between the notice at 0 and the table identifier at 2.
-        return new SelectStatement((TextNotice)c.ElementAtOrDefault(0).Value, (TableIdentifier)c.ElementAtOrDefault(2).Value, (ColumnConstraint)c.ElementAtOrDefault(3).Value, (ColumnDefinition)c.ElementAtOrDefault(4).Value);
+        return new SelectStatement((TextNotice)tokens.ElementAtOrDefault(0).Value, (TableIdentifier)tokens.ElementAtOrDefault(2).Value, (ColumnConstraint)tokens.ElementAtOrDefault(3).Value, (ColumnDefinition)tokens.ElementAtOrDefault(4).Value);
     }
 
-    protected override object ReduceNullM(IEnumerable<ParseItem> c)
+    protected override object ReduceNullM(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReducePassSecondI(IEnumerable<ParseItem> c)
+    protected override object ReducePassSecondI(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(1).Value;
+        return tokens.ElementAtOrDefault(1).Value;
     }
 
-    protected override object ReducePassFirstQ(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstQ(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstR(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstR(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstS(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstS(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstT(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstT(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstU(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstU(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstV(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstV(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstW(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstW(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstX(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstX(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassThirdB(IEnumerable<ParseItem> c)
+    protected override object ReducePassThirdB(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(2).Value;
+        return tokens.ElementAtOrDefault(2).Value;
     }
 
     /// <summary>
     /// An explicit empty node is returned where a later step needs an object even with no content.
     /// </summary>
-    protected override object ReduceEmptyClause(IEnumerable<ParseItem> c)
+    protected override object ReduceEmptyClause(IEnumerable<ParseItem> tokens)
     {
         return new EmptyClause();
     }
@@ -675,88 +675,88 @@ sealed partial class NodeBuilder : NodeVisitor
     /// The three period filters differ only in PeriodKind; each reads its column projection from
     /// index 1.
     /// </summary>
-    protected override object ReducePeriodYearToDate(IEnumerable<ParseItem> c)
+    protected override object ReducePeriodYearToDate(IEnumerable<ParseItem> tokens)
     {
-        return new PeriodFilter(PeriodKind.YTD, (ColumnProjection)c.ElementAtOrDefault(1).Value);
+        return new PeriodFilter(PeriodKind.YTD, (ColumnProjection)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReducePeriodQuarterToDate(IEnumerable<ParseItem> c)
+    protected override object ReducePeriodQuarterToDate(IEnumerable<ParseItem> tokens)
     {
-        return new PeriodFilter(PeriodKind.QTD, (ColumnProjection)c.ElementAtOrDefault(1).Value);
+        return new PeriodFilter(PeriodKind.QTD, (ColumnProjection)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReducePeriodMonthToDate(IEnumerable<ParseItem> c)
+    protected override object ReducePeriodMonthToDate(IEnumerable<ParseItem> tokens)
     {
-        return new PeriodFilter(PeriodKind.MTD, (ColumnProjection)c.ElementAtOrDefault(1).Value);
+        return new PeriodFilter(PeriodKind.MTD, (ColumnProjection)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceAggregateItem(IEnumerable<ParseItem> c)
+    protected override object ReduceAggregateItem(IEnumerable<ParseItem> tokens)
     {
-        return new AggregateItem((ColumnConstraint)c.ElementAtOrDefault(2).Value);
+        return new AggregateItem((ColumnConstraint)tokens.ElementAtOrDefault(2).Value);
     }
 
-    protected override object ReduceGroupItem(IEnumerable<ParseItem> c)
+    protected override object ReduceGroupItem(IEnumerable<ParseItem> tokens)
     {
-        return new GroupItem((TextNotice)c.ElementAtOrDefault(2).Value);
+        return new GroupItem((TextNotice)tokens.ElementAtOrDefault(2).Value);
     }
 
-    protected override object ReducePassFirstY(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstY(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReducePassFirstZ(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstZ(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceHavingClause(IEnumerable<ParseItem> c)
+    protected override object ReduceHavingClause(IEnumerable<ParseItem> tokens)
     {
-        return new HavingClause((HavingTerm)c.ElementAtOrDefault(0).Value);
+        return new HavingClause((HavingTerm)tokens.ElementAtOrDefault(0).Value);
     }
 
-    protected override object ReduceHavingTermList(IEnumerable<ParseItem> c)
+    protected override object ReduceHavingTermList(IEnumerable<ParseItem> tokens)
     {
-        return ScriptNodeList<HavingTerm>.Consolidate(c);
+        return ScriptNodeList<HavingTerm>.Consolidate(tokens);
     }
 
-    protected override object ReduceNullN(IEnumerable<ParseItem> c)
+    protected override object ReduceNullN(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReducePassThirdC(IEnumerable<ParseItem> c)
+    protected override object ReducePassThirdC(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(2).Value;
+        return tokens.ElementAtOrDefault(2).Value;
     }
 
-    protected override object ReduceSubqueryExpression(IEnumerable<ParseItem> c)
+    protected override object ReduceSubqueryExpression(IEnumerable<ParseItem> tokens)
     {
         // The nested select is at index 2, inside the surrounding tokens.
-        return new SubqueryExpression((SelectStm)c.ElementAtOrDefault(2).Value);
+        return new SubqueryExpression((SelectStm)tokens.ElementAtOrDefault(2).Value);
     }
 
-    protected override object ReduceEmptyExpression(IEnumerable<ParseItem> c)
+    protected override object ReduceEmptyExpression(IEnumerable<ParseItem> tokens)
     {
         return new EmptyExpression();
     }
 
-    protected override object ReduceFunctionCall(IEnumerable<ParseItem> c)
+    protected override object ReduceFunctionCall(IEnumerable<ParseItem> tokens)
     {
-        return new FunctionCall((CompositePredicate)c.ElementAtOrDefault(1).Value);
+        return new FunctionCall((CompositePredicate)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceStringValue(IEnumerable<ParseItem> c)
+    protected override object ReduceStringValue(IEnumerable<ParseItem> tokens)
     {
-        return new StringValue(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
+        return new StringValue(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw));
     }
 
     /// <summary>
     /// Every occurrence of a fixed substring is removed from the token before the node is built.
     /// </summary>
-    protected override object ReduceCleanedStringValue(IEnumerable<ParseItem> c)
+    protected override object ReduceCleanedStringValue(IEnumerable<ParseItem> tokens)
     {
-        return new CleanedStringValue(Conversions.ToString(c.ElementAtOrDefault(0).Raw).Replace(Messages.cqf(-594375777), string.Empty));
+        return new CleanedStringValue(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw).Replace(Messages.cqf(-594375777), string.Empty));
     }
 
     /// <summary>
@@ -764,16 +764,16 @@ sealed partial class NodeBuilder : NodeVisitor
     /// Convert.ToInt32 rounds a fractional decimal to even and throws OverflowException outside the
     /// int range.
     /// </summary>
-    protected override object ReduceIntegerValue(IEnumerable<ParseItem> c)
+    protected override object ReduceIntegerValue(IEnumerable<ParseItem> tokens)
     {
-        decimal value = Convert.ToDecimal(RuntimeHelpers.GetObjectValue(c.ElementAtOrDefault(0).Raw));
+        decimal value = Convert.ToDecimal(RuntimeHelpers.GetObjectValue(tokens.ElementAtOrDefault(0).Raw));
         return new IntegerValue(Convert.ToInt32(value));
     }
 
-    protected override object ReduceNegativeIntegerValue(IEnumerable<ParseItem> c)
+    protected override object ReduceNegativeIntegerValue(IEnumerable<ParseItem> tokens)
     {
         // The sign is a separate item at index 0, so the number is read from index 1.
-        decimal value = Convert.ToDecimal(RuntimeHelpers.GetObjectValue(c.ElementAtOrDefault(1).Raw));
+        decimal value = Convert.ToDecimal(RuntimeHelpers.GetObjectValue(tokens.ElementAtOrDefault(1).Raw));
         // Negating before the conversion lets the decimal for 2147483648 become int.MinValue; the
         // same number without the sign overflows in ReduceIntegerValue.
         return new IntegerValue(Convert.ToInt32(decimal.Negate(value)));
@@ -782,10 +782,10 @@ sealed partial class NodeBuilder : NodeVisitor
     /// <summary>
     /// The minus sign is the item at index 0 and the digits are at index 1.
     /// </summary>
-    protected override object ReduceNegativeDoubleValue(IEnumerable<ParseItem> c)
+    protected override object ReduceNegativeDoubleValue(IEnumerable<ParseItem> tokens)
     {
         double result;
-        string str = Conversions.ToString(c.ElementAtOrDefault(1).Raw);
+        string str = Conversions.ToString(tokens.ElementAtOrDefault(1).Raw);
         // The invariant culture keeps '.' as the decimal separator whatever culture the process
         // runs under; a token double.Parse rejects throws FormatException here.
         result = double.Parse(str, System.Globalization.CultureInfo.InvariantCulture);
@@ -798,38 +798,38 @@ sealed partial class NodeBuilder : NodeVisitor
     /// A SQL NULL literal becomes its own node, unlike the absent-part rules that return a plain
     /// null.
     /// </summary>
-    protected override object ReduceNullValue(IEnumerable<ParseItem> c)
+    protected override object ReduceNullValue(IEnumerable<ParseItem> tokens)
     {
         return new NullValue();
     }
 
-    protected override object ReduceDoubleValue(IEnumerable<ParseItem> c)
+    protected override object ReduceDoubleValue(IEnumerable<ParseItem> tokens)
     {
         double result;
-        string str = Conversions.ToString(c.ElementAtOrDefault(0).Raw);
+        string str = Conversions.ToString(tokens.ElementAtOrDefault(0).Raw);
         result = double.Parse(str, System.Globalization.CultureInfo.InvariantCulture);
         // The original token text is kept next to the parsed double, so later output can show the
         // literal as written, not as the double's own formatting.
         return new DoubleValue(result, str);
     }
 
-    protected override object ReducePassFirstAa(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstAa(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceNameValue(IEnumerable<ParseItem> c)
+    protected override object ReduceNameValue(IEnumerable<ParseItem> tokens)
     {
-        return new NameValue(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
+        return new NameValue(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw));
     }
 
     /// <summary>
     /// Unwraps a quoted token: drops one leading and one trailing delimiter if present, then
     /// collapses the doubled delimiter inside to a single one.
     /// </summary>
-    protected override object ReduceSmtpAddress(IEnumerable<ParseItem> c)
+    protected override object ReduceSmtpAddress(IEnumerable<ParseItem> tokens)
     {
-        string str = Conversions.ToString(c.ElementAtOrDefault(0).Raw);
+        string str = Conversions.ToString(tokens.ElementAtOrDefault(0).Raw);
         // Each end is checked separately, so a token with a delimiter only at the start or only at
         // the end still has that one character removed.
         if (str.StartsWith(Messages.cqf(-594375796)))
@@ -851,40 +851,40 @@ sealed partial class NodeBuilder : NodeVisitor
         return new JoinClause2(str);
     }
 
-    protected override object ReduceSmtpAddressItem(IEnumerable<ParseItem> c)
+    protected override object ReduceSmtpAddressItem(IEnumerable<ParseItem> tokens)
     {
-        return new SmtpAddress(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
+        return new SmtpAddress(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw));
     }
 
-    protected override object ReduceSmptAccount(IEnumerable<ParseItem> c)
+    protected override object ReduceSmptAccount(IEnumerable<ParseItem> tokens)
     {
         // The address is at index 2 and the server definition at index 5; the other positions hold
         // fixed tokens of the rule.
-        return new SmptAccount((SmtpAddress)c.ElementAtOrDefault(2).Value, (DataSourceDefinition)c.ElementAtOrDefault(5).Value);
+        return new SmptAccount((SmtpAddress)tokens.ElementAtOrDefault(2).Value, (DataSourceDefinition)tokens.ElementAtOrDefault(5).Value);
     }
 
-    protected override object ReduceNullO(IEnumerable<ParseItem> c)
+    protected override object ReduceNullO(IEnumerable<ParseItem> tokens)
     {
         return null;
     }
 
-    protected override object ReducePassFirstAb(IEnumerable<ParseItem> c)
+    protected override object ReducePassFirstAb(IEnumerable<ParseItem> tokens)
     {
-        return c.ElementAtOrDefault(0).Value;
+        return tokens.ElementAtOrDefault(0).Value;
     }
 
-    protected override object ReduceParenExpression(IEnumerable<ParseItem> c)
+    protected override object ReduceParenExpression(IEnumerable<ParseItem> tokens)
     {
-        return new ParenExpression((JoinClause2)c.ElementAtOrDefault(1).Value);
+        return new ParenExpression((JoinClause2)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceUnaryExpression(IEnumerable<ParseItem> c)
+    protected override object ReduceUnaryExpression(IEnumerable<ParseItem> tokens)
     {
-        return new UnaryExpression((JoinClause2)c.ElementAtOrDefault(1).Value);
+        return new UnaryExpression((JoinClause2)tokens.ElementAtOrDefault(1).Value);
     }
 
-    protected override object ReduceQuotedValue(IEnumerable<ParseItem> c)
+    protected override object ReduceQuotedValue(IEnumerable<ParseItem> tokens)
     {
-        return new TextNode2(Conversions.ToString(c.ElementAtOrDefault(0).Raw));
+        return new TextNode2(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw));
     }
 }
