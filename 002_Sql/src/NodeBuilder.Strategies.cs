@@ -20,9 +20,9 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 	/// the new pair at index 0, so the list object is reused and returned rather than copied.
 	/// </summary>
 	protected override object BuildQueryAppend(IEnumerable<ParseItem> tokens) {
-		var s = (GroupBody)tokens.ElementAtOrDefault(1).GetNode();
-		s.AddPair((GroupPair)tokens.ElementAtOrDefault(0).GetNode());
-		return s;
+		var body = (GroupBody)tokens.ElementAtOrDefault(1).GetNode();
+		body.AddPair((GroupPair)tokens.ElementAtOrDefault(0).GetNode());
+		return body;
 	}
 	protected override object BuildQuery(IEnumerable<ParseItem> tokens) {
 		return new GroupBody((GroupPair)tokens.ElementAtOrDefault(0).GetNode());
@@ -93,8 +93,8 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 		return new ColumnList2();
 	}
 	protected override object BuildSelection(IEnumerable<ParseItem> tokens) {
-		var s = (ColumnExpression)tokens.ElementAtOrDefault(0).GetNode();
-		return new Selection(s);
+		var expression = (ColumnExpression)tokens.ElementAtOrDefault(0).GetNode();
+		return new Selection(expression);
 	}
 	/// <summary>
 	/// A distinct selection carries no column expression, only the flag.
@@ -151,27 +151,27 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 		return new DatabaseName(Conversions.ToString(tokens.ElementAtOrDefault(0).Raw));
 	}
 	protected override object BuildVariableStatement(IEnumerable<ParseItem> tokens) {
-		var s = (DatabaseName)tokens.ElementAtOrDefault(2).GetNode();
-		return new SelectJoins(s);
+		var database = (DatabaseName)tokens.ElementAtOrDefault(2).GetNode();
+		return new SelectJoins(database);
 	}
 	/// <summary>
 	/// This form marks its child collection as holding before wrapping it, while BuildStatement2
 	/// passes the collection on unmarked; the difference is set only here.
 	/// </summary>
 	protected override object BuildStatementWithOptions(IEnumerable<ParseItem> tokens) {
-		var s = (JoinTypeNode)tokens.ElementAtOrDefault(2).GetNode();
+		var joinType = (JoinTypeNode)tokens.ElementAtOrDefault(2).GetNode();
 		var children = (ChildNodeCollection)tokens.ElementAtOrDefault(3).GetNode();
 		children.SetHolding(true);
-		return new SelectJoins(s, children);
+		return new SelectJoins(joinType, children);
 	}
 	protected override object BuildBlockStatement(IEnumerable<ParseItem> tokens) {
-		var s = (Block)tokens.ElementAtOrDefault(1).GetNode();
-		return new SelectJoins(s);
+		var block = (Block)tokens.ElementAtOrDefault(1).GetNode();
+		return new SelectJoins(block);
 	}
 	protected override object BuildStatement2(IEnumerable<ParseItem> tokens) {
-		var s = (JoinTypeNode)tokens.ElementAtOrDefault(1).GetNode();
+		var joinType = (JoinTypeNode)tokens.ElementAtOrDefault(1).GetNode();
 		var children = (ChildNodeCollection)tokens.ElementAtOrDefault(2).GetNode();
-		return new SelectJoins(s, children);
+		return new SelectJoins(joinType, children);
 	}
 	protected override object BuildNullStatement(IEnumerable<ParseItem> tokens) {
 		return null;
@@ -204,11 +204,11 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 	/// index 1 are not used.
 	/// </summary>
 	protected override object BuildKeyedClause(IEnumerable<ParseItem> tokens) {
-		var s = (ScriptWrapper)tokens.ElementAtOrDefault(2).GetNode();
-		if (s == null) {
+		var wrapper = (ScriptWrapper)tokens.ElementAtOrDefault(2).GetNode();
+		if (wrapper == null) {
 			return new Clause((TableIdentifier)tokens.ElementAtOrDefault(0).GetNode(), (ExpressionList)tokens.ElementAtOrDefault(1).GetNode());
 		}
-		return new Alias(Messages.GetString(-594369266), (TableIdentifier)tokens.ElementAtOrDefault(0).GetNode(), null, s);
+		return new Alias(Messages.GetString(-594369266), (TableIdentifier)tokens.ElementAtOrDefault(0).GetNode(), null, wrapper);
 	}
 	protected override object PassthroughFirst(IEnumerable<ParseItem> tokens) {
 		return tokens.ElementAtOrDefault(0).GetNode();
@@ -249,9 +249,9 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 	/// accumulate on one collection object.
 	/// </summary>
 	protected override object BuildOptions(IEnumerable<ParseItem> tokens) {
-		var s = (ChildNodeCollection)tokens.ElementAtOrDefault(1).GetNode();
-		s.SetHolding((Merge)tokens.ElementAtOrDefault(0).GetNode());
-		return s;
+		var collection = (ChildNodeCollection)tokens.ElementAtOrDefault(1).GetNode();
+		collection.SetHolding((Merge)tokens.ElementAtOrDefault(0).GetNode());
+		return collection;
 	}
 	protected override object BuildOptionsFrom(IEnumerable<ParseItem> tokens) {
 		return new ChildNodeCollection((Merge)tokens.ElementAtOrDefault(0).GetNode());
@@ -294,27 +294,27 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 		return new Sydadex.Sql.Column((ColumnExpression)tokens.ElementAtOrDefault(0).GetNode(), (ColumnName)tokens.ElementAtOrDefault(1).GetNode(), ColumnKind.Plain, (ColumnMetadata)tokens.ElementAtOrDefault(2).GetNode());
 	}
 	protected override object BuildColumnRef2(IEnumerable<ParseItem> tokens) {
-		var s = (ColumnExpression)tokens.ElementAtOrDefault(0).GetNode();
-		return new ColumnRef(s, (ColumnName)tokens.ElementAtOrDefault(1).GetNode());
+		var expression = (ColumnExpression)tokens.ElementAtOrDefault(0).GetNode();
+		return new ColumnRef(expression, (ColumnName)tokens.ElementAtOrDefault(1).GetNode());
 	}
 	protected override object BuildNamedRef(IEnumerable<ParseItem> tokens) {
-		var s = (Owner)tokens.ElementAtOrDefault(0).GetNode();
-		return new ColumnRef(s, (ColumnExpression)tokens.ElementAtOrDefault(2).GetNode());
+		var owner = (Owner)tokens.ElementAtOrDefault(0).GetNode();
+		return new ColumnRef(owner, (ColumnExpression)tokens.ElementAtOrDefault(2).GetNode());
 	}
 	protected override object BuildRef(IEnumerable<ParseItem> tokens) {
-		var s = (StatementBlock)tokens.ElementAtOrDefault(0).GetNode();
-		return new ColumnRef(s);
+		var block = (StatementBlock)tokens.ElementAtOrDefault(0).GetNode();
+		return new ColumnRef(block);
 	}
 	protected override object BuildRefList(IEnumerable<ParseItem> tokens) {
-		var s = (ColumnRef)tokens.ElementAtOrDefault(0).GetNode();
-		return new RefList(s);
+		var reference = (ColumnRef)tokens.ElementAtOrDefault(0).GetNode();
+		return new RefList(reference);
 	}
 	protected override object BuildRefs(IEnumerable<ParseItem> tokens) {
 		return Sydadex.Sql.ScriptNodeList<ColumnRef>.Make(tokens);
 	}
 	protected override object BuildNamedColumn(IEnumerable<ParseItem> tokens) {
-		var s = (Owner)tokens.ElementAtOrDefault(0).GetNode();
-		return new Sydadex.Sql.Column(s, (ColumnExpression)tokens.ElementAtOrDefault(2).GetNode());
+		var owner = (Owner)tokens.ElementAtOrDefault(0).GetNode();
+		return new Sydadex.Sql.Column(owner, (ColumnExpression)tokens.ElementAtOrDefault(2).GetNode());
 	}
 	/// <summary>
 	/// Throws NotSupportedException when this grammar form is matched, so matching it ends the
@@ -426,26 +426,26 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 	/// sets the boolean first.
 	/// </summary>
 	protected override object BuildOptionsThree(IEnumerable<ParseItem> tokens) {
-		var s = new MergeOptions(MergeKind.Composite);
-		s.SetUpdate(true);
-		s.SetUpdate((PathNode)tokens.ElementAtOrDefault(1).GetNode());
-		return s;
+		var options = new MergeOptions(MergeKind.Composite);
+		options.SetUpdate(true);
+		options.SetUpdate((PathNode)tokens.ElementAtOrDefault(1).GetNode());
+		return options;
 	}
 	/// <summary>
 	/// Here the column node is at index 4 because the path occupies index 1 ahead of it.
 	/// </summary>
 	protected override object BuildOptionsThreeWithSource(IEnumerable<ParseItem> tokens) {
-		var s = new MergeOptions(MergeKind.Composite, (ColumnNode)tokens.ElementAtOrDefault(4).GetNode());
-		s.SetUpdate((PathNode)tokens.ElementAtOrDefault(1).GetNode());
-		return s;
+		var options = new MergeOptions(MergeKind.Composite, (ColumnNode)tokens.ElementAtOrDefault(4).GetNode());
+		options.SetUpdate((PathNode)tokens.ElementAtOrDefault(1).GetNode());
+		return options;
 	}
 	/// <summary>
 	/// Unlike the variants above, no path is set; only the update flag is cleared.
 	/// </summary>
 	protected override object BuildOptionsThreeFalse(IEnumerable<ParseItem> tokens) {
-		var s = new MergeOptions(MergeKind.Composite);
-		s.SetUpdate(false);
-		return s;
+		var options = new MergeOptions(MergeKind.Composite);
+		options.SetUpdate(false);
+		return options;
 	}
 	protected override object BuildEmptyTable(IEnumerable<ParseItem> tokens) {
 		return new FilterNode();
@@ -511,9 +511,9 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 		TableReference2 reference;
 		var table = (TableIdentifier)tokens.ElementAtOrDefault(1).GetNode();
 		reference = new TableReference2(false, table);
-		var s = new ExecutionScope((TableIdentifier)tokens.ElementAtOrDefault(3).GetNode(), (ColumnSet)tokens.ElementAtOrDefault(4).GetNode(), (FilterNode)tokens.ElementAtOrDefault(5).GetNode(), (Tag)tokens.ElementAtOrDefault(7).GetNode(), reference);
-		s.SetFlag(true);
-		return s;
+		var scope = new ExecutionScope((TableIdentifier)tokens.ElementAtOrDefault(3).GetNode(), (ColumnSet)tokens.ElementAtOrDefault(4).GetNode(), (FilterNode)tokens.ElementAtOrDefault(5).GetNode(), (Tag)tokens.ElementAtOrDefault(7).GetNode(), reference);
+		scope.SetFlag(true);
+		return scope;
 	}
 	/// <summary>
 	/// The join type is at index 1 but the condition at index 3 is passed before the clause at
@@ -527,8 +527,8 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 	/// value that converts, such as a Boolean or its text form.
 	/// </summary>
 	protected override object BuildModifier(IEnumerable<ParseItem> tokens) {
-		var s = (TableIdentifier)tokens.ElementAtOrDefault(1).GetNode();
-		return new TableReference2(Conversions.ToBoolean(tokens.ElementAtOrDefault(0).GetNode()), s);
+		var table = (TableIdentifier)tokens.ElementAtOrDefault(1).GetNode();
+		return new TableReference2(Conversions.ToBoolean(tokens.ElementAtOrDefault(0).GetNode()), table);
 	}
 	/// <summary>
 	/// The column at index 3 and the scope at index 5 skip separators at 2 and 4.
@@ -541,8 +541,8 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 		return new TableReference2(Conversions.ToBoolean(tokens.ElementAtOrDefault(0).GetNode()), table, column, scope);
 	}
 	protected override object BuildModifierWithScope(IEnumerable<ParseItem> tokens) {
-		var s = (AliasedSelect)tokens.ElementAtOrDefault(1).GetNode();
-		return new TableReference2(Conversions.ToBoolean(tokens.ElementAtOrDefault(0).GetNode()), s);
+		var select = (AliasedSelect)tokens.ElementAtOrDefault(1).GetNode();
+		return new TableReference2(Conversions.ToBoolean(tokens.ElementAtOrDefault(0).GetNode()), select);
 	}
 	protected override object BuildNullModifier(IEnumerable<ParseItem> tokens) {
 		return null;
@@ -570,8 +570,8 @@ internal sealed partial class NodeBuilder : NodeVisitor {
 	/// select is at index 4.
 	/// </summary>
 	protected override object BuildGroupWithTag(IEnumerable<ParseItem> tokens) {
-		var s = (TableIdentifier)tokens.ElementAtOrDefault(1).GetNode();
-		return new GroupEntry(Conversions.ToBoolean(tokens.ElementAtOrDefault(0).GetNode()), s, (AliasedSelect)tokens.ElementAtOrDefault(4).GetNode());
+		var table = (TableIdentifier)tokens.ElementAtOrDefault(1).GetNode();
+		return new GroupEntry(Conversions.ToBoolean(tokens.ElementAtOrDefault(0).GetNode()), table, (AliasedSelect)tokens.ElementAtOrDefault(4).GetNode());
 	}
 	protected override object BuildLookupTextOne(IEnumerable<ParseItem> tokens) {
 		return Messages.GetString(-594365315);
