@@ -574,8 +574,8 @@ internal sealed partial class NodeBuilder : NodeVisitor
 	/// </summary>
 	protected override object CreateGroupingSingle(IEnumerable<ParseItem> children)
 	{
-		ColumnExpression Expr_Defn = (ColumnExpression)children.ElementAtOrDefault(3).GetValue();
-		return new Grouping2(new GroupBody(new GroupPair((CompositePredicate)children.ElementAtOrDefault(1).GetValue(), Expr_Defn)), null);
+		ColumnExpression expression = (ColumnExpression)children.ElementAtOrDefault(3).GetValue();
+		return new Grouping2(new GroupBody(new GroupPair((CompositePredicate)children.ElementAtOrDefault(1).GetValue(), expression)), null);
 	}
 
 	/// <summary>
@@ -583,8 +583,8 @@ internal sealed partial class NodeBuilder : NodeVisitor
 	/// </summary>
 	protected override object CreateGroupingPaired(IEnumerable<ParseItem> children)
 	{
-		GroupPair funccatParamDefn = new GroupPair((CompositePredicate)children.ElementAtOrDefault(1).GetValue(), (ColumnExpression)children.ElementAtOrDefault(3).GetValue());
-		return new Grouping2(new GroupBody(funccatParamDefn), (ColumnExpression)children.ElementAtOrDefault(5).GetValue());
+		GroupPair pair = new GroupPair((CompositePredicate)children.ElementAtOrDefault(1).GetValue(), (ColumnExpression)children.ElementAtOrDefault(3).GetValue());
+		return new Grouping2(new GroupBody(pair), (ColumnExpression)children.ElementAtOrDefault(5).GetValue());
 	}
 
 	/// <summary>
