@@ -12,16 +12,16 @@ internal sealed class AliasedExpression : Sydadex.Sql.ScriptNode
     /// <summary>
     /// The node passed here is not kept; only the alias and text are used.
     /// </summary>
-    public AliasedExpression(Sydadex.Sql.ScriptNode c, AltNode s, string t)
+    public AliasedExpression(Sydadex.Sql.ScriptNode node, AltNode aliasNode, string sqlText)
     {
-        alias = s;
-        text = t;
+        alias = aliasNode;
+        text = sqlText;
     }
 
-    public AliasedExpression(CompositeNode c, AltNode s = null)
+    public AliasedExpression(CompositeNode node, AltNode aliasNode = null)
     {
-        expression = c;
-        alias = s;
+        expression = node;
+        alias = aliasNode;
     }
 
     internal string AliasText()

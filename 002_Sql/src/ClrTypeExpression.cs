@@ -7,9 +7,9 @@ internal sealed class ClrTypeExpression : FunctionExpression
 {
     private readonly JoinClause2 typeName;
 
-    public ClrTypeExpression(JoinClause2 s)
+    public ClrTypeExpression(JoinClause2 name)
     {
-        typeName = s;
+        typeName = name;
     }
 
     internal override IEnumerable<ColumnExpression> GetSubExpressions()

@@ -14,12 +14,12 @@ internal sealed class DmlStatementNode : ScriptNode
     internal readonly FromSelectNode targetAlias;
     private readonly GroupClause groupClause;
 
-    public DmlStatementNode(IdentifierNode c, FromSelectNode s, DMLStm t, GroupClause @as)
+    public DmlStatementNode(IdentifierNode entity, FromSelectNode targetAlias, DMLStm statement, GroupClause groupClause)
     {
-        this.entity = c;
-        this.statement = t;
-        this.targetAlias = s;
-        this.groupClause = @as;
+        this.entity = entity;
+        this.statement = statement;
+        this.targetAlias = targetAlias;
+        this.groupClause = groupClause;
     }
 
     /// <summary>
@@ -47,23 +47,23 @@ internal sealed class DmlStatementNode : ScriptNode
     /// Subquery rendering. It emits logging entries before the statement, the prologue before it
     /// and the epilogue after it.
     /// </summary>
-    public static string RenderWithLog(DmlStatementNode c, QueryContext s)
+    public static string RenderWithLog(DmlStatementNode node, QueryContext c)
     {
         StringBuilder stringBuilder = new StringBuilder();
-        stringBuilder.Append(c.GetQualifiedName());
-        if (c.targetAlias != null)
+        stringBuilder.Append(node.GetQualifiedName());
+        if (node.targetAlias != null)
         {
-            stringBuilder.Append(string.Format(Messages.cqf(-594366561), c.targetAlias.ToSql(s)));
+            stringBuilder.Append(string.Format(Messages.cqf(-594366561), node.targetAlias.ToSql(c)));
         }
         stringBuilder.AppendLine(Messages.cqf(-594350981));
         stringBuilder.AppendLine(Messages.cqf(-594366699));
         stringBuilder.AppendLine();
-        Logger logger = c.GetLogger();
-        GroupClause groupClause = c.groupClause;
+        Logger logger = node.GetLogger();
+        GroupClause groupClause = node.groupClause;
         if (logger != null)
         {
             // The full name is cut to at most 100 characters before it goes into the log header.
-            stringBuilder.AppendLine(string.Format(Messages.cqf(-594350991), c.GetFullName().Left(100)).Tabulado());
+            stringBuilder.AppendLine(string.Format(Messages.cqf(-594350991), node.GetFullName().Left(100)).Tabulado());
             foreach (SourceNode campo in logger.GetEntries())
             {
                 // Pairs each log entry with the group-clause expression at the same position. A
@@ -73,21 +73,21 @@ internal sealed class DmlStatementNode : ScriptNode
                     continue;
                 }
                 ColumnExpression expression = groupClause.GetExpressions().ElementAtOrDefault(logger.GetEntries().ToList<SourceNode>().IndexOf(campo));
-                stringBuilder.AppendLine(string.Format(Messages.cqf(-594350714), campo.ToSql(s), expression.ToSql(s)).Tabulado());
+                stringBuilder.AppendLine(string.Format(Messages.cqf(-594350714), campo.ToSql(c), expression.ToSql(c)).Tabulado());
             }
             if (logger.prologue != null)
             {
-                stringBuilder.AppendLine(logger.prologue.Body.ToSql(s).Tabulado().AgregarCrLf());
+                stringBuilder.AppendLine(logger.prologue.Body.ToSql(c).Tabulado().AgregarCrLf());
             }
         }
         else if (groupClause != null && !groupClause.bon)
         {
             throw new QueryException(string.Format(Messages.cqf(-594350680), groupClause.GetName()));
         }
-        stringBuilder.AppendLine(c.statement.BuildScript(s, logger).TrimCrLf().TabuladoTalCual());
+        stringBuilder.AppendLine(node.statement.BuildScript(c, logger).TrimCrLf().TabuladoTalCual());
         if (logger != null && logger.epilogue != null)
         {
-            stringBuilder.AppendLine(logger.epilogue.Body.ToSql(s).Tabulado().AgregarCrLf().AgregarCrLfAlInicio());
+            stringBuilder.AppendLine(logger.epilogue.Body.ToSql(c).Tabulado().AgregarCrLf().AgregarCrLfAlInicio());
         }
         stringBuilder.AppendLine();
         stringBuilder.AppendLine(Messages.cqf(-594366719));

@@ -13,9 +13,9 @@ internal sealed class FilterNode : ScriptNode
     {
     }
 
-    public FilterNode(CompositePredicate c)
+    public FilterNode(CompositePredicate filter)
     {
-        this.SetFilter(c);
+        this.SetFilter(filter);
     }
 
     public bool HasFilter()
@@ -28,19 +28,19 @@ internal sealed class FilterNode : ScriptNode
         return this.filter;
     }
 
-    public void SetFilter(CompositePredicate c)
+    public void SetFilter(CompositePredicate filter)
     {
-        this.filter = c;
+        this.filter = filter;
     }
 
     internal override IEnumerable<ScriptNode> GetChildNodes()
     {
-        List<ScriptNode> c = new List<ScriptNode>();
+        List<ScriptNode> nodes = new List<ScriptNode>();
         if (this.HasFilter())
         {
-            c.Add(this.GetFilter());
+            nodes.Add(this.GetFilter());
         }
-        return c;
+        return nodes;
     }
 
     /// <summary>

@@ -12,11 +12,11 @@ internal sealed class KeywordClause : ScriptNode
     internal string alias;
     private EmptyStatementNode body;
 
-    public KeywordClause(string c, string s, EmptyStatementNode t)
+    public KeywordClause(string keyword, string alias, EmptyStatementNode body)
     {
-        this.keyword = c;
-        this.alias = s;
-        this.body = t;
+        this.keyword = keyword;
+        this.alias = alias;
+        this.body = body;
     }
 
     /// <summary>

@@ -6,9 +6,9 @@ internal sealed class LiteralNode : ScriptNode
 {
     private string text;
 
-    public LiteralNode(string s)
+    public LiteralNode(string value)
     {
-        text = s;
+        text = value;
     }
 
     public bool IsOr()

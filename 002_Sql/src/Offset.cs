@@ -9,10 +9,10 @@ internal sealed class Offset : ExpressionBase
     /// <summary>
     /// Only Rows reads count; other kinds ignore it.
     /// </summary>
-    public Offset(OffsetKind c, int s = -1)
+    public Offset(OffsetKind offsetKind, int rowCount = -1)
     {
-        kind = c;
-        count = s;
+        kind = offsetKind;
+        count = rowCount;
     }
 
     public override string ToText()

@@ -7,9 +7,9 @@ internal sealed class PrintStatement : SqlStm
 {
     private ColumnExpression expression;
 
-    public PrintStatement(ColumnExpression c) : base(InstructionType.Print)
+    public PrintStatement(ColumnExpression expression) : base(InstructionType.Print)
     {
-        this.expression = c;
+        this.expression = expression;
     }
 
     internal override string ToSql(QueryContext c)

@@ -5,9 +5,9 @@ internal sealed class ScriptWrapper : Sydadex.Sql.ScriptNode
 {
     private readonly CompositePredicate predicate;
 
-    public ScriptWrapper(CompositePredicate c)
+    public ScriptWrapper(CompositePredicate condition)
     {
-        predicate = c;
+        predicate = condition;
     }
 
     internal override string ToSql(QueryContext c)

@@ -10,10 +10,10 @@ internal sealed partial class TableOptions : ScriptNode
     /// <summary>
     /// colcnt becomes TableCount and f chooses WriteXLS output instead of Response.write.
     /// </summary>
-    public TableOptions(int colcnt, bool f, Projection condicion)
+    public TableOptions(int tableCount, bool asXls, Projection condicion)
     {
-        TableCount = colcnt;
-        writeXls = f;
+        TableCount = tableCount;
+        writeXls = asXls;
         Condicion = condicion;
     }
 

@@ -5,9 +5,9 @@ internal sealed class TruncateStatement : DMLStm
 {
     private TableIdentifier table;
 
-    public TruncateStatement(TableIdentifier l) : base(InstructionType.Truncate, l)
+    public TruncateStatement(TableIdentifier target) : base(InstructionType.Truncate, target)
     {
-        table = l;
+        table = target;
     }
 
     internal override string ToSql(QueryContext context)

@@ -12,15 +12,15 @@ internal sealed class ValueExpression2 : ScriptNode
     /// Only a file term or a file-tree key is accepted. Any other node throws
     /// NotSupportedException.
     /// </summary>
-    public ValueExpression2(ScriptNode l)
+    public ValueExpression2(ScriptNode node)
     {
-        if (l is TermExpression)
+        if (node is TermExpression)
         {
-            term = (TermExpression)l;
+            term = (TermExpression)node;
         }
-        else if (l is FileTreeKey)
+        else if (node is FileTreeKey)
         {
-            key = (FileTreeKey)l;
+            key = (FileTreeKey)node;
         }
         else
         {

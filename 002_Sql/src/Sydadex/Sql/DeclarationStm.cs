@@ -3,7 +3,7 @@ namespace Sydadex.Sql {
 	/// Internal constructors keep subclasses inside this assembly.
 	/// </summary>
 	public abstract class DeclarationStm : SqlStm {
-		internal DeclarationStm(InstructionType c) : base(c) { }
-		internal DeclarationStm(InstructionType c, CommentTarget s) : base(c, s) { }
+		internal DeclarationStm(InstructionType tipo) : base(tipo) { }
+		internal DeclarationStm(InstructionType tipo, CommentTarget identificador) : base(tipo, identificador) { }
 	}
 }

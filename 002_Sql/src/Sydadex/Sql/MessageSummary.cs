@@ -8,7 +8,7 @@ namespace Sydadex.Sql
 {
     sealed class MessageSummary:MessageBase
     {
-        public MessageSummary(System.Collections.Generic.IEnumerable<string> c) : base(c)
+        public MessageSummary(System.Collections.Generic.IEnumerable<string> items) : base(items)
         {
         }
 

@@ -13,13 +13,13 @@ namespace Sydadex.Sql
         {
         }
 
-        public NamedMessage(System.Collections.Generic.IEnumerable<string> c) : this(string.Empty, c)
+        public NamedMessage(System.Collections.Generic.IEnumerable<string> items) : this(string.Empty, items)
         {
         }
 
-        public NamedMessage(string c, System.Collections.Generic.IEnumerable<string> s) : base(s)
+        public NamedMessage(string label, System.Collections.Generic.IEnumerable<string> items) : base(items)
         {
-            SetLabel(c);
+            SetLabel(label);
         }
 
         internal string GetLabel()
@@ -35,32 +35,32 @@ namespace Sydadex.Sql
         public override string ToString()
         {
             var sb = new System.Text.StringBuilder();
-            string t;
+            string marker;
             // CompareString with binary comparison treats a null label like an empty one, so both
             // give the bare "ó" marker.
             if (!(Operators.CompareString(GetLabel(), string.Empty, false) == 0))
             {
-                t = "ó[" + GetLabel();
+                marker = "ó[" + GetLabel();
             }
             else
             {
-                t = "ó";
+                marker = "ó";
             }
 
-            string is1;
-            is1 = t;
+            string header;
+            header = marker;
             // A single item that is exactly "[]" closes on the marker line with " [];".
             if (_items.Count == 1 && Operators.CompareString(_items.Single(), "[]", false) == 0)
             {
-                sb.AppendLine(is1 + " [];");
+                sb.AppendLine(header + " [];");
             }
             else if (_items.Count == 1 && _items.Single().Lineas().Count() == 1)
             {
-                sb.AppendLine(is1 + " [" + _items.Single());
+                sb.AppendLine(header + " [" + _items.Single());
             }
             else
             {
-                sb.AppendLine(is1);
+                sb.AppendLine(header);
                 // Items are joined with a comma and CRLF, so the last item has no trailing comma.
                 sb.AppendLine(string.Join(",\r\n", _items).Tabulado());
             }

@@ -4,7 +4,7 @@ namespace Sydadex.Sql
     {
         internal bool IsFlagged;
 
-        public TextNotice(string c) : base(c)
+        public TextNotice(string text) : base(text)
         {
             // Every notice starts unflagged; callers set the flag later.
             IsFlagged = false; 
