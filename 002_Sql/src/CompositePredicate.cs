@@ -17,7 +17,7 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
 
     private object storedValue;
 
-    public CompositePredicate(FilterItem c) : base(c)
+    public CompositePredicate(FilterItem predicate) : base(predicate)
     {
         this.unionOperatorSet = false;
         this.unionOperator = TiposUnionFiltros.AND;
@@ -32,19 +32,19 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
     /// The first call fixes the operator; a later call with a different operator throws, while
     /// repeating the same operator is allowed.
     /// </summary>
-    public void SetUnionOperator(TiposUnionFiltros c)
+    public void SetUnionOperator(TiposUnionFiltros value)
     {
-        if (this.unionOperatorSet & !(c == this.unionOperator))
+        if (this.unionOperatorSet & !(value == this.unionOperator))
         {
             throw new ArgumentException(Messages.cqf(-594350875));
         }
         this.unionOperatorSet = true;
-        this.unionOperator = c;
+        this.unionOperator = value;
     }
 
-    public void AddPredicate(FilterItem c)
+    public void AddPredicate(FilterItem predicate)
     {
-        base.Add(c);
+        base.Add(predicate);
     }
 
     /// <summary>

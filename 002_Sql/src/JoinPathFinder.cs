@@ -23,9 +23,9 @@ internal sealed partial class JoinPathFinder
     private global::System.Collections.Generic.IEnumerable<Sydadex.Sql.IRelacion> relationViews;
 
     public JoinPathFinder(
-        Sydadex.Sql.ICatalogo c,
-        Sydadex.Sql.ITabla s,
-        global::System.Collections.Generic.IEnumerable<TableReference> t)
+        Sydadex.Sql.ICatalogo catalog,
+        Sydadex.Sql.ITabla root,
+        global::System.Collections.Generic.IEnumerable<TableReference> references)
     {
         this.Relations =
                 new global::System.Collections.Generic.List<Sydadex.Sql.IRelacion>();
@@ -35,32 +35,32 @@ internal sealed partial class JoinPathFinder
                 new global::System.Collections.Generic.List<Sydadex.Sql.ITabla>();
         this.Ordered =
                 new global::System.Collections.Generic.List<Sydadex.Sql.ITabla>();
-        this.catalog = c;
-        this.Root = s;
-        this.references = t;
+        this.catalog = catalog;
+        this.Root = root;
+        this.references = references;
         // Pending holds each distinct referenced table; the walk removes a table once it is
         // reached.
         pending =
                 global::System.Linq.Enumerable.ToList<Sydadex.Sql.ITabla>(
                     global::System.Linq.Enumerable.Distinct<Sydadex.Sql.ITabla>(
                         global::System.Linq.Enumerable.Select<TableReference, Sydadex.Sql.ITabla>(
-                            references,
+                            this.references,
                             r => r.Tabla)));
         // The relations are wrapped once, so each view keeps the two tables it saw at
         // construction.
         relationViews =
                 global::System.Linq.Enumerable.ToList<JoinPathFinder.RelationView>(
                     global::System.Linq.Enumerable.Select<Sydadex.Sql.IRelacion, JoinPathFinder.RelationView>(
-                        catalog.Relaciones,
+                        this.catalog.Relaciones,
                         r => new JoinPathFinder.RelationView(r)));
         // Visit fills Relations before Ordered is built from it.
-        this.Visit(s);
+        this.Visit(root);
         // The root comes first, then each relation's second table in Relations order; Distinct
         // drops repeats and keeps the first one seen.
         this.Ordered.AddRange(
             global::System.Linq.Enumerable.Distinct<Sydadex.Sql.ITabla>(
                 global::System.Linq.Enumerable.Concat<Sydadex.Sql.ITabla>(
-                    new Sydadex.Sql.ITabla[] { s },
+                    new Sydadex.Sql.ITabla[] { root },
                     global::System.Linq.Enumerable.Select<Sydadex.Sql.IRelacion, Sydadex.Sql.ITabla>(
                         Relations,
                         r => r.Tabla2()))));
@@ -70,20 +70,20 @@ internal sealed partial class JoinPathFinder
     /// Returns true when this call, or any call it makes, removed a table from pending, meaning the
     /// branch led to a needed table.
     /// </summary>
-    private bool Visit(Sydadex.Sql.ITabla c)
+    private bool Visit(Sydadex.Sql.ITabla table)
     {
         // Pending is counted before the walk so the change can be measured at the end.
         int before = pending.Count;
         // The table is marked before its relations are followed, so a cycle cannot bring the walk
         // back to it.
-        this.visited.Add(c);
+        this.visited.Add(table);
         // The loop runs over a copy because pending is changed inside it.
         foreach (Sydadex.Sql.ITabla candidate
                  in global::System.Linq.Enumerable.ToList<Sydadex.Sql.ITabla>(this.pending))
         {
-            if (candidate == c)
+            if (candidate == table)
             {
-                pending.Remove(c);
+                pending.Remove(table);
                 continue;
             }
 
@@ -95,10 +95,10 @@ internal sealed partial class JoinPathFinder
             // A candidate whose references all link to this table is settled here without a
             // relation; ParentPairs records it with this table as parent. TrueForAll is also true
             // when there are no matches.
-            if (matches.TrueForAll(r => global::System.Linq.Enumerable.Contains<Sydadex.Sql.ITabla>(r.LinkedTables(), c)))
+            if (matches.TrueForAll(r => global::System.Linq.Enumerable.Contains<Sydadex.Sql.ITabla>(r.LinkedTables(), table)))
             {
                 pending.Remove(candidate);
-                this.ParentPairs.Add(global::System.Tuple.Create<Sydadex.Sql.ITabla, Sydadex.Sql.ITabla>(candidate, c));
+                this.ParentPairs.Add(global::System.Tuple.Create<Sydadex.Sql.ITabla, Sydadex.Sql.ITabla>(candidate, table));
             }
         }
 
@@ -106,7 +106,7 @@ internal sealed partial class JoinPathFinder
             global::System.Linq.Enumerable.ToList<Sydadex.Sql.IRelacion>(
                 global::System.Linq.Enumerable.Where<Sydadex.Sql.IRelacion>(
                     relationViews,
-                    r => r.Tabla1() == c && !this.visited.Contains(r.Tabla2())));
+                    r => r.Tabla1() == table && !this.visited.Contains(r.Tabla2())));
         // Relations to still-pending tables are tried first, so those tables are reached by the
         // shortest branch found.
         global::System.Collections.Generic.List<Sydadex.Sql.IRelacion> preferred =
@@ -164,11 +164,11 @@ internal sealed partial class JoinPathFinder
 
         private readonly Sydadex.Sql.IRelacion inner;
 
-        public RelationView(Sydadex.Sql.IRelacion c)
+        public RelationView(Sydadex.Sql.IRelacion relation)
         {
-            first = c.Tabla1();
-            second = c.Tabla2();
-            inner = c;
+            first = relation.Tabla1();
+            second = relation.Tabla2();
+            inner = relation;
         }
 
         public string ClausulaWhere

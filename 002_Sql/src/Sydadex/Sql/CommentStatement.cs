@@ -15,14 +15,14 @@ namespace Sydadex.Sql
             : base(InstructionType.Comment, (CommentTarget)element)
         {
             this._superseed = element;
-            var t = this;
-            var @as = comentario;
+            var stm = this;
+            var texto = comentario;
             // All trailing '}' and leading '{' are stripped, not only one pair. A comment that
             // starts with the separator text has its first line dropped and the rest rejoined.
-            char[] c = { '}' };
-            var by = @as.TrimEnd(c);
-            char[] s = { '{' };
-            t._Comment = by.TrimStart(s);
+            char[] cierres = { '}' };
+            var recortado = texto.TrimEnd(cierres);
+            char[] aperturas = { '{' };
+            stm._Comment = recortado.TrimStart(aperturas);
             if (this._Comment.StartsWith(Messages.Get(-594366533)))
             {
                 this._Comment = string.Join(Messages.Get(-594366533),
@@ -38,18 +38,18 @@ namespace Sydadex.Sql
                 return null;
             }
 
-            var s = new StringBuilder();
-            s.Append(string.Format(Messages.Get(-594369027), this.PanelWhoseType(), this._superseed.ToSql(c))
+            var sb = new StringBuilder();
+            sb.Append(string.Format(Messages.Get(-594369027), this.PanelWhoseType(), this._superseed.ToSql(c))
                             + Messages.Get(-594369250));
             // Only a multi-line comment starts on its own line after the header.
             if (Enumerable.Count<string>(ExtensionesDeString.Lineas(this.Comment)) != 1)
             {
-                s.AppendLine();
+                sb.AppendLine();
             }
 
-            s.Append(this.Comment);
-            s.AppendLine(Messages.Get(-594369258));
-            return s.ToString();
+            sb.Append(this.Comment);
+            sb.AppendLine(Messages.Get(-594369258));
+            return sb.ToString();
         }
 
         private string PanelWhoseType()
