@@ -21,10 +21,10 @@ internal sealed partial class TermExpression : ScriptNode, IFilesTree
         FilePattern = source.Text;
     }
 
-    public TermExpression(FileTreeKey r, TermExpression padre, TermWrapper lcol)
+    public TermExpression(FileTreeKey treeKey, TermExpression padre, TermWrapper childTerms)
     {
-        key = r;
-        children = lcol;
+        key = treeKey;
+        children = childTerms;
         if (padre != null)
         {
             // Only the parent's FilePattern is kept, so a parent that is itself a box gives a null

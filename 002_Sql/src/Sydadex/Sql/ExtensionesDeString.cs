@@ -497,17 +497,17 @@ namespace Sydadex.Sql
         /// 'S' or 'Y' and it is not a listed word. For example, "count" needs brackets while "_12"
         /// does not.
         /// </summary>
-        private static bool NecesitaEncorchetado(string c)
+        private static bool NecesitaEncorchetado(string nombre)
         {
-            if (Operators.CompareString(c, "~REG~ISTRY~", false) == 0 | Operators.CompareString(c, string.Empty, false) == 0)
+            if (Operators.CompareString(nombre, "~REG~ISTRY~", false) == 0 | Operators.CompareString(nombre, string.Empty, false) == 0)
                 return false;
 
-            if (c.StartsWith("["))
+            if (nombre.StartsWith("["))
                 return false;
-            if (c.StartsWith("@"))
+            if (nombre.StartsWith("@"))
                 return false;
-            string[] s;
-            s = new string[]
+            string[] palabrasReservadas;
+            palabrasReservadas = new string[]
 	            {
 		            "NULL",
 		            "SUM(",
@@ -520,9 +520,9 @@ namespace Sydadex.Sql
 		            "POW(",
 		            ".STEP"
 	            };
-            string[] array = s;
-            bool sqlPalabraReservada = array.Contains(c.ToUpperInvariant());
-            var caracteresNoVariables = c.ToUpperInvariant().ToList();
+            string[] array = palabrasReservadas;
+            bool sqlPalabraReservada = array.Contains(nombre.ToUpperInvariant());
+            var caracteresNoVariables = nombre.ToUpperInvariant().ToList();
             var comienzoSerie = "_1234567890@@@@@sys".ToUpperInvariant();
             var caracteresPermitidos = comienzoSerie + "1234567890";
             var primerCaracterNoVariable = caracteresNoVariables.TrueForAll(c2 => caracteresPermitidos.Contains(c2.ToString()));

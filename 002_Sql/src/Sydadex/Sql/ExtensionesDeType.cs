@@ -68,13 +68,13 @@ namespace Sydadex.Sql
         /// recursive interface search. More than one interface carrying SDL makes SingleOrDefault
         /// throw.
         /// </summary>
-        internal static SDL FindSdlAttribute(Type c)
+        internal static SDL FindSdlAttribute(Type type)
         {
-            object obj_sdl = c.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
+            object obj_sdl = type.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
             if (obj_sdl == null)
             {
                 // Intentarlo proponiendo la búsqueda sobre las interfaces heredadas
-                return c.GetInterfaces()
+                return type.GetInterfaces()
                     .Select(i => new { Type = i, SDL = FindSdlAttribute(i) })
                     .Where(ti => ti.SDL != null)
                     .Select(ti => ti.SDL)
@@ -87,19 +87,19 @@ namespace Sydadex.Sql
         /// Returns the type that carries SDL, either itself or a matching interface. Several
         /// matching interfaces throw InvalidOperationException.
         /// </summary>
-        internal static Type ResolveSdlType(Type c)
+        internal static Type ResolveSdlType(Type type)
         {
-            object obj_sdl = c.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
+            object obj_sdl = type.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
             if (obj_sdl == null)
             {
                 // Intentarlo proponiendo la búsqueda sobre las interfaces heredadas
-                return c.GetInterfaces()
+                return type.GetInterfaces()
                     .Select(i => new { Type = i, Type2 = ResolveSdlType(i) })
                     .Where(ti => ti.Type2 != null)
                     .Select(ti => ti.Type)
                     .SingleOrDefault();
             }
-            return c;
+            return type;
         }
 
         /// <summary>

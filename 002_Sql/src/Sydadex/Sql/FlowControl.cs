@@ -138,7 +138,7 @@ namespace Sydadex.Sql
     internal sealed class TokenStack : Stack
     {
         public TokenStack() : base() { }
-        public void PushToken(ParseItem s) { Push(s); }
+        public void PushToken(ParseItem token) { Push(token); }
         public ParseItem PopToken() { return (ParseItem)Pop(); }
         public ParseItem PeekToken() { return (ParseItem)Peek(); }
         /// <summary>
