@@ -42,11 +42,11 @@ internal sealed class AliasedExpression : Sydadex.Sql.ScriptNode
             format = Messages.Get(-594347807);
         }
 
-        var cs = AliasText();
+        var aliasText = AliasText();
         // Falls back to the text when no expression was given.
         string body = expression == null ? text : expression.ToSql(c);
         // The alias is argument 0 and the body argument 1 in both formats.
-        return string.Format(format, cs, body);
+        return string.Format(format, aliasText, body);
     }
 
     internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> GetChildNodes()

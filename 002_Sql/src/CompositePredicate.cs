@@ -184,9 +184,9 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
     public string SydadexSql()
     {
         QueryContext c;
-        QueryContext s = new QueryContext();
-        s.SetMode(SqlOptions.None);
-        c = s;
+        QueryContext context = new QueryContext();
+        context.SetMode(SqlOptions.None);
+        c = context;
         return this.ToSql(c);
     }
 

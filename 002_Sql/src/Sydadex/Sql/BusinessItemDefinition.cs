@@ -78,9 +78,9 @@ namespace Sydadex.Sql
         public string BusinessItemSydadexSql()
         {
             QueryContext c;
-            QueryContext s = new QueryContext();
-            s.SetMode(SqlOptions.None);
-            c = s;
+            QueryContext context = new QueryContext();
+            context.SetMode(SqlOptions.None);
+            c = context;
             string result;
             if (this.expression != null)
             {

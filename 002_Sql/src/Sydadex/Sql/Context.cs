@@ -240,13 +240,13 @@ namespace Sydadex.Sql {
             return GetLoggers().Values.Where(new Func<Logger, bool>(IsDefaultLogger)).SingleOrDefault();
         }
         public string Parse(string sydadexSQl) {
-            Programa c = (Programa)ParseScript(sydadexSQl);
-            return c.SQL();
+            Programa programa = (Programa)ParseScript(sydadexSQl);
+            return programa.SQL();
         }
         public string ParseSelect(string sydadexSQl) {
-            SelectStm c = ParseSingleSelect(sydadexSQl);
-            if (c != null) {
-                return c.SQL();
+            SelectStm select = ParseSingleSelect(sydadexSQl);
+            if (select != null) {
+                return select.SQL();
             }
             return null;
         }
@@ -340,9 +340,9 @@ namespace Sydadex.Sql {
             return ParseSingleSentence(sydadexSql).SentenciaSelect();
         }
         public ISql ParseSingleSelect(string sydadexSql, string nombreResultado) {
-            SelectStm c = ParseSingleSentence(sydadexSql).SentenciaSelect();
-            if (c != null) {
-                return c.BuildSelectQuery(new QueryContext(), nombreResultado);
+            SelectStm select = ParseSingleSentence(sydadexSql).SentenciaSelect();
+            if (select != null) {
+                return select.BuildSelectQuery(new QueryContext(), nombreResultado);
             }
             return null;
         }
