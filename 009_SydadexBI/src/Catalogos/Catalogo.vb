@@ -1,402 +1,392 @@
-Imports System.IO
 Imports Sydadex.BI.Core
-Imports Sydadex.BI.Recursos
+Imports Sydadex.BI.Repositorio
 Imports Sydadex.BI.SydadexService
-Imports Sydadex.Framework.General
 
 Namespace Catalogos
-
-    <AttMetaClase(TiposBase.TablaEnHoja, TiposBase.Hoja)> Public NotInheritable Class TablaEnHoja
+    ''' <summary>
+    ''' A catalog: the semantic layer over one server's database (tables, relations, sheets, objects) and the
+    ''' queries made on it. Its row is one of BI_CATALOGOS; a cube (ES_CUBO) answers from the data set built by
+    ''' its TareaCubo instead of the server.
+    ''' </summary>
+    <AttMetaClase(TiposBase.Catalogo, TiposBase.Catalogos)>
+    Public NotInheritable Class Catalogo
         Inherits ClaseBase
+        Implements Sydadex.Sql.ICatalogo
 
-        Private Shared _IcoTablaVerde16 As Bitmap
-        Private WithEvents _Tabla As Tabla
+        Public Event ServidorCambiado As EventHandler
+        Public Event OcultosCambiadosEvent As EventHandler
+        Public Event MostrarEditorBIQLCambiado As EventHandler
 
-        Public Function Hoja() As Hoja
-            Return DirectCast(Me.Padre, Hoja)
+        Public ReadOnly Property Tablas As Global.Sydadex.BI.Catalogos.Tablas
+        Public ReadOnly Property Relaciones As Global.Sydadex.BI.Catalogos.Relaciones
+        Public ReadOnly Property Hojas As Global.Sydadex.BI.Catalogos.Hojas
+        Public ReadOnly Property Objetos As Global.Sydadex.BI.Catalogos.Objetos
+        Public ReadOnly Property ParametrosCatalogo As Global.Sydadex.BI.Catalogos.ParametrosCatalogo
+        Public ReadOnly Property Acciones As Global.Sydadex.BI.Catalogos.Acciones
+        Public ReadOnly Property Librerias As Global.Sydadex.BI.Catalogos.Librerias
+        Public ReadOnly Property Databases As Global.Sydadex.BI.Recursos.Databases
+        Public ReadOnly Property Permisos As Global.Sydadex.BI.Aplicaciones.Permisos
+        Public ReadOnly Property Consultas As Global.Sydadex.BI.Consultas.Consultas
+
+        ''' <summary>Shows the hidden objects until it is set back to False.</summary>
+        Public Property MostrarTemporalmenteObjetosOcultos As Boolean
+        Public Property MostrarSoloDbPredeterminada As Boolean
+
+        Public Sub New(ByVal padre As ClaseBase, ByVal dr As DataRow)
+            MyBase.New(padre, dr)
+            _Tablas = New Global.Sydadex.BI.Catalogos.Tablas(Me)
+            _Relaciones = New Global.Sydadex.BI.Catalogos.Relaciones(Me)
+            _Hojas = New Global.Sydadex.BI.Catalogos.Hojas(Me)
+            _Objetos = New Global.Sydadex.BI.Catalogos.Objetos(Me)
+            _ParametrosCatalogo = New Global.Sydadex.BI.Catalogos.ParametrosCatalogo(Me)
+            _Acciones = New Global.Sydadex.BI.Catalogos.Acciones(Me)
+            _Librerias = New Global.Sydadex.BI.Catalogos.Librerias(Me)
+            _Databases = New Global.Sydadex.BI.Recursos.Databases(Me)
+            _Permisos = New Global.Sydadex.BI.Aplicaciones.Permisos(Me)
+            _Consultas = New Global.Sydadex.BI.Consultas.Consultas(Me, True)
+        End Sub
+
+        Friend Function CatalogoRow() As dsBingo.BI_CATALOGOSRow
+            Return CType(DataRow(), dsBingo.BI_CATALOGOSRow)
         End Function
 
-        Public Function Catalogo() As Catalogo
-            Return Me.Hoja.Catalogo
+        Protected Overrides Function PermisosDefinidos() As Global.Sydadex.BI.Aplicaciones.Permisos
+            Return Permisos
         End Function
 
-        Private Property MiTabla As Tabla
-            Get
-                If Not TablaEnHojaRow.IsID_TABLANull Then
-                    ' The table is looked up by its ID in BI_TABLAS. Setting Nothing stores a null
-                    ' ID instead.
-                    Return DirectCast(BuscarPrimo(TablaEnHojaRow.ID_TABLA, Me.Repo.Ds.BI_TABLAS), Tabla)
-                Else
-                    Return Nothing
-                End If
-            End Get
-            Set(ByVal value As Tabla)
-                If value Is Nothing Then
-                    TablaEnHojaRow.SetID_TABLANull()
-                    Return
-                End If
-                TablaEnHojaRow.ID_TABLA = value.Id
-            End Set
-        End Property
-
-        Friend Function TablaEnHojaRow() As dsBingo.BI_TABLAS_EN_HOJASRow
-            Return DirectCast(Me.DataRow, dsBingo.BI_TABLAS_EN_HOJASRow)
+        Protected Overrides Function TablasPosponibles() As IEnumerable(Of String)
+            Return {Repo.Ds.BI_TABLAS.TableName, Repo.Ds.BI_CAMPOS.TableName, Repo.Ds.BI_RELACIONES.TableName, Repo.Ds.BI_CAMPOS_EN_RELACIONES.TableName,
+                    Repo.Ds.BI_HOJAS.TableName, Repo.Ds.BI_TABLAS_EN_HOJAS.TableName, Repo.Ds.BI_OBJETOS.TableName, Repo.Ds.BI_PARAMETROS_CATALOGO.TableName,
+                    Repo.Ds.BI_ACCIONES.TableName, Repo.Ds.BI_PARAMETROS.TableName, Repo.Ds.BI_LIBRERIAS.TableName}
         End Function
 
-        Private Property MiX As Integer
-            Get
-                Return TablaEnHojaRow.X
-            End Get
-            Set(ByVal value As Integer)
-                TablaEnHojaRow.X = value
-            End Set
-        End Property
-
-        Private Property MiY As Integer
-            Get
-                Return TablaEnHojaRow.Y
-            End Get
-            Set(ByVal value As Integer)
-                TablaEnHojaRow.Y = value
-            End Set
-        End Property
-
-        Public Property TipoPresentacionTabla As TiposPresentacionTabla
-            Get
-                Dim tipo As Type = GetType(TiposPresentacionTabla)
-                ' The value is stored as the enum member's name. Any text that is not an exact
-                ' member name falls back to Completa.
-                If [Enum].GetNames(tipo).Contains(TablaEnHojaRow.TIPO_PRESENTACION_TABLA) Then
-                    Return CType([Enum].Parse(tipo, TablaEnHojaRow.TIPO_PRESENTACION_TABLA), TiposPresentacionTabla)
-                Else
-                    Return TiposPresentacionTabla.Completa
-                End If
-            End Get
-            Set(ByVal value As TiposPresentacionTabla)
-                TablaEnHojaRow.TIPO_PRESENTACION_TABLA = value.ToString
-            End Set
-        End Property
-
-        Public Property FechaCreacion As DateTime
-            Get
-                ' A null date reads as DateTime.MinValue.
-                If TablaEnHojaRow.IsFECHA_CREACIONNull Then
-                    Return DateTime.MinValue
-                Else
-                    Return TablaEnHojaRow.FECHA_CREACION
-                End If
-            End Get
-            Set(ByVal value As DateTime)
-                TablaEnHojaRow.FECHA_CREACION = value
-            End Set
-        End Property
-
-        Public Property FechaModificacion As DateTime
-            Get
-                If TablaEnHojaRow.IsFECHA_MODIFICACIONNull Then
-                    Return DateTime.MinValue
-                Else
-                    Return TablaEnHojaRow.FECHA_MODIFICACION
-                End If
-            End Get
-            Set(ByVal value As DateTime)
-                TablaEnHojaRow.FECHA_MODIFICACION = value
-            End Set
-        End Property
-
-        Private Property MiAncho As Integer
-            Get
-                Return TablaEnHojaRow.ANCHO
-            End Get
-            Set(ByVal value As Integer)
-                TablaEnHojaRow.ANCHO = value
-            End Set
-        End Property
-
-        Private Property MiAlto As Integer
-            Get
-                Return TablaEnHojaRow.ALTO
-            End Get
-            Set(ByVal value As Integer)
-                TablaEnHojaRow.ALTO = value
-            End Set
-        End Property
-
-        Public Property OcultarCampos As Boolean
-            Get
-                Return TablaEnHojaRow.OCULTAR_CAMPOS
-            End Get
-            Set(ByVal value As Boolean)
-                TablaEnHojaRow.OCULTAR_CAMPOS = value
-            End Set
-        End Property
-
-        Public Overrides Function IconoPredeterminado() As Bitmap
-            Return IcoTablaVerde16()
+        Public Overrides Function Relacionados() As IEnumerable(Of ClaseBase)
+            Return {Servidor}
         End Function
 
-        Public Shared Function IcoTablaVerde16() As Bitmap
-            ' Decoded once and shared by every instance.
-            If _IcoTablaVerde16 Is Nothing Then
-                Dim s As String = "iVBORw0KGgoAAAANSUhEUgAAABAAAAAQCAYAAAAf8/9hAAAAAXNSR0IArs4c6QAAAARnQU1BAACxjwv8YQUAAAAgY0hSTQAAeiYAAICEAAD6AAAAgOgAAHUwAADqYAAAOpgAABdwnLpRPAAAAGlJREFUOE9jYKAGaGtr+w/CILNgbGJpsP0gxQcOHCAJg/SwsLCALYUbwPB/JhD+/4+NBisEysJorAYQ62yYOkwXkBCg2L2AJRCxBSxMbNQF2NIBNWKBWDMwopHURIRiACg+ycXEuhinOgDZpVgUbApMVgAAAABJRU5ErkJgggAAAAAAAAAAAAAAAAAAAAAAAAAAAA=="
-                Using ms As New MemoryStream(Convert.FromBase64String(s))
-                    ' The image is copied into a new Bitmap because an image read with
-                    ' Image.FromStream needs its stream to stay open, and this stream is closed at
-                    ' End Using.
-                    _IcoTablaVerde16 = New Bitmap(Image.FromStream(ms))
+#Region "Propiedades"
+
+        Public Function Guid() As String
+            Return Repo.Guid(Id)
+        End Function
+
+        Public Function EsDeAplicacion() As Boolean
+            Return Padre IsNot Nothing AndAlso CType(Padre, Global.Sydadex.BI.Catalogos.Catalogos).EsDeAplicacion
+        End Function
+
+        Public Property EsCubo As Boolean
+            Get
+                Return Not CatalogoRow.IsNull("ES_CUBO") AndAlso CatalogoRow.ES_CUBO
+            End Get
+            Set(value As Boolean)
+                CatalogoRow.ES_CUBO = value
+            End Set
+        End Property
+
+        ''' <summary>The catalog that a cube or a copy is made from.</summary>
+        Public Property CatalogoOrigen As Catalogo
+            Get
+                If CatalogoRow.IsID_CATALOGO_ORIGENNull Then Return Nothing
+                Return Repo.Catalogos.BuscaCatalogo(CatalogoRow.ID_CATALOGO_ORIGEN)
+            End Get
+            Set(value As Catalogo)
+                If value Is Nothing Then CatalogoRow.SetID_CATALOGO_ORIGENNull() Else CatalogoRow.ID_CATALOGO_ORIGEN = value.Id
+            End Set
+        End Property
+
+        Public Property Servidor As Global.Sydadex.BI.Recursos.Servidor
+            Get
+                If CatalogoRow.IsID_SERVIDORNull Then Return Nothing
+                Dim id = CatalogoRow.ID_SERVIDOR
+                Return Repo.Tecnologias.SelectMany(Function(t) t.Servidores).FirstOrDefault(Function(s) s.Id = id)
+            End Get
+            Set(value As Global.Sydadex.BI.Recursos.Servidor)
+                If value Is Nothing Then CatalogoRow.SetID_SERVIDORNull() Else CatalogoRow.ID_SERVIDOR = value.Id
+                RaiseEvent ServidorCambiado(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Function TecnologiaActiva() As Global.Sydadex.BI.Recursos.Tecnologia
+            Return Servidor?.Tecnologia
+        End Function
+
+        Public Function Ansi92() As Boolean
+            Return TecnologiaActiva() IsNot Nothing AndAlso TecnologiaActiva.Ansi92
+        End Function
+
+        Public Function AdmiteWith() As Boolean
+            Return TecnologiaActiva() IsNot Nothing AndAlso TecnologiaActiva.AdmiteWith
+        End Function
+
+        Public Property Propietario As Usuario
+            Get
+                If CatalogoRow.IsID_PROPIETARIONull OrElse Repo.Usuarios Is Nothing Then Return Nothing
+                Dim id = CatalogoRow.ID_PROPIETARIO
+                Return Repo.Usuarios.TodosLosUsuarios.FirstOrDefault(Function(u) u.Id = id)
+            End Get
+            Set(value As Usuario)
+                If value Is Nothing Then CatalogoRow.SetID_PROPIETARIONull() Else CatalogoRow.ID_PROPIETARIO = value.Id
+            End Set
+        End Property
+
+        ''' <summary>Wildcard patterns (as StringUtils.MatchWildCards takes them) of the databases listed; "*" when unset.</summary>
+        Public Property FiltroDatabases As String
+            Get
+                Return If(CatalogoRow.IsNull("FILTRO_DATABASES") OrElse CatalogoRow.FILTRO_DATABASES.Trim = "", "*", CatalogoRow.FILTRO_DATABASES)
+            End Get
+            Set(value As String)
+                CatalogoRow.FILTRO_DATABASES = value
+            End Set
+        End Property
+
+        ''' <summary>Wildcard patterns of the tables listed; "*" when unset.</summary>
+        Public Property ExpressionTablasVisibles As String
+            Get
+                Return If(CatalogoRow.IsNull("FILTRO_TABLAS") OrElse CatalogoRow.FILTRO_TABLAS.Trim = "", "*", CatalogoRow.FILTRO_TABLAS)
+            End Get
+            Set(value As String)
+                CatalogoRow.FILTRO_TABLAS = value
+            End Set
+        End Property
+
+        Public Property Timeout As Integer
+            Get
+                Return If(CatalogoRow.IsNull("TIMEOUT"), 0, CatalogoRow.TIMEOUT)
+            End Get
+            Set(value As Integer)
+                CatalogoRow.TIMEOUT = value
+            End Set
+        End Property
+
+        Public Property MaxNumRegistros As Integer
+            Get
+                Return If(CatalogoRow.IsNull("MAX_NUM_REGISTROS"), 0, CatalogoRow.MAX_NUM_REGISTROS)
+            End Get
+            Set(value As Integer)
+                CatalogoRow.MAX_NUM_REGISTROS = value
+            End Set
+        End Property
+
+        Public Property MostrarEditorBSQL As Boolean
+            Get
+                Return Not CatalogoRow.IsNull("MOSTRAR_EDITOR_BIQL") AndAlso CatalogoRow.MOSTRAR_EDITOR_BIQL
+            End Get
+            Set(value As Boolean)
+                CatalogoRow.MOSTRAR_EDITOR_BIQL = value
+                RaiseEvent MostrarEditorBIQLCambiado(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property UbicacionCubo As TiposUbicacionCubo
+            Get
+                Dim u As TiposUbicacionCubo
+                Return If(Not CatalogoRow.IsNull("UBICACION_CUBO") AndAlso [Enum].TryParse(CatalogoRow.UBICACION_CUBO, u), u, TiposUbicacionCubo.NoGuardar)
+            End Get
+            Set(value As TiposUbicacionCubo)
+                CatalogoRow.UBICACION_CUBO = value.ToString
+            End Set
+        End Property
+
+        Public Function TablaVisible(ByVal t As DralaZa.TablaRealInfo) As Boolean
+            Return StringUtils.MatchWildCards(ExpressionTablasVisibles, t.NombreCompleto)
+        End Function
+
+        Public Sub OcultosCambiados()
+            RaiseEvent OcultosCambiadosEvent(Me, EventArgs.Empty)
+        End Sub
+
+#End Region
+
+        Private ReadOnly Property ICatalogo_Name As String Implements Sydadex.Sql.ICatalogo.Name
+            Get
+                Return Nombre
+            End Get
+        End Property
+
+        Private ReadOnly Property ICatalogo_Relaciones As IEnumerable(Of Sydadex.Sql.IRelacion) Implements Sydadex.Sql.ICatalogo.Relaciones
+            Get
+                Return Relaciones.Cast(Of Sydadex.Sql.IRelacion).ToList
+            End Get
+        End Property
+
+#Region "Contenido"
+
+        Public Function TodosObjetos() As IEnumerable(Of Objeto)
+            Return Objetos.TodosLosObjetos
+        End Function
+
+        ''' <summary>The catalog's tables whose alias the text names, e.g. the tables used by a WHERE clause.</summary>
+        Public Function TablasEn(ByVal texto As String) As IEnumerable(Of Tabla)
+            If String.IsNullOrEmpty(texto) Then Return New List(Of Tabla)
+            Dim t = texto.ToUpperInvariant
+            Return Tablas.Hijos.Cast(Of Tabla).Where(Function(tb) Not String.IsNullOrEmpty(tb.NombreAlias) AndAlso
+                System.Text.RegularExpressions.Regex.IsMatch(t, "(^|[^A-Z0-9_])" & System.Text.RegularExpressions.Regex.Escape(tb.NombreAlias.ToUpperInvariant) & "\.")).ToList
+        End Function
+
+#End Region
+
+#Region "Ejecución"
+
+        ''' <summary>The cube's data in memory: Nothing until it is calculated (a TareaCubo run) or read back by TratarRecargarCubo.</summary>
+        Public Property Cubo As Global.Sydadex.BI.Consultas.TareaCubo
+            Get
+                Return _Cubo
+            End Get
+            Set(value As Global.Sydadex.BI.Consultas.TareaCubo)
+                _Cubo = value
+                If value IsNot Nothing Then
+                    TareaUltimaEjecucionCubo = value
+                    GuardarCubo()
+                End If
+            End Set
+        End Property
+        Private _Cubo As Global.Sydadex.BI.Consultas.TareaCubo
+
+        Public Property TareaUltimaEjecucionCubo As Global.Sydadex.BI.Consultas.TareaCubo
+
+        Private Function NombreArchivoCubo() As String
+            Return Guid() & ".cubo"
+        End Function
+
+        ''' <summary>Keeps the calculated cube where UbicacionCubo says: in the solution (column CUBO) or in isolated storage.</summary>
+        Private Sub GuardarCubo()
+            If _Cubo?.ds Is Nothing OrElse UbicacionCubo = TiposUbicacionCubo.NoGuardar Then Exit Sub
+            Using sw As New IO.StringWriter
+                _Cubo.ds.WriteXml(sw, XmlWriteMode.WriteSchema)
+                Dim datos = Sydadex.Framework.Seguridad.Criptografia.EncriptaBytes(Sydadex.Framework.Seguridad.Criptografia.Zip(sw.ToString))
+                If UbicacionCubo = TiposUbicacionCubo.EnSolucion Then
+                    CatalogoRow.CUBO = datos
+                Else
+                    Using iso = IO.IsolatedStorage.IsolatedStorageFile.GetUserStoreForAssembly,
+                          f As New IO.StreamWriter(New IO.IsolatedStorage.IsolatedStorageFileStream(NombreArchivoCubo, IO.FileMode.Create, iso))
+                        f.Write(datos)
+                    End Using
+                End If
+            End Using
+        End Sub
+
+        ''' <summary>Reads back the cube kept by an earlier session, when there is one; Cubo stays Nothing otherwise.</summary>
+        Public Sub TratarRecargarCubo()
+            Dim datos As String = Nothing
+            If UbicacionCubo = TiposUbicacionCubo.EnSolucion AndAlso Not CatalogoRow.IsNull("CUBO") Then
+                datos = CatalogoRow.CUBO
+            ElseIf UbicacionCubo = TiposUbicacionCubo.EnIsoStore Then
+                Using iso = IO.IsolatedStorage.IsolatedStorageFile.GetUserStoreForAssembly
+                    If iso.FileExists(NombreArchivoCubo) Then
+                        Using f As New IO.StreamReader(New IO.IsolatedStorage.IsolatedStorageFileStream(NombreArchivoCubo, IO.FileMode.Open, iso))
+                            datos = f.ReadToEnd
+                        End Using
+                    End If
                 End Using
             End If
-            Return _IcoTablaVerde16
-        End Function
-
-        Public Sub New(ByVal padre As Hoja, ByVal dr As DataRow)
-            MyBase.New(padre, dr)
+            If String.IsNullOrEmpty(datos) Then Exit Sub
+            Dim ds As New DataSet
+            Using sr As New IO.StringReader(Sydadex.Framework.Seguridad.Criptografia.UnZip(Sydadex.Framework.Seguridad.Criptografia.DesencriptaBytes(datos)))
+                ds.ReadXml(sr, XmlReadMode.ReadSchema)
+            End Using
+            _Cubo = New Global.Sydadex.BI.Consultas.TareaCubo(Me, ds)
+            TareaUltimaEjecucionCubo = _Cubo
         End Sub
 
-        Public Overrides Property Nombre As String
-            Get
-                ' Covers both an unset ID and a table from another catalogue.
-                If Me.Tabla Is Nothing Then
-                    Return "Tabla no encontrada"
-                Else
-                    Return Me.Tabla.NombreAlias
-                End If
-            End Get
-            Set(ByVal value As String)
-            End Set
-        End Property
+        Private _ConsultaCubo As Global.Sydadex.BI.Consultas.Consulta
 
-        Private Sub Tabla_NombreCambiado() Handles _Tabla.NombreCambiado
-            NombreCambiado_Click()
-        End Sub
-
-        Private Sub _Tabla_NumRegistrosCambiado() Handles _Tabla.NumRegistrosCambiado
-            NombreCambiado_Click()
-        End Sub
-
-        Public Property PosicionTabla As Point
-            Get
-                Return New Point(MiX, MiY)
-            End Get
-            Set(ByVal value As Point)
-                MiX = value.X
-                MiY = value.Y
-            End Set
-        End Property
-
-        Public Property Tamanyo As Size
-            Get
-                Return New Size(MiAncho, MiAlto)
-            End Get
-            Set(ByVal value As Size)
-                MiAncho = value.Width
-                MiAlto = value.Height
-            End Set
-        End Property
-
-        Public Property Tabla As Tabla
-            Get
-                ' _Tabla is reassigned on every read so that the name and record-count events
-                ' follow whatever table the row points to now.
-                _Tabla = MiTabla
-                ' A table that belongs to another catalogue is treated as missing, even though its
-                ' events stay wired.
-                If _Tabla IsNot Nothing AndAlso _Tabla.Catalogo IsNot Me.Catalogo Then
-                    Return Nothing
-                Else
-                    Return _Tabla
-                End If
-            End Get
-            Set(ByVal value As Tabla)
-                MiTabla = value
-                _Tabla = value
-                NombreCambiado_Click()
-            End Set
-        End Property
-
-    End Class
-
-    <AttMetaClase(TiposBase.Tablas, TiposBase.Catalogo)> Public NotInheritable Class Tablas
-        Inherits ClaseBase
-        Implements IEnumerable(Of Tabla)
-
-        Public Sub New(ByVal padre As Catalogo)
-            ' This object has no row of its own. Its children are the rows of BI_TABLAS.
-            MyBase.New(padre, Nothing)
-            Me.Nombre = "Tablas"
-            DefineHijos(Me.Repo.Ds.BI_TABLAS)
-        End Sub
-
-        Public Overloads Function Catalogo() As Catalogo
-            Return DirectCast(Me.Padre, Catalogo)
-        End Function
-
-        Protected Overrides Function NewClaseHija(dr As DataRow) As ClaseBase
-            Return New Tabla(Me, dr)
-        End Function
-
-        Public Overloads Function GetEnumerator() As IEnumerator(Of Tabla) Implements IEnumerable(Of Tabla).GetEnumerator
-            ' The enumeration is over a copy, so tables can be added or removed while looping.
-            Dim l As New List(Of Tabla)
-            For Each t As Tabla In Me.Hijos
-                l.Add(t)
-            Next
-            Return l.GetEnumerator
-        End Function
-
-        Public Overloads Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Me.Hijos.GetEnumerator
-        End Function
-
-        Public Function TablaYaImportada(ByVal st As TablaReal) As Boolean
-            If st Is Nothing Then Throw New SydadexArgumentoNulo("st")
-            Return ExisteTabla(st.NombreTablaSeguro)
-        End Function
-
-        Public Function ImportarTabla(ByVal tablaReal As TablaReal) As Tabla
-            If tablaReal Is Nothing Then Throw New SydadexArgumentoNulo("st")
-
-            ' Checked before the new row is added below, so only tables already in the catalogue
-            ' decide whether an alias is needed.
-            Dim yaImportada As Boolean = TablaYaImportada(tablaReal)
-
-            Dim tabla As Tabla
-
-            Dim basedeDatos As String = tablaReal.DatabaseReal.NombreCatalogoSeguro
-
-            ' Tables from a database other than the server's own keep the database name. Tables
-            ' from the server's database keep only the schema, if there is one.
-            If basedeDatos <> Me.Catalogo.Servidor.BaseDeDatos Then
-                tabla = NuevaTabla(tablaReal.DatabaseReal.NombreCatalogoSeguro, tablaReal.NombreEsquema, tablaReal.NombreTablaSeguro)
-            Else
-                If Not String.IsNullOrEmpty(tablaReal.NombreEsquema) Then
-                    tabla = NuevaTabla(String.Empty, tablaReal.NombreEsquema, tablaReal.NombreTablaSeguro)
-                Else
-                    tabla = NuevaTabla(tablaReal.NombreTablaSeguro)
-                End If
-            End If
-
-            If yaImportada Then tabla.NombreAlias = AliasNuevaTabla(tablaReal.NombreTablaSeguro)
-
-            ' If the new table does not resolve back to this same object, the user is told, the
-            ' table is removed again and Nothing is returned, so callers must handle Nothing.
-            If tabla.TablaReal Is tablaReal Then
-                tabla.SincronizarCampos()
-                tablaReal.ActualizarIcono()
-            Else
-                If tablaReal.DatabaseReal IsNot tabla.DatabaseReal Then
-                    BoxBI.MensajeCritico(StringUtils.Format("Ha ocurrido un error imprevisto al leer la estructura de la tabla (database '{0}' no identificada, se esperaba '{1}').", tabla.NombreDatabaseReal, tabla.BaseDeDatos))
-                Else
-                    BoxBI.MensajeCritico("Ha ocurrido un error imprevisto al leer la estructura de la tabla (tabla no identificada).")
-                End If
-                tabla.EliminaElemento()
-                tabla = Nothing
-            End If
-
-            Return tabla
-        End Function
-
-        Default Public Overrides ReadOnly Property AdmiteElHijo(ByVal h As ClaseBase) As Boolean
-            Get
-                If h Is Nothing Then Throw New SydadexArgumentoNulo("h")
-                ' Nothing can be dropped in as a direct child. Tables are only added through the
-                ' creation methods here.
-                Return False
-            End Get
-        End Property
-
-        Public Function NuevaTablaDerivada() As Tabla
-            Dim t As Tabla = NuevaTabla()
-            t.EsTablaDerivada = True
-            ' Derived tables are named TABLA_DERIVADA1, TABLA_DERIVADA2 and so on.
-            t.NombreAlias = AliasNuevaTabla("TABLA_DERIVADA")
-            Return t
-        End Function
-
-        Public Function NuevaTablaAliasDe(ByVal t As Tabla) As Tabla
-            If t Is Nothing Then Throw New SydadexArgumentoNulo("t")
-            ' Only the name, schema and database are copied. The alias always gets a numbered
-            ' suffix so it never clashes with the source table.
-            Dim aliasTabla As Tabla = NuevaTabla()
-            aliasTabla.NombreTabla = t.NombreTabla
-            aliasTabla.NombreAlias = AliasNuevaTabla(t.NombreTabla)
-            aliasTabla.Propietario = t.Propietario
-            aliasTabla.BaseDeDatos = t.BaseDeDatos
-            Return aliasTabla
-        End Function
-
-
-        Private Function NuevaTabla(ByVal db As String, ByVal esquema As String, ByVal nombre As String) As Tabla
-            Dim t As dsBingo.BI_TABLASRow = DirectCast(TablaHijosNewRow(), dsBingo.BI_TABLASRow)
-            t.BASE_DE_DATOS = db
-            t.PROPIETARIO = esquema
-            t.NOMBRE_TABLA = nombre
-            ' Every table gets a fresh repository ID. The alias starts empty, and the row is added
-            ' to the child rows before the Tabla wrapper is built on it.
-            t.ID_TABLA = Me.Repo.NuevoId
-            t.ID_CATALOGO = Me.Catalogo.Id
-            t.NOMBRE_ALIAS = ""
-            t.ES_TABLA_DERIVADA = False
-            TablaHijosRows.Add(t)
-            Return New Tabla(Me, t)
-        End Function
-
-        Friend Function NuevaTabla(ByVal nombre As String) As Tabla
-            Return NuevaTabla(String.Empty, String.Empty, nombre)
-        End Function
-
-        Public Function NuevaTabla() As Tabla
-            Return NuevaTabla(String.Empty, String.Empty, String.Empty)
-        End Function
-
-        Public Function BuscarTabla(ByVal nombreEsquema As String, ByVal nom As String) As Tabla
-            ' Matching is by schema and alias, not the real table name, ignoring case. Both
-            ' arguments must be non-Nothing.
-            Return Where(Function(t) nombreEsquema.ToUpperInvariant = t.Esquema.ToUpperInvariant And nom.ToUpperInvariant = t.NombreAlias.ToUpperInvariant).FirstOrDefault
-        End Function
-
-        Friend Function ExisteTabla(ByVal aliasEfectivo As String) As Boolean
-            If aliasEfectivo Is Nothing Then Throw New SydadexArgumentoNulo("aliasEfectivo")
-            ' An alias counts as taken whether it is stored plain or in brackets, compared without
-            ' regard to case, so "Ventas" also matches "[VENTAS]".
-            Dim posibles As String() = {aliasEfectivo.ToUpperInvariant, StringUtils.Format("[{0}]", aliasEfectivo.ToUpperInvariant)}
-            Return Where(Function(t) posibles.Contains(t.NombreAlias.ToUpperInvariant)).Count <> 0
-        End Function
+        ''' <summary>The object of this cube that each column of its query (ConsultaCubo) fills.</summary>
+        Friend ReadOnly ObjetosDelCubo As New Dictionary(Of Global.Sydadex.BI.Consultas.ObjetoConsulta, Objeto)
 
         ''' <summary>
-        ''' Brackets are stripped so that a bracketed and a plain name share one counter. Numbering
-        ''' always starts at 1 and the bare name is never returned: with CLIENTES1 taken,
-        ''' "[CLIENTES]" gives CLIENTES2.
+        ''' The query that a cube's data come from: on its source catalog, one column for each object of the cube
+        ''' (folders and filters aside) that reads the object it was copied from. It is made again when the cube's
+        ''' objects change; Nothing while the cube has no source catalog.
         ''' </summary>
-        Private Function AliasNuevaTabla(ByVal nombreTabla As String) As String
-            nombreTabla = nombreTabla.TrimStart("["c).TrimEnd("]"c)
-            Dim id As Integer = 1
-            While ExisteTabla(nombreTabla & CStr(id))
-                id += 1
-            End While
-            Return StringUtils.EncorchetaSiToca(nombreTabla & CStr(id))
+        Public Function ConsultaCubo() As Global.Sydadex.BI.Consultas.Consulta
+            If CatalogoOrigen Is Nothing Then Return Nothing
+            Dim objetos = TodosObjetos().Where(Function(o) o.ObjetoOrigen IsNot Nothing AndAlso Not o.EsCarpeta AndAlso Not o.EsFiltro).ToList
+            If _ConsultaCubo Is Nothing OrElse _ConsultaCubo.Catalogo IsNot CatalogoOrigen OrElse Not ObjetosDelCubo.Values.SequenceEqual(objetos) Then
+                ObjetosDelCubo.Clear()
+                _ConsultaCubo = CatalogoOrigen.Consultas.NuevaConsulta()
+                For Each o In objetos
+                    ObjetosDelCubo.Add(_ConsultaCubo.ObjetosConsulta.NuevoObjetoConsulta(o.ObjetoOrigen), o)
+                Next
+            End If
+            Return _ConsultaCubo
         End Function
 
-        Public Overrides ReadOnly Property AdmiteElDrop(ByVal h As ClaseBase) As Boolean
-            Get
-                ' Real tables from the database are accepted. Any other type is left to the base
-                ' class to decide.
-                If h.Tipo = TiposBase.TablaReal Then
-                    Return True
-                Else
-                    Return MyBase.AdmiteElDrop(h)
-                End If
-            End Get
-        End Property
+        Public Function ParseSingleSelect(ByVal sql As String, ByVal nombreResultado As String) As Sydadex.Sql.ISql
+            Return New Sydadex.Sql.Context(Me).ParseSingleSelect(sql, nombreResultado)
+        End Function
 
-        Public Overrides Sub ElementoDrop(ByVal o As ClaseBase)
-            If o.Tipo = TiposBase.TablaReal Then
-                Dim tt As TablaReal = DirectCast(o, TablaReal)
-                ' The result is not used. On failure ImportarTabla has already told the user.
-                ImportarTabla(tt)
-            End If
-        End Sub
+        Public Function CompilaSelect(ByVal sql As String) As Sydadex.Sql.SelectStm
+            Return New Sydadex.Sql.Context(Me).ParseSingleSelect(sql)
+        End Function
+
+        Public Function ExecuteQuery(ByVal sql As String) As DataTable
+            Return Servidor.EjecutarConsulta(sql)
+        End Function
+
+        Public Function ExecuteQuery(ByVal sql As String, ByVal maxRegistros As Integer, ByVal segundosTimeout As Integer) As DataTable
+            Return Servidor.EjecutarConsulta(sql, maxRegistros, segundosTimeout)
+        End Function
+
+        Public Function ExecuteNonQuery(ByVal sql As String) As Integer
+            Return Servidor.ConexionEsquema.ExecuteNonQuery(sql)
+        End Function
+
+        ''' <summary>A value written as a literal of the catalog's SQL: quoted text, invariant numbers, dates in the technology's format.</summary>
+        Public Function ValorSQL(ByVal valor As Object, ByVal tipo As TiposDatoBNG) As String
+            If valor Is Nothing OrElse valor Is DBNull.Value Then Return "NULL"
+            Dim texto = Convert.ToString(valor, Globalization.CultureInfo.InvariantCulture)
+            Select Case tipo
+                Case TiposDatoBNG.Numero
+                    Return If(TypeOf valor Is String, texto.Replace(",", "."), texto)
+                Case TiposDatoBNG.Booleano
+                    Return If(texto.Trim.ToUpperInvariant = "TRUE" Or texto.Trim = "1", "1", "0")
+                Case TiposDatoBNG.Fecha
+                    Dim f As Date
+                    If TypeOf valor Is Date Then
+                        f = CDate(valor)
+                    ElseIf Not Date.TryParse(texto, f) Then
+                        Return "'" & texto.Replace("'", "''") & "'"
+                    End If
+                    Dim formato = If(TecnologiaActiva()?.FormatoFecha, "'[[FECHA]]'")
+                    Return formato.Replace("[[FECHA]]", f.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture))
+                Case Else
+                    Return "'" & texto.Replace("'", "''") & "'"
+            End Select
+        End Function
+
+        Public Function ExpresionSQL(ByVal valor As Object, ByVal tipo As TiposDatoBNG) As String
+            Return ValorSQL(valor, tipo)
+        End Function
+
+        Public Function ExpresionesSQL(ByVal valores As IEnumerable(Of String), ByVal tipo As TiposDatoBNG) As String
+            Return "(" & String.Join(",", valores.Select(Function(v) ExpresionSQL(v, tipo))) & ")"
+        End Function
+
+#End Region
+
+#Region "Iconos"
+
+        Public Shared Function IcoTabla16() As Bitmap
+            Return Tabla.IcoTabla16
+        End Function
+
+        Public Shared Function IcoCampo16() As Bitmap
+            Return Campo.IcoCampo16
+        End Function
+
+        Public Shared Function IcoCheckVerde16() As Bitmap
+            Return Repositorio.Repo.IcoOK16
+        End Function
+
+        Public Shared Function IcoActualizar16() As Bitmap
+            Return Repositorio.Repo.IcoGenerico16
+        End Function
+
+        Public Shared Function IcoServidorDatabase16() As Bitmap
+            Return Repositorio.Repo.IcoGenerico16
+        End Function
+
+#End Region
 
     End Class
-
 End Namespace
