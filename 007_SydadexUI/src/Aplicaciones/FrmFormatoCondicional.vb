@@ -356,7 +356,7 @@ Friend Class FrmFormatoCondicional
     Private Sub txtValorMax1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtValorMax1.Validating, txtValorMax2.Validating
         Dim txt As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(sender, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
         If IsNumeric(txt.Text) Then
-            Me.ValorMaximo = CStr(txt.Text)
+            Me.ValorMaximo = txt.Text
         Else
             e.Cancel = True
         End If
@@ -366,7 +366,7 @@ Friend Class FrmFormatoCondicional
     Private Sub txtValorMedio_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtValorIntermadio2.Validating
         Dim txt As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(sender, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
         If IsNumeric(txt.Text) Then
-            Me.ValorMedio = CStr(txt.Text)
+            Me.ValorMedio = txt.Text
         Else
             e.Cancel = True
         End If

@@ -21,7 +21,7 @@ Friend Class UIPermisos
    ''' generic new permission is offered.
    ''' </summary>
    Public Overrides Sub PostConstructor()
-      If CType(Permisos().Padre, ClaseBase).Tipo = TiposBase.Aplicacion Then
+      If Permisos().Padre.Tipo = TiposBase.Aplicacion Then
          AutoAcciones.OcultarAccion(AddressOf NuevoPermiso)
       Else
          AutoAcciones.OcultarAccion(AddressOf NuevaConcesion)

@@ -81,7 +81,7 @@ Friend Class FrmAccion : Implements IBingoForm
         txt.SelectionStart = start + s.Length
 
         ' Steps back one so the caret lands inside the parentheses.
-        If s.EndsWith(")", StringComparison.OrdinalIgnoreCase) Then DirectCast(txt, KryptonTextBox).SelectionStart -= 1
+        If s.EndsWith(")", StringComparison.OrdinalIgnoreCase) Then txt.SelectionStart -= 1
         txt.Focus()
     End Sub
 

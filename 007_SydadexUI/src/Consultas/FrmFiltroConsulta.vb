@@ -108,8 +108,7 @@ Namespace Consultas
         End Get
         Set(ByVal value As Boolean)
             PanelAvanzado.Visible = value
-            ' IIf returns Object, so each branch is cast to ButtonCheckState.
-            btnOpciones.Checked = IIf(value, CType(ComponentFactory.Krypton.Toolkit.ButtonCheckState.Checked, ComponentFactory.Krypton.Toolkit.ButtonCheckState), CType(ComponentFactory.Krypton.Toolkit.ButtonCheckState.Unchecked, ComponentFactory.Krypton.Toolkit.ButtonCheckState))
+            btnOpciones.Checked = IIf(value, ComponentFactory.Krypton.Toolkit.ButtonCheckState.Checked, ComponentFactory.Krypton.Toolkit.ButtonCheckState.Unchecked)
         End Set
     End Property
     Public Sub CargarFiltro()

@@ -122,7 +122,7 @@ Friend Class FrmFormula
     End Sub
 
     Private Sub tvFunciones_DoubleClick(sender As Object, e As EventArgs) Handles _tvFunciones.DoubleClick
-        Dim ss = CType(_tvFunciones.SelectedNode, TreeNode)
+        Dim ss = _tvFunciones.SelectedNode
         If ss IsNot Nothing Then
             AgregarTexto(ss.Text & "()")
         End If
