@@ -143,7 +143,6 @@ Public NotInheritable Class MarkdownBuilder
             Dim styleName As String = Me.Dom.Stylesheet.GetStyleName("s", styleSheetIndex)
 
             sign = CType([Enum].GetValues(GetType(MarkdownMarks)), IEnumerable(Of MarkdownMarks)).
-                                             Select(Function(m) CType(m, MarkdownMarks)).
                                              Where(Function(m) m.StyleSheetName = styleName).
                                              FirstOrDefault
         End If

@@ -16,7 +16,7 @@ Public Module ExtensionesDeHttpHeaders
 
         If headers.ContainsKey(UserAgentHeader) Then
 
-            Return CType(headers.Item(UserAgentHeader), StringValues).ToString()
+            Return headers.Item(UserAgentHeader).ToString()
 
         Else
 
@@ -45,7 +45,7 @@ Public Module ExtensionesDeHttpHeaders
 
         If headers.ContainsKey(LocationHeader) Then
 
-            Return CType(headers.Item(LocationHeader), StringValues).ToString().ToUri()
+            Return headers.Item(LocationHeader).ToString().ToUri()
 
         Else
 
