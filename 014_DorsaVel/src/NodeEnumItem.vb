@@ -25,6 +25,6 @@ Public Class NodeEnumItem(Of T)
     Public Sub New(ByVal item As EnumItem(Of T))
         Me.Texto = item.Display
         Me._Value = item.Value
-        Me.Icono = DirectCast(item, EnumItem(Of T)).Image16
+        Me.Icono = item.Image16
     End Sub
 End Class

@@ -199,7 +199,7 @@ Public Class Nodo
 
     ''' <summary>Takes the node out of its parent (or of the tree that shows it).</summary>
     Public Sub EliminarNodo()
-        Dim owner = TryCast(ItemsControl.ItemsControlFromItemContainer(Me), ItemsControl)
+        Dim owner = ItemsControl.ItemsControlFromItemContainer(Me)
         If owner IsNot Nothing Then owner.Items.Remove(Me)
         If _NodoPadre IsNot Nothing AndAlso _NodoPadre.Items.Contains(Me) Then _NodoPadre.Items.Remove(Me)
         _NodoPadre = Nothing

@@ -385,7 +385,7 @@ Namespace Controls
 
         Public Overrides Function DisplayText() As String
             ' A Nothing value gives Nothing.
-            Dim texto As String = CType(Value, ISydadexConsulta)?.SQL.EnUnaLinea
+            Dim texto As String = Value?.SQL.EnUnaLinea
 
             ' Text longer than 60 characters is cut to 50, trimmed, and given "...". An
             ' 80-character query shows at most 53 characters. Text of 51 to 60 characters is shown

@@ -25,8 +25,7 @@ Public Class NodosQueryReportDefinitions
 
         ' Subdirectories become nested folder nodes with the same control; other items become
         ' openable report leaves.
-        ConstructorNodos = Function(a As Common.ReportDefinition)
-                               Dim item As Common.ReportDefinition = CType(a, Common.ReportDefinition)
+        ConstructorNodos = Function(item As Common.ReportDefinition)
                                Dim n As Nodo
                                If item.IsDirectory Then
                                    n = New NodosQueryReportDefinitions(cisr, item)

@@ -21,8 +21,7 @@ Public Class NodosCatalogDefinitions
 
         ' showReadOnlyMark is passed down explicitly so every nested folder and leaf marks
         ' read-only items the same way.
-        ConstructorNodos = Function(a As Common.CatalogDefinition)
-                               Dim item As Common.CatalogDefinition = CType(a, Common.CatalogDefinition)
+        ConstructorNodos = Function(item As Common.CatalogDefinition)
                                Dim n As Nodo
                                If item.IsDirectory Then
                                    n = New NodosCatalogDefinitions(cisr, item, showReadOnlyMark)

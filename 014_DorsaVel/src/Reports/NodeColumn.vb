@@ -39,7 +39,7 @@ Namespace Reports
 #Region "DragDrop"
         Protected Overrides Sub OnDrop(e As DragEventArgs)
             ' Handled only when the view model accepts the dragged object.
-            e.Handled = CBool(ViewModel.TryDropItem(DragDropHelper.DraggingObject))
+            e.Handled = ViewModel.TryDropItem(DragDropHelper.DraggingObject)
         End Sub
         Protected Overrides Sub NodoPreviewMouseMove(sender As Object, e As MouseEventArgs)
             PerformNodeDragDrop(e)

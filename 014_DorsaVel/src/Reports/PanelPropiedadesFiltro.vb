@@ -365,7 +365,7 @@ Partial Public Class PanelPropiedadesFiltro
                 ' Each read returns a new list, so changes to it do not reach the predicate;
                 ' assign the property instead. Returns Nothing when CurrentPredicate is not a
                 ' Predicate.
-                If exps Is Nothing Then Return Nothing Else Return CType(exps.Valores, IEnumerable(Of Object)).ToList
+                If exps Is Nothing Then Return Nothing Else Return exps.Valores.ToList
             End Get
             Set(value As IEnumerable(Of Object))
                 ' A simple operator is first changed to its multiple form so more than one value
