@@ -36,7 +36,7 @@ Friend Class UIPermisos
    <Accion("Nuevo permiso", 1), SoloPropietario()> Public Sub NuevoPermiso()
       Dim p As Permiso = Permisos.NuevoPermiso
       If Not p.UI.AbrirPropiedades() Or p.Usuario Is Nothing Then
-         CType(p, ClaseBase).EliminaElemento()
+         p.EliminaElemento()
       End If
    End Sub
    <Accion("Nueva concesión", 2), SoloPropietario()> Public Sub NuevaConcesion()
@@ -49,7 +49,7 @@ Friend Class UIPermisos
       s.FijarTitulos("Usuarios", "Seleccione un usuario de la siguiente lista")
       If s.Seleccionar(p.Repo.Usuarios, Nothing) Then p.Usuario = s.ElementoSeleccionado
       If p.Usuario Is Nothing Then
-         CType(p, ClaseBase).EliminaElemento()
+         p.EliminaElemento()
       End If
    End Sub
    <Accion("Nueva restricción", 3), SoloPropietario()> Public Sub NuevaRestriccion()
@@ -61,7 +61,7 @@ Friend Class UIPermisos
       s.FijarTitulos("Usuarios", "Seleccione un usuario de la siguiente lista")
       If s.Seleccionar(p.Repo.Usuarios, Nothing) Then p.Usuario = s.ElementoSeleccionado
       If p.Usuario Is Nothing Then
-         CType(p, ClaseBase).EliminaElemento()
+         p.EliminaElemento()
       End If
    End Sub
 End Class

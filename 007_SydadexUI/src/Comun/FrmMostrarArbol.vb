@@ -22,7 +22,7 @@ Namespace Comun
             tree.NuevoHijo(padre)
             ' Icons are assigned only when the repository has a UI; otherwise the tree shows
             ' without images.
-            If Not CType(padre.Repo, ClaseBase).UI Is Nothing Then tree.ImageList = CType(CType(padre.Repo, ClaseBase).UI, UIRepo).ImageList16
+            If Not padre.Repo.UI Is Nothing Then tree.ImageList = CType(padre.Repo.UI, UIRepo).ImageList16
 
             Panel1.Controls.Add(tree)
             tree.Dock = DockStyle.Fill

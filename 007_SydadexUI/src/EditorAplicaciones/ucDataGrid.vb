@@ -292,7 +292,7 @@ Partial Friend Class ucDataGrid
             If Not dc Is Nothing Then
                 If dc.Tag IsNot Nothing Then
                     Dim oc = CType(dc.Tag, ucDataGridColumn).ObjetoConsulta
-                    If oc IsNot Nothing AndAlso Not CType(oc, ClaseBase).HaSidoBorrado AndAlso oc.Objeto IsNot Nothing Then
+                    If oc IsNot Nothing AndAlso Not oc.HaSidoBorrado AndAlso oc.Objeto IsNot Nothing Then
                         If oc.Objeto.EsDimension Then
                             For Each C As ucDataGridColumn In ListaColumnas
                                 ' Only the clicked column drills down, and not from its header. A
@@ -386,12 +386,12 @@ Partial Friend Class ucDataGrid
         If colC.ElementAtOrDefault(e.Column.DisplayIndex) IsNot col Then
             Dim c = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Displayed)
             col = CType(c.Tag, ucDataGridColumn).ObjetoConsulta
-            CType(col, ClaseBase).MoverAntesDe(colC.First)
+            col.MoverAntesDe(colC.First)
             Dim ant As ObjetoConsulta = col
             While DataGridView1.Columns.GetNextColumn(c, DataGridViewElementStates.Displayed, DataGridViewElementStates.None) IsNot Nothing
                 c = DataGridView1.Columns.GetNextColumn(c, DataGridViewElementStates.Displayed, DataGridViewElementStates.None)
                 col = CType(c.Tag, ucDataGridColumn).ObjetoConsulta
-                CType(col, ClaseBase).MoverDespuesDe(ant)
+                col.MoverDespuesDe(ant)
                 ant = col
             End While
         End If
@@ -401,7 +401,7 @@ Partial Friend Class ucDataGrid
         If Not Me.actualizando And Not PanelBase.HaSidoBorrado And Not Me.ParentForm Is Nothing Then
             Dim col As ObjetoConsulta = CType(e.Column.Tag, ucDataGridColumn).ObjetoConsulta
             ' A column's new width is stored on its query object unless that object was deleted.
-            If Not CType(col, ClaseBase).HaSidoBorrado Then col.AnchoColumna = e.Column.Width
+            If Not col.HaSidoBorrado Then col.AnchoColumna = e.Column.Width
         End If
     End Sub
 
@@ -464,7 +464,7 @@ Partial Friend Class ucDataGrid
                         Dim col = PanelBase.ConsultaPrincipal.ObjetosConsulta(ci + 1 - 1)
                         Dim nuevo = Me.PanelBase.ConsultaPrincipal.ObjetosConsulta.NuevoObjetoConsulta
                         nuevo.Objeto = o
-                        CType(nuevo, ClaseBase).MoverDespuesDe(col)
+                        nuevo.MoverDespuesDe(col)
                         nuevo.AnchoColumna = col.AnchoColumna
 
                     Else
@@ -482,7 +482,7 @@ Partial Friend Class ucDataGrid
                 If hti.Type <> DataGridViewHitTestType.None Then
                     Dim ci As Integer = hti.ColumnIndex
                     Dim dest = PanelBase.ConsultaPrincipal.ObjetosConsulta(ci + 1 - 1)
-                    CType(o, ClaseBase).MoverDespuesDe(dest)
+                    o.MoverDespuesDe(dest)
                     RaiseEvent EstructuraCambiada(Me)
                 End If
             End If
@@ -525,12 +525,12 @@ Partial Friend Class ucDataGrid
             Dim Ant = oc.OrdenacionConsulta
             If Not Ant Is Nothing Then
                 If Ant.TipoOrdenacion = TiposOrdenacion.Ascendente Then toc = TiposOrdenacion.Descendente
-                CType(Ant, ClaseBase).EliminaElemento()
+                Ant.EliminaElemento()
             End If
             ' Holding Ctrl keeps the other columns' orderings, so several columns can be sorted
             ' together.
             If Not My.Computer.Keyboard.CtrlKeyDown Then
-                CType(oc.Consulta().OrdenacionesConsulta, ClaseBase).EliminaHijos()
+                oc.Consulta().OrdenacionesConsulta.EliminaHijos()
             End If
             Dim FO = oc.Consulta().OrdenacionesConsulta.NuevaOrdenacion()
             FO.ObjetoConsulta = oc
