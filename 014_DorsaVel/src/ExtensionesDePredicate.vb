@@ -455,7 +455,7 @@ Public Module ExtensionesDePredicate
         ' captures its own loop predicate.
         For Each pred In multipred.Predicados
             predicadosCommands.Add(New Comando(
-                                            CType(pred, SydadexExpression).ToReadableString(),
+                                            pred.ToReadableString(),
                                             Function() sheet.IsAffectedBy(pred),
                                             Sub() pred.ChangeIsApplicableForSheet(sheet),
                                             Nothing))

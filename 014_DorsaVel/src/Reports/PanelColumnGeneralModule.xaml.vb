@@ -232,8 +232,8 @@ Namespace Reports
 
             ' This check runs only when ParameterDependent is set: the formula must pass
             ' CheckExpressionParameters against it.
-            If CType(Query, SydadexExpression)?.ParameterDependent IsNot Nothing _
-               AndAlso Not CreateExpression().CheckExpressionParameters(CType(Query, SydadexExpression).ParameterDependent, Query.Catalog) Then
+            If Query?.ParameterDependent IsNot Nothing _
+               AndAlso Not CreateExpression().CheckExpressionParameters(Query.ParameterDependent, Query.Catalog) Then
 
                 Return New ExecutionResult(Literals.YouMustDefinieVariableToUseThem, ExecutionResultType.Error)
 

@@ -81,7 +81,7 @@ Partial Public Class PanelPropiedadesFiltro
             If ViewModel.EditView = PredicateEditView.AdvancedFormula Then
                 texto = ViewModel.SQL
             Else
-                texto = DirectCast(ViewModel.CurrentPredicate, SydadexExpression).SydadexSql()
+                texto = ViewModel.CurrentPredicate.SydadexSql()
             End If
             ' Parsing the text raises syntax errors here. texto is then replaced by the normalized
             ' SQL, which the variable check below uses.
@@ -93,7 +93,7 @@ Partial Public Class PanelPropiedadesFiltro
                 Return False
             End If
 
-            If Not ExtensionesDeExpression.CheckExpressionParameters(texto.TryToExpression(ViewModel.Catalog), DirectCast(ViewModel.CurrentPredicate, SydadexExpression).ParameterDependent, ViewModel.Catalog) Then
+            If Not ExtensionesDeExpression.CheckExpressionParameters(texto.TryToExpression(ViewModel.Catalog), ViewModel.CurrentPredicate.ParameterDependent, ViewModel.Catalog) Then
                 UserInteraction.Box(ValmeZo.Language.Literals.YouMustDefinieVariableToUseThem)
                 Return False
             End If
@@ -222,7 +222,7 @@ Partial Public Class PanelPropiedadesFiltro
         If TypeOf Final Is Predicate Then
             Dim pFinal = DirectCast(Final, Predicate)
             source.Operator = pFinal.Operator
-            source.Value = DirectCast(Final, SydadexExpression).Value
+            source.Value = Final.Value
             source.Expresiones.AsignarExpresiones(pFinal.Expresiones)
             source.WhereClause.UpdateMultiPredicate(pFinal.WhereClause)
             source.IsEnabled = Final.IsEnabled
@@ -387,7 +387,7 @@ Partial Public Class PanelPropiedadesFiltro
         End Sub
         Public ReadOnly Property BusinessItem As ICommonBusinessItem
             Get
-                Return DirectCast(CurrentPredicate, SydadexExpression)?.BusinessItem
+                Return CurrentPredicate?.BusinessItem
             End Get
         End Property
         Public ReadOnly Property DataType As Type
@@ -480,7 +480,7 @@ Partial Public Class PanelPropiedadesFiltro
         Private _SQL As String
         Private Sub ActualizarExpresion()
             Try
-                Dim exp = SQL.ToExpression(DirectCast(OriginalPredicate, SydadexExpression).Catalog)
+                Dim exp = SQL.ToExpression(OriginalPredicate.Catalog)
 
                 'es necesario en representante
                 exp.SydadexSql()
@@ -509,12 +509,12 @@ Partial Public Class PanelPropiedadesFiltro
         Private Sub EstablecerPadresACurrentExpression()
             ' Catalog and ParameterDependent are copied only when the original has its own value,
             ' different from its parent's.
-            CType(CurrentPredicate, SydadexExpression).ParentExpression = DirectCast(OriginalPredicate, SydadexExpression).ParentExpression
-            If DirectCast(OriginalPredicate, SydadexExpression).Catalog IsNot Nothing AndAlso DirectCast(OriginalPredicate, SydadexExpression).Catalog IsNot DirectCast(OriginalPredicate, SydadexExpression).ParentExpression?.Catalog Then
-                DirectCast(CurrentPredicate, SydadexExpression).Catalog = DirectCast(OriginalPredicate, SydadexExpression).Catalog
+            CurrentPredicate.ParentExpression = OriginalPredicate.ParentExpression
+            If OriginalPredicate.Catalog IsNot Nothing AndAlso OriginalPredicate.Catalog IsNot OriginalPredicate.ParentExpression?.Catalog Then
+                CurrentPredicate.Catalog = OriginalPredicate.Catalog
             End If
-            If DirectCast(OriginalPredicate, SydadexExpression).ParameterDependent IsNot Nothing AndAlso DirectCast(OriginalPredicate, SydadexExpression).ParameterDependent IsNot DirectCast(OriginalPredicate, SydadexExpression).ParentExpression?.ParameterDependent Then
-                DirectCast(CurrentPredicate, SydadexExpression).ParameterDependent = DirectCast(OriginalPredicate, SydadexExpression).ParameterDependent
+            If OriginalPredicate.ParameterDependent IsNot Nothing AndAlso OriginalPredicate.ParameterDependent IsNot OriginalPredicate.ParentExpression?.ParameterDependent Then
+                CurrentPredicate.ParameterDependent = OriginalPredicate.ParameterDependent
             End If
         End Sub
 
@@ -523,7 +523,7 @@ Partial Public Class PanelPropiedadesFiltro
 #Region "Enabling providers"
         Public ReadOnly Property IsSimpleSelectionViewEnabled() As Boolean
             Get
-                Return TypeOf CurrentPredicate Is Predicate AndAlso DirectCast(CurrentPredicate, SydadexExpression).BusinessItem IsNot Nothing AndAlso DirectCast(CurrentPredicate, SydadexExpression).BusinessItem.HasListOfValues
+                Return TypeOf CurrentPredicate Is Predicate AndAlso CurrentPredicate.BusinessItem IsNot Nothing AndAlso CurrentPredicate.BusinessItem.HasListOfValues
             End Get
         End Property
         Public ReadOnly Property IsMultipleSelectionViewEnabled() As Boolean
@@ -535,7 +535,7 @@ Partial Public Class PanelPropiedadesFiltro
         End Property
         Public ReadOnly Property IsAdvancedOperatorsViewEnabled() As Boolean
             Get
-                Return TypeOf CurrentPredicate Is MultiPredicate OrElse (CurrentPredicate IsNot Nothing AndAlso DirectCast(CurrentPredicate, SydadexExpression).BusinessItem IsNot Nothing AndAlso Not DirectCast(CurrentPredicate, SydadexExpression).BusinessItem.EsFiltro)
+                Return TypeOf CurrentPredicate Is MultiPredicate OrElse (CurrentPredicate IsNot Nothing AndAlso CurrentPredicate.BusinessItem IsNot Nothing AndAlso Not CurrentPredicate.BusinessItem.EsFiltro)
             End Get
         End Property
 #End Region
@@ -552,7 +552,7 @@ Partial Public Class PanelPropiedadesFiltro
 
         Public ReadOnly Property Catalog As ICommonCatalog
             Get
-                Return DirectCast(OriginalPredicate, SydadexExpression).Catalog
+                Return OriginalPredicate.Catalog
             End Get
         End Property
         Public ReadOnly Property IsMultiPredicate As Boolean
@@ -607,7 +607,7 @@ Partial Public Class PanelPropiedadesFiltro
             Me._SQL = OriginalPredicate.SydadexSqlWithoutUnnecessaryGuids
 
             ' Falls back to the full SQL when the form without unnecessary GUIDs is empty.
-            If Me.SQL.IsNullOrEmpty() Then Me._SQL = DirectCast(OriginalPredicate, SydadexExpression).SydadexSql()
+            If Me.SQL.IsNullOrEmpty() Then Me._SQL = OriginalPredicate.SydadexSql()
 
             ' Conversión de Between a selección múltiple en predicados de tipo fecha
             If [Operator] = OperatorType.Between AndAlso DataType Is GetType(Date) AndAlso SelectedValues.Count = 2 Then
