@@ -83,7 +83,7 @@ Public NotInheritable Class TreeViewSelectionMultipleBehavior
 
 #Region "Is multiple selected property"
 
-    Public Shared ReadOnly IsItemSelectedProperty As DependencyProperty = DependencyProperty.RegisterAttached("IsItemSelected", GetType(Boolean), GetType(TreeViewSelectionMultipleBehavior), DirectCast(New FrameworkPropertyMetadata(New PropertyChangedCallback(AddressOf OnIsItemSelectedChanged)), PropertyMetadata))
+    Public Shared ReadOnly IsItemSelectedProperty As DependencyProperty = DependencyProperty.RegisterAttached("IsItemSelected", GetType(Boolean), GetType(TreeViewSelectionMultipleBehavior), New FrameworkPropertyMetadata(New PropertyChangedCallback(AddressOf OnIsItemSelectedChanged)))
 
     Public Shared Function GetIsItemSelected(target As TreeViewItem) As Boolean
         Return CBool(target.GetValue(IsItemSelectedProperty))

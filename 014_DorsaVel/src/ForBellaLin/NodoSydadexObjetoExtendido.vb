@@ -19,7 +19,7 @@ Namespace Reports
             Me.AllowDragFolders = allowDragFolders
             Objeto = obj
             BusinessItem = obj
-            OpenDocumentationCommand = ExtensionesDeDocumentable.CreateOpenDocumentationCommand(TryCast(obj, IDocumentable))
+            OpenDocumentationCommand = ExtensionesDeDocumentable.CreateOpenDocumentationCommand(obj)
             OpenCatalogDocumentationCommand = ExtensionesDeDocumentable.CreateOpenDocumentationCommand(TryCast(obj.Catalog, IDocumentable))
             Dim cmds As New List(Of Comando)
             If receptor IsNot Nothing Then cmds.Add(New Comando(Common.Language.Literals.PassToQuery, Sub() receptor.RecibirObjeto(Objeto)))
@@ -34,7 +34,7 @@ Namespace Reports
         End Sub
 
         Protected Overrides Sub NodoPreviewMouseMove(sender As Object, e As MouseEventArgs)
-            If AllowDragFolders OrElse Not DirectCast(Objeto, IBusinessItem).EsCarpeta() Then MyBase.NodoPreviewMouseMove(sender, e)
+            If AllowDragFolders OrElse Not Objeto.EsCarpeta() Then MyBase.NodoPreviewMouseMove(sender, e)
         End Sub
 
     End Class

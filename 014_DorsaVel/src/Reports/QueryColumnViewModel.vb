@@ -26,7 +26,7 @@ Namespace Reports
             ReplaceByCalculationCommand = New Comando(Literals.ReplaceByCalculation, Sub() ReplaceByCalculation(), Function() IsEditAllowed() AndAlso Not Column.IsCalculated)
             SustituirCommand = New Comando(Literals.ReplaceWith, Sub(o) Column.SustituirObjeto(CType(o, ICommonBusinessItem)), Function(o) IsEditAllowed() AndAlso TypeOf o Is ICommonBusinessItem)
             LocalizeBusinessItemOnCatalogCommand = New Comando(Literals.LocateInCatalog, Sub(view) LocalizeBusinessItemOnCatalog(Column.BusinessItem, TryCast(view, DependencyObject)), Function() Column.BusinessItem IsNot Nothing)
-            OpenDocumentationCommand = ExtensionesDeDocumentable.CreateOpenDocumentationCommand(TryCast(Column.BusinessItem, IDocumentable))
+            OpenDocumentationCommand = ExtensionesDeDocumentable.CreateOpenDocumentationCommand(Column.BusinessItem)
         End Sub
 
         Public ReadOnly Property Column As QueryColumn
