@@ -32,8 +32,7 @@ Namespace Aplicaciones
     End Sub
 
     Public Overrides Function FormPropiedades() As UserControl
-        Dim c As UserControl = New FrmAplicacion(Me.Aplicacion)
-        Return c
+        Return New FrmAplicacion(Me.Aplicacion)
     End Function
 
     <Accion("Propiedades", 1)> Public Sub AbrirPropiedades()

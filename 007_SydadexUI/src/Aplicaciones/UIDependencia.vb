@@ -25,8 +25,7 @@ Namespace Aplicaciones
     End Sub
 
     Public Overrides Function FormPropiedades() As UserControl
-        Dim c As UserControl = New FrmDependencia(Me.Dependencia)
-        Return c
+        Return New FrmDependencia(Me.Dependencia)
     End Function
 
     <Accion("Propiedades", 1)> Public Sub AbrirPropiedades()
