@@ -256,8 +256,7 @@ Public Class GitDirectory
 
     Private Function LastLocalCommit() As Commit
         Dim rep = Repository
-        Dim localCommit As Commit = rep.Head.Commits.FirstOrDefault
-        Return localCommit
+        Return rep.Head.Commits.FirstOrDefault
     End Function
 
     Public Function LastOriginCommit() As Commit

@@ -129,11 +129,10 @@ Public Class GoogleCalendar
         If credentials Is Nothing Then
             Throw New SydadexException(Language.Literals.ThisDeviceNotConfiguredToUseGoogleCalendarService)
         End If
-        Dim tmp = New CalendarService(New BaseClientService.Initializer With {
+        Return New CalendarService(New BaseClientService.Initializer With {
             .HttpClientInitializer = credentials,
             .ApplicationName = "Sydadex Calendar"
         })
-        Return tmp
     End Function
 
 End Class

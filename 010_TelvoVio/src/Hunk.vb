@@ -113,8 +113,7 @@ Public Class GitHunk
     End Function
 
     Public Shared Function GenerateHunks(fileContent As String, status As FileStatus) As IEnumerable(Of GitHunk)
-        Dim hunks = {New GitHunk(fileContent, status)}
-        Return hunks
+        Return {New GitHunk(fileContent, status)}
     End Function
 
     Friend Shared Iterator Function SplitHunks(filechanges As String) As IEnumerable(Of String)

@@ -11,8 +11,7 @@ Public Class BufferProfile
 	Public ReadOnly Property IsLinkedIn As Boolean
 		Get
 			' False until Info is loaded.
-			Dim b As Boolean = Info?.service IsNot Nothing AndAlso Info.service = "linkedin"
-			Return b
+			Return Info?.service IsNot Nothing AndAlso Info.service = "linkedin"
 		End Get
 	End Property
 	Public Property QueueSize As Integer = 20

@@ -56,8 +56,7 @@ Public Class BulkAccessAction
 
     Public Function Tables() As IEnumerable(Of String)
         ' Each call queries the Access file again through a fresh connection.
-        Dim lista = SourceConnection.GetTables.Select(Function(t) t.NombreTabla).ToList
-        Return lista
+        Return SourceConnection.GetTables.Select(Function(t) t.NombreTabla).ToList
     End Function
 
     Public Overrides Function ToString() As String
@@ -262,11 +261,9 @@ Public Class BulkDbaseDatabaseAction
         Dim _dbase = Directory.GetFilesTopDirectory("*.dbf")
         ' Only .dbf files in the top folder count. The file name without extension is the
         ' table name, and exclusions ignore case: "clientes" excludes "Clientes.DBF".
-        Dim lista As IEnumerable(Of String) = _dbase.Select(Function([file]) New With {[file], .name = [file].NameWithoutExtension}) _
+        Return _dbase.Select(Function([file]) New With {[file], .name = [file].NameWithoutExtension}) _
             .Where(Function(a) Not ExcludeTables.Select(Function(t) t.ToUpperInvariant).Contains(a.name.ToUpperInvariant)) _
             .Select(Function(x) x.name).ToList
-
-        Return lista
     End Function
 
 

@@ -55,8 +55,7 @@ Public Class RotationDefinition
 
 	Friend Function GetDatesToPurge (allDates As IEnumerable(Of Date)) As IEnumerable(Of Date)
 		' Everything not kept is purged, oldest first.
-		Dim dates = (From d In allDates.Except(GetDatesToKeep (allDates)) Order By d Select d).ToList
-		Return dates
+		Return (From d In allDates.Except(GetDatesToKeep (allDates)) Order By d Select d).ToList
 	End Function
 
 #End Region

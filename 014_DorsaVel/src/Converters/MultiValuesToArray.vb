@@ -11,8 +11,7 @@ Public Class MultiValuesToArray
     ''' </summary>
     Public Function Convert(value() As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IMultiValueConverter.Convert
         If value Is Nothing OrElse value.All(Function(o) o Is Nothing) Then Return Nothing
-        Dim result = If(targetType Is Nothing, value.ToArray, ValmeZo.ExtensionesParaDorsaVel.TryCreateFrom(targetType, value.ToArray))
-        Return result
+        Return If(targetType Is Nothing, value.ToArray, ValmeZo.ExtensionesParaDorsaVel.TryCreateFrom(targetType, value.ToArray))
     End Function
 
     Public Function ConvertBack(value As Object, targetTypes() As Type, parameter As Object, culture As CultureInfo) As Object() Implements IMultiValueConverter.ConvertBack
