@@ -89,7 +89,7 @@ Friend Class FrmInfoTuent
         txtTituloMapa.Text = seleccionado.Nombre
         ' The tick count is reduced modulo Int32.MaxValue so that CInt cannot overflow, which
         ' gives a different seed on each selection.
-        Dim rnd As New Random(CInt(DateTime.Now.Ticks Mod 2147483647L))
+        Dim rnd As New Random(CInt(DateTime.Now.Ticks Mod Integer.MaxValue))
         Try
             ' The preview holds at most the first 100 zones by Id, each with a random sample value
             ' from 1 to 99, since Next excludes its upper bound.
