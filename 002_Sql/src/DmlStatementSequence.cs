@@ -53,36 +53,30 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		string text = (from n in this.GetKeyColumns()
 		where !list.Contains(n.ToUpperInvariant())
 		select n).FirstOrDefault<string>();
-		bool flag = text != null;
-		if (flag)
+		if (text != null)
 		{
 			throw new QueryException(string.Format(Messages.Get(-594377000), text));
 		}
 		// A history update needs a header filter, a joined source and a partner source; any one
 		// missing fails the whole statement.
-		bool flag2 = this.Kind == WriteMode.UpdateHistory;
-		if (flag2)
+		if (this.Kind == WriteMode.UpdateHistory)
 		{
-			bool flag3 = !this.source.Header2().HasFilter();
-			if (flag3)
+			if (!this.source.Header2().HasFilter())
 			{
 				throw new QueryException(Messages.Get(-594377212));
 			}
-			bool flag4 = !this.source.Joined2().IsDefined();
-			if (flag4)
+			if (!this.source.Joined2().IsDefined())
 			{
 				throw new QueryException(Messages.Get(-594376810));
 			}
-			bool flag5 = !this.source.Partner2().IsDefined();
-			if (flag5)
+			if (!this.source.Partner2().IsDefined())
 			{
 				throw new QueryException(Messages.Get(-594376916));
 			}
 		}
 		// Truncate-insert rejects a header filter, so the rows it loads are never restricted by
 		// that filter.
-		bool flag6 = this.Kind == WriteMode.TruncateInsert && this.source.Header2().HasFilter();
-		if (flag6)
+		if (this.Kind == WriteMode.TruncateInsert && this.source.Header2().HasFilter())
 		{
 			throw new QueryException(Messages.Get(-594377521));
 		}
@@ -124,9 +118,8 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 	{
 		// Outside a subquery the statement is rendered back as one script text; inside, it expands
 		// to one string per generated statement.
-		bool flag = !queryContext.IsSubquery();
 		IEnumerable<string> result;
-		if (flag)
+		if (!queryContext.IsSubquery())
 		{
 			StringBuilder stringBuilder = new StringBuilder();
 			stringBuilder.AppendLine(StringUtils.Format(Messages.Get(-594366932), new object[]
@@ -134,14 +127,12 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 				this.GetKindName(),
 				this.GetTableFullName().EncorchetaConsiderandoPuntos()
 			}));
-			bool flag2 = this.GetMaterialization().HasColumns();
-			if (flag2)
+			if (this.GetMaterialization().HasColumns())
 			{
 				stringBuilder.AppendLine(this.GetMaterialization().ToSql(queryContext));
 			}
 			stringBuilder.Append(this.source.ToSql(queryContext));
-			bool flag3 = this.Destination.GetTable() != null;
-			if (flag3)
+			if (this.Destination.GetTable() != null)
 			{
 				stringBuilder.Append(Messages.Get(-594367052));
 			}
@@ -156,8 +147,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 			List<string> list = new List<string>();
 			// Materialization statements, when not skipped, are emitted before the generated
 			// statements so they run first.
-			bool flag4 = !this.SkipMaterialization;
-			if (flag4)
+			if (!this.SkipMaterialization)
 			{
 				list.AddRange(this.SentenciasMaterializacion());
 			}
@@ -221,9 +211,8 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 	public string GetSchemaName()
 	{
 		// When the temp schema applies it replaces the destination owner as schema.
-		bool flag = SqlFormattingHelper.UsesTempSchema(this);
 		string result;
-		if (flag)
+		if (SqlFormattingHelper.UsesTempSchema(this))
 		{
 			result = SqlFormattingHelper.GetTempSchema(this);
 		}
@@ -239,9 +228,8 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		SqlNode node = this.Destination.CreateSqlQuery();
 		// No destination node is produced when the temp schema applies or the destination yields
 		// no query; callers then get an empty sequence, never null.
-		bool flag = node != null && !SqlFormattingHelper.UsesTempSchema(this);
 		IEnumerable<SqlNode> result;
-		if (flag)
+		if (node != null && !SqlFormattingHelper.UsesTempSchema(this))
 		{
 			node.Nombre = this.GetDestinationName();
 			result = new SqlNode[]
@@ -289,9 +277,8 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		// Returns null instead of an empty request when no column-list, merge or projection clause
 		// was added.
 		QueryRequest request = this.BuildRequestCore(true);
-		bool flag = request.GetColumnListClause() == null && request.GetMergeClause() == null && request.GetProjectionClause() == null;
 		QueryRequest result;
-		if (flag)
+		if (request.GetColumnListClause() == null && request.GetMergeClause() == null && request.GetProjectionClause() == null)
 		{
 			result = null;
 		}
@@ -308,8 +295,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		List<string> list = new List<string>();
 		// Only the non-optional form includes the value columns; both forms include the source and
 		// joined aliases.
-		bool flag = !optional;
-		if (flag)
+		if (!optional)
 		{
 			list.AddRange(from l in this.GetValueColumns()
 			select StringUtils.Format(Messages.Get(-594377360), l, this.GetDestinationName()));
@@ -318,8 +304,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		select StringUtils.Format(Messages.Get(-594366544), x.GetAlias(), x.GetName()));
 		// With no value columns (every selected column is a key) no column-list clause is added,
 		// so its conditions are skipped too.
-		bool flag2 = this.GetValueColumns().Count<string>() != 0;
-		if (flag2)
+		if (this.GetValueColumns().Count<string>() != 0)
 		{
 			request.AddClause(new ColumnListClause(from t in list
 			select t));
@@ -327,21 +312,18 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		}
 		// The projection clause is built when the trailer is enabled or merely defined; its
 		// enabled flag is copied at the end.
-		bool flag3 = this.source.Trailer2().IsEnabled() || this.source.Trailer2().IsDefined();
-		if (flag3)
+		if (this.source.Trailer2().IsEnabled() || this.source.Trailer2().IsDefined())
 		{
 			List<string> list2 = (from x in this.source.TrailerRows()
 			select StringUtils.Format(Messages.Get(-594366544), x.GetAlias(), x.GetName())).ToList<string>();
 			request.AddClause(new ProjectionClause(list2));
 			// For a history update with an enabled trailer the filter conditions are left off the
 			// projection; its own trailer condition still applies.
-			bool flag4 = this.Kind == WriteMode.UpdateHistory && this.source.Trailer2().IsEnabled();
-			if (!flag4)
+			if (!(this.Kind == WriteMode.UpdateHistory && this.source.Trailer2().IsEnabled()))
 			{
 				request.GetProjectionClause().SetConditions(this.GetFilterConditions());
 			}
-			bool flag5 = this.source.Trailer2().GetCondition() != null;
-			if (flag5)
+			if (this.source.Trailer2().GetCondition() != null)
 			{
 				ProjectionClause projection = request.GetProjectionClause();
 				// The trailer condition is appended after any filter conditions already set, not
@@ -370,13 +352,11 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		SelectBuilder builder = new SelectBuilder(this.GetTableFullName(), this.GetSchemaName(), this.GetDestinationName(), list, list2);
 		List<SqlNode> list3 = new List<SqlNode>();
 		list3.AddRange(this.BuildDestinationNodes());
-		bool flag = withKeyJoin;
-		if (flag)
+		if (withKeyJoin)
 		{
 			// Joining on keys needs at least one key column; without one the statement cannot be
 			// built.
-			bool flag2 = this.GetKeyColumns().Count<string>() == 0;
-			if (flag2)
+			if (this.GetKeyColumns().Count<string>() == 0)
 			{
 				throw new QueryException(Messages.Get(-594377295));
 			}
@@ -385,8 +365,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 			// With no filter conditions the join uses the table itself; otherwise a filtered
 			// sub-select over the key columns is added as a preceding node and joined under a
 			// fixed name.
-			bool flag3 = this.GetFilterConditions().Count<string>() == 0;
-			if (flag3)
+			if (this.GetFilterConditions().Count<string>() == 0)
 			{
 				tableAlias = this.table.Nombre.EncorchetaSiToca();
 				text = this.table.NombreCompleto;
@@ -426,9 +405,8 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 	private IEnumerable<string> GetKeyColumns()
 	{
 		// Materialized columns take precedence over the destination primary key as the key set.
-		bool flag = this.GetMaterialization().HasColumns();
 		IEnumerable<string> result;
-		if (flag)
+		if (this.GetMaterialization().HasColumns())
 		{
 			result = this.GetMaterialization().GetColumnNames();
 		}
@@ -443,9 +421,8 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 	{
 		// For a select-star destination the select list is a single fixed entry rather than the
 		// column names.
-		bool flag = this.Destination.selectStatement != null && this.Destination.selectStatement.EsSelectAsterisco();
 		IEnumerable<string> result;
-		if (flag)
+		if (this.Destination.selectStatement != null && this.Destination.selectStatement.EsSelectAsterisco())
 		{
 			result = new string[]
 			{
@@ -490,8 +467,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 			CompositePredicate predicate = current.GetFilter();
 			// OR predicates are wrapped by a format before use so they keep their meaning when
 			// combined with other conditions.
-			bool flag = predicate.UnionOperator() == TiposUnionFiltros.OR;
-			if (flag)
+			if (predicate.UnionOperator() == TiposUnionFiltros.OR)
 			{
 				list.Add(StringUtils.Format(Messages.Get(-594366561), predicate.SQL()));
 			}
@@ -512,22 +488,19 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 	{
 		// The all-rows modes produce no where clauses; the other modes get one combined clause
 		// built from the value columns.
-		bool flag = !this.IsAllRowsMode();
 		IEnumerable<string> result;
-		if (flag)
+		if (!this.IsAllRowsMode())
 		{
 			List<string> list = (from l in this.GetValueColumns()
 			select StringUtils.Format(Messages.Get(-594363465), this.GetTableName(), this.GetDestinationName(), l)).ToList<string>();
 			// A simple update filter joins the value-column list; a compound one instead wraps the
 			// joined list using a further format.
-			bool flag2 = this.GetUpdateFilter() != null && !this.GetUpdateFilter().IsCompound();
-			if (flag2)
+			if (this.GetUpdateFilter() != null && !this.GetUpdateFilter().IsCompound())
 			{
 				list.Add(string.Format(Messages.Get(-594366561), this.GetUpdateFilter().SQL()));
 			}
 			string text = string.Format(Messages.Get(-594366561), string.Join(Messages.Get(-594377425), list));
-			bool flag3 = this.GetUpdateFilter() != null && this.GetUpdateFilter().IsCompound();
-			if (flag3)
+			if (this.GetUpdateFilter() != null && this.GetUpdateFilter().IsCompound())
 			{
 				text = string.Format(Messages.Get(-594377381), this.GetUpdateFilter().SQL(), Messages.Get(-594367220), text);
 			}
@@ -575,8 +548,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 
 	public SelectStm SelectStatement()
 	{
-		bool flag = this.Destination.GetSelectStatement() != null;
-		if (flag)
+		if (this.Destination.GetSelectStatement() != null)
 		{
 			return this.Destination.GetSelectStatement();
 		}

@@ -18,9 +18,8 @@ internal sealed class PrefixedExpression : ScriptNode
 
 	internal override string ToSql(QueryContext context)
 	{
-		bool flag = this.owner == null;
 		string result;
-		if (flag)
+		if (this.owner == null)
 		{
 			result = this.column.ToSql(context);
 		}

@@ -18,9 +18,8 @@ internal sealed class ProcedureCallNode : ScriptNode, IWorkFlowProcedure
 	{
 		get
 		{
-			bool flag = this.procedure == null;
 			IIdentifier result;
-			if (flag)
+			if (this.procedure == null)
 			{
 				result = this.Call.Identifier;
 			}
@@ -40,16 +39,14 @@ internal sealed class ProcedureCallNode : ScriptNode, IWorkFlowProcedure
 	{
 		get
 		{
-			bool flag = this.Call != null;
 			IEnumerable<IWorkFlowProcedure> result;
-			if (flag)
+			if (this.Call != null)
 			{
 				result = this.Call.Calls;
 			}
 			else
 			{
-				bool flag2 = this.procedure != null;
-				if (!flag2)
+				if (this.procedure == null)
 				{
 					throw new NotSupportedException();
 				}
@@ -76,12 +73,10 @@ internal sealed class ProcedureCallNode : ScriptNode, IWorkFlowProcedure
 		// constructors render alike.
 		IdentifierNode identifier = (this.procedure == null) ? this.Call.Identifier : this.procedure;
 		ProcedureNodeList args = (this.procedure == null) ? this.Call.GetArguments() : this.arguments;
-		bool flag = context.IsSubquery();
 		string result;
-		if (flag)
+		if (context.IsSubquery())
 		{
-			bool flag2 = args == null;
-			if (flag2)
+			if (args == null)
 			{
 				result = string.Format(Messages.Get(-594377370), identifier.ToSql(context));
 			}
@@ -94,11 +89,9 @@ internal sealed class ProcedureCallNode : ScriptNode, IWorkFlowProcedure
 		{
 			// A node built from a procedure and arguments renders the bare procedure when there
 			// are no arguments.
-			bool flag3 = this.Call == null;
-			if (flag3)
+			if (this.Call == null)
 			{
-				bool flag4 = args == null;
-				if (flag4)
+				if (args == null)
 				{
 					result = this.procedure.ToSql(context);
 				}
@@ -111,8 +104,7 @@ internal sealed class ProcedureCallNode : ScriptNode, IWorkFlowProcedure
 			{
 				// The concatenated target text is discarded; output below depends only on the
 				// call.
-				bool flag5 = this.Call.GetTarget() != null;
-				if (flag5)
+				if (this.Call.GetTarget() != null)
 				{
 					string.Concat(new string[]
 					{

@@ -22,20 +22,17 @@ internal sealed class TableIdentifier : CommentTarget
 			while (scriptNode != null)
 			{
 				SchemaInfoStatement schemaInfo = scriptNode as SchemaInfoStatement;
-				bool flag = schemaInfo != null;
-				if (flag)
+				if (schemaInfo != null)
 				{
 					return Operators.CompareString(this.GetSimpleName(), schemaInfo.GetTableName(), false) == 0;
 				}
 				ColumnStatement columnStatement = scriptNode as ColumnStatement;
-				bool flag2 = columnStatement != null;
-				if (flag2)
+				if (columnStatement != null)
 				{
 					return Operators.CompareString(this.GetSimpleName(), columnStatement.GetTableName(), false) == 0;
 				}
 				TableInfoStatement tableInfo = scriptNode as TableInfoStatement;
-				bool flag3 = tableInfo != null;
-				if (flag3)
+				if (tableInfo != null)
 				{
 					return Operators.CompareString(this.GetSimpleName(), tableInfo.GetTableName(), false) == 0;
 				}
@@ -57,8 +54,7 @@ internal sealed class TableIdentifier : CommentTarget
 		{
 			// Subqueries bracket using the node's own dialect; otherwise SQL Server bracketing
 			// always applies.
-			bool flag = context.IsSubquery();
-			if (flag)
+			if (context.IsSubquery())
 			{
 				result = this.NombreCompleto.EncorchetaConsiderandoPuntos(this.GetDialect());
 			}
