@@ -101,11 +101,11 @@ Namespace General
                     Dim c As String = Left(tmp, m.Index)
                     tmp = tmp.Substring(m.Index + m.Length)
                     If c <> "" Then
-                        r &= "<![CDATA[" & c & "]]>"
+                        r &= "<![CDATA[" & c.Replace("]]>", "]]]]><![CDATA[>") & "]]>"
                     End If
                     r &= masPcoMatch.XMLTag
                 Else
-                    r &= "<![CDATA[" & tmp & "]]>"
+                    r &= "<![CDATA[" & tmp.Replace("]]>", "]]]]><![CDATA[>") & "]]>"
                     tmp = ""
                 End If
             End While
@@ -123,7 +123,7 @@ Namespace General
             ' The generated template matches only elements named ROOT.
             tmplElement.SetAttribute("match", "ROOT")
             tmplElement.SetAttribute("xml:tonto", "preserve")
-            Dim attNoSpace As XmlAttribute = doc.CreateAttribute("xml", "space", nsXSL)
+            Dim attNoSpace As XmlAttribute = doc.CreateAttribute("xml", "space", "http://www.w3.org/XML/1998/namespace")
             attNoSpace.Value = "preserve"
             tmplElement.Attributes.Append(attNoSpace)
             '=== generates <xsl:output method="text" omit-xml-declaration="yes"/>
@@ -228,7 +228,7 @@ Namespace General
                 ' Removes the two opening and two closing delimiter characters, so "{{item}}"
                 ' becomes "item".
                 s = s.Substring(2, s.Length - 4)
-                r = "<xsl:" & NombreTag & " " & NombreAtributo & "=""" & s & """"
+                r = "<xsl:" & NombreTag & " " & NombreAtributo & "=""" & System.Security.SecurityElement.Escape(s) & """"
                 If Cerrado Then
                     r &= " />"
                 Else
