@@ -26,14 +26,18 @@ Namespace General
         Public Shared SnapShots As New List(Of MemorySnapShot)
         Dim WithEvents t As Timers.Timer
         Public Sub New()
-            SnapShots.Add(New MemorySnapShot)
+            SyncLock SnapShots
+                SnapShots.Add(New MemorySnapShot)
+            End SyncLock
             MyClass.t = New Timers.Timer
             MyClass.t.Interval = 30000.0
             MyClass.t.Start()
         End Sub
 
         Private Sub t_Elapsed(sender As Object, e As ElapsedEventArgs) Handles t.Elapsed
-            SnapShots.Add(New MemorySnapShot)
+            SyncLock SnapShots
+                SnapShots.Add(New MemorySnapShot)
+            End SyncLock
 
         End Sub
     End Class
