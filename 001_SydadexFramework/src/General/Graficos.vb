@@ -12,7 +12,9 @@ Public NotInheritable Class Graficos
     ''' image if the icon has one.
     ''' </summary>
     Public Shared Function IcoToBitmap(Ico As Icon, size As Integer) As Bitmap
-        Return New Icon(Ico, New Size(size, size)).ToBitmap()
+        Using tmp As New Icon(Ico, New Size(size, size))
+            Return tmp.ToBitmap()
+        End Using
     End Function
 
     Public Shared Function SydadexLogo() As Icon
