@@ -75,12 +75,15 @@ Public NotInheritable Class Helpers
             Dim proxy As Net.WebProxy = System.Net.WebRequest.DefaultWebProxy
             ' The proxy authenticates as the logged-on user.
             proxy.UseDefaultCredentials = True
-            Dim web As New Net.WebClient With {.Proxy = proxy}
-            Dim stt As IO.Stream = web.OpenRead(url)
-            Dim reader = New System.Xml.XmlTextReader(stt)
-            ' No resolver, so DTDs and external entities in the downloaded XML are not fetched.
-            reader.XmlResolver = Nothing
-            xdoc.Load(reader)
+            Using web As New Net.WebClient With {.Proxy = proxy}
+                Using stt As IO.Stream = web.OpenRead(url)
+                    Using reader = New System.Xml.XmlTextReader(stt)
+                        ' No resolver, so DTDs and external entities in the downloaded XML are not fetched.
+                        reader.XmlResolver = Nothing
+                        xdoc.Load(reader)
+                    End Using
+                End Using
+            End Using
             Return xdoc
         Catch ex As Exception
             ' Network, proxy or parse failures all give Nothing, not an exception.
