@@ -34,6 +34,7 @@ Public Class SortableBindingList(Of T)
    End Property
 
    Protected Overrides Sub RemoveSortCore()
+      _isSorted = False
       _SortDirection = ListSortDirection.Ascending
       _SortProperty = Nothing
    End Sub
@@ -76,8 +77,8 @@ Public Class SortableBindingList(Of T)
       'fin cordura - ahora comparar
 
       'probar si son comparables
-      If GetType(IComparable).IsAssignableFrom(rhsValue.GetType) Then
-         ' IComparable is tested on the right value's type, but the cast is on the left value.
+      If GetType(IComparable).IsAssignableFrom(rhsValue.GetType) AndAlso GetType(IComparable).IsAssignableFrom(lhsValue.GetType) Then
+         ' IComparable is tested on both values' types before the cast on the left value.
          Return CType(lhsValue, IComparable).CompareTo(rhsValue)
       Else
          'probar si son cadenas o convertibles a cadenas
