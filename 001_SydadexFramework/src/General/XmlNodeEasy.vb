@@ -118,7 +118,7 @@ Public Class XmlNodeEasy
          If n.NodeType = XmlNodeType.Attribute Then
             Return n.Value
          Else
-            If n.Attributes.GetNamedItem("encrypted") Is Nothing Then
+            If n.Attributes Is Nothing OrElse n.Attributes.GetNamedItem("encrypted") Is Nothing Then
                Return n.InnerText
             Else
                Return Criptografia.Desencripta(n.InnerText)
