@@ -9,7 +9,7 @@ Public Class Yaml
     Private dic As Dictionary(Of String, Object)
 
     Public Sub New(fi As FileInfo)
-        Me.New(My.Computer.FileSystem.ReadAllText(fi.FullName, Text.Encoding.UTF7))
+        Me.New(My.Computer.FileSystem.ReadAllText(fi.FullName, Text.Encoding.UTF8))
     End Sub
     Public Sub New(yaml As String)
         Me.New(Deserialize(yaml))
