@@ -234,7 +234,9 @@ Namespace Seguridad
             For i As Integer = 0 To laLongitud - longitud Step longitud
                 lista.Add(cadena.Substring(i, longitud))
             Next
-            lista.Add(cadena.Substring(laLongitud))
+            If laLongitud < cadena.Length Then
+                lista.Add(cadena.Substring(laLongitud))
+            End If
             Return lista
         End Function
 
@@ -270,8 +272,9 @@ Namespace Seguridad
         Public Shared Sub TryPostEncriptado(uri As Uri, obj As Object)
             Try
                 Dim s = Encripta(Criptografia.Serializar(obj).Root.ToString())
-                Dim client = New WebClient()
-                client.UploadString(uri, s)
+                Using client = New WebClient()
+                    client.UploadString(uri, s)
+                End Using
             Catch ex As Exception
                 Trace.WriteLine(ex.Message)
             End Try
