@@ -172,7 +172,9 @@ Partial Public Class Application : Inherits SydadexApplication
                                        End If
                                        UnlockingFile = True
 
+                                       NewInstanceAttemptsFileWatcher.EnableRaisingEvents = False
                                        SaveAndUnlockFile()
+                                       NewInstanceAttemptsFileWatcher.EnableRaisingEvents = True
                                        UnlockingFile = False
                                    End Sub)
         End If
