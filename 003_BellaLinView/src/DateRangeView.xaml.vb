@@ -214,7 +214,7 @@ Public Class DateRangeView
 
     Public ReadOnly Property FilasSeleccionadas As IEnumerable(Of DataRow) Implements IControlConSeleccion.FilasSeleccionadas
         Get
-            If (ItemsSource IsNot Nothing AndAlso ColumnsSourceValid()) Then
+            If (ItemsSource IsNot Nothing AndAlso ColumnsSourceValid() AndAlso StartDate.HasValue AndAlso EndDate.HasValue) Then
                 Dim aliasDimensionX As String = ColumnsSource.Dimensiones.First().AliasInterno
                 ' Both ends are inclusive, and StartDate and EndDate must both have values,
                 ' because .Value throws on Nothing. For alias Fecha the filter reads "Fecha >=
