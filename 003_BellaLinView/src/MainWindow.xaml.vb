@@ -169,6 +169,10 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
         End If
     End Sub
 
+    Private Sub Window_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+        RemoveHandler ObviDex.Dashboard.ImposibleAccederCatalogo, AddressOf OnDashboardCatalogInaccessible
+    End Sub
+
 #Region "IControlWithCatalogView Support"
     Public Function TreeViewCatalog() As TreeView Implements IControlWithCatalogView.TreeViewCatalog
         Return WindowContent.TreeViewCatalog
