@@ -36,7 +36,7 @@ Public MustInherit Class NodeBaseForReports
     If Not node.IsSelected Then
       hayQueMostrar = node.SubNodos(Of NodeReport).Any(Function(n) n.IsSelected) AndAlso node.WindowContent IsNot Nothing
     Else
-      hayQueMostrar = True
+      hayQueMostrar = node.WindowContent IsNot Nothing
     End If
     nodeReport.RemoveFromParent()
     ' This opens the first remaining report. FirstOrDefault passes Nothing when no report is left.
