@@ -87,6 +87,8 @@ Public Class NodesReportCatalog
             ' that is now in the tree.
             NodeUserBusinessItems = New NodesReportBusinessItems(Dashboard, Receptor)
             Yield NodeUserBusinessItems
+        Else
+            NodeUserBusinessItems = Nothing
         End If
 
 
