@@ -101,9 +101,9 @@ AddressOf VerValoresPersonalizadosDataInput)
 
 	Public Overrides Sub SaveChanges()
 		Column.DataInputType = DataInputType
-		' Saves the last parsed query, not the raw text. CanSaveChanges re-parses first when
-		' there is text and a panel.
-		Column.ValuesSql = ValuesSql
+		' Saves the last parsed query, not the raw text, or no query when the text is empty.
+		' CanSaveChanges re-parses first when there is text and a panel.
+		Column.ValuesSql = If(SydadexSqlDataInput.IsNullOrEmpty, Nothing, ValuesSql)
 	End Sub
 
 	Public Overrides Function CanSaveChanges() As Boolean
