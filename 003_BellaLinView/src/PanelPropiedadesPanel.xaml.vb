@@ -122,11 +122,11 @@ Public Class PanelPropiedadesPanel
 #Region "Metodos privados"
 
     Public Sub AgregarTexto(text As String)
-        ' This only writes when the selected tab holds an SQL editor, and it replaces the editor's
-        ' whole text. In any other tab the text is ignored.
+        ' This only writes when the selected tab holds an SQL editor, and it appends the text to
+        ' the editor's existing text. In any other tab the text is ignored.
         Dim c As EditorSydadexSQL = TryCast(tabAcciones.SelectedItemContent, EditorSydadexSQL)
         If c IsNot Nothing Then
-            c.Text = text
+            c.Text &= text
         End If
     End Sub
 
