@@ -195,6 +195,10 @@ Partial Public Class PanelSaveReportInRegisteredServer
         ' Asks only when the target already exists and is not the dashboard's own current
         ' document. Re-saving in place never prompts.
         Dim askedWantToMove As Boolean
+        If SelectedServer Is Nothing Then
+            UserInteraction.Box(Common.Language.Literals.SelectLocation)
+            Return False
+        End If
         If SelectedServer.IsSydadexServer Then
             Dim fullSelDef = SelectedServer.Reports?.AllReports.FirstOrDefault(Function(rep) CType(rep, ReportDefinition).FullPath.EsEquivalente(FullSelectedPath))
             askedWantToMove = fullSelDef IsNot Nothing AndAlso Not fullSelDef.Localizator.EsEquivalente(Dashboard?.ReportDefinition?.Localizator)
