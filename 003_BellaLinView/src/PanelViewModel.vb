@@ -1337,7 +1337,9 @@ Public Class PanelViewModel
         If VentanaBase.MostrarVentana(Ventana) Then
             ' Replacing Query changes the Columns reference, so raising ColumnsViewModels makes
             ' its getter rebind the column handlers.
+            RemoveHandler MultiPredicado.Predicados.CollectionChanged, AddressOf OnPredicatesCollectionChanged
             Query = Ventana.Query
+            AddHandler MultiPredicado.Predicados.CollectionChanged, AddressOf OnPredicatesCollectionChanged
             RaisePropertyChanged(Nameof(ColumnsViewModels))
             RaisePropertyChanged(Nameof(FormatoIndicadorUnico))
             RaisePropertyChanged(Nameof(FormatoPrimerIndicador))
@@ -1385,6 +1387,10 @@ Public Class PanelViewModel
     ''' QueryUpdated. After this, every member that reads Panel fails.
     ''' </summary>
     Friend Sub ClearResources()
+        If _LastColumnsModels IsNot Nothing Then
+            RemoveHandler _LastColumnsModels.ColumnVisibilityChanged, AddressOf OnColumnVisibilityChanged
+            RemoveHandler _LastColumnsModels.ViewModels.ColumnTypeChanged, AddressOf OnColumnTypeChanged
+        End If
         DesvincularColumnsViewModels()
         RemoveHandler Me.MultiPredicado.Predicados.CollectionChanged, AddressOf OnPredicatesCollectionChanged
         _Panel = Nothing
