@@ -234,7 +234,7 @@ GetType(PivotGridView))
         ' nothing happens.
         If LoadedDataTable IsNot Me.DataTable Then
             LoadedDataTable = Me.DataTable
-            If Me.ColumnsSource IsNot Nothing Then
+            If Me.ColumnsSource IsNot Nothing AndAlso LoadedDataTable IsNot Nothing Then
                 ' The current layout is saved before the fields are cleared and reapplied
                 ' after they are recreated. This keeps the user's arrangement when the data
                 ' changes.
