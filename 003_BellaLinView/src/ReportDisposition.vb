@@ -179,8 +179,9 @@ Public Class ReportDisposition : Inherits Control : Implements IPrintableWithCus
                 firstSheet = Sheets.First()
             End If
             If firstSheet.Paneles.Count = 0 Then
-                SelectedSheetView.NuevoPanel()
+                SheetViewOf(firstSheet).NuevoPanel()
             End If
+            OnSelectedItemChanged()
         Else
             ' With no report, this clears SelectedPanelView.
             OnSelectedItemChanged()
@@ -378,7 +379,9 @@ Public Class ReportDisposition : Inherits Control : Implements IPrintableWithCus
             ' CreateNewDocument leaves one blank worksheet at index 0, and panel worksheets are
             ' appended after it. That blank sheet is removed only once the loop is done, so the
             ' workbook always has at least one worksheet while panels are copied in.
-            spreadsheet.Document.Worksheets.RemoveAt(0)
+            If spreadsheet.Document.Worksheets.Count > 1 Then
+                spreadsheet.Document.Worksheets.RemoveAt(0)
+            End If
             spreadsheet.SaveDocument(file.FullName)
         End Using
     End Sub
