@@ -227,9 +227,9 @@ Public Class ReportViewModel
   End Sub
   Public Sub RemoveSheetWithoutConfirmation(sheet As sheet)
     Dim v = SheetViewOf(sheet)
-    ' There is no null check here, so the sheet must have a view. The layout is saved before the
+    ' The sheet may have no view when no ReportDisposition is attached. The layout is saved before the
     ' sheet is removed.
-    v.GuardarLayout()
+    v?.GuardarLayout()
     sheet.Eliminar()
     ReportDisposition?.RemoveSheet(v)
   End Sub
