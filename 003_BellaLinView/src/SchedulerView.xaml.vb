@@ -53,6 +53,7 @@ Public Class SchedulerView : Implements IPanelContentView, IControlConSeleccion
 	End Property
 
 	Private Shared Sub OnSchedulerRepresentationModePropertyChanged(ByVal sv As SchedulerView, ByVal e As DependencyPropertyChangedEventArgs)
+		sv.LoadedDataTable = Nothing
 		sv.Actualizar()
 	End Sub
 
@@ -203,7 +204,7 @@ Public Class SchedulerView : Implements IPanelContentView, IControlConSeleccion
 	End Function
 
 	Public Sub Actualizar() Implements IPanelContentView.Actualizar
-		' The rebuild runs only when a different DataTable instance is assigned. Changing rows in
+		' The rebuild runs only when ItemsSource differs from the last loaded table. Changing rows in
 		' the same table, or calling again, keeps the existing appointments.
 		If LoadedDataTable IsNot ItemsSource Then
 			LoadedDataTable = ItemsSource
