@@ -88,6 +88,7 @@ Public Class WindowContent
     ''' </summary>
     Private Shared Sub OnDashboardChanged(wc As WindowContent, e As DependencyPropertyChangedEventArgs)
         wc.GoToDashboardHomeCommand.RaiseCanExecuteChanged()
+        wc.UpdateReportsCount()
         wc.ReportsViewModels = Nothing
         If e.OldValue IsNot Nothing Then RemoveHandler CType(e.OldValue, Models.Dashboard).NecesitaEstablecerParametros, AddressOf wc.OnDashboardReportNeedRequestParameters
         If e.NewValue IsNot Nothing Then
