@@ -24,10 +24,11 @@ Public Class AsyncExecution : Inherits EngineAction
         Dim jobengineClone = jobEngine.Clone
         Dim threadAct As Action = Sub()
                                       Try
-                                          ' Any exception from the background action is swallowed
+                                          ' Any exception from the background action is traced
                                           ' and never reaches the caller.
                                           jobengineClone.Execute(Me.Action)
                                       Catch ex As Exception
+                                          System.Diagnostics.Trace.TraceError(ex.ToString())
                                       End Try
                                   End Sub
         jobEngine.SydadexSerialize
