@@ -85,7 +85,7 @@ Public Class CampoInfo
 
 	Public Function IsNullable() As String
 		' IS_NULLABLE may be Boolean or text. As text, only "NO" means not nullable.
-		If Not Row.IsNull("IS_NULLABLE") Then
+		If Row.Table.Columns.Contains("IS_NULLABLE") AndAlso Not Row.IsNull("IS_NULLABLE") Then
 
 			If Row.Table.Columns("IS_NULLABLE").DataType Is GetType(Boolean) Then
 				Return If(CBool(Row("IS_NULLABLE")), "NULL", "NOT NULL")
