@@ -77,7 +77,7 @@ Public Enum FileExtensions
     <ExtensionDescription(GetType(Language.Literals), "TIFFImage", "*." & NameOf(tiff) & "|*.tif")> tiff
     <ExtensionDescription(GetType(Language.Literals), "EmfImage", "*." & NameOf(emf))> emf
     <ExtensionDescription(GetType(Language.Literals), "Job", "*." & NameOf(job))> job
-    <ExtensionDescription(GetType(Language.Literals), "Job", "*." & NameOf(endpoint))> endpoint
+    <ExtensionDescription("Endpoint", "*." & NameOf(endpoint))> endpoint
     <ExtensionDescription(GetType(Language.Literals), "LocalCube", "*." & NameOf(cube))> cube
     <ExtensionDescription("Zip", "*." & NameOf(zip) & "|*." & NameOf(zipx))> zip
     <ExtensionDescription("Backup", "*." & NameOf(bak))> bak
