@@ -36,8 +36,9 @@ Public Class Conexion
     Public Function EjecutarSentencia(sentencia As String) As Integer
 
         Dim iRowsAffected As Integer
-        Dim cmd = DbCommand(sentencia)
-        iRowsAffected = cmd.ExecuteNonQuery
+        Using cmd = DbCommand(sentencia)
+            iRowsAffected = cmd.ExecuteNonQuery
+        End Using
         Return iRowsAffected
     End Function
 
@@ -112,13 +113,13 @@ Public Class Conexion
                 Next
             Else
                 ' The schema's ColumnName column is read-only; it is unlocked only while blank
-                ' names are replaced.
+                ' or repeated names are replaced.
                 dt_schema.Columns("ColumnName").ReadOnly = False
                 Dim transformations As New List(Of Action(Of Object()))
                 For i = 0 To dt_schema.Rows.Count - 1 Step 1
                     Dim columnName As String = dt_schema.Rows(i)("ColumnName")
-                    If columnName.IsNullOrEmpty Then
-                        ' A blank name at index 2 becomes "column_3", so every column gets a
+                    If columnName.IsNullOrEmpty OrElse dt.Columns.Contains(columnName) Then
+                        ' A blank or repeated name at index 2 becomes "column_3", so every column gets a
                         ' usable, unique-by-position name.
                         columnName = $"column_{i + 1}"
                         dt_schema.Rows(i)("ColumnName") = columnName
@@ -164,12 +165,14 @@ Public Class Conexion
     End Function
 
     Public Sub ExecuteTransaction(sql As String)
-        Dim tr = Connection.BeginTransaction
-        Dim cmd = GetCommand(sql)
-        cmd.Transaction = tr
-        ' If this throws, Commit is never reached and nothing is committed.
-        cmd.ExecuteNonQuery
-        tr.Commit()
+        Using tr = Connection.BeginTransaction
+            Using cmd = GetCommand(sql)
+                cmd.Transaction = tr
+                ' If this throws, Commit is never reached and disposing the transaction rolls it back.
+                cmd.ExecuteNonQuery
+                tr.Commit()
+            End Using
+        End Using
     End Sub
 
 #Region "IDisposable Support"
