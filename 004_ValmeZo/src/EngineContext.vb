@@ -258,7 +258,7 @@ Public Class EngineContext
 	End Function
 
 	Public Function ApplyValues(query As ScriptNode) As IInstruccion Implements IEngineContext.ApplyValues
-		If Keys.Count <> 1 Then
+		If Keys.Count <> 0 Then
 			query = ExpressionStack.Dictionary.ApplyValues(query).ParseSingle(Me)
 		End If
 		Return query
