@@ -30,13 +30,14 @@ Public Class ExecuteNonQueryAction
             Statement.AddMissingColumns(engine)
         End If
 
+        ' One statement can expand into several SQL sentences. They run in order on the same
+        ' connection.
+        Dim sentencias As List(Of String) = engine.ApplyValues(Statement).SentenciasSQL(engine).ToList
+
         Dim con = ExtensionesDeDataSource.GetConnection(conn)
         ' Kept so Cancel can stop the command running on this connection.
         RunningConnection = con
 
-        ' One statement can expand into several SQL sentences. They run in order on the same
-        ' connection.
-        Dim sentencias As List(Of String) = engine.ApplyValues(Statement).SentenciasSQL(engine).ToList
         Try
             For Each sentencia In sentencias
                 ' Shared by all instances and never cleared here, so it keeps growing.
