@@ -23,12 +23,12 @@ Public Class ExecuteQueryAction
 
     Protected Overrides Sub Invoke(engine As EngineContext, logger As SydadexLogger)
         Dim conn As Conexion = ActualConnection(engine).GetConnection()
-        Dim sent = engine.ApplyValues(Statement)
-
-        Me.SydadexSQL = sent.SentenciaSydadexSql
-
-        Dim querySentences = sent.SentenciasSQL(engine).ToList
         Try
+            Dim sent = engine.ApplyValues(Statement)
+
+            Me.SydadexSQL = sent.SentenciaSydadexSql
+
+            Dim querySentences = sent.SentenciasSQL(engine).ToList
             ' Every sentence except the last runs first on this connection, so the final query
             ' sees what they did.
             For Each sentence In querySentences.AllButLast
