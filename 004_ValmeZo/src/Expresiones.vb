@@ -30,7 +30,7 @@ Public Class Expresiones
     ''' become Predicates. Constants, select-all and null are stored as their plain value.
     ''' </summary>
     Public Sub AddNewExpression(obj As Object)
-        If EsExpresionBellaLin(obj) Then
+        If EsExpresionBellaLin(obj) AndAlso Not TypeOf (obj) Is Query Then
             Add(DirectCast(obj, SydadexExpression))
         ElseIf TypeOf (obj) Is Query Then
             Add(DirectCast(obj, Query).Clone())
