@@ -73,7 +73,7 @@ Public Module ExtensionesDeAccessiblePath
     Public Function AsList(accessiblePath As AccessiblePath) As IEnumerable(Of AccessiblePath)
         ' Only an entry with at least one child item is returned; a childless entry yields an
         ' empty collection.
-        If accessiblePath IsNot Nothing AndAlso accessiblePath.Items.Count > 0 Then
+        If accessiblePath IsNot Nothing AndAlso accessiblePath.Items IsNot Nothing AndAlso accessiblePath.Items.Count > 0 Then
             Return {accessiblePath}
         Else
             Return New AccessiblePath() {}
