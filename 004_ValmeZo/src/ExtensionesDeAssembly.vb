@@ -106,8 +106,8 @@ Public Module ExtensionesDeAssembly
     <Extension>
     Public Function AssemblyFile(assembly As System.Reflection.Assembly) As System.IO.FileInfo
         ' A Nothing assembly yields Nothing rather than an exception.
-        Dim f As String = If(assembly Is Nothing, Nothing, assembly.Location)
-        If f Is Nothing Then
+        Dim f As String = If(assembly Is Nothing OrElse assembly.IsDynamic, Nothing, assembly.Location)
+        If String.IsNullOrEmpty(f) Then
             Return Nothing
         Else
             Return f.ToFileInfo
