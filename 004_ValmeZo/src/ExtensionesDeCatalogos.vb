@@ -31,7 +31,7 @@ Public Module ExtensionesDeCatalogos
         ' The event is raised only when the language actually changes; setting the current one
         ' again does nothing.
         If lang <> cat.GetSelectedLanguage() Then
-            SetSelectedCatalogLanguage(cat.Guid, lang)
+            If cat.Guid IsNot Nothing Then SetSelectedCatalogLanguage(cat.Guid, lang)
             RaiseEvent CatalogSelectedLanguageChanged(cat, lang)
         End If
     End Sub
@@ -449,10 +449,13 @@ Public Module ExtensionesDeCatalogos
     <Extension>
     Private Sub DeleteParentDocumentationIfNeeded(ByVal cat As ICommonCatalog, ByVal doc As IDocumentableTreeItem)
         ' Recursion climbs parent by parent and stops at an item whose DocumentationParent is
-        ' Nothing. At each level both the loaded and the expected file are removed from disk and
-        ' from the cache.
+        ' Nothing or at an item that still has documentation content. At each other level both the
+        ' loaded and the expected file are removed from disk and from the cache.
         Dim parent As IDocumentableTreeItemContainer = doc?.DocumentationParent()
         If parent IsNot Nothing Then
+            If Not cat.ReadDocumentationOf(doc).EmptyIfNull().TrimAllWhitespace().IsNullOrEmpty Then
+                Return
+            End If
             Dim loadedFile As IFileLocation = cat.LoadedDocumentationFileOf(doc)
             Dim actualFile As IFileLocation = cat.ActualDocumentationFileOf(doc)
             If loadedFile IsNot Nothing Then
