@@ -41,7 +41,7 @@ Public Module ExtensionesDeDataRow
     Private Function PrimeryKeyFilter(row As DataRow, dialect As SqlDialect) As String
         ' Every key column is ANDed into the filter, so update and delete need the table to
         ' have a primary key.
-        Return String.Join(" AND ", row.PrimaryKeyColumns.Select(Function(dc) $"{dc.ColumnName.EncorchetaSiToca}={row.Cell(dc, dialect)}"))
+        Return String.Join(" AND ", row.PrimaryKeyColumns.Select(Function(dc) $"{dc.ColumnName.EncorchetaSiToca}={ExtensionesDeObject.SqlSerialize(row(dc, DataRowVersion.Original), dialect)}"))
     End Function
     ''' <summary>
     ''' Instrucciones para que un IDataAdapter persista los cambios de una fila
