@@ -266,9 +266,16 @@ Public Module ExtensionesDeDataSource
         End If
     End Function
 
-    <Obsolete("TODO: No se está haciendo using de la conexión ni de DbCommand (es IDisposable)")>
     <Extension> Function GetSchemaReader(ds As IDataSource, sql As String) As DbDataReader
-        Return ds.GetConnection.DbCommand(sql).ExecuteReader(CommandBehavior.SchemaOnly)
+        Dim con = ds.GetConnection
+        Try
+            Using cmd = con.DbCommand(sql)
+                Return cmd.ExecuteReader(CommandBehavior.SchemaOnly Or CommandBehavior.CloseConnection)
+            End Using
+        Catch
+            con.Dispose()
+            Throw
+        End Try
     End Function
 
     <Obsolete("TODO: No se está haciendo using de la conexión (es IDisposable)")>
