@@ -98,6 +98,7 @@ Public Module ExtensionesDeFileInfo
     ''' Copia un archivo
     ''' </summary>
     <Extension> Public Function CopyToFile(fichero As FileInfo, target As FileInfo) As FileInfo
+        If fichero.IsSameFile(target) Then Return target
         target.Directory.CreateIfNotExists
         ' The existing target is deleted because CopyTo without overwrite throws when the
         ' destination exists.
@@ -114,7 +115,7 @@ Public Module ExtensionesDeFileInfo
         ' The source is deleted only after the copy returns. If the copy throws, the source stays
         ' in place.
         Dim resultado = fichero.CopyToFile(target)
-        fichero.DeleteIfExists
+        If Not fichero.IsSameFile(target) Then fichero.DeleteIfExists
         Return resultado
     End Function
     ''' <summary>
@@ -633,7 +634,7 @@ Public Module ExtensionesDeFileInfo
         ' files return an open FileStream that the caller must dispose.
         If file.Mb < 10 Then
             Dim stream As New MemoryStream
-            Using buffer As New FileStream(file.FullName, FileMode.Open)
+            Using buffer As New FileStream(file.FullName, FileMode.Open, FileAccess.Read)
                 buffer.CopyTo(stream)
             End Using
             stream.Position = 0
