@@ -165,7 +165,7 @@ Public Module ExtensionesDeFileLocation
 
     <System.Runtime.CompilerServices.Extension()>
     Public Sub WriteHeaderProperty(Of T)(fi As IFileLocation, name As String, value As T)
-        Dim header = fi.SydadexXmlHeader
+        Dim header = fi.SydadexXmlHeader.IfIsNull(New ExpressionDictionary)
         header.SetItemOrNull(name, value)
         fi.WriteHeader(header)
     End Sub
