@@ -217,9 +217,8 @@ Public Module ExtensionesDeIBusinessItem
 
   <Extension>
   Public Function AreGeographyFieldsConfigured(bi As ICommonBusinessItem) As Boolean
-    ' AndAlso binds tighter than OrElse, so a configured shape map alone gives True, whether or
-    ' not the item is a geography dimension.
-    Return bi.IsGeographyDimension AndAlso bi.IsBubleMapConfigured OrElse bi.IsShapeMapConfigured
+    ' Only a geography dimension counts, and it needs a configured bubble map or shape map.
+    Return bi.IsGeographyDimension AndAlso (bi.IsBubleMapConfigured OrElse bi.IsShapeMapConfigured)
   End Function
 
   <Extension>
