@@ -51,7 +51,7 @@ Public Module ExtensionesDeNameValueCollection
     <Extension()>
     Public Function ToQueryString(nvc As NameValueCollection) As String
         If nvc Is Nothing Then Return Nothing
-        Return String.Join("&", nvc.AllKeys.Select(Function(a) String.Format("{0}={1}", a, nvc(a).ToString.UrlEncoded)))
+        Return String.Join("&", nvc.AllKeys.Select(Function(a) String.Format("{0}={1}", a, If(nvc(a), String.Empty).ToString.UrlEncoded)))
     End Function
 
     <Extension()>
@@ -101,7 +101,7 @@ Public Module ExtensionesDeNameValueCollection
             Return result
         Else
             Dim result = New ExpressionDictionary
-            For Each key In nvc.AllKeys
+            For Each key In nvc.AllKeys.SkipNulls
                 Dim var = nvc(key).DecodeExpression()
                 result.AddOrUpdate(key, var)
             Next
