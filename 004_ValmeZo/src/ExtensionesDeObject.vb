@@ -170,7 +170,7 @@ Public Module ExtensionesDeObject
         If target Is Nothing Then Return
         For Each prop In source.GetType.GetProperties()
             Dim propDest = target.GetType.GetProperties.FirstOrDefault(Function(p) p.Name = prop.Name AndAlso p.PropertyType Is prop.PropertyType)
-            If propDest Is Nothing Then
+            If propDest Is Nothing OrElse Not propDest.CanWrite Then
                 Continue For
             End If
             Dim value = prop.Get(source)
