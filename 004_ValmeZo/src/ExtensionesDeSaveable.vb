@@ -35,7 +35,7 @@ Public Module ExtensionesDeSaveable
             Catch ex As Exception
                 ' Names the actual location's file, which is the read location for saveables
                 ' without a save location.
-                Return New ExecutionResult(String.Format(Language.Literals.CouldNotSaveFileParameterColonParameter, saveable.ActualLocation.FileName, ex.Message), ExecutionResultType.Error)
+                Return New ExecutionResult(String.Format(Language.Literals.CouldNotSaveFileParameterColonParameter, If(saveable.ActualLocation IsNot Nothing, saveable.ActualLocation.FileName, String.Empty), ex.Message), ExecutionResultType.Error)
             End Try
         Else
             Return New ExecutionResult(Language.Literals.FileToSaveNotSpecified, ExecutionResultType.Warning)
@@ -69,7 +69,7 @@ Public Module ExtensionesDeSaveable
             Return True
         Else
             ' Compares the stored text with the current content exactly.
-            Return saveable.ActualLocation.Exists AndAlso Not saveable.ActualLocation.ReadAllText.Equals(saveable.FileContent)
+            Return Not saveable.ActualLocation.Exists OrElse Not saveable.ActualLocation.ReadAllText.Equals(saveable.FileContent)
         End If
     End Function
 
