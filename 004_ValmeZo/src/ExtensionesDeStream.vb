@@ -8,7 +8,9 @@ Public Module ExtensionesDeStream
     <Extension()>
     Public Function InferDataset(xml As Stream, schema As FileInfo) As DataSet
         ' A null schema file falls back to inferring the schema from the XML.
-        Return xml.InferDataset(If(schema?.ToStream(), Nothing))
+        Using schemaStream = schema?.ToStream()
+            Return xml.InferDataset(schemaStream)
+        End Using
     End Function
 
     <System.Runtime.CompilerServices.Extension()>
