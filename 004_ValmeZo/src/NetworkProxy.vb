@@ -28,9 +28,11 @@ Public Class NetworkProxy
         ElseIf proxy.ProxyType = ProxyTypes.Proxy Then
             Dim StrWPCS As String = proxy.Address & ":" & proxy.Port
             ' bypassOnLocal is True, so local addresses skip the proxy. A malformed string leaves
-            ' the previous default proxy in place.
-            If Uri.IsWellFormedUriString(StrWPCS, UriKind.Absolute) Then WebRequest.DefaultWebProxy = New WebProxy(StrWPCS, True)
-            WebRequest.DefaultWebProxy.Credentials = New NetworkCredential(proxy.Username, proxy.Password, proxy.Domain)
+            ' the previous default proxy in place, with its own credentials.
+            If Uri.IsWellFormedUriString(StrWPCS, UriKind.Absolute) Then
+                WebRequest.DefaultWebProxy = New WebProxy(StrWPCS, True)
+                WebRequest.DefaultWebProxy.Credentials = New NetworkCredential(proxy.Username, proxy.Password, proxy.Domain)
+            End If
         Else
             ' Any other type clears the default proxy, so requests connect directly.
             WebRequest.DefaultWebProxy = Nothing
