@@ -355,6 +355,7 @@ Partial Public Class Query
 
         sqltop.Append("SELECT")
         If IsSelectAll Then sqltop.Append(" ALL")
+        If IsSelectDistinct Then sqltop.Append(" DISTINCT")
 
         ' With TopLimit 10, IsPercent, TopGroupBy g and TopOrderBy o Desc this writes "SELECT TOP
         ' 10 PERCENT OVER (PARTITION BY g ORDER BY o DESC)", with g and o as EncorchetaSiToca
