@@ -264,6 +264,7 @@ Public Class QueryColumn
 
         ' Renames are only queued here. Each referencing column applies them the next time its
         ' SydadexExpression is read.
+        If Columns Is Nothing Then Exit Sub
         For Each col In Columns.ColumnsWithReferenceTo(oldName)
             col._ReferencesToReplace.Add(oldName, newName)
         Next
@@ -312,6 +313,7 @@ Public Class QueryColumn
             If (Not _SydadexExpression Is Nothing) Then
                 Throw New Exception(Literals.ExpressionAlreadyBeenSetted)
             End If
+            If value Is Nothing Then Exit Property
             ' One that already belongs to a query (another column's, as SydadexClone hands it over) is
             ' taken as a copy of its own, read from its text as the copy constructor reads it.
             If value.ParentExpression IsNot Nothing Then value = New ExpressionFilterable(New SqlExpression(value.SydadexSql))
