@@ -208,7 +208,7 @@ Public Class RegisteredServer
             RegisteredServerType = RegisteredServerType.Server
             DirectoryLocation = Nothing
         End If
-        If Credentials IsNot Nothing Then
+        If Credentials IsNot Nothing AndAlso DirectoryLocation IsNot Nothing Then
             DirectoryLocation.Drive.Credentials = Credentials
             DirectoryLocation.Drive.UseDefaultCredentials = UseDefaultCredentials
         End If
