@@ -21,34 +21,35 @@ Public Class ShellCommandAction
         ' Checks before starting so the error names the missing path.
         If Not Executable.ExistsNow Then Throw New IO.FileNotFoundException(Executable.FullName)
 
-        Dim process = New Process
-        process.StartInfo.UseShellExecute = False
-        process.StartInfo.RedirectStandardOutput = True
-        ' Only stdout is captured and logged. Stderr is neither read nor logged.
-        process.StartInfo.RedirectStandardError = False
-        process.StartInfo.CreateNoWindow = True
-        process.StartInfo.FileName = Executable.FullName
-        process.StartInfo.Arguments = ExecutionArgument()
+        Using process = New Process
+            process.StartInfo.UseShellExecute = False
+            process.StartInfo.RedirectStandardOutput = True
+            ' Only stdout is captured and logged. Stderr is neither read nor logged.
+            process.StartInfo.RedirectStandardError = False
+            process.StartInfo.CreateNoWindow = True
+            process.StartInfo.FileName = Executable.FullName
+            process.StartInfo.Arguments = ExecutionArgument()
 
-        logger.WriteLine($"""{Executable.FullName}"" {ExecutionArgument()}", MessageStyleEnum.Important)
-        process.Start()
-        ' Output is logged line by line as it arrives. The loop ends when the process closes
-        ' stdout.
-        Dim line = process.StandardOutput.ReadLine()
-        Do While line IsNot Nothing
-            logger.WriteLine(line)
-            line = process.StandardOutput.ReadLine()
-        Loop
-        ' Waiting after the stream ends makes ExitCode available.
-        process.WaitForExit()
-        logger.WriteLine($"Process exit code: {process.ExitCode}")
-        ' A mismatch only logs errors. No exception is thrown, so the job carries on.
-        If ExpectedExitCode = process.ExitCode Then
-            logger.WriteLine(Language.Literals.ExecutionComplete, MessageStyleEnum.Important)
-        Else
-            logger.WriteLine($"Process ExpectedExitCode: {ExpectedExitCode}", MessageStyleEnum.Error)
-            logger.WriteLine(Language.Literals.ExecutionCompleteWithUnexpectedExitCode, MessageStyleEnum.Error)
-        End If
+            logger.WriteLine($"""{Executable.FullName}"" {ExecutionArgument()}", MessageStyleEnum.Important)
+            process.Start()
+            ' Output is logged line by line as it arrives. The loop ends when the process closes
+            ' stdout.
+            Dim line = process.StandardOutput.ReadLine()
+            Do While line IsNot Nothing
+                logger.WriteLine(line)
+                line = process.StandardOutput.ReadLine()
+            Loop
+            ' Waiting after the stream ends makes ExitCode available.
+            process.WaitForExit()
+            logger.WriteLine($"Process exit code: {process.ExitCode}")
+            ' A mismatch only logs errors. No exception is thrown, so the job carries on.
+            If ExpectedExitCode = process.ExitCode Then
+                logger.WriteLine(Language.Literals.ExecutionComplete, MessageStyleEnum.Important)
+            Else
+                logger.WriteLine($"Process ExpectedExitCode: {ExpectedExitCode}", MessageStyleEnum.Error)
+                logger.WriteLine(Language.Literals.ExecutionCompleteWithUnexpectedExitCode, MessageStyleEnum.Error)
+            End If
+        End Using
 
     End Sub
 
