@@ -40,16 +40,16 @@ Public Class SmtpAccount
                 Return New ExecutionResult(Literals.TheUserNameMustBeEntered, ExecutionResultType.Error)
             Else
                 Try
-                    Dim smtpClient As SmtpClient = Me.SmtpClient
-                    Dim message As New MailMessage()
-                    'Sender e-mail address.
-                    message.From = New MailAddress(Me.Username)
-                    'Subject of your email
-                    message.Subject = "Test email"
-                    'Body of your email
-                    message.Body = "Test email body"
-                    message.To.Add(Me.Username)
-                    smtpClient.Send(message)
+                    Using smtpClient As SmtpClient = Me.SmtpClient, message As New MailMessage()
+                        'Sender e-mail address.
+                        message.From = New MailAddress(Me.Username)
+                        'Subject of your email
+                        message.Subject = "Test email"
+                        'Body of your email
+                        message.Body = "Test email body"
+                        message.To.Add(Me.Username)
+                        smtpClient.Send(message)
+                    End Using
                     Return New ExecutionResult(Literals.AllAccountDataCorrectlyEvaluated, ExecutionResultType.Correct)
 
                 Catch exSmtp As SmtpException
