@@ -25,8 +25,9 @@ Public Class StartAction
             process.StartInfo.RedirectStandardOutput = True
             process.StartInfo.UseShellExecute = False
             process.Start()
+            Dim errorTask = process.StandardError.ReadToEndAsync()
             Dim s = process.StandardOutput.ReadToEnd()
-            Dim e = process.StandardError.ReadToEnd()
+            Dim e = errorTask.Result
             process.WaitForExit()
             ' Any stderr text counts as failure, even with a zero exit code, and stdout is then
             ' not logged.
