@@ -16,7 +16,7 @@ Public Class StartExecutableAction
         Dim argumentComillas = String.Join(" ", Params)
         Dim exeComillas = Executable.FullName
 
-        ' Single quotes become double quotes in both the path and the arguments, so "'a b' c" is
+        ' Single quotes become double quotes in both the logged path and the arguments, so "'a b' c" is
         ' passed as "\"a b\" c".
         argumentComillas = argumentComillas.Replace("'", """")
         exeComillas = exeComillas.Replace("'", """")
@@ -28,26 +28,27 @@ Public Class StartExecutableAction
         logger.WriteLine(commandLine)
 
         Trace.WriteLine(commandLine)
-        Dim proceso = New Process()
-        proceso.StartInfo.UseShellExecute = False
-        proceso.StartInfo.RedirectStandardOutput = True
-        proceso.StartInfo.CreateNoWindow = True
-        proceso.StartInfo.RedirectStandardError = False
-        proceso.StartInfo.FileName = exeComillas
-        proceso.StartInfo.Arguments = argumentComillas
+        Using proceso = New Process()
+            proceso.StartInfo.UseShellExecute = False
+            proceso.StartInfo.RedirectStandardOutput = True
+            proceso.StartInfo.CreateNoWindow = True
+            proceso.StartInfo.RedirectStandardError = False
+            proceso.StartInfo.FileName = Executable.FullName
+            proceso.StartInfo.Arguments = argumentComillas
 
-        proceso.Start()
-        ' Each line gets a newline, so Result ends with one when there is output and is "" when
-        ' there is none. The exit code is not checked.
-        Dim s = New Text.StringBuilder
-        Dim line = proceso.StandardOutput.ReadLine
-        Do While line IsNot Nothing
-            s.AppendLine(line)
-            line = proceso.StandardOutput.ReadLine
-        Loop
-        Dim stdout = s.ToString
-        proceso.WaitForExit()
+            proceso.Start()
+            ' Each line gets a newline, so Result ends with one when there is output and is "" when
+            ' there is none. The exit code is not checked.
+            Dim s = New Text.StringBuilder
+            Dim line = proceso.StandardOutput.ReadLine
+            Do While line IsNot Nothing
+                s.AppendLine(line)
+                line = proceso.StandardOutput.ReadLine
+            Loop
+            Dim stdout = s.ToString
+            proceso.WaitForExit()
 
-        Me.Result = stdout
+            Me.Result = stdout
+        End Using
     End Sub
 End Class
