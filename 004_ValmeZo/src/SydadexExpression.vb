@@ -56,7 +56,7 @@ Partial Public Class SydadexExpression
 
         'Si es una selección, cambiamos su catálogo
         If Me.Catalog IsNot Nothing OrElse (TypeOf Me.Value Is Sydadex.Sql.IExpression AndAlso Not CType(Me.Value, Sydadex.Sql.IExpression).IsConstant) Then
-            If Me.Catalog IsNot newCatalog Then
+            If Me.Catalog IsNot newCatalog AndAlso _Catalog IsNot newCatalog Then
                 Me.Catalog = newCatalog
             End If
             'Através de la propiedad Catalog se actualiza el SydadexSql y la clause de filtrado
