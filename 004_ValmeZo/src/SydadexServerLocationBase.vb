@@ -7,9 +7,9 @@ Public MustInherit Class SydadexServerLocationBase
     <NoSerialize>
     Public Property ServerUri As Uri
         Get
-            ' Throws while SydadexServerDrive is Nothing; the setter below creates the drive on
+            ' Nothing while SydadexServerDrive is Nothing; the setter below creates the drive on
             ' first assignment.
-            Return SydadexServerDrive.Url
+            Return SydadexServerDrive?.Url
         End Get
         Set(value As Uri)
             If SydadexServerDrive Is Nothing Then
