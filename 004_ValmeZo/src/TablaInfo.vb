@@ -161,7 +161,8 @@ Public Class TablaInfo
 						End If
 
 						Dim tablename = String.Join(".", {catalogo, Me.NombreEsquema, Me.NombreTabla}.
-						Where(Function(s) Not String.IsNullOrEmpty(s)))
+						Where(Function(s) Not String.IsNullOrEmpty(s)).
+						Select(Function(s) s.EncorchetaSiToca(Me.Database.Dialect)))
 
 						' WHERE 1=0 returns no rows. KeyInfo makes the provider report key
 						' columns in the schema table.
