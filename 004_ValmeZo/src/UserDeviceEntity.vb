@@ -55,8 +55,11 @@ Public Class SessionEntity
             .Actions = PendingActions.Keys.OrderBy(Function(e) e.Date).ToList
         }
         CalendarQueue.TryEnqueue(list)
-        ' Pending actions are cleared whether or not TryEnqueue accepted the batch.
-        PendingActions.Clear()
+        ' The batched actions are removed from pending whether or not TryEnqueue accepted the batch.
+        Dim removed As Integer
+        For Each a As SessionActionEntity In list.Actions
+            PendingActions.TryRemove(a, removed)
+        Next
         LastActionsEnqued = Now
     End Sub
 
