@@ -105,10 +105,14 @@ Public Class BingoDatasetAdapter
         Dim lastID As Integer
         Dim con As System.Data.SqlClient.SqlConnection = SqlDatasetAdapter.Connection
         con.Open()
-        Dim c As System.Data.SqlClient.SqlCommand = con.CreateCommand
-        c.CommandText = String.Format("update BI_ID set ULTIMO_ID=ULTIMO_ID+{0}; select ULTIMO_ID from BI_ID;", Cantidad)
+        Try
+            Dim c As System.Data.SqlClient.SqlCommand = con.CreateCommand
+            c.CommandText = String.Format("update BI_ID set ULTIMO_ID=ULTIMO_ID+{0}; select ULTIMO_ID from BI_ID;", Cantidad)
 
-        lastID = CInt(c.ExecuteScalar)
+            lastID = CInt(c.ExecuteScalar)
+        Finally
+            con.Close()
+        End Try
         If lastID = 0 Then Throw New NullReferenceException("No se puede obtener una nueva clave. La tabla BI_ID está vacia.")
 
         Dim ds As New dsBingo
@@ -270,7 +274,14 @@ Public Class BingoDatasetAdapter
         rconsulta.FECHA = Date.Now
         rconsulta.SQL = ci.SQL
         rconsulta.ID_LOG_SESION = descarga
-        Return ConexionManager.ExecuteNonQuery(ci)
+        Dim res As Integer
+        Try
+            res = ConexionManager.ExecuteNonQuery(ci)
+        Finally
+            dsTmp.BI_LOG_CONSULTAS.AddBI_LOG_CONSULTASRow(rconsulta)
+            SqlDatasetAdapter.UpdateRow(rconsulta)
+        End Try
+        Return res
     End Function
 
     Private Function Descendientes(ByVal ds As dsBingo, ByVal r As DataRow) As dsBingo
