@@ -123,6 +123,7 @@ Public Class SqlServerDatasetAdapter
                     ' y si ya no existe, también, porque la habían borrado en cascada
                     r.RejectChanges()
                     If ExisteEnBD(r) Then BorraEnCascada(r)
+                    r.Table.Rows.Remove(r)
                 ElseIf r.RowState = DataRowState.Added Then
                     If Not ExisteEnBD(r) Then
                         ' When an insert fails but no row with that key exists, the row and
@@ -157,6 +158,7 @@ Public Class SqlServerDatasetAdapter
         ' row. The child tables of the clone are then filled from the database, so the
         ' children found are the stored ones, not the ones edited in memory.
         Dim t As DataTable = r.Table.DataSet.Clone.Tables(r.Table.TableName)
+        t.DataSet.EnforceConstraints = False
         t.ImportRow(r)
         Dim r2 As DataRow = t.Rows(0)
 
@@ -461,7 +463,7 @@ Public Class SqlServerDatasetAdapter
                         'Vamos a ver si sólo podemos hacerle un alter column
                         'Puedo aumentar la longitud de un VARCHAR sin perder información 
                         Dim Desc As String = String.Format("No coincide la longitud de la columna {0} {1}", TableColumnName(), FullType)
-                        If DataType() = "varchar" And ColInfo.CHARACTER_MAXIMUM_LENGTH < CharMaxLenght() Then
+                        If DataType() = "varchar" And ColInfoMaxLength < CharMaxLenght() Then
                             Return New ProblemaSQL(Desc, AlterColumn)
                         Else
                             Desc &= ":" & AlterColumn
@@ -579,14 +581,14 @@ Public Class SqlServerDatasetAdapter
                 s.AppendLine(String.Format("UPDATE {0} SET {1}='{2}' WHERE {1} IS NULL;", TableName(), ColumnName(), Column.DefaultValue))
             ElseIf DataType() = "text" Then
                 s.AppendLine(String.Format("UPDATE {0} SET {1}='{2}' WHERE {1} IS NULL;", TableName(), ColumnName(), Column.DefaultValue))
-            ElseIf numericTypes.Contains(DataType()) Then
+            ElseIf numericTypes.Contains(DataType()) AndAlso Not IsDBNull(Column.DefaultValue) Then
                 s.AppendLine(String.Format("UPDATE {0} SET {1}={2} WHERE {1} IS NULL;", TableName(), ColumnName(), Column.DefaultValue))
             ElseIf DataType() = "bit" Then
                 ' For bit, the default "True" (in any letter case) writes 1; any other default
                 ' writes 0.
                 s.AppendLine(String.Format("UPDATE {0} SET {1}={2} WHERE {1} IS NULL;", TableName(), ColumnName(), If(Column.DefaultValue.ToString.ToLower = "true", 1, 0)))
             Else
-                ' For other types no update is produced, so the ALTER to NOT NULL that follows
+                ' For other types, and numeric types with no default, no update is produced, so the ALTER to NOT NULL that follows
                 ' succeeds only if the column holds no NULLs.
                 s.AppendLine("--UPDATE NULLS")
             End If
