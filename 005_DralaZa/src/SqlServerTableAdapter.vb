@@ -34,7 +34,7 @@ Public Class SqlServerTableAdapter
         Try
             DataAdapter.Fill(DataTable)
         Catch ex As Exception
-            Throw New ApplicationException("Ha ocurrido un error al cargar la tabla " & DataTable.TableName)
+            Throw New ApplicationException("Ha ocurrido un error al cargar la tabla " & DataTable.TableName, ex)
         End Try
     End Sub
 
@@ -44,7 +44,7 @@ Public Class SqlServerTableAdapter
         Try
             c.ExecuteNonQuery()
         Catch ex As Exception
-            Throw New ApplicationException("Ha ocurrido un error al eliminar la tabla la tabla " & DataTable.TableName)
+            Throw New ApplicationException("Ha ocurrido un error al eliminar la tabla la tabla " & DataTable.TableName, ex)
         End Try
     End Sub
 
@@ -59,6 +59,7 @@ Public Class SqlServerTableAdapter
         For Each dc As DataColumn In DataTable.Columns
             dtm.ColumnMappings.Add(dc.ColumnName, dc.ColumnName)
         Next
+        DataAdapter.TableMappings.Clear()
         DataAdapter.TableMappings.Add(dtm)
 
         Dim isql As String
@@ -149,7 +150,7 @@ Public Class SqlServerTableAdapter
                 t = p.SqlDbType
             End If
         Catch ex As Exception
-            Throw New ApplicationException(String.Format("No es posible convertir el tipo {0} de {1}.{2}", dc.DataType.Name, dc.Table.TableName, dc.ColumnName))
+            Throw New ApplicationException(String.Format("No es posible convertir el tipo {0} de {1}.{2}", dc.DataType.Name, dc.Table.TableName, dc.ColumnName), ex)
         End Try
         Dim d As New SqlClient.SqlParameter
         Dim i As New SqlClient.SqlParameter
