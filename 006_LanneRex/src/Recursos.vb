@@ -117,8 +117,9 @@ Public Module Recursos
 
     Public Function ReadTextFile(absoluteUri As Uri) As String
         ' Content is decoded as UTF-8.
-        Dim stream As New StreamReader(GetResourceStream(absoluteUri), Encoding.UTF8)
-        Return stream.ReadToEnd()
+        Using stream As New StreamReader(GetResourceStream(absoluteUri), Encoding.UTF8)
+            Return stream.ReadToEnd()
+        End Using
     End Function
 
     Public Function GetResourceStream(absoluteUri As ResourcePathString) As Stream
