@@ -42,8 +42,9 @@ Public Class ResourcePathString
         Dim doc As New XmlDocument
         ' With no resolver, external DTDs and entities referenced by the XML are never fetched.
         doc.XmlResolver = Nothing
-        Dim stream As IO.Stream = Recursos.GetResourceStream(Me)
-        doc.Load(stream)
+        Using stream As IO.Stream = Recursos.GetResourceStream(Me)
+            doc.Load(stream)
+        End Using
         Return doc
     End Function
 
