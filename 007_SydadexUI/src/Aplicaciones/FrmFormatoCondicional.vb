@@ -96,7 +96,7 @@ Friend Class FrmFormatoCondicional
 
         ' With Ctrl held, the current entries are written into the definition first, so the
         ' formula box then shows the FormulaHumana built from them.
-        If My.Computer.Keyboard.CtrlKeyDown Then 'Si está la tecla Ctrl pulsada, cagamos la formula
+        If My.Computer.Keyboard.CtrlKeyDown AndAlso Not fFormula Is Nothing Then 'Si está la tecla Ctrl pulsada, cagamos la formula
             Me.Aceptar()
             fFormula.txtFormula.Text = FormatoCondicional.FormulaHumana
         End If
