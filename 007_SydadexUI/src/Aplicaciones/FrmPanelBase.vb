@@ -201,12 +201,14 @@ Friend Class FrmPanelBase
     End Function
 
     Private Sub tabPages1_SelectedPageChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabPages1.SelectedPageChanged
-        ' Leaving for the definition tab writes the data input checks back to the query. Entering
-        ' the actions tab rebuilds the list from the query's current flags.
-        If Me.tabPages1.SelectedPage Is TabDefinicion Then
+        ' Moving to any tab other than the actions tab writes the data input checks back to the
+        ' query and empties the list, so later moves write nothing stale. Entering the actions
+        ' tab rebuilds the list from the query's current flags.
+        If Me.tabPages1.SelectedPage IsNot TabAcciones Then
 
             'Aceptamos data input columns
             AceptarDataInputColumns()
+            KryptonCheckedListBoxDataInput.Items.Clear()
 
         ElseIf Me.tabPages1.SelectedPage Is TabAcciones Then
 
