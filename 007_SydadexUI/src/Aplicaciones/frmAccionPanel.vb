@@ -79,7 +79,9 @@ Friend Class FrmAccionPanel
 
 
                 For Each parm In AccionPanel.ParametrosAccionPanel.Reverse
-                    gbParametros.Panel.Controls.Add(New ucConfigParametro(parm))
+                    Dim nuevo As New ucConfigParametro(parm)
+                    nuevo.SoloContante = (CInt(TipoAccionPanel) <> 0)
+                    gbParametros.Panel.Controls.Add(nuevo)
                 Next
             End If
 
@@ -112,7 +114,7 @@ Friend Class FrmAccionPanel
             End Select
             For Each ctrl As ucConfigParametro In gbParametros.Panel.Controls
                 ' True for every type whose numeric value is not zero. Controls added by a later
-                ' action change get this flag only when the type is set again.
+                ' action change get this flag from the current type when they are created.
                 ctrl.SoloContante = (CInt(value) <> 0)
             Next
 
