@@ -33,6 +33,7 @@ Friend Class ucTabInforme
             Me.icoWarningCongelado.Visible = False
         Else
             Dim Ayuda As New ToolTip()
+            AddHandler Me.Disposed, Sub(s, ev) Ayuda.Dispose()
             Ayuda.SetToolTip(Me.icoWarningCongelado, "Esté informe está congelado porque se encuentra en una carpeta congelada. No se guardarán los cambios.")
             Me.icoWarningCongelado.Visible = Informe.Padre.EstaCongelado
         End If
@@ -92,7 +93,7 @@ Friend Class ucTabInforme
     End Sub
 
     Private Sub btnCatalogo_Click(sender As Object, e As EventArgs) Handles btnCatalogo.Click
-        Using dlgCatalogo As New ucSeleccionarCatalogo(Informe.AplicacionEfectiva, Me.Informe.Catalogo)
+        Using dlgCatalogo As New ucSeleccionarCatalogo(Informe.AplicacionEfectiva, Me.CatalogoSeleccionado)
             If FrmBasico.Abrir(dlgCatalogo) Then
                 Me.CatalogoSeleccionado = dlgCatalogo.CatalogoSeleccionado
             End If
