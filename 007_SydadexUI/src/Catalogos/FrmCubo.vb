@@ -8,7 +8,7 @@ Imports Sydadex.UI.Comun.Seleccionador
 
 Namespace Catalogos
 ''' <summary>
-''' Editing panel for a cube catalog. Aceptar copies name, origin, location, timeout and row limit
+''' Editing panel for a cube catalog. Aceptar copies name, origin, owner, location, timeout and row limit
 ''' back to the catalog. Choosing an origin writes it through at once.
 ''' </summary>
 <Comun.attBingoForm(BI.Core.TiposBase.Catalogo, "Cubo", "Un cubo de Sydadex Classic es una estrucutra de datos (catálogo) que se almacena en memoria y ofrece al usuario una visión natural de sus datos de negocio y unos rápidos tiempos de respuesta.")> _
@@ -111,6 +111,7 @@ Friend Class FrmCubo : Inherits UserControl : Implements Comun.IBingoForm
             ' untouched except for the origin.
             Catalogo.Nombre = txtNombre.Text
             Catalogo.CatalogoOrigen = CatalogoOrigen
+            Catalogo.Propietario = Me.Propietario
             Catalogo.UbicacionCubo = Me.UbicacionCubo
             ' Value is Decimal and is converted implicitly under Option Strict Off.
             Catalogo.Timeout = udTimeout.Value
@@ -128,7 +129,8 @@ Friend Class FrmCubo : Inherits UserControl : Implements Comun.IBingoForm
         Dim sel As New Comun.Seleccionador(BI.Core.TiposBase.Catalogo)
         sel.FijarTitulos("Catálogo", "Seleccione un catálogo de la lista")
         If sel.SeleccionarDeLista(Catalogo.Repo.Catalogos, Me.CatalogoOrigen) AndAlso _
-            sel.ElementoSeleccionado IsNot Nothing AndAlso sel.ElementoSeleccionado IsNot Me.CatalogoOrigen Then
+            sel.ElementoSeleccionado IsNot Nothing AndAlso sel.ElementoSeleccionado IsNot Me.CatalogoOrigen AndAlso _
+            sel.ElementoSeleccionado IsNot Catalogo Then
             Me.CatalogoOrigen = sel.ElementoSeleccionado
             ' Changing the origin deletes every object already defined in the cube. Reselecting
             ' the current origin, or cancelling, keeps them, because of the checks above.
