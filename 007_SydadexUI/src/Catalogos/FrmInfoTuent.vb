@@ -61,7 +61,7 @@ Friend Class FrmInfoTuent
     Private Function LayersCsv() As String
         ' Every map is exported, including those that Mostrar hides from the list.
         Dim zonas As List(Of Zona) = Mapas.Mapas().SelectMany(Function(m) m.Zonas()).ToList()
-        Dim lineas As New List(Of String)({"id_territorio,territorio,mapa"})
+        Dim lineas As New List(Of String)({"id_territorio;territorio;mapa"})
         lineas.AddRange(
             zonas.OrderBy(Function(z) z.Mapa.Id).ThenBy(Function(z) z.Id).Select(Function(z) String.Join(";", {z.Id, z.Nombre, z.Mapa.Nombre}))
         )
@@ -70,7 +70,7 @@ Friend Class FrmInfoTuent
 
     Private Function GetLayersCsv() As String
         Dim layers As IEnumerable(Of LayerItem) = Request.GetLayers()
-        Dim lineas As New List(Of String)({"id_territorio,territorio,mapa"})
+        Dim lineas As New List(Of String)({"id_territorio;territorio;mapa"})
         For Each layer As LayerItem In layers
             Dim fids As IEnumerable(Of FidItem) = Request.GetFids(layer)
             lineas.AddRange(fids.Select(Function(fid) String.Join(";", New Object() {fid.fid, fid.name, layer.name})))
