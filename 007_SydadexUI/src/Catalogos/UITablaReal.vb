@@ -37,8 +37,11 @@ Namespace Catalogos
 
         <Accion("Importar tabla", 2)>
         Sub ImportarTabla()
+            Dim tis = TablaReal.TablasImportadas()
+            Dim existente As Tabla = Nothing
+            If tis.Count = 1 Then existente = tis.First
             Dim t = Importar()
-            If Not t Is Nothing Then
+            If Not t Is Nothing AndAlso Not t Is existente Then
                 Box.MensajeInfo("Se ha importado la tabla " & t.NombreAlias & ".")
             End If
         End Sub
