@@ -107,6 +107,7 @@ Namespace Comun
 
         Public Function TengoPermiso(ByVal d As AddressOfAccion) As Boolean
             '- Si no declaras la acción es como si no la supiera hacer, no tienes permiso
+            If d IsNot Nothing AndAlso Not Me.Dic.ContainsKey(d.Method.Name) Then Return False
             Dim a As AutoAccion = Item(d)
             If a IsNot Nothing Then
                 Return a.ConPermiso
