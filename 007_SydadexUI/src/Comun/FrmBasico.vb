@@ -146,6 +146,7 @@ Public Class FrmBasico
         attBingo = XMLManager.GetAttribute(u, GetType(attBingoForm))
         If attBingo Is Nothing Then
             Box.MensajeCritico("Este formulario no es un BingoForm")
+            Throw New ArgumentException("Este formulario no es un BingoForm", "u")
         End If
 
         Text = attBingo.TituloCorto
