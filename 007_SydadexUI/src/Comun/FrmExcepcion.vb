@@ -83,6 +83,7 @@ Public Class FrmExcepcion
             My.Computer.Clipboard.SetText(m.ToString)
         Catch exc As Exception
             Box.MensajeExclamativo(exc.Message)
+            Return
         End Try
 
         Dim mensaje As New StringBuilder
