@@ -108,6 +108,8 @@ Public Class FrmLogOn
             Me.ParentForm.Owner.Focus()
             Me.Focus()
             Me.ParentForm.Owner.Activate()
+        End If
+        If Me.ParentForm IsNot Nothing Then
             ' Assigning the property to itself re-runs the setter. In the constructor ParentForm
             ' is still Nothing, because FrmBasico wraps this control afterwards, so the logo
             ' reaches the host form only now.
@@ -214,6 +216,11 @@ Public Class FrmLogOn
             If Me.ParentForm IsNot Nothing Then Me.ParentForm.Close()
 
         End If
+    End Sub
+
+    Private Sub FrmLogOn_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        Temporizador.Stop()
+        Temporizador.Dispose()
     End Sub
 
     Private Sub DesactivarDialogo()
