@@ -8,6 +8,7 @@ Friend Class FrmVerTexto
     Private Texto As String
     Private ExtensionPorDefecto As String = ".txt"
     Private _Modificable As Boolean = True
+    Private FicherosTemporales As New List(Of String)
 
     Sub New(miTexto As String, miModificable As Boolean)
 
@@ -98,7 +99,10 @@ Friend Class FrmVerTexto
     Private Sub btnAbrir_Click(sender As Object, e As EventArgs) Handles btnAbrir.Click
         ' The extension is appended so the shell opens the file with the program registered for
         ' .txt. The resulting path differs from the file GetTempFileName itself creates.
-        Dim miFichero = Path.GetTempFileName() & ExtensionPorDefecto
+        Dim miTemporal = Path.GetTempFileName()
+        Dim miFichero = miTemporal & ExtensionPorDefecto
+        FicherosTemporales.Add(miTemporal)
+        FicherosTemporales.Add(miFichero)
         My.Computer.FileSystem.WriteAllText(miFichero, txtTexto.Text, False)
 
         Try
@@ -107,6 +111,15 @@ Friend Class FrmVerTexto
             Box.MensajeCritico(ex.Message)
         End Try
 
+    End Sub
+
+    Private Sub FrmVerTexto_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        For Each miTemporal In FicherosTemporales
+            Try
+                File.Delete(miTemporal)
+            Catch ex As Exception
+            End Try
+        Next
     End Sub
 
 End Class
