@@ -47,12 +47,14 @@ Friend Class GrupoAD
                     If DE.SchemaClassName.ToLower = "group" Or DE.SchemaClassName.ToLower = "organizationalunit" Then
                         Nodos.Add(New GrupoAD(DE.Path))
                     End If
+                    DE.Dispose()
                 Next
             Else
                 For Each DE As DirectoryEntry In dirEntry.Children
                     If DE.SchemaClassName.ToLower = "group" Or DE.SchemaClassName.ToLower = "organizationalunit" Then
                         Nodos.Add(New GrupoAD(DE.Path))
                     End If
+                    DE.Dispose()
                 Next
             End If
 
@@ -88,12 +90,16 @@ Friend Class GrupoAD
                 Dim DE As DirectoryEntry = New DirectoryEntry(objMember)
                 If DE.SchemaClassName.ToLower = "user" Then
                     usuarios.Add(New UsuarioAD(DE))
+                Else
+                    DE.Dispose()
                 End If
             Next
         ElseIf schemaClassName = "organizationalunit" Then
             For Each DE As DirectoryEntry In dirEntry.Children
                 If DE.SchemaClassName.ToLower = "user" Then
                     usuarios.Add(New UsuarioAD(DE))
+                Else
+                    DE.Dispose()
                 End If
             Next
         End If
