@@ -6,10 +6,12 @@ Imports System.Security.Principal
 
 Namespace Comun
 Friend Class UsuarioAD
+    Implements IDisposable
 
 #Region "Variables privadas"
 
     Private dirEntry As DirectoryEntry
+    Private dirEntryPropio As Boolean
 
 #End Region
 
@@ -25,6 +27,13 @@ Friend Class UsuarioAD
         Return miUsuarioLogeado & "\" & Usuario
     End Function
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ' Only the entry created from a path belongs to this instance.
+        If dirEntryPropio AndAlso dirEntry IsNot Nothing Then
+            dirEntry.Dispose()
+        End If
+    End Sub
+
 #End Region
 
 #Region "Constructores"
@@ -37,6 +46,7 @@ Friend Class UsuarioAD
     Public Sub New(ByVal miPath As String)
         Path = miPath
         dirEntry = New DirectoryEntry(Path)
+        dirEntryPropio = True
     End Sub
 
 #End Region
