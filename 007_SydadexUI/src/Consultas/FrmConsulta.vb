@@ -50,6 +50,7 @@ Friend Class FrmConsulta
     Dim cargado As Boolean = False
 
     Private Sub frmConsulta_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        If cargado Then Return
         ' Set first so that the call to SeleccionarCatalogo below does not run Load again.
         cargado = True
 
