@@ -162,7 +162,10 @@ Friend Class FrmFormula
     Private Sub tvObjetos_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles tvObjetosConsulta.ItemDrag
         Dim ss = CType(e.Item, TreeNode)
         If ss IsNot Nothing Then
-            tvObjetosConsulta.DoDragDrop(ss, DragDropEffects.Copy)
+            Dim oo = TryCast(CType(ss, Controles.BingoTreeNode).Elemento, BI.Consultas.ObjetoConsulta)
+            If oo IsNot Nothing Then
+                tvObjetosConsulta.DoDragDrop(oo, DragDropEffects.Copy)
+            End If
         End If
     End Sub
 
