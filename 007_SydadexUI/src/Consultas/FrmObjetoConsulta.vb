@@ -180,9 +180,8 @@ Friend Class FrmObjetoConsulta
                 RadioLovObjeto.Checked = Value = BI.Consultas.TiposDataInput.LOVObjeto
                 RadioLovLibre.Checked = Value = BI.Consultas.TiposDataInput.LOVLibre
                 RadioLovObjetoPk.Checked = Value = BI.Consultas.TiposDataInput.LOVObjetoPK
-                ' The PK option depends on the column's stored Objeto, which this form updates
-                ' only in Aceptar.
-                RadioLovObjetoPk.Enabled = Me.ObjetoConsulta.Objeto IsNot Nothing AndAlso Me.ObjetoConsulta.Objeto.LovConPK
+                ' The PK option depends on the Objeto currently chosen in this form.
+                RadioLovObjetoPk.Enabled = Objeto IsNot Nothing AndAlso Objeto.LovConPK
                 txtLovDataInput.Enabled = RadioLovLibre.Checked
                 lblLOV.Enabled = RadioLovLibre.Checked
             End If
@@ -218,6 +217,7 @@ Friend Class FrmObjetoConsulta
             Else
                 txtObjeto.Text = Value.Nombre
             End If
+            If comboModoDataInput.SelectedIndex = 1 Then RadioLovObjetoPk.Enabled = Value IsNot Nothing AndAlso Value.LovConPK
             AutoNombre()
         End Set
     End Property
