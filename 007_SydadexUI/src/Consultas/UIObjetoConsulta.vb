@@ -145,7 +145,7 @@ Friend Class UIObjetoConsulta
             Case EstilosFormatoCelda.Formato
                 CellStyle.Format = ObjetoConsulta.Formato
             Case EstilosFormatoCelda.TextoValorNulo
-                CellStyle.NullValue = ObjetoConsulta.TextoValorNulo
+                If Not ObjetoConsulta.EsBooleano Then CellStyle.NullValue = ObjetoConsulta.TextoValorNulo
             Case EstilosFormatoCelda.ColorFondoSeleccion
                 CellStyle.SelectionBackColor = ObjetoConsulta.ColorFondoSeleccion
             Case EstilosFormatoCelda.ColorLetraSeleccion
