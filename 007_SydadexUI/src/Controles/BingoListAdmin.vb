@@ -141,7 +141,7 @@ Friend Class BingoListBox
 
 
     Private Sub ListBox_Disposed(sender As Object, e As EventArgs) Handles ListBox.Disposed
-
+        _ElementoPadre = Nothing
     End Sub
     Private Sub ListBox_DoubleClick(sender As Object, e As EventArgs) Handles ListBox.DoubleClick
         If Not ElementoSeleccionado Is Nothing Then
@@ -262,9 +262,9 @@ Friend Class BingoListBox
     End Function
     Private Function IndexAt(ByVal x As Integer, ByVal y As Integer) As Int32
         Dim indice = Me.KryptonListBox.ListBox.IndexFromPoint(x, y)
-        ' IndexFromPoint returns ListBox.NoMatches (65535) when nothing is hit, so any index above
-        ' 1000 is treated as no hit (-1).
-        If indice > 1000 Then
+        ' IndexFromPoint can return 65535 when nothing is hit (not ListBox.NoMatches, which is
+        ' -1), so any index past the last item is treated as no hit (-1).
+        If indice >= KryptonListBox.Items.Count Then
             indice = -1
         End If
         ' IndexFromPoint can return the nearest item for a point below the last one, so a hit only
