@@ -236,6 +236,9 @@ Friend Class BingoTreeNode
 
     Private Sub _Elemento_ResetElement() Handles _Elemento.ResetElement
         If Not TieneNodoFicticio() Then
+            For Each n As BingoTreeNode In Nodes
+                n.EliminaHandlers()
+            Next n
             Nodes.Clear()
             PonerNodoFicticio()
         End If
