@@ -13,7 +13,7 @@ End Class
 Friend Class DataGridViewProgressCell : Inherits DataGridViewImageCell
 
     Sub New()
-        Me.ValueType = Type.GetType("Integer")
+        Me.ValueType = GetType(Integer)
     End Sub
 
     Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, ByVal valueTypeConverter As System.ComponentModel.TypeConverter, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal context As DataGridViewDataErrorContexts) As Object
@@ -35,16 +35,21 @@ Friend Class DataGridViewProgressCell : Inherits DataGridViewImageCell
         If percentage > 0.0 Then
             ' The bar is inset 2 px. For example, 45 in a 200 px wide cell gives 0.45 × 200 − 4 =
             ' 86 px. Values above 100 extend past the cell.
-            g.FillRectangle(New SolidBrush(Color.FromArgb(163, 189, 242)), cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 4.0F)), cellBounds.Height - 4)
+            Using barBrush As New SolidBrush(Color.FromArgb(163, 189, 242))
+                g.FillRectangle(barBrush, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 4.0F)), cellBounds.Height - 4)
+            End Using
             g.DrawString(valor.ToString + "%", cellStyle.Font, foreColorBrush, cellBounds.X + 6, cellBounds.Y + 2)
         Else
             ' With no bar, the text on the current row uses SelectionForeColor.
             If Me.DataGridView.CurrentCell IsNot Nothing AndAlso Me.DataGridView.CurrentCell.RowIndex = rowIndex Then
-                g.DrawString(valor.ToString + "%", cellStyle.Font, New SolidBrush(cellStyle.SelectionForeColor), cellBounds.X + 6, cellBounds.Y + 2)
+                Using selectionBrush As New SolidBrush(cellStyle.SelectionForeColor)
+                    g.DrawString(valor.ToString + "%", cellStyle.Font, selectionBrush, cellBounds.X + 6, cellBounds.Y + 2)
+                End Using
             Else
                 g.DrawString(valor.ToString + "%", cellStyle.Font, foreColorBrush, cellBounds.X + 6, cellBounds.Y + 2)
             End If
         End If
+        foreColorBrush.Dispose()
     End Sub
 
 End Class
