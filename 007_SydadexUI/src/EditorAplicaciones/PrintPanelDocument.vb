@@ -48,6 +48,7 @@ Friend Class PrintPanelDocument : Inherits PrintDocument
         x = e.MarginBounds.Left + (e.MarginBounds.Width - bmp_escala.Width) / 2
         y = e.MarginBounds.Top + (e.MarginBounds.Height - bmp_escala.Height) / 2
         e.Graphics.DrawImage(bmp_escala, x, y)
+        bmp_escala.Dispose()
     End Sub
     Private Function BitmapPanel1(p As System.Windows.Forms.Panel) As Bitmap
         Dim bmp = New Bitmap(p.Width, p.Height)
@@ -94,6 +95,7 @@ Friend Class PrintPanelDocument : Inherits PrintDocument
         dec.Document = Me
         dec.WindowState = FormWindowState.Maximized
         dec.ShowDialog()
+        dec.Dispose()
     End Sub
     Public Sub Imprimir()
         Dim dec As New PrintDialog
