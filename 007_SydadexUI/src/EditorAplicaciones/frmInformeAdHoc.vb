@@ -87,6 +87,9 @@ Friend Class frmInformeAdHoc
         Me.Dock = DockStyle.Fill
         ' Modal: returns only after the window is closed.
         frm.ShowDialog()
+        RemoveHandler frm.KeyUp, AddressOf frmInformeAdHoc_KeyUp
+        frm.Controls.Remove(Me)
+        frm.Dispose()
 
     End Sub
 
@@ -102,7 +105,7 @@ Friend Class frmInformeAdHoc
     Private Sub frm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles frm.Resize
         If Informe IsNot Nothing Then
             ' Keeps the report's size current so the next Abrir opens at it.
-            Informe.Size = Me.Size
+            Informe.Size = frm.Size
         End If
     End Sub
 
