@@ -97,7 +97,7 @@ Partial Friend Class frmVentanaLov
 
 		' When the new text extends the previous search, only the last results are filtered again
 		' instead of the whole list.
-		If UltimoTextoBuscado <> "" AndAlso texto.Contains(UltimoTextoBuscado) Then
+		If UltimoTextoBuscado <> "" AndAlso texto.Contains(UltimoTextoBuscado) AndAlso UltimosValoresSeleccionados.Count <= 5000 Then
 			' el usuario había buscado parte del mismo texto.
 			For Each obj As Object In UltimosValoresSeleccionados
 				Dim strObj As String = obj.ToString
