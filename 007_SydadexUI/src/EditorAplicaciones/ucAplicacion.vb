@@ -262,6 +262,7 @@ Public Class ucAplicacion
     ''' Panel de impresión de Páginas 
     '''</summary>
     Private _PanelImprimible As PrintPanelDocument
+    Private _PanelImprimibleInforme As ucInforme
 
     ''' <summary>
     ''' Devuelve el panel imprimible y lo inicializa si es preciso
@@ -269,7 +270,10 @@ Public Class ucAplicacion
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function PanelImprimible() As PrintPanelDocument
-        If Me._PanelImprimible Is Nothing Then Me._PanelImprimible = New PrintPanelDocument(Me.ucInforme)
+        If Me._PanelImprimible Is Nothing OrElse Me._PanelImprimibleInforme IsNot Me.ucInforme Then
+            Me._PanelImprimible = New PrintPanelDocument(Me.ucInforme)
+            Me._PanelImprimibleInforme = Me.ucInforme
+        End If
         Return Me._PanelImprimible
     End Function
     
