@@ -58,7 +58,9 @@ Friend Class ucArbol
         FilasSeleccionadas = New ArrayList
 
         TreeView1.Nodes.Clear()
+        Dim ListaAnterior As ImageList = TreeView1.ImageList
         TreeView1.ImageList = New ImageList()
+        If ListaAnterior IsNot Nothing Then ListaAnterior.Dispose()
         TreeView1.ImageList.Images.Add(Sydadex.UI.Analysis.recAplicacion.Generico16)
         TreeView1.ImageIndex = 0
         TreeView1.SelectedImageIndex = 0
