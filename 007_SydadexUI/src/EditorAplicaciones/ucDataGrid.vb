@@ -460,8 +460,8 @@ Partial Friend Class ucDataGrid
                         ' A drop on the row header counts as column 0. The new column goes after
                         ' the column under the pointer and takes its width.
                         If ci = -1 Then ci = 0
-                        ' Grid column indexes are used directly as positions in ObjetosConsulta.
-                        Dim col = PanelBase.ConsultaPrincipal.ObjetosConsulta(ci + 1 - 1)
+                        ' The query object is taken from the Tag of the grid column under the pointer.
+                        Dim col = CType(DataGridView1.Columns(ci).Tag, ucDataGridColumn).ObjetoConsulta
                         Dim nuevo = Me.PanelBase.ConsultaPrincipal.ObjetosConsulta.NuevoObjetoConsulta
                         nuevo.Objeto = o
                         nuevo.MoverDespuesDe(col)
@@ -481,6 +481,7 @@ Partial Friend Class ucDataGrid
                 Dim hti = DataGridView1.HitTest(p.X, p.Y)
                 If hti.Type <> DataGridViewHitTestType.None Then
                     Dim ci As Integer = hti.ColumnIndex
+                    If ci = -1 Then ci = 0
                     Dim dest = PanelBase.ConsultaPrincipal.ObjetosConsulta(ci + 1 - 1)
                     o.MoverDespuesDe(dest)
                     RaiseEvent EstructuraCambiada(Me)
@@ -582,7 +583,7 @@ Partial Friend Class ucDataGrid
         Else
             ' Outside dependency view, a dependency drag starts only with the right button on an
             ' empty area.
-            If DataGridView1.HitTest(e.X, e.Y) Is DataGridView.HitTestInfo.Nowhere And Control.MouseButtons = Windows.Forms.MouseButtons.Right Then
+            If DataGridView1.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.None And Control.MouseButtons = Windows.Forms.MouseButtons.Right Then
                 RaiseEvent BeginDragDependencia(sender, e)
             End If
         End If
@@ -716,6 +717,7 @@ Partial Friend Class ucDataGrid
                         ElseIf TypeOf Query.Excepcion Is FiltrosEntradaIncorrectosException Then
                             s.AppendLine(Query.Excepcion.Message)
                         Else
+                            b.Dispose()
                             b = New SolidBrush(Color.Red)
                             s.AppendLine("Ocurrió un error durante la ejecución de la consulta. Probablemente existe algún problema con el catálogo o con la base de datos.")
                             s.AppendLine()
@@ -743,6 +745,8 @@ Partial Friend Class ucDataGrid
                     .Invalidate()
                 End If
                 e.Graphics.DrawString(v, .Font, b, rect, sf)
+                b.Dispose()
+                sf.Dispose()
             End If
 
         End With
