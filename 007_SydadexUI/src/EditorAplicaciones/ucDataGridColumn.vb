@@ -324,6 +324,7 @@ seguir:
       If disposing Then
         ' The column is disposed only on explicit Dispose. The references are dropped in both
         ' cases, and the flag makes later calls do nothing.
+        If Not Me.ObjetoConsulta Is Nothing Then RemoveHandler Me.ObjetoConsulta.AutoFormatCambiado, AddressOf Me.FormatoAuotmaticoCambiado
         If Not Me._Column Is Nothing Then Me._Column.Dispose()
       End If
 
