@@ -41,6 +41,10 @@ Friend Class ucForm
         Me.BindingNavigatorDeleteItem.Visible = False
         Me.BindingNavigatorAddNewItem.Visible = False
 
+        For i As Integer = Me.PanelForm.Controls.Count - 1 To 0 Step -1
+            Me.PanelForm.Controls(i).DataBindings.Clear()
+            Me.PanelForm.Controls(i).Dispose()
+        Next
         Me.PanelForm.Controls.Clear()
         ' Each visible field moves y down by label height + 3 + box height + 3. For example, a
         ' 23-pixel label and a 20-pixel box advance y by 49.
@@ -59,9 +63,9 @@ Friend Class ucForm
                 lblTitulo.Text = o.Nombre
                 Me.PanelForm.Controls.Add(lblTitulo)
                 lblTitulo.Dock = DockStyle.Top
-                ' With update mode Never, the text box does not write its value back to the row by
-                ' itself. The column value is displayed using o.Formato.
-                txtValor.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BindingSource1, o.CampoAlias, True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, o.Formato))
+                ' With update mode OnValidation, the text box writes its value back to the row when
+                ' it is validated. The column value is displayed using o.Formato.
+                txtValor.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BindingSource1, o.CampoAlias, True, System.Windows.Forms.DataSourceUpdateMode.OnValidation, Nothing, o.Formato))
 
                 txtValor.ReadOnly = Not o.EsDataInput
                 ' Only editable fields commit the current edit when they are validated.
