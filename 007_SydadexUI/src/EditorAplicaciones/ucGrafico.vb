@@ -172,6 +172,7 @@ Friend Class ucGrafico
                             DicSeries.Add(Serie, Propiedades)
                         Else
                             Dim contador As Integer = 0
+                            Dim indPar As ObjetoConsulta = Nothing
                             ' One series per pivoted column. contador is 1-based: the column name
                             ' lookup takes contador - 1 and CampoAlias takes contador. Example:
                             ' the second column uses name index 1 and field alias index 2.
@@ -194,7 +195,7 @@ Friend Class ucGrafico
                                 If indicador.SiguienteHermano IsNot Nothing AndAlso (ANTCharttype = SeriesChartType.Bubble Or ANTCharttype = SeriesChartType.Range Or ANTCharttype = SeriesChartType.SplineRange Or ANTCharttype = SeriesChartType.RangeColumn) Then
                                     Dim ind2 As ObjetoConsulta = indicador.SiguienteHermano
                                     Serie.Points.DataBindXY(q.DataTable.DefaultView, dx.CampoAlias, q.DataTable.DefaultView, indicador.CampoAlias & "," & ind2.CampoAlias)
-                                    indicador = ind2
+                                    indPar = ind2
 
                                 Else
                                     Dim cp As String = indicador.CampoAlias(contador)
@@ -204,6 +205,7 @@ Friend Class ucGrafico
                                 
                                 DicSeries.Add(Serie, Propiedades)
                             Next
+                            If indPar IsNot Nothing Then indicador = indPar
                         End If
                     End If
                     ' After a paired binding this skips the indicator already used as the second Y
@@ -489,7 +491,7 @@ Friend Class ucGrafico
                 colorPalette(15) = Color.FromArgb(alpha, 192, 0, 0)
                 Exit Select
             Case ChartColorPalette.Excel
-                colorPalette = New Color(16) {}
+                colorPalette = New Color(15) {}
                 colorPalette(0) = Color.FromArgb(alpha, 153, 153, 255)
                 colorPalette(1) = Color.FromArgb(alpha, 153, 51, 102)
                 colorPalette(2) = Color.FromArgb(alpha, 255, 255, 204)
