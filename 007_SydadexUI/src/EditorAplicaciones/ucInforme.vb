@@ -122,7 +122,9 @@ Friend Class ucInforme
         End If
 
         Dim pen As New System.Drawing.Pen(cColor, 2)
-        pen.CustomEndCap = New System.Drawing.Drawing2D.AdjustableArrowCap(5, 10)
+        Dim cap As New System.Drawing.Drawing2D.AdjustableArrowCap(5, 10)
+        pen.CustomEndCap = cap
+        cap.Dispose()
         If d.SoloSiOrigenVisible Then
             pen.DashPattern = New Single() {5, 2.5}
         End If
@@ -130,6 +132,8 @@ Friend Class ucInforme
         Dim g As Graphics = Graphics.FromHwnd(c.Handle) 'Create a canvas using the Graphic Device Interface (GDI)
 
         g.DrawLine(pen, c.PointToClient(p1), c.PointToClient(p2))
+        g.Dispose()
+        pen.Dispose()
         ' Each child control paints its own surface, so the line is drawn again in every child.
         ' Screen points are converted to each child's client coordinates.
         For Each subCont As Control In c.Controls
