@@ -150,6 +150,7 @@ Friend Class ucMedidor
   Public Sub Copiar() Implements IControlPanelBase.Copiar
     Dim ms As New IO.MemoryStream
     Medidor1.GC.SaveAsImage(ms, Dundas.Gauges.WinControl.GaugeImageFormat.Bmp)
+    ms.Position = 0
 
     Clipboard.SetDataObject(New Bitmap(ms))
   End Sub
