@@ -115,9 +115,14 @@ Friend Class ucTuent
     End Sub
 
     Private Sub ucTuent_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        ' Any visibility change, shown or hidden, blanks the browser. The map only comes back on
-        ' the next Actualizar.
-        If WebControl IsNot Nothing AndAlso Not Me.IsDisposed AndAlso Not WebControl.IsDisposed Then WebControl.Navigate("about:blank")
+        ' Hiding blanks the browser; showing again reloads the last map, if there is one.
+        If WebControl IsNot Nothing AndAlso Not Me.IsDisposed AndAlso Not WebControl.IsDisposed Then
+            If Not Me.Visible Then
+                WebControl.Navigate("about:blank")
+            ElseIf Me.uri IsNot Nothing Then
+                WebControl.Navigate(Me.uri)
+            End If
+        End If
     End Sub
 End Class
 End Namespace
