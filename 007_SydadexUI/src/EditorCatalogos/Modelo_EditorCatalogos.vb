@@ -133,10 +133,10 @@ Namespace EditorCatalogos
                 If Box.Question(String.Format("¿Desea eliminar la tabla {0} del catálgo?", Tabla.Nombre)) Then
                     Try
                         Me.Tabla.EliminaElemento()
+                        Me.Eliminar()
                     Catch ex As Exception
-
+                        Box.MensajeInfo(ex.Message)
                     End Try
-                    Me.Eliminar()
                 Else
                     'No hacer nada
                 End If
@@ -431,16 +431,22 @@ Namespace EditorCatalogos
             gr.DrawLine(lapiz, Punto1, Punto2)
             ' The midpoint rounds the same way. For example, X values 10 and 15 give 12.
             Centro = New Point((Punto1.X + Punto2.X) / 2, (Punto1.Y + Punto2.Y) / 2)
-            gr.FillEllipse(New SolidBrush(color_relacion), New Rectangle(Me.Centro.X - 3, Me.Centro.Y - 3, 6, 6))
+            Dim pincel As New SolidBrush(color_relacion)
+            gr.FillEllipse(pincel, New Rectangle(Me.Centro.X - 3, Me.Centro.Y - 3, 6, 6))
+            pincel.Dispose()
+            lapiz.Dispose()
+            gr.Dispose()
             Dim x1, y1, x2, y2 As Integer
             With Punto1 : x1 = .X : y1 = .Y : End With
             With Punto2 : x2 = .X : y2 = .Y : End With
             UltimoRectangulo = New Rectangle(Math.Min(x1, x2), Math.Min(y1, y2), Math.Abs(x1 - x2), Math.Abs(y1 - y2))
+            UltimoRectangulo.Inflate(5, 5)
 
         End Sub
 
         ''' <summary>
-        ''' This returns True only inside the last drawn bounding box and strictly within 5 pixels
+        ''' This returns True only inside the last drawn bounding box, widened by 5 pixels on each
+        ''' side, and strictly within 5 pixels
         ''' of the centre dot. An offset of (3, 4) is exactly 5 and does not count.
         ''' </summary>
         Public Function EstaCerca(ByVal x As Integer, ByVal y As Integer) As Boolean
