@@ -88,6 +88,9 @@ Namespace EditorCatalogos
 
                     ' Every sheet needs an entry here before ActualizarTabs, which looks each one
                     ' up.
+                    For Each h As Hoja In DicKryptonPages.Keys
+                        RemoveHandler h.NombreCambiado, AddressOf NombreCambiado
+                    Next
                     DicKryptonPages.Clear()
                     Me.Catalogo.Hojas.ToList.ForEach(Sub(h) CreaPagina(h))
                     ActualizarTabs()
