@@ -128,6 +128,8 @@ Partial Friend Class ucTablaEnHoja
             tvCampos.Font = New Font(tvCampos.Font.FontFamily, Value, Drawing.FontStyle.Regular)
             Dim sf As New StringFormat(StringFormat.GenericTypographic)
             Dim g = Me.CreateGraphics
+            g.Dispose()
+            sf.Dispose()
             Me.ucHojaCatalogo.DibujarRelaciones()
         End Set
     End Property
@@ -264,6 +266,8 @@ Partial Friend Class ucTablaEnHoja
             Me.Size = New Size(CInt(w), CInt(h))
 
         End If
+        g.Dispose()
+        sf.Dispose()
         Me.ucHojaCatalogo.DibujarRelaciones()
     End Sub
 
