@@ -121,25 +121,26 @@ Public Class FrmBienvenidaExcel
 
     Private Sub btnNuevo_Click(sender As Object, e As EventArgs) Handles btnNuevo.Click
 
-        Dim saveFileDialog1 As SaveFileDialog = New SaveFileDialog()
-        saveFileDialog1.CheckPathExists = True
-        saveFileDialog1.ValidateNames = True
-        saveFileDialog1.DefaultExt = "bi"
-        saveFileDialog1.Title = "Nueva solución"
-        saveFileDialog1.Filter = "Documento Bingo (*.bi)|*.bi|Todos los documentos (*.*)|*.*"
+        Using saveFileDialog1 As SaveFileDialog = New SaveFileDialog()
+            saveFileDialog1.CheckPathExists = True
+            saveFileDialog1.ValidateNames = True
+            saveFileDialog1.DefaultExt = "bi"
+            saveFileDialog1.Title = "Nueva solución"
+            saveFileDialog1.Filter = "Documento Bingo (*.bi)|*.bi|Todos los documentos (*.*)|*.*"
 
-        If saveFileDialog1.ShowDialog() = DialogResult.OK Then
+            If saveFileDialog1.ShowDialog() = DialogResult.OK Then
 
-            Dim nuevoRepo = UIRepo.AsistenteNuevaSolucion()
+                Dim nuevoRepo = UIRepo.AsistenteNuevaSolucion()
 
-            ' The path is set before saving, and the repository is selected last because selecting
-            ' closes the panel.
-            nuevoRepo.FileNameLocal = saveFileDialog1.FileName
-            nuevoRepo.GuardarCambios(nuevoRepo)
+                ' The path is set before saving, and the repository is selected last because selecting
+                ' closes the panel.
+                nuevoRepo.FileNameLocal = saveFileDialog1.FileName
+                nuevoRepo.GuardarCambios(nuevoRepo)
 
-            RepoSeleccionado = nuevoRepo
+                RepoSeleccionado = nuevoRepo
 
-        End If
+            End If
+        End Using
     End Sub
 End Class
 End Namespace
