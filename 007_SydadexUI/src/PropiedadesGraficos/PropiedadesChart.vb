@@ -44,7 +44,11 @@ Namespace PropiedadesGraficos
                 ' Only one legend is ever created here. Turning the legend off removes every
                 ' legend, and turning it on adds a fresh one only when none exist.
                 If value AndAlso Chart.Legends.Count = 0 Then
-                    Chart.Legends.Add("leyenda")
+                    Dim nuevaLeyenda As Legend = Chart.Legends.Add("leyenda")
+                    nuevaLeyenda.BackColor = Prop.LegendBackColor
+                    nuevaLeyenda.Alignment = Prop.LegendAlignment
+                    nuevaLeyenda.Docking = Prop.LegendPosition
+                    nuevaLeyenda.LegendStyle = Prop.LegendStyle
                 ElseIf Not value Then
                     Chart.Legends.Clear()
                 End If
@@ -273,7 +277,7 @@ Namespace PropiedadesGraficos
             Set(ByVal value As ChartHatchStyle)
                 Prop.BackChartHatchStyle = value
                 Area.BackHatchStyle = value
-                If value <> ChartHatchStyle.None Then BackGradientStyle = GradientStyle.None
+                If value <> ChartHatchStyle.None Then BackChartGradientStyle = GradientStyle.None
             End Set
         End Property
 
@@ -285,7 +289,7 @@ Namespace PropiedadesGraficos
             Set(ByVal value As GradientStyle)
                 Prop.BackChartGradientStyle = value
                 Area.BackGradientStyle = value
-                If value <> GradientStyle.None Then BackHatchStyle = ChartHatchStyle.None
+                If value <> GradientStyle.None Then BackChartHatchStyle = ChartHatchStyle.None
             End Set
         End Property
 
