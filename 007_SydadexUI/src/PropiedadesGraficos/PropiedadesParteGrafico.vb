@@ -610,7 +610,7 @@ Namespace PropiedadesGraficos
                                 a.ChartType = value
                             End If
                             Dim s As System.Windows.Forms.DataVisualization.Charting.Series = CType(a.DundasSerie, System.Windows.Forms.DataVisualization.Charting.Series)
-                            If s IsNot Nothing AndAlso s.ChartType <> value Then
+                            If s IsNot Nothing AndAlso a.Indicador Is Serie.Indicador AndAlso s.ChartType <> value Then
                                 s.ChartType = value
                             End If
                         Next
