@@ -10,6 +10,7 @@ Friend Class FrmAbrir
     Public Sub New(ByVal r As Repo)
         InitializeComponent()
         Me.Repo = r
+        Me.KryptonListBox1.ContextMenu = Me.miContextMenu
     End Sub
     Public Property TipoElemento As Core.TiposBase
     Public Function AbrirAplicacion() As BI.Aplicaciones.Aplicacion
