@@ -447,7 +447,7 @@ Namespace Repositorio
                 ' then 7*1+5 = 12, then 12*2+3 = 27. ToArgb is often negative and VB Mod keeps the
                 ' sign of the dividend, so keys range from -99999 to 99999. GetPixel needs a
                 ' bitmap of at least 16x16.
-                clave = (clave * i + bmp.GetPixel(i, i).ToArgb()) Mod 100000
+                clave = CInt((CLng(clave) * i + bmp.GetPixel(i, i).ToArgb()) Mod 100000)
             Next
             ' Icons that agree on this key share one image index, the one added first, even if
             ' other pixels differ. Every element with no icon maps to the same blank 16x16 entry.
