@@ -30,6 +30,10 @@ Namespace Repositorio
 
 
         End Sub
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then Tareas = Nothing
+            MyBase.Dispose(disposing)
+        End Sub
         Sub AbrirFormulario(sender As Object, e As EventArgs) Handles Me.DoubleClick
             ' Throws InvalidCastException if Repo.UI is not a UIRepo.
             Dim U = DirectCast(Repo.UI, UIRepo)
