@@ -337,6 +337,7 @@ Public Class Dashboard
         If previousLocation.IsSameLocation(CatalogLocation) Then
             Throw ex
         End If
+        IsNewCatalogString = False
         LoadCatalogHandlingErrors()
     End Sub
 
@@ -684,8 +685,9 @@ Public Class Dashboard
     ''' </summary>
     Public Function RecargarCatalogo() As Object
         Dim actualizado = False
-        Dim selectedLanguage As Common.Languages = Me.Catalogo.GetSelectedLanguage
         Dim prevCatalogo = _FinalCatalog
+        Dim selectedLanguage As Common.Languages = Nothing
+        If prevCatalogo IsNot Nothing Then selectedLanguage = prevCatalogo.GetSelectedLanguage
         ' Clearing _FinalCatalog makes the following Catalogo read load the catalog again; on
         ' failure the previous catalog is restored. Language and connection settings are
         ' reapplied after the reload.
@@ -702,10 +704,12 @@ Public Class Dashboard
             _FinalCatalog = prevCatalogo
         End Try
 
-        Catalogo.ConnectionMode = Me.ConnectionMode
-        Catalogo.CustomConnection = Me.CustomConnection
+        If _FinalCatalog IsNot Nothing Then
+            Catalogo.ConnectionMode = Me.ConnectionMode
+            Catalogo.CustomConnection = Me.CustomConnection
 
-        Me.Catalogo.SetSelectedLanguage(selectedLanguage)
+            If prevCatalogo IsNot Nothing Then Me.Catalogo.SetSelectedLanguage(selectedLanguage)
+        End If
 
         RaiseEvent CatalogUpdated(Me, EventArgs.Empty)
 
