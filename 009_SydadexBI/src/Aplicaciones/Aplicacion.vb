@@ -41,7 +41,7 @@ Public NotInheritable Class Aplicacion
     End Function
 
     ''' <summary>
-    ''' Assigned only through the Catalogo setter. Reassigning a WithEvents field unhooks the
+    ''' Assigned through the Catalogo setter and whenever the getter resolves the stored id. Reassigning a WithEvents field unhooks the
     ''' previous catalogue's handlers, so events are only heard from the catalogue set last.
     ''' </summary>
     Dim WithEvents CatalogoActual As Catalogos.Catalogo
@@ -66,7 +66,9 @@ Public NotInheritable Class Aplicacion
             ' The getter looks the catalogue up from the stored id on every call and never returns
             ' CatalogoActual.
             If Not AplicacionRow.IsID_CATALOGONull Then
-                Return Me.BuscarCatalogo(AplicacionRow.ID_CATALOGO)
+                Dim cat = Me.BuscarCatalogo(AplicacionRow.ID_CATALOGO)
+                If cat IsNot CatalogoActual Then CatalogoActual = cat
+                Return cat
             Else
                 Return Nothing
             End If
