@@ -274,9 +274,9 @@ Namespace Aplicaciones
                         MiOrigen = Value
                         _Origen = Value
                     End If
-
-                    Dependencias.RaiseDependenciasCambiadas()
                 End If
+
+                Dependencias.RaiseDependenciasCambiadas()
             End If
 
             NombreCambiado_Click()
