@@ -52,10 +52,8 @@ Namespace Aplicaciones
             Get
                 If Me.ComplementoRow.IsICONONull Then Return Nothing
                 ' Each read decodes the stored bytes into a new Bitmap, so every call returns a
-                ' different object.
-                Using ms As New MemoryStream(Me.ComplementoRow.ICONO)
-                    Return New Bitmap(ms)
-                End Using
+                ' different object. The stream is left open, as the Bitmap needs it for its whole life.
+                Return New Bitmap(New MemoryStream(Me.ComplementoRow.ICONO))
             End Get
             Set(ByVal value As Bitmap)
                 If value Is Nothing Then
@@ -64,9 +62,12 @@ Namespace Aplicaciones
                     Using ms As New MemoryStream
                         Try
                             ' Saves in the image's own RawFormat, so the stored bytes keep the
-                            ' original encoding.
-                            value.Save(ms, value.RawFormat)
-                            Me.ComplementoRow.ICONO = ms.GetBuffer
+                            ' original encoding. An image made in memory has no encoder for its
+                            ' RawFormat, so it is saved as PNG.
+                            Dim formato As System.Drawing.Imaging.ImageFormat = value.RawFormat
+                            If formato.Guid = System.Drawing.Imaging.ImageFormat.MemoryBmp.Guid Then formato = System.Drawing.Imaging.ImageFormat.Png
+                            value.Save(ms, formato)
+                            Me.ComplementoRow.ICONO = ms.ToArray
                         Catch ex As System.Exception
                             BoxBI.Mensaje(SydadexMensaje.Critico(ex.Message))
                             Me.ComplementoRow.SetICONONull()
@@ -82,8 +83,11 @@ Namespace Aplicaciones
         ''' Uses the base icon when none is stored; otherwise the custom icon is scaled to 16x16.
         ''' </summary>
         Public Overrides Function IconoElemento() As Bitmap
-            If Icono Is Nothing Then Return MyBase.IconoElemento
-            Return New Bitmap(Icono, 16, 16)
+            Dim ico As Bitmap = Icono
+            If ico Is Nothing Then Return MyBase.IconoElemento
+            Using ico
+                Return New Bitmap(ico, 16, 16)
+            End Using
         End Function
 #End Region
 #Region "Ejecución"
