@@ -13,53 +13,58 @@ Namespace Aplicaciones
             'Evita que pueda genere una instancia
         End Sub
         Private Shared _Singleton As Mapas
+        Private Shared ReadOnly _Bloqueo As New Object
         ''' <summary>
         ''' Loaded once, on first use. Only the first zip entry is read, as UTF-7 text. The first
         ''' line is skipped. Each later line has the form map id;map name;zone id;zone name. For
         ''' example, "1;A;A01;B" creates map 1 "A" if it is new and adds zone "A01" to it.
         ''' </summary>
         Private Shared Function Singleton() As Mapas
-            If _Singleton Is Nothing Then
-                _Singleton = New Mapas
-                Dim zip = ZipFile.Read(My.Resources.mapas)
-                Using s As New MemoryStream()
-                    zip.Entries.First.Extract(s)
-                    s.Position = 0
-                    Dim sr As New StreamReader(s, System.Text.Encoding.UTF7)
+            SyncLock _Bloqueo
+                If _Singleton Is Nothing Then
+                    Dim nuevo As New Mapas
+                    Using zip = ZipFile.Read(My.Resources.mapas)
+                        Using s As New MemoryStream()
+                            zip.Entries.First.Extract(s)
+                            s.Position = 0
+                            Dim sr As New StreamReader(s, System.Text.Encoding.UTF7)
 
-                    'Ignora la primera línea
-                    Dim linea As String = sr.ReadLine
+                            'Ignora la primera línea
+                            Dim linea As String = sr.ReadLine
 
-                    'Crea todos los mapas
-                    linea = sr.ReadLine
-                    While Not linea Is Nothing
-                        Dim linedat = linea.Split(";")
-                        ' A non-numeric map id, or a line with fewer than four fields, throws
-                        ' here.
-                        Dim idmapa As Integer = linedat.ElementAt(0)
-                        Dim nombreMapa As String = linedat.ElementAt(1)
-                        Dim idZona As String = linedat.ElementAt(2)
-                        Dim nombreZona As String = linedat.ElementAt(3)
-                        If Not _Singleton.DicMapas.ContainsKey(idmapa) Then _Singleton.DicMapas.Add(idmapa, New Mapa(idmapa, nombreMapa))
-                        Dim elMapa As Mapa = _Singleton.DicMapas(idmapa)
-                        ' A map id must carry the same name on every line; otherwise the resource
-                        ' is rejected.
-                        If elMapa.Nombre <> nombreMapa Then
-                            Throw New SydadexException("Recurso mapa inválido. Nombre Mapa incoherente.")
-                        End If
-                        Dim laZona As Zona = elMapa.NuevaZona(idZona, nombreZona)
-                        ' Zone ids must be unique across all maps, not just within one map.
-                        If _Singleton.DicZonas.ContainsKey(laZona.Id) Then
-                            Throw New SydadexException("Recurso mapa inválido. Id Zona repetido:" & laZona.Id)
-                        Else
-                            _Singleton.DicZonas.Add(laZona.Id, laZona)
-                        End If
+                            'Crea todos los mapas
+                            linea = sr.ReadLine
+                            While Not linea Is Nothing
+                                Dim linedat = linea.Split(";")
+                                ' A non-numeric map id, or a line with fewer than four fields, throws
+                                ' here.
+                                Dim idmapa As Integer = linedat.ElementAt(0)
+                                Dim nombreMapa As String = linedat.ElementAt(1)
+                                Dim idZona As String = linedat.ElementAt(2)
+                                Dim nombreZona As String = linedat.ElementAt(3)
+                                If Not nuevo.DicMapas.ContainsKey(idmapa) Then nuevo.DicMapas.Add(idmapa, New Mapa(idmapa, nombreMapa))
+                                Dim elMapa As Mapa = nuevo.DicMapas(idmapa)
+                                ' A map id must carry the same name on every line; otherwise the resource
+                                ' is rejected.
+                                If elMapa.Nombre <> nombreMapa Then
+                                    Throw New SydadexException("Recurso mapa inválido. Nombre Mapa incoherente.")
+                                End If
+                                Dim laZona As Zona = elMapa.NuevaZona(idZona, nombreZona)
+                                ' Zone ids must be unique across all maps, not just within one map.
+                                If nuevo.DicZonas.ContainsKey(laZona.Id) Then
+                                    Throw New SydadexException("Recurso mapa inválido. Id Zona repetido:" & laZona.Id)
+                                Else
+                                    nuevo.DicZonas.Add(laZona.Id, laZona)
+                                End If
 
-                        linea = sr.ReadLine
-                    End While
-                End Using
-            End If
-            Return _Singleton
+                                linea = sr.ReadLine
+                            End While
+                        End Using
+                    End Using
+                    _Singleton = nuevo
+                End If
+                Return _Singleton
+            End SyncLock
         End Function
 
         ''' <summary>
