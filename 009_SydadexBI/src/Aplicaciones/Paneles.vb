@@ -481,8 +481,8 @@ Public NotInheritable Class Serie
     ''' </summary>
     Public Sub AplicarPredeterminado()
         Dim colors() As Drawing.Color
-        ' ReDim with upper bound 16 creates 17 slots (0 to 16), so colors.Length is 17.
-        ReDim colors(16)
+        ' ReDim with upper bound 15 creates 16 slots (0 to 15), so colors.Length is 16.
+        ReDim colors(15)
         Dim alpha As Integer = 255
         colors(0) = Drawing.Color.FromArgb(alpha, 153, 153, 255)
         colors(1) = Drawing.Color.FromArgb(alpha, 153, 51, 102)
@@ -501,8 +501,8 @@ Public NotInheritable Class Serie
         colors(14) = Drawing.Color.FromArgb(alpha, 0, 128, 128)
         colors(15) = Drawing.Color.FromArgb(alpha, 0, 0, 255)
         ' The position comes from enumerating Series, so this serie must already be among its
-        ' parent's children. The index wraps modulo 17. For example, the serie at position 17
-        ' takes colors(0) and position 20 takes colors(3).
+        ' parent's children. The index wraps modulo 16. For example, the serie at position 16
+        ' takes colors(0) and position 19 takes colors(3).
         Dim B As Drawing.Color = colors.GetValue(Series.ToList.IndexOf(Me) Mod colors.Length)
         Color = B
         ' The gradient end equals the start colour, so the TopBottom gradient set next renders as
