@@ -428,6 +428,7 @@ Namespace Catalogos
 
 			Permisos = New Permisos(Me)
 			FiltrosConsulta = New FiltrosConsultas(Me)
+			Yo = Me
 		End Sub
 
 		Default Public Overrides ReadOnly Property AdmiteElHijo(h As ClaseBase) As Boolean
