@@ -591,18 +591,22 @@ Namespace Catalogos
             For Each o In objs
                 ' Only the alias followed by a dot is rewritten. For example, old alias V and new
                 ' alias VENTAS turn V.IMPORTE into VENTAS.IMPORTE.
-                o.ClausulaSelect = o.ClausulaSelect.Replace(oldAlias & ".", NombreAlias & ".")
-                o.ClausulaWhereSQL = o.ClausulaWhereSQL.Replace(oldAlias & ".", NombreAlias & ".")
+                o.ClausulaSelect = ReemplazarAlias(o.ClausulaSelect, oldAlias, NombreAlias)
+                o.ClausulaWhereSQL = ReemplazarAlias(o.ClausulaWhereSQL, oldAlias, NombreAlias)
             Next
             'Renombramos las relaciones
             For Each r In rels
                 ' Relations with AutoWhere keep their clause as it is. Only hand-written clauses
                 ' are rewritten.
                 If Not r.AutoWhere Then
-                    r.ClausulaWhere = r.ClausulaWhere.Replace(oldAlias & ".", NombreAlias & ".")
+                    r.ClausulaWhere = ReemplazarAlias(r.ClausulaWhere, oldAlias, NombreAlias)
                 End If
             Next
         End Sub
+
+        Private Shared Function ReemplazarAlias(texto As String, viejo As String, nuevo As String) As String
+            Return System.Text.RegularExpressions.Regex.Replace(texto, "(?<![\w.])" & System.Text.RegularExpressions.Regex.Escape(viejo) & "\.", Function(m) nuevo & ".")
+        End Function
 
         Public Property NombreAlias As String Implements Sql.ITabla.Alias, Sql.ITabla.NombreAlias
             Get
@@ -691,7 +695,7 @@ Namespace Catalogos
             If tablaDimension Is Nothing Then Return False
             If tablaDimension Is Me Then Return True
             For Each r In RelacionesConOrigenAqui()
-                If r.Tabla2 Is Nothing Then Return False
+                If r.Tabla2 Is Nothing Then Continue For
                 If r.Tabla2.SePuedeLlegarA(tablaDimension) Then Return True
             Next
             Return False
