@@ -40,6 +40,7 @@ Public Class FiltroEntrada
         If r Is Nothing Then Throw New SydadexArgumentoNulo("r")
         If r.IsNull(o.CampoAlias) Then
             WhereString = Cadena.Format("{0} IS NULL", o.Objeto.ClausulaSelect)
+            WhereBisqlString = Cadena.Format("{0} IS NULL", o.Objeto.IdentificadorEncorchetado)
         Else
             WhereString = Cadena.Format("{0}={1}", o.Objeto.ClausulaSelect, o.Catalogo.ExpresionSQL(r(o.CampoAlias), o.Objeto.TipoDato))
             WhereBisqlString = Cadena.Format("{0}={1}", o.Objeto.IdentificadorEncorchetado, o.Catalogo.ExpresionSQL(r(o.CampoAlias), o.Objeto.TipoDato))
