@@ -124,8 +124,8 @@ Namespace Consultas
             Get
                 If h Is Nothing Then Throw New SydadexArgumentoNulo("h")
 
-                ' Folder objects keep the base decision; other objects and fields are accepted
-                ' only when their catalog is the same instance as this set's.
+                ' Folder objects keep the base decision; other objects are accepted only when
+                ' their catalog is the same instance as this set's, and fields are not accepted.
                 Dim admite = MyBase.AdmiteElDrop(h)
                 If h.Tipo = TiposBase.Objeto Then
                     Dim o = DirectCast(h, Objeto)
@@ -133,8 +133,7 @@ Namespace Consultas
                         admite = o.Catalogo Is Catalogo
                     End If
                 ElseIf h.Tipo = TiposBase.Campo Then
-                    Dim campo = DirectCast(h, Campo)
-                    admite = campo.Tabla.Catalogo Is Catalogo
+                    admite = False
                 End If
                 Return admite
             End Get
