@@ -500,13 +500,14 @@ Namespace Consultas
                     ' In a three-colour scale, ValorMedio splits the range, which assumes ValorMin
                     ' < ValorMedio < ValorMax. For example, with 0/50/100 the split is 0.5, and
                     ' pct 0.75 becomes 0.5 between the middle and maximum colours.
-                    Dim cpctMedio As Single = (Me.ValorMedio - Me.ValorMin) / (Me.ValorMax - Me.ValorMin)
+                    Dim rango As Single = Me.ValorMax - Me.ValorMin
+                    Dim cpctMedio As Single = If(rango = 0, 0.0F, (Me.ValorMedio - Me.ValorMin) / rango)
                     If pct > cpctMedio Then
                         clmin = Me.ColorMedio
                         pct = (pct - cpctMedio) / (1 - cpctMedio)
                     Else
                         clmax = Me.ColorMedio
-                        pct = pct / cpctMedio
+                        If cpctMedio <> 0 Then pct = pct / cpctMedio
                     End If
                 End If
 
