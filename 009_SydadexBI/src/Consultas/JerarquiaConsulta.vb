@@ -63,8 +63,10 @@ Namespace Consultas
 
         Public Function ObjetoOrdenacion() As Catalogos.Objeto
             ' Falls back to the level's own dimension when it has no separate sort object. This
-            ' requires Objeto to be set.
-            Return If(Objeto.ObjetoOrdenacion, Objeto)
+            ' returns Nothing when Objeto is not set.
+            Dim o As Catalogos.Objeto = Objeto
+            If o Is Nothing Then Return Nothing
+            Return If(o.ObjetoOrdenacion, o)
         End Function
 
         Public Function CampoAliasOrdenacion() As String
