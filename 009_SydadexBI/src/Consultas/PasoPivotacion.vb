@@ -60,12 +60,11 @@ Public Class PasoPivotacion
                 indicadores.Add(oc)
             End If
         Next
-        ' Hierarchies on the first non-pivoted dimension are not handled by this pivot.
-        If TieneJerarquias() Then Throw New NotSupportedException
-
         If ColumnaTablaPivote.Count = 0 Then
             Return Tabla
         Else
+            ' Hierarchies on the first non-pivoted dimension are not handled by this pivot.
+            If TieneJerarquias() Then Throw New NotSupportedException
 
             'Creamos una tabla sólo con las columnas que condicionan la pivotación
             Dim TableSinPivote As New System.Data.DataTable()
@@ -125,7 +124,7 @@ Public Class PasoPivotacion
                 For Each fc As FormatoCondicional In FormatosCondicionales
                     If fc.FormatosCondicionales.ObjetoConsulta.EsIndicador Then
                         If fc.HaSidoBorrado Then
-                            Exit For
+                            Continue For
                         Else
                             TableSinPivote.Columns.Add(fc.CampoAlias(nc), Tabla.Columns(fc.CampoAlias).DataType)
                         End If
@@ -136,7 +135,7 @@ Public Class PasoPivotacion
             For Each fc As FormatoCondicional In FormatosCondicionales
                 If Not fc.FormatosCondicionales.ObjetoConsulta.EsIndicador Then
                     If fc.HaSidoBorrado Then
-                        Exit For
+                        Continue For
                     Else
                         TableSinPivote.Columns.Add(fc.CampoAlias, Tabla.Columns(fc.CampoAlias).DataType)
                     End If
@@ -171,14 +170,14 @@ Public Class PasoPivotacion
                             drSinPivote(oo.CampoAlias(iFilaPivote)) = Tabla.DefaultView(pos)(oo.CampoAlias)
                         Next
                         For Each fc As FormatoCondicional In FormatosCondicionales
-                            If fc.HaSidoBorrado Then Exit For
+                            If fc.HaSidoBorrado Then Continue For
 
                             If fc.FormatosCondicionales.ObjetoConsulta.EsIndicador Then
                                 drSinPivote(fc.CampoAlias(iFilaPivote)) = Tabla.DefaultView(pos)(fc.CampoAlias)
                             Else
-                                ' Copied only from the row that matches the first pivot
-                                ' combination.
-                                If iFilaPivote = 1 Then drSinPivote(fc.CampoAlias) = Tabla.DefaultView(pos)(fc.CampoAlias)
+                                ' Copied from the first pivot combination that has a source
+                                ' row.
+                                If IsDBNull(drSinPivote(fc.CampoAlias)) Then drSinPivote(fc.CampoAlias) = Tabla.DefaultView(pos)(fc.CampoAlias)
                             End If
                         Next
                     End If
