@@ -42,12 +42,12 @@ Public Class TareaQuery
 
         If Consulta Is Nothing = False Then
             Nombre = Consulta.Nombre
-        End If
 
-        Catalogo = Consulta.Catalogo()
-        ' This is the first non-pivoted dimension. Hierarchy handling in ClausulaWhereSeleccion
-        ' depends on it.
-        PrimeraDimension = Me.ObjetosConsulta.Where(Function(o) o.TipoObjeto = TiposObjetos.ObjetoDimension And o.Pivotar = False).FirstOrDefault
+            Catalogo = Consulta.Catalogo()
+            ' This is the first non-pivoted dimension. Hierarchy handling in ClausulaWhereSeleccion
+            ' depends on it.
+            PrimeraDimension = Me.ObjetosConsulta.Where(Function(o) o.TipoObjeto = TiposObjetos.ObjetoDimension And o.Pivotar = False).FirstOrDefault
+        End If
         ConsultaPreparada = miConsultaPreparada
 
         TieneJerarquias = PrimeraDimension IsNot Nothing AndAlso PrimeraDimension.JerarquiasConsulta IsNot Nothing AndAlso PrimeraDimension.JerarquiasConsulta.Count <> 0
@@ -430,7 +430,7 @@ Public Class TareaQuery
             Dim f As FiltroConsulta = fs.NuevoFiltro
             f.ObjetoFiltrado = filtros.First.Objeto
             f.TipoOperador = TiposOperador.En
-            Dim c As IEnumerable(Of Object) = lds.Select(Function(r) CType(r(filtros.First.CampoAlias), String))
+            Dim c As IEnumerable(Of Object) = lds.Select(Function(r) If(r.IsNull(filtros.First.CampoAlias), r(filtros.First.CampoAlias), CType(r(filtros.First.CampoAlias), String)))
             f.SetOperando(c)
             f.FiltroExploracion = True
             f.EsFiltroAdHoc = True
