@@ -17,8 +17,8 @@ Namespace Core
             Dim cy As DataColumn = y.PosicionColumn()
 
             ' Items on different position columns are grouped by table name. If either column is
-            ' missing or both share one, order falls to position, then name.
-            If cx IsNot Nothing And cy IsNot Nothing And cx IsNot cy Then
+            ' missing or both tables share a name, order falls to position, then name.
+            If cx IsNot Nothing And cy IsNot Nothing AndAlso cx IsNot cy AndAlso cx.Table.TableName <> cy.Table.TableName Then
                 Return If(cx.Table.TableName > cy.Table.TableName, 1, -1)
             Else
                 If x.PosicionValue <> y.PosicionValue Then
