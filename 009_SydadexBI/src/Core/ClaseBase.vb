@@ -473,7 +473,7 @@ Namespace Core
             Get
                 If h Is Nothing Then Throw New Sydadex.Framework.General.SydadexArgumentoNulo("h")
 
-                Return (Me.AdmiteElHijo(h) Or Me.AdmiteElHermano(h))
+                Return (Me.AdmiteElHijo(h) OrElse (Not Me.Padre Is Nothing AndAlso Me.AdmiteElHermano(h)))
             End Get
         End Property
 
@@ -817,9 +817,9 @@ Namespace Core
             If Not Me.TablaHijos Is Nothing AndAlso Not e.DataRow Is Nothing AndAlso e.DataRow.Table.TableName = Me.TablaHijos.TableName Then
                 Dim b As ClaseBase = Me.ImportarElemento(e)
                 b.Nombre = b.Nombre & " (copiado)"
-                ' Moving after the last child puts the pasted copy at the end and gives it a
+                ' Moving it as a child of its parent puts the pasted copy at the end and gives it a
                 ' position.
-                If Not b.PosicionColumn() Is Nothing Then b.MoverDespuesDe(b.Padre.Hijos.Last)
+                If Not b.PosicionColumn() Is Nothing Then b.MoverComoHijoDe(b.Padre)
             Else
                 Throw New Sydadex.Framework.General.SydadexException(String.Format("No se puede pegar un '{0}' en '{1}'", e.Tipo.ToString, Me.Tipo.ToString))
             End If
@@ -832,6 +832,9 @@ Namespace Core
             If b Is Nothing Then Throw New Sydadex.Framework.General.SydadexArgumentoNulo("b")
 
             If Not Me.Repo.EsLocal Then Me.Repo.ActualizaGuids()
+
+            ' The children are loaded first. Adding the new element marks the list as read.
+            Me.LeeHijos()
 
             Dim dic As New DicImportacion(b.Repo, Me.Repo, True)
             Dim dr As DataRow = If(Me.DataRow, Me.PadreRow)
@@ -923,7 +926,7 @@ Namespace Core
                     Dim nid As Object = DicImport.Traducir(CType(r(c), Integer))
                     r(c) = nid
                 End If
-                If fs.Contains(c.ColumnName) Then
+                If fs.Contains(c.ColumnName) AndAlso Not r.IsNull(c) Then
                     r(c) = DicImport.TraducirFormula(CStr(r(c)))
                 End If
             Next
@@ -1048,7 +1051,7 @@ Namespace Core
                 Dim campo As String = "NOMBRE"
                 If Me.DataRow Is Nothing Then
                     _Nombre = value
-                ElseIf Not campo Is Nothing Then
+                ElseIf Me.TieneCampo(campo) Then
                     Me.DataRow.Item(campo) = value
                 End If
 
@@ -1111,7 +1114,7 @@ Namespace Core
                 Dim y As Integer = Me._Padre._Hijos.Count + 1
                 If Not x Is Nothing Then
                     ' A POSICION of -1 marks a row with no position yet.
-                    If Me._DataRow(x) = -1 Then Me.PosicionValue = y
+                    If Not Me._DataRow.IsNull(x) AndAlso Me._DataRow(x) = -1 Then Me.PosicionValue = y
                 ElseIf Not Me.Padre.OrdenarHijosAlfabeticamente Then
                     Me.PosicionValue = y
                 End If
@@ -1141,7 +1144,7 @@ Namespace Core
                 Dim c As DataColumn = Me.PosicionColumn
                 If Not c Is Nothing Then
                     ' The value is written only when it changed.
-                    If Me.DataRow(c) <> value Then Me.DataRow(c) = value
+                    If Me.DataRow.IsNull(c) OrElse Me.DataRow(c) <> value Then Me.DataRow(c) = value
                 Else
                     If Me._PosicionValue <> value Then Me._PosicionValue = value
                 End If
