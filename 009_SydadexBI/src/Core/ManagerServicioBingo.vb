@@ -196,6 +196,7 @@ Namespace Core
         End If
       End If
 
+      ws.Abort()
       Return Nothing
 
     End Function
@@ -243,13 +244,15 @@ Namespace Core
       Dim linea As Framework.Reflection.LineaLog = Nothing
       If Me.Repo IsNot Nothing Then linea = Me.Repo.LogComunicaciones.IniciaProceso("Intento de reconexión")
 
+      Dim ws As SydadexService.SydadexServiceClient = Nothing
       Try
 
-        Dim ws As SydadexService.SydadexServiceClient = NuevoServicio()
+        ws = NuevoServicio()
         ws.Open()
         ws.UsuarioAutentificado()
 
         'Asignamos el WS al servicio
+        If _BingoWebService IsNot Nothing Then _BingoWebService.Abort()
         _BingoWebService = ws
         Me.ConConexion = ws.State = ServiceModel.CommunicationState.Opened
 
@@ -261,6 +264,7 @@ Namespace Core
         sb.AppendLine(ex.Message)
         BoxBI.Mensaje(SydadexMensaje.Critico(sb.ToString))
 
+        If ws IsNot Nothing Then ws.Abort()
         Me.ConConexion = False
 
       Finally
@@ -343,7 +347,7 @@ Namespace Core
       Else
         Dim x As New ServiceModel.BasicHttpBinding
         x.Security.Mode = CType(Me.SecurityMode, ServiceModel.BasicHttpSecurityMode)
-        x.Security.Message.ClientCredentialType = CType(mct, ServiceModel.BasicHttpMessageCredentialType)
+        x.Security.Message.ClientCredentialType = If(mct = ServiceModel.MessageCredentialType.Certificate, ServiceModel.BasicHttpMessageCredentialType.Certificate, ServiceModel.BasicHttpMessageCredentialType.UserName)
         x.Security.Transport.ClientCredentialType = hct
 
         x.MaxReceivedMessageSize = bytesMaxSize
