@@ -405,7 +405,7 @@ Public NotInheritable Class CampoReal
             ' Scale is written only when the type has both flags. Precision 18 and scale 2 give
             ' "decimal(18,2)". Precision alone gives "decimal(18)". Char length 50 gives
             ' "varchar(50)".
-            If (mTipoDato.TieneNumPrecision And mTipoDato.TieneCharLongitud) Then
+            If (mTipoDato.TieneNumPrecision And mTipoDato.TieneNumEscala) Then
                Return (mTipoDato.Nombre & "(" + Me.NumericPrecision.ToStringInvariant & "," & Me.NumericEscala.ToStringInvariant & ")")
             ElseIf (mTipoDato.TieneNumPrecision) Then
                Return (mTipoDato.Nombre & "(" + Me.NumericPrecision.ToStringInvariant & ")")
