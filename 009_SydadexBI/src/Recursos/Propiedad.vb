@@ -105,7 +105,7 @@ Namespace Recursos
         End Sub
 
         ''' <summary>
-        ''' Copies the type, the integer, both strings, the single and the colour from p. The name
+        ''' Copies the type, the integer, both strings, the single, the NaN flag and the colour from p. The name
         ''' and ids of this row stay as they are.
         ''' </summary>
         Public Sub CopiarDE(ByVal p As Propiedad)
@@ -116,6 +116,7 @@ Namespace Recursos
             PropiedadRow.VALOR_STRING_2 = r.VALOR_STRING_2
             PropiedadRow.TIPO_PROPIEDAD = r.TIPO_PROPIEDAD
             PropiedadRow.VALOR_SINGLE = r.VALOR_SINGLE
+            PropiedadRow.ES_SINGLE_NAN = r.ES_SINGLE_NAN
             PropiedadRow.COLOR = r.COLOR
         End Sub
 
