@@ -25,7 +25,7 @@ Namespace Repositorio
         ''' list.
         ''' </summary>
         Function TodosLosUsuarios() As IEnumerable(Of Usuario)
-            If _TodosLosUsuarios IsNot Nothing Then Return _TodosLosUsuarios
+            If _TodosLosUsuarios IsNot Nothing AndAlso Repo.UsuarioConectado IsNot Nothing AndAlso Not Repo.UsuarioConectado.EsAdministrador Then Return _TodosLosUsuarios
 
 
             Dim mod1 As New List(Of Usuario)
@@ -80,6 +80,7 @@ Namespace Repositorio
                 u.ID_USUARIO_PADRE = padre.Id
             End If
 
+            _TodosLosUsuarios = Nothing
             u.FECHA_CREACION = Now
             u.FECHA_MODIFICACION = Now
 
@@ -128,6 +129,7 @@ Namespace Repositorio
             u.DEBE_CAMBIAR_PASSWORD = True
 
             u.ACTIVO = True
+            _TodosLosUsuarios = Nothing
 
             u.FECHA_CREACION = Now
             u.FECHA_MODIFICACION = Now
