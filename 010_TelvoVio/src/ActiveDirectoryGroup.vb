@@ -170,10 +170,13 @@ Imports Sydadex.Sql
             ' "a*b" becomes "a\2ab".
             Dim search = $"(&(objectCategory={objectCategory})(samAccountName={EscapeLdapFilterValue(accountName)}))"
 
-            Dim searcher As New DirectorySearcher(Me.DirEntry, search)
-
-            Dim mo = CType(searcher.FindOne.GetDirectoryEntry.Properties("memberof").Value, Object())
-            Return (From g In mo Select NormalizeActiveDirectoryName(CStr(g))).ToList
+            Using searcher As New DirectorySearcher(Me.DirEntry, search)
+                Using found = searcher.FindOne.GetDirectoryEntry
+                    Dim value = found.Properties("memberof").Value
+                    Dim mo = If(TypeOf value Is String, New Object() {value}, CType(value, Object()))
+                    Return (From g In mo Select NormalizeActiveDirectoryName(CStr(g))).ToList
+                End Using
+            End Using
 
 
         Catch ex As Exception
@@ -199,7 +202,7 @@ Imports Sydadex.Sql
 
     Private Function FindActiveDirectoryGroupsOfUser(accountName As String) As IEnumerable(Of String)
         Dim users = ActiveDirectorySearchMembers("User", accountName)
-        Return (users.Concat(Me.FindActiveDirectoryGroupsOfGroups(users))).ToList
+        Return Me.FindActiveDirectoryGroupsOfGroups(users).ToList
     End Function
 
     Private Function FindActiveDirectoryGroupsOfGroups(groups As IEnumerable(Of String)) As IEnumerable(Of String)
