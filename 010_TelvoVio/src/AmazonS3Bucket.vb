@@ -170,7 +170,9 @@ Public Class AmazonS3Bucket : Implements IAmazonS3Bucket
     ''' </summary>
     Public Function GetBytes(key As String) As Byte()
         Dim mem = New IO.MemoryStream
-        Me.GetStream(key).CopyTo(mem)
+        Using stream = Me.GetStream(key)
+            stream.CopyTo(mem)
+        End Using
         Return mem.ToArray
     End Function
 
@@ -211,11 +213,12 @@ Public Class AmazonS3Bucket : Implements IAmazonS3Bucket
 
     Public Function FileExistsWithException(key As String) As Boolean
         Dim client = Me.CreateClient
-        ' Prefix match: true when any key starts with key, so "data/a" is true if only
-        ' "data/ab.csv" exists.
+        ' Keys are listed in order, so an exact key comes first among those it prefixes; only an
+        ' exact match or a key below it as a folder counts, so "data/a" is false if only
+        ' "data/ab.csv" exists; a folder "data/" (or the root) exists once a key lies below it.
         Dim request = New ListObjectsRequest With {.BucketName = Me.BucketName, .Prefix = key, .MaxKeys = 1}
         Dim response = client.ListObjects(request)
-        Return response.S3Objects.Count = 1
+        Return response.S3Objects.Count = 1 AndAlso (String.IsNullOrEmpty(key) OrElse response.S3Objects(0).Key = key OrElse response.S3Objects(0).Key.StartsWith(key.TrimEnd("/"c) & "/"))
     End Function
 
     ''' <summary>

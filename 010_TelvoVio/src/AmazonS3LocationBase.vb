@@ -41,7 +41,7 @@ Public MustInherit Class AmazonS3LocationBase : Implements IRelativePathLocation
     End Sub
 
     Public Function Exists() As Boolean Implements ILocation.Exists
-        ' Inherits FileExists rules: errors become False and prefix matches count.
+        ' Inherits FileExists rules: errors become False and a folder prefix counts.
         Return Me.Bucket.FileExists(Me.Path)
     End Function
 
