@@ -359,7 +359,7 @@ Public Class CreateStaticWebAction
 
                     For Each i In imagenesExternas.Distinct.OrderBy(Function(x) x.ToString)
                         Dim u As Uri = i
-                        Dim cantidad = (From v In imagenesExternas Where v.ToString = u.ToString).Count
+                        Dim cantidad = (From v In ExternalLinks Where v.ToString = u.ToString).Count
                         sb.AppendLine($"- {u.ToString} ({cantidad})")
                     Next
 
