@@ -115,8 +115,7 @@ Public Module ExtensionesDeFileInfo
 
     <System.Runtime.CompilerServices.Extension()>
     Public Sub SaveDataset(file As FileInfo, ds As DataSet)
-        ' File.OpenWrite does not truncate, so deleting first keeps bytes of an older, longer
-        ' file out of the new archive.
+        ' Any older file is deleted first; the archive is then written as a new file.
         file.DeleteIfExists
         file.Directory.CreateIfNotExists
         If file.FileExtension = FileExtensions.zip Then
@@ -219,13 +218,16 @@ Public Module ExtensionesDeFileInfo
         If file.FileExtension <> FileExtensions.nupkg Then Throw New SydadexException(String.Format(Literals.NotANugetPackageParameterBetweenParentheses, file.Name))
         ' The temp folder is created beside the package, not in the system temp folder.
         Dim d As DirectoryInfo = file.Directory.CreateTempDirectory
-        file.unzipInto(d)
-        ' Only the lib/net45 assemblies are copied; other target frameworks in the package are
-        ' ignored.
-        Dim net45 As DirectoryInfo = d.CombineDirectory("lib/net45")
-        If Not net45.Exists Then Throw New SydadexException(String.Format(Literals.TheNugetPackageNotHasExpectedContentParameterBetweenParentheses, file.Name))
-        net45.CopyOverwrittingTo(out)
-        d.DeleteIfExists
+        Try
+            file.unzipInto(d)
+            ' Only the lib/net45 assemblies are copied; other target frameworks in the package are
+            ' ignored.
+            Dim net45 As DirectoryInfo = d.CombineDirectory("lib/net45")
+            If Not net45.Exists Then Throw New SydadexException(String.Format(Literals.TheNugetPackageNotHasExpectedContentParameterBetweenParentheses, file.Name))
+            net45.CopyOverwrittingTo(out)
+        Finally
+            d.DeleteIfExists
+        End Try
     End Sub
 
     ''' <summary>
@@ -326,7 +328,7 @@ Public Module ExtensionesDeFileInfo
 
     Private Function ZipArchive(file As FileInfo, mode As ZipArchiveMode) As ZipArchive
         If mode = ZipArchiveMode.Create Then
-            Return New ZipArchive(System.IO.File.OpenWrite(file.FullName), mode)
+            Return New ZipArchive(System.IO.File.Create(file.FullName), mode)
         Else
             Return New ZipArchive(System.IO.File.OpenRead(file.FullName), mode)
         End If
@@ -339,7 +341,7 @@ Public Module ExtensionesDeFileInfo
 
     <System.Runtime.CompilerServices.Extension()>
     Public Function StreamForWriting(File As FileInfo) As Stream
-        Return System.IO.File.Open(File.FullName, FileMode.OpenOrCreate, FileAccess.Write, FileShare.None)
+        Return System.IO.File.Open(File.FullName, FileMode.Create, FileAccess.Write, FileShare.None)
     End Function
 
     <System.Runtime.CompilerServices.Extension()>
