@@ -131,7 +131,7 @@ Public Class JobAction
         logger.WriteLine("Job name: " & Me.Name, MessageStyleEnum.Justice)
         logger.WriteLine("Actions: ", MessageStyleEnum.Justice)
         For Each pvAction In Actions.EmptyIfNull
-            logger.WriteLine("  " & pvAction.ToString, MessageStyleEnum.Justice)
+            logger.WriteLine("  " & pvAction?.ToString, MessageStyleEnum.Justice)
         Next
         ' A job with no actions only logs a note and still runs. Null entries stop the job
         ' after the listing, before any child runs.
@@ -205,8 +205,9 @@ Public Class PostAction
 
     Protected Overrides Sub Invoke(engine As EngineContext, logger As SydadexLogger)
         GetAction.SetDefaultSecurityProtocol()
-        Dim client = Me.WebClient
-        Result = client.Upload(Address, Content(engine))
+        Using client = Me.WebClient
+            Result = client.Upload(Address, Content(engine))
+        End Using
         If TransformJsonTo.NotIn(Nothing, OutputFormats.Json) Then
             ' The raw reply is logged before conversion, and the final Result is logged again
             ' below.
