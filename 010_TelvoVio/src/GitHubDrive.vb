@@ -215,9 +215,9 @@ Public Class GitHubDrive
         ' The new tree starts from the head commit's tree, so only this path changes and every
         ' other file is carried over.
         Dim com = client.Git.Commit.Get(RepositoryOwner, RepositoryName, ref.Object.Sha).Result
-        Dim nt As New NewTree With {.BaseTree = com.Sha}
-        ' Mode 100755 marks the entry as an executable file in Git.
-        nt.Tree.Add(New NewTreeItem With {.Path = path, .Mode = "100755", .Type = TreeType.Blob, .Sha = blob.Sha})
+        Dim nt As New NewTree With {.BaseTree = com.Tree.Sha}
+        ' Mode 100644 marks the entry as a regular file in Git.
+        nt.Tree.Add(New NewTreeItem With {.Path = path, .Mode = "100644", .Type = TreeType.Blob, .Sha = blob.Sha})
         Dim tr = client.Git.Tree.Create(RepositoryOwner, RepositoryName, nt).Result
 
         '- Create the new commit with this tree
@@ -307,7 +307,7 @@ Public Class GitHubDrive
 
             Return GetFiles(gh, DirectCast(location.ParentDirectory, GitHubDirectoryLocation), False) IsNot Nothing
         Else
-            Return GetLocationSha(location, gh).IsNotNullOrEmpty
+            Return TryGetLocationSha(location, gh).IsNotNullOrEmpty
         End If
     End Function
 
