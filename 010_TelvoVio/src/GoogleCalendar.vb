@@ -45,7 +45,7 @@ Public Class GoogleCalendar
             request.TimeMin = startTime.AddMinutes(-10)
             request.TimeMax = startTime.AddMinutes(10)
             For Each tmp In request.Execute.Items
-                If tmp.Summary.Contains(title) Then
+                If tmp.Summary IsNot Nothing AndAlso tmp.Summary.Contains(title) Then
                     If tmp.Start.DateTime.HasValue Then
                         If (tmp.Start.DateTime.Value.Subtract(startTime).TotalSeconds).Absolute < 1 Then
                             Return New GoogleCalendarEvent(tmp)
