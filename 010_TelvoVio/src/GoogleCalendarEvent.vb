@@ -20,9 +20,16 @@ Public Class GoogleCalendarEvent
         Me.Success = e.IsSuccess
         Me.Title = e.GetSummaryWithoutSuccessPrefix
         Me.Description = e.Description
-        Me.StartDate = e.Start?.DateTime.Value
-        Me.EndDate = e.End?.DateTime.Value
+        Me.StartDate = ToDate(e.Start)
+        Me.EndDate = ToDate(e.End)
     End Sub
+
+    Private Shared Function ToDate(d As EventDateTime) As Date
+        If d Is Nothing Then Return Nothing
+        If d.DateTime.HasValue Then Return d.DateTime.Value
+        If d.Date IsNot Nothing Then Return Date.ParseExact(d.Date, "yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
+        Return Nothing
+    End Function
 
     Sub New(dr As DataRow)
         Me.StartDate = dr.GetItem(Of Date)("StartDate")

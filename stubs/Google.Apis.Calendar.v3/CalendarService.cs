@@ -113,6 +113,7 @@ namespace Google.Apis.Calendar.v3.Data
     public class EventDateTime
     {
         [JsonProperty("dateTime")] public DateTime? DateTime { get; set; }
+        [JsonProperty("date")] public string Date { get; set; }
     }
 
     public class Events : IDirectResponseSchema
