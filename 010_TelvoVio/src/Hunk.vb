@@ -64,8 +64,9 @@ Public Class GitHunk
         End Try
         ' A start of 0, as in "+0,0", is numbered from 1.
         If originalLineNumber = 0 Then originalLineNumber = 1
-        ' Both counters begin at the new-file start; the old-file start in the header is not read.
-        resultLineNumber = originalLineNumber
+        ' The counter for the original-number slot begins at the old-file start from the header.
+        resultLineNumber = Integer.Parse(firstLine.Split("-"c)(1).Trim.Split(" "c).First.Split(","c).First)
+        If resultLineNumber = 0 Then resultLineNumber = 1
 
         Dim currLines As New List(Of GitHunkLine)
         For Each line As String In textLines.Skip(1)
