@@ -100,6 +100,8 @@ Friend Class PreRazorParser
                     ErrorMessage.Append("COMMENT ERROR! Unexpected end of file")
                     done = True
                 Case ParseMessage.NotLoadedError
+                    ErrorMessage.Append("NOT LOADED ERROR! Grammar tables are not loaded")
+                    done = True
             End Select
 
         Loop
