@@ -106,6 +106,7 @@ Public Class RestoreDatabaseWithReplaceAction
             GetDatabaseBakFile = targetBak
         Else
 
+            If Me.Source Is Nothing Then Throw New SydadexException(Language.Literals.SourceDirectoryNotSpecified)
             Dim lastFile = Me.Source.LastBackupFile(Me)
             Dim backupFile As FileInfo
 
