@@ -22,6 +22,11 @@ Public Class RtfBuilder
     Private OrdererdListCreated As Integer = 0
 
     ''' <summary>
+    ''' Number given to each ordered list block, so its items keep it after nested lists.
+    ''' </summary>
+    Private ReadOnly ListNumbers As New Dictionary(Of Block, Integer)
+
+    ''' <summary>
     ''' Builds RTF from Markdown. Relative image paths resolve against rootDirectory, and withHeader
     ''' adds the RTF header.
     ''' </summary>
@@ -87,6 +92,7 @@ Public Class RtfBuilder
                     If tight Then
                         ' skip opening paragraph tag
                         InlinesToHtml(writer, block.InlineContent, settings, inlinestack)
+                        If block.NextSibling IsNot Nothing AndAlso block.NextSibling.Tag = BlockTag.Paragraph Then writer.Write("\par ")
                     Else
                         writer.Write("{\pard ")
                         InlinesToHtml(writer, block.InlineContent, settings, inlinestack)
@@ -104,7 +110,8 @@ Public Class RtfBuilder
 
                 Case BlockTag.ListItem
                     Dim ListStyle = If(block.ListData.ListType = ListType.Ordered, RtfStyles.OrderedList, RtfStyles.BulletList)
-                    writer.Write($"{{\pard{ListStyle.ListStyle(OrdererdListCreated)} ")
+                    Dim listNumber As Integer = If(block.Parent IsNot Nothing AndAlso ListNumbers.ContainsKey(block.Parent), ListNumbers(block.Parent), OrdererdListCreated)
+                    writer.Write($"{{\pard{ListStyle.ListStyle(listNumber)} ")
                     childLiteral = "\par}" & vbCrLf
                     childtight = True
                     recurse = True
@@ -113,6 +120,7 @@ Public Class RtfBuilder
                     ' Counted before the items are written, so the items of the nth ordered list
                     ' see n. Unordered lists leave the count unchanged.
                     OrdererdListCreated += If(block.ListData.ListType = ListType.Ordered, 1, 0)
+                    If block.ListData.ListType = ListType.Ordered Then ListNumbers(block) = OrdererdListCreated
                     recurse = True
 
                 Case BlockTag.AtxHeading, BlockTag.SetextHeading
@@ -144,7 +152,7 @@ Public Class RtfBuilder
                 ' Reference definitions produce no output.
                 Case BlockTag.ReferenceDefinition
                 Case BlockTag.HorizontalRuler
-                    writer.Write("<hr />")
+                    writer.WriteLine("{\pard\brdrb\brdrs\par}")
                 Case Else
                     ' Any other block type aborts the whole conversion.
                     Throw New CommonMarkException("Block type " & Convert.ToString(CType(block.Tag, Byte)) & " is not supported.", block)

@@ -31,6 +31,7 @@ namespace CommonMark.Syntax
         public BlockTag Tag { get; set; }
         public Block FirstChild { get; set; }
         public Block NextSibling { get; set; }
+        public Block Parent { get; set; }
         public Inline InlineContent { get; set; }
         public ListData ListData { get; set; }
         public HeadingData Heading { get; set; }
@@ -137,6 +138,7 @@ namespace CommonMark
                 foreach (var child in container)
                 {
                     var converted = ToBlock(child, list);
+                    converted.Parent = block;
                     if (last == null) block.FirstChild = converted; else last.NextSibling = converted;
                     last = converted;
                 }
