@@ -38,7 +38,8 @@ Public Class SendLogMailAction
                 ' porque se ha indicado que se envíe siempre el Log al destinatario.
                 Dim mail = New SendMailAction With {
                         .ToAddresses = Job.SendLogTo,
-                        .Subject = subj.ToExpression
+                        .Subject = subj.ToExpression,
+                        .Content = cuerpo_log
                     }
                 jobEngine.Execute(mail)
             End If
