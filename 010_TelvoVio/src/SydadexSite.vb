@@ -83,12 +83,14 @@ Public Class SydadexSite
     Private _Articles As IEnumerable(Of Document)
     Public ReadOnly Property Articles As List(Of Document)
         Get
-            If _Articles Is Nothing Then
+            Dim list As IEnumerable(Of Document) = _Articles
+            If list Is Nothing Then
                 ' Built on first read and rebuilt after any watched change clears it.
-                _Articles = Files.Where(Function(f) f.IsDocument).Select(Function(f) New Document(f)).ToList
+                list = Files.Where(Function(f) f.IsDocument).Select(Function(f) New Document(f)).ToList
+                _Articles = list
             End If
             ' _Articles is only ever assigned a List or Nothing, so this cast holds.
-            Return DirectCast(_Articles, List(Of Document))
+            Return DirectCast(list, List(Of Document))
         End Get
     End Property
 
