@@ -99,15 +99,17 @@ Public MustInherit Class SyncAction
         Dim tempSnap = TempDirectory.GetTempFile(FileExtensions.txt)
         ' The snapshot is written only after every alteration succeeded; a failure earlier
         ' leaves the previous snapshot in place.
-        tempSnap.WriteText(sourceSnap.SydadexSerialize)
+        Try
+            tempSnap.WriteText(sourceSnap.SydadexSerialize)
 
-        ' Subir la foto al directorio de destino
-        If Exists("DirectorySnapshot.txt", engine) Then
-            DeleteOnTarget("DirectorySnapshot.txt", engine)
-        End If
-        UploadOnTarget(tempSnap, "DirectorySnapshot.txt", engine)
-
-        tempSnap.Delete()
+            ' Subir la foto al directorio de destino
+            If Exists("DirectorySnapshot.txt", engine) Then
+                DeleteOnTarget("DirectorySnapshot.txt", engine)
+            End If
+            UploadOnTarget(tempSnap, "DirectorySnapshot.txt", engine)
+        Finally
+            tempSnap.Delete()
+        End Try
 
     End Sub
 
