@@ -42,6 +42,7 @@ Public Class SyncDirectoryAction
 
     Friend Overrides Sub UploadOnTarget(fileInfo As FileInfo, path As String, engine As EngineContext)
         Dim filename = Combine(Me.TargetDirectory, path)
+        Directory.CreateDirectory(System.IO.Path.GetDirectoryName(filename.FullName))
         ' CopyTo without overwrite throws IOException if the file exists, which is why the
         ' base class deletes before uploading.
         fileInfo.CopyTo(filename.FullName)
