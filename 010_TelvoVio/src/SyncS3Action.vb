@@ -39,7 +39,7 @@ Public Class SyncS3Action
             path = Me.Target.Path.Combine(path)
         End If
 
-        request.Key = path
+        request.Key = path.ToWebSlashes()
 
         Using response = engine.AmazonS3(Me.Target.Bucket).GetObject(request)
             Using memory = New IO.MemoryStream()
@@ -59,15 +59,14 @@ Public Class SyncS3Action
             path = Me.Target.Path.Combine(path)
         End If
 
-        request.Key = path
+        request.Key = path.ToWebSlashes()
 
-        ' Any exception from the metadata request gives False, so a failed request is reported the
-        ' same way as an absent key.
+        ' Only a not-found response from the metadata request gives False; other failures propagate.
         Try
             engine.AmazonS3(Me.Target.Bucket).GetObjectMetadata(request)
 
             Return True
-        Catch ex As Exception
+        Catch ex As Amazon.S3.AmazonS3Exception When ex.StatusCode = System.Net.HttpStatusCode.NotFound
             Return False
         End Try
     End Function
