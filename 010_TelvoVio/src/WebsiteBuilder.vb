@@ -52,7 +52,13 @@ Public Class WebsiteBuilder
     End Function
     Public Shared Function BuildWebPage(page As Webpage, options As PublishingOptions, engine As Common.EngineContext) As IO.FileInfo
         Dim bd As New WebsiteBuilder(page, options)
-        Return bd.BuildFile(page, engine)
+        Dim fl = bd.BuildFile(page, engine)
+        If bd.GenerateAtDestination Then Return fl
+        ' Generated in the temp folder: the page is copied over to the destination.
+        Dim dst = options.Destination.Combine(page.Url)
+        dst.CreateDirectoryIfNeeded
+        fl.CopyTo(dst.FullName, True)
+        Return dst
     End Function
 
     Public Shared Function Build(site As SydadexSite, destination As IO.DirectoryInfo, engine As Common.EngineContext) As IEnumerable(Of Common.ActionResult)
@@ -70,7 +76,13 @@ Public Class WebsiteBuilder
 
     Public Shared Function BuildStaticfiles(site As SydadexSite, options As PublishingOptions) As Common.ActionResult
         Dim bd As New WebsiteBuilder(site, options)
-        Return bd.BuildStaticfiles
+        Dim r = bd.BuildStaticfiles
+        If bd.GenerateAtDestination Then Return r
+        ' Generated in the temp folder: the static files are also replicated to the destination.
+        For Each f In bd.Site.ContentDictionary.Values.Where(Function(p) TypeOf p Is IO.FileInfo).Cast(Of IO.FileInfo)
+            f.ReplicateTo(options.Destination.Combine(f.PublicationRelativePath), options.ReplicationMode)
+        Next
+        Return r
     End Function
 
     ''' <summary>
