@@ -17,14 +17,14 @@ Public Class ZipToAction
 
         Me.Source.VerifyExistence()
 
+        If Not Me.Target.IsZip Then
+            Throw New SydadexException(Language.Literals.TheFileMustHaveZipExtension)
+        End If
+
         ' Any existing archive at Target is removed and its folder created, so the archive is
         ' always built from scratch.
         Me.Target.DeleteIfExists()
         Me.Target.Directory.CreateIfNotExists()
-
-        If Not Me.Target.IsZip Then
-            Throw New SydadexException(Language.Literals.TheFileMustHaveZipExtension)
-        End If
 
         ' The archive holds exactly one entry, the source file.
         ExtensionesDeFileInfo.CreateZipArchive(Me.Target, {Me.Source})
