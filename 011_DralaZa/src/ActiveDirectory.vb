@@ -25,28 +25,31 @@ Public Module ActiveDirectory
                 _ComputerDomainName = Device.ComputerName
 
                 Try
-                    Dim rootDSE As New DirectoryEntry("LDAP://RootDSE")
+                    Using rootDSE As New DirectoryEntry("LDAP://RootDSE")
 
-                    ' ldapServiceName looks like "dns.name:host$@REALM". The text before the first
-                    ' colon is the domain's DNS name.
-                    Dim dns As String = rootDSE.Properties("ldapServiceName").Value.ToString.Split(":").First
-                    Dim config = rootDSE.Properties("configurationNamingContext").Item(0).ToString
+                        ' ldapServiceName looks like "dns.name:host$@REALM". The text before the first
+                        ' colon is the domain's DNS name.
+                        Dim dns As String = rootDSE.Properties("ldapServiceName").Value.ToString.Split(":").First
+                        Dim config = rootDSE.Properties("configurationNamingContext").Item(0).ToString
 
-                    Dim de As New DirectoryEntry("LDAP://cn=Partitions," & config)
+                        Using de As New DirectoryEntry("LDAP://cn=Partitions," & config)
 
-                    Dim src = New DirectorySearcher(de)
-                    ' crossRef entries under Partitions map a dnsRoot to its NetBIOS name. Only
-                    ' direct children are searched.
-                    src.Filter = String.Format("(&(objectcategory=Crossref)(dnsRoot={0})(netBIOSName=*))", dns)
-                    src.SearchScope = SearchScope.OneLevel
-                    src.PropertiesToLoad.Add("netbiosname")
+                            Using src As New DirectorySearcher(de)
+                                ' crossRef entries under Partitions map a dnsRoot to its NetBIOS name. Only
+                                ' direct children are searched.
+                                src.Filter = String.Format("(&(objectcategory=Crossref)(dnsRoot={0})(netBIOSName=*))", dns)
+                                src.SearchScope = SearchScope.OneLevel
+                                src.PropertiesToLoad.Add("netbiosname")
 
-                    Dim sr As SearchResult = src.FindOne
+                                Dim sr As SearchResult = src.FindOne
 
-                    If sr IsNot Nothing Then
-                        ' The NetBIOS name replaces the computer name only when a match is found.
-                        _ComputerDomainName = sr.Properties("netbiosname")(0).ToString
-                    End If
+                                If sr IsNot Nothing Then
+                                    ' The NetBIOS name replaces the computer name only when a match is found.
+                                    _ComputerDomainName = sr.Properties("netbiosname")(0).ToString
+                                End If
+                            End Using
+                        End Using
+                    End Using
                 Catch ex As Exception
                 End Try
 
