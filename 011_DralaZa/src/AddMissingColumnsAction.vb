@@ -17,14 +17,16 @@ Public Class AddMissingColumnsAction
     Private LoadStm As IEtlStatement
 
     Protected Overrides Sub Invoke(ByVal engine As EngineContext, logger As SydadexLogger)
-        Dim reader = GetReader(engine)
-        Dim sql = SqlAlterTable(reader)
+        Dim sql As String
+        Using reader = GetReader(engine)
+            sql = SqlAlterTable(reader)
+        End Using
         If sql IsNot Nothing Then
             engine.Connection.ExecuteNonQuerySydadexSql(sql, engine)
         End If
     End Sub
 
-    <Obsolete("TODO: No Se está usando using ni para la conexión ni para command (IDisposable)")>
+    <Obsolete("TODO: No Se está usando using para la conexión (IDisposable)")>
     Public Function GetReader(engine As EngineContext) As DbDataReader
         Dim sql = LoadStm.
             Source.
@@ -34,7 +36,7 @@ Public Class AddMissingColumnsAction
             ' SchemaOnly reads only column metadata, so no source rows are fetched. When the
             ' source has no query or no schema query, the result is Nothing and no SQL is run.
             Return engine.Connection.GetConnection.
-            DbCommand(sql).ExecuteReader(CommandBehavior.SchemaOnly)
+            ExecuteReader(sql, CommandBehavior.SchemaOnly)
         End If
         Return Nothing
     End Function
