@@ -13,8 +13,8 @@ Public Class AmazonKey
         ' A bucket that is Nothing, or has no Region, is rejected before any client is built.
         If bucket?.Region Is Nothing Then Throw New SydadexException(Language.Literals.BucketRegionMustBeSpecified)
 
-        ' Credentials below ignores this flag. It always builds basic credentials from the key
-        ' pair.
+        ' Credentials below honours this flag in the same way. It builds basic credentials from
+        ' the key pair only when anonymous access is off.
         If UseAnonymousAccess Then
             Return New Amazon.S3.AmazonS3Client(New Amazon.Runtime.AnonymousAWSCredentials, TelvoVio.ExtensionesDeString.ToRegionEndpoint(bucket.Region))
         Else
@@ -23,6 +23,7 @@ Public Class AmazonKey
     End Function
 
     Function Credentials() As Amazon.Runtime.AWSCredentials
+        If UseAnonymousAccess Then Return New Amazon.Runtime.AnonymousAWSCredentials
         Return New Amazon.Runtime.BasicAWSCredentials(Me.AccessKey, Me.SecretKey)
     End Function
 
