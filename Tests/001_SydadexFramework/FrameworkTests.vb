@@ -29,6 +29,13 @@ Public Class FrameworkTests
     End Sub
 
     <Fact>
+    Public Sub Bngml_CondicionConComparacion()
+        Dim doc As New Xml.XmlDocument()
+        doc.LoadXml("<ROOT><ITEM><N>1</N></ITEM><ITEM><N>3</N></ITEM></ROOT>")
+        Assert.Equal("1", New Bngml("{{ITEM}}¿¿N < 2??[[N]]|?|}").TransformarXML(doc))
+    End Sub
+
+    <Fact>
     Public Sub Criptografia_ZippedAndEncryptedTextComesBack()
         Dim texto = "<dsBingo><BI_ID><ULTIMO_ID>7</ULTIMO_ID></BI_ID></dsBingo>"
         Dim guardado = Criptografia.EncriptaBytes(Criptografia.Zip(texto))
