@@ -169,7 +169,9 @@ Public Class AmazonS3Bucket
     Public Function GetBytes(key As String) As Byte()
         ' Buffers the whole object in memory before returning.
         Dim memoryStream As MemoryStream = New MemoryStream()
-        GetStream(key).CopyTo(memoryStream)
+        Using stream = GetStream(key)
+            stream.CopyTo(memoryStream)
+        End Using
         Return memoryStream.ToArray()
     End Function
 
@@ -218,9 +220,10 @@ Public Class AmazonS3Bucket
             .BucketName = BucketName,
             .Prefix = key,
             .MaxKeys = 1}
-        ' Requests at most one key that starts with key. The result is True when any such key
-        ' exists, including keys below a prefix.
-        Return client.ListObjects(queryRequest).S3Objects.Count() = 1
+        ' Requests at most one key that starts with key. Keys are listed in order, so an exact key
+        ' comes first; the result is True for that key or a key below it as a folder (or the root).
+        Dim found = client.ListObjects(queryRequest).S3Objects.FirstOrDefault()?.Key
+        Return found IsNot Nothing AndAlso (String.IsNullOrEmpty(key) OrElse found = key OrElse found.StartsWith(key.TrimEnd("/"c) & "/"))
     End Function
 
     Public Function FilePermission(key As String) As AccessType
