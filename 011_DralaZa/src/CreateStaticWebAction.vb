@@ -255,7 +255,7 @@ Public Class CreateStaticWebAction
                     tx.AppendLine("# External links (images)")
                     tx.AppendLine()
                     For Each link In brokenImages.Distinct.OrderBy(Function(u) u.ToString)
-                        Dim count = brokenImages.Where(Function(u) u.ToString = link.ToString).Count
+                        Dim count = ExternalLinks.Where(Function(u) u.ToString = link.ToString).Count
                         tx.AppendLine($"- {link.ToString} ({count})")
                     Next
                 End If
