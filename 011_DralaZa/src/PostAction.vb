@@ -22,9 +22,10 @@ Public Class PostAction
 
     Protected Overrides Sub Invoke(engine As EngineContext, logger As SydadexLogger)
         GetAction.SetDefaultSecurityProtocol()
-        Dim client As WebClient = Me.WebClient
-        ' Content returns a JSON string or a form collection, depending on ContentType.
-        Me.Result = client.Upload(Me.Address, Me.Content(engine))
+        Using client As WebClient = Me.WebClient
+            ' Content returns a JSON string or a form collection, depending on ContentType.
+            Me.Result = client.Upload(Me.Address, Me.Content(engine))
+        End Using
         If Me.TransformJsonTo.NotIn(New OutputFormats() {0, 1}) Then
             ' For conversions, the raw reply is logged here, and the converted text is logged
             ' again below.
