@@ -72,6 +72,7 @@ Public Class RestoreDatabaseWithReplaceAction
 
             Return unzippedFile
         Else
+            If Source Is Nothing Then Throw New SydadexException(Language.Literals.SourceDirectoryNotSpecified)
             Dim bakToRestore = Source.LastBackupFile(Me)
 
             Dim file As FileInfo
