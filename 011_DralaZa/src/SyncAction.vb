@@ -68,15 +68,17 @@ Public MustInherit Class SyncAction
         Dim file = TempDirectory.GetTempFile(FileExtensions.cdbtxt)
         ' The snapshot is written only after every alteration has been applied. If a step throws,
         ' the old snapshot stays and the next run repeats the pending work.
-        file.WriteText(currentSnapshot.SydadexSerialize)
+        Try
+            file.WriteText(currentSnapshot.SydadexSerialize)
 
-        If Exists("DirectorySnapshot.txt", engine) Then
-            ' Removed first because uploading does not overwrite on every target.
-            DeleteOnTarget("DirectorySnapshot.txt", engine)
-        End If
-        UploadOnTarget(file, "DirectorySnapshot.txt", engine)
-
-        file.Delete()
+            If Exists("DirectorySnapshot.txt", engine) Then
+                ' Removed first because uploading does not overwrite on every target.
+                DeleteOnTarget("DirectorySnapshot.txt", engine)
+            End If
+            UploadOnTarget(file, "DirectorySnapshot.txt", engine)
+        Finally
+            file.Delete()
+        End Try
     End Sub
 
     Function GetTargetSnapshot(engine As EngineContext) As SnapshotDirectoryInfo
