@@ -23,7 +23,7 @@ Public Class SyncS3Action
         If Target.Path IsNot Nothing Then
             path = Target.Path.Combine(path)
         End If
-        request.Key = path
+        request.Key = path.ToWebSlashes
 
         ' The whole object is buffered in memory and then read as a string.
         Using response = engine.AmazonS3(Me.Target.Bucket).GetObject(request)
@@ -39,14 +39,14 @@ Public Class SyncS3Action
         If Target.Path IsNot Nothing Then
             path = Target.Path.Combine(path)
         End If
-        request.Key = path
+        request.Key = path.ToWebSlashes
 
         Try
-            ' A metadata request avoids downloading the body. Any exception, not only a missing
-            ' key, is reported as False.
+            ' A metadata request avoids downloading the body. Only a not-found response gives
+            ' False; other failures propagate.
             engine.AmazonS3(Me.Target.Bucket).GetObjectMetadata(request)
             Return True
-        Catch ex As Exception
+        Catch ex As Amazon.S3.AmazonS3Exception When ex.StatusCode = Net.HttpStatusCode.NotFound
             Return False
         End Try
     End Function
