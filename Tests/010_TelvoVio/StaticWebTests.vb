@@ -87,4 +87,13 @@ Public Class StaticWebTests
         Assert.Contains("**two**", markdown)
     End Sub
 
+    <Fact>
+    Public Sub RtfBuilder_KeepsParagraphsApartOuterListNumbersAndRules()
+        Dim md = "> one" & vbLf & ">" & vbLf & "> two" & vbLf & vbLf & "1. a" & vbLf & "   1. b" & vbLf & "2. c" & vbLf & vbLf & "---"
+        Dim rtf = TelvoVio.RtfBuilder.BuildWithImages(md, New DirectoryInfo(Path.GetTempPath())).Text
+        Assert.Contains("one\par two", rtf)
+        Assert.Contains("\ls1001\fi-360\li720 c", rtf)
+        Assert.DoesNotContain("<hr", rtf)
+    End Sub
+
 End Class
