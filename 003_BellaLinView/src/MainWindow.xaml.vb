@@ -171,6 +171,7 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
 
     Private Sub Window_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         RemoveHandler ObviDex.Dashboard.ImposibleAccederCatalogo, AddressOf OnDashboardCatalogInaccessible
+        RemoveHandler CommonConfiguration.ConfigurationChanged, AddressOf PanelAbrir.OnCommonConfigurationChanged
     End Sub
 
 #Region "IControlWithCatalogView Support"

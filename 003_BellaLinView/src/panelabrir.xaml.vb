@@ -55,7 +55,7 @@ Partial Public Class PanelAbrir
         PanelGlobalOptions.Show(PanelGlobalOptionsViews.RegisteredServers)
     End Sub
 
-    Private Sub OnCommonConfigurationChanged()
+    Friend Sub OnCommonConfigurationChanged(sender As Object, e As EventArgs)
         RegisteredServers = Config.Common.Servers
         NotifySomePropertiesMightHaveChanged()
     End Sub
