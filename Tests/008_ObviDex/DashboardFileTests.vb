@@ -202,4 +202,25 @@ Public Class DashboardFileTests
         Assert.Equal("Ventas", panel.Consulta.Catalog.Name)
     End Sub
 
+    ''' <summary>
+    ''' A dashboard whose catalog file can't be read asks, through ImposibleAccederCatalogo, for another
+    ''' catalog (BellaLin's MainWindow: ChangeCatalog sets CatalogLocation); the catalog chosen is read
+    ''' and loaded.
+    ''' </summary>
+    <Fact>
+    Public Sub Catalogo_OfAnUnreadableCatalogFile_LoadsTheCatalogChosenWhenAsked()
+        Dim badFile = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".cat"))
+        IO.File.WriteAllText(badFile.FullName, "Ventas")
+        Dim catalogFile = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".cat"))
+        IO.File.WriteAllText(catalogFile.FullName, New CommonCatalog With {.Name = "Ventas"}.SydadexSerialize())
+        Dim dashboard As New Dashboard(badFile)
+        Dim handler As Dashboard.ImposibleAccederCatalogoEventHandler = Sub(d, m) d.CatalogLocation = catalogFile.ToFileLocation
+        AddHandler Dashboard.ImposibleAccederCatalogo, handler
+        Try
+            Assert.Equal("Ventas", dashboard.Catalogo.Name)
+        Finally
+            RemoveHandler Dashboard.ImposibleAccederCatalogo, handler
+        End Try
+    End Sub
+
 End Class
