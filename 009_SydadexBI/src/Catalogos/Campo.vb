@@ -249,10 +249,10 @@ Namespace Catalogos
         Get
             Dim td As TipoDato = Me.TipoDato
             If td IsNot Nothing Then
-                ' For example, with CharLongitud 10 and Precision 2 this gives Nombre(10,2).
+                ' For example, with Precision 18 and Escala 2 this gives Nombre(18,2).
                 ' Invariant formatting keeps culture digit separators out of the text.
-                If td.TieneNumPrecision And td.TieneCharLongitud Then
-                    Return td.Nombre & "(" & Me.CharLongitud.ToStringInvariant & "," & Me.Precision.ToStringInvariant & ")"
+                If td.TieneNumPrecision And td.TieneNumEscala Then
+                    Return td.Nombre & "(" & Me.Precision.ToStringInvariant & "," & Me.Escala.ToStringInvariant & ")"
                 ElseIf td.TieneNumPrecision Then
                     Return td.Nombre & "(" & Me.Precision.ToStringInvariant & ")"
                 ElseIf td.TieneCharLongitud Then
