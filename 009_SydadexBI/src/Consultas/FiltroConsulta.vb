@@ -570,11 +570,8 @@ Namespace Consultas
 
                 ElseIf h.Tipo = TiposBase.Campo Then
 
-                    ' Si se arrastra a un campo (Tabla) no nulo, se comprueba que pertence a este catálogo
-                    Dim nC As Campo = h
-                    ' A field is accepted only when its table belongs to this collection's
-                    ' catalog.
-                    res = nC.Tabla.Catalogo Is FiltrosConsultas.Catalogo
+                    ' ElementoDrop creates filters from objects only, so a field is not accepted.
+                    res = False
 
                 End If
 
