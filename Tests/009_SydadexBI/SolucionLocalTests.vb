@@ -93,6 +93,66 @@ Namespace SydadexBI
             campo.EsPK = True
             Assert.Equal(New Drawing.Size(16, 16), Campo.IcoCampoPK16().Size)
         End Sub
+
+        <Fact>
+        Public Sub RenombrarUnAliasNoCambiaLosAliasQueAcabanIgual()
+            Dim rel As Relacion = Nothing
+            Dim repo = NuevaSolucionConCatalogo(rel)
+            rel.Tabla1.NombreAlias = "PC"
+            rel.Tabla2.NombreAlias = "C"
+            rel.AutoWhere = False
+            rel.ClausulaWhere = "PC.ID_CLIENTE = C.ID_CLIENTE"
+
+            rel.Tabla2.RenombrarAlias("CLI")
+
+            Assert.Equal("PC.ID_CLIENTE = CLI.ID_CLIENTE", rel.ClausulaWhere)
+        End Sub
+
+        <Fact>
+        Public Sub UnaRelacionSinTablaDestinoNoImpideLlegarPorOtra()
+            Dim rel As Relacion = Nothing
+            Dim repo = NuevaSolucionConCatalogo(rel)
+            Dim cat = repo.Catalogos.Single
+            Dim pedidos = rel.Tabla1, clientes = rel.Tabla2
+            rel.EliminaElemento()
+            cat.Relaciones.NuevaRelacion(pedidos, Nothing)
+            cat.Relaciones.NuevaRelacion(pedidos, clientes)
+
+            Assert.True(pedidos.SePuedeLlegarA(clientes))
+        End Sub
+
+        <Fact>
+        Public Sub PegarUnaTablaEnUnaSolucionReabiertaConservaSusTablas()
+            Dim rel As Relacion = Nothing
+            Dim repo = NuevaSolucionConCatalogo(rel)
+            Dim fichero = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".bi")
+            Try
+                repo.FileNameLocal = fichero
+                repo.GuardarCambios(repo)
+                Dim tablas = Repo.AbrirRepoLocal(fichero).Catalogos.Single.Tablas
+
+                tablas.Pegar(rel.Tabla2)
+
+                Assert.Equal({"CLIENTES", "CLIENTES", "PEDIDOS"}, tablas.Hijos.Cast(Of Tabla).Select(Function(t) t.NombreTabla).OrderBy(Function(n) n).ToArray)
+            Finally
+                File.Delete(fichero)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub UnCampoDecimalMuestraSuPrecisionYSuEscala()
+            Dim rel As Relacion = Nothing
+            Dim repo = NuevaSolucionConCatalogo(rel)
+            Dim tipo = repo.Tecnologias.Buscar("ODBC").TiposDatos.NuevoTipo("numeric")
+            tipo.TieneNumPrecision = True
+            tipo.TieneNumEscala = True
+            Dim campo = rel.Tabla1.Campos.Hijos.Cast(Of Campo).First
+            campo.TipoDato = tipo
+            campo.Precision = 18
+            campo.Escala = 2
+
+            Assert.Equal("numeric(18,2)", campo.TipoDatoDBCompleto)
+        End Sub
     End Class
 
 End Namespace
