@@ -115,7 +115,7 @@ Public Module ExtensionesDeNameValueCollection
             Return JsonConverter.Convert(nvc("json"))
         End If
         Dim result As New StringDictionary(Of Object)
-        For Each key In nvc.AllKeys
+        For Each key In nvc.AllKeys.SkipNulls
             result.Add(key, nvc(key))
         Next
         Return result
