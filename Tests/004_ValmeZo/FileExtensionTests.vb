@@ -13,4 +13,18 @@ Public Class FileExtensionTests
         Assert.Equal(FileExtensions.Unknown, New FileInfo("notes.xyz").FileExtension)
     End Sub
 
+    <Fact>
+    Public Sub CopyOrMoveOntoItsOwnPath_KeepsTheFile()
+        Dim file As New FileInfo(Path.Combine(Path.GetTempPath(), "valmezo-" & Guid.NewGuid.ToString("N") & ".txt"))
+        IO.File.WriteAllText(file.FullName, "data")
+        Try
+            file.CopyToFile(New FileInfo(file.FullName))
+            file.MoveToFile(New FileInfo(file.FullName))
+
+            Assert.Equal("data", IO.File.ReadAllText(file.FullName))
+        Finally
+            file.Delete()
+        End Try
+    End Sub
+
 End Class

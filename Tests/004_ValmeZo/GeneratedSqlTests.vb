@@ -1,0 +1,31 @@
+Imports Sydadex.Sql
+Imports ValmeZo
+Imports Xunit
+
+''' <summary>The SQL that the library writes for a row's change and for a query.</summary>
+Public Class GeneratedSqlTests
+
+    <Fact>
+    Public Sub UpdateOfARowWhoseKeyWasEdited_FindsTheRowByItsStoredKey()
+        Dim table As New DataTable("Orders")
+        table.Columns.Add("Id", GetType(Integer))
+        table.Columns.Add("Customer", GetType(String))
+        table.PrimaryKey = {table.Columns("Id")}
+        Dim row = table.Rows.Add(1, "Ann")
+        table.AcceptChanges()
+        row("Id") = 2
+
+        Assert.EndsWith("WHERE [Id]=1", row.DataAdapterSentence(SqlDialect.SQLServer))
+    End Sub
+
+    <Fact>
+    Public Sub QueryOfDistinctRows_SelectsDistinct()
+        Dim query As New Query With {.IsSelectDistinct = True}
+        Dim column = query.NewColumn()
+        column.Alias = "N"
+        query.Columns.Add(column)
+
+        Assert.StartsWith("SELECT DISTINCT", query.SydadexSqlSinGuids())
+    End Sub
+
+End Class
