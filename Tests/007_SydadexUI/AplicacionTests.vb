@@ -33,5 +33,27 @@ Namespace SydadexUI
                 Assert.Same(cat, ap.Catalogo)
             End Using
         End Sub
+
+        <Fact>
+        Public Sub LasColumnasDeEntradaMarcadasSeConservanAlVolverALasAcciones()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = r.Catalogos.NuevoCatalogoRolap()
+            frmDesktop.InicializarUI(r)
+            Dim panel = ap.Informes.NuevoInforme().PanelesBase().First
+            Dim columna = panel.ConsultaPrincipal.ObjetosConsulta.NuevoObjetoConsulta(ap.Catalogo.Objetos.NuevoObjeto(Sydadex.BI.Catalogos.TiposObjetos.ObjetoDimension))
+            Using frm As New Sydadex.UI.Aplicaciones.FrmPanelBase(panel), host As New Form
+                host.Controls.Add(frm)
+                host.Show()
+                ' The user checks the column on the actions page, looks at the advanced page and comes back.
+                frm.tabPages1.SelectedPage = frm.TabAcciones
+                frm.KryptonCheckedListBoxDataInput.SetItemChecked(0, True)
+                frm.tabPages1.SelectedPage = frm.TabAvanzado
+                frm.tabPages1.SelectedPage = frm.TabAcciones
+                Assert.True(frm.KryptonCheckedListBoxDataInput.GetItemChecked(0))
+                Assert.True(frm.Aceptar())
+                Assert.True(columna.EsDataInput)
+            End Using
+        End Sub
     End Class
 End Namespace

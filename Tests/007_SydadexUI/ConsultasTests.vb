@@ -46,5 +46,34 @@ Namespace SydadexUI
                 Assert.False(frm.Test())
             End Using
         End Sub
+
+        <Fact>
+        Public Sub UnaColumnaNuevaSaleUnaSolaVezEnLaListaDeLaConsulta()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            frmDesktop.InicializarUI(r)
+            Dim consulta = cat.Consultas.NuevaConsulta
+            ' As the panel's properties do: the catalog is chosen before the dialog is shown.
+            Using frm As New Sydadex.UI.Consultas.FrmConsulta(consulta), host As New Form
+                frm.SeleccionarCatalogo(cat)
+                host.Controls.Add(frm)
+                host.Show()
+                consulta.ObjetosConsulta.ElementoDrop(cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoDimension))
+                Assert.Equal(1, frm.KryptonListBoxObjetosConsulta.Items.Count)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub UnaColumnaBooleanaSinValorSigueSinMarcarAlCambiarSuTextoNulo()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            frmDesktop.InicializarUI(r)
+            Dim objeto = cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoDimension)
+            objeto.TipoDato = TiposDatoBNG.Booleano
+            Dim columna = cat.Consultas.NuevaConsulta.ObjetosConsulta.NuevoObjetoConsulta(objeto)
+            Dim estilo = CType(columna.UI, Sydadex.UI.Consultas.UIObjetoConsulta).CellStyle()
+            columna.TextoValorNulo = "(vacío)"
+            Assert.Equal(False, estilo.NullValue)
+        End Sub
     End Class
 End Namespace
