@@ -482,7 +482,7 @@ Partial Friend Class ucDataGrid
                 If hti.Type <> DataGridViewHitTestType.None Then
                     Dim ci As Integer = hti.ColumnIndex
                     If ci = -1 Then ci = 0
-                    Dim dest = PanelBase.ConsultaPrincipal.ObjetosConsulta(ci + 1 - 1)
+                    Dim dest = CType(DataGridView1.Columns(ci).Tag, ucDataGridColumn).ObjetoConsulta
                     o.MoverDespuesDe(dest)
                     RaiseEvent EstructuraCambiada(Me)
                 End If
