@@ -174,11 +174,12 @@ Friend Class FrmUsuario
             If frmSLDAP.PathSeleccionado <> "" Then
                 Me.Path = frmSLDAP.PathSeleccionado
 
-                Dim user As New Comun.UsuarioAD(frmSLDAP.PathSeleccionado)
-                ' The name is replaced by the directory logon name, so the duplicate check in
-                ' Aceptar applies to it.
-                txtNombre.Text = user.UsuarioLogOn
-                Me.EsGrupoDirectorio = user.EsGrupo
+                Using user As New Comun.UsuarioAD(frmSLDAP.PathSeleccionado)
+                    ' The name is replaced by the directory logon name, so the duplicate check in
+                    ' Aceptar applies to it.
+                    txtNombre.Text = user.UsuarioLogOn
+                    Me.EsGrupoDirectorio = user.EsGrupo
+                End Using
             End If
         End Using
 
