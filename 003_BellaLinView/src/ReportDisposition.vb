@@ -181,11 +181,9 @@ Public Class ReportDisposition : Inherits Control : Implements IPrintableWithCus
             If firstSheet.Paneles.Count = 0 Then
                 SheetViewOf(firstSheet).NuevoPanel()
             End If
-            OnSelectedItemChanged()
-        Else
-            ' With no report, this clears SelectedPanelView.
-            OnSelectedItemChanged()
         End If
+        ' This loads the selected sheet's content; with no report, it clears SelectedPanelView.
+        OnSelectedItemChanged()
     End Sub
 
     Public Sub NewSheet()

@@ -34,12 +34,7 @@ Public Class Conexion
     End Sub
 
     Public Function EjecutarSentencia(sentencia As String) As Integer
-
-        Dim iRowsAffected As Integer
-        Using cmd = DbCommand(sentencia)
-            iRowsAffected = cmd.ExecuteNonQuery
-        End Using
-        Return iRowsAffected
+        Return ExecuteNonQuery(sentencia)
     End Function
 
     Public Function GetSchemaTables() As DataTable

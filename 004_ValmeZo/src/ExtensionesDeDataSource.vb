@@ -269,9 +269,7 @@ Public Module ExtensionesDeDataSource
     <Extension> Function GetSchemaReader(ds As IDataSource, sql As String) As DbDataReader
         Dim con = ds.GetConnection
         Try
-            Using cmd = con.DbCommand(sql)
-                Return cmd.ExecuteReader(CommandBehavior.SchemaOnly Or CommandBehavior.CloseConnection)
-            End Using
+            Return con.ExecuteReader(sql, CommandBehavior.SchemaOnly Or CommandBehavior.CloseConnection)
         Catch
             con.Dispose()
             Throw
