@@ -102,15 +102,16 @@ Public Class BulkInsertTableAction : Inherits EngineAction
 
                 ' A BulkCopyTimeout of 0 means no time limit. SqlBulkCopy opens its own connection
                 ' from the connection string.
-                Dim bulkCopy As New SqlBulkCopy(conexion.ActualConnectionString, SqlBulkCopyOptions.Default) With {.BulkCopyTimeout = 0}
+                Using bulkCopy As New SqlBulkCopy(conexion.ActualConnectionString, SqlBulkCopyOptions.Default) With {.BulkCopyTimeout = 0}
 
-                ' Columns are matched by alias on both sides; once mappings exist, source columns
-                ' left unmapped are not copied.
-                For Each column In Me.Data.Columns
-                    bulkCopy.ColumnMappings.Add(column.Alias, column.Alias)
-                Next
-                bulkCopy.DestinationTableName = TargetTable.FullName
-                bulkCopy.WriteToServer(reader)
+                    ' Columns are matched by alias on both sides; once mappings exist, source columns
+                    ' left unmapped are not copied.
+                    For Each column In Me.Data.Columns
+                        bulkCopy.ColumnMappings.Add(column.Alias, column.Alias)
+                    Next
+                    bulkCopy.DestinationTableName = TargetTable.FullName
+                    bulkCopy.WriteToServer(reader)
+                End Using
             End Using
         End Using
         logger.WriteLine(String.Format(Language.Literals.PerformedBulkInsertOnParameter, TargetTable.FullName))
