@@ -132,17 +132,18 @@ Public Class BulkOdbcTableAction : Inherits EngineAction
                         Dim action As New CreateTableIfNotExistsAction(conexion, reader, TargetTableName.ToIdentifier)
                         engine.Execute(action)
                     End If
-                    Dim bulkCopy As New SqlBulkCopy(conexion.ActualConnectionString, SqlBulkCopyOptions.Default)
-                    bulkCopy.BulkCopyTimeout = 0
-                    ' With no column mappings, SqlBulkCopy matches source and target columns by
-                    ' position.
-                    bulkCopy.DestinationTableName = TargetTableName
-                    bulkCopy.WriteToServer(reader)
-                    'Informar del número de registros insertados BUGCRONO-60
-                    Dim counter = bulkCopy.GetType().GetField("_rowsCopied", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.GetField).GetValue(bulkCopy)
-                    ' The count comes from the private _rowsCopied field, read after WriteToServer
-                    ' has finished.
-                    logger.WriteLine(String.Format(Language.Literals.PerformedBulkInsertonParameterParenthesesParameterReadRecords, TargetTableName, counter))
+                    Using bulkCopy As New SqlBulkCopy(conexion.ActualConnectionString, SqlBulkCopyOptions.Default)
+                        bulkCopy.BulkCopyTimeout = 0
+                        ' With no column mappings, SqlBulkCopy matches source and target columns by
+                        ' position.
+                        bulkCopy.DestinationTableName = TargetTableName
+                        bulkCopy.WriteToServer(reader)
+                        'Informar del número de registros insertados BUGCRONO-60
+                        Dim counter = bulkCopy.GetType().GetField("_rowsCopied", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.GetField).GetValue(bulkCopy)
+                        ' The count comes from the private _rowsCopied field, read after WriteToServer
+                        ' has finished.
+                        logger.WriteLine(String.Format(Language.Literals.PerformedBulkInsertonParameterParenthesesParameterReadRecords, TargetTableName, counter))
+                    End Using
                 End Using
             End Using
         End Using
