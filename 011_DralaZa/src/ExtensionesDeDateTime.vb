@@ -14,7 +14,7 @@ Public Module ExtensionesDeDateTime
 
     <Runtime.CompilerServices.Extension>
     Public Function Milisegundos(t As Date) As Integer
-        Return Date.Now.Subtract(t).Milliseconds
+        Return CInt(Date.Now.Subtract(t).TotalMilliseconds)
     End Function
 
 End Module
