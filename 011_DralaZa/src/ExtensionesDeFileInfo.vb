@@ -202,13 +202,19 @@ Public Module ExtensionesDeFileInfo
             ' file.
             Dim tempFile = TempDirectory.GetTempFile(FileExtensions.xml)
 
-            tempFile.ExtractFromZip(file)
+            Try
 
-            Dim ds = tempFile.ReadDataset()
+                tempFile.ExtractFromZip(file)
 
-            tempFile.DeleteIfExists()
+                Dim ds = tempFile.ReadDataset()
 
-            Return ds
+                Return ds
+
+            Finally
+
+                tempFile.DeleteIfExists()
+
+            End Try
 
         Else
 
@@ -230,6 +236,8 @@ Public Module ExtensionesDeFileInfo
 
     <Extension()>
     Public Sub CreateZipArchive(zipFile As FileInfo, files As IEnumerable(Of FileInfo))
+
+        zipFile.DeleteIfExists()
 
         Using archive = CreateZipArchive(zipFile)
 
@@ -370,23 +378,29 @@ Public Module ExtensionesDeFileInfo
 
         Dim tempFolder = file.Directory.CreateTempDirectory()
 
-        file.UnzipInto(tempFolder)
+        Try
 
-        ' Only the lib/net45 folder of the package is copied; other frameworks and files are
-        ' ignored.
-        Dim libFolder = tempFolder.CombineDirectory("lib/net45")
+            file.UnzipInto(tempFolder)
 
-        If Not libFolder.Exists Then
+            ' Only the lib/net45 folder of the package is copied; other frameworks and files are
+            ' ignored.
+            Dim libFolder = tempFolder.CombineDirectory("lib/net45")
 
-            Throw New SydadexException(
-            String.Format(
-               Literals.TheNugetPackageNotHasExpectedContentParameterBetweenParentheses, file.Name))
+            If Not libFolder.Exists Then
 
-        End If
+                Throw New SydadexException(
+                String.Format(
+                   Literals.TheNugetPackageNotHasExpectedContentParameterBetweenParentheses, file.Name))
 
-        libFolder.CopyOverwrittingTo([out])
+            End If
 
-        tempFolder.DeleteIfExists()
+            libFolder.CopyOverwrittingTo([out])
+
+        Finally
+
+            tempFolder.DeleteIfExists()
+
+        End Try
 
     End Sub
 
