@@ -36,7 +36,7 @@ Public Module ExtensionesDeFileLocation
     Public Sub WritePublicText(location As IFileLocation, text As String, engine As EngineContext)
         ' Text is stored as UTF-8 with a byte order mark.
         Dim bytes = text.GetBytesUTF8WithBom()
-        location.Cast(Of AmazonS3FileLocation)().WritePublicBytes(bytes, engine)
+        location.WritePublicBytes(bytes, engine)
     End Sub
 
     <Extension()>
