@@ -9,9 +9,10 @@ Public Module ExtensionesDeXDocument
     <System.Runtime.CompilerServices.Extension()>
     Public Function SignXML(xdoc As XDocument, clavePrivada As XElement) As XmlDocument
         ' The key XML must carry the private parameters, or signing fails.
-        Dim key = New RSACryptoServiceProvider
-        key.FromXmlString(clavePrivada.ToString)
-        Return SignXML(xdoc.ToXmlDocument, key)
+        Using key = New RSACryptoServiceProvider
+            key.FromXmlString(clavePrivada.ToString)
+            Return SignXML(xdoc.ToXmlDocument, key)
+        End Using
     End Function
 
     Private Function SignXML(xmldoc As XmlDocument, ClavePrivada As RSACryptoServiceProvider) As XmlDocument
@@ -38,17 +39,18 @@ Public Module ExtensionesDeXDocument
 
     <System.Runtime.CompilerServices.Extension()>
     Public Function IsSigned(xmldoc As XmlDocument, clavePublica As XElement) As Boolean
-        Dim key = New RSACryptoServiceProvider()
-        key.FromXmlString(clavePublica.ToString)
-        Dim signedXml = New SignedXml(xmldoc)
-        '<Signature> </Signature>
-        Dim signature As XmlNode = xmldoc.GetElementsByTagName("Signature", "http://www.w3.org/2000/09/xmldsig#").Item(0)
-        If signature IsNot Nothing Then
-            signedXml.LoadXml(signature)
-            Return signedXml.CheckSignature(key)
-        End If
-        ' A document with no signature counts as unsigned.
-        Return False
+        Using key = New RSACryptoServiceProvider()
+            key.FromXmlString(clavePublica.ToString)
+            Dim signedXml = New SignedXml(xmldoc)
+            '<Signature> </Signature>
+            Dim signature As XmlNode = xmldoc.GetElementsByTagName("Signature", "http://www.w3.org/2000/09/xmldsig#").Item(0)
+            If signature IsNot Nothing Then
+                signedXml.LoadXml(signature)
+                Return signedXml.CheckSignature(key)
+            End If
+            ' A document with no signature counts as unsigned.
+            Return False
+        End Using
     End Function
 
     ''' <summary>
