@@ -30,7 +30,7 @@ Public Class GetAction
         If Me.ServiceParameters IsNot Nothing Then
             Return AddServiceParameters(url, Me.ServiceParameters, engine)
         ElseIf Me.Parameters IsNot Nothing Then
-            Return String.Concat(url, "?", Parameters.UrlEncoded).ToUri
+            Return String.Concat(url, If(String.IsNullOrEmpty(url.Query), "?", "&"), Parameters.UrlEncoded).ToUri
         Else
             Return url
         End If
@@ -53,7 +53,7 @@ Public Class GetAction
             Me.Result = bytes.GetString
         End Using
 
-        logger.WriteLine(String.Format(Language.Literals.DownloadedParameterBytesParenthesesParameterMilliseconds, bytes.Count, Date.Now.Subtract(antes).Milliseconds))
+        logger.WriteLine(String.Format(Language.Literals.DownloadedParameterBytesParenthesesParameterMilliseconds, bytes.Count, CLng(Date.Now.Subtract(antes).TotalMilliseconds)))
         ' Formats 0 and 1 keep the reply as raw text. Any other format parses it as JSON into XML.
         ' Xml keeps that XML text, and the others infer a dataset and return the
         ' dataset's XML.
