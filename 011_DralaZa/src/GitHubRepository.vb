@@ -99,6 +99,7 @@ Public Class GitHubRepository
             dbissue.Id = issue.Id
             dbissue.Locked = issue.Locked
             dbissue.IssueState = issue.State.ToString()
+            dbissue.IsOpen = issue.State = ItemState.Open
             dbissue.Url = issue.Url
 
             For Each lab In issue.Labels
