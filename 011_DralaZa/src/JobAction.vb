@@ -46,6 +46,7 @@ Public Class JobAction
 
         logger.WriteLine(String.Empty)
 
+        IsError = False
         Try
             MyBase.SubActions.EmptyIfNull.Execute(engine)
         Catch ex As Exception
