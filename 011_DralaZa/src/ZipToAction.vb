@@ -14,10 +14,10 @@ Public Class ZipToAction
         ' Source is checked before Target is touched, so a missing source leaves an existing
         ' target intact.
         Source.VerifyExistence
+        If Not Target.IsZip Then Throw New SydadexException(Language.Literals.TheFileMustHaveZipExtension)
         Target.DeleteIfExists
         ' The target folder is created so that archive creation has somewhere to write.
         Target.Directory.CreateIfNotExists
-        If Not Target.IsZip Then Throw New SydadexException(Language.Literals.TheFileMustHaveZipExtension)
         Target.CreateZipArchive({Source})
     End Sub
 
