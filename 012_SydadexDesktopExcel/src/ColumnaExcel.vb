@@ -105,7 +105,7 @@ Friend Class ColumnaExcel
                 ' hay nombre de columna en la primera fila blanco
                 Return Me.Celda.Cells(0, 1).Value
             ElseIf Not ColumnaRow.IsNOMBRENull Then
-                Return ObjetoConsulta.Nombre
+                Return ColumnaRow.NOMBRE
 
             Else : Return "sin_nombre"
             End If
@@ -190,8 +190,6 @@ Friend Class ColumnaExcel
                 Else
                     BoxBI.MensajeCritico(String.Format("No se ha encontrado el objeto '{0}' en el catálogo", ColumnaRow.NOMBRE))
                 End If
-
-                catCons.Objetos.BuscarObjeto(ColumnaRow.NOMBRE)
             End If
 
             Return obj
@@ -262,14 +260,21 @@ Friend Class ColumnaExcel
     End Sub
 
     Public Sub MemorizarValoresIniciales()
-        Me.ArrayValoresIniciales = Me.Rango().Value
+        Me.ArrayValoresIniciales = ValoresComoArray(Me.Rango().Value)
         Me.ValorPrimeraFila = Me.Celda.Formula
         Me.HaCambiadoPrimeraFila = False
     End Sub
 
     Public Sub MemorizarNuevosValores()
-        Me.ArrayValores = Me.Rango().Value
+        Me.ArrayValores = ValoresComoArray(Me.Rango().Value)
     End Sub
+
+    Private Function ValoresComoArray(ByVal v As Object) As Array
+        If TypeOf v Is Array Then Return CType(v, Array)
+        Dim a As Array = Array.CreateInstance(GetType(Object), New Integer() {1, 1}, New Integer() {1, 1})
+        a.SetValue(v, 1, 1)
+        Return a
+    End Function
 
     Public Function ValorOriginal(ByVal nreg As Integer) As Object
 
