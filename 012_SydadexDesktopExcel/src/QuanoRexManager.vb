@@ -19,8 +19,8 @@ Public Class QuanoRexManager
     Private Assembly As System.Reflection.Assembly
     Private Silencioso As Boolean
     ''' <summary>
-    ''' Holds one MetaHoja per workbook. It is filled by Conectar and emptied by Desconectar; a
-    ''' workbook that is not in it counts as not connected.
+    ''' Holds one MetaHoja per workbook. It is filled by Conectar and emptied by Desconectar or when
+    ''' the workbook closes; a workbook that is not in it counts as not connected.
     ''' </summary>
     Private DicMetaHojas As New Generic.Dictionary(Of Microsoft.Office.Interop.Excel.Workbook, MetaHoja)
 
@@ -628,6 +628,10 @@ Public Class QuanoRexManager
     ''' Raised before the workbook closes; Cancel is left unchanged, so the close goes ahead.
     ''' </summary>
     Private Sub Application_WorkbookBeforeClose(ByVal Wb As Microsoft.Office.Interop.Excel.Workbook, ByRef Cancel As Boolean) Handles Application.WorkbookBeforeClose
+        If Wb IsNot Nothing AndAlso DicMetaHojas.ContainsKey(Wb) Then
+            DicMetaHojas(Wb).Repo.CerrarSesion()
+            DicMetaHojas.Remove(Wb)
+        End If
         RaiseEvent WorkbookActivate(Me, SydadexEmptyEventArgs.Empty)
     End Sub
 
