@@ -179,7 +179,7 @@ Imports Sydadex.BI.Catalogos
             If value Is _Accion Then Exit Property
             ' The old parameter editors are removed before the new action's are built. This keeps
             ' stale parameters from being saved by Aceptar.
-            PanelParametros.Controls.Clear()
+            LimpiarPanel(PanelParametros)
             lblParametros.Enabled = False
             _Accion = value
 
@@ -210,7 +210,7 @@ Imports Sydadex.BI.Catalogos
         End Get
         Set(ByVal value As BI.Catalogos.Accion)
             If value Is _Preaccion Then Exit Property
-            PanelPreparametros.Controls.Clear()
+            LimpiarPanel(PanelPreparametros)
             lblPreparametros.Enabled = False
             _Preaccion = value
             If value Is Nothing Then
@@ -237,7 +237,7 @@ Imports Sydadex.BI.Catalogos
         End Get
         Set(ByVal value As BI.Catalogos.Accion)
             If value Is _Postaccion Then Exit Property
-            PanelPostParametros.Controls.Clear()
+            LimpiarPanel(PanelPostParametros)
             lblPostparametros.Enabled = False
             _Postaccion = value
             If value Is Nothing Then
@@ -256,6 +256,18 @@ Imports Sydadex.BI.Catalogos
             End If
         End Set
     End Property
+
+    ''' <summary>
+    ''' Removes the parameter editors from a panel and disposes them.
+    ''' </summary>
+    Private Shared Sub LimpiarPanel(panel As Control)
+        Dim ctrls(panel.Controls.Count - 1) As Control
+        panel.Controls.CopyTo(ctrls, 0)
+        panel.Controls.Clear()
+        For Each ctrl As Control In ctrls
+            ctrl.Dispose()
+        Next
+    End Sub
 
     Private Sub btnCatalogo_Click(sender As System.Object, e As System.EventArgs) Handles btnCatalogo.Click
         ' The current catalogue is passed in so the selector opens on it.
