@@ -15,8 +15,15 @@ Public Class ExcelReader
         Me.File = fi
         Me.Header = header
         ' Only the first sheet of the workbook is read.
-        Dim qhdr As Worksheet = CType(New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(fi.FullName).Sheets(1), Worksheet)
-        Me.HeaderRange = qhdr.Range(header)
+        Dim app As New Microsoft.Office.Interop.Excel.Application()
+        Try
+            Dim qhdr As Worksheet = CType(app.Workbooks.Open(fi.FullName).Sheets(1), Worksheet)
+            Me.HeaderRange = qhdr.Range(header)
+        Catch
+            app.Workbooks.Close()
+            app.Quit()
+            Throw
+        End Try
     End Sub
 
     Public Function RowsCount() As Integer
@@ -57,8 +64,9 @@ Public Class ExcelReader
     End Function
 
     Public Sub close()
-        ' Closes every workbook of the Excel instance the constructor started.
+        ' Closes every workbook of the Excel instance the constructor started, then quits it.
         HeaderRange.Application.Workbooks.Close()
+        HeaderRange.Application.Quit()
     End Sub
 
     Iterator Function ColumnNames() As IEnumerable(Of String)
