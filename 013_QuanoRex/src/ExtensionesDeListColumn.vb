@@ -50,7 +50,7 @@ Module ExtensionesDeListColumn
 					value1 = f.Criteria1
 					' A criterion such as "=Madrid" becomes {"Madrid"}, the array form that
 					' xlFilterValues expects.
-					If TypeOf value1 Is String AndAlso value1.ToString.StartsWith("=") Then value1 = New String() {value1.ToString.Substring(1)}
+					If TypeOf value1 Is String AndAlso value1.ToString.StartsWith("=") AndAlso (f.Operator = 0 OrElse f.Operator = XlAutoFilterOperator.xlFilterValues) Then value1 = New String() {value1.ToString.Substring(1)}
 				Catch
 					value1 = Nothing
 				End Try
