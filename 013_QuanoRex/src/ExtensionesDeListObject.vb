@@ -95,6 +95,7 @@ Module ExtensionesDeListObject
     Public Sub UpdateTable(table As ListObject, engine As EngineContext)
         If EsSydadexConsulta(table) Then
             Dim query = SydadexConsulta(table)
+            If query Is Nothing Then Return
             Dim catalogWithLocation = QuanoRexController.GetCatalogWithLocation(query.Catalog)
             ' Falls back to the catalog location stored in the table's map when the controller
             ' has no entry for this catalog.
@@ -111,12 +112,11 @@ Module ExtensionesDeListObject
     End Sub
 
     ''' <summary>
-    ''' Returns the active workbook, which is the table's own workbook only while that workbook
-    ''' is active.
+    ''' Returns the table's own workbook, whichever workbook is active.
     ''' </summary>
     <Extension>
     Public Function Workbook(table As ListObject) As Workbook
-        Return table.Application.ActiveWorkbook
+        Return DirectCast(table.Range.Worksheet.Parent, Workbook)
     End Function
 
     ''' <summary>
@@ -130,6 +130,7 @@ Module ExtensionesDeListObject
         For index As Integer = 1 To lo.HeaderRowRange.Cells.Count
             dt.Columns.Add(lo.HeaderRowRange.ValueAt(1, index), lo.GetColumnType(index))
         Next
+        If lo.DataBodyRange Is Nothing Then Return dt
         For fila = 1 To lo.DataBodyRange.Rows.Count
             Dim row = dt.NewRow
             Dim isEmptyRow = True
@@ -158,6 +159,7 @@ Module ExtensionesDeListObject
     ''' </summary>
     <Extension>
     Public Function GetColumnType(lo As ListObject, columnIndex As Integer) As Type
+        If lo.DataBodyRange Is Nothing Then Return GetType(String)
         For row = 1 To lo.DataBodyRange.Rows.Count
             Dim value = lo.DataBodyRange.ValueAt(row, columnIndex)
             If value?.ToString.IsNotNullOrEmpty Then
