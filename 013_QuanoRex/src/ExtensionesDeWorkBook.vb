@@ -168,11 +168,10 @@ Public Module ExtensionesDeWorkBook
 
     ' The new part is added before the cleanup so the workbook always keeps one configuration
     ' part.
-    wb.CustomXMLParts.Add(GenerateQuanoRexConfigurationCustomXml(wb, config))
+    Dim added = wb.CustomXMLParts.Add(GenerateQuanoRexConfigurationCustomXml(wb, config))
 
-    ' Skip(1) keeps the newest part, which should be the one just added, and deletes all older
-    ' ones.
-    Dim parts = QuanoRexConfigCustomXMLParts(wb).Skip(1).ToList
+    ' Only the part just added is kept; every other configuration part is deleted.
+    Dim parts = QuanoRexConfigCustomXMLParts(wb).Where(Function(p) p.Id <> added.Id).ToList
     For Each p In parts
       p.Delete()
     Next
