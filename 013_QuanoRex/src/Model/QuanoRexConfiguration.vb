@@ -58,11 +58,10 @@ Public Class QuanoRexConfiguration
                        Where queryNode.BaseName = "ExcelQuery"
                        Select New ExcelQuery(wb, queryNode)).ToList()
         Else
-            ' Without a saved "Queries" node, queries are rebuilt from the workbook bindings. This
-            ' query is deferred, so every enumeration creates new ExcelQuery objects until Queries
-            ' is replaced by a list.
-            Queries = From binding As SydadexXMLPartBinding In wb.SydadexBindings()
-                      Select New ExcelQuery(binding)
+            ' Without a saved "Queries" node, queries are rebuilt from the workbook bindings. The
+            ' result is kept as a list, so every enumeration sees the same ExcelQuery objects.
+            Queries = (From binding As SydadexXMLPartBinding In wb.SydadexBindings()
+                       Select New ExcelQuery(binding)).ToList()
         End If
 
     End Sub
@@ -81,8 +80,7 @@ Public Class QuanoRexConfiguration
 
         If q Is Nothing Then
             q = New ExcelQuery(c, map, catLocation)
-            ' Queries is replaced rather than mutated because it may be an array or a deferred
-            ' query.
+            ' Queries is replaced rather than mutated because it may be an array.
             Queries = Queries.Concat({q}).ToList()
         Else
             q.Update(c, map, catLocation)
