@@ -199,7 +199,7 @@ Public Class UpdateTableAction
 
         ' The bounds are evaluated once. Example with no user columns: 3 table columns and 5
         ' query columns add query columns 3 and 4 at positions 4 and 5.
-        For i = Me.Table.ListColumns.Count To Me.Consulta.Columns.Count - 1
+        For i = Me.Table.ListColumns.Count - columnasPersonalizadas.Count To Me.Consulta.Columns.Count - 1
             Me.Table.NuevaColumna(Me.Consulta.Columns(i), i + columnasPersonalizadas.Count)
         Next
         Return columnasPersonalizadas
