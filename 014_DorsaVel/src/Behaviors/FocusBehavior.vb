@@ -43,6 +43,7 @@ Public NotInheritable Class FocusBehavior
 
         If Not element Is Nothing Then
             If TypeOf args.NewValue Is Boolean Then
+                RemoveHandler element.Loaded, AddressOf OnControlLoaded
                 AddHandler element.Loaded, AddressOf OnControlLoaded
             End If
 
@@ -54,6 +55,7 @@ Public NotInheritable Class FocusBehavior
        (sender As Object, e As RoutedEventArgs)
 
         Dim control = CType(sender, FrameworkElement)
+        RemoveHandler control.Loaded, AddressOf OnControlLoaded
         ' Render priority delays the focus change until after the load pass; False moves focus to
         ' the element above instead.
         control.Dispatcher.BeginInvoke(Sub()
