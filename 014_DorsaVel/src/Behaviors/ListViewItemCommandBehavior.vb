@@ -15,6 +15,8 @@ Public NotInheritable Class ListViewItemCommandBehavior
 
     Public Shared ReadOnly ListViewItemDoubleClickCommandProperty As DependencyProperty = DependencyProperty.RegisterAttached("ListViewItemDoubleClickCommand", GetType(ICommand), GetType(ListViewItemCommandBehavior), New PropertyMetadata(Nothing, AddressOf ListViewItemDoubleClickCommandPropertyChanged))
 
+    Private Shared ReadOnly ListViewDoubleClickHandlerProperty As DependencyProperty = DependencyProperty.RegisterAttached("ListViewDoubleClickHandler", GetType([Delegate]), GetType(ListViewItemCommandBehavior), New PropertyMetadata(Nothing))
+
     Public Shared Function GetListViewItemDoubleClickCommand(lv As ListView) As ICommand
         Return DirectCast(lv.GetValue(ListViewItemDoubleClickCommandProperty), ICommand)
     End Function
@@ -33,9 +35,12 @@ Public NotInheritable Class ListViewItemCommandBehavior
         ' read at click time.
         If e.NewValue IsNot Nothing AndAlso e.OldValue Is Nothing Then
             ' True asks for the event even when it is already marked handled.
-            lv.AddHandler(ListViewItem.MouseDoubleClickEvent, handler.GetNewMouseDoubleClickHandler(), True)
+            Dim clickHandler = handler.GetNewMouseDoubleClickHandler()
+            lv.SetValue(ListViewDoubleClickHandlerProperty, clickHandler)
+            lv.AddHandler(ListViewItem.MouseDoubleClickEvent, clickHandler, True)
         ElseIf e.NewValue Is Nothing AndAlso e.OldValue IsNot Nothing Then
-            lv.RemoveHandler(ListViewItem.MouseDoubleClickEvent, handler.GetNewMouseDoubleClickHandler())
+            lv.RemoveHandler(ListViewItem.MouseDoubleClickEvent, DirectCast(lv.GetValue(ListViewDoubleClickHandlerProperty), [Delegate]))
+            lv.ClearValue(ListViewDoubleClickHandlerProperty)
         End If
     End Sub
 
