@@ -16,6 +16,8 @@ Public NotInheritable Class TreeViewSelectionMultipleBehavior
 
     Public Shared ReadOnly AllowMultipleSelectionProperty As DependencyProperty = DependencyProperty.RegisterAttached("AllowMultipleSelection", GetType(Boolean), GetType(TreeViewSelectionMultipleBehavior), New PropertyMetadata(False, AddressOf [OnAllowMultipleSelectionPropertyChanged]))
 
+    Private Shared ReadOnly HandlerProperty As DependencyProperty = DependencyProperty.RegisterAttached("Handler", GetType(TreeViewHandler), GetType(TreeViewSelectionMultipleBehavior))
+
     Public Shared Function GetAllowMultipleSelection(tv As TreeView) As Boolean
         Return CBool(tv.GetValue(AllowMultipleSelectionProperty))
     End Function
@@ -27,13 +29,17 @@ Public NotInheritable Class TreeViewSelectionMultipleBehavior
     Private Shared Sub OnAllowMultipleSelectionPropertyChanged(obj As DependencyObject, e As DependencyPropertyChangedEventArgs)
         Dim tv As TreeView = TryCast(obj, TreeView)
 
-        If tv IsNot Nothing AndAlso CBool(e.NewValue) Then
+        If tv IsNot Nothing Then
             ' A list already supplied for SelectedItems is kept; one is created only when none is
             ' set.
-            If tv.SelectedItems() Is Nothing Then
+            If CBool(e.NewValue) AndAlso tv.SelectedItems() Is Nothing Then
                 SetSelectedItems(tv, New List(Of Object)())
             End If
-            Dim handler As New TreeViewHandler(tv)
+            Dim handler As TreeViewHandler = DirectCast(tv.GetValue(HandlerProperty), TreeViewHandler)
+            If handler Is Nothing Then
+                handler = New TreeViewHandler(tv)
+                tv.SetValue(HandlerProperty, handler)
+            End If
             If CBool(e.NewValue) Then
                 ' True lets the handlers run even when the tree items have already marked the
                 ' event handled.
@@ -102,6 +108,7 @@ Public NotInheritable Class TreeViewSelectionMultipleBehavior
         If treeView IsNot Nothing Then
             ManageItemIsSelectedChanged(treeViewItem, treeView)
         ElseIf Not treeViewItem.IsLoaded Then
+            RemoveHandler treeViewItem.Loaded, AddressOf RaiseIsItemSelectedChangedOnItemLoaded
             AddHandler treeViewItem.Loaded, AddressOf RaiseIsItemSelectedChangedOnItemLoaded
         End If
     End Sub
