@@ -170,7 +170,10 @@ Public Class ClipboardHtmlTable
             ' The table is rendered once just to measure it. Below 800px it is widened by 30%, for
             ' example 600 becomes 780px.
             Dim te = TableElement
-            Dim dim1 = te.HtmlToImage.Width
+            Dim dim1 As Integer
+            Using img = te.HtmlToImage
+                dim1 = img.Width
+            End Using
             If dim1 < 800 Then
                 dim1 = CInt(dim1 * 1.3)
                 sb.AppendLine("table {width:" & dim1 & "px}")
