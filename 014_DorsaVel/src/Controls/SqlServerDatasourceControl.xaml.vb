@@ -35,7 +35,8 @@ Partial Public Class SqlServerDatasourceControl
             .Server = Server,
             .DatabaseName = DatabaseName,
             .Username = Username,
-            .Password = Password
+            .Password = Password,
+            .IntegratedSecurity = IntegratedSecurity
                   }
     End Function
 
