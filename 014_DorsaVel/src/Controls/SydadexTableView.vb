@@ -267,7 +267,7 @@ Public Class SydadexTableView
     Protected Function NewHideMultipleColumnsBarItem(ByVal columns As List(Of GridColumn)) As BarItem
         Return (New BarButtonItem() With {
             .Content = String.Format(Common.Language.Literals.HideParenthesesParameterColumns, columns.Count),
-            .Command = New Comando(Sub() columns.ForEach(Sub(c) c.Visible = False))
+            .Command = New Comando(Sub() columns.ForEach(Sub(c) c.Visible = False), Function() VisibleColumns.Count > columns.Count)
         })
     End Function
 
@@ -345,7 +345,7 @@ Public Class SydadexTableView
         ' appends this condition with And to the filter that was active then; otherwise the new
         ' condition replaces it.
         If Not prevFilter.IsNullOrEmpty Then
-            filtrarTambien = $"{prevFilter} And {filtro}"
+            filtrarTambien = $"({prevFilter}) And {filtro}"
         End If
 
         ' The name comes from the final operator, so a null cell gives IsNullValor instead of
