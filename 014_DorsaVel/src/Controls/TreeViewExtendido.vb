@@ -117,7 +117,7 @@ Public Class TreeViewExtendido
         ' With no SelectedValuePath the node itself must be the value. Otherwise the property
         ' named by the path is read by reflection on each node. The name is used as a single
         ' property, not a dotted path.
-        Dim bev = Me.TodosLosSubNodos(Of Nodo)(True).FirstOrDefault(Function(n) If(SelectedValuePath.IsNullOrEmpty, n Is BindableSelectedValue, n?.GetType.GetProperty(SelectedValuePath)?.GetValue(n) Is BindableSelectedValue))
+        Dim bev = Me.TodosLosSubNodos(Of Nodo)(True).FirstOrDefault(Function(n) If(SelectedValuePath.IsNullOrEmpty, n Is BindableSelectedValue, Object.Equals(n?.GetType.GetProperty(SelectedValuePath)?.GetValue(n), BindableSelectedValue)))
 
         ' If no node matches, the current selection is left untouched.
         If bev IsNot Nothing Then
@@ -265,6 +265,7 @@ Public Class TreeViewExtendido
 
         ' The property is typed Nodo, so the old value is always a Nodo or Nothing.
         If e.OldValue IsNot Nothing Then TryCast(e.OldValue, Nodo).TreeViewDeRepresentacion = Nothing
+        If e.OldValue IsNot Nothing Then RemoveHandler CType(e.OldValue, Nodo).SubNodosActualizados, AddressOf tv.ActualizarNodos
 
     End Sub
 
