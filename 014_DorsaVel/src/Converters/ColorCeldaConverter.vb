@@ -20,7 +20,7 @@ Public Class ColorCeldaConverter
             Dim column As String = celda.Column.SortMemberPath
             If dr.IsNull(column) Then Return New SolidColorBrush(Colors.Gray)
         End If
-        Return SystemColors.AppWorkspaceColor
+        Return SystemColors.AppWorkspaceBrush
     End Function
 
     Public Function ConvertBack(value As Object, targetTypes() As Type, parameter As Object, culture As CultureInfo) As Object() Implements IMultiValueConverter.ConvertBack
