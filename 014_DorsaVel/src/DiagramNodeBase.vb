@@ -193,23 +193,30 @@ Public Class DiagramNodeBase
     ''' </summary>
     Public Overridable Sub CargarHijos() Implements IMindFusionDiagramNode.CargarHijos
         For Each subDiagram In SqlDiagram.Paths
-            ' The join is compared by reference. A join that already has a node is skipped, so
-            ' loading children again adds no duplicate node or link.
-            If Not Diagram.Nodes.Any(Function(n) DirectCast(n, DiagramNodeBase).SqlDiagram.Join Is subDiagram.Join) Then
+            ' The join is compared by reference. A join that already has a node, or that this node
+            ' already linked to an existing node, is skipped, so loading children again adds no
+            ' duplicate node or link.
+            If Not Diagram.Nodes.Any(Function(n) DirectCast(n, DiagramNodeBase).SqlDiagram.Join Is subDiagram.Join) AndAlso
+               Not _LinkedJoins.Any(Function(j) j Is subDiagram.Join) Then
                 ' The table is already on the diagram. With AvoidRepeatTables the link goes to
                 ' that existing node; otherwise a second node is added and greyed out.
                 Dim newNode = DirectCast(Diagram.Nodes.FirstOrDefault(Function(n) DirectCast(n, DiagramNodeBase).Table Is subDiagram.Table), DiagramNodeBase)
+                Dim linkJoin As JoinBase = Nothing
                 If newNode Is Nothing Then
                     newNode = NewSubNode(subDiagram)
                 Else
                     If Not Diagram.AvoidRepeatTables Then
                         newNode = NewSubNode(subDiagram)
                         newNode.Brush = RepeatedChildBrush
+                    Else
+                        linkJoin = ToValmeZoJoin(subDiagram.Join)
+                        _LinkedJoins.Add(subDiagram.Join)
                     End If
                 End If
+                If linkJoin Is Nothing Then linkJoin = newNode.ValmeZoJoin
 
-                Dim link = CrearEnlaceCon(newNode, newNode.ValmeZoJoin)
-                CustomizarLink(link, newNode.ValmeZoJoin)
+                Dim link = CrearEnlaceCon(newNode, linkJoin)
+                CustomizarLink(link, linkJoin)
             End If
         Next
     End Sub
@@ -218,6 +225,15 @@ Public Class DiagramNodeBase
         Dim subNode As DiagramNodeBase = ConstructorHijos.Invoke(subDiagram)
         Diagram.AddNodo(subNode)
         Return subNode
+    End Function
+
+    Private ReadOnly _LinkedJoins As New List(Of IJoin)
+
+    Private Shared Function ToValmeZoJoin(ByVal join As IJoin) As JoinBase
+        If join Is Nothing OrElse TypeOf join Is JoinBase Then Return DirectCast(join, JoinBase)
+        Dim clone As JoinBase = join.SydadexClone
+        clone.Catalog = join.Catalog
+        Return clone
     End Function
 
     Protected Overridable Function LinkCommands(ByVal link As DiagramLink, ByVal join As JoinBase) As IEnumerable(Of Comando)
@@ -280,6 +296,9 @@ Public Class DiagramNodeBase
             ' Unverified links fall back to colours by join type. This also resets the brush to
             ' black first.
             SetDefaultLinkColors(link, rel)
+            If rel.IsUsingForeignKey AndAlso link.StrokeDashStyle IsNot Nothing AndAlso link.StrokeDashStyle.Dashes.Count > 0 Then
+                link.StrokeDashStyle = New System.Windows.Media.DashStyle({2.0, 0.0, 0.0, 2.0}, 0)
+            End If
         End If
     End Sub
 
