@@ -99,6 +99,12 @@ Public Module ExtensionesDeFrameworkElement
         ' gives a 200-unit-wide image.
         Dim rw = If(element.ActualWidth > 0, element.ActualWidth, element.Width)
         Dim rh = If(element.ActualHeight > 0, element.ActualHeight, element.Height)
+        ' Without an explicit Width or Height, the size the element asks for is used instead.
+        If Double.IsNaN(rw) OrElse Double.IsNaN(rh) Then
+            element.Measure(New Size(Double.PositiveInfinity, Double.PositiveInfinity))
+            If Double.IsNaN(rw) Then rw = element.DesiredSize.Width
+            If Double.IsNaN(rh) Then rh = element.DesiredSize.Height
+        End If
 
         ' The white fill is drawn first, so transparent areas come out white in the image.
         dc.DrawRectangle(Brushes.White, Nothing, New Rect(0, 0, rw, rh))
