@@ -221,7 +221,7 @@ Public Module ExtensionesDePredicate
             Dim lista As List(Of Comando) = pred.NewValueListCommands().ToList()
 
             ' Lists longer than 25 values add no value items at all; the list is not truncated.
-            If lista.Count <= 25 Then
+            If pred.BusinessItem IsNot Nothing AndAlso lista.Count <= 25 Then
 
                 items = items.Concat(DXFunctions.CreateBarItems({Nothing, pred.AddExpressionCommand(SelectAll.Value)}))
                 items = items.Concat(DXFunctions.CreateBarItems(lista))
@@ -662,7 +662,7 @@ Public Module ExtensionesDePredicate
 
         ElseIf pred.Operator.EsLista() AndAlso pred.Expresiones.Valores.Contains(value) Then
             ' For list operators a click toggles the value off when it is already present.
-            pred.Expresiones.Remove(pred.Expresiones.First(Function(exp) exp.Value Is value))
+            pred.Expresiones.Remove(pred.Expresiones.First(Function(exp) Object.Equals(exp.Value, value)))
 
         Else
             ' Reached for new values, and for any value when the operator is not a list operator.
