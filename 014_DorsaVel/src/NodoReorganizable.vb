@@ -178,6 +178,7 @@ Public Class NodoContainerReorganizable(Of T As IContainer(Of T))
     ''' </summary>
     Protected Overrides Function ChooseDropedItem(ByVal obj As Object) As T
         Dim DropedContainer As T
+        If Not AllowChilds AndAlso Not TypeOf NodoPadre Is NodoReorganizable(Of T) Then Return Nothing
         If TypeOf obj Is NodoContainerReorganizable(Of T) Then
             DirectCast(obj, NodoContainerReorganizable(Of T)).RemoveFromParent()
             DropedContainer = DirectCast(obj, NodoContainerReorganizable(Of T)).Container
