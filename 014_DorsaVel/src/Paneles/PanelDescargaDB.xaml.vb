@@ -27,7 +27,7 @@ Public Partial Class PanelDescargaDB : Inherits PanelBase
 
   Private Sub PorcentajeCambiado(sender As Object, e As Net.DownloadProgressChangedEventArgs)
     ' Fraction from 0 to 1, for example 512 of 2048 bytes gives 0.25.
-    PorcentajeDescarga = e.BytesReceived / e.TotalBytesToReceive
+    If e.TotalBytesToReceive > 0 Then PorcentajeDescarga = e.BytesReceived / e.TotalBytesToReceive Else PorcentajeDescarga = 0
     ' Clon does not see this property change without an explicit notification.
     CType(Me.DataContext, Clon).NotifySomePropertiesMightHaveChanged()
   End Sub
