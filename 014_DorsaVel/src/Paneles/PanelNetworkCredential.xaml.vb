@@ -81,7 +81,8 @@ Public Class PanelNetworkCredential
         End If
 
         ' For the duration of the check, the global engine context is replaced by one holding only
-        ' these credentials. Finally restores the previous context on success or failure.
+        ' these credentials and the other settings of the current one (proxy, accounts...).
+        ' Finally restores the previous context on success or failure.
         Dim old = Common.Config.Common.Environment
 
         Try
@@ -89,13 +90,13 @@ Public Class PanelNetworkCredential
             VerificationImage = ImagenesAnimadas.LoadingAnimado
             VerificationText = Common.Language.Literals.Verifying
 
-            Common.Config.Common.Environment = New EngineContext With {
-                .NetworkCredentials = {New HostNetworkCredentials With {
+            Dim temporal = EngineContext.Default()
+            temporal.NetworkCredentials = {New HostNetworkCredentials With {
                                         .Host = Host,
                                         .Username = Username,
                                         .Password = Password
                                         }}
-                }
+            Common.Config.Common.Environment = temporal
 
             ' Host is read once here, so edits made while the task runs do not change the URL
             ' being tested.
