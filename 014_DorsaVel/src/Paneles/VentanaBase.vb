@@ -78,10 +78,14 @@ Namespace Paneles
 
             ' Hidden, minimized and out of the taskbar, the window only exists so its bindings run
             ' and report errors to the listener.
-            Dim j As New VentanaBase(Panel) With {.WindowState = WindowState.Minimized, .ShowInTaskbar = False, .Visibility = Visibility.Hidden}
-            j.Show()
-            System.Threading.Thread.Sleep(200)
-            j.Close()
+            Try
+                Dim j As New VentanaBase(Panel) With {.WindowState = WindowState.Minimized, .ShowInTaskbar = False, .Visibility = Visibility.Hidden}
+                j.Show()
+                System.Threading.Thread.Sleep(200)
+                j.Close()
+            Finally
+                PresentationTraceSources.DataBindingSource.Listeners.Remove(l)
+            End Try
 
             ' Count is used as a Boolean here, so any nonzero count throws the first exception.
             ' Panel exceptions take precedence over traced binding errors.
