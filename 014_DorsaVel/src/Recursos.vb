@@ -85,7 +85,9 @@ Public Module Recursos
     End Function
 
     Public Function ReadTextFile(ByVal absoluteUri As Uri) As String
-        Return New StreamReader(GetResourceStream(absoluteUri), Encoding.UTF8).ReadToEnd
+        Using reader As New StreamReader(GetResourceStream(absoluteUri), Encoding.UTF8)
+            Return reader.ReadToEnd
+        End Using
     End Function
 
     Public Function GetResourceStream(ByVal absoluteUri As ResourcePathString) As Stream
