@@ -91,7 +91,7 @@ Partial Public Class PanelQueryProperties
         DataTable.AssignDataSet
         Me.Catalogo = cat
         Me.CatalogLocation = catalogLocation
-        Me.CatalogGuid = cat?.Guid
+        Me.CatalogGuid = catalogGuid
         ' DralaZa closes without prompting and hides the accept and cancel buttons.
         If SydadexProducto = SydadexProducts.DralaZa Then
             CerrarSinPreguntar = True
@@ -103,8 +103,8 @@ Partial Public Class PanelQueryProperties
         Modificado = False
         ' Must come before AsignarNuevaConsulta, which casts DataContext to Clon.
         Me.DataContext = New Clon(Me)
-        AsignarNuevaConsulta(consulta.Clone)
         ConsultaInicial = consulta.SydadexSerialize
+        AsignarNuevaConsulta(consulta.Clone)
     End Sub
 
     Public Sub New(consulta As ValmeZo.Query, cat As ICommonCatalog)
@@ -301,13 +301,17 @@ Partial Public Class PanelQueryProperties
         Dim t As DataTable
         cargando.DeferedVisibility = True
         t = Nothing
+        Dim texto As String = sydadexSQL.Text
         Try
-            DataTable.Clear()
             If Query.Columns.Count > 0 Then
-                Await Task.Run(Sub() t = Catalogo.ExecuteSelect(sydadexSQL.Text))
-                DataTable.Merge(t)
+                Await Task.Run(Sub() t = Catalogo.ExecuteSelect(texto))
             End If
-            UltimaQueryEjecutada = sydadexSQL.Text
+            ' Only the load for the text still shown replaces the table contents.
+            If texto.Equals(sydadexSQL.Text) Then
+                DataTable.Clear()
+                If t IsNot Nothing Then DataTable.Merge(t)
+                UltimaQueryEjecutada = texto
+            End If
         Catch ex As Exception
             UserInteraction.Box(ex)
         End Try
