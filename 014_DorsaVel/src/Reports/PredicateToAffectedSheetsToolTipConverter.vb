@@ -9,8 +9,8 @@ Namespace Reports
         ''' tooltip.
         ''' </summary>
         Public Function Convert(values() As Object, targetType As Type, parameter As Object, culture As Globalization.CultureInfo) As Object Implements System.Windows.Data.IMultiValueConverter.Convert
-            Dim report = CType(values(0), ICommonReport)
-            Dim sheets = CType(values(1), IEnumerable(Of String))
+            Dim report = TryCast(values(0), ICommonReport)
+            Dim sheets = TryCast(values(1), IEnumerable(Of String))
 
             If report Is Nothing Then
                 Return Nothing
