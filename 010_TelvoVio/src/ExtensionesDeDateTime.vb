@@ -18,9 +18,7 @@ Public Module ExtensionesDeDateTime
     <Extension>
     Public Function Milisegundos(t As Date) As Integer
         Dim transcurrido = Date.Now.Subtract(t)
-        ' This is only the 0–999 millisecond component, not the total, so 2.5 seconds elapsed
-        ' gives 500.
-        Return transcurrido.Milliseconds
+        Return CInt(transcurrido.TotalMilliseconds)
     End Function
 
     <Extension>
