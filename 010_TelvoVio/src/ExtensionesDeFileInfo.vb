@@ -247,10 +247,12 @@ Public Module ExtensionesDeFileInfo
         If file.FileExtension = FileExtensions.zip Then
             ' The zip must hold exactly one entry, which is read as XML whatever its name.
             Dim xml As FileInfo = TempDirectory.GetTempFile(FileExtensions.xml)
-            ExtractFromZip(xml, file)
-            Dim ds As DataSet = xml.ReadDataset
-            xml.DeleteIfExists
-            Return ds
+            Try
+                ExtractFromZip(xml, file)
+                Return xml.ReadDataset
+            Finally
+                xml.DeleteIfExists
+            End Try
         Else
             Using s As Stream = file.ToStream
                 Return s.ReadDataset
