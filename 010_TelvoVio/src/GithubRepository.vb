@@ -133,6 +133,7 @@ Public Class GitHubRepository
             localIssue.Id = octokitIssue.Id
             localIssue.Locked = octokitIssue.Locked
             localIssue.IssueState = octokitIssue.State.ToString
+            localIssue.IsOpen = octokitIssue.State = ItemState.Open
             localIssue.Url = octokitIssue.Url
 
             For Each octokitLabel In octokitIssue.Labels
