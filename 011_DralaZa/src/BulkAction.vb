@@ -168,28 +168,29 @@ Public Class BulkDataTableAction
         Dim _ddl As String = CreateTableBuilder.GetCreateTable(Data, TargetTable)
         destination.ExecuteNonQuerySydadexSql(_ddl, engine)
         Using dr As New DataTableReader(Me.Data)
-            Dim bc As New SqlClient.SqlBulkCopy(destination.ActualConnectionString, SqlClient.SqlBulkCopyOptions.Default)
-            ' With zero, SqlBulkCopy's own default applies and the whole table goes in one
-            ' batch.
-            If Me.BatchSize <> 0 Then bc.BatchSize = BatchSize
+            Using bc As New SqlClient.SqlBulkCopy(destination.ActualConnectionString, SqlClient.SqlBulkCopyOptions.Default)
+                ' With zero, SqlBulkCopy's own default applies and the whole table goes in one
+                ' batch.
+                If Me.BatchSize <> 0 Then bc.BatchSize = BatchSize
 
-            ' Zero means SqlBulkCopy never times out, so large tables are not cut off after
-            ' the default 30 seconds.
-            bc.BulkCopyTimeout = 0
-            For Each column As DataColumn In Data.Columns
-                ' Columns are mapped by name, so the order of columns in the target table does
-                ' not have to match the DataTable.
-                bc.ColumnMappings.Add(column.ColumnName, column.ColumnName)
-            Next
-            Me.Columns = Data.Columns.Cast(Of Object).Select(Function(dc) CType(dc, DataColumn)).Select(Function(dc As DataColumn) dc.ColumnName).ToList
-            bc.DestinationTableName = Me.TargetTable.FullName
-            Try
-                bc.WriteToServer(dr)
-            Catch ex As Exception
-                ' The target name is logged before the exception is rethrown.
-                logger.WriteLine(String.Format(Literals.ErrorReadingWritingColonParameter, TargetTable.FullName), MessageStyleEnum.Error)
-                Throw ex
-            End Try
+                ' Zero means SqlBulkCopy never times out, so large tables are not cut off after
+                ' the default 30 seconds.
+                bc.BulkCopyTimeout = 0
+                For Each column As DataColumn In Data.Columns
+                    ' Columns are mapped by name, so the order of columns in the target table does
+                    ' not have to match the DataTable.
+                    bc.ColumnMappings.Add(column.ColumnName, column.ColumnName)
+                Next
+                Me.Columns = Data.Columns.Cast(Of Object).Select(Function(dc) CType(dc, DataColumn)).Select(Function(dc As DataColumn) dc.ColumnName).ToList
+                bc.DestinationTableName = Me.TargetTable.FullName
+                Try
+                    bc.WriteToServer(dr)
+                Catch ex As Exception
+                    ' The target name is logged before the exception is rethrown.
+                    logger.WriteLine(String.Format(Literals.ErrorReadingWritingColonParameter, TargetTable.FullName), MessageStyleEnum.Error)
+                    Throw ex
+                End Try
+            End Using
 
         End Using
         logger.WriteLine(String.Format(Literals.PerformedBulkInsertOnParameter, TargetTable.FullName))
