@@ -169,7 +169,7 @@ Public Class AmazonS3Bucket
     Public Function GetBytes(key As String) As Byte()
         ' Buffers the whole object in memory before returning.
         Dim memoryStream As MemoryStream = New MemoryStream()
-        Using stream = GetStream(key)
+        Using client = CreateClient(), stream = GetStream(key, client)
             stream.CopyTo(memoryStream)
         End Using
         Return memoryStream.ToArray()
@@ -304,7 +304,7 @@ Public Class AmazonS3Bucket
     End Function
 
     Public Function GetFiles() As IEnumerable(Of IFileLocation) Implements IAmazonS3Bucket.GetFiles
-        Return GetFiles(Nothing)
+        Return GetFiles(New AmazonS3DirectoryLocation(Me, String.Empty))
     End Function
 
     Public Function GetFiles(dir As AmazonS3DirectoryLocation, Optional pattern As String = Nothing, Optional mode As SearchOption = SearchOption.AllDirectories) As IEnumerable(Of IFileLocation)
