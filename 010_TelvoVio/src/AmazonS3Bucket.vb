@@ -170,7 +170,7 @@ Public Class AmazonS3Bucket : Implements IAmazonS3Bucket
     ''' </summary>
     Public Function GetBytes(key As String) As Byte()
         Dim mem = New IO.MemoryStream
-        Using stream = Me.GetStream(key)
+        Using client = Me.CreateClient, stream = Me.GetStream(key, client)
             stream.CopyTo(mem)
         End Using
         Return mem.ToArray

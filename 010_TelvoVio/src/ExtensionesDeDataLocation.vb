@@ -31,7 +31,7 @@ Public Module ExtensionesDeDataLocation
     Public Sub WritePublicText(location As IFileLocation, text As String, engine As EngineContext)
         ' The bytes are UTF-8 with a byte order mark.
         Dim asUtf8 = text.GetBytesUTF8WithBom
-        location.Cast(Of AmazonS3Location).WritePublicBytes(asUtf8, engine)
+        location.WritePublicBytes(asUtf8, engine)
     End Sub
 
     <Extension>

@@ -25,11 +25,12 @@ Public Module ExtensionesDeXDocument
     ''' <returns>Devuelve la firma</returns>
     <Extension>
     Public Function FirmarXML(xdoc As XDocument, clavePrivada As XElement) As System.Xml.XmlDocument
-        Dim rsa As New System.Security.Cryptography.RSACryptoServiceProvider()
-        ' The key must be RSAKeyValue XML that includes the private parameters, or signing
-        ' cannot proceed.
-        rsa.FromXmlString(clavePrivada.ToString())
-        Return FirmarXML(xdoc.ToXmlDocument, rsa)
+        Using rsa As New System.Security.Cryptography.RSACryptoServiceProvider()
+            ' The key must be RSAKeyValue XML that includes the private parameters, or signing
+            ' cannot proceed.
+            rsa.FromXmlString(clavePrivada.ToString())
+            Return FirmarXML(xdoc.ToXmlDocument, rsa)
+        End Using
     End Function
 
     ''' <summary>
@@ -70,18 +71,19 @@ Public Module ExtensionesDeXDocument
     <Extension>
     Public Function EstaFirmado(xmldoc As System.Xml.XmlDocument,
                                 clavePublica As XElement) As Boolean
-        Dim rsa As New System.Security.Cryptography.RSACryptoServiceProvider()
-        rsa.FromXmlString(clavePublica.ToString())
-        Dim signedXml As New System.Security.Cryptography.Xml.SignedXml(xmldoc)
-        ' Only the first Signature in the XML-DSig namespace is checked; when there is none,
-        ' the result is False rather than an exception.
-        Dim node As System.Xml.XmlNode = xmldoc.GetElementsByTagName("Signature", "http://www.w3.org/2000/09/xmldsig#").Item(0)
-        If Not node Is Nothing Then
-            signedXml.LoadXml(node)
-            Return signedXml.CheckSignature(rsa)
-        Else
-            Return False
-        End If
+        Using rsa As New System.Security.Cryptography.RSACryptoServiceProvider()
+            rsa.FromXmlString(clavePublica.ToString())
+            Dim signedXml As New System.Security.Cryptography.Xml.SignedXml(xmldoc)
+            ' Only the first Signature in the XML-DSig namespace is checked; when there is none,
+            ' the result is False rather than an exception.
+            Dim node As System.Xml.XmlNode = xmldoc.GetElementsByTagName("Signature", "http://www.w3.org/2000/09/xmldsig#").Item(0)
+            If Not node Is Nothing Then
+                signedXml.LoadXml(node)
+                Return signedXml.CheckSignature(rsa)
+            Else
+                Return False
+            End If
+        End Using
 
     End Function
 

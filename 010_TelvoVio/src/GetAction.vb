@@ -39,7 +39,7 @@ Public Class GetAction
         If ServiceParameters IsNot Nothing Then
             pvUri = request.AddServiceParameters(ServiceParameters, engine)
         ElseIf Parameters IsNot Nothing Then
-            pvUri = $"{request}?{Parameters.UrlEncoded}".ToUri
+            pvUri = $"{request}{If(String.IsNullOrEmpty(request.Query), "?", "&")}{Parameters.UrlEncoded}".ToUri
         Else
             pvUri = request
         End If
