@@ -30,4 +30,12 @@ Public Class WebActionsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Get_AddsItsParametersToTheQueryTheUriAlreadyHas()
+        Dim action As New DralaZa.GetAction With {.RequestUri = "'http://localhost/data?a=1'".ToExpression(Of String),
+            .Parameters = New List(Of ISqlVariable) From {New SqlVariable("b", New SqlExpression("'2'"))}}
+
+        Assert.Equal("?a=1&b=2", action.Uri(New EngineContext).Query)
+    End Sub
+
 End Class
