@@ -96,4 +96,25 @@ Public Class DesktopExcelTests
         Assert.Equal("$B$6:$B$7", Consulta.Rango.Address)
         Assert.Equal({True}, Consulta.Registros.Select(Function(r) r.HaCambiado).ToArray)
     End Sub
+
+    <Fact>
+    Public Sub QueryStartingInTheFirstRow_KeepsItsColumnNameWhenReadBack()
+        Refrescar(10, 20)
+        Hoja.Range("A1:A5").EntireRow.Delete()
+
+        Dim leida = New MetaHoja(Manager, App.ActiveWorkbook).ConsultasExcel.Single
+        Assert.Equal("$B$1:$B$2", leida.Rango.Address)
+        Assert.Equal("Importe", leida.Columnas.Single.NombreColumna)
+    End Sub
+
+    <Fact>
+    Public Sub QueryCutToOneRow_StillDetectsAnEditedDataInputCell()
+        Consulta.Columnas.Single.EsDataInput = True
+        Refrescar(10, 20)
+        Hoja.Range("B7").EntireRow.Delete()
+        Hoja.Range("B6").Value = 99
+
+        Assert.Equal("$B$6", Consulta.Rango.Address)
+        Assert.Equal({True}, Consulta.Registros.Select(Function(r) r.HaCambiado).ToArray)
+    End Sub
 End Class
