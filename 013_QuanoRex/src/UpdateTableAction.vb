@@ -49,8 +49,6 @@ Public Class UpdateTableAction
     End Sub
 
     Protected Overrides Sub Invoke(ByVal jobEngine As EngineContext, ByVal logger As SydadexLogger)
-        ' Both branches add the new map to the active workbook, so the table's workbook must
-        ' be active while this runs.
         If CatalogWithLocation.IsDataSourceSydadexServer Then
             UpdateTableFromSydadexServer()
         Else
@@ -80,7 +78,7 @@ Public Class UpdateTableAction
         Dim sydadexSql = Consulta.SydadexSqlSinGuids
         Dim schemaUrl = Catalog.GetDataUrl(sydadexSql, SchemaMode.OnlySchema).ToString
         Dim dataUrl = Catalog.GetDataUrl(sydadexSql, SchemaMode.OnlyData).ToString
-        Dim wb = Table.Application.ActiveWorkbook
+        Dim wb = Table.Workbook
         Dim map = AddMap(wb, schemaUrl)
         ActualizarEstructuraYMapeos(map)
         map.Import(dataUrl, True)
@@ -110,7 +108,7 @@ Public Class UpdateTableAction
     End Sub
 
     Private Sub ActualizarPivotTablesVinculadas()
-        Dim wb As Workbook = Table.Application.ActiveWorkbook
+        Dim wb As Workbook = Table.Workbook
         For Each pivotTalbe As PivotTable In wb.AllPivotTables
             Dim sourceDataTable As String
             Try
@@ -128,7 +126,7 @@ Public Class UpdateTableAction
     End Sub
 
     Private Sub ActualizarPowerPivotVinculadas()
-        Dim wb = Table.Application.ActiveWorkbook
+        Dim wb = Table.Workbook
         For Each conn As WorkbookConnection In wb.Connections
             Dim tables As ModelTables
             Try
