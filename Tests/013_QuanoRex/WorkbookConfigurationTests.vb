@@ -34,4 +34,25 @@ Public Class WorkbookConfigurationTests
         Assert.Equal("zipped-query", query.Query)
     End Sub
 
+    ''' <summary>
+    ''' Saving the configuration a second time, with a changed setting and the same date stamp
+    ''' (the fixed date under testing), keeps the part just saved and drops the older one.
+    ''' </summary>
+    <Fact>
+    Public Sub Configuration_SavedTwice_KeepsTheLastSave()
+        Dim app As New Microsoft.Office.Interop.Excel.Application
+        Dim wb = app.Workbooks.Add()
+        wb.SaveConfiguration()
+        wb.ExcelConfiguration.ShowLoadsButton = True
+        wb.SaveConfiguration()
+
+        Assert.Single(wb.CustomXMLParts.Cast(Of Microsoft.Office.Core.CustomXMLPart))
+
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".xml")
+        wb.SaveAs(file)
+        Dim reopened = app.Workbooks.Open(file)
+
+        Assert.True(reopened.ExcelConfiguration.ShowLoadsButton)
+    End Sub
+
 End Class
