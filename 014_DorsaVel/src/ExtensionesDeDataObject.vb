@@ -49,8 +49,9 @@ Public Module ExtensionesDeDataObject
             data.SetData(DataFormats.Html, ClipboardHtmlFragment(table.HtmlCode))
         End If
         If copyType = CopyTypes.All OrElse copyType = CopyTypes.Image Then
-            Dim img = table.Image
-            If img IsNot Nothing Then data.SetImage(ToBitmapSource(img))
+            Using img = table.Image
+                If img IsNot Nothing Then data.SetImage(ToBitmapSource(img))
+            End Using
         End If
     End Sub
 
