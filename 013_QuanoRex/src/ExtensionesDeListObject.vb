@@ -116,7 +116,7 @@ Module ExtensionesDeListObject
     ''' </summary>
     <Extension>
     Public Function Workbook(table As ListObject) As Workbook
-        Return DirectCast(table.Range.Worksheet.Parent, Workbook)
+        Return table.Range.Workbook()
     End Function
 
     ''' <summary>

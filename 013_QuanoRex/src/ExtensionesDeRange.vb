@@ -70,8 +70,7 @@ Module ExtensionesDeRange
     End Function
 
     ''' <summary>
-    ''' Uses the range's own sheet, unlike the ListObject extension, which returns the active
-    ''' workbook.
+    ''' Uses the range's own sheet, whichever workbook is active.
     ''' </summary>
     <Extension>
     Public Function Workbook(range As Range) As Workbook

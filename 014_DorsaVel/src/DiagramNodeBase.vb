@@ -126,8 +126,7 @@ Public Class DiagramNodeBase
             ' has no join and gets Nothing.
             If _ValmeZoJoin IsNot Nothing Then Return _ValmeZoJoin
             If SqlDiagram.Join IsNot Nothing AndAlso Not TypeOf SqlDiagram.Join Is JoinBase Then
-                _ValmeZoJoin = SqlDiagram.Join.SydadexClone
-                _ValmeZoJoin.Catalog = SqlDiagram.Join.Catalog
+                _ValmeZoJoin = ToValmeZoJoin(SqlDiagram.Join)
                 Return _ValmeZoJoin
             End If
             Return SqlDiagram.Join
