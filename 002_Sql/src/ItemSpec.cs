@@ -25,12 +25,12 @@ internal sealed partial class ItemSpec : ScriptNode
     /// </summary>
     private Column ResolveColumn()
     {
-        var columns = GetParentSelect().GetQueryDefinition().dma();
+        var columns = GetParentSelect().GetQueryDefinition().Columns();
         Column column = null;
         if (operand.IsIdentifier())
         {
             column = (from j in columns
-                      where j.GetAliasName().ToUpperInvariant() == operand.GetIdentifier().dla().ToUpperInvariant()
+                      where j.GetAliasName().ToUpperInvariant() == operand.GetIdentifier().GetName().ToUpperInvariant()
                       select j).SingleOrDefault();
         }
         else if (operand.IsInteger())

@@ -712,7 +712,7 @@ internal class NamedTable : GrammarNode
     public dynamic dlw { get; set; }
     public dynamic PostProcessor { get; set; }
     public dynamic IsSelectAll { get; set; }
-    public List<Sydadex.Sql.Column> dma(params object[] args) { return (List<Sydadex.Sql.Column>)Find("dma", args) ?? new List<Sydadex.Sql.Column>(); }
+    public List<Sydadex.Sql.Column> Columns(params object[] args) { return (List<Sydadex.Sql.Column>)Find("Columns", args) ?? new List<Sydadex.Sql.Column>(); }
 }
 internal class NegatableFlag : GrammarNode
 {
@@ -923,7 +923,7 @@ internal class SelectItem : GrammarNode
     public dynamic Columns { get; set; }
     public static dynamic DistinctTables(params object[] args) { return null; }
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
-    public List<dynamic> csa { get; set; } = new List<dynamic>();
+    public List<dynamic> KeyColumns { get; set; } = new List<dynamic>();
     public dynamic Matches(params object[] args) { return Find("Matches", args); }
     public static dynamic csn(params object[] args) { return null; }
     public dynamic exx(params object[] args) { return Find("exx", args); }

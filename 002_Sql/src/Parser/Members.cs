@@ -111,7 +111,7 @@ namespace Sydadex.Sql
         }
 
         /// <summary>The columns of the catalogue query the SELECT reads.</summary>
-        private IEnumerable<Column> GetQueryColumns() { return GetQueryDefinition().dma(); }
+        private IEnumerable<Column> GetQueryColumns() { return GetQueryDefinition().Columns(); }
     }
 
     internal sealed partial class TableReference2

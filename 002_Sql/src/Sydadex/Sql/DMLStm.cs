@@ -19,8 +19,8 @@ namespace Sydadex.Sql {
 			Join join;
 			if (this is Join) {
 				join = (Join)this;
-				if (join.FirstTable.cin != null) // si la primera tabla fue unida con otras
-					return join.FirstTable.cin.elm();
+				if (join.FirstTable.Join != null) // si la primera tabla fue unida con otras
+					return join.FirstTable.Join.GetStatements();
 				return new ScriptNode[] { join.FirstTable };
 			}
 			return new ScriptNode[] { this };

@@ -163,12 +163,12 @@ namespace Sydadex.Sql
 
 								public IEnumerable<Column> ColumnSources()
 								{
-												return GetQueryDefinition().dma();
+												return GetQueryDefinition().Columns();
 								}
 
 								internal bool HasCalculatedColumns()
 								{
-												return GetQueryDefinition().dma().Where(c => c.IsCalculated).Count() != 0;
+												return GetQueryDefinition().Columns().Where(c => c.IsCalculated).Count() != 0;
 								}
 
 								internal NamedTable GetQueryDefinition()
@@ -189,7 +189,7 @@ namespace Sydadex.Sql
 
 								internal IEnumerable<Column> GetPlainColumns()
 								{
-												var dims = GetQueryDefinition().dma().Where(c => !c.IsCalculated).ToList();
+												var dims = GetQueryDefinition().Columns().Where(c => !c.IsCalculated).ToList();
 
 												return dims;
 								}
@@ -202,7 +202,7 @@ namespace Sydadex.Sql
 
 												consulta.Nombre = alias;
 												var sentencia = new CompositeStatement();
-												sentencia.Add(new NamedMessage(GetQueryDefinition().dma().Select(c => c.GetReferenceSql())));
+												sentencia.Add(new NamedMessage(GetQueryDefinition().Columns().Select(c => c.GetReferenceSql())));
 												sentencia.Add((IClause)new TableReference3(Messages.cqf(-594372229) + consulta.Nombre + Messages.cqf(-594372237)));
 
 												//Joins con columnas de otro select.
@@ -340,7 +340,7 @@ namespace Sydadex.Sql
 
 												//Se genera el sql de las agrupaciones restantes, c/u con su respectivas Claves de agrupamiento propias 
 
-												var grupos = GetGroups().OrderByDescending(c => c.csa.Count()).ToList();
+												var grupos = GetGroups().OrderByDescending(c => c.KeyColumns.Count()).ToList();
 
 												// The base group is skipped here; each remaining
 												// group is applied once and matched against the keys
@@ -352,7 +352,7 @@ namespace Sydadex.Sql
 																// one, for example the first two when the current
 																// group is third.
 																var gruposAnteriores = grupos.TakeWhile(c => c != sentencia).ToList();
-																var clavesSql = sentencia.csa.Select(c => new
+																var clavesSql = sentencia.KeyColumns.Select(c => new
 																{
 																				clave = c,
 																				sql = c.BuildAggregateSql(sentencia, gruposAnteriores)
@@ -428,7 +428,7 @@ namespace Sydadex.Sql
 																string grupo = subQry.exx();
 																// Only keys whose alias is also a dimension column
 																// are used to match a group back to the absence set.
-																var cols = subQry.csa.Where(c => dimensiones.Contains(c.GetAliasName())).Select(c => StringUtils.Format(Messages.cqf(-594353859), ExtensionesDeString.EncorchetaSiToca(c.GetAliasName()), tbKey, grupo));
+																var cols = subQry.KeyColumns.Where(c => dimensiones.Contains(c.GetAliasName())).Select(c => StringUtils.Format(Messages.cqf(-594353859), ExtensionesDeString.EncorchetaSiToca(c.GetAliasName()), tbKey, grupo));
 
 																// A group that shares no dimension with the absence
 																// set gets the format without a join condition.
@@ -638,7 +638,7 @@ namespace Sydadex.Sql
 												var resultado = new SqlNode(new SqlNode[] { consulta, interior });
 												string alias = Messages.cqf(-594352430);
 
-												var columnas = queryDefinition.dma().Select(col => col.AliasEncorchetado()).ToList();
+												var columnas = queryDefinition.Columns().Select(col => col.AliasEncorchetado()).ToList();
 												var seleccion = columnas.ToList();
 												string claves = String.Join(Messages.cqf(-594366992), GetGroupKeys().Select(k => k.SQL()));
 												// An extra column computed from the group keys is
@@ -680,7 +680,7 @@ namespace Sydadex.Sql
 												var resultado = new SqlNode(new SqlNode[] { consulta, interior });
 												string alias = Messages.cqf(-594352599);
 
-												var columnas = queryDefinition.dma().Select(col => col.AliasEncorchetado()).ToList();
+												var columnas = queryDefinition.Columns().Select(col => col.AliasEncorchetado()).ToList();
 												var seleccion = columnas.ToList();
 												seleccion.Add(string.Format(Messages.cqf(-594352551), GetPostFilter().SQL(), alias));
 
@@ -703,7 +703,7 @@ namespace Sydadex.Sql
 								internal CompositeStatement BuildBodyClauses(QueryContext c)
 								{
 												var sentencia = new CompositeStatement();
-												sentencia.Add(GetQueryDefinition().dma(c));
+												sentencia.Add(GetQueryDefinition().Columns(c));
 												sentencia.Add(fromClause.BuildFromClause(c));
 												if (GetPredicateSource() != null) {
 																sentencia.Add(GetPredicateSource().BuildPredicate(c));
@@ -820,7 +820,7 @@ namespace Sydadex.Sql
 				#region ICronosqlQuery
 
 								public System.Collections.Generic.IEnumerable<Sydadex.Sql.ISydadexColumn> Columns {
-												get { return GetQueryDefinition().dma(); }
+												get { return GetQueryDefinition().Columns(); }
 												set { throw new NotSupportedException(); }
 								}
 
@@ -887,7 +887,7 @@ namespace Sydadex.Sql
 
 								public IEnumerable<string> CamposPK()
 								{
-												return GetQueryDefinition().dma().Where(c => c.TieneMarcaPK()).Select(c => c.Alias).ToList();
+												return GetQueryDefinition().Columns().Where(c => c.TieneMarcaPK()).Select(c => c.Alias).ToList();
 								}
 
 				#endregion
