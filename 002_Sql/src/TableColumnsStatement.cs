@@ -130,7 +130,7 @@ internal sealed partial class TableColumnsStatement : SqlStm, IScriptLines {
                 header = (Messages.cqf(-594366533) + Messages.cqf(-594366581) + current.Query.SQL().TrimCrLf() + Messages.cqf(-594369087) + current.GetAlias().EncorchetaSiToca()).Tabulado();
             }
             var assignment = new ExpressionAssignment(target.GetJoinModifier(), header, joined);
-            clause.cqx.Add(assignment);
+            clause.Assignments.Add(assignment);
             // Added after its joins are built, so a source's COALESCE covers only the sources
             // before it. For a third source C with key ID, this is COALESCE of A.ID and B.ID.
             aliases.Add(current.GetAlias().ToUpperInvariant());

@@ -925,8 +925,6 @@ internal class SelectItem : GrammarNode
     public string GetName(params object[] args) { return (string)Find("GetName", args); }
     public List<dynamic> KeyColumns { get; set; } = new List<dynamic>();
     public dynamic Matches(params object[] args) { return Find("Matches", args); }
-    public static dynamic csn(params object[] args) { return null; }
-    public dynamic exx(params object[] args) { return Find("exx", args); }
     public SqlNode BuildSubquery(params object[] args) { return (SqlNode)Find("BuildSubquery", args); }
     public dynamic AddEntry(params object[] args) { return Find("AddEntry", args); }
 }
@@ -1092,7 +1090,6 @@ internal class TableReference3 : GrammarNode, IClause
 {
     public TableReference3(params object[] parts) : base(parts) { }
     public dynamic Assignments { get; set; }
-    public dynamic cqx { get; set; }
 }
 internal class TableReferenceNode : GrammarNode
 {

@@ -363,12 +363,12 @@ namespace Sydadex.Sql
 																// earlier groups.
 																string modificador = clavesSql.Count != 0 ? Messages.cqf(-594369997) : Messages.cqf(-594369905);
 
-																crossApplys.Add(new ExpressionAssignment(modificador, sentencia.exx(), String.Join(Messages.cqf(-594366992), clavesSql)));
+																crossApplys.Add(new ExpressionAssignment(modificador, sentencia.GetName(), String.Join(Messages.cqf(-594366992), clavesSql)));
 												}
 
 												// The largest group is the source table, and all the
 												// other groups are attached to it.
-												from.Add((IClause)new TableReference3(grupos.First().exx(), crossApplys));
+												from.Add((IClause)new TableReference3(grupos.First().GetName(), crossApplys));
 
 												//claúsulas Where comunes a todas las subconsultas
 												var whereComun = ClausulasWhereEnComun().ToList();
@@ -421,11 +421,11 @@ namespace Sydadex.Sql
 																// The absence set itself is skipped because it is
 																// the base of the existence clause, not one of the
 																// grouped subqueries.
-																if (subQry.exx() == tbKey) {
+																if (subQry.GetName() == tbKey) {
 																				continue;
 																}
 
-																string grupo = subQry.exx();
+																string grupo = subQry.GetName();
 																// Only keys whose alias is also a dimension column
 																// are used to match a group back to the absence set.
 																var cols = subQry.KeyColumns.Where(c => dimensiones.Contains(c.GetAliasName())).Select(c => StringUtils.Format(Messages.cqf(-594353859), ExtensionesDeString.EncorchetaSiToca(c.GetAliasName()), tbKey, grupo));
@@ -465,10 +465,10 @@ namespace Sydadex.Sql
 																tablas.AddRange(GetParentSource().GetDistinctTables());
 
 												// References are taken from the full table list
-												// before csn is applied to it, so duplicates are
+												// before DistinctTables is applied to it, so duplicates are
 												// still present in this list.
 												var referencias = tablas.ConvertAll<TableReference>(c => new TableReference(c));
-												tablas = (List<ITabla>)SelectItem.csn(tablas);
+												tablas = (List<ITabla>)SelectItem.DistinctTables(tablas);
 
 												var caminos = tablas.Select(c => new JoinPathFinder(Catalogo(), c, referencias)).ToList();
 												var caminosPorTabla = caminos.ToDictionary(c => c.cur);
@@ -486,9 +486,9 @@ namespace Sydadex.Sql
 																// Every root after the first is added as its own
 																// entry, followed by the relations that it reaches.
 																if (tabla != raices.First())
-																				origen.cqx.Add(new ExpressionAssignment(tabla));
+																				origen.Assignments.Add(new ExpressionAssignment(tabla));
 
-																origen.cqx.AddRange(caminosPorTabla[tabla].Relations.Select(c => new ExpressionAssignment(c)));
+																origen.Assignments.AddRange(caminosPorTabla[tabla].Relations.Select(c => new ExpressionAssignment(c)));
 												}
 
 												sentencia.Add((IClause)origen);

@@ -26,7 +26,7 @@ namespace Sydadex.Sql {
 
         /// <summary>The queries of each group of columns that the SELECT is computed from, named as its groups.</summary>
         public IEnumerable<IAtomicQuery> AtomicQueries() {
-            return GetGroups().Select(g => (IAtomicQuery)new AtomicQuery((string)g.exx(), g.BuildSubquery().SQL())).ToList();
+            return GetGroups().Select(g => (IAtomicQuery)new AtomicQuery(g.GetName(), g.BuildSubquery().SQL())).ToList();
         }
     }
 
