@@ -51,7 +51,6 @@ internal sealed class AliasedExpression : Sydadex.Sql.ScriptNode
 
     internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> GetChildNodes()
     {
-        AliasedExpression _this = this;
-        return _this.TrimNodesList(new object[] { expression });
+        return this.TrimNodesList(new object[] { expression });
     }
 }

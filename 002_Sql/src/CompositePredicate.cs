@@ -98,7 +98,7 @@ internal sealed partial class CompositePredicate : ScriptNodeList<FilterItem>, I
     internal override string ToSql(QueryContext c)
     {
         // Unlike GetClauses, this joins every item, with no filtering and no wrapping.
-        string value = Conversions.ToString(Interaction.IIf(this.UnionOperator() == TiposUnionFiltros.OR, RuntimeHelpers.GetObjectValue(Messages.cqf(-594367129)), RuntimeHelpers.GetObjectValue(Messages.cqf(-594366992))));
+        string value = Conversions.ToString(Interaction.IIf(this.UnionOperator() == TiposUnionFiltros.OR, Messages.cqf(-594367129), Messages.cqf(-594366992)));
         return string.Join(value, (from FilterItem x in this
                                    select x.ToSql(c)).ToList<string>());
     }

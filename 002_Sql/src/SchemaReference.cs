@@ -27,12 +27,8 @@ internal sealed class SchemaReference : Sydadex.Sql.ScriptNode
     /// </summary>
     public SchemaReference()
     {
-        SchemaReference _this = this;
-        bool value = false;
-        _this.Qualified2(value);
-        SchemaReference _this_1 = this;
-        bool value_1 = false;
-        _this_1.Negated2(value_1);
+        Qualified2(false);
+        Negated2(false);
     }
 
     public bool Qualified2()
@@ -179,8 +175,7 @@ internal sealed class SchemaReference : Sydadex.Sql.ScriptNode
 
     internal override global::System.Collections.Generic.IEnumerable<Sydadex.Sql.ScriptNode> GetChildNodes()
     {
-        SchemaReference _this = this;
-        return _this.TrimNodesList(new object[]
+        return this.TrimNodesList(new object[]
                                    {
                                        this.Operand2(), this.Identifier2(), this.Expression2(),
                                        this.Target2(), this.Text2(), this.Query2()

@@ -33,8 +33,7 @@ namespace Sydadex.Sql {
 			int k = 0;
 			// Logging is on only for a subquery context with a logger that allows instruction
 			// logs, so logger is non-null wherever logging is true.
-			int logFlag = (!context.IsSubquery() || logger == null || !logger.IncluirLogInstruciones()) ? 0 : 1;
-			bool logging = (logFlag == 1);
+			bool logging = context.IsSubquery() && logger != null && logger.IncluirLogInstruciones();
 			if (logging) {
 				sb.AppendLine("--=======================================================");
 				sb.AppendLine("--=|                     Resultados                      |=");
