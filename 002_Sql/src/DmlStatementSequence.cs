@@ -350,8 +350,8 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		list2.AddRange(from x in this.source.SourceAndPartner()
 		select x.GetName());
 		SelectBuilder builder = new SelectBuilder(this.GetTableFullName(), this.GetSchemaName(), this.GetDestinationName(), list, list2);
-		List<SqlNode> list3 = new List<SqlNode>();
-		list3.AddRange(this.BuildDestinationNodes());
+		List<SqlNode> nodes = new List<SqlNode>();
+		nodes.AddRange(this.BuildDestinationNodes());
 		if (withKeyJoin)
 		{
 			// Joining on keys needs at least one key column; without one the statement cannot be
@@ -360,7 +360,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 			{
 				throw new QueryException(Messages.Get(-594377295));
 			}
-			string text;
+			string joinSource;
 			string tableAlias;
 			// With no filter conditions the join uses the table itself; otherwise a filtered
 			// sub-select over the key columns is added as a preceding node and joined under a
@@ -368,27 +368,27 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 			if (this.GetFilterConditions().Count<string>() == 0)
 			{
 				tableAlias = this.table.Nombre.EncorchetaSiToca();
-				text = this.table.NombreCompleto;
+				joinSource = this.table.NombreCompleto;
 			}
 			else
 			{
-				text = Messages.Get(-594377464);
+				joinSource = Messages.Get(-594377464);
 				tableAlias = Messages.Get(-594377464);
 				CompositeStatement composite = new CompositeStatement();
 				composite.Add(new NamedMessage(this.GetKeyColumns()));
 				composite.Add(new TableReference3(this.GetTableFullName()));
 				composite.Add(new StringListClause(this.GetFilterConditions()));
-				list3.Add(new SqlNode(text, composite));
+				nodes.Add(new SqlNode(joinSource, composite));
 			}
 			// One join predicate per key column, joined by a separator, all using the same alias.
-			string text2 = string.Join(Messages.Get(-594366992), from n in this.GetKeyColumns()
+			string joinCondition = string.Join(Messages.Get(-594366992), from n in this.GetKeyColumns()
 			select StringUtils.Format(Messages.Get(-594369437), new object[]
 			{
 				tableAlias,
 				this.GetDestinationName(),
 				n.EncorchetaSiToca()
 			}));
-			ExpressionAssignment assignment = new ExpressionAssignment(Messages.Get(-594370045), text, text2);
+			ExpressionAssignment assignment = new ExpressionAssignment(Messages.Get(-594370045), joinSource, joinCondition);
 			builder.AddClause(new TableReference3(this.GetSchemaName(), this.GetDestinationName(), new ExpressionAssignment[]
 			{
 				assignment
@@ -399,7 +399,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 				string.Format(Messages.Get(-594377467), tableAlias, this.GetKeyColumns().FirstOrDefault<string>().EncorchetaSiToca())
 			}));
 		}
-		return new SqlNode(list3, builder);
+		return new SqlNode(nodes, builder);
 	}
 
 	private IEnumerable<string> GetKeyColumns()

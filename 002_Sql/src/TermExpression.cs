@@ -149,11 +149,11 @@ internal sealed partial class TermExpression : ScriptNode, IFilesTree
             }
             // Only the file-name part of the pattern is used as the search mask. Its directory
             // part has already been taken in through text.
-            string text2 = Path.GetFileName(FilePattern);
-            FileInfo[] files = directoryInfo.GetFiles(text2);
+            string mask = Path.GetFileName(FilePattern);
+            FileInfo[] files = directoryInfo.GetFiles(mask);
             if (files.Count() == 0)
             {
-                throw new FileNotFoundException("No exiten archivos que cumplan el patrón.", text2);
+                throw new FileNotFoundException("No exiten archivos que cumplan el patrón.", mask);
             }
             return files;
         }

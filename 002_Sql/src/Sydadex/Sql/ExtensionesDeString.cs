@@ -183,16 +183,16 @@ namespace Sydadex.Sql
                 return null;
             }
             StringBuilder stringBuilder = new StringBuilder();
-            string value = null;
-            foreach (string text in ExtensionesDeString.Lineas(cadena))
+            string previous = null;
+            foreach (string line in ExtensionesDeString.Lineas(cadena))
             {
-                string text2 = text.Trim();
-                if (value != null && !value.EndsWith(",") && !text2.StartsWith("join "))
+                string trimmed = line.Trim();
+                if (previous != null && !previous.EndsWith(",") && !trimmed.StartsWith("join "))
                 {
                     stringBuilder.Append(' ');
                 }
-                stringBuilder.Append(text2);
-                value = text2;
+                stringBuilder.Append(trimmed);
+                previous = trimmed;
             }
             return stringBuilder.ToString().Trim();
         }

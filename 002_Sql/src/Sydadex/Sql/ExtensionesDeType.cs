@@ -70,8 +70,8 @@ namespace Sydadex.Sql
         /// </summary>
         internal static SDL FindSdlAttribute(Type type)
         {
-            object obj_sdl = type.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
-            if (obj_sdl == null)
+            object attribute = type.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
+            if (attribute == null)
             {
                 // Intentarlo proponiendo la búsqueda sobre las interfaces heredadas
                 return type.GetInterfaces()
@@ -80,7 +80,7 @@ namespace Sydadex.Sql
                     .Select(ti => ti.SDL)
                     .SingleOrDefault();
             }
-            return (SDL)obj_sdl;
+            return (SDL)attribute;
         }
 
         /// <summary>
@@ -89,8 +89,8 @@ namespace Sydadex.Sql
         /// </summary>
         internal static Type ResolveSdlType(Type type)
         {
-            object obj_sdl = type.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
-            if (obj_sdl == null)
+            object attribute = type.GetCustomAttributes(typeof(SDL), true).SingleOrDefault();
+            if (attribute == null)
             {
                 // Intentarlo proponiendo la búsqueda sobre las interfaces heredadas
                 return type.GetInterfaces()
