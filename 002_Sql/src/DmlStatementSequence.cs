@@ -306,8 +306,7 @@ internal sealed partial class DmlStatementSequence : DMLStm, IDmlSequence
 		// so its conditions are skipped too.
 		if (this.GetValueColumns().Count<string>() != 0)
 		{
-			request.AddClause(new ColumnListClause(from t in list
-			select t));
+			request.AddClause(new ColumnListClause(list));
 			request.GetColumnListClause().SetConditions(this.GetFilterConditions().Union(this.GetWhereClauses()));
 		}
 		// The projection clause is built when the trailer is enabled or merely defined; its
