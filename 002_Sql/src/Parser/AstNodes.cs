@@ -562,18 +562,9 @@ internal class ItemReference : GrammarNode
 {
     public ItemReference(params object[] parts) : base(parts) { }
 }
-partial class ItemSpec
-{
-    internal string dse(params object[] args) { throw new NotSupportedException("dse"); }
-    internal string dsf(params object[] args) { throw new NotSupportedException("dsf"); }
-}
 internal class ItemWrapper : GrammarNode
 {
     public ItemWrapper(params object[] parts) : base(parts) { }
-}
-partial class ItemWrapper2
-{
-    internal dynamic drw(params object[] args) { throw new NotSupportedException("drw"); }
 }
 internal class Join : Sydadex.Sql.DMLStm
 {
@@ -608,10 +599,6 @@ internal class JoinNode : GrammarNode
 internal class JoinNode2 : GrammarNode
 {
     public JoinNode2(params object[] parts) : base(parts) { }
-}
-partial class JoinPathFinder
-{
-    internal dynamic cur { get; set; }
 }
 namespace Sydadex.Sql.Parsing { internal enum JoinType { Normal, Step, Catch, Try } }
 internal class JoinTypeNode : GrammarNode
@@ -1074,10 +1061,6 @@ internal class TableMetadataStm : GrammarNode
 internal class TableNameNode : GrammarNode
 {
     public TableNameNode(params object[] parts) : base(parts) { }
-}
-partial class TableOptions
-{
-    internal dynamic dmm { get; set; }
 }
 internal class TableReference : GrammarNode
 {

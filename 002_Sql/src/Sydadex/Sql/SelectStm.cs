@@ -471,7 +471,7 @@ namespace Sydadex.Sql
 												tablas = (List<ITabla>)SelectItem.DistinctTables(tablas);
 
 												var caminos = tablas.Select(c => new JoinPathFinder(Catalogo(), c, referencias)).ToList();
-												var caminosPorTabla = caminos.ToDictionary(c => c.cur);
+												var caminosPorTabla = caminos.ToDictionary(c => c.Root);
 												// A root is a table that no other table's path
 												// reaches; each root starts its own chain of joins.
 												var raices = tablas.Except(caminos.SelectMany(c => c.ReachableTables())).ToList();
@@ -523,7 +523,7 @@ namespace Sydadex.Sql
 												}
 
 												if (orderByClause != null)
-																sentencia.Add(new MessageSummary(orderByClause.items.Select(c => c.dsf())));
+																sentencia.Add(new MessageSummary(orderByClause.items.Select(c => c.GetColumnSql())));
 
 												return new SqlNode(Messages.cqf(-594353841), (ISql)sentencia);
 								}
@@ -623,7 +623,7 @@ namespace Sydadex.Sql
 
 								private Projection GetPostFilter()
 								{
-												return GetPostProcessor() != null ? GetPostProcessor().dmm : null;
+												return GetPostProcessor() != null ? GetPostProcessor().Condicion : null;
 								}
 
 								private SqlNode WrapWithAggregate(SqlNode consulta)
@@ -716,7 +716,7 @@ namespace Sydadex.Sql
 												}
 												// Ordering is left out inside subqueries.
 												if (orderByClause != null & !c.IsSubquery()) {
-																sentencia.Add(orderByClause.drw(c));
+																sentencia.Add(orderByClause.BuildOrderBy(c));
 												}
 												return sentencia;
 								}
@@ -781,7 +781,7 @@ namespace Sydadex.Sql
 																// The final ordering is added only when an ORDER BY
 																// clause is present.
 																if (orderByClause != null)
-																				consulta.GetStatement().Add(new MessageSummary(orderByClause.items.Select(c => c.dse())));
+																				consulta.GetStatement().Add(new MessageSummary(orderByClause.items.Select(c => c.GetColumnName())));
 												}
 
 												return consulta;
