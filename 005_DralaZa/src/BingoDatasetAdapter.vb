@@ -247,13 +247,13 @@ Public Class BingoDatasetAdapter
     End Function
 
     Public Function EjecutarConsulta(ByVal GuidSesion As String, ByVal ci As ConexionInfo) As DataTable
-        Dim descarga As Integer = ObtenerIdSesion(GuidSesion)
+        Dim idSesion As Integer = ObtenerIdSesion(GuidSesion)
 
         Dim dsTmp As New dsBingo
         Dim rconsulta As dsBingo.BI_LOG_CONSULTASRow = CType(dsTmp.BI_LOG_CONSULTAS.NewRow, dsBingo.BI_LOG_CONSULTASRow)
         rconsulta.FECHA = Date.Now
         rconsulta.SQL = ci.SQL
-        rconsulta.ID_LOG_SESION = descarga
+        rconsulta.ID_LOG_SESION = idSesion
 
         Dim res As DataTable
         Try
@@ -268,12 +268,12 @@ Public Class BingoDatasetAdapter
         Return res
     End Function
 
-    Public Function EjecutarCommando(ByVal descarga As Integer, ByVal ci As ConexionInfo) As Integer
+    Public Function EjecutarCommando(ByVal idSesion As Integer, ByVal ci As ConexionInfo) As Integer
         Dim dsTmp As New dsBingo
         Dim rconsulta As dsBingo.BI_LOG_CONSULTASRow = CType(dsTmp.BI_LOG_CONSULTAS.NewRow, dsBingo.BI_LOG_CONSULTASRow)
         rconsulta.FECHA = Date.Now
         rconsulta.SQL = ci.SQL
-        rconsulta.ID_LOG_SESION = descarga
+        rconsulta.ID_LOG_SESION = idSesion
         Dim res As Integer
         Try
             res = ConexionManager.ExecuteNonQuery(ci)
