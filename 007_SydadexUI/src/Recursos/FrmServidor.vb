@@ -29,7 +29,7 @@ Namespace Recursos
         Me.txtConnString.Text = Me.Servidor.ConnectionString
         Me.txtUsuario.Text = Me.Servidor.Usuario
         Me.txtPassword.Text = Me.Servidor.Password
-        Me.txtServidor.Text = Me.Servidor.tn
+        Me.txtServidor.Text = Me.Servidor.NombreServidor
         Me.txtDatabase.Text = Me.Servidor.BaseDeDatos
         Me.TipoAutentificacion = Me.Servidor.TipoAutentificacion
         ' Each field assignment above fires a TextChanged or CheckedChanged handler, so the
@@ -117,7 +117,7 @@ Namespace Recursos
         Me.Servidor.Nombre = Me.txtNombre.Text
         Me.Servidor.ConnectionString = Me.txtConnString.Text
         Me.Servidor.Usuario = Me.txtUsuario.Text
-        Me.Servidor.tn = Me.txtServidor.Text
+        Me.Servidor.NombreServidor = Me.txtServidor.Text
         Me.Servidor.BaseDeDatos = Me.txtDatabase.Text
         Me.Servidor.Password = Me.txtPassword.Text
         Me.Servidor.AutoConnectionString = Me.checkAutoconnectionstring.Checked

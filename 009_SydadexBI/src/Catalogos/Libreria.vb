@@ -189,7 +189,7 @@ Namespace Catalogos
 
             If Servidor IsNot Nothing Then
                 Db = Servidor.ServidorEfectivo.BaseDeDatos
-                Sv = Servidor.ServidorEfectivo.tn
+                Sv = Servidor.ServidorEfectivo.NombreServidor
             End If
 
             DicParams.Clear()

@@ -33,7 +33,7 @@ Namespace Recursos
         ''' <summary>
         ''' The SERVIDOR column. It is used in the automatic name and in the connection string XML.
         ''' </summary>
-        Public Property tn() As String
+        Public Property NombreServidor() As String
             Get
                 Return ServidorRow.SERVIDOR
             End Get
@@ -243,7 +243,7 @@ Namespace Recursos
         Private Function DocumentoXML() As XmlDocument
             Dim d As New XmlDocument
             Dim n As XmlNode = d.CreateElement("ROOT")
-            CreaElement(n, "SERVIDOR", tn)
+            CreaElement(n, "SERVIDOR", NombreServidor)
             CreaElement(n, "DATABASE", BaseDeDatos)
             CreaElement(n, "TIPO_AUTENTIFICACION", TipoAutentificacion.ToString)
             CreaElement(n, "USUARIO", Usuario)
@@ -263,7 +263,7 @@ Namespace Recursos
                 ' With AutoNombre on, the name is host plus database: "SRV01" and "VENTAS" give
                 ' "SRV01.VENTAS", and an empty database gives just "SRV01".
                 If AutoNombre Then
-                    Dim result As String = tn
+                    Dim result As String = NombreServidor
                     If Not BaseDeDatos = "" Then result &= "." & BaseDeDatos
                     Return result
                 Else
