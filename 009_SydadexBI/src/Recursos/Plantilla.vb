@@ -42,13 +42,13 @@ Namespace Recursos
         End Function
 
         Public Function SubPlantillas() As IEnumerable(Of Plantilla)
-            Dim mod1 As New List(Of Plantilla)
+            Dim lista As New List(Of Plantilla)
 
             For Each u As ClaseBase In Hijos()
-                If u.Tipo = TiposBase.Plantilla Then mod1.Add(u)
+                If u.Tipo = TiposBase.Plantilla Then lista.Add(u)
             Next
 
-            Return mod1
+            Return lista
         End Function
 
 #Region "SubClases"

@@ -40,23 +40,23 @@ Namespace Recursos
         End Sub
 
         Function TodosLosPlantillas() As IEnumerable(Of Plantilla)
-            Dim mod1 As New List(Of Plantilla)
+            Dim lista As New List(Of Plantilla)
 
             For Each u As Plantilla In DescendientesTipo(TiposBase.Plantilla)
-                mod1.Add(u)
+                lista.Add(u)
             Next
 
-            Return mod1
+            Return lista
         End Function
 
         Function SubPlantillas() As IEnumerable(Of Plantilla)
-            Dim mod1 As New List(Of Plantilla)
+            Dim lista As New List(Of Plantilla)
 
             For Each u As Plantilla In Hijos()
-                If u.Tipo = TiposBase.Plantilla Then mod1.Add(u)
+                If u.Tipo = TiposBase.Plantilla Then lista.Add(u)
             Next
 
-            Return mod1
+            Return lista
         End Function
 
 
@@ -98,13 +98,13 @@ Namespace Recursos
         Function NuevaPlantillaDe(panelOrigen As Panel) As Plantilla
             If panelOrigen Is Nothing Then Throw New SydadexArgumentoNulo
             Dim p As Panel = panelOrigen
-            Dim mod1 As Plantilla = NuevaPlantilla(Me, False, p.TipoPresentacion)
+            Dim nueva As Plantilla = NuevaPlantilla(Me, False, p.TipoPresentacion)
 
-            mod1.Nombre = "Plantilla de " & panelOrigen.Nombre
-            mod1.Propiedades.CopiarDe(panelOrigen.Propiedades)
-            mod1.ActualizarIcono()
+            nueva.Nombre = "Plantilla de " & panelOrigen.Nombre
+            nueva.Propiedades.CopiarDe(panelOrigen.Propiedades)
+            nueva.ActualizarIcono()
 
-            Return mod1
+            Return nueva
         End Function
 
         Function NuevaCarpeta() As Plantilla
