@@ -3,7 +3,7 @@ Imports Sydadex.Framework
 
 Namespace Core
     Public Class ClaseBase
-        Private x As New Sydadex.Framework.General.ContadorInstancias(Me)
+        Private _ContadorInstancias As New Sydadex.Framework.General.ContadorInstancias(Me)
         Private _Repo As Repositorio.Repo
         Private _Tipo As TiposBase
         Private _Padre As ClaseBase
