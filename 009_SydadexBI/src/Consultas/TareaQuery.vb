@@ -172,7 +172,7 @@ Public Class TareaQuery
     End Sub
 
     Public Function ObjetosConsulta() As IEnumerable(Of ObjetoConsulta)
-        Return Consulta.ObjetosConsulta.Where(Function(o) o.TipoObjeto <> 0).Select(Function(o) o)
+        Return Consulta.ObjetosConsulta.Where(Function(o) o.TipoObjeto <> TiposObjetos.ObjetoCarpeta).Select(Function(o) o)
     End Function
 
     ''' <summary>

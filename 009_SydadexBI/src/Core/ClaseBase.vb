@@ -405,9 +405,9 @@ Namespace Core
         End Sub
 
         Public Function EsDescendienteMio(ByVal item As ClaseBase) As Boolean
-            ' The walk stops at an element of type 0. The result is True only if Me was passed on
+            ' The walk stops at the Repo. The result is True only if Me was passed on
             ' the way.
-            Do Until item Is Me Or item.Tipo = 0
+            Do Until item Is Me Or item.Tipo = TiposBase.Repo
                 item = item.Padre
             Loop
             Return item Is Me
@@ -1345,9 +1345,9 @@ Namespace Core
         Public Function Ascendientes() As IEnumerable(Of ClaseBase)
             Dim relatedEltos As New List(Of ClaseBase)
             Dim elemento As ClaseBase = Me
-            ' The list starts with the parent and ends with the type-0 element, and it excludes
+            ' The list starts with the parent and ends with the Repo, and it excludes
             ' Me.
-            Do Until elemento.Tipo = 0
+            Do Until elemento.Tipo = TiposBase.Repo
                 elemento = elemento.Padre
                 relatedEltos.Add(elemento)
             Loop
