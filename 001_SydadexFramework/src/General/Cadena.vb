@@ -161,7 +161,7 @@ Public NotInheritable Class Cadena
       Dim r = texto
       Dim b As Boolean = True
       Dim i As Integer
-      Dim t = texto.TrimStart(Chr(9))
+      Dim t = texto.TrimStart(ControlChars.Tab)
       Dim nv As Integer = 0
       For i = 0 To t.Length - 2
          If CStr(t(i)) = "(" Then nv += 1
@@ -172,7 +172,7 @@ Public NotInheritable Class Cadena
          r = "(" & r & ")"
          ' Keeps the tab indentation in front of the added "(". Replace acts on every "(" followed
          ' by a tab, not only the first.
-         r = r.Replace("(" & Chr(9), Chr(9) & "(")
+         r = r.Replace("(" & ControlChars.Tab, ControlChars.Tab & "(")
       End If
       Return r
    End Function
