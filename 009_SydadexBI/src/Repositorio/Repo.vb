@@ -71,7 +71,7 @@ Namespace Repositorio
             r.ID_REPOSITORIO = 1
             r.NOMBRE = "Nueva solución"
             ds.BI_REPOSITORIOS.AddBI_REPOSITORIOSRow(r)
-            Dim repo As New Repo(ds, CType(Nothing, ManagerServicioBingo))
+            Dim repo As New Repo(ds, Nothing)
             For Each t In TecnologiasPredeterminadas
                 Dim tecnologia = repo.Tecnologias.NuevaTecnologia()
                 tecnologia.Nombre = t(0)
@@ -84,11 +84,11 @@ Namespace Repositorio
 
         ''' <summary>A new, unsaved solution made from the demo repository that ships with the framework.</summary>
         Public Shared Function NuevaSolucionLaBiblio() As Repo
-            Return New Repo(DesencriptaDataset(Criptografia.RepoDemoEncriptado()), CType(Nothing, ManagerServicioBingo))
+            Return New Repo(DesencriptaDataset(Criptografia.RepoDemoEncriptado()), Nothing)
         End Function
 
         Public Shared Function AbrirRepoLocal(ByVal fileName As String) As Repo
-            Return New Repo(LeeDataset(fileName), CType(Nothing, ManagerServicioBingo)) With {.FileNameLocal = fileName}
+            Return New Repo(LeeDataset(fileName), Nothing) With {.FileNameLocal = fileName}
         End Function
 
         Public Shared Function AbrirRepoLocal(ByVal fi As FileInfo) As Repo
