@@ -55,8 +55,7 @@ Friend Class Cripto
         Dim cs As New CryptoStream(ms, ClaveSimetrica.CreateDecryptor(), _
                                    CryptoStreamMode.Read)
 
-        Dim contenido As String = New StreamReader(cs, True).ReadToEnd()
-        Return contenido
+        Return New StreamReader(cs, True).ReadToEnd()
     End Function
 
 End Class

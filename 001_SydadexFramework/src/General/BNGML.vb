@@ -248,8 +248,7 @@ Namespace General
             End Function
 
             Private Function TagXSL(NombreTag As String) As String
-                Dim r As String = "</xsl:" & NombreTag & ">"
-                Return r
+                Return "</xsl:" & NombreTag & ">"
             End Function
 
         End Class

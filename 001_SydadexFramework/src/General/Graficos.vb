@@ -58,9 +58,7 @@ Public NotInheritable Class Graficos
         ' In VB, Nothing = "" is True, so both null and empty input return Nothing.
         If s = "" Then Return Nothing
         Try
-            Dim bmp As New Bitmap(New System.IO.MemoryStream(System.Convert.FromBase64String(s)))
-
-            Return bmp
+            Return New Bitmap(New System.IO.MemoryStream(System.Convert.FromBase64String(s)))
         Catch ex As Exception
             Return Nothing
         End Try

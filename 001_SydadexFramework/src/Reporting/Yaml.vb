@@ -26,8 +26,7 @@ Public Class Yaml
     ' Deserializar el YAML a diccionario
     Private Shared Function Deserialize(yaml As String) As Dictionary(Of Object, Object)
         Dim Des = New Deserializer()
-        Dim dic = DirectCast(Des.Deserialize(New StringReader(yaml)), Dictionary(Of Object, Object))
-        Return dic
+        Return DirectCast(Des.Deserialize(New StringReader(yaml)), Dictionary(Of Object, Object))
     End Function
 
     Private Function ToDynamic(value As Object) As Object

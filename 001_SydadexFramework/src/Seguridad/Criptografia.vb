@@ -190,8 +190,7 @@ Namespace Seguridad
                 If texto = "" Then Return ""
                 Dim utf8 As New UTF8Encoding
                 Dim bbytes = Desencripta(Convert.FromBase64String(texto))
-                Dim _r = utf8.GetString(bbytes)
-                Return _r
+                Return utf8.GetString(bbytes)
             Catch ex As Exception
                 Return Nothing
             End Try
@@ -201,8 +200,7 @@ Namespace Seguridad
             If texto = "" Then Return ""
             Dim utf8 As New UTF8Encoding
             Dim bbytes = Desencripta(Convert.FromBase64String(texto))
-            Dim _r = utf8.GetString(bbytes)
-            Return _r
+            Return utf8.GetString(bbytes)
         End Function
 
         Public Shared Function EncriptaBytes(ByVal bytes As Byte()) As String

@@ -447,8 +447,7 @@ Namespace Core
         Public Overridable Function AdmiteDrop() As Boolean
             ' Dropping is allowed where a position column allows reordering or a child table
             ' allows new children.
-            Dim x As Boolean = (Not Me.PosicionColumn Is Nothing Or Not Me.TablaHijos Is Nothing)
-            Return x
+            Return (Not Me.PosicionColumn Is Nothing Or Not Me.TablaHijos Is Nothing)
         End Function
 
         Public Overridable Function AdmiteDropCopy() As Boolean

@@ -97,8 +97,7 @@ Namespace Recursos
         ''' </summary>
         Function NuevaPlantillaDe(panelOrigen As Panel) As Plantilla
             If panelOrigen Is Nothing Then Throw New SydadexArgumentoNulo
-            Dim p As Panel = panelOrigen
-            Dim nueva As Plantilla = NuevaPlantilla(Me, False, p.TipoPresentacion)
+            Dim nueva As Plantilla = NuevaPlantilla(Me, False, panelOrigen.TipoPresentacion)
 
             nueva.Nombre = "Plantilla de " & panelOrigen.Nombre
             nueva.Propiedades.CopiarDe(panelOrigen.Propiedades)
