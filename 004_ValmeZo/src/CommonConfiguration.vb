@@ -44,9 +44,9 @@ Public Class CommonConfiguration
 
     Public ReadOnly Property CultureInfo As System.Globalization.CultureInfo Implements ICommonConfiguration.CultureInfo
         Get
-            ' Language 0 means follow the system culture; otherwise the culture comes from the
+            ' SystemLanguage means follow the system culture; otherwise the culture comes from the
             ' language's code attribute.
-            If Me.Language = 0 Then
+            If Me.Language = Languages.SystemLanguage Then
                 Return CurrentThread.SystemCulture
             Else
                 Return Me.Language.CodeAttribute.ToCultureInfo

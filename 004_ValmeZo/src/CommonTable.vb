@@ -119,9 +119,9 @@ Public Class FontProperties
       ForegroundColor Is Nothing AndAlso
       FontName.IsNullOrEmpty AndAlso
       Not FontSize.HasValue AndAlso
-      UnderlineType = 0 AndAlso
+      UnderlineType = UnderlineTypes.None AndAlso
       UnderlineColor Is Nothing AndAlso
-      StrikeoutType = 0 AndAlso
+      StrikeoutType = StrikeoutTypes.None AndAlso
       Not Subscript AndAlso
       Not Superscript
   End Function

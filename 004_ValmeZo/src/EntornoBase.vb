@@ -1,7 +1,7 @@
 Imports System.Collections.Generic
 Imports Sydadex.Sql
 
-<SerializationPriorityAttribute(3)> _
+<SerializationPriorityAttribute(SerializationPriorities.Order4)> _
 Public Class EntornoBase
 	Implements IEnvironment
 

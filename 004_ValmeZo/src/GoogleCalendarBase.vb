@@ -1,6 +1,6 @@
 Imports Sydadex.Sql
 
-<SerializationPriorityAttribute(3)> _
+<SerializationPriorityAttribute(SerializationPriorities.Order4)> _
 Public Class GoogleCalendarBase
 	Implements IGoogleCalendar
 
