@@ -37,7 +37,7 @@ Public Class ExecuteQueryAction
 
             Result = ExecuteSqlAction.ExecuteQuery(conn, querySentences.Last, engine)
 
-            Dim tableName = DirectCast(Statement, IInstruccion).Tags.Eval(Of String)("TableName")
+            Dim tableName = Statement.Tags.Eval(Of String)("TableName")
 
             If Not tableName.IsNullOrEmpty Then
                 Result.TableName = tableName

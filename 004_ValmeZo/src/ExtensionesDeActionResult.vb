@@ -19,7 +19,7 @@ Public Module ExtensionesDeActionResult
         If TypeOf r.Data Is T Then
             Return CType(r.Data, T)
         Else
-            Return CType(Nothing, T)
+            Return Nothing
         End If
     End Function
     ''' <summary>

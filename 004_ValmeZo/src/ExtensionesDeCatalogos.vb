@@ -45,7 +45,7 @@ Public Module ExtensionesDeCatalogos
     Public Function TodosLosIdiomasDelCatalogo(ByVal cat As ICommonCatalog) As IEnumerable(Of Languages)
         ' The default language comes first, then the secondaries. Except also drops duplicates and
         ' Undefined, so default A with secondaries {B, A, Undefined} gives A, B.
-        Return CType({cat.DefaultLanguage}, IEnumerable(Of Languages)) _
+        Return {cat.DefaultLanguage} _
                         .Concat(cat.SecondaryLanguages.EmptyIfNull) _
                         .Except({Languages.SystemLanguage})
     End Function

@@ -330,14 +330,14 @@ Public Module ExtensionesDeIBusinessItem
     ' Boolean. A file already on disk is preferred over stored documentation.
     If CBool(item.HasDocumentationFileNow) Then
       texto = item.DocumentationLocation.ReadAllText
-    ElseIf DirectCast(item, IDocumentable).IsDocumented() Then
+    ElseIf item.IsDocumented() Then
       texto = item.ReadDocumentationOrDefault
     End If
     If Sydadex.Sql.ExtensionesDeEnumerable.IsNotNullOrEmpty(texto) Then
       Dim archivo As FileInfo = item.DocumentationFile
       ' The other documentation files are generated before this item's HTML is written.
       item.GenerateAllDocumentationFiles
-      Dim html As XDocument = DirectCast(item, IDocumentableTreeItem).GenerateExtendedDocumentationHtml(texto)
+      Dim html As XDocument = item.GenerateExtendedDocumentationHtml(texto)
       archivo.WriteText(html.ToString)
       Return archivo
     End If
@@ -398,7 +398,7 @@ Public Module ExtensionesDeIBusinessItem
 
   <Extension>
   Public Function HasDocumentationFile(bi As ICommonBusinessItem) As Boolean
-    Return bi.CommonCatalog.HasDocumentationFile(DirectCast(bi, IDocumentableTreeItem))
+    Return bi.CommonCatalog.HasDocumentationFile(bi)
   End Function
 
   <Extension>
@@ -440,7 +440,7 @@ Public Module ExtensionesDeIBusinessItem
       ' Each level scans the whole catalog, so cost grows with depth times catalog size. Parents
       ' come nearest first, and the loop ends at a root. If an item is listed under several
       ' parents, the first match wins.
-      Dim padre As IBusinessItem = todos.FirstOrDefault(Function(item) item.Items.EmptyIfNull.Contains(DirectCast(bi, IBusinessItem)))
+      Dim padre As IBusinessItem = todos.FirstOrDefault(Function(item) item.Items.EmptyIfNull.Contains(bi))
       If padre IsNot Nothing Then Yield DirectCast(padre, ICommonBusinessItem)
       bi = DirectCast(padre, ICommonBusinessItem)
     Loop

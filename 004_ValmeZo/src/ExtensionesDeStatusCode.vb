@@ -13,14 +13,14 @@ Public Module ExtensionesDeStatusCode
         End If
 
         Select Case i
-            Case CInt(HttpStatusCode.Unauthorized)
+            Case HttpStatusCode.Unauthorized
                 Return String.Format(Literals.ErrorParameterParameter, i, msg).ToTextResponse(status)
-            Case CInt(HttpStatusCode.NotFound)
+            Case HttpStatusCode.NotFound
                 ' 404 and 500 return fixed HTML pages and ignore the message.
                 Return CommonResources.Response404.ToHtmlResponseMessage(status)
-            Case CInt(HttpStatusCode.InternalServerError)
+            Case HttpStatusCode.InternalServerError
                 Return CommonResources.Response500.ToHtmlResponseMessage(status)
-            Case CInt(HttpStatusCode.OK)
+            Case HttpStatusCode.OK
                 ' OK is plain text without the error wording, e.g. "200 OK".
                 Return String.Format("{0} {1}", i, msg).ToTextResponse(status)
             Case Else

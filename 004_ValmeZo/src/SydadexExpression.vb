@@ -126,7 +126,7 @@ Partial Public Class SydadexExpression
                 CType(Me.Value, SydadexExpression).ChangeCatalog(CType(value, ICommonCatalog))
             ElseIf TypeOf Me.Value Is IExpression OrElse TypeOf Me.Value Is ICommonBusinessItem Then
                 'Para las expressiones convertimos a través de la criptografía de los guids
-                Me.Value = CType(Me, IExpression).SydadexSqlWithGuids.ToExpression(value)
+                Me.Value = Me.SydadexSqlWithGuids.ToExpression(value)
             End If
         End Set
     End Property
