@@ -43,8 +43,7 @@ Public MustInherit Class ConsoleProgram
         If command Is Nothing Then
             Return Nothing
         End If
-        Dim method = Me.Methods.Where(Function(m) m.Name.EsEquivalente(command) AndAlso m.GetParameters.Count = args.EmptyIfNull.Count).FirstOrDefault
-        Return method
+        Return Me.Methods.Where(Function(m) m.Name.EsEquivalente(command) AndAlso m.GetParameters.Count = args.EmptyIfNull.Count).FirstOrDefault
     End Function
 
     Public Function Methods() As IEnumerable(Of MethodInfo)

@@ -153,8 +153,7 @@ Public Module ExtensionesDeFileLocation
         ' for it.
         If Not fi.Exists Then Return Nothing
         Dim localizator As GenericPathString = fi.Localizator
-        Dim x = fi.ReadAllText.YamlHeader.ReadExpressionDictionaryHeader(localizator)
-        Return x
+        Return fi.ReadAllText.YamlHeader.ReadExpressionDictionaryHeader(localizator)
     End Function
 
     <System.Runtime.CompilerServices.Extension()>

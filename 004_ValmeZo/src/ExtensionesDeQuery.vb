@@ -12,8 +12,7 @@ Public Module ExtensionesDeQuery
         If dts IsNot Nothing Then
             Dim cronocom = c.SydadexSqlSinGuids
             ' SchemaUrl is a format string whose {0} receives the zipped query.
-            Dim url = String.Format(dts.SchemaUrl, cronocom.Zip)
-            Return url
+            Return String.Format(dts.SchemaUrl, cronocom.Zip)
         Else
             Return Nothing
         End If
@@ -26,8 +25,7 @@ Public Module ExtensionesDeQuery
         Dim dts As SydadexServer = ds.GetSydadexServer
         If dts IsNot Nothing Then
             Dim cronocom = c.SydadexSqlSinGuids
-            Dim url = String.Format(dts.DataUrl, cronocom.Zip)
-            Return url
+            Return String.Format(dts.DataUrl, cronocom.Zip)
         Else
             Return Nothing
         End If

@@ -36,8 +36,7 @@ Public Module ExtensionesDeSydadexConsulta
         If dc Is Nothing Then Return Nothing
         ' A column matches when its alias equals the DataColumn name. The first match wins,
         ' and the result is Nothing when there is no match or dc is Nothing.
-        Dim l = consulta.Columns.Where(Function(c) c.Alias.EsIgualA(dc.ColumnName)).FirstOrDefault
-        Return l
+        Return consulta.Columns.Where(Function(c) c.Alias.EsIgualA(dc.ColumnName)).FirstOrDefault
 
     End Function
 

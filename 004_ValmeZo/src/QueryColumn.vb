@@ -606,8 +606,7 @@ Public Class QueryColumn
         ' Without a collection the list is empty, so the internal alias equals Alias. The list
         ' follows collection order, which fixes the numeric suffixes.
         If Columns Is Nothing Then Return New List(Of QueryColumn)
-        Dim cols = (From c In Columns Where c.Alias.Equals([Alias])).ToList()
-        Return cols
+        Return (From c In Columns Where c.Alias.Equals([Alias])).ToList()
     End Function
 
 #End Region

@@ -29,8 +29,7 @@ Public MustInherit Class UserInteraction
 
     Private Shared Function Question(msg As Message) As QuestionResult
         If MessageBox Is Nothing Then Throw New SydadexException(Literals.MessageOutputNotSet)
-        Dim ret = MessageBox.Question(msg)
-        Return ret
+        Return MessageBox.Question(msg)
     End Function
 
 #End Region
