@@ -1,4 +1,4 @@
-' Added for 010_TelvoVio (the site builder reports each step as a result with its message).
+' A result made empty, or with the message that reports a step.
 Partial Public Class ActionResult
     Public Sub New()
     End Sub

@@ -1,4 +1,4 @@
-' Added for 010_TelvoVio/011_DralaZa (their Google Calendar events and the calendar process read an event's start).
+' The start of an action's Google Calendar event, as the calendar process reads it.
 Partial Public Interface IGoogleCalendarEvent
     ReadOnly Property StartDate As Date
 End Interface

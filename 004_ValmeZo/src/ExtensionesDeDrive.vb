@@ -1,4 +1,4 @@
-' Added for 010_TelvoVio/011_DralaZa (S3 and GitHub drives connect with the credentials in force).
+' The credentials in force, which S3 and GitHub drives connect with.
 Imports System.Runtime.CompilerServices
 
 Public Module ExtensionesDeDriveCredentials

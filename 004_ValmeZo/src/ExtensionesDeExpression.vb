@@ -1,5 +1,5 @@
 ''' <summary>
-''' Helpers of expressions that 004 calls by this module's name.
+''' Helpers of expressions, called by this module's name.
 ''' </summary>
 Public Module ExtensionesDeExpression
     ''' <summary>

@@ -1,4 +1,4 @@
-' Added for 010_TelvoVio (a web page's address read as a site path).
+' A text, such as a web page's address, read as a site path.
 Imports System.Runtime.CompilerServices
 
 Public Module ExtensionesDePathString

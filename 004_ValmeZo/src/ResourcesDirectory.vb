@@ -1,4 +1,4 @@
-' Added for 010_TelvoVio / 011_DralaZa (a site's resource folders, copied as they are when a static site is made).
+' A site's resource folders, copied as they are when a static site is made.
 Imports System.IO
 Imports System.Runtime.CompilerServices
 Imports Sydadex.Sql

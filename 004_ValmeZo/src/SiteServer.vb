@@ -1,5 +1,5 @@
-' Added for 010_TelvoVio (CurrentWebRequest reads the site that serves a request and its signed-in users).
-' The web host that serves sites and fills Config.Bindings is not in the tree: with no host running, the list
+' The sites that serve requests and their signed-in users, as CurrentWebRequest reads them.
+' Config.Bindings is filled by the web host that serves the sites: with no host running, the list
 ' stays empty and a request is served by no site.
 Imports Sydadex.Sql
 
