@@ -80,7 +80,7 @@ Friend Class FrmAccionPanel
 
                 For Each parm In AccionPanel.ParametrosAccionPanel.Reverse
                     Dim nuevo As New ucConfigParametro(parm)
-                    nuevo.SoloContante = (CInt(TipoAccionPanel) <> 0)
+                    nuevo.SoloContante = (TipoAccionPanel <> TiposAccionPanel.Accion)
                     gbParametros.Panel.Controls.Add(nuevo)
                 Next
             End If
@@ -113,9 +113,9 @@ Friend Class FrmAccionPanel
 
             End Select
             For Each ctrl As ucConfigParametro In gbParametros.Panel.Controls
-                ' True for every type whose numeric value is not zero. Controls added by a later
+                ' True for every type but Accion. Controls added by a later
                 ' action change get this flag from the current type when they are created.
-                ctrl.SoloContante = (CInt(value) <> 0)
+                ctrl.SoloContante = (value <> TiposAccionPanel.Accion)
             Next
 
         End Set

@@ -38,9 +38,8 @@ Namespace Consultas
 
         comboOperador.Items.Clear()
         For Each operando As System.Enum In System.Enum.GetValues(GetType(BI.Consultas.TiposOperador))
-            ' The operator whose numeric value is 13 is never offered, so the setter cannot select
-            ' it.
-            If Convert.ToInt32(operando) = 13 Then Continue For
+            ' The Expresion operator is never offered, so the setter cannot select it.
+            If Convert.ToInt32(operando) = BI.Consultas.TiposOperador.Expresion Then Continue For
 
             comboOperador.Items.Add(New Sydadex.Framework.Reflection.EnumItem(operando))
         Next

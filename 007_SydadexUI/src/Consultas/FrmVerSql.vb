@@ -21,7 +21,7 @@ Friend Class FrmVerSql
             Me.LongText = ""
             Dim b As New System.Text.StringBuilder
             ' Statements are joined by three CRLFs, leaving two blank lines between them.
-            b.AppendLine(String.Join(Chr(13) + Chr(10) + Chr(13) + Chr(10) + Chr(13) + Chr(10), cp.SentenciasBiSql))
+            b.AppendLine(String.Join(vbCrLf + vbCrLf + vbCrLf, cp.SentenciasBiSql))
             b.AppendLine()
             Me.SQL = b.ToString
             Me.Log = cp.Log

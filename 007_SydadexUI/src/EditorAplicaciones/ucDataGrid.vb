@@ -520,9 +520,9 @@ Partial Friend Class ucDataGrid
         ' column.
         If Me.PanelBase.PanelBloqueado Then
         ElseIf Me.PanelBase.PermitirOrdenacion Then
-            ' A column already sorted ASC flips to DESC. Otherwise it gets the enum's zero value.
+            ' A column already sorted ASC flips to DESC. Otherwise it is sorted ascending.
             ' The old ordering is always removed before the new one is added.
-            Dim toc As TiposOrdenacion = 0
+            Dim toc As TiposOrdenacion = TiposOrdenacion.Ascendente
             Dim Ant = oc.OrdenacionConsulta
             If Not Ant Is Nothing Then
                 If Ant.TipoOrdenacion = TiposOrdenacion.Ascendente Then toc = TiposOrdenacion.Descendente
