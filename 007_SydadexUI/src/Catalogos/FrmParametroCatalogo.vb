@@ -109,7 +109,7 @@ Namespace Catalogos
             s.FijarTitulos("Objetos", "Seleccione un objeto de la lista")
             s.AdmitirCarpetas = False
             If s.Seleccionar(Objetos.Objetos, Me.Objeto) Then
-                Me.Objeto = CType(CObj(s.ElementoSeleccionado), Objeto)
+                Me.Objeto = CType(s.ElementoSeleccionado, Objeto)
             End If
         End If
     End Sub

@@ -41,8 +41,7 @@ Friend Class UIObjetoConsulta
 
     Public Overrides Function FormPropiedades() As UserControl
 
-        Dim f As New FrmObjetoConsulta(ObjetoConsulta)
-        Return f
+        Return New FrmObjetoConsulta(ObjetoConsulta)
 
     End Function
 

@@ -41,8 +41,7 @@ Friend Class UIOrdenacionConsulta
     ''' </summary>
     Public Overrides Function FormPropiedades() As UserControl
 
-        Dim f As New FrmOrdenacionConsulta(OrdenacionConsulta)
-        Return f
+        Return New FrmOrdenacionConsulta(OrdenacionConsulta)
 
     End Function
 

@@ -45,8 +45,7 @@ Friend Class Request
     End Function
 
     Private Shared Function Serializer() As JavaScriptSerializer
-        Dim jsonSerializer As New JavaScriptSerializer
-        Return jsonSerializer
+        Return New JavaScriptSerializer
     End Function
 
     ''' <summary>
