@@ -64,7 +64,7 @@ Friend Class FrmCubo : Inherits UserControl : Implements Comun.IBingoForm
         ' steps of 10,000.
         Me.udTimeout.Value = Catalogo.Timeout
         Me.udRegistros.Value = Catalogo.MaxNumRegistros
-        ' Disabling does not uncheck the radio. A stored SolucionBi location stays selected.
+        ' Disabling does not uncheck the radio. A stored EnSolucion location stays selected.
         If Me.Catalogo.Repo.NoGuardarCubosServidor Then Me.RadioSolucion.Enabled = False
 
     End Sub

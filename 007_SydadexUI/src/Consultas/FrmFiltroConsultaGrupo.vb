@@ -29,7 +29,7 @@ Class FrmFiltroConsultaGrupo
             Me.CheckArrastrar.Enabled = False
             Me.CheckArrastrar.Checked = False
         End If
-        ' A union type other than AND_ or OR_ leaves both radios unchecked.
+        ' A union type other than AND or OR leaves both radios unchecked.
         RadioAND.Checked = FiltroConsulta.TipoUnion = TiposUnionFiltros.[AND]
         RadioOR.Checked = FiltroConsulta.TipoUnion = TiposUnionFiltros.[OR]
 
@@ -40,7 +40,7 @@ Class FrmFiltroConsultaGrupo
         FiltroConsulta.Nombre = Me.txtNombre.Text
         FiltroConsulta.Autonombre = Me.checkAutonombre.Checked
         FiltroConsulta.ArrastrarFiltro = Me.CheckArrastrar.Checked
-        ' Anything but AND checked, including neither radio checked, saves OR_.
+        ' Anything but AND checked, including neither radio checked, saves OR.
         If RadioAND.Checked Then
             FiltroConsulta.TipoUnion = TiposUnionFiltros.[AND]
         Else

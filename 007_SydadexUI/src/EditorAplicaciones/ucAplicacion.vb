@@ -318,7 +318,7 @@ Public Class ucAplicacion
     ''' <remarks></remarks>
     <Accion("Propiedades de la aplicación", Formularios.F1), GrupoAplicacion()> _
     Public Sub PropiedadesAplicacion()
-        ' Only the Admin profile may open the properties. An application must be assigned, or this
+        ' Only the ControlTotal profile may open the properties. An application must be assigned, or this
         ' line throws.
         If Me.Aplicacion.Perfil = PerfilesPredeterminados.ControlTotal Then
             Me.Aplicacion.UI.AbrirPropiedades()

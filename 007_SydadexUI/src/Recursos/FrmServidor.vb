@@ -170,7 +170,7 @@ Namespace Recursos
     Public Property TipoAutentificacion() As TiposAutentificacion
         Get
             ' Any state where radioWindows is unchecked, including neither radio checked, reports
-            ' Credenciales.
+            ' Otro.
             If Me.radioWindows.Checked Then Return TiposAutentificacion.Windows
             Return TiposAutentificacion.Otro
         End Get
