@@ -17,8 +17,8 @@ Public NotInheritable Class FrmAcercaDe
         Set(ByVal value As String)
             _VersionDeployment = value
             ' Bitness is that of the running process, not of the operating system.
-            Dim plata As String = If(Environment.Is64BitProcess, "64 bits", "32 bits")
-            Me.LabelVersion.Text = String.Format("Version {0} ({1})", Me.VersionDeployment, plata)
+            Dim plataforma As String = If(Environment.Is64BitProcess, "64 bits", "32 bits")
+            Me.LabelVersion.Text = String.Format("Version {0} ({1})", Me.VersionDeployment, plataforma)
         End Set
 
     End Property
@@ -36,8 +36,8 @@ Public NotInheritable Class FrmAcercaDe
         Me.LabelProductName.Text = AssInfo.Producto
         Me.LabelCopyright.Text = "Todos los derechos reservados."
         Me.LabelCompanyName.Text = "Ejemplo Sistemas S.L."
-        Dim plata As String = If(Environment.Is64BitProcess, "64 bits", "32 bits")
-        Me.LabelVersion.Text = String.Format("Version {0} ({1})", AssInfo.FileVersion, plata)
+        Dim plataforma As String = If(Environment.Is64BitProcess, "64 bits", "32 bits")
+        Me.LabelVersion.Text = String.Format("Version {0} ({1})", AssInfo.FileVersion, plataforma)
         ActualizarInfoProxy()
     End Sub
 

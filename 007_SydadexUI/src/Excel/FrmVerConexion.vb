@@ -162,10 +162,10 @@ Public Class FrmVerConexion
                 FileInfo = New FileInfo(dlg.FileName)
             End If
         Else
-            Dim versa As String = Box.InputBox("Escriba la nueva ubicación del servidor:", If(Uri Is Nothing, "", Uri.AbsoluteUri))
+            Dim direccion As String = Box.InputBox("Escriba la nueva ubicación del servidor:", If(Uri Is Nothing, "", Uri.AbsoluteUri))
             ' Any text that is not a well-formed absolute URI leaves Uri unchanged.
-            If System.Uri.IsWellFormedUriString(versa, UriKind.Absolute) Then
-                Uri = New System.Uri(versa)
+            If System.Uri.IsWellFormedUriString(direccion, UriKind.Absolute) Then
+                Uri = New System.Uri(direccion)
             End If
         End If
     End Sub
