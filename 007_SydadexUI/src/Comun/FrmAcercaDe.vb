@@ -23,10 +23,10 @@ Public NotInheritable Class FrmAcercaDe
 
     End Property
 
-    Private Repo1 As Repo
+    Private _Repo As Repo
     Public Sub New(ByVal miRepo As Repo, ByVal miAssembly As [System].Reflection.Assembly)
         InitializeComponent()
-        Repo1 = miRepo
+        _Repo = miRepo
         ' This stores "?" as the deployment version. The label text it writes is replaced below by
         ' the file version, until a caller assigns VersionDeployment.
         Me.VersionDeployment = "?"
