@@ -42,7 +42,7 @@ Public Module ChartFactory
         Return AvaliablePalettes.FirstOrDefault(Function(p) p.PaletteName.Equals(paleta.DescriptionAttribute))
     End Function
 
-    Private seriesTypes_Renamed As Dictionary(Of Type, Type)
+    Private _SeriesTypes As Dictionary(Of Type, Type)
     Private ReadOnly XYDiagram2DType As Type = GetType(DevExpress.Xpf.Charts.XYDiagram2D)
     Private ReadOnly SimpleDiagram2DType As Type = GetType(DevExpress.Xpf.Charts.SimpleDiagram2D)
     Public ReadOnly DefaultSeriesType As Type = GetType(DevExpress.Xpf.Charts.BarSideBySideSeries2D)
@@ -52,8 +52,8 @@ Public Module ChartFactory
     ''' </summary>
     Public ReadOnly Property SeriesTypes As Dictionary(Of Type, Type)
         Get
-            If seriesTypes_Renamed Is Nothing Then seriesTypes_Renamed = CreateSeriesTypes()
-            Return seriesTypes_Renamed
+            If _SeriesTypes Is Nothing Then _SeriesTypes = CreateSeriesTypes()
+            Return _SeriesTypes
         End Get
     End Property
     Private Function CreateSeriesTypes() As Dictionary(Of Type, Type)
@@ -167,12 +167,12 @@ Public Module ChartFactory
         Return p.Argument
     End Function
     Public Sub CombineValue(p As DevExpress.Xpf.Charts.SeriesPoint, value As Double)
-        Dim original = Double.IsNaN(p.Value)
-        Dim nva = Double.IsNaN(value)
+        Dim pointIsNaN = Double.IsNaN(p.Value)
+        Dim valueIsNaN = Double.IsNaN(value)
         ' When exactly one side is NaN, the number is kept: NaN with 3 gives 3, and 2 with NaN
         ' gives 2. Otherwise the values are summed: 2 with 3 gives 5, and NaN with NaN stays NaN.
-        If Not original = nva Then
-            p.Value = If(nva, p.Value, value)
+        If Not pointIsNaN = valueIsNaN Then
+            p.Value = If(valueIsNaN, p.Value, value)
         Else
             p.Value += value
         End If

@@ -12,10 +12,10 @@ Public Class ColorToBrushConverter
         If TypeOf value Is Windows.Media.Color Then
             Return New Windows.Media.SolidColorBrush(CType(value, Windows.Media.Color))
         ElseIf TypeOf value Is System.Drawing.Color  Then
-            Dim cdrawing As System.Drawing.Color = CType(value, Color)
+            Dim drawingColor As System.Drawing.Color = CType(value, Color)
             ' Channels copy one to one with alpha kept, e.g. A=128, R=255, G=0, B=0 gives a
             ' half-transparent red brush.
-            Return New Windows.Media.SolidColorBrush(System.Windows.Media.Color.FromArgb(cdrawing.A, cdrawing.R, cdrawing.G, cdrawing.B))
+            Return New Windows.Media.SolidColorBrush(System.Windows.Media.Color.FromArgb(drawingColor.A, drawingColor.R, drawingColor.G, drawingColor.B))
         Else
             Return Nothing
         End If

@@ -216,27 +216,27 @@ Public Class DataGridView
 
             For Each c As SydadexQueryColumnViewModel In ColumnsSource
 
-                Dim a = c.ActualAggregationFunction
+                Dim aggregation = c.ActualAggregationFunction
 
                 ' Columns with no aggregation get no total.
-                If a = AggregationTypes.None Then
+                If aggregation = AggregationTypes.None Then
                     Continue For
                 End If
 
                 ' Crear grosso modo
 
-                Dim i As DevExpress.Xpf.Grid.SummaryItemBase =
+                Dim summary As DevExpress.Xpf.Grid.SummaryItemBase =
                     (From s As DevExpress.Xpf.Grid.GridSummaryItem In DataGrid.TotalSummary Where s.FieldName.Equals(c.AliasInterno)).FirstOrDefault
 
                 ' A total is added only when none exists for this field, so repeated calls add
                 ' no duplicates. An existing item keeps its summary type and binding as they
                 ' are.
-                If i Is Nothing Then
+                If summary Is Nothing Then
                     ' DisplayFormat is bound to the column's StringFormat through the
                     ' converter, so the total follows later format changes without re-creating
                     ' the item.
                     BindingOperations.SetBinding(
-                        DataGrid.TotalSummary.Add(a.DevExpressSummaryItemType, c.AliasInterno),
+                        DataGrid.TotalSummary.Add(aggregation.DevExpressSummaryItemType, c.AliasInterno),
                                                    DevExpress.Xpf.Grid.SummaryItemBase.DisplayFormatProperty,
                                                    New Binding With {.Source = c,
                                                                      .Path = New PropertyPath("StringFormat"),

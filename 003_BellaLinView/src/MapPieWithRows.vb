@@ -41,11 +41,11 @@ Public Class MapPieWithRows
             If TieneBolaNegativa() Then
                 total = Math.Abs(TotalValue)
             End If
-            Dim sizeMagicNumber As Double = Math.Sqrt(BaseSizeCalc * total)
-            If Double.IsNaN(sizeMagicNumber) Then
-                sizeMagicNumber = 0
+            Dim proportionalSize As Double = Math.Sqrt(BaseSizeCalc * total)
+            If Double.IsNaN(proportionalSize) Then
+                proportionalSize = 0
             End If
-            Me.Size = Math.Max(sizeMagicNumber, 10)
+            Me.Size = Math.Max(proportionalSize, 10)
         Else
             Me.Size = 35
         End If
@@ -63,14 +63,14 @@ Public Class MapPieWithRows
             Dim columnaDeGrafico As SydadexQueryColumn = Segments.Single.Attributes(SegmentIndicatorAttributteName).Value
             Me.ToolTipPattern = $"%V0:{columnaDeGrafico.StringFormat}%"
         Else
-            Dim vs = Segments.Select(
+            Dim segmentLines = Segments.Select(
                 Function(segment)
                     Dim index As Integer = Segments.IndexOf(segment)
                     Dim columnaDeGrafico As SydadexQueryColumn = segment.Attributes(SegmentIndicatorAttributteName).Value
                     Return $"%A{index}%: %V{index}:{columnaDeGrafico.StringFormat}% (%VP{index}:P2%)"
                 End Function)
 
-            Me.ToolTipPattern = String.Join(vbCrLf, vs)
+            Me.ToolTipPattern = String.Join(vbCrLf, segmentLines)
         End If
     End Sub
 
@@ -85,9 +85,9 @@ Public Class MapPieWithRows
         ' A negative ball is painted only with the colorizer's second color, through a one-color
         ' key colorizer.
         If TieneBolaNegativa() AndAlso colorizer.Colors.Count > 1 Then
-            Dim del As New KeyColorColorizer() With {.ItemKeyProvider = New IdItemKeyProvider()}
-            del.Colors.Add(colorizer.Colors(1))
-            MyBase.ColorizeCore(del)
+            Dim negativeBallColorizer As New KeyColorColorizer() With {.ItemKeyProvider = New IdItemKeyProvider()}
+            negativeBallColorizer.Colors.Add(colorizer.Colors(1))
+            MyBase.ColorizeCore(negativeBallColorizer)
         Else
             MyBase.ColorizeCore(colorizer)
         End If

@@ -32,12 +32,12 @@ Public Class NodeReportBusinessItem
         End Get
     End Property
 
-    Public Sub New(ByVal obj As UserBusinessItem, ByVal dashboard As Dashboard, ByVal receptor As IBusinessItemReceiver)
-        _UserBusinessItem = obj
+    Public Sub New(ByVal businessItem As UserBusinessItem, ByVal dashboard As Dashboard, ByVal receptor As IBusinessItemReceiver)
+        _UserBusinessItem = businessItem
         Me.Dashboard = dashboard
         Me.Receptor = receptor
         ' Non-folder items reject children by default. Folders accept them.
-        _RejectChildrenByDefault = Not obj.EsCarpeta
+        _RejectChildrenByDefault = Not businessItem.EsCarpeta
 
         ActualizarTexto()
         ActualizarIcono()
@@ -45,16 +45,16 @@ Public Class NodeReportBusinessItem
         ' Child nodes share this node's dashboard and receiver.
         ConstructorNodos = Function(o As Object) New NodeReportBusinessItem(o, dashboard, receptor)
         ' A Nothing Items list yields no children instead of failing.
-        ObtenedorHijos = Function() obj.Items.EmptyIfNull()
+        ObtenedorHijos = Function() businessItem.Items.EmptyIfNull()
 
         Comandos = {PropertiesCommand}
         ' Only non-folders send to the query on double-click and get the extra menu entry.
-        If Not obj.EsCarpeta Then
+        If Not businessItem.EsCarpeta Then
             AutoLeerHijos = True
             ComandoDobleClick = MoveToQueryCommand
             Comandos = Comandos.Concat({MoveToQueryCommand})
         End If
-        Comandos = Comandos.Concat(obj.DocumentationCommands)
+        Comandos = Comandos.Concat(businessItem.DocumentationCommands)
         Comandos = Comandos.Concat({NewBusinessItemCommand, NewFolderCommand, DeleteCommand})
 
         ComandoSup = DeleteCommand

@@ -482,25 +482,25 @@ Partial Public Class PanelView
     Private Sub Editor_Loaded(sender As Object, e As System.Windows.RoutedEventArgs) Handles Me.Loaded
         ' Handlers go on the header's first visual child. Editor_Unloaded must remove exactly the
         ' same set, because Loaded can fire again after re-docking.
-        Dim manfElement As FrameworkElement = LayoutHelper.FindElementByName(Me, "PART_Header")
+        Dim headerElement As FrameworkElement = LayoutHelper.FindElementByName(Me, "PART_Header")
 
-        If manfElement IsNot Nothing Then
-            Dim manfHeader As FrameworkElement = CType(manfElement.VisualChildren(False).First, FrameworkElement)
-            AddHandler manfHeader.PreviewMouseDown, AddressOf EditorHeader_OnPreviewMouseDown
-            AddHandler manfHeader.PreviewDrop, AddressOf EditorHeader_Drop
-            AddHandler manfHeader.PreviewDragOver, AddressOf EditorHeader_DragOver
+        If headerElement IsNot Nothing Then
+            Dim headerContent As FrameworkElement = CType(headerElement.VisualChildren(False).First, FrameworkElement)
+            AddHandler headerContent.PreviewMouseDown, AddressOf EditorHeader_OnPreviewMouseDown
+            AddHandler headerContent.PreviewDrop, AddressOf EditorHeader_Drop
+            AddHandler headerContent.PreviewDragOver, AddressOf EditorHeader_DragOver
         End If
     End Sub
 
 
     Private Sub Editor_Unloaded(sender As Object, e As System.Windows.RoutedEventArgs) Handles Me.Unloaded
-        Dim manfElement As FrameworkElement = LayoutHelper.FindElementByName(Me, "PART_Header")
+        Dim headerElement As FrameworkElement = LayoutHelper.FindElementByName(Me, "PART_Header")
 
-        If manfElement IsNot Nothing Then
-            Dim manfHeader As FrameworkElement = CType(manfElement.VisualChildren(False).First, FrameworkElement)
-            RemoveHandler manfHeader.PreviewMouseDown, AddressOf EditorHeader_OnPreviewMouseDown
-            RemoveHandler manfHeader.PreviewDrop, AddressOf EditorHeader_Drop
-            RemoveHandler manfHeader.PreviewDragOver, AddressOf EditorHeader_DragOver
+        If headerElement IsNot Nothing Then
+            Dim headerContent As FrameworkElement = CType(headerElement.VisualChildren(False).First, FrameworkElement)
+            RemoveHandler headerContent.PreviewMouseDown, AddressOf EditorHeader_OnPreviewMouseDown
+            RemoveHandler headerContent.PreviewDrop, AddressOf EditorHeader_Drop
+            RemoveHandler headerContent.PreviewDragOver, AddressOf EditorHeader_DragOver
         End If
     End Sub
 
@@ -628,17 +628,17 @@ Partial Public Class PanelView
         End If
     End Sub
     Private Sub AdornarDestinoFiltro()
-        Dim manfElement As FrameworkElement
+        Dim adornedElement As FrameworkElement
         ' The predicates box is highlighted when visible. Otherwise the dock header is used.
         If PredicatesContainer.IsVisible Then
-            manfElement = PredicatesContainer
+            adornedElement = PredicatesContainer
             CType(PredicatesContainer, Control).Background = Brushes.LightBlue
         Else
-            manfElement = LayoutHelper.FindElementByName(Me, "PART_Header")
-            CType(manfElement, DockPaneHeaderPresenter).Background = Brushes.LightBlue
+            adornedElement = LayoutHelper.FindElementByName(Me, "PART_Header")
+            CType(adornedElement, DockPaneHeaderPresenter).Background = Brushes.LightBlue
         End If
 
-        ElementoAdornadoActual = manfElement
+        ElementoAdornadoActual = adornedElement
     End Sub
 
     Public ReadOnly Property AdornerArea As System.Windows.Media.Visual Implements IDataGridViewContenedor.AdornerArea

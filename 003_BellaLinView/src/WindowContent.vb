@@ -15,10 +15,10 @@ Public Class WindowContent
     Shared Sub New()
         ' forces the inicialización of the themeDictionay
         ' https://msdn.microsoft.com/en-us/library/system.windows.controls.control.defaultstyleproperty(v=vs.110).aspx
-        Dim otd As New System.Windows.ResourceDictionary
-        otd.Source = New Uri("pack://application:,,,/BellaLin;component/View/Themes/WindowContentTemplate.xaml", UriKind.Absolute)
+        Dim themeDictionary As New System.Windows.ResourceDictionary
+        themeDictionary.Source = New Uri("pack://application:,,,/BellaLin;component/View/Themes/WindowContentTemplate.xaml", UriKind.Absolute)
         WindowContent.TemplateProperty.OverrideMetadata(GetType(WindowContent), _
-                                        New FrameworkPropertyMetadata(otd(GetType(WindowContent))))
+                                        New FrameworkPropertyMetadata(themeDictionary(GetType(WindowContent))))
     End Sub
 
     Public Shared ReadOnly ShowPredicatesProperty As DependencyProperty = DependencyProperty.Register(NameOf(ShowPredicates), GetType(Boolean), GetType(WindowContent))
