@@ -20,7 +20,7 @@ Public Module Recursos
     ''' </summary>
     Sub New()
         'Registers the WPF pack:// URI scheme
-        Dim variable = PackUriHelper.UriSchemePack
+        Dim packScheme = PackUriHelper.UriSchemePack
     End Sub
 
     Public Function CreateResourceUri(assemblyName As String, filePath As String) As Uri
@@ -117,8 +117,8 @@ Public Module Recursos
 
     Public Function ReadTextFile(absoluteUri As Uri) As String
         ' Content is decoded as UTF-8.
-        Using stream As New StreamReader(GetResourceStream(absoluteUri), Encoding.UTF8)
-            Return stream.ReadToEnd()
+        Using reader As New StreamReader(GetResourceStream(absoluteUri), Encoding.UTF8)
+            Return reader.ReadToEnd()
         End Using
     End Function
 

@@ -13,15 +13,15 @@ Public Class ResourcePathString
                     ?.TrimEnd() 'Omite los espacios presentes en archivos.
     End Sub
 
-    Public Overloads Shared Widening Operator CType(p1 As ResourcePathString) As String
-        Return p1.Path
+    Public Overloads Shared Widening Operator CType(resourcePath As ResourcePathString) As String
+        Return resourcePath.Path
     End Operator
 
     ''' <summary>
     ''' Lets string literals be assigned directly, as the Paths fields do.
     ''' </summary>
-    Public Overloads Shared Widening Operator CType(p1 As String) As ResourcePathString
-        Return New ResourcePathString(p1)
+    Public Overloads Shared Widening Operator CType(path As String) As ResourcePathString
+        Return New ResourcePathString(path)
     End Operator
 
     Public Overrides Function ToString() As String

@@ -782,14 +782,14 @@ Public Class Dashboard
         End If
     End Function
 
-    Public Sub AddUserBusinessItem(ByVal o As UserBusinessItem)
-        UserBusinessItems = NotNullUserBusinessItems().Concat({o})
+    Public Sub AddUserBusinessItem(ByVal item As UserBusinessItem)
+        UserBusinessItems = NotNullUserBusinessItems().Concat({item})
     End Sub
 
-    Public Sub InsertUserBusinessItem(ByVal o As UserBusinessItem, posicion As UserBusinessItem)
+    Public Sub InsertUserBusinessItem(ByVal item As UserBusinessItem, posicion As UserBusinessItem)
         Dim list = NotNullUserBusinessItems().ToList
-        ' If posicion is not in the list IndexOf gives -1, so o is inserted at index 0.
-        list.Insert(list.IndexOf(posicion) + 1, o)
+        ' If posicion is not in the list IndexOf gives -1, so item is inserted at index 0.
+        list.Insert(list.IndexOf(posicion) + 1, item)
         UserBusinessItems = list
     End Sub
 
@@ -815,11 +815,11 @@ Public Class Dashboard
     End Sub
 
     Public Function VariablesQueUsa(ByVal panels As IEnumerable(Of DataPanel)) As IEnumerable(Of String)
-        Dim charts As List(Of DataPanel) = panels.Where(Function(panel) panel.Consulta IsNot Nothing).Select(Function(panel) panel).ToList
+        Dim panelsWithQuery As List(Of DataPanel) = panels.Where(Function(panel) panel.Consulta IsNot Nothing).Select(Function(panel) panel).ToList
 
         ' With no query panels the catalog is not touched, so no catalog load is triggered.
-        If charts.Count > 0 Then
-            Return Catalogo.SqlVariablesIn(charts)
+        If panelsWithQuery.Count > 0 Then
+            Return Catalogo.SqlVariablesIn(panelsWithQuery)
         Else
             Return {}
         End If
