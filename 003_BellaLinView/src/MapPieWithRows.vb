@@ -45,7 +45,7 @@ Public Class MapPieWithRows
             If Double.IsNaN(proportionalSize) Then
                 proportionalSize = 0
             End If
-            Me.Size = Math.Max(proportionalSize, 10)
+            Me.Size = Math.Max(proportionalSize, MapView.MinItemSize)
         Else
             Me.Size = 35
         End If
