@@ -620,7 +620,7 @@ Partial Public Class PanelView
     Private Sub DesadornarDestinoFiltro() Handles Me.PreviewDrop, Me.PreviewDragLeave
         If ElementoAdornadoActual IsNot Nothing Then
             If ElementoAdornadoActual Is PredicatesContainer Then
-                CType(PredicatesContainer, Control).Background = Brushes.Transparent
+                PredicatesContainer.Background = Brushes.Transparent
             Else
                 CType(ElementoAdornadoActual, DockPaneHeaderPresenter).Background = Brushes.Transparent
             End If
@@ -632,7 +632,7 @@ Partial Public Class PanelView
         ' The predicates box is highlighted when visible. Otherwise the dock header is used.
         If PredicatesContainer.IsVisible Then
             adornedElement = PredicatesContainer
-            CType(PredicatesContainer, Control).Background = Brushes.LightBlue
+            PredicatesContainer.Background = Brushes.LightBlue
         Else
             adornedElement = LayoutHelper.FindElementByName(Me, "PART_Header")
             CType(adornedElement, DockPaneHeaderPresenter).Background = Brushes.LightBlue

@@ -15,10 +15,10 @@ Partial Public Class PanelAbrir
     Private _viewModel As AppViewModel
     Public Sub EstablecerDataContext(ByVal viewModel As AppViewModel)
         _viewModel = viewModel
-        Me.RecentFileCollection = CType(AnalysisUserProperties.Singleton, UserProperties(Of AnalysisRecentFile)).RecentFiles
+        Me.RecentFileCollection = AnalysisUserProperties.Singleton.RecentFiles
         Me.DataContext = New Clon(Me)
         AddHandler CommonConfiguration.ConfigurationChanged, AddressOf OnCommonConfigurationChanged
-        ExtensionesDePanelAbrir.RegisterLoadedEvent(Of AnalysisRecentFile)(CType(Me, IOpenPanel(Of AnalysisRecentFile)))
+        ExtensionesDePanelAbrir.RegisterLoadedEvent(Of AnalysisRecentFile)(Me)
     End Sub
 
     Public Property RecentFileCollection As RecentFileCollection(Of AnalysisRecentFile) Implements IOpenPanel(Of AnalysisRecentFile).RecentFileCollection
