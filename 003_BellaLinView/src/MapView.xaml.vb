@@ -570,8 +570,7 @@ Partial Public Class MapView
                 Return GroupedValues.Min()
             End If
             Dim minQuery = $"Min({String.Join($")+Min(", Indicadores.Select(Function(i) i.AliasInterno.EncorchetaSiToca()))})"
-            Dim minvalue = ItemsSource.Compute(Of Double)(minQuery)
-            Return minvalue
+            Return ItemsSource.Compute(Of Double)(minQuery)
         End If
         Return Double.MaxValue
     End Function

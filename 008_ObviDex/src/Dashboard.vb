@@ -446,8 +446,7 @@ Public Class Dashboard
         ' PropertyChanged.
         Cargando = True
         Try
-            Dim table As DataTable = Catalogo.ExecuteSelect(sydadexSql)
-            Return table
+            Return Catalogo.ExecuteSelect(sydadexSql)
         Finally
             Cargando = False
         End Try
