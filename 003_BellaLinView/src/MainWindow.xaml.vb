@@ -143,12 +143,12 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
     Friend Function PermisoParaCerrar() As Boolean
         ' The layout is saved first so the close check sees the current state.
         ComprobacionesPreviasGuardado()
-        Dim App = AppViewModel?.Dashboard
+        Dim dashboard = AppViewModel?.Dashboard
         ' With no dashboard loaded, closing is always allowed.
-        Return App Is Nothing OrElse App.PermisoParaCerrar()
+        Return dashboard Is Nothing OrElse dashboard.PermisoParaCerrar()
     End Function
 
-    Private Sub OnDashboardCatalogInaccessible(inf As Dashboard, eventMessage As String)
+    Private Sub OnDashboardCatalogInaccessible(dashboard As Dashboard, eventMessage As String)
 
         ' Invoke blocks the raiser until the user answers; only the active main window asks, so
         ' one question appears even with several windows open.
@@ -156,7 +156,7 @@ Partial Public Class MainWindow : Inherits DorsaVel.MainWindowBase : Implements 
                               If Application.Current.MainWindow Is Me Then
 
                                   If UserInteraction.Question(String.Format(Literals.ParameterAskWantToSelectANewPath, eventMessage)) Then
-                                      inf.ChangeCatalog()
+                                      dashboard.ChangeCatalog()
                                   End If
                               End If
                           End Sub)

@@ -13,11 +13,11 @@ Public NotInheritable Class VelocimetroFactory
     ''' </summary>
     Public Shared ReadOnly Property StyleTypes As Dictionary(Of Type, StyleTypeDescriptor)
         Get
-            If styleTypes_Renamed Is Nothing Then styleTypes_Renamed = CreateStyleTypes()
-            Return styleTypes_Renamed
+            If _StyleTypes Is Nothing Then _StyleTypes = CreateStyleTypes()
+            Return _StyleTypes
         End Get
     End Property
-    Private Shared styleTypes_Renamed As Dictionary(Of Type, StyleTypeDescriptor)
+    Private Shared _StyleTypes As Dictionary(Of Type, StyleTypeDescriptor)
     Private Shared Function CreateStyleTypes() As Dictionary(Of Type, StyleTypeDescriptor)
         ' Add throws on a duplicate key, so listing a model type twice fails the first read of
         ' StyleTypes.
