@@ -23,18 +23,18 @@ Public Property Caducado As Boolean = False
 Public Property Ejecutado As Boolean = False
 Public Property Excepcion As Exception
 
-Private ReadOnly CancelationToquen As New CancellationTokenSource
+Private ReadOnly CancellationSource As New CancellationTokenSource
 
 Public Sub Cancelar()
 ' FechaFin is stamped before cancelling so the duration ends at the cancel.
 Me.FechaFin = Date.Now
 Me.Cancelado = True
-Me.CancelationToquen.Cancel()
+Me.CancellationSource.Cancel()
 End Sub
 
 Public ReadOnly Property Token As CancellationToken
 Get
-Return CancelationToquen.Token
+Return CancellationSource.Token
 End Get
 End Property
 
