@@ -30,7 +30,7 @@ Public MustInherit Class BotonesPanelType
     End Property
 
     Public Sub New()
-        CambiarPanelTypeCommand = New Comando(Sub(ct) CambiarPanelType(ct))
+        CambiarPanelTypeCommand = New Comando(Sub(newType) CambiarPanelType(newType))
         ' This runs from the base constructor, so SuperTypes overrides must not rely on
         ' subclass instance state.
         ComprobarChecked()
@@ -85,8 +85,8 @@ Public MustInherit Class BotonesPanelType
 
     Public Property CambiarPanelTypeCommand As Comando
 
-    Private Sub CambiarPanelType(ct As PanelType)
-        PanelType = ct
+    Private Sub CambiarPanelType(newType As PanelType)
+        PanelType = newType
     End Sub
 
 #End Region

@@ -165,10 +165,10 @@ Partial Public Class PanelSaveReportInRegisteredServer
     ''' </summary>
     Private Function NewReportDefinitionForServer() As ReportDefinition
         Dim newDef As ReportDefinition = Nothing
-        For Each spl In FullSelectedPath.EmptyIfNull.ReplaceWindowsSlashesForWebSlashes.Split("/").SkipNulls
-            If Not spl.IsNullOrEmpty Then
+        For Each segment In FullSelectedPath.EmptyIfNull.ReplaceWindowsSlashesForWebSlashes.Split("/").SkipNulls
+            If Not segment.IsNullOrEmpty Then
                 Dim def As New ReportDefinition
-                def.Name = spl
+                def.Name = segment
                 If newDef IsNot Nothing Then
                     newDef.Items = {def}
 
