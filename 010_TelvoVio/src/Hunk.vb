@@ -52,35 +52,33 @@ Public Class GitHunk
         Dim textLines = text.Lineas
 
         Dim firstLine As String = textLines.First
-        Dim originalLineNumber As Integer = 0
         Dim resultLineNumber As Integer = 0
+        Dim originalLineNumber As Integer = 0
 
         Try
             ' Reads the new-file start. For "@@ -10,7 +12,8 @@" the first split leaves "12,8",
             ' Parse fails, and the fallback takes 12.
-            originalLineNumber = Integer.Parse(firstLine.Split("+").ElementAt(1).Trim.Split(" ").First)
+            resultLineNumber = Integer.Parse(firstLine.Split("+").ElementAt(1).Trim.Split(" ").First)
         Catch ex As Exception
-            originalLineNumber = Integer.Parse(firstLine.Split("+").ElementAt(1).Trim.Split(",").First)
+            resultLineNumber = Integer.Parse(firstLine.Split("+").ElementAt(1).Trim.Split(",").First)
         End Try
         ' A start of 0, as in "+0,0", is numbered from 1.
-        If originalLineNumber = 0 Then originalLineNumber = 1
-        ' The counter for the original-number slot begins at the old-file start from the header.
-        resultLineNumber = Integer.Parse(firstLine.Split("-"c)(1).Trim.Split(" "c).First.Split(","c).First)
         If resultLineNumber = 0 Then resultLineNumber = 1
+        ' The original line number starts at the old-file start from the header.
+        originalLineNumber = Integer.Parse(firstLine.Split("-"c)(1).Trim.Split(" "c).First.Split(","c).First)
+        If originalLineNumber = 0 Then originalLineNumber = 1
 
         Dim currLines As New List(Of GitHunkLine)
         For Each line As String In textLines.Skip(1)
-            ' resultLineNumber fills the original-number slot and originalLineNumber the result
-            ' slot; the increments below follow that pairing.
-            Dim hunkLine As New GitHunkLine(line, resultLineNumber, originalLineNumber)
+            Dim hunkLine As New GitHunkLine(line, originalLineNumber, resultLineNumber)
 
             If hunkLine.Status = GitLineStatus.Deleted Then
-                resultLineNumber += 1
+                originalLineNumber += 1
             ElseIf hunkLine.Status = GitLineStatus.Added Then
-                originalLineNumber += 1
-            Else
                 resultLineNumber += 1
+            Else
                 originalLineNumber += 1
+                resultLineNumber += 1
             End If
 
             currLines.Add(hunkLine)
