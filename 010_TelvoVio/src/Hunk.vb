@@ -121,14 +121,14 @@ Public Class GitHunk
 
         For I = 0 To Matches.Count - 1
             Dim startpos = Matches(I).Index
-            Dim finalpos As String = Nothing
+            Dim hunk As String = Nothing
             If I < Matches.Count - 1 Then
-                finalpos = filechanges.Substring(startpos, Matches(I + 1).Index - startpos)
+                hunk = filechanges.Substring(startpos, Matches(I + 1).Index - startpos)
             Else
-                finalpos = filechanges.Substring(startpos)
+                hunk = filechanges.Substring(startpos)
             End If
 
-            Yield finalpos.Trim(vbCr, vbLf)
+            Yield hunk.Trim(vbCr, vbLf)
         Next
     End Function
 
