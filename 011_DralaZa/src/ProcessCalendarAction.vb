@@ -33,28 +33,28 @@ Public Class ProcessCalendarAction
         ' The data model must be current before the process row is written.
         UpdateIfNeeded(db)
 
-        Dim ii = New CalendarProcessLog With {
+        Dim processLog = New CalendarProcessLog With {
             .Date = hoy}
 
         Try
             ' Files left from earlier runs; with 3 left over and 8 after downloading,
             ' Downloaded is 5.
-            ii.InitiallyPending = Me.Files.Count
+            processLog.InitiallyPending = Me.Files.Count
             DownloadPendingMessages()
-            ii.Downloaded = Me.Files.Count - ii.InitiallyPending
-            ProcessPendingFiles(ii, engine, logger)
+            processLog.Downloaded = Me.Files.Count - processLog.InitiallyPending
+            ProcessPendingFiles(processLog, engine, logger)
             ' Processed files are deleted, so this counts files that failed or had no handler.
-            ii.Pending = Me.Files.Count
+            processLog.Pending = Me.Files.Count
             logger.WriteLine("Cola procesada.")
         Catch ex As Exception
-            ii.IsError = True
-            ii.ExceptionMessage = ex.Message
+            processLog.IsError = True
+            processLog.ExceptionMessage = ex.Message
             Throw
         Finally
             ' The process row is stored in Finally, so failed runs are recorded too.
-            ii.MsDuration = hoy.MilisecondsElapsed
-            db.AddEntity(ii)
-            ii.AcceptChanges()
+            processLog.MsDuration = hoy.MilisecondsElapsed
+            db.AddEntity(processLog)
+            processLog.AcceptChanges()
         End Try
     End Sub
 
