@@ -25,19 +25,19 @@ Public Class RestoreDatabaseWithReplaceAction
 
         ' RESTORE cannot run on a connection that is using the database being restored, so a copy
         ' of the datasource without a default database is used.
-        Dim scripts As DatasourceSqlServer = Target.CloneWithoutDefaultDatabase
+        Dim cloneTarget As DatasourceSqlServer = Target.CloneWithoutDefaultDatabase
         Dim sqlRestaurar = RestoreSqlCommand(bakToRestore)
 
         logger.WriteLine(sqlRestaurar)
 
-        Using comando = scripts.GetConnection
+        Using cn = cloneTarget.GetConnection
             ' RESTORE needs exclusive access, so every other session is disconnected first, on
             ' this same connection.
-            DisconnectEveryoneAction.Execute(comando, Target.DbName, engine)
+            DisconnectEveryoneAction.Execute(cn, Target.DbName, engine)
 
             logger.WriteLine(Language.Literals.RestoringDatabase)
 
-            ExecuteSqlAction.ExecuteNonQuery(comando, sqlRestaurar, engine)
+            ExecuteSqlAction.ExecuteNonQuery(cn, sqlRestaurar, engine)
 
             logger.WriteLine(Language.Literals.DatabaseRestorationHasBeenCompleted)
         End Using
@@ -118,8 +118,8 @@ Public Class RestoreDatabaseWithReplaceAction
     Private Function LogicalName(type As String, bak As FileInfo) As String
         ' FILELISTONLY lists the backup's files without restoring. Type "D" is data and "L" is
         ' log. Only the first file of each type is used, and Nothing is returned if there is none.
-        Dim scriptLogicName1 = $"RESTORE FILELISTONLY  FROM DISK='{EscapeQuotes(bak.FullName)}'"
-        Return Target.ExecuteSelect(scriptLogicName1).
+        Dim sql = $"RESTORE FILELISTONLY  FROM DISK='{EscapeQuotes(bak.FullName)}'"
+        Return Target.ExecuteSelect(sql).
             Rows.Cast(Of Object).
             Select(Of DataRow)(Function(dr) dr).
             Where(Function(dr) CStr(dr("Type")) = type).
