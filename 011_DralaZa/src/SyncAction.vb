@@ -40,12 +40,12 @@ Public MustInherit Class SyncAction
         ' files changed directly on the target are not detected.
         Alterations = targetSnapshot.GetAlterations(currentSnapshot)
 
-        For Each ralteration In Alterations
-            Dim path As String = ralteration.Path
+        For Each alt In Alterations
+            Dim path As String = alt.Path
 
             ' verificamos si hay que eliminarlo.
-            If ralteration.Status = AlterationStatus.Deleted Or
-                ralteration.Status = AlterationStatus.Modified Then
+            If alt.Status = AlterationStatus.Deleted Or
+                alt.Status = AlterationStatus.Modified Then
                 ' Modified files are deleted first so the upload step below finds the path free.
                 If Exists(path, engine) Then
                     DeleteOnTarget(path, engine)
@@ -55,11 +55,11 @@ Public MustInherit Class SyncAction
             End If
 
             ' verificamos si hay que subir algo.
-            If ralteration.Status <> AlterationStatus.Deleted Then
+            If alt.Status <> AlterationStatus.Deleted Then
                 If Exists(path, engine) Then
                     Throw New NotImplementedException
                 Else
-                    UploadOnTarget(ralteration.FileInfo, ralteration.Path, engine)
+                    UploadOnTarget(alt.FileInfo, alt.Path, engine)
                 End If
             End If
         Next
@@ -82,9 +82,9 @@ Public MustInherit Class SyncAction
     End Sub
 
     Function GetTargetSnapshot(engine As EngineContext) As SnapshotDirectoryInfo
-        Dim sequence As String = "DirectorySnapshot.txt"
-        If Me.Exists(sequence, engine) Then
-            Return ReadOnTarget(sequence, engine).SydadexDeserialize(Of SnapshotDirectoryInfo)
+        Dim snapName As String = "DirectorySnapshot.txt"
+        If Me.Exists(snapName, engine) Then
+            Return ReadOnTarget(snapName, engine).SydadexDeserialize(Of SnapshotDirectoryInfo)
         End If
         Return Nothing
     End Function
