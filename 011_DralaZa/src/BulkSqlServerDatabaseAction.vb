@@ -37,8 +37,8 @@ Public Class BulkSqlServerDatabaseAction
         For Each item In Me.Tables
             ' A SELECT is named by its first table alias, otherwise by the last dotted part.
             ' Items sharing that name load into the same target table.
-            Dim tlt = If(item.IsValidSelect, item.ParseSingleSelect().FirstTableAliasName, item.DividePorPuntosConsiderandoCorchetes().Last)
-            Dim name As String = $"{Me.TargetSchema}.{tlt.EncorchetaSiToca}"
+            Dim targetTableName = If(item.IsValidSelect, item.ParseSingleSelect().FirstTableAliasName, item.DividePorPuntosConsiderandoCorchetes().Last)
+            Dim name As String = $"{Me.TargetSchema}.{targetTableName.EncorchetaSiToca}"
             Yield New BulkOdbcTableAction(Me.DataSource, item, name, Me.CleanMode, Me.CreateIfNotExists, Me.SkipEmptyTables, Me.CommandTimeout)
         Next
     End Function
