@@ -73,8 +73,8 @@ Public Module ExtensionesDeJson
         Else
 
             ' Child values are added into the same element.
-            For Each vv In token.Children
-                AddChildren(xnode, vv)
+            For Each child In token.Children
+                AddChildren(xnode, child)
             Next
 
         End If
@@ -82,8 +82,8 @@ Public Module ExtensionesDeJson
 
     Private Sub AddTable(xnode As XContainer, tableName As String, token As JArray)
         ' An empty array adds no elements, so no table is inferred.
-        For Each vv In token.Children
-            AddChildren(xnode.AddElement(tableName), vv)
+        For Each child In token.Children
+            AddChildren(xnode.AddElement(tableName), child)
         Next
     End Sub
 
