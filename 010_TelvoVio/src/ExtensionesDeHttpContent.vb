@@ -24,11 +24,11 @@ Public Module ExtensionesDeHttpContent
 
     ''' <summary>
     ''' Parameters are dropped before matching: "text/html; charset=utf-8" is compared as
-    ''' "text/html". A missing header or an unknown type falls back to enum value 0.
+    ''' "text/html". A missing header or an unknown type falls back to MimeType.unknown.
     ''' </summary>
     <Extension()> Public Function ContentMimeType(content As HttpContent) As MimeType
         Dim cts = content.ContentType?.Split(";").First
-        Return (From mime As MimeType In GetType(MimeType).GetEnumerationValues Where mime.DescriptionAttribute = cts).FirstOrDefault.IfIsNull(CType(0, MimeType))
+        Return (From mime As MimeType In GetType(MimeType).GetEnumerationValues Where mime.DescriptionAttribute = cts).FirstOrDefault.IfIsNull(MimeType.unknown)
     End Function
 
 #End Region

@@ -162,7 +162,7 @@ Public NotInheritable Class MarkdownBuilder
                 list.LevelStartAt += 1
             End If
 
-        ElseIf sign <> 0 Then
+        ElseIf sign <> MarkdownMarks.None Then
             Me.Writer.Write(sign.DescriptionAttribute)
         End If
 

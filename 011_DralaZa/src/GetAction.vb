@@ -14,7 +14,7 @@ Public Class GetAction
     Public Property Parameters As List(Of ISqlVariable)
     Public Property ServiceParameters As List(Of ISqlVariable)
     Public Property Authorization As String
-    Public Property TransformJsonTo As OutputFormats = 0
+    Public Property TransformJsonTo As OutputFormats = OutputFormats.None
     Public Property UserAgent As String = "Sydadex"
 
     <Content(GetType(BulkDatasetAction))>
@@ -54,10 +54,10 @@ Public Class GetAction
         End Using
 
         logger.WriteLine(String.Format(Language.Literals.DownloadedParameterBytesParenthesesParameterMilliseconds, bytes.Count, CLng(Date.Now.Subtract(antes).TotalMilliseconds)))
-        ' Formats 0 and 1 keep the reply as raw text. Any other format parses it as JSON into XML.
+        ' None and Json keep the reply as raw text. Any other format parses it as JSON into XML.
         ' Xml keeps that XML text, and the others infer a dataset and return the
         ' dataset's XML.
-        If Me.TransformJsonTo.NotIn(New OutputFormats() {0, 1}) Then
+        If Me.TransformJsonTo.NotIn(New OutputFormats() {OutputFormats.None, OutputFormats.Json}) Then
             Dim doc = Me.Result.ToJson.ToXML
             If Me.TransformJsonTo = OutputFormats.Xml Then
                 Me.Result = doc.ToString

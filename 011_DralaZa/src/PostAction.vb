@@ -12,7 +12,7 @@ Public Class PostAction
     Public Property Authorization As String
     Public Property UserAgent As String = "Sydadex"
     Public Property ContentType As String = "application/x-www-form-urlencoded"
-    Public Property TransformJsonTo As OutputFormats = 0
+    Public Property TransformJsonTo As OutputFormats = OutputFormats.None
 
     <Content(GetType(BulkDatasetAction))>
     Public Property BulkDataset As BulkDatasetAction
@@ -26,7 +26,7 @@ Public Class PostAction
             ' Content returns a JSON string or a form collection, depending on ContentType.
             Me.Result = client.Upload(Me.Address, Me.Content(engine))
         End Using
-        If Me.TransformJsonTo.NotIn(New OutputFormats() {0, 1}) Then
+        If Me.TransformJsonTo.NotIn(New OutputFormats() {OutputFormats.None, OutputFormats.Json}) Then
             ' For conversions, the raw reply is logged here, and the converted text is logged
             ' again below.
             logger.WriteLine(Me.Result)
