@@ -60,7 +60,6 @@ Public Class CurrentWebRequest
             result_base_uri = New Uri(TestHost)
         End If
         ' A rooted path replaces the base URI's whole path, keeping scheme, host and port.
-        Dim pok = New Uri(result_base_uri, result_base_service_path)
-        Return pok.AbsoluteUri
+        Return New Uri(result_base_uri, result_base_service_path).AbsoluteUri
     End Function
 End Class

@@ -124,8 +124,7 @@ Public Module ExtensionesDeDirectoryInfo
 
         Repository.Init(dir.ToString)
         ' The folder becomes a GitDirectory through conversion from DirectoryInfo.
-        Dim ret As GitDirectory = dir
-        Return ret
+        Return dir
 
     End Function
 

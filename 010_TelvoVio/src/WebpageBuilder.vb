@@ -15,8 +15,7 @@ Public Class WebpageBuilder
     End Sub
 
     Friend Shared Function Build(website As Website, page As Webpage, template As Template, engine As Common.EngineContext) As String
-        Dim a As New WebpageBuilder(website, page, template)
-        Return a.Build(engine)
+        Return New WebpageBuilder(website, page, template).Build(engine)
     End Function
 
     Private Function Build(engine As Common.EngineContext) As String

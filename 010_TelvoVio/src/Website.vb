@@ -135,35 +135,32 @@ Public Class Website
             If File.IsDocument Then
                 Dim Documento = New Document(File)
                 If Not Documento.IsDraft Then
-                    Dim Page As New Webpage(Me, Documento)
-                    Yield Page
+                    Yield New Webpage(Me, Documento)
                 End If
             End If
         Next
         For Each Section As ISection In Site.Sections
             ' A section listing page needs both a Url and a CategoryLayout.
             If Not Section.Url.IsNullOrEmpty AndAlso Not Section.CategoryLayout.IsNullOrEmpty Then
-                Dim Page = New Webpage With {
+                Yield New Webpage With {
                 .Name = Section.Name,
                 .Title = Section.Description,
                 .Description = Section.Description,
                 .Url = Section.Url,
                 .Layout = Section.CategoryLayout,
                 .DocumentType = FileExtensions.Category}
-                Yield Page
             End If
             For Each Category In Section.Categories
                 ' Categories borrow the section's CategoryLayout, so a section without one
                 ' yields no category pages.
                 If Not Category.Url.IsNullOrEmpty AndAlso Not Section.CategoryLayout.IsNullOrEmpty Then
-                    Dim Page = New Webpage With {
+                    Yield New Webpage With {
                 .Name = Category.Name,
                 .Title = Category.Description,
                 .Description = Category.Description,
                 .Url = Category.Url,
                 .Layout = Section.CategoryLayout,
                 .DocumentType = FileExtensions.Category}
-                    Yield Page
                 End If
             Next
         Next

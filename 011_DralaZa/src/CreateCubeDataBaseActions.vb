@@ -94,14 +94,12 @@ Public Class CreateCubeDataBaseTableAction
 
 		' The target table is dropped and recreated on every run. The server path instead
 		' clears the existing table with OneStepDeleteMode.
-		Dim sqlBulkAction = New BulkInsertTableAction With {.TargetTable = $"{Me.Cube.DataBaseSchema.EncorchetaSiToca}.{Me.AtomicQuery.Name.EncorchetaSiToca}".ToIdentifier,
+		Return New BulkInsertTableAction With {.TargetTable = $"{Me.Cube.DataBaseSchema.EncorchetaSiToca}.{Me.AtomicQuery.Name.EncorchetaSiToca}".ToIdentifier,
 			.Data = stms,
 			.Connection = jobEngine.Connection,
 			.Source = Me.Cube.SourceCatalog.DataSource,
 			.DropIfExists = True,
 			.CreateIfNotExists = True}
-
-		Return sqlBulkAction
 
 	End Function
 

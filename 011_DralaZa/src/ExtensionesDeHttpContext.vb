@@ -38,12 +38,10 @@ Public Module ExtensionesDeHttpContext
             [Get](Of AuthenticatedUser)()
 
         ' Cross joins are always disabled for options built from a request.
-        Dim options As New ParseOptions With {
+        Return New ParseOptions With {
             .Variables = {user?.UserVariable}.EmptyIfNull(),
             .AllowCrossJoins = False
         }
-
-        Return options
 
     End Function
 

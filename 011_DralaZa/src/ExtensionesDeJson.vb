@@ -7,8 +7,7 @@ Public Module ExtensionesDeJson
 
     <System.Runtime.CompilerServices.Extension>
     Public Function InferDataset(json As JToken) As DataSet
-        Dim XML_Document As XDocument = ToXML(json)
-        Return XML_Document.inferDataSet
+        Return ToXML(json).inferDataSet
     End Function
 
     <System.Runtime.CompilerServices.Extension>
