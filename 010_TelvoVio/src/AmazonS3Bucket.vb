@@ -233,8 +233,7 @@ Public Class AmazonS3Bucket : Implements IAmazonS3Bucket
     End Function
 
     Public Function CreateDirectoryLocation(path As String) As IDirectoryLocation Implements IAmazonS3Bucket.CreateDirectoryLocation
-        Dim dir = New AmazonS3DirectoryLocation With {.Bucket = Me, .Path = path}
-        Return dir
+        Return New AmazonS3DirectoryLocation With {.Bucket = Me, .Path = path}
     End Function
 
     ''' <summary>
@@ -269,8 +268,7 @@ Public Class AmazonS3Bucket : Implements IAmazonS3Bucket
                 Reports.Add(queryReport)
             End If
         Next
-        Dim info = New RegisteredServerInfo With {.Catalogs = catalogs, .Reports = Reports, .AccessiblePaths = keys.ToAccessiblePaths}
-        Return info
+        Return New RegisteredServerInfo With {.Catalogs = catalogs, .Reports = Reports, .AccessiblePaths = keys.ToAccessiblePaths}
     End Function
 
     ''' <summary>

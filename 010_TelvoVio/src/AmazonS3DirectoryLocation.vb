@@ -37,16 +37,14 @@ Public Class AmazonS3DirectoryLocation : Inherits AmazonS3LocationBase : Impleme
         ' Path "in/" with "/a.csv" gives "in/a.csv". An empty path gives "/a.csv", which is
         ' trimmed to "a.csv".
         Dim key = "{0}/{1}".Formato(Me.Path.TrimFinalSlash, filePath.TrimStartingSlash).TrimStartingSlash
-        Dim file = New AmazonS3Location(Me.Bucket, key)
-        Return file
+        Return New AmazonS3Location(Me.Bucket, key)
     End Function
 
     Public Function CombineDirectory(directoryPath As String) As IDirectoryLocation Implements IDirectoryLocation.CombineDirectory
         ' The result always ends with "/" so it works as a list prefix: "in" with "x/" gives
         ' "in/x/".
         Dim key = "{0}/{1}/".Formato(Me.Path.TrimFinalSlash, directoryPath.TrimStartingSlash.TrimFinalSlash())
-        Dim d = New AmazonS3DirectoryLocation With {.Bucket = Me.Bucket, .Path = key}
-        Return d
+        Return New AmazonS3DirectoryLocation With {.Bucket = Me.Bucket, .Path = key}
     End Function
 
     Public Function GetFiles() As IEnumerable(Of IFileLocation) Implements IDirectoryLocation.GetFiles

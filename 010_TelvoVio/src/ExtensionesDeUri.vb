@@ -18,8 +18,7 @@ Public Module ExtensionesDeUri
     Async Function PostRequest(uri As Uri) As Task(Of HttpResponseMessage)
         ' The body is an empty string. A non-success status does not throw, so callers must
         ' check the response and dispose it.
-        Dim response = Await Client.PostAsync(uri, New StringContent(String.Empty))
-        Return response
+        Return Await Client.PostAsync(uri, New StringContent(String.Empty))
     End Function
 
     ''' <summary>
@@ -27,8 +26,7 @@ Public Module ExtensionesDeUri
     ''' </summary>
     <Extension>
     Async Function GetRequest(uri As Uri) As Task(Of HttpResponseMessage)
-        Dim response = Await Client.GetAsync(uri)
-        Return response
+        Return Await Client.GetAsync(uri)
     End Function
 
 End Module

@@ -9,8 +9,7 @@ Public Module ExtensionesDeExpressionDictionary
     Public Function ToJson(edic As ExpressionDictionary, engine As EngineContext) As String
         ' Evaluation runs on every call, so the JSON reflects the engine state at that moment.
         Dim d As Object = edic.Evaluate(engine)
-        Dim s = Newtonsoft.Json.JsonConvert.SerializeObject(d, Newtonsoft.Json.Formatting.Indented)
-        Return s
+        Return Newtonsoft.Json.JsonConvert.SerializeObject(d, Newtonsoft.Json.Formatting.Indented)
     End Function
 
 

@@ -206,9 +206,7 @@ Public Module ExtensionesDeFileInfo
 
                 tempFile.ExtractFromZip(file)
 
-                Dim ds = tempFile.ReadDataset()
-
-                Return ds
+                Return tempFile.ReadDataset()
 
             Finally
 
