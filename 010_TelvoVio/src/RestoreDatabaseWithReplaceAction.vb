@@ -167,7 +167,7 @@ Public Class RestoreDatabaseWithReplaceAction
 
         ' RESTORE FROM DISK is read by the SQL Server service, so the bak path must be
         ' reachable from the server machine, not only from the machine running the job.
-        Dim rs As DataTable = CType(Target, IDataSource).ExecuteQuery(sql)
+        Dim rs As DataTable = Target.ExecuteQuery(sql)
 
         ' FILELISTONLY marks data files with Type D and log files with Type L; only the first
         ' row of each type is used, and Nothing comes back if none matches.
