@@ -54,7 +54,7 @@ Public Module ExtensionesDeXDocument
     End Function
 
     ''' <summary>
-    ''' From 010_TelvoVio's copy of this module: whether the document is an HTML page.
+    ''' Whether the document is an HTML page.
     ''' </summary>
     <System.Runtime.CompilerServices.Extension()>
     Public Function IsHtml(xdoc As XDocument) As Boolean
