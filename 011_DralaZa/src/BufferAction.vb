@@ -22,10 +22,10 @@ Inherits EngineAction
 		logger.WriteLine (Language.Literals.VerifyingAccessToken)
   		' A bad token fails here, before any Excel read or post.
   		GetServiceUri ("1/profiles.json", logger).DownloadString(0)
-  		For Each bpa As BufferProfile In Profiles
+  		For Each profile As BufferProfile In Profiles
 			' A null entry stops the loop after earlier profiles have already run.
-			If bpa Is Nothing Then Throw New NullReferenceException (Language.Literals.NullProfileOrBadlyDefined)
-			jobEngine.Execute (New BufferProfileAction (Me, bpa))
+			If profile Is Nothing Then Throw New NullReferenceException (Language.Literals.NullProfileOrBadlyDefined)
+			jobEngine.Execute (New BufferProfileAction (Me, profile))
   		Next
 	End Sub
 

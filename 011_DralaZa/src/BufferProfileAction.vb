@@ -51,8 +51,8 @@ Inherits EngineAction
 				End If
 			End If
 		End If
-        For Each su As BufferStatusUpdate In lst
- 			jobEngine.Execute (New BufferStatusUpdateAction (Buffer, Profile, su))
+        For Each statusUpdate As BufferStatusUpdate In lst
+ 			jobEngine.Execute (New BufferStatusUpdateAction (Buffer, Profile, statusUpdate))
 		Next
 	End Sub
 End Class
