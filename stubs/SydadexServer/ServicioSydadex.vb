@@ -185,7 +185,7 @@ Public Class ServicioSydadex
     End Function
 
     ''' <summary>A GUID for the key of each row of the repository's tables, as BingoDatasetAdapter.GUIDS.</summary>
-    Private Function SydadexService_ISydadexService_GUIDS(ByVal request As GUIDSRequest) As GUIDSResponse Implements ISydadexService.GUIDS
+    Private Function GUIDS(ByVal request As GUIDSRequest) As GUIDSResponse Implements ISydadexService.GUIDS
         Dim tablas = _Ds.Tables.Cast(Of DataTable).Where(Function(t) t.TableName.StartsWith("BI_") AndAlso Not t.TableName.StartsWith("BI_LOG_") AndAlso t.TableName <> "BI_ID" AndAlso t.TableName <> "BI_GUIDS")
         Dim ids = New HashSet(Of Integer)(tablas.SelectMany(Function(t) t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(t.PrimaryKey(0))))))
         For Each id In ids.Where(Function(i) _Ds.BI_GUIDS.FindByID_GUID(i) Is Nothing).ToList
@@ -224,7 +224,7 @@ Public Class ServicioSydadex
         Return New ZipConsultaResponse With {.ZipConsultaResult = respuesta}
     End Function
 
-    Private Function SydadexService_ISydadexService_TestConexion(ByVal request As TestConexionRequest) As TestConexionResponse Implements ISydadexService.TestConexion
+    Private Function TestConexion(ByVal request As TestConexionRequest) As TestConexionResponse Implements ISydadexService.TestConexion
         Dim respuesta As New RespuestaWeb
         Try
             DralaZa.Conexion.Create(request.c).TestConexion()
@@ -271,7 +271,7 @@ Public Class ServicioSydadex
     ''' The view BIV_ESTADO_PLANIFICACIONES over the schedules of the session's user: each one's last and next
     ''' refresh, as the repository keeps them, and its state. The stand-in runs no scheduled refreshes itself.
     ''' </summary>
-    Private Function SydadexService_ISydadexService_EstadoPlanificaciones(ByVal request As EstadoPlanificacionesRequest) As EstadoPlanificacionesResponse Implements ISydadexService.EstadoPlanificaciones
+    Private Function EstadoPlanificaciones(ByVal request As EstadoPlanificacionesRequest) As EstadoPlanificacionesResponse Implements ISydadexService.EstadoPlanificaciones
         Dim sesion = _Ds.BI_LOG_SESIONES.FindByID_LOG_SESION(request.sesion)
         If sesion Is Nothing Then Throw New ApplicationException(String.Format("Sesión {0} desconocida", request.sesion))
         Dim ds As New dsPlanificaciones
