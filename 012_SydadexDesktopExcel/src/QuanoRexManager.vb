@@ -321,36 +321,36 @@ Public Class QuanoRexManager
     End Sub
 
     Public Sub ActualizarConsultas(ByVal Lista As Generic.List(Of ConsultaExcel), ByVal PreguntarParametros As Boolean)
-        Dim Exportar As Boolean = False
-        Dim Consultas As IEnumerable(Of BI.Consultas.FiltroConsulta)
+        Dim Cancelado As Boolean = False
+        Dim Filtros As IEnumerable(Of BI.Consultas.FiltroConsulta)
 
         ' This changes the caller's list in place, and it runs before the count check, so a
         ' list holding only queries without a Consulta refreshes nothing.
         Lista.RemoveAll(Function(e) e.Consulta Is Nothing)
 
         If Lista.Count <> 0 Then
-            Exportar = False
+            Cancelado = False
 
             ' Primero veo si hay que "elegir" valores en los filtros con parámetro
             If PreguntarParametros And Not Silencioso Then
-                Consultas = Lista.SelectMany(Function(c) c.FiltrosConParametros)
+                Filtros = Lista.SelectMany(Function(c) c.FiltrosConParametros)
 
-                If Consultas.Count <> 0 Then
-                    ' If the user cancels the parameter prompt, Exportar becomes True and no
+                If Filtros.Count <> 0 Then
+                    ' If the user cancels the parameter prompt, Cancelado becomes True and no
                     ' query is refreshed.
-                    If Seleccionador.PreguntarFiltrosDinamicos(Consultas) Then
+                    If Seleccionador.PreguntarFiltrosDinamicos(Filtros) Then
                         For Each ce As ConsultaExcel In Lista
                             If ce.Consulta.TieneFiltrosConParametros Then
                                 ce.Guardar()
                             End If
                         Next
                     Else
-                        Exportar = True
+                        Cancelado = True
                     End If
                 End If
             End If
 
-            If Not Exportar Then
+            If Not Cancelado Then
                 Dim Tareas As New Generic.List(Of TareaBase)
                 Dim frm As New frmActualizarConsultas(Lista, Silencioso)
 
