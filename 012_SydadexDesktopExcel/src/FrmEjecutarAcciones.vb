@@ -138,7 +138,7 @@ Public Class FrmEjecutarAcciones
         If TareaEjecucion Is Nothing And Cancelado = False Then EmpezarSiguiente()
     End Sub
 
-    Private Sub frmEspera_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FrmEjecutarAcciones_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Only a user close during a run asks for confirmation. Closing when idle or when finished
         ' passes straight through.
         If e.CloseReason = CloseReason.UserClosing And Temp.Enabled Then
