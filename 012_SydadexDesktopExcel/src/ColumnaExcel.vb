@@ -68,9 +68,9 @@ Friend Class ColumnaExcel
 
             If c.Column = ConsultaExcel.Rango.Column - 1 Then
 
-                Dim rcel2 As Microsoft.Office.Interop.Excel.Range = Me.ConsultaExcel.Rango.Cells(Me.ConsultaExcel.NumFilas, Me.ConsultaExcel.NumColumnas)
+                Dim ultimaCelda As Microsoft.Office.Interop.Excel.Range = Me.ConsultaExcel.Rango.Cells(Me.ConsultaExcel.NumFilas, Me.ConsultaExcel.NumColumnas)
 
-                ConsultaExcel.NombreRango.RefersTo = c.Worksheet.Range(c, rcel2)
+                ConsultaExcel.NombreRango.RefersTo = c.Worksheet.Range(c, ultimaCelda)
             Else
                 ConsultaExcel.NumColumnas += 1
             End If
@@ -133,8 +133,8 @@ Friend Class ColumnaExcel
     Public Function Rango() As Microsoft.Office.Interop.Excel.Range
 
         Try
-            Dim rcel2 As Microsoft.Office.Interop.Excel.Range = Me.Celda.Cells(ConsultaExcel.NumFilas, 1)
-            Return Celda.Worksheet.Range(Celda, rcel2)
+            Dim ultimaCelda As Microsoft.Office.Interop.Excel.Range = Me.Celda.Cells(ConsultaExcel.NumFilas, 1)
+            Return Celda.Worksheet.Range(Celda, ultimaCelda)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -244,10 +244,10 @@ Friend Class ColumnaExcel
 
             If Tabla.Rows.Count > 1 Then
                 ' la fórmula excel en la segunda fila
-                Dim rcel2 As Microsoft.Office.Interop.Excel.Range = Me.Celda.Cells(2, 1)
-                Dim rcel4 As Microsoft.Office.Interop.Excel.Range = Me.Celda.Cells(Me.Rango.Rows.Count, 1)
+                Dim segundaCelda As Microsoft.Office.Interop.Excel.Range = Me.Celda.Cells(2, 1)
+                Dim ultimaCelda As Microsoft.Office.Interop.Excel.Range = Me.Celda.Cells(Me.Rango.Rows.Count, 1)
 
-                Me.Celda.Copy(rcel2.Worksheet.Range(rcel2, rcel4))
+                Me.Celda.Copy(segundaCelda.Worksheet.Range(segundaCelda, ultimaCelda))
             End If
         End If
 
