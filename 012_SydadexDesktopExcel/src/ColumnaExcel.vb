@@ -142,11 +142,11 @@ Friend Class ColumnaExcel
     End Function
 
     Public Function ObjetoConsulta() As ObjetoConsulta
-        Return ObjetoConsulta2
+        Return ObjetoConsultaExportado
     End Function
 
     ' objeto del mando consulta que se está exportando.
-    Public Property ObjetoConsulta2() As ObjetoConsulta
+    Public Property ObjetoConsultaExportado() As ObjetoConsulta
         Get
             If ColumnaRow.IsID_OBJETO_CONSULTANull Then
                 Return Nothing

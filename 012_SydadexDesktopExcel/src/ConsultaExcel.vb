@@ -65,7 +65,7 @@ Public Class ConsultaExcel
                     oc.Objeto = objeto
                     colExcel.Filtros.ForEach(Sub(f) f.AgregarEn(oc))
                     colExcel.CopiarNombreA(oc)
-                    colExcel.ObjetoConsulta2 = oc
+                    colExcel.ObjetoConsultaExportado = oc
                 End If
             Next
 
@@ -117,7 +117,7 @@ Public Class ConsultaExcel
         'Crear Cabeceras
         Dim ObjetoCelda As Microsoft.Office.Interop.Excel.Range = celda
         For Each h As BI.Consultas.ObjetoConsulta In Me.Consulta.ObjetosConsulta.Hijos
-            Me.NuevaColumna(ObjetoCelda).ObjetoConsulta2 = h
+            Me.NuevaColumna(ObjetoCelda).ObjetoConsultaExportado = h
             ' Cells(1, 2) is the cell to the right, so headers are laid out left to right in Hijos
             ' order.
             ObjetoCelda = ObjetoCelda.Cells(1, 2)
@@ -434,17 +434,17 @@ Public Class ConsultaExcel
                 If Objetos.Contains(h) Then
                     ' La columna ya existe, avanzamos
                     ColAnterior = ColsConObjeto.Dequeue
-                    ColAnterior.ObjetoConsulta2 = h
+                    ColAnterior.ObjetoConsultaExportado = h
                 ElseIf ColAnterior Is Nothing Then
                     ' Objeto Nuevo al principio, Columna Nueva al principio
                     Rango.EntireColumn.Insert()
                     ColAnterior = NuevaColumna(Me.Rango.Cells(1, 0))
-                    ColAnterior.ObjetoConsulta2 = h
+                    ColAnterior.ObjetoConsultaExportado = h
                 Else
                     ' Objeto Nuevo, Columna Nueva
                     Call CType(ColAnterior.Celda.Cells(1, 2), Microsoft.Office.Interop.Excel.Range).EntireColumn.Insert()
                     ColAnterior = Me.NuevaColumna(ColAnterior.Celda.Cells(1, 2))
-                    ColAnterior.ObjetoConsulta2 = h
+                    ColAnterior.ObjetoConsultaExportado = h
                 End If
             Next
 
