@@ -17,8 +17,8 @@ Public Class ExcelReader
         ' Only the first sheet of the workbook is read.
         Dim app As New Microsoft.Office.Interop.Excel.Application()
         Try
-            Dim qhdr As Worksheet = CType(app.Workbooks.Open(fi.FullName).Sheets(1), Worksheet)
-            Me.HeaderRange = qhdr.Range(header)
+            Dim sheet As Worksheet = CType(app.Workbooks.Open(fi.FullName).Sheets(1), Worksheet)
+            Me.HeaderRange = sheet.Range(header)
         Catch
             app.Workbooks.Close()
             app.Quit()
