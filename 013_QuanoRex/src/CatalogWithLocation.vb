@@ -55,8 +55,7 @@ Public Class CatalogWithLocation
   Private Sub LoadCatalogHandlingErrors(ByVal read As Boolean)
     Try
       If read Then ReadCatalogString()
-      Dim xmlString As String = CatalogString
-      Catalog = xmlString.SydadexDeserialize(Of Common.ICommonCatalog)()
+      Catalog = CatalogString.SydadexDeserialize(Of Common.ICommonCatalog)()
     Catch ex As Exception
       HandleErrors(ex)
     End Try
