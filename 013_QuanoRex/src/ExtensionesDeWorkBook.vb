@@ -26,13 +26,11 @@ Public Module ExtensionesDeWorkBook
   Private Function GetSydadexXMLParts(wb As Workbook, rootNodeName As String) As IEnumerable(Of CustomXMLPart)
     ' ISO 8601 strings sort chronologically as text, so the newest part comes first. The query
     ' is deferred and runs again on each enumeration.
-    Dim x = From part As CustomXMLPart In wb.CustomXMLParts
-            Let doc = part.DocumentElement
-            Where doc.BaseName = rootNodeName
-            Order By doc.GetAttribute(DateTimeAttributeName) Descending
-            Select part
-
-    Return x
+    Return From part As CustomXMLPart In wb.CustomXMLParts
+           Let doc = part.DocumentElement
+           Where doc.BaseName = rootNodeName
+           Order By doc.GetAttribute(DateTimeAttributeName) Descending
+           Select part
   End Function
 
   Private Iterator Function GetCustomXMLNodes(wb As Workbook, rootNodeName As String, elementNodeName As String) As IEnumerable(Of CustomXMLNode)
@@ -178,8 +176,7 @@ Public Module ExtensionesDeWorkBook
   End Sub
 
   Private Function GenerarXMLPart(wb As Workbook, rootElementName As String) As XElement
-    Dim rootElement As New XElement(rootElementName)
-    Return GenerarXMLPart(wb, rootElement)
+    Return GenerarXMLPart(wb, New XElement(rootElementName))
   End Function
 
   Private Function GenerarXMLPart(wb As Workbook, rootElement As XElement) As XElement
