@@ -348,7 +348,7 @@ Public Class ConsultaExcel
         Set(value As DataTable)
             ' Values are copied while the culture is en-US, so conversions during the copy do not
             ' depend on the user's regional settings. The previous culture is put back at the end.
-            Dim vI As CultureInfo = Thread.CurrentThread.CurrentCulture
+            Dim culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
             Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
             If Me.ws.AutoFilterMode = True Then
                 Me.ws.AutoFilterMode = False
@@ -372,7 +372,7 @@ Public Class ConsultaExcel
                     Next
                 End If
             End If
-            Thread.CurrentThread.CurrentCulture = vI
+            Thread.CurrentThread.CurrentCulture = culturaAnterior
         End Set
     End Property
 
