@@ -115,9 +115,9 @@ namespace Microsoft.Office.Interop.Excel
             foreach (var kv in CellsByPosition)
             {
                 int along = alongRows ? kv.Key.Item1 : kv.Key.Item2, across = alongRows ? kv.Key.Item2 : kv.Key.Item1;
-                int? to2 = across < from || across > to ? along : Map(along, at, count);
-                if (to2 == null) continue;
-                moved[alongRows ? (to2.Value, across) : (across, to2.Value)] = kv.Value;
+                int? newAlong = across < from || across > to ? along : Map(along, at, count);
+                if (newAlong == null) continue;
+                moved[alongRows ? (newAlong.Value, across) : (across, newAlong.Value)] = kv.Value;
             }
             CellsByPosition.Clear();
             foreach (var kv in moved) CellsByPosition[kv.Key] = kv.Value;
