@@ -170,13 +170,13 @@ Public Class ClipboardHtmlTable
             ' The table is rendered once just to measure it. Below 800px it is widened by 30%, for
             ' example 600 becomes 780px.
             Dim te = TableElement
-            Dim dim1 As Integer
+            Dim tableWidth As Integer
             Using img = te.HtmlToImage
-                dim1 = img.Width
+                tableWidth = img.Width
             End Using
-            If dim1 < 800 Then
-                dim1 = CInt(dim1 * 1.3)
-                sb.AppendLine("table {width:" & dim1 & "px}")
+            If tableWidth < 800 Then
+                tableWidth = CInt(tableWidth * 1.3)
+                sb.AppendLine("table {width:" & tableWidth & "px}")
             End If
             sb.AppendLine(Style)
             sb.AppendLine(Style)
