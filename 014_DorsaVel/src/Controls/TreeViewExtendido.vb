@@ -112,20 +112,20 @@ Public Class TreeViewExtendido
         If SelectedValue Is BindableSelectedValue Then Exit Sub
 
         _IsChangingSelection = True
-        Dim bsi As Nodo = SelectedItem
+        Dim selectedNode As Nodo = SelectedItem
 
         ' With no SelectedValuePath the node itself must be the value. Otherwise the property
         ' named by the path is read by reflection on each node. The name is used as a single
         ' property, not a dotted path.
-        Dim bev = Me.TodosLosSubNodos(Of Nodo)(True).FirstOrDefault(Function(n) If(SelectedValuePath.IsNullOrEmpty, n Is BindableSelectedValue, Object.Equals(n?.GetType.GetProperty(SelectedValuePath)?.GetValue(n), BindableSelectedValue)))
+        Dim valueNode = Me.TodosLosSubNodos(Of Nodo)(True).FirstOrDefault(Function(n) If(SelectedValuePath.IsNullOrEmpty, n Is BindableSelectedValue, Object.Equals(n?.GetType.GetProperty(SelectedValuePath)?.GetValue(n), BindableSelectedValue)))
 
         ' If no node matches, the current selection is left untouched.
-        If bev IsNot Nothing Then
-            If bsi IsNot Nothing Then bsi.IsSelected = False
-            bev.IsSelected = True
+        If valueNode IsNot Nothing Then
+            If selectedNode IsNot Nothing Then selectedNode.IsSelected = False
+            valueNode.IsSelected = True
             ' Focus is queued at Render priority instead of being called here, so it runs after
             ' the selection change has been handled.
-            Dispatcher.BeginInvoke(Sub() bev.Focus(), DispatcherPriority.Render)
+            Dispatcher.BeginInvoke(Sub() valueNode.Focus(), DispatcherPriority.Render)
         End If
 
         _IsChangingSelection = False
