@@ -18,7 +18,7 @@ Public Class EngineTests
 
     <Fact(Skip:="Needs a SQL Server (the LocalDB of CommonTest) and Sydadex SQL SELECTs read from text, which 002 cannot parse without its grammar table")>
     Public Sub JobRunsLetForEachAndIfWithTheVariablesOfEachLevel()
-        Dim conditionMet As New IfAction With {
+        Dim ifBelowLimit As New IfAction With {
             .Condition = Parse(Of IExpression(Of Boolean))("N < Limit"),
             .Actions = {New LetAction With {.Data = Parse(Of ISydadexConsulta)("SELECT N * 10 AS Tenfold"), .Actions = {}}}}
         Dim job As New JobAction With {.Name = "Test", .BackupEnabled = False, .Actions = {
@@ -26,7 +26,7 @@ Public Class EngineTests
                 .Data = Parse(Of ISydadexConsulta)("SELECT 3 AS Limit"),
                 .Actions = {New ForEachAction With {
                     .Items = Parse(Of ISydadexConsulta)("SELECT 1 AS N UNION ALL SELECT 2 UNION ALL SELECT 3"),
-                    .Actions = {conditionMet}}}}}}
+                    .Actions = {ifBelowLimit}}}}}}
         Dim engine As New EngineContext With {.Connection = CommonTest.LocalDbDatasource("master")}
 
         engine.Execute(job)

@@ -7,10 +7,10 @@ Public Class WebActionsTests
 
     <Fact>
     Public Sub Get_ReadsAJsonReplyAsTheRowsOfADataset()
-        Dim port = New Sockets.TcpListener(IPAddress.Loopback, 0)
-        port.Start()
-        Dim address = $"http://localhost:{CType(port.LocalEndpoint, IPEndPoint).Port}/"
-        port.Stop()
+        Dim freePortListener = New Sockets.TcpListener(IPAddress.Loopback, 0)
+        freePortListener.Start()
+        Dim address = $"http://localhost:{CType(freePortListener.LocalEndpoint, IPEndPoint).Port}/"
+        freePortListener.Stop()
         Using listener As New HttpListener
             listener.Prefixes.Add(address)
             listener.Start()
