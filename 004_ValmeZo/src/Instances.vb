@@ -34,7 +34,7 @@ Public NotInheritable Class Instances
     Public Shared Function Others() As List(Of ApplicationInstance)
         If Not File.Exists(ListFile) Then Return New List(Of ApplicationInstance)
         Return File.ReadAllLines(ListFile).Select(Function(line) line.Split({"|"c}, 2)).
-            Where(Function(parts) parts.Length = 2 AndAlso IsNumeric(parts(0))).
+            Where(Function(parts) parts.Length = 2 AndAlso Microsoft.VisualBasic.IsNumeric(parts(0))).
             Select(Function(parts) New ApplicationInstance With {.ProcessId = CInt(parts(0)), .Localizator = parts(1)}).
             Where(Function(i) i.ProcessId <> Current.ProcessId AndAlso IsRunning(i.ProcessId)).ToList
     End Function
