@@ -28,4 +28,12 @@ Public Class GeneratedSqlTests
         Assert.StartsWith("SELECT DISTINCT", query.SydadexSqlSinGuids())
     End Sub
 
+    <Fact>
+    Public Sub DropOfATableNamedByText_NamesEachPartInBrackets()
+        ' As ExtensionesDeDataSource.DropTableIfExists hands a table's name to the action.
+        Dim action As New DropTableIfExists("ventas.resumen".ToIdentifier())
+
+        Assert.Equal("DROP TABLE IF EXISTS [ventas].[resumen]", action.ToString())
+    End Sub
+
 End Class

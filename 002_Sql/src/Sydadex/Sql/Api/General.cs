@@ -61,8 +61,8 @@ namespace Sydadex.Sql {
         }
 
         /// <summary>The name as an SQL identifier: each dotted part in brackets.</summary>
-        public static string ToIdentifier(this string name) {
-            return name.EncorchetaConsiderandoPuntos();
+        public static SqlIdentifier ToIdentifier(this string name) {
+            return new SqlIdentifier(name.EncorchetaConsiderandoPuntos());
         }
 
         public static string MD5(this string text) {
@@ -170,6 +170,24 @@ namespace Sydadex.Sql {
 
         public static string JoinComma(this IEnumerable<string> items) {
             return string.Join(", ", items);
+        }
+    }
+
+    /// <summary>A dotted SQL name ([schema].[name]) and its parts.</summary>
+    public sealed class SqlIdentifier : IIdentifier {
+        public SqlIdentifier(string fullName) {
+            FullName = fullName;
+        }
+
+        public string FullName { get; }
+
+        /// <summary>The schema; dbo when the name has none.</summary>
+        public string Schema {
+            get { return FullName.Schema(); }
+        }
+
+        public string Name {
+            get { return FullName.Name(); }
         }
     }
 
