@@ -213,7 +213,7 @@ Partial Public Class PanelSaveReportInRegisteredServer
         If SelectedServer.IsSydadexServer Then
             Dim newRepDef = NewReportDefinitionForServer()
             ' The move question is asked only within the same server instance, compared by
-            ' reference. Cancel aborts, Yes renews the Guid before saving, and No keeps it.
+            ' reference. Cancel aborts, No (a copy) renews the Guid before saving, and Yes keeps it.
             Dim askIfWantMove = Not Dashboard.ReportDefinition?.FullPath.EsEquivalente(newRepDef.FullPath)
             Dim mismoServidor = OriginalServer Is SelectedServer
             If askIfWantMove AndAlso mismoServidor Then
@@ -224,7 +224,7 @@ Partial Public Class PanelSaveReportInRegisteredServer
                 Select Case respuesta
                     Case QuestionResult.Cancel
                         Return False
-                    Case QuestionResult.Yes
+                    Case QuestionResult.No
                         Dashboard.RenewGuid()
                 End Select
             End If
