@@ -60,6 +60,7 @@ Public Class ColumnaDeGrafico
     ''' than Nothing, so CreatePopUp still gets a list.
     ''' </summary>
     Private Sub CargarComandos()
+        PopupControl = Nothing
         If ColumnaViewModel Is Nothing Then
             BarItems = {}
             Return
@@ -113,7 +114,7 @@ Public Class ColumnaDeGrafico
     End Sub
 
     ''' <summary>
-    ''' The popup is built once, on the first click. Later calls keep the existing PopupControl.
+    ''' The popup is built on the first click after CargarComandos. Later calls keep the existing PopupControl.
     ''' </summary>
     Private Sub CreatePopUp()
         If PopupControl IsNot Nothing Then Return
