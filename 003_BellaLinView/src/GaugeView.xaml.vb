@@ -64,7 +64,7 @@ Partial Public Class GaugeView
 
     ''' <summary>
     ''' Runs only when the value changes. The default is False, so the fills set in XAML stay in
-    ''' place until FlipColors is first set. True puts red on the first range (0–60) and green on
+    ''' place until FlipColors is first set. True puts green on the first range (0–60) and red on
     ''' the last (60–100).
     ''' </summary>
     Private Shared Sub FlipColors_Changed( _
@@ -72,7 +72,7 @@ ByVal obj As System.Windows.DependencyObject, ByVal e As System.Windows.Dependen
 
         Dim control As GaugeView = DirectCast(obj, GaugeView)
         Dim NuevoValor As Boolean = CType(e.NewValue, Boolean)
-        If (NuevoValor) Then
+        If (Not NuevoValor) Then
             control.firstGaugeRange.Fill = ColorRojoVelocimetro
             control.lastGaugeRange.Fill = ColorVerdeVelocimetro
         Else
