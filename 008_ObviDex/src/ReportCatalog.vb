@@ -123,6 +123,13 @@ Public Class ReportCatalog
     End Property
 
     Public Property Authorizations As IEnumerable(Of IAuthorization) Implements ICatalog.Authorizations
+        Get
+            Return OriginalCatalog.Authorizations
+        End Get
+        Set(value As IEnumerable(Of IAuthorization))
+            Throw New NotImplementedException
+        End Set
+    End Property
 
     Public Property Joins As List(Of IJoin) Implements ICatalog.Joins
         Get

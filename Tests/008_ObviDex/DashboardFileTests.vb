@@ -106,6 +106,22 @@ Public Class DashboardFileTests
     End Sub
 
     ''' <summary>
+    ''' A dashboard's catalog (the ReportCatalog that wraps the catalog read from its file, written and
+    ''' read back) keeps the catalog's authorization rules.
+    ''' </summary>
+    <Fact>
+    Public Sub Catalogo_OfACatalogWithAuthorizations_KeepsThem()
+        Dim catalogFile = New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".cat"))
+        IO.File.WriteAllText(catalogFile.FullName, New CommonCatalog With {.Name = "Ventas",
+            .Authorizations = {New Authorization With {.UserName = "ventas", .Access = AccessType.Read}}}.SydadexSerialize())
+
+        Dim authorization = New Dashboard(catalogFile).Catalogo.Authorizations.Single
+
+        Assert.Equal("ventas", authorization.UserName)
+        Assert.Equal(AccessType.Read, authorization.Access)
+    End Sub
+
+    ''' <summary>
     ''' BellaLin's panel copy command (SheetView.CopiarPanel, through DataPanel.Duplicar) on a panel
     ''' whose query, made as PanelView makes it, has a business item's column: the copy gets its own
     ''' query with that column.
