@@ -23,5 +23,16 @@ Namespace SydadexUI
             End Using
             Assert.Same(ana, cubo.Propietario)
         End Sub
+
+        <Fact>
+        Public Sub VerificarSinTablaNoMuestraAviso()
+            Using uc As New Sydadex.UI.Catalogos.TabVerificarTabla
+                ' Cargar takes no table (its first check lets Nothing through): it threw NullReferenceException
+                ' while choosing the warning.
+                uc.Cargar(Nothing)
+                Assert.Equal(String.Empty, uc.Aviso)
+                Assert.False(uc.panelInfoCampos.Visible)
+            End Using
+        End Sub
     End Class
 End Namespace

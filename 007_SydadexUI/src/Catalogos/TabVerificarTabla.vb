@@ -108,9 +108,11 @@ Friend Class TabVerificarTabla
 
         Me.btnSincronizarCampos.Enabled = ComponentFactory.Krypton.Toolkit.ButtonEnabled.False
 
-        ' The warnings are checked in this order: database, table, unreadable fields, mismatch. An
-        ' empty string hides the panel.
-        If tab.DatabaseReal Is Nothing Then
+        ' With no table there is no warning. Otherwise the warnings are checked in this order:
+        ' database, table, unreadable fields, mismatch. An empty string hides the panel.
+        If tab Is Nothing Then
+            Me.Aviso = String.Empty
+        ElseIf tab.DatabaseReal Is Nothing Then
             Me.Aviso = String.Format("No se ha encontrado la base de datos en el proveedor de datos ({0}).", tab.NombreDatabaseReal)
         ElseIf tab.TablaReal Is Nothing Then
             Me.Aviso = String.Format("No se ha encontrado la tabla en el proveedor de datos ({0}.{1}).", tab.Esquema, tab.NombreTabla)
