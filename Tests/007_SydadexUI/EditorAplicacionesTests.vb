@@ -55,5 +55,41 @@ Namespace SydadexUI
                 Assert.Equal("Sevilla", q.DataTable.Rows(0)(oc.CampoAlias))
             End Using
         End Sub
+
+        <Fact>
+        Public Sub AlPasarDeFilaElPanelDeImagenSueltaLaImagenAnterior()
+            Dim r = Repo.NuevaSolucionEnBlanco()
+            Dim cat = r.Catalogos.NuevoCatalogoRolap()
+            Dim ap = r.Aplicaciones.NuevaAplicacion()
+            ap.Catalogo = cat
+            ' A report's first panel, whose query has one dimension column: two rows, each the path of an image file.
+            Dim pb = ap.Informes.NuevoInforme().PanelesBase.First
+            Dim oc = pb.ConsultaPrincipal.ObjetosConsulta.NuevoObjetoConsulta
+            oc.Objeto = cat.Objetos.NuevoObjeto(TiposObjetos.ObjetoDimension)
+            Dim q = pb.ConsultaPrincipal.NuevaTareaQuery()
+            q.DataTable.Columns.Add(oc.CampoAlias, GetType(String))
+            Dim ficheros = {IO.Path.GetTempFileName, IO.Path.GetTempFileName}
+            Try
+                For Each f In ficheros
+                    Using b As New Drawing.Bitmap(2, 2)
+                        b.Save(f, Drawing.Imaging.ImageFormat.Png)
+                    End Using
+                    q.DataTable.Rows.Add(f)
+                Next
+                Using uc As New ucImagen(Nothing, pb)
+                    uc.Actualizar(q)
+                    Dim primera = uc.PictureBox1.Image
+                    Assert.NotNull(primera)
+                    uc.BindingSource1.MoveNext()
+                    Assert.NotNull(uc.PictureBox1.Image)
+                    ' The first row's bitmap is released: a disposed image has no size (it was kept, holding its file).
+                    Assert.Throws(Of ArgumentException)(Function() primera.Width)
+                End Using
+            Finally
+                For Each f In ficheros
+                    IO.File.Delete(f)
+                Next
+            End Try
+        End Sub
     End Class
 End Namespace

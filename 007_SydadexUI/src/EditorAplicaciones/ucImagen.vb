@@ -86,6 +86,9 @@ Partial Class ucImagen
 
             Dim FilasSeleccionadas = CType(BindingSource1.Current, System.Data.DataRowView)
             Dim img As Bitmap = Nothing
+            ' The image shown so far is released once another takes its place, so its file is not
+            ' left locked.
+            Dim anterior As Image = Me.PictureBox1.Image
 
             ' A missing column or a null value leaves img as Nothing, so the picture clears with
             ' no error shown.
@@ -106,6 +109,7 @@ Partial Class ucImagen
                     Catch ex As Exception
                         tslError.Text = ex.Message
                         Me.PictureBox1.Image = Nothing
+                        If anterior IsNot Nothing Then anterior.Dispose()
                         Exit Sub
                     End Try
                 Else
@@ -125,6 +129,7 @@ Partial Class ucImagen
             End If
 
             Me.PictureBox1.Image = img
+            If anterior IsNot Nothing Then anterior.Dispose()
 
         Else
             PictureBox1.Visible = False
