@@ -91,5 +91,14 @@ Namespace SydadexUI
                 Next
             End Try
         End Sub
+
+        <Fact>
+        Public Sub CopiarUnPanelDeImagenSinImagenNoFalla()
+            Using uc As New ucImagen(Nothing, Nothing)
+                ' No row has been shown: there is no image to copy (the clipboard threw ArgumentNullException).
+                uc.Copiar()
+                Assert.Null(uc.PictureBox1.Image)
+            End Using
+        End Sub
     End Class
 End Namespace

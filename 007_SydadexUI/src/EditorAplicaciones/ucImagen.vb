@@ -168,7 +168,8 @@ Partial Class ucImagen
     Public Event EstructuraCambiada(sender As Object) Implements IControlPanelBase.EstructuraCambiada
 
     Public Sub Copiar() Implements IControlPanelBase.Copiar
-        Clipboard.SetDataObject(Me.PictureBox1.Image)
+        ' With no image shown (no rows, or a load error) there is nothing to copy.
+        If Me.PictureBox1.Image IsNot Nothing Then Clipboard.SetDataObject(Me.PictureBox1.Image)
     End Sub
 
     ReadOnly Property ClausulaWhere(ByVal deps As IEnumerable(Of BI.Aplicaciones.Dependencia)) As IEnumerable(Of BI.Consultas.FiltroEntrada)
