@@ -104,9 +104,7 @@ Friend Class TabVerificarTabla
             End If
         End If
 
-        Me.btnSincronizarCampos.Enabled = hayError And sincronizado
-
-        Me.btnSincronizarCampos.Enabled = ComponentFactory.Krypton.Toolkit.ButtonEnabled.False
+        Me.btnSincronizarCampos.Enabled = If(hayError And sincronizado, ComponentFactory.Krypton.Toolkit.ButtonEnabled.True, ComponentFactory.Krypton.Toolkit.ButtonEnabled.False)
 
         ' With no table there is no warning. Otherwise the warnings are checked in this order:
         ' database, table, unreadable fields, mismatch. An empty string hides the panel.
