@@ -10,8 +10,8 @@ Namespace PropiedadesGraficos
 
     ''' <summary>
     ''' Property grid adapter for the chart's legend, whole-chart background and main chart area.
-    ''' Every setter writes the value to Prop first and then to the live control, so the stored
-    ''' settings and the display change together.
+    ''' Every setter writes the value to Prop first and then to the live control, if there is
+    ''' one, so the stored settings and the display change together.
     ''' </summary>
     Friend Class PropiedadesChart
         Inherits PropiedadesParteGrafico
@@ -43,13 +43,13 @@ Namespace PropiedadesGraficos
                 Prop.ShowLegend = value
                 ' Only one legend is ever created here. Turning the legend off removes every
                 ' legend, and turning it on adds a fresh one only when none exist.
-                If value AndAlso Chart.Legends.Count = 0 Then
+                If Chart IsNot Nothing AndAlso value AndAlso Chart.Legends.Count = 0 Then
                     Dim nuevaLeyenda As Legend = Chart.Legends.Add("leyenda")
                     nuevaLeyenda.BackColor = Prop.LegendBackColor
                     nuevaLeyenda.Alignment = Prop.LegendAlignment
                     nuevaLeyenda.Docking = Prop.LegendPosition
                     nuevaLeyenda.LegendStyle = Prop.LegendStyle
-                ElseIf Not value Then
+                ElseIf Chart IsNot Nothing AndAlso Not value Then
                     Chart.Legends.Clear()
                 End If
             End Set
@@ -64,7 +64,7 @@ Namespace PropiedadesGraficos
                 Prop.LegendBackColor = value
                 ' Legend settings reach the control only while a legend exists, and only the first
                 ' one. While the legend is hidden they are kept in Prop alone.
-                If Chart.Legends.Count > 0 Then
+                If Chart IsNot Nothing AndAlso Chart.Legends.Count > 0 Then
                     Chart.Legends.First.BackColor = value
                 End If
             End Set
@@ -77,7 +77,7 @@ Namespace PropiedadesGraficos
             End Get
             Set(ByVal value As StringAlignment)
                 Prop.LegendAlignment = value
-                If Chart.Legends.Count > 0 Then
+                If Chart IsNot Nothing AndAlso Chart.Legends.Count > 0 Then
                     Chart.Legends.First.Alignment = value
                 End If
             End Set
@@ -90,7 +90,7 @@ Namespace PropiedadesGraficos
             End Get
             Set(ByVal value As Docking)
                 Prop.LegendPosition = value
-                If Chart.Legends.Count > 0 Then
+                If Chart IsNot Nothing AndAlso Chart.Legends.Count > 0 Then
                     Chart.Legends.First.Docking = value
                 End If
             End Set
@@ -103,7 +103,7 @@ Namespace PropiedadesGraficos
             End Get
             Set(ByVal value As LegendStyle)
                 Prop.LegendStyle = value
-                If Chart.Legends.Count > 0 Then
+                If Chart IsNot Nothing AndAlso Chart.Legends.Count > 0 Then
                     Chart.Legends.First.LegendStyle = value
                 End If
             End Set
@@ -120,7 +120,7 @@ Namespace PropiedadesGraficos
             End Get
             Set(ByVal value As Color)
                 Prop.BackColor = value
-                Chart.BackColor = value
+                If Chart IsNot Nothing Then Chart.BackColor = value
             End Set
         End Property
 
@@ -131,7 +131,7 @@ Namespace PropiedadesGraficos
             End Get
             Set(ByVal value As Color)
                 Prop.BackColor2 = value
-                Chart.BackSecondaryColor = value
+                If Chart IsNot Nothing Then Chart.BackSecondaryColor = value
             End Set
         End Property
 
@@ -142,7 +142,7 @@ Namespace PropiedadesGraficos
             End Get
             Set(ByVal value As ChartHatchStyle)
                 Prop.BackHatchStyle = value
-                Chart.BackHatchStyle = value
+                If Chart IsNot Nothing Then Chart.BackHatchStyle = value
                 ' Hatch and gradient exclude each other. The other style is reset through its own
                 ' property so Prop is updated too. The nested call passes None, so it never calls
                 ' back.
@@ -159,7 +159,7 @@ Namespace PropiedadesGraficos
             End Get
             Set(ByVal value As GradientStyle)
                 Prop.BackGradientStyle = value
-                Chart.BackGradientStyle = value
+                If Chart IsNot Nothing Then Chart.BackGradientStyle = value
                 If value <> GradientStyle.None Then
                     BackHatchStyle = ChartHatchStyle.None
                 End If
@@ -170,8 +170,8 @@ Namespace PropiedadesGraficos
 
 
         ''' <summary>
-        ''' With this constructor Chart stays Nothing, so only the properties that act solely on
-        ''' Area can be used on this instance.
+        ''' With this constructor Chart stays Nothing, so the legend and Fondo properties are kept
+        ''' in Prop alone and only the Area properties reach a control.
         ''' </summary>
         Public Sub New(ByVal a As ChartArea, ByVal miProps As Propiedades)
             Area = a
