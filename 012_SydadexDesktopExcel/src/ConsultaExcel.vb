@@ -437,7 +437,7 @@ Public Class ConsultaExcel
                     ColAnterior.ObjetoConsultaExportado = h
                 ElseIf ColAnterior Is Nothing Then
                     ' Objeto Nuevo al principio, Columna Nueva al principio
-                    Rango.EntireColumn.Insert()
+                    Call CType(Me.Rango.Cells(1, 1), Microsoft.Office.Interop.Excel.Range).EntireColumn.Insert()
                     ColAnterior = NuevaColumna(Me.Rango.Cells(1, 0))
                     ColAnterior.ObjetoConsultaExportado = h
                 Else

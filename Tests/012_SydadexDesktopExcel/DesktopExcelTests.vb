@@ -117,4 +117,42 @@ Public Class DesktopExcelTests
         Assert.Equal("$B$6", Consulta.Rango.Address)
         Assert.Equal({True}, Consulta.Registros.Select(Function(r) r.HaCambiado).ToArray)
     End Sub
+
+    ''' <summary>The query's properties dialog, accepted after the user's change.</summary>
+    Private Class DialogoAceptado
+        Implements Sydadex.BI.Core.IUIBase
+
+        Private ReadOnly Cambio As Action
+
+        Public Sub New(cambio As Action)
+            Me.Cambio = cambio
+        End Sub
+
+        Public Function AbrirPropiedades() As Boolean Implements Sydadex.BI.Core.IUIBase.AbrirPropiedades
+            Cambio()
+            Return True
+        End Function
+
+        Public Sub EjecutarTests() Implements Sydadex.BI.Core.IUIBase.EjecutarTests
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub NewFirstObjectOfATwoColumnQuery_TakesOneSheetColumnJustBeforeIt()
+        Dim q = Manager.Repo.Catalogos.BuscaCatalogo(IdCatalogo).Consultas.NuevaConsulta()
+        q.ObjetosConsulta.NuevoObjetoConsulta().Nombre = "Uno"
+        q.ObjetosConsulta.NuevoObjetoConsulta().Nombre = "Dos"
+        Hoja.Range("E5").Select()
+        Dim dos = Manager.MetaHoja.NuevaConsultaExcel(q, App.ActiveCell)
+        q.UI = New DialogoAceptado(Sub()
+                                       Dim nuevo = q.ObjetosConsulta.NuevoObjetoConsulta()
+                                       nuevo.Nombre = "Cero"
+                                       nuevo.MoverAntesDe(q.ObjetosConsulta.Hijos.First)
+                                   End Sub)
+
+        Assert.True(dos.ModificarConsulta())
+
+        Assert.Equal("$E$6:$G$7", dos.Rango.Address)
+        Assert.Equal({"Cero", "Uno", "Dos"}, {Hoja.Range("E5").Value, Hoja.Range("F5").Value, Hoja.Range("G5").Value})
+    End Sub
 End Class
