@@ -33,7 +33,8 @@ Public Class OrdenacionExcel
     End Sub
     Friend Function Columna() As ColumnaExcel
         ' Column IDs must be unique, or SingleOrDefault throws. Returns Nothing when no column
-        ' has this ID.
+        ' has this ID, or when no row was stored because the sort's object is no column.
+        If OrdenacionRow Is Nothing Then Return Nothing
         Return Me.ConsultaExcel.Columnas.Where(Function(c) c.ID = OrdenacionRow.ID_OBJETO).SingleOrDefault
     End Function
     ''' <summary>

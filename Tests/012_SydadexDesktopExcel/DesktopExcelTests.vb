@@ -155,4 +155,16 @@ Public Class DesktopExcelTests
         Assert.Equal("$E$6:$G$7", dos.Rango.Address)
         Assert.Equal({"Cero", "Uno", "Dos"}, {Hoja.Range("E5").Value, Hoja.Range("F5").Value, Hoja.Range("G5").Value})
     End Sub
+
+    <Fact>
+    Public Sub SortOnAnObjectThatIsNoColumn_IsDroppedWhenAddedToAQuery()
+        Dim oc = Consulta.Consulta.OrdenacionesConsulta.NuevaOrdenacion()
+        oc.ObjetoConsulta = Consulta.Consulta.ObjetosConsulta.NuevoObjetoConsulta()
+        Dim orden As New OrdenacionExcel(Consulta, oc)
+        Dim q = Manager.Repo.Catalogos.BuscaCatalogo(IdCatalogo).Consultas.NuevaConsulta()
+
+        orden.AgregarEn(q)
+
+        Assert.Equal(0, q.OrdenacionesConsulta.Count)
+    End Sub
 End Class
