@@ -223,6 +223,7 @@ Public MustInherit Class MultiPredicateBase
         Set(ByVal value As TiposUnionFiltros)
             _TipoFiltro = value
             RaisePropertyChanged(NameOf(MultiPredicate.UnionType))
+            LanzarSolicitudActualizar(Me, EventArgs.Empty)
         End Set
     End Property
     Private _TipoFiltro As TiposUnionFiltros

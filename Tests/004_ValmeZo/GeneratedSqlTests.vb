@@ -36,4 +36,16 @@ Public Class GeneratedSqlTests
         Assert.Equal("DROP TABLE IF EXISTS [ventas].[resumen]", action.ToString())
     End Sub
 
+    ''' <summary>A change to a query's filter asks for the query to be run again.</summary>
+    <Fact>
+    Public Sub FilterGroupTurnedFromAndToOr_AsksForTheQueryToBeRunAgain()
+        Dim query As New Query
+        Dim requests = 0
+        AddHandler query.SolicitudActualizarEvent, Sub(sender, e) requests += 1
+
+        query.Predicates.UnionType = TiposUnionFiltros.Or
+
+        Assert.Equal(1, requests)
+    End Sub
+
 End Class
