@@ -91,9 +91,9 @@ Public MustInherit Class PredicateBase
             _PanelsFiltered = value
             RaisePropertyChanged()
 
-            ' In other modes, or with Nothing, the getter gives no usable list, so no update is
-            ' requested.
-            If Me.PanelFilterMode = PanelFilterMode.SpecificPanels AndAlso value IsNot Nothing Then LanzarSolicitudActualizar(Me, EventArgs.Empty)
+            ' In other modes the getter gives no list, so no update is requested. In SpecificPanels
+            ' mode Nothing reads as an empty list, which also changes the filter.
+            If Me.PanelFilterMode = PanelFilterMode.SpecificPanels Then LanzarSolicitudActualizar(Me, EventArgs.Empty)
         End Set
     End Property
 #End Region

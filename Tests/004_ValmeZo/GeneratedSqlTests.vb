@@ -48,4 +48,17 @@ Public Class GeneratedSqlTests
         Assert.Equal(1, requests)
     End Sub
 
+    <Fact>
+    Public Sub FilterOnSpecificPanelsWhoseListIsCleared_AsksForTheQueryToBeRunAgain()
+        Dim query As New Query
+        Dim pred As New Predicate With {.PanelFilterMode = PanelFilterMode.SpecificPanels, .PanelsFiltered = {"P1"}}
+        query.Predicates.Predicados.Add(pred)
+        Dim requests = 0
+        AddHandler query.SolicitudActualizarEvent, Sub(sender, e) requests += 1
+
+        pred.PanelsFiltered = Nothing
+
+        Assert.Equal(1, requests)
+    End Sub
+
 End Class
