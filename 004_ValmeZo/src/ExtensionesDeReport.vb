@@ -69,7 +69,7 @@ Public Module ExtensionesDeReport
             Return False
         ElseIf pred.PanelFilterMode = PanelFilterMode.AllPanels OrElse panel Is panelOwner Then
             Return True
-        ElseIf pred.PanelFilterMode = PanelFilterMode.AllPanels Then
+        ElseIf pred.PanelFilterMode = PanelFilterMode.NextPanels Then
             ' The owner affects panels at or after its own index, e.g. owner at index 1 affects
             ' indexes 1, 2 and onward.
             Return panelOwner.Sheet.Panels.IndexOf(panelOwner) <= panelOwner.Sheet.Panels.IndexOf(panel)

@@ -23,4 +23,38 @@ Public Class ExtensionesDePredicateTests
         Assert.Equal({"Sur"}, pred.Expresiones.Valores)
     End Sub
 
+    ''' <summary>
+    ''' The panels of one sheet that a filter of its panel menu applies to: a new filter applies to its own panel and
+    ''' the ones after it.
+    ''' </summary>
+    <Fact>
+    Public Sub AFilterOnTheNextPanels_AppliesToItsPanelAndTheOnesAfter()
+        Dim panels = PanelsOfOneSheet("P0", "P1", "P2")
+        Dim pred As New Predicate With {.PanelFilterMode = PanelFilterMode.NextPanels}
+
+        Assert.Equal({False, True, True}, panels.Select(Function(p) p.IsAffectedByPanelPredicate(panels(1), pred)))
+    End Sub
+
+    Private Shared Function PanelsOfOneSheet(ParamArray guids As String()) As ICommonPanel()
+        Dim sheet As New Sheet
+        Dim panels = guids.Select(Function(g) New Panel With {.Guid = g, .Sheet = sheet}).ToArray()
+        sheet.Panels = panels
+        Return panels
+    End Function
+
+    Private Class Sheet
+        Implements ICommonSheet
+        Public Property Guid As String Implements ICommonSheet.Guid
+        Public Property Name As String Implements ICommonSheet.Name
+        Public Property Report As ICommonReport Implements ICommonSheet.Report
+        Public Property Panels As IEnumerable(Of ICommonPanel) Implements ICommonSheet.Panels
+    End Class
+
+    Private Class Panel
+        Implements ICommonPanel
+        Public Property Guid As String Implements ICommonPanel.Guid
+        Public Property Name As String Implements ICommonPanel.Name
+        Public Property Sheet As ICommonSheet Implements ICommonPanel.Sheet
+    End Class
+
 End Class
