@@ -685,9 +685,9 @@ Public Module ExtensionesDePredicate
     End Function
 
     <Runtime.CompilerServices.Extension()>
-    Friend Function SelectedPanels(pred As PredicateBase, sheet As ICommonSheet) As IEnumerable(Of ICommonSheet)
-        Return sheet.Panels _
-                .Where(Function(panel) sheet.IsAffectedBy(pred))
+    Friend Function SelectedPanels(pred As PredicateBase, originPanel As ICommonPanel) As IEnumerable(Of ICommonPanel)
+        Return originPanel.Sheet.Panels _
+                .Where(Function(panel) panel.IsAffectedByPanelPredicate(originPanel, pred))
     End Function
 
     <Runtime.CompilerServices.Extension()>

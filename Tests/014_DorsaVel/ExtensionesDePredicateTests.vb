@@ -25,7 +25,7 @@ Public Class ExtensionesDePredicateTests
 
     ''' <summary>
     ''' The panels of one sheet that a filter of its panel menu applies to: a new filter applies to its own panel and
-    ''' the ones after it.
+    ''' the ones after it; a filter on chosen panels to its own panel and the chosen ones.
     ''' </summary>
     <Fact>
     Public Sub AFilterOnTheNextPanels_AppliesToItsPanelAndTheOnesAfter()
@@ -33,6 +33,17 @@ Public Class ExtensionesDePredicateTests
         Dim pred As New Predicate With {.PanelFilterMode = PanelFilterMode.NextPanels}
 
         Assert.Equal({False, True, True}, panels.Select(Function(p) p.IsAffectedByPanelPredicate(panels(1), pred)))
+    End Sub
+
+    <Fact>
+    Public Sub SelectedPanels_OfAFilterOnChosenPanels_AreItsPanelAndTheChosenOnes()
+        Dim panels = PanelsOfOneSheet("P0", "P1", "P2")
+        Dim pred As New Predicate With {.PanelFilterMode = PanelFilterMode.SpecificPanels, .PanelsFiltered = {"P2"}}
+
+        Dim selectedPanels = GetType(DorsaVel.ExtensionesDePredicate).GetMethod("SelectedPanels", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim selected = CType(selectedPanels.Invoke(Nothing, {pred, panels(0)}), IEnumerable(Of ICommonPanel))
+
+        Assert.Equal({"P0", "P2"}, selected.Select(Function(p) p.Guid))
     End Sub
 
     Private Shared Function PanelsOfOneSheet(ParamArray guids As String()) As ICommonPanel()
